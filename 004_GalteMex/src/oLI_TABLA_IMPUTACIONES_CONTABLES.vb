@@ -1,0 +1,185 @@
+Imports Melrilia_Encripta_Lib.Miscelaneos
+Imports System.Data.SqlClient
+
+''' <summary>
+''' Account assignments keyed by a concept text such as "COMPRAS" plus a numeric TIPO, per
+''' registration.
+''' </summary>
+Public Class oLI_TABLA_IMPUTACIONES_CONTABLES
+
+  ''' <summary>
+  ''' TIPO is TINYINT, so every enum value used as a type must lie in 0 to 255.
+  ''' </summary>
+  Public Shared Sub CREATE(trs As SqlTransaction)
+    Dim SQL As String
+    SQL = "CREATE TABLE LI_TABLA_IMPUTACIONES_CONTABLES " & _
+          "(" & _
+          "REGISTRO_CUIT INT, " & _
+          "CONCEPTO NVARCHAR(40) NOT NULL, " & _
+          "TIPO TINYINT NOT NULL, " & _
+          "CODIGO NVARCHAR(14), " & _
+          "COMENTARIOS NVARCHAR(50), " & _
+          "CONSTRAINT PK_LI_TABLA_IMPUTACIONES_CONTABLES PRIMARY KEY " & _
+          "(REGISTRO_CUIT, CONCEPTO, TIPO)" & _
+          ")"
+    Using cmd As New SqlCommand(SQL, trs.Connection, trs)
+      cmd.ExecuteNonQuery()
+    End Using
+  End Sub
+
+
+  ''' <summary>
+  ''' Dropping the key first lets this run more than once. A failed drop is swallowed, and the ADD
+  ''' below then fails if the constraint is still present. WITH NOCHECK leaves existing rows
+  ''' unvalidated, while later inserts and updates must match an existing (CONCEPTO, TIPO) pair in
+  ''' LI_TIPOS_IMPUTACION_CONTABLE.
+  ''' </summary>
+  Public Shared Sub CREATE_RELATIONS(trs As SqlClient.SqlTransaction)
+    If oSQLServerManagement.FOREIGN_KEY_EXISTE(trs, "FK_LI_TABLA_IMPUTACIONES_CONTABLES_LI_TIPOS_IMPUTACION_CONTABLE") Then
+      Try
+        Using cmd As New SqlClient.SqlCommand("ALTER TABLE LI_TABLA_IMPUTACIONES_CONTABLES DROP CONSTRAINT FK_LI_TABLA_IMPUTACIONES_CONTABLES_LI_TIPOS_IMPUTACION_CONTABLE", trs.Connection, trs)
+          cmd.ExecuteNonQuery()
+        End Using
+      Catch ex As Exception
+      End Try
+    End If
+    Using cmd As New SqlClient.SqlCommand("ALTER TABLE LI_TABLA_IMPUTACIONES_CONTABLES " & _
+                                          "WITH NOCHECK " & _
+                                          "ADD CONSTRAINT FK_LI_TABLA_IMPUTACIONES_CONTABLES_LI_TIPOS_IMPUTACION_CONTABLE " & _
+                                          "FOREIGN KEY(CONCEPTO, TIPO) REFERENCES LI_TIPOS_IMPUTACION_CONTABLE (CONCEPTO, TIPO)", trs.Connection, trs)
+      cmd.ExecuteNonQuery()
+    End Using
+  End Sub
+
+
+  ''' <summary>
+  ''' Enum arguments are narrowed to Byte. A value above 255 cannot be passed.
+  ''' </summary>
+  Public Shared Sub INSERT(trs As SqlClient.SqlTransaction, concepto As String, tipo As Byte, codigo As Object)
+    Using cmd As New SqlClient.SqlCommand("INSERT INTO LI_TABLA_IMPUTACIONES_CONTABLES (REGISTRO_CUIT, CONCEPTO, TIPO, CODIGO) VALUES (@REGISTRO_CUIT, @CONCEPTO, @TIPO, @CODIGO)", trs.Connection, trs)
+      cmd.Parameters.AddWithValue("@REGISTRO_CUIT", REGISTRO_CUIT)
+      cmd.Parameters.AddWithValue("@CONCEPTO", concepto)
+      cmd.Parameters.AddWithValue("@TIPO", tipo)
+      If Not codigo Is Nothing Then
+        If codigo Is DBNull.Value Then
+          cmd.Parameters.AddWithValue("@CODIGO", DBNull.Value)
+        Else
+          cmd.Parameters.AddWithValue("@CODIGO", codigo)
+        End If
+      Else
+        cmd.Parameters.AddWithValue("@CODIGO", DBNull.Value)
+      End If
+      cmd.ExecuteNonQuery()
+    End Using
+  End Sub
+
+
+  Public Shared Sub UPDATE(trs As SqlClient.SqlTransaction, concepto As String, tipo As Byte, codigo As Object)
+    Using cmd As New SqlClient.SqlCommand("UPDATE LI_TABLA_IMPUTACIONES_CONTABLES SET CODIGO = @CODIGO WHERE REGISTRO_CUIT = @REGISTRO_CUIT AND CONCEPTO = @CONCEPTO AND TIPO = @TIPO", trs.Connection, trs)
+      cmd.Parameters.AddWithValue("@REGISTRO_CUIT", REGISTRO_CUIT)
+      cmd.Parameters.AddWithValue("@CONCEPTO", concepto)
+      cmd.Parameters.AddWithValue("@TIPO", tipo)
+      If Not codigo Is Nothing Then
+        If codigo Is DBNull.Value Then
+          cmd.Parameters.AddWithValue("@CODIGO", DBNull.Value)
+        Else
+          cmd.Parameters.AddWithValue("@CODIGO", codigo)
+        End If
+      Else
+        cmd.Parameters.AddWithValue("@CODIGO", DBNull.Value)
+      End If
+      cmd.ExecuteNonQuery()
+    End Using
+  End Sub
+
+
+  ''' <summary>
+  ''' Removes every TIPO under the concept. For example, "VENTAS" deletes all nine VENTAS rows
+  ''' seeded by INICIALIZA.
+  ''' </summary>
+  Public Shared Sub DELETE(trs As SqlClient.SqlTransaction, concepto As String)
+    Using cmd As New SqlClient.SqlCommand("DELETE LI_TABLA_IMPUTACIONES_CONTABLES WHERE REGISTRO_CUIT = @REGISTRO_CUIT AND CONCEPTO = @CONCEPTO", trs.Connection, trs)
+      cmd.Parameters.AddWithValue("@REGISTRO_CUIT", REGISTRO_CUIT)
+      cmd.Parameters.AddWithValue("@CONCEPTO", concepto)
+      cmd.ExecuteNonQuery()
+    End Using
+  End Sub
+
+
+  ''' <summary>
+  ''' "" means either no row or a NULL account. The two cases are not told apart.
+  ''' </summary>
+  Public Shared Function SELECT_CODIGO(concepto As String, tipo As Byte) As String
+    Using cn As New SqlClient.SqlConnection(CADENA_CONEXION_SQLSERVER)
+      cn.Open()
+      Using cmd As New SqlClient.SqlCommand("SELECT CODIGO FROM LI_TABLA_IMPUTACIONES_CONTABLES WHERE REGISTRO_CUIT = @REGISTRO_CUIT AND CONCEPTO = @CONCEPTO AND TIPO = @TIPO", cn)
+        cmd.Parameters.AddWithValue("@REGISTRO_CUIT", REGISTRO_CUIT)
+        cmd.Parameters.AddWithValue("@CONCEPTO", concepto)
+        cmd.Parameters.AddWithValue("@TIPO", tipo)
+        Dim rd As SqlClient.SqlDataReader = cmd.ExecuteReader
+        If rd.Read Then
+          SELECT_CODIGO = rd.Item("CODIGO").ToString
+        Else
+          SELECT_CODIGO = ""
+        End If
+        rd.Close()
+      End Using
+    End Using
+  End Function
+
+
+  ''' <summary>
+  ''' A Nothing concepto is sent as NULL. CONCEPTO = NULL never matches, so the result is then
+  ''' False.
+  ''' </summary>
+  Public Shared Function EXISTE(concepto As String, tipo As mLI_TIPOS.LI_TiposImputacionContableComprasENUM) As Boolean
+    Using cn As New SqlClient.SqlConnection(CADENA_CONEXION_SQLSERVER)
+      cn.Open()
+      ' The enum is cast to Byte, so any concept's TIPO number can be checked, not only purchase
+      ' types.
+      Using cmd As New SqlClient.SqlCommand("SELECT COUNT(*) FROM LI_TABLA_IMPUTACIONES_CONTABLES WHERE REGISTRO_CUIT = " & REGISTRO_CUIT & " AND CONCEPTO = @CONCEPTO AND TIPO = " & CByte(tipo), cn)
+        cmd.Parameters.AddWithValue("@CONCEPTO", If(concepto, CObj(DBNull.Value)))
+        EXISTE = (CInt(cmd.ExecuteScalar) > 0)
+      End Using
+    End Using
+  End Function
+
+  ''' <summary>
+  ''' Seeds 27 rows with no account: 10 COMPRAS, 9 VENTAS and 4 for each withholding concept.
+  ''' Running it twice for the same registration fails on the primary key. With the foreign key in
+  ''' place, every pair must already exist in LI_TIPOS_IMPUTACION_CONTABLE.
+  ''' </summary>
+  Public Shared Sub INICIALIZA(trs As SqlClient.SqlTransaction)
+    INSERT(trs, "COMPRAS", mLI_TIPOS.LI_TiposImputacionContableComprasENUM.Compras_A, Nothing)
+    INSERT(trs, "COMPRAS", mLI_TIPOS.LI_TiposImputacionContableComprasENUM.Compras_B, Nothing)
+    INSERT(trs, "COMPRAS", mLI_TIPOS.LI_TiposImputacionContableComprasENUM.Compras_C, Nothing)
+    INSERT(trs, "COMPRAS", mLI_TIPOS.LI_TiposImputacionContableComprasENUM.Compras_E, Nothing)
+    INSERT(trs, "COMPRAS", mLI_TIPOS.LI_TiposImputacionContableComprasENUM.Compras_M, Nothing)
+    INSERT(trs, "COMPRAS", mLI_TIPOS.LI_TiposImputacionContableComprasENUM.Compras_O, Nothing)
+    INSERT(trs, "COMPRAS", mLI_TIPOS.LI_TiposImputacionContableComprasENUM.N_C_Compras_A, Nothing)
+    INSERT(trs, "COMPRAS", mLI_TIPOS.LI_TiposImputacionContableComprasENUM.N_C_Compras_B, Nothing)
+    INSERT(trs, "COMPRAS", mLI_TIPOS.LI_TiposImputacionContableComprasENUM.N_C_Compras_C, Nothing)
+    INSERT(trs, "COMPRAS", mLI_TIPOS.LI_TiposImputacionContableComprasENUM.N_C_Compras_M, Nothing)
+    'VENTAS
+    INSERT(trs, "VENTAS", mLI_TIPOS.LI_TiposImputacionContableVentasENUM.Ventas_A, Nothing)
+    INSERT(trs, "VENTAS", mLI_TIPOS.LI_TiposImputacionContableVentasENUM.Ventas_B, Nothing)
+    INSERT(trs, "VENTAS", mLI_TIPOS.LI_TiposImputacionContableVentasENUM.Ventas_C, Nothing)
+    INSERT(trs, "VENTAS", mLI_TIPOS.LI_TiposImputacionContableVentasENUM.Ventas_E, Nothing)
+    INSERT(trs, "VENTAS", mLI_TIPOS.LI_TiposImputacionContableVentasENUM.Ventas_M, Nothing)
+    INSERT(trs, "VENTAS", mLI_TIPOS.LI_TiposImputacionContableVentasENUM.Otros_Comprobantes_A, Nothing)
+    INSERT(trs, "VENTAS", mLI_TIPOS.LI_TiposImputacionContableVentasENUM.Otros_Comprobantes_B, Nothing)
+    INSERT(trs, "VENTAS", mLI_TIPOS.LI_TiposImputacionContableVentasENUM.N_C_Ventas_A, Nothing)
+    INSERT(trs, "VENTAS", mLI_TIPOS.LI_TiposImputacionContableVentasENUM.N_C_Ventas_B, Nothing)
+    'RETENCIONES SUFRIDAS
+    INSERT(trs, "RETENCIONES SUFRIDAS", mLI_TIPOS.LI_TiposJurisdiccionCMENUM.Ingresos_Brutos, Nothing)
+    INSERT(trs, "RETENCIONES SUFRIDAS", mLI_TIPOS.LI_TiposJurisdiccionCMENUM.Contribucion_Municipal, Nothing)
+    INSERT(trs, "RETENCIONES SUFRIDAS", mLI_TIPOS.LI_TiposJurisdiccionCMENUM.Otra_Jurisdiccion, Nothing)
+    INSERT(trs, "RETENCIONES SUFRIDAS", mLI_TIPOS.LI_TiposJurisdiccionCMENUM.Iva, Nothing)
+    'RETENCIONES PRACTICADAS
+    INSERT(trs, "RETENCIONES PRACTICADAS", mLI_TIPOS.LI_TiposJurisdiccionCMENUM.Ingresos_Brutos, Nothing)
+    INSERT(trs, "RETENCIONES PRACTICADAS", mLI_TIPOS.LI_TiposJurisdiccionCMENUM.Contribucion_Municipal, Nothing)
+    INSERT(trs, "RETENCIONES PRACTICADAS", mLI_TIPOS.LI_TiposJurisdiccionCMENUM.Otra_Jurisdiccion, Nothing)
+    INSERT(trs, "RETENCIONES PRACTICADAS", mLI_TIPOS.LI_TiposJurisdiccionCMENUM.Iva, Nothing)
+  End Sub
+
+End Class

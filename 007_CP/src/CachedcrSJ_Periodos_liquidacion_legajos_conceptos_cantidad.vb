@@ -1,0 +1,56 @@
+Imports CrystalDecisions.CrystalReports.Engine
+Imports CrystalDecisions.ReportSource
+Imports CrystalDecisions.Shared
+Imports System
+Imports System.ComponentModel
+
+<Global.System.Drawing.ToolboxBitmapAttribute(GetType(Global.CrystalDecisions.Shared.ExportOptions), "report.bmp")>  _
+Public Class CachedcrSJ_Periodos_liquidacion_legajos_conceptos_cantidad
+    Inherits Component
+    Implements ICachedReport
+    
+    ''' <summary>
+    ''' The setters here and below are empty, so assignments are ignored.
+    ''' </summary>
+    Public Overridable Property IsCacheable() As Boolean Implements ICachedReport.IsCacheable
+        Get
+            Return true
+        End Get
+        Set
+        End Set
+    End Property
+    
+    Public Overridable Property ShareDBLogonInfo() As Boolean Implements ICachedReport.ShareDBLogonInfo
+        Get
+            ' Logon details are not shared across cached copies.
+            Return false
+        End Get
+        Set
+        End Set
+    End Property
+    
+    Public Overridable Property CacheTimeOut() As TimeSpan Implements ICachedReport.CacheTimeOut
+        Get
+            Return CachedReportConstants.DEFAULT_TIMEOUT
+        End Get
+        Set
+        End Set
+    End Property
+    
+    Public Overridable Function CreateReport() As ReportDocument Implements ICachedReport.CreateReport
+        Dim rptDoc As crSJ_Periodos_liquidacion_legajos_conceptos_cantidad
+        rptDoc = New crSJ_Periodos_liquidacion_legajos_conceptos_cantidad
+        ' Gives the new document this component's Site, placing it in the same container.
+        rptDoc.Site = Me.Site
+        Return rptDoc
+    End Function
+    
+    ''' <summary>
+    ''' Nothing means no custom key, so the cache service falls back to its own default key.
+    ''' </summary>
+    Public Overridable Function GetCustomizedCacheKey(ByVal request As RequestContext) As String Implements ICachedReport.GetCustomizedCacheKey
+        Dim key As String
+        key = Nothing
+        Return key
+    End Function
+End Class

@@ -1,0 +1,56 @@
+Imports CrystalDecisions.CrystalReports.Engine
+Imports CrystalDecisions.ReportSource
+Imports CrystalDecisions.Shared
+Imports System
+Imports System.ComponentModel
+
+<Global.System.Drawing.ToolboxBitmapAttribute(GetType(Global.CrystalDecisions.Shared.ExportOptions), "report.bmp")>  _
+Public Class CachedcrSJ_Periodos_liquidacion_legajos_conceptos_importe
+    Inherits Component
+    Implements ICachedReport
+    
+    ''' <summary>
+    ''' These setters do nothing; the getters always return fixed values.
+    ''' </summary>
+    Public Overridable Property IsCacheable() As Boolean Implements ICachedReport.IsCacheable
+        Get
+            Return true
+        End Get
+        Set
+        End Set
+    End Property
+    
+    Public Overridable Property ShareDBLogonInfo() As Boolean Implements ICachedReport.ShareDBLogonInfo
+        Get
+            ' Each cached copy keeps its own logon details.
+            Return false
+        End Get
+        Set
+        End Set
+    End Property
+    
+    Public Overridable Property CacheTimeOut() As TimeSpan Implements ICachedReport.CacheTimeOut
+        Get
+            Return CachedReportConstants.DEFAULT_TIMEOUT
+        End Get
+        Set
+        End Set
+    End Property
+    
+    Public Overridable Function CreateReport() As ReportDocument Implements ICachedReport.CreateReport
+        Dim rptDoc As crSJ_Periodos_liquidacion_legajos_conceptos_importe
+        rptDoc = New crSJ_Periodos_liquidacion_legajos_conceptos_importe
+        ' The new document takes this component's Site; a fresh instance is built on each call.
+        rptDoc.Site = Me.Site
+        Return rptDoc
+    End Function
+    
+    ''' <summary>
+    ''' Returning Nothing supplies no custom key, so the cache service uses its default key.
+    ''' </summary>
+    Public Overridable Function GetCustomizedCacheKey(ByVal request As RequestContext) As String Implements ICachedReport.GetCustomizedCacheKey
+        Dim key As String
+        key = Nothing
+        Return key
+    End Function
+End Class

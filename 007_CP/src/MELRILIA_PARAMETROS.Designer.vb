@@ -1,0 +1,3 @@
+Partial Public Class MELRILIA_PARAMETROS
+    Inherits Global.CP_DATOS.MELRILIA_PARAMETROS
+End Class

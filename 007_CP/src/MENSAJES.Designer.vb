@@ -1,0 +1,6 @@
+Option Compare Text
+
+Partial Public Class MENSAJES
+    Inherits Fenix.Mensajes_Pantalla.MENSAJES
+
+End Class

@@ -1,0 +1,250 @@
+<Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
+Partial Class frmCG_Movimientos_automaticos_sj
+    Inherits System.Windows.Forms.Form
+
+    'Form reemplaza a Dispose para limpiar la lista de componentes.
+    <System.Diagnostics.DebuggerNonUserCode()> _
+    Protected Overrides Sub Dispose(ByVal disposing As Boolean)
+        Try
+            If disposing AndAlso components IsNot Nothing Then
+                components.Dispose()
+            End If
+        Finally
+            MyBase.Dispose(disposing)
+        End Try
+    End Sub
+
+    'Requerido por el Diseñador de Windows Forms
+    Private components As System.ComponentModel.IContainer
+
+    'NOTA: el Diseñador de Windows Forms necesita el siguiente procedimiento
+    'Se puede modificar usando el Diseñador de Windows Forms.  
+    'No lo modifique con el editor de código.
+    <System.Diagnostics.DebuggerStepThrough()> _
+    Private Sub InitializeComponent()
+        Dim DataGridViewCellStyle13 As System.Windows.Forms.DataGridViewCellStyle = New System.Windows.Forms.DataGridViewCellStyle()
+        Dim DataGridViewCellStyle14 As System.Windows.Forms.DataGridViewCellStyle = New System.Windows.Forms.DataGridViewCellStyle()
+        Dim DataGridViewCellStyle15 As System.Windows.Forms.DataGridViewCellStyle = New System.Windows.Forms.DataGridViewCellStyle()
+        Dim DataGridViewCellStyle16 As System.Windows.Forms.DataGridViewCellStyle = New System.Windows.Forms.DataGridViewCellStyle()
+        Me.StatusStrip1 = New System.Windows.Forms.StatusStrip()
+        Me.ToolStripStatusLabel2 = New System.Windows.Forms.ToolStripStatusLabel()
+        Me.RegistrosToolStripStatusLabel = New System.Windows.Forms.ToolStripStatusLabel()
+        Me.txtTitulo = New System.Windows.Forms.Label()
+        Me.ToolStrip1 = New System.Windows.Forms.ToolStrip()
+        Me.CalculosToolStripButton1 = New System.Windows.Forms.ToolStripButton()
+        Me.ToolStripSeparator4 = New System.Windows.Forms.ToolStripSeparator()
+        Me.SalirToolStripButton = New System.Windows.Forms.ToolStripButton()
+        Me.dg = New System.Windows.Forms.DataGridView()
+        Me.Column1 = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.Column7 = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.Column8 = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.Column2 = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.dgcF_alta = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.dgcF_modi = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.dgcUsuario = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.Column5 = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.StatusStrip1.SuspendLayout()
+        Me.ToolStrip1.SuspendLayout()
+        CType(Me.dg, System.ComponentModel.ISupportInitialize).BeginInit()
+        Me.SuspendLayout()
+        '
+        'StatusStrip1
+        '
+        Me.StatusStrip1.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.ToolStripStatusLabel2, Me.RegistrosToolStripStatusLabel})
+        Me.StatusStrip1.Location = New System.Drawing.Point(0, 507)
+        Me.StatusStrip1.Name = "StatusStrip1"
+        Me.StatusStrip1.Size = New System.Drawing.Size(952, 22)
+        Me.StatusStrip1.TabIndex = 14
+        Me.StatusStrip1.Text = "StatusStrip1"
+        '
+        'ToolStripStatusLabel2
+        '
+        Me.ToolStripStatusLabel2.BackColor = System.Drawing.SystemColors.Control
+        Me.ToolStripStatusLabel2.Name = "ToolStripStatusLabel2"
+        Me.ToolStripStatusLabel2.Size = New System.Drawing.Size(68, 17)
+        Me.ToolStripStatusLabel2.Text = "ESC -> Salir"
+        '
+        'RegistrosToolStripStatusLabel
+        '
+        Me.RegistrosToolStripStatusLabel.BackColor = System.Drawing.SystemColors.Control
+        Me.RegistrosToolStripStatusLabel.Name = "RegistrosToolStripStatusLabel"
+        Me.RegistrosToolStripStatusLabel.Size = New System.Drawing.Size(68, 17)
+        Me.RegistrosToolStripStatusLabel.Text = "REGISTROS:"
+        '
+        'txtTitulo
+        '
+        Me.txtTitulo.BackColor = System.Drawing.Color.FromArgb(CType(CType(50, Byte), Integer), CType(CType(100, Byte), Integer), CType(CType(150, Byte), Integer))
+        Me.txtTitulo.BorderStyle = System.Windows.Forms.BorderStyle.Fixed3D
+        Me.txtTitulo.Dock = System.Windows.Forms.DockStyle.Top
+        Me.txtTitulo.Font = New System.Drawing.Font("Microsoft Sans Serif", 12.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.txtTitulo.ForeColor = System.Drawing.Color.White
+        Me.txtTitulo.Location = New System.Drawing.Point(0, 0)
+        Me.txtTitulo.Name = "txtTitulo"
+        Me.txtTitulo.Size = New System.Drawing.Size(952, 37)
+        Me.txtTitulo.TabIndex = 16
+        Me.txtTitulo.Text = "ASIENTOS AUTOMATICOS DE SUELDOS Y JORNALES"
+        Me.txtTitulo.TextAlign = System.Drawing.ContentAlignment.MiddleCenter
+        '
+        'ToolStrip1
+        '
+        Me.ToolStrip1.AutoSize = False
+        Me.ToolStrip1.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.CalculosToolStripButton1, Me.ToolStripSeparator4, Me.SalirToolStripButton})
+        Me.ToolStrip1.Location = New System.Drawing.Point(0, 37)
+        Me.ToolStrip1.Name = "ToolStrip1"
+        Me.ToolStrip1.RenderMode = System.Windows.Forms.ToolStripRenderMode.System
+        Me.ToolStrip1.Size = New System.Drawing.Size(952, 25)
+        Me.ToolStrip1.TabIndex = 17
+        Me.ToolStrip1.Text = "ToolStrip1"
+        '
+        'CalculosToolStripButton1
+        '
+        Me.CalculosToolStripButton1.Image = My.Resources.Resources.calculator
+        Me.CalculosToolStripButton1.ImageTransparentColor = System.Drawing.Color.Magenta
+        Me.CalculosToolStripButton1.Name = "CalculosToolStripButton1"
+        Me.CalculosToolStripButton1.Size = New System.Drawing.Size(84, 22)
+        Me.CalculosToolStripButton1.Text = "&Cálculos ..."
+        '
+        'ToolStripSeparator4
+        '
+        Me.ToolStripSeparator4.Name = "ToolStripSeparator4"
+        Me.ToolStripSeparator4.Size = New System.Drawing.Size(6, 25)
+        '
+        'SalirToolStripButton
+        '
+        Me.SalirToolStripButton.Image = My.Resources.Resources.shell32_2211
+        Me.SalirToolStripButton.ImageTransparentColor = System.Drawing.Color.Magenta
+        Me.SalirToolStripButton.Name = "SalirToolStripButton"
+        Me.SalirToolStripButton.Size = New System.Drawing.Size(49, 22)
+        Me.SalirToolStripButton.Text = "&Salir"
+        '
+        'dg
+        '
+        Me.dg.AllowUserToAddRows = False
+        Me.dg.AllowUserToDeleteRows = False
+        DataGridViewCellStyle13.BackColor = System.Drawing.SystemColors.Control
+        Me.dg.AlternatingRowsDefaultCellStyle = DataGridViewCellStyle13
+        Me.dg.Anchor = CType((((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Bottom) _
+            Or System.Windows.Forms.AnchorStyles.Left) _
+            Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
+        Me.dg.BackgroundColor = System.Drawing.Color.White
+        Me.dg.BorderStyle = System.Windows.Forms.BorderStyle.None
+        DataGridViewCellStyle14.Alignment = System.Windows.Forms.DataGridViewContentAlignment.MiddleLeft
+        DataGridViewCellStyle14.BackColor = System.Drawing.SystemColors.Control
+        DataGridViewCellStyle14.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        DataGridViewCellStyle14.ForeColor = System.Drawing.SystemColors.WindowText
+        DataGridViewCellStyle14.SelectionBackColor = System.Drawing.SystemColors.Highlight
+        DataGridViewCellStyle14.SelectionForeColor = System.Drawing.SystemColors.HighlightText
+        DataGridViewCellStyle14.WrapMode = System.Windows.Forms.DataGridViewTriState.[False]
+        Me.dg.ColumnHeadersDefaultCellStyle = DataGridViewCellStyle14
+        Me.dg.ColumnHeadersHeightSizeMode = System.Windows.Forms.DataGridViewColumnHeadersHeightSizeMode.AutoSize
+        Me.dg.Columns.AddRange(New System.Windows.Forms.DataGridViewColumn() {Me.Column1, Me.Column7, Me.Column8, Me.Column2, Me.dgcF_alta, Me.dgcF_modi, Me.dgcUsuario, Me.Column5})
+        Me.dg.Location = New System.Drawing.Point(0, 62)
+        Me.dg.Name = "dg"
+        Me.dg.ReadOnly = True
+        Me.dg.ScrollBars = System.Windows.Forms.ScrollBars.Vertical
+        Me.dg.Size = New System.Drawing.Size(952, 442)
+        Me.dg.TabIndex = 18
+        '
+        'Column1
+        '
+        Me.Column1.DataPropertyName = "REGISTRO"
+        Me.Column1.HeaderText = "REGISTRO"
+        Me.Column1.Name = "Column1"
+        Me.Column1.ReadOnly = True
+        '
+        'Column7
+        '
+        Me.Column7.DataPropertyName = "NUMERO"
+        Me.Column7.HeaderText = "NUMERO"
+        Me.Column7.Name = "Column7"
+        Me.Column7.ReadOnly = True
+        '
+        'Column8
+        '
+        Me.Column8.DataPropertyName = "FECHA"
+        Me.Column8.HeaderText = "FECHA"
+        Me.Column8.Name = "Column8"
+        Me.Column8.ReadOnly = True
+        '
+        'Column2
+        '
+        Me.Column2.DataPropertyName = "DESCRIPCION"
+        Me.Column2.HeaderText = "DESCRIPCION"
+        Me.Column2.Name = "Column2"
+        Me.Column2.ReadOnly = True
+        Me.Column2.Width = 350
+        '
+        'dgcF_alta
+        '
+        Me.dgcF_alta.DataPropertyName = "F_ALTA"
+        DataGridViewCellStyle15.Format = "d"
+        Me.dgcF_alta.DefaultCellStyle = DataGridViewCellStyle15
+        Me.dgcF_alta.HeaderText = "F_ALTA"
+        Me.dgcF_alta.Name = "dgcF_alta"
+        Me.dgcF_alta.ReadOnly = True
+        '
+        'dgcF_modi
+        '
+        Me.dgcF_modi.DataPropertyName = "F_MODI"
+        DataGridViewCellStyle16.Format = "d"
+        Me.dgcF_modi.DefaultCellStyle = DataGridViewCellStyle16
+        Me.dgcF_modi.HeaderText = "F_MODI"
+        Me.dgcF_modi.Name = "dgcF_modi"
+        Me.dgcF_modi.ReadOnly = True
+        '
+        'dgcUsuario
+        '
+        Me.dgcUsuario.DataPropertyName = "USUARIO"
+        Me.dgcUsuario.HeaderText = "USUARIO"
+        Me.dgcUsuario.Name = "dgcUsuario"
+        Me.dgcUsuario.ReadOnly = True
+        Me.dgcUsuario.Width = 200
+        '
+        'Column5
+        '
+        Me.Column5.HeaderText = ""
+        Me.Column5.Name = "Column5"
+        Me.Column5.ReadOnly = True
+        Me.Column5.Width = 1000
+        '
+        'frmCG_Movimientos_automaticos_sj
+        '
+        Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 13.0!)
+        Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
+        Me.BackColor = System.Drawing.Color.White
+        Me.ClientSize = New System.Drawing.Size(952, 529)
+        Me.Controls.Add(Me.dg)
+        Me.Controls.Add(Me.ToolStrip1)
+        Me.Controls.Add(Me.txtTitulo)
+        Me.Controls.Add(Me.StatusStrip1)
+        Me.KeyPreview = True
+        Me.Name = "frmCG_Movimientos_automaticos_sj"
+        Me.Text = "Asientos automáticos de sueldos y jornales"
+        Me.WindowState = System.Windows.Forms.FormWindowState.Maximized
+        Me.StatusStrip1.ResumeLayout(False)
+        Me.StatusStrip1.PerformLayout()
+        Me.ToolStrip1.ResumeLayout(False)
+        Me.ToolStrip1.PerformLayout()
+        CType(Me.dg, System.ComponentModel.ISupportInitialize).EndInit()
+        Me.ResumeLayout(False)
+        Me.PerformLayout()
+
+    End Sub
+    Friend WithEvents StatusStrip1 As System.Windows.Forms.StatusStrip
+    Friend WithEvents ToolStripStatusLabel2 As System.Windows.Forms.ToolStripStatusLabel
+    Friend WithEvents RegistrosToolStripStatusLabel As System.Windows.Forms.ToolStripStatusLabel
+    Friend WithEvents txtTitulo As System.Windows.Forms.Label
+    Friend WithEvents ToolStrip1 As System.Windows.Forms.ToolStrip
+    Friend WithEvents ToolStripSeparator4 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents SalirToolStripButton As System.Windows.Forms.ToolStripButton
+    Friend WithEvents dg As System.Windows.Forms.DataGridView
+    Friend WithEvents CalculosToolStripButton1 As System.Windows.Forms.ToolStripButton
+    Friend WithEvents Column1 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents Column7 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents Column8 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents Column2 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents dgcF_alta As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents dgcF_modi As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents dgcUsuario As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents Column5 As System.Windows.Forms.DataGridViewTextBoxColumn
+End Class

@@ -1,0 +1,365 @@
+<Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
+Partial Class frmLI_Listados_archivos_personas_pantalla_por_provincia
+    Inherits System.Windows.Forms.Form
+
+    'Form overrides dispose to clean up the component list.
+    <System.Diagnostics.DebuggerNonUserCode()> _
+    Protected Overrides Sub Dispose(ByVal disposing As Boolean)
+        Try
+            If disposing AndAlso components IsNot Nothing Then
+                components.Dispose()
+            End If
+        Finally
+            MyBase.Dispose(disposing)
+        End Try
+    End Sub
+
+    'Required by the Windows Form Designer
+    Private components As System.ComponentModel.IContainer
+
+    'NOTE: The following procedure is required by the Windows Form Designer
+    'It can be modified using the Windows Form Designer.  
+    'Do not modify it using the code editor.
+    <System.Diagnostics.DebuggerStepThrough()> _
+    Private Sub InitializeComponent()
+        Dim DataGridViewCellStyle6 As System.Windows.Forms.DataGridViewCellStyle = New System.Windows.Forms.DataGridViewCellStyle()
+        Dim DataGridViewCellStyle7 As System.Windows.Forms.DataGridViewCellStyle = New System.Windows.Forms.DataGridViewCellStyle()
+        Me.StatusStrip1 = New System.Windows.Forms.StatusStrip()
+        Me.ToolStripStatusLabel1 = New System.Windows.Forms.ToolStripStatusLabel()
+        Me.RegistrosToolStripStatusLabel = New System.Windows.Forms.ToolStripStatusLabel()
+        Me.dg2 = New System.Windows.Forms.DataGridView()
+        Me.dgcNombre = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.dgcTipo_documento = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.dgcCuil = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.dgcDescripcion_condicion_iva = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.dgcNumero_insc_iibb = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.dgcCalle = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.dgcNumero_casa = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.dgcPiso = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.dgcDpto = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.dgcLocalidad = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.dgcCP = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.dgcProvincia = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.dgcF_alta = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.dgcF_modi = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.dgcUsuario = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.txtTitulo = New System.Windows.Forms.Label()
+        Me.cmdSalir = New System.Windows.Forms.Button()
+        Me.dg1 = New System.Windows.Forms.DataGridView()
+        Me.dgc1Codigo = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.dgc1Nombre = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.dgc1Relleno = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.Label2 = New System.Windows.Forms.Label()
+        Me.Label1 = New System.Windows.Forms.Label()
+        Me.StatusStrip1.SuspendLayout()
+        CType(Me.dg2, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.dg1, System.ComponentModel.ISupportInitialize).BeginInit()
+        Me.SuspendLayout()
+        '
+        'StatusStrip1
+        '
+        Me.StatusStrip1.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.ToolStripStatusLabel1, Me.RegistrosToolStripStatusLabel})
+        Me.StatusStrip1.Location = New System.Drawing.Point(0, 538)
+        Me.StatusStrip1.Name = "StatusStrip1"
+        Me.StatusStrip1.Size = New System.Drawing.Size(984, 24)
+        Me.StatusStrip1.TabIndex = 2
+        Me.StatusStrip1.Text = "StatusStrip1"
+        '
+        'ToolStripStatusLabel1
+        '
+        Me.ToolStripStatusLabel1.BackColor = System.Drawing.SystemColors.Control
+        Me.ToolStripStatusLabel1.Name = "ToolStripStatusLabel1"
+        Me.ToolStripStatusLabel1.Size = New System.Drawing.Size(68, 19)
+        Me.ToolStripStatusLabel1.Text = "ESC -> Salir"
+        '
+        'RegistrosToolStripStatusLabel
+        '
+        Me.RegistrosToolStripStatusLabel.BackColor = System.Drawing.SystemColors.Control
+        Me.RegistrosToolStripStatusLabel.BorderSides = System.Windows.Forms.ToolStripStatusLabelBorderSides.Left
+        Me.RegistrosToolStripStatusLabel.Name = "RegistrosToolStripStatusLabel"
+        Me.RegistrosToolStripStatusLabel.Size = New System.Drawing.Size(80, 19)
+        Me.RegistrosToolStripStatusLabel.Text = "Registros:      "
+        '
+        'dg2
+        '
+        Me.dg2.AllowUserToAddRows = False
+        Me.dg2.AllowUserToDeleteRows = False
+        Me.dg2.Anchor = CType((((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Bottom) _
+            Or System.Windows.Forms.AnchorStyles.Left) _
+            Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
+        Me.dg2.BackgroundColor = System.Drawing.Color.White
+        Me.dg2.BorderStyle = System.Windows.Forms.BorderStyle.None
+        Me.dg2.ColumnHeadersHeightSizeMode = System.Windows.Forms.DataGridViewColumnHeadersHeightSizeMode.AutoSize
+        Me.dg2.Columns.AddRange(New System.Windows.Forms.DataGridViewColumn() {Me.dgcNombre, Me.dgcTipo_documento, Me.dgcCuil, Me.dgcDescripcion_condicion_iva, Me.dgcNumero_insc_iibb, Me.dgcCalle, Me.dgcNumero_casa, Me.dgcPiso, Me.dgcDpto, Me.dgcLocalidad, Me.dgcCP, Me.dgcProvincia, Me.dgcF_alta, Me.dgcF_modi, Me.dgcUsuario})
+        Me.dg2.Location = New System.Drawing.Point(0, 258)
+        Me.dg2.Name = "dg2"
+        Me.dg2.ReadOnly = True
+        Me.dg2.Size = New System.Drawing.Size(984, 277)
+        Me.dg2.TabIndex = 1
+        '
+        'dgcNombre
+        '
+        Me.dgcNombre.DataPropertyName = "NOMBRE"
+        Me.dgcNombre.DividerWidth = 1
+        Me.dgcNombre.Frozen = True
+        Me.dgcNombre.HeaderText = "NOMBRE"
+        Me.dgcNombre.Name = "dgcNombre"
+        Me.dgcNombre.ReadOnly = True
+        Me.dgcNombre.Width = 300
+        '
+        'dgcTipo_documento
+        '
+        Me.dgcTipo_documento.DataPropertyName = "DESCRIPCION_TIPO_DOCUMENTO"
+        Me.dgcTipo_documento.HeaderText = "TIPO DOCUMENTO"
+        Me.dgcTipo_documento.Name = "dgcTipo_documento"
+        Me.dgcTipo_documento.ReadOnly = True
+        Me.dgcTipo_documento.Width = 130
+        '
+        'dgcCuil
+        '
+        Me.dgcCuil.DataPropertyName = "NUMERO_DOCUMENTO"
+        Me.dgcCuil.FillWeight = 130.0!
+        Me.dgcCuil.HeaderText = "Nº DE DOCUMENTO"
+        Me.dgcCuil.Name = "dgcCuil"
+        Me.dgcCuil.ReadOnly = True
+        Me.dgcCuil.Width = 160
+        '
+        'dgcDescripcion_condicion_iva
+        '
+        Me.dgcDescripcion_condicion_iva.DataPropertyName = "DESCRIPCION_TIPO_CONDICION_IVA"
+        Me.dgcDescripcion_condicion_iva.HeaderText = "CONDICION IVA"
+        Me.dgcDescripcion_condicion_iva.Name = "dgcDescripcion_condicion_iva"
+        Me.dgcDescripcion_condicion_iva.ReadOnly = True
+        Me.dgcDescripcion_condicion_iva.Width = 180
+        '
+        'dgcNumero_insc_iibb
+        '
+        Me.dgcNumero_insc_iibb.DataPropertyName = "NUMERO_INSCRIPTO_IIBB"
+        Me.dgcNumero_insc_iibb.HeaderText = "Nº INSC. IIBB"
+        Me.dgcNumero_insc_iibb.Name = "dgcNumero_insc_iibb"
+        Me.dgcNumero_insc_iibb.ReadOnly = True
+        '
+        'dgcCalle
+        '
+        Me.dgcCalle.DataPropertyName = "CALLE"
+        Me.dgcCalle.HeaderText = "CALLE"
+        Me.dgcCalle.Name = "dgcCalle"
+        Me.dgcCalle.ReadOnly = True
+        Me.dgcCalle.Width = 250
+        '
+        'dgcNumero_casa
+        '
+        Me.dgcNumero_casa.DataPropertyName = "NUMERO_CASA"
+        Me.dgcNumero_casa.HeaderText = "Nº CASA"
+        Me.dgcNumero_casa.Name = "dgcNumero_casa"
+        Me.dgcNumero_casa.ReadOnly = True
+        '
+        'dgcPiso
+        '
+        Me.dgcPiso.DataPropertyName = "PISO"
+        Me.dgcPiso.HeaderText = "PISO"
+        Me.dgcPiso.Name = "dgcPiso"
+        Me.dgcPiso.ReadOnly = True
+        '
+        'dgcDpto
+        '
+        Me.dgcDpto.DataPropertyName = "DPTO"
+        Me.dgcDpto.HeaderText = "Nº DPTO"
+        Me.dgcDpto.Name = "dgcDpto"
+        Me.dgcDpto.ReadOnly = True
+        '
+        'dgcLocalidad
+        '
+        Me.dgcLocalidad.DataPropertyName = "LOCALIDAD"
+        Me.dgcLocalidad.HeaderText = "LOCALIDAD"
+        Me.dgcLocalidad.Name = "dgcLocalidad"
+        Me.dgcLocalidad.ReadOnly = True
+        Me.dgcLocalidad.Width = 200
+        '
+        'dgcCP
+        '
+        Me.dgcCP.DataPropertyName = "CP"
+        Me.dgcCP.HeaderText = "CP"
+        Me.dgcCP.Name = "dgcCP"
+        Me.dgcCP.ReadOnly = True
+        '
+        'dgcProvincia
+        '
+        Me.dgcProvincia.DataPropertyName = "NOMBRE_PROVINCIA"
+        Me.dgcProvincia.HeaderText = "PROVINCIA"
+        Me.dgcProvincia.Name = "dgcProvincia"
+        Me.dgcProvincia.ReadOnly = True
+        Me.dgcProvincia.Width = 150
+        '
+        'dgcF_alta
+        '
+        Me.dgcF_alta.DataPropertyName = "F_ALTA"
+        DataGridViewCellStyle6.Format = "d"
+        Me.dgcF_alta.DefaultCellStyle = DataGridViewCellStyle6
+        Me.dgcF_alta.HeaderText = "F.ALTA"
+        Me.dgcF_alta.Name = "dgcF_alta"
+        Me.dgcF_alta.ReadOnly = True
+        '
+        'dgcF_modi
+        '
+        Me.dgcF_modi.DataPropertyName = "F_MODI"
+        DataGridViewCellStyle7.Format = "d"
+        Me.dgcF_modi.DefaultCellStyle = DataGridViewCellStyle7
+        Me.dgcF_modi.HeaderText = "F.MODIF."
+        Me.dgcF_modi.Name = "dgcF_modi"
+        Me.dgcF_modi.ReadOnly = True
+        '
+        'dgcUsuario
+        '
+        Me.dgcUsuario.DataPropertyName = "USUARIO"
+        Me.dgcUsuario.HeaderText = "USUARIO"
+        Me.dgcUsuario.Name = "dgcUsuario"
+        Me.dgcUsuario.ReadOnly = True
+        Me.dgcUsuario.Width = 200
+        '
+        'txtTitulo
+        '
+        Me.txtTitulo.BackColor = System.Drawing.Color.SteelBlue
+        Me.txtTitulo.BorderStyle = System.Windows.Forms.BorderStyle.Fixed3D
+        Me.txtTitulo.Dock = System.Windows.Forms.DockStyle.Top
+        Me.txtTitulo.Font = New System.Drawing.Font("Microsoft Sans Serif", 15.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.txtTitulo.ForeColor = System.Drawing.Color.White
+        Me.txtTitulo.Location = New System.Drawing.Point(0, 0)
+        Me.txtTitulo.Name = "txtTitulo"
+        Me.txtTitulo.Size = New System.Drawing.Size(984, 37)
+        Me.txtTitulo.TabIndex = 4
+        Me.txtTitulo.Text = "LISTADO DE PERSONAS AGRUPADO POR PROVINCIA"
+        Me.txtTitulo.TextAlign = System.Drawing.ContentAlignment.MiddleCenter
+        '
+        'cmdSalir
+        '
+        Me.cmdSalir.Anchor = CType((System.Windows.Forms.AnchorStyles.Bottom Or System.Windows.Forms.AnchorStyles.Left), System.Windows.Forms.AnchorStyles)
+        Me.cmdSalir.DialogResult = System.Windows.Forms.DialogResult.Cancel
+        Me.cmdSalir.Location = New System.Drawing.Point(0, 700)
+        Me.cmdSalir.Name = "cmdSalir"
+        Me.cmdSalir.Size = New System.Drawing.Size(75, 23)
+        Me.cmdSalir.TabIndex = 139
+        Me.cmdSalir.Text = "&Salir"
+        Me.cmdSalir.UseVisualStyleBackColor = True
+        '
+        'dg1
+        '
+        Me.dg1.AllowUserToAddRows = False
+        Me.dg1.AllowUserToDeleteRows = False
+        Me.dg1.Anchor = CType(((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Left) _
+            Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
+        Me.dg1.BackgroundColor = System.Drawing.Color.White
+        Me.dg1.BorderStyle = System.Windows.Forms.BorderStyle.None
+        Me.dg1.ColumnHeadersHeightSizeMode = System.Windows.Forms.DataGridViewColumnHeadersHeightSizeMode.AutoSize
+        Me.dg1.Columns.AddRange(New System.Windows.Forms.DataGridViewColumn() {Me.dgc1Codigo, Me.dgc1Nombre, Me.dgc1Relleno})
+        Me.dg1.Location = New System.Drawing.Point(0, 62)
+        Me.dg1.Name = "dg1"
+        Me.dg1.ReadOnly = True
+        Me.dg1.SelectionMode = System.Windows.Forms.DataGridViewSelectionMode.FullRowSelect
+        Me.dg1.Size = New System.Drawing.Size(984, 167)
+        Me.dg1.TabIndex = 0
+        '
+        'dgc1Codigo
+        '
+        Me.dgc1Codigo.DataPropertyName = "CODIGO"
+        Me.dgc1Codigo.HeaderText = "CODIGO"
+        Me.dgc1Codigo.Name = "dgc1Codigo"
+        Me.dgc1Codigo.ReadOnly = True
+        Me.dgc1Codigo.Visible = False
+        '
+        'dgc1Nombre
+        '
+        Me.dgc1Nombre.DataPropertyName = "NOMBRE"
+        Me.dgc1Nombre.HeaderText = "PROVINCIA"
+        Me.dgc1Nombre.Name = "dgc1Nombre"
+        Me.dgc1Nombre.ReadOnly = True
+        Me.dgc1Nombre.Width = 250
+        '
+        'dgc1Relleno
+        '
+        Me.dgc1Relleno.HeaderText = ""
+        Me.dgc1Relleno.Name = "dgc1Relleno"
+        Me.dgc1Relleno.ReadOnly = True
+        Me.dgc1Relleno.Width = 10000
+        '
+        'Label2
+        '
+        Me.Label2.Anchor = CType(((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Left) _
+            Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
+        Me.Label2.BackColor = System.Drawing.SystemColors.Control
+        Me.Label2.BorderStyle = System.Windows.Forms.BorderStyle.Fixed3D
+        Me.Label2.ForeColor = System.Drawing.Color.Black
+        Me.Label2.Location = New System.Drawing.Point(0, 36)
+        Me.Label2.Name = "Label2"
+        Me.Label2.Size = New System.Drawing.Size(984, 23)
+        Me.Label2.TabIndex = 182
+        Me.Label2.Text = "PROVINCIAS"
+        Me.Label2.TextAlign = System.Drawing.ContentAlignment.MiddleCenter
+        '
+        'Label1
+        '
+        Me.Label1.Anchor = CType(((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Left) _
+            Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
+        Me.Label1.BackColor = System.Drawing.SystemColors.Control
+        Me.Label1.BorderStyle = System.Windows.Forms.BorderStyle.Fixed3D
+        Me.Label1.ForeColor = System.Drawing.Color.Black
+        Me.Label1.Location = New System.Drawing.Point(0, 232)
+        Me.Label1.Name = "Label1"
+        Me.Label1.Size = New System.Drawing.Size(984, 23)
+        Me.Label1.TabIndex = 183
+        Me.Label1.Text = "PERSONAS"
+        Me.Label1.TextAlign = System.Drawing.ContentAlignment.MiddleCenter
+        '
+        'frmLI_Listados_archivos_personas_pantalla_por_provincia
+        '
+        Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 13.0!)
+        Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
+        Me.BackColor = System.Drawing.SystemColors.Control
+        Me.CancelButton = Me.cmdSalir
+        Me.ClientSize = New System.Drawing.Size(984, 562)
+        Me.Controls.Add(Me.Label1)
+        Me.Controls.Add(Me.Label2)
+        Me.Controls.Add(Me.dg1)
+        Me.Controls.Add(Me.cmdSalir)
+        Me.Controls.Add(Me.txtTitulo)
+        Me.Controls.Add(Me.dg2)
+        Me.Controls.Add(Me.StatusStrip1)
+        Me.Name = "frmLI_Listados_archivos_personas_pantalla_por_provincia"
+        Me.StartPosition = System.Windows.Forms.FormStartPosition.CenterParent
+        Me.Text = "Listado de personas por provincia"
+        Me.StatusStrip1.ResumeLayout(False)
+        Me.StatusStrip1.PerformLayout()
+        CType(Me.dg2, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.dg1, System.ComponentModel.ISupportInitialize).EndInit()
+        Me.ResumeLayout(False)
+        Me.PerformLayout()
+
+    End Sub
+    Friend WithEvents StatusStrip1 As System.Windows.Forms.StatusStrip
+    Friend WithEvents ToolStripStatusLabel1 As System.Windows.Forms.ToolStripStatusLabel
+    Friend WithEvents RegistrosToolStripStatusLabel As System.Windows.Forms.ToolStripStatusLabel
+    Friend WithEvents dg2 As System.Windows.Forms.DataGridView
+    Friend WithEvents txtTitulo As System.Windows.Forms.Label
+    Friend WithEvents cmdSalir As System.Windows.Forms.Button
+    Friend WithEvents dg1 As System.Windows.Forms.DataGridView
+    Friend WithEvents Label2 As System.Windows.Forms.Label
+    Friend WithEvents Label1 As System.Windows.Forms.Label
+    Friend WithEvents dgc1Codigo As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents dgc1Nombre As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents dgc1Relleno As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents dgcNombre As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents dgcTipo_documento As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents dgcCuil As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents dgcDescripcion_condicion_iva As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents dgcNumero_insc_iibb As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents dgcCalle As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents dgcNumero_casa As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents dgcPiso As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents dgcDpto As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents dgcLocalidad As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents dgcCP As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents dgcProvincia As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents dgcF_alta As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents dgcF_modi As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents dgcUsuario As System.Windows.Forms.DataGridViewTextBoxColumn
+End Class

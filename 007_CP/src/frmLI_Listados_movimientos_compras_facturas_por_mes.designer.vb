@@ -1,0 +1,720 @@
+<Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
+Partial Class frmLI_Listados_movimientos_compras_facturas_por_mes
+    Inherits System.Windows.Forms.Form
+
+    'Form overrides dispose to clean up the component list.
+    <System.Diagnostics.DebuggerNonUserCode()> _
+    Protected Overrides Sub Dispose(ByVal disposing As Boolean)
+        Try
+            If disposing AndAlso components IsNot Nothing Then
+                components.Dispose()
+            End If
+        Finally
+            MyBase.Dispose(disposing)
+        End Try
+    End Sub
+
+    'Required by the Windows Form Designer
+    Private components As System.ComponentModel.IContainer
+
+    'NOTE: The following procedure is required by the Windows Form Designer
+    'It can be modified using the Windows Form Designer.  
+    'Do not modify it using the code editor.
+    <System.Diagnostics.DebuggerStepThrough()> _
+    Private Sub InitializeComponent()
+        Dim DataGridViewCellStyle7 As System.Windows.Forms.DataGridViewCellStyle = New System.Windows.Forms.DataGridViewCellStyle()
+        Dim DataGridViewCellStyle8 As System.Windows.Forms.DataGridViewCellStyle = New System.Windows.Forms.DataGridViewCellStyle()
+        Dim DataGridViewCellStyle9 As System.Windows.Forms.DataGridViewCellStyle = New System.Windows.Forms.DataGridViewCellStyle()
+        Dim DataGridViewCellStyle11 As System.Windows.Forms.DataGridViewCellStyle = New System.Windows.Forms.DataGridViewCellStyle()
+        Dim DataGridViewCellStyle13 As System.Windows.Forms.DataGridViewCellStyle = New System.Windows.Forms.DataGridViewCellStyle()
+        Dim DataGridViewCellStyle14 As System.Windows.Forms.DataGridViewCellStyle = New System.Windows.Forms.DataGridViewCellStyle()
+        Dim DataGridViewCellStyle1 As System.Windows.Forms.DataGridViewCellStyle = New System.Windows.Forms.DataGridViewCellStyle()
+        Dim DataGridViewCellStyle2 As System.Windows.Forms.DataGridViewCellStyle = New System.Windows.Forms.DataGridViewCellStyle()
+        Dim DataGridViewCellStyle3 As System.Windows.Forms.DataGridViewCellStyle = New System.Windows.Forms.DataGridViewCellStyle()
+        Dim DataGridViewCellStyle4 As System.Windows.Forms.DataGridViewCellStyle = New System.Windows.Forms.DataGridViewCellStyle()
+        Dim DataGridViewCellStyle5 As System.Windows.Forms.DataGridViewCellStyle = New System.Windows.Forms.DataGridViewCellStyle()
+        Dim DataGridViewCellStyle6 As System.Windows.Forms.DataGridViewCellStyle = New System.Windows.Forms.DataGridViewCellStyle()
+        Dim DataGridViewCellStyle12 As System.Windows.Forms.DataGridViewCellStyle = New System.Windows.Forms.DataGridViewCellStyle()
+        Dim DataGridViewCellStyle16 As System.Windows.Forms.DataGridViewCellStyle = New System.Windows.Forms.DataGridViewCellStyle()
+        Dim DataGridViewCellStyle17 As System.Windows.Forms.DataGridViewCellStyle = New System.Windows.Forms.DataGridViewCellStyle()
+        Dim DataGridViewCellStyle18 As System.Windows.Forms.DataGridViewCellStyle = New System.Windows.Forms.DataGridViewCellStyle()
+        Dim DataGridViewCellStyle19 As System.Windows.Forms.DataGridViewCellStyle = New System.Windows.Forms.DataGridViewCellStyle()
+        Dim DataGridViewCellStyle20 As System.Windows.Forms.DataGridViewCellStyle = New System.Windows.Forms.DataGridViewCellStyle()
+        Dim DataGridViewCellStyle21 As System.Windows.Forms.DataGridViewCellStyle = New System.Windows.Forms.DataGridViewCellStyle()
+        Dim DataGridViewCellStyle10 As System.Windows.Forms.DataGridViewCellStyle = New System.Windows.Forms.DataGridViewCellStyle()
+        Dim DataGridViewCellStyle15 As System.Windows.Forms.DataGridViewCellStyle = New System.Windows.Forms.DataGridViewCellStyle()
+        Dim DataGridViewCellStyle22 As System.Windows.Forms.DataGridViewCellStyle = New System.Windows.Forms.DataGridViewCellStyle()
+        Dim DataGridViewCellStyle23 As System.Windows.Forms.DataGridViewCellStyle = New System.Windows.Forms.DataGridViewCellStyle()
+        Dim DataGridViewCellStyle24 As System.Windows.Forms.DataGridViewCellStyle = New System.Windows.Forms.DataGridViewCellStyle()
+        Dim DataGridViewCellStyle25 As System.Windows.Forms.DataGridViewCellStyle = New System.Windows.Forms.DataGridViewCellStyle()
+        Dim DataGridViewCellStyle26 As System.Windows.Forms.DataGridViewCellStyle = New System.Windows.Forms.DataGridViewCellStyle()
+        Dim DataGridViewCellStyle27 As System.Windows.Forms.DataGridViewCellStyle = New System.Windows.Forms.DataGridViewCellStyle()
+        Dim DataGridViewCellStyle28 As System.Windows.Forms.DataGridViewCellStyle = New System.Windows.Forms.DataGridViewCellStyle()
+        Dim DataGridViewCellStyle29 As System.Windows.Forms.DataGridViewCellStyle = New System.Windows.Forms.DataGridViewCellStyle()
+        Dim DataGridViewCellStyle30 As System.Windows.Forms.DataGridViewCellStyle = New System.Windows.Forms.DataGridViewCellStyle()
+        Dim DataGridViewCellStyle31 As System.Windows.Forms.DataGridViewCellStyle = New System.Windows.Forms.DataGridViewCellStyle()
+        Dim DataGridViewCellStyle32 As System.Windows.Forms.DataGridViewCellStyle = New System.Windows.Forms.DataGridViewCellStyle()
+        Dim DataGridViewCellStyle33 As System.Windows.Forms.DataGridViewCellStyle = New System.Windows.Forms.DataGridViewCellStyle()
+        Dim DataGridViewCellStyle34 As System.Windows.Forms.DataGridViewCellStyle = New System.Windows.Forms.DataGridViewCellStyle()
+        Me.cmdSalir = New System.Windows.Forms.Button()
+        Me.StatusStrip1 = New System.Windows.Forms.StatusStrip()
+        Me.ToolStripStatusLabel1 = New System.Windows.Forms.ToolStripStatusLabel()
+        Me.RegistrosToolStripStatusLabel = New System.Windows.Forms.ToolStripStatusLabel()
+        Me.TituloToolStripStatusLabel = New System.Windows.Forms.ToolStripStatusLabel()
+        Me.Label8 = New System.Windows.Forms.Label()
+        Me.Label2 = New System.Windows.Forms.Label()
+        Me.dg1 = New System.Windows.Forms.DataGridView()
+        Me.txtTitulo = New System.Windows.Forms.Label()
+        Me.dg2 = New System.Windows.Forms.DataGridView()
+        Me.dgcRegistro = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.dgcFecha_contable = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.dgcTipo_comprobante = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.dgcFecha_emision = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.dgcNumero1 = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.dgcNumero2 = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.dgcNombre = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.Column1 = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.dgc2Cuit = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.dgcTipo_condicion_iva = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.dgcCondicion_venta = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.dgc2Importe_gravado = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.dgc2Importe_iva = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.dgc2Iimporte_exento = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.dgc2Importe_no_gravado = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.dgc2Importe_percepcion_iva = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.dgc2Importe_Percepcion_iibb = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.dgc2Importe_percepcion_municipal = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.dgc2Importe_percepcion_nacional = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.dgc2Importe_impuestos_internos = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.Column2 = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.Column5 = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.dgc2_importe_total = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.dgc1Mes = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.dgc1Importe_gravado = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.dgc1Importe_iva = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.dgc1Importe_exento = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.dgc1Suma_no_gravado = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.dgc1Importe_percepcion_iva = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.dgc1Importe_percepcion_iibb = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.dgc1Importe_percepcion_municipal = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.dgc1Importe_percepcion_nacional = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.dgc1Sum_impuesto_interno = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.Column3 = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.Column4 = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.dgc1Importe_total = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.StatusStrip1.SuspendLayout()
+        CType(Me.dg1, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.dg2, System.ComponentModel.ISupportInitialize).BeginInit()
+        Me.SuspendLayout()
+        '
+        'cmdSalir
+        '
+        Me.cmdSalir.Anchor = CType((System.Windows.Forms.AnchorStyles.Bottom Or System.Windows.Forms.AnchorStyles.Left), System.Windows.Forms.AnchorStyles)
+        Me.cmdSalir.DialogResult = System.Windows.Forms.DialogResult.Cancel
+        Me.cmdSalir.Location = New System.Drawing.Point(51, 600)
+        Me.cmdSalir.Name = "cmdSalir"
+        Me.cmdSalir.Size = New System.Drawing.Size(75, 23)
+        Me.cmdSalir.TabIndex = 138
+        Me.cmdSalir.Text = "Button1"
+        Me.cmdSalir.UseVisualStyleBackColor = True
+        '
+        'StatusStrip1
+        '
+        Me.StatusStrip1.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.ToolStripStatusLabel1, Me.RegistrosToolStripStatusLabel, Me.TituloToolStripStatusLabel})
+        Me.StatusStrip1.Location = New System.Drawing.Point(0, 538)
+        Me.StatusStrip1.Name = "StatusStrip1"
+        Me.StatusStrip1.Size = New System.Drawing.Size(984, 24)
+        Me.StatusStrip1.TabIndex = 159
+        Me.StatusStrip1.Text = "StatusStrip1"
+        '
+        'ToolStripStatusLabel1
+        '
+        Me.ToolStripStatusLabel1.BackColor = System.Drawing.SystemColors.Control
+        Me.ToolStripStatusLabel1.Name = "ToolStripStatusLabel1"
+        Me.ToolStripStatusLabel1.Size = New System.Drawing.Size(62, 19)
+        Me.ToolStripStatusLabel1.Text = "ESC->Salir"
+        '
+        'RegistrosToolStripStatusLabel
+        '
+        Me.RegistrosToolStripStatusLabel.BackColor = System.Drawing.SystemColors.Control
+        Me.RegistrosToolStripStatusLabel.BorderSides = CType((System.Windows.Forms.ToolStripStatusLabelBorderSides.Left Or System.Windows.Forms.ToolStripStatusLabelBorderSides.Right), System.Windows.Forms.ToolStripStatusLabelBorderSides)
+        Me.RegistrosToolStripStatusLabel.Name = "RegistrosToolStripStatusLabel"
+        Me.RegistrosToolStripStatusLabel.Size = New System.Drawing.Size(76, 19)
+        Me.RegistrosToolStripStatusLabel.Text = "REGISTROS: "
+        '
+        'TituloToolStripStatusLabel
+        '
+        Me.TituloToolStripStatusLabel.BackColor = System.Drawing.SystemColors.Control
+        Me.TituloToolStripStatusLabel.Name = "TituloToolStripStatusLabel"
+        Me.TituloToolStripStatusLabel.Size = New System.Drawing.Size(235, 19)
+        Me.TituloToolStripStatusLabel.Text = "                                                                            "
+        '
+        'Label8
+        '
+        Me.Label8.Anchor = CType(((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Left) _
+            Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
+        Me.Label8.BackColor = System.Drawing.Color.FromArgb(CType(CType(224, Byte), Integer), CType(CType(224, Byte), Integer), CType(CType(224, Byte), Integer))
+        Me.Label8.BorderStyle = System.Windows.Forms.BorderStyle.Fixed3D
+        Me.Label8.ForeColor = System.Drawing.Color.FromArgb(CType(CType(0, Byte), Integer), CType(CType(0, Byte), Integer), CType(CType(64, Byte), Integer))
+        Me.Label8.Location = New System.Drawing.Point(-1, 233)
+        Me.Label8.Name = "Label8"
+        Me.Label8.Size = New System.Drawing.Size(985, 23)
+        Me.Label8.TabIndex = 177
+        Me.Label8.Text = "COMPROBANTES"
+        Me.Label8.TextAlign = System.Drawing.ContentAlignment.MiddleCenter
+        '
+        'Label2
+        '
+        Me.Label2.Anchor = CType(((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Left) _
+            Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
+        Me.Label2.BackColor = System.Drawing.Color.FromArgb(CType(CType(224, Byte), Integer), CType(CType(224, Byte), Integer), CType(CType(224, Byte), Integer))
+        Me.Label2.BorderStyle = System.Windows.Forms.BorderStyle.Fixed3D
+        Me.Label2.ForeColor = System.Drawing.Color.FromArgb(CType(CType(0, Byte), Integer), CType(CType(0, Byte), Integer), CType(CType(64, Byte), Integer))
+        Me.Label2.Location = New System.Drawing.Point(0, 37)
+        Me.Label2.Name = "Label2"
+        Me.Label2.Size = New System.Drawing.Size(984, 23)
+        Me.Label2.TabIndex = 181
+        Me.Label2.Text = "MES"
+        Me.Label2.TextAlign = System.Drawing.ContentAlignment.MiddleCenter
+        '
+        'dg1
+        '
+        Me.dg1.AllowDrop = True
+        Me.dg1.AllowUserToAddRows = False
+        Me.dg1.AllowUserToDeleteRows = False
+        Me.dg1.Anchor = CType(((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Left) _
+            Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
+        Me.dg1.BackgroundColor = System.Drawing.Color.White
+        Me.dg1.BorderStyle = System.Windows.Forms.BorderStyle.Fixed3D
+        DataGridViewCellStyle7.Alignment = System.Windows.Forms.DataGridViewContentAlignment.TopLeft
+        DataGridViewCellStyle7.BackColor = System.Drawing.SystemColors.Control
+        DataGridViewCellStyle7.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        DataGridViewCellStyle7.ForeColor = System.Drawing.SystemColors.WindowText
+        DataGridViewCellStyle7.SelectionBackColor = System.Drawing.SystemColors.Highlight
+        DataGridViewCellStyle7.SelectionForeColor = System.Drawing.SystemColors.HighlightText
+        DataGridViewCellStyle7.WrapMode = System.Windows.Forms.DataGridViewTriState.[False]
+        Me.dg1.ColumnHeadersDefaultCellStyle = DataGridViewCellStyle7
+        Me.dg1.ColumnHeadersHeightSizeMode = System.Windows.Forms.DataGridViewColumnHeadersHeightSizeMode.AutoSize
+        Me.dg1.Columns.AddRange(New System.Windows.Forms.DataGridViewColumn() {Me.dgc1Mes, Me.dgc1Importe_gravado, Me.dgc1Importe_iva, Me.dgc1Importe_exento, Me.dgc1Suma_no_gravado, Me.dgc1Importe_percepcion_iva, Me.dgc1Importe_percepcion_iibb, Me.dgc1Importe_percepcion_municipal, Me.dgc1Importe_percepcion_nacional, Me.dgc1Sum_impuesto_interno, Me.Column3, Me.Column4, Me.dgc1Importe_total})
+        Me.dg1.Cursor = System.Windows.Forms.Cursors.Default
+        DataGridViewCellStyle8.Alignment = System.Windows.Forms.DataGridViewContentAlignment.MiddleLeft
+        DataGridViewCellStyle8.BackColor = System.Drawing.SystemColors.Window
+        DataGridViewCellStyle8.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        DataGridViewCellStyle8.ForeColor = System.Drawing.SystemColors.ControlText
+        DataGridViewCellStyle8.SelectionBackColor = System.Drawing.SystemColors.Highlight
+        DataGridViewCellStyle8.SelectionForeColor = System.Drawing.SystemColors.HighlightText
+        DataGridViewCellStyle8.WrapMode = System.Windows.Forms.DataGridViewTriState.[False]
+        Me.dg1.DefaultCellStyle = DataGridViewCellStyle8
+        Me.dg1.Location = New System.Drawing.Point(0, 59)
+        Me.dg1.Name = "dg1"
+        Me.dg1.ReadOnly = True
+        DataGridViewCellStyle9.Alignment = System.Windows.Forms.DataGridViewContentAlignment.MiddleLeft
+        DataGridViewCellStyle9.BackColor = System.Drawing.SystemColors.Control
+        DataGridViewCellStyle9.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        DataGridViewCellStyle9.ForeColor = System.Drawing.SystemColors.WindowText
+        DataGridViewCellStyle9.SelectionBackColor = System.Drawing.SystemColors.Highlight
+        DataGridViewCellStyle9.SelectionForeColor = System.Drawing.SystemColors.HighlightText
+        DataGridViewCellStyle9.WrapMode = System.Windows.Forms.DataGridViewTriState.[True]
+        Me.dg1.RowHeadersDefaultCellStyle = DataGridViewCellStyle9
+        Me.dg1.Size = New System.Drawing.Size(984, 172)
+        Me.dg1.TabIndex = 0
+        '
+        'txtTitulo
+        '
+        Me.txtTitulo.BackColor = System.Drawing.Color.FromArgb(CType(CType(50, Byte), Integer), CType(CType(100, Byte), Integer), CType(CType(150, Byte), Integer))
+        Me.txtTitulo.BorderStyle = System.Windows.Forms.BorderStyle.Fixed3D
+        Me.txtTitulo.Dock = System.Windows.Forms.DockStyle.Top
+        Me.txtTitulo.Font = New System.Drawing.Font("Microsoft Sans Serif", 15.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.txtTitulo.ForeColor = System.Drawing.Color.White
+        Me.txtTitulo.Location = New System.Drawing.Point(0, 0)
+        Me.txtTitulo.Name = "txtTitulo"
+        Me.txtTitulo.Size = New System.Drawing.Size(984, 37)
+        Me.txtTitulo.TabIndex = 10076
+        Me.txtTitulo.Text = "LISTADO DE COMPROBANTES DE COMPRA AGRUPADO POR MES"
+        Me.txtTitulo.TextAlign = System.Drawing.ContentAlignment.MiddleCenter
+        '
+        'dg2
+        '
+        Me.dg2.AllowUserToAddRows = False
+        Me.dg2.AllowUserToDeleteRows = False
+        Me.dg2.Anchor = CType((((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Bottom) _
+            Or System.Windows.Forms.AnchorStyles.Left) _
+            Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
+        Me.dg2.BackgroundColor = System.Drawing.Color.White
+        Me.dg2.BorderStyle = System.Windows.Forms.BorderStyle.Fixed3D
+        DataGridViewCellStyle11.Alignment = System.Windows.Forms.DataGridViewContentAlignment.TopLeft
+        DataGridViewCellStyle11.BackColor = System.Drawing.SystemColors.Control
+        DataGridViewCellStyle11.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        DataGridViewCellStyle11.ForeColor = System.Drawing.SystemColors.WindowText
+        DataGridViewCellStyle11.SelectionBackColor = System.Drawing.SystemColors.Highlight
+        DataGridViewCellStyle11.SelectionForeColor = System.Drawing.SystemColors.HighlightText
+        DataGridViewCellStyle11.WrapMode = System.Windows.Forms.DataGridViewTriState.[False]
+        Me.dg2.ColumnHeadersDefaultCellStyle = DataGridViewCellStyle11
+        Me.dg2.ColumnHeadersHeightSizeMode = System.Windows.Forms.DataGridViewColumnHeadersHeightSizeMode.AutoSize
+        Me.dg2.Columns.AddRange(New System.Windows.Forms.DataGridViewColumn() {Me.dgcRegistro, Me.dgcFecha_contable, Me.dgcTipo_comprobante, Me.dgcFecha_emision, Me.dgcNumero1, Me.dgcNumero2, Me.dgcNombre, Me.Column1, Me.dgc2Cuit, Me.dgcTipo_condicion_iva, Me.dgcCondicion_venta, Me.dgc2Importe_gravado, Me.dgc2Importe_iva, Me.dgc2Iimporte_exento, Me.dgc2Importe_no_gravado, Me.dgc2Importe_percepcion_iva, Me.dgc2Importe_Percepcion_iibb, Me.dgc2Importe_percepcion_municipal, Me.dgc2Importe_percepcion_nacional, Me.dgc2Importe_impuestos_internos, Me.Column2, Me.Column5, Me.dgc2_importe_total})
+        Me.dg2.Cursor = System.Windows.Forms.Cursors.Default
+        DataGridViewCellStyle13.Alignment = System.Windows.Forms.DataGridViewContentAlignment.MiddleLeft
+        DataGridViewCellStyle13.BackColor = System.Drawing.SystemColors.Window
+        DataGridViewCellStyle13.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        DataGridViewCellStyle13.ForeColor = System.Drawing.SystemColors.ControlText
+        DataGridViewCellStyle13.SelectionBackColor = System.Drawing.SystemColors.Highlight
+        DataGridViewCellStyle13.SelectionForeColor = System.Drawing.SystemColors.HighlightText
+        DataGridViewCellStyle13.WrapMode = System.Windows.Forms.DataGridViewTriState.[False]
+        Me.dg2.DefaultCellStyle = DataGridViewCellStyle13
+        Me.dg2.Location = New System.Drawing.Point(0, 259)
+        Me.dg2.Name = "dg2"
+        Me.dg2.ReadOnly = True
+        DataGridViewCellStyle14.Alignment = System.Windows.Forms.DataGridViewContentAlignment.MiddleLeft
+        DataGridViewCellStyle14.BackColor = System.Drawing.SystemColors.Control
+        DataGridViewCellStyle14.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        DataGridViewCellStyle14.ForeColor = System.Drawing.SystemColors.WindowText
+        DataGridViewCellStyle14.SelectionBackColor = System.Drawing.SystemColors.Highlight
+        DataGridViewCellStyle14.SelectionForeColor = System.Drawing.SystemColors.HighlightText
+        DataGridViewCellStyle14.WrapMode = System.Windows.Forms.DataGridViewTriState.[True]
+        Me.dg2.RowHeadersDefaultCellStyle = DataGridViewCellStyle14
+        Me.dg2.Size = New System.Drawing.Size(984, 276)
+        Me.dg2.TabIndex = 10182
+        '
+        'dgcRegistro
+        '
+        Me.dgcRegistro.DataPropertyName = "REGISTRO"
+        Me.dgcRegistro.Frozen = True
+        Me.dgcRegistro.HeaderText = "REGISTRO"
+        Me.dgcRegistro.Name = "dgcRegistro"
+        Me.dgcRegistro.ReadOnly = True
+        Me.dgcRegistro.Visible = False
+        '
+        'dgcFecha_contable
+        '
+        Me.dgcFecha_contable.DataPropertyName = "FECHA_CONTABLE"
+        DataGridViewCellStyle1.Format = "d"
+        DataGridViewCellStyle1.NullValue = Nothing
+        Me.dgcFecha_contable.DefaultCellStyle = DataGridViewCellStyle1
+        Me.dgcFecha_contable.Frozen = True
+        Me.dgcFecha_contable.HeaderText = "FECHA CONTABLE"
+        Me.dgcFecha_contable.Name = "dgcFecha_contable"
+        Me.dgcFecha_contable.ReadOnly = True
+        Me.dgcFecha_contable.Width = 120
+        '
+        'dgcTipo_comprobante
+        '
+        Me.dgcTipo_comprobante.DataPropertyName = "DESCRIPCION_TIPO_COMPROBANTE"
+        Me.dgcTipo_comprobante.Frozen = True
+        Me.dgcTipo_comprobante.HeaderText = "TIPO COMPROBANTE"
+        Me.dgcTipo_comprobante.Name = "dgcTipo_comprobante"
+        Me.dgcTipo_comprobante.ReadOnly = True
+        Me.dgcTipo_comprobante.Width = 150
+        '
+        'dgcFecha_emision
+        '
+        Me.dgcFecha_emision.DataPropertyName = "FECHA"
+        DataGridViewCellStyle2.Format = "d"
+        Me.dgcFecha_emision.DefaultCellStyle = DataGridViewCellStyle2
+        Me.dgcFecha_emision.Frozen = True
+        Me.dgcFecha_emision.HeaderText = "FECHA EMISION"
+        Me.dgcFecha_emision.Name = "dgcFecha_emision"
+        Me.dgcFecha_emision.ReadOnly = True
+        '
+        'dgcNumero1
+        '
+        Me.dgcNumero1.DataPropertyName = "NUMERO1"
+        DataGridViewCellStyle3.Format = "00000"
+        Me.dgcNumero1.DefaultCellStyle = DataGridViewCellStyle3
+        Me.dgcNumero1.Frozen = True
+        Me.dgcNumero1.HeaderText = "PUNTO VENTA"
+        Me.dgcNumero1.Name = "dgcNumero1"
+        Me.dgcNumero1.ReadOnly = True
+        Me.dgcNumero1.Width = 110
+        '
+        'dgcNumero2
+        '
+        Me.dgcNumero2.DataPropertyName = "NUMERO2"
+        DataGridViewCellStyle4.Format = "00000000"
+        Me.dgcNumero2.DefaultCellStyle = DataGridViewCellStyle4
+        Me.dgcNumero2.Frozen = True
+        Me.dgcNumero2.HeaderText = "NUMERO"
+        Me.dgcNumero2.Name = "dgcNumero2"
+        Me.dgcNumero2.ReadOnly = True
+        Me.dgcNumero2.Width = 80
+        '
+        'dgcNombre
+        '
+        Me.dgcNombre.DataPropertyName = "NOMBRE"
+        Me.dgcNombre.HeaderText = "NOMBRE"
+        Me.dgcNombre.Name = "dgcNombre"
+        Me.dgcNombre.ReadOnly = True
+        Me.dgcNombre.Width = 200
+        '
+        'Column1
+        '
+        Me.Column1.DataPropertyName = "DESCRIPCION_TIPO_DOCUMENTO"
+        Me.Column1.HeaderText = "TIPO DE DOCUMENTO"
+        Me.Column1.Name = "Column1"
+        Me.Column1.ReadOnly = True
+        '
+        'dgc2Cuit
+        '
+        Me.dgc2Cuit.DataPropertyName = "NUMERO_DOCUMENTO"
+        Me.dgc2Cuit.FillWeight = 130.0!
+        Me.dgc2Cuit.HeaderText = "NUMERO DE DOCUMENTO"
+        Me.dgc2Cuit.Name = "dgc2Cuit"
+        Me.dgc2Cuit.ReadOnly = True
+        Me.dgc2Cuit.Width = 160
+        '
+        'dgcTipo_condicion_iva
+        '
+        Me.dgcTipo_condicion_iva.DataPropertyName = "DESCRIPCION_TIPO_CONDICION_IVA"
+        Me.dgcTipo_condicion_iva.HeaderText = "CONDICION IVA"
+        Me.dgcTipo_condicion_iva.Name = "dgcTipo_condicion_iva"
+        Me.dgcTipo_condicion_iva.ReadOnly = True
+        Me.dgcTipo_condicion_iva.Width = 200
+        '
+        'dgcCondicion_venta
+        '
+        Me.dgcCondicion_venta.DataPropertyName = "DESCRIPCION_TIPO_CONDICION_VENTA"
+        Me.dgcCondicion_venta.HeaderText = "CONDICION VENTA"
+        Me.dgcCondicion_venta.Name = "dgcCondicion_venta"
+        Me.dgcCondicion_venta.ReadOnly = True
+        Me.dgcCondicion_venta.Width = 130
+        '
+        'dgc2Importe_gravado
+        '
+        Me.dgc2Importe_gravado.DataPropertyName = "MONTO_GRAVADO"
+        DataGridViewCellStyle5.Alignment = System.Windows.Forms.DataGridViewContentAlignment.MiddleRight
+        DataGridViewCellStyle5.Format = "#,###,##0.00"
+        Me.dgc2Importe_gravado.DefaultCellStyle = DataGridViewCellStyle5
+        Me.dgc2Importe_gravado.HeaderText = "GRAVADO"
+        Me.dgc2Importe_gravado.Name = "dgc2Importe_gravado"
+        Me.dgc2Importe_gravado.ReadOnly = True
+        Me.dgc2Importe_gravado.Width = 120
+        '
+        'dgc2Importe_iva
+        '
+        Me.dgc2Importe_iva.DataPropertyName = "MONTO_IVA"
+        DataGridViewCellStyle6.Alignment = System.Windows.Forms.DataGridViewContentAlignment.MiddleRight
+        DataGridViewCellStyle6.Format = "#,###,##0.00"
+        Me.dgc2Importe_iva.DefaultCellStyle = DataGridViewCellStyle6
+        Me.dgc2Importe_iva.HeaderText = "IVA"
+        Me.dgc2Importe_iva.Name = "dgc2Importe_iva"
+        Me.dgc2Importe_iva.ReadOnly = True
+        Me.dgc2Importe_iva.Width = 120
+        '
+        'dgc2Iimporte_exento
+        '
+        Me.dgc2Iimporte_exento.DataPropertyName = "MONTO_EXENTO"
+        DataGridViewCellStyle12.Alignment = System.Windows.Forms.DataGridViewContentAlignment.MiddleRight
+        DataGridViewCellStyle12.Format = "#,###,##0.00"
+        Me.dgc2Iimporte_exento.DefaultCellStyle = DataGridViewCellStyle12
+        Me.dgc2Iimporte_exento.HeaderText = "EXENTO"
+        Me.dgc2Iimporte_exento.Name = "dgc2Iimporte_exento"
+        Me.dgc2Iimporte_exento.ReadOnly = True
+        Me.dgc2Iimporte_exento.Width = 120
+        '
+        'dgc2Importe_no_gravado
+        '
+        Me.dgc2Importe_no_gravado.DataPropertyName = "MONTO_NO_GRAVADO"
+        DataGridViewCellStyle16.Alignment = System.Windows.Forms.DataGridViewContentAlignment.MiddleRight
+        DataGridViewCellStyle16.Format = "#,###,##0.00"
+        Me.dgc2Importe_no_gravado.DefaultCellStyle = DataGridViewCellStyle16
+        Me.dgc2Importe_no_gravado.HeaderText = "NO GRAVADO"
+        Me.dgc2Importe_no_gravado.Name = "dgc2Importe_no_gravado"
+        Me.dgc2Importe_no_gravado.ReadOnly = True
+        Me.dgc2Importe_no_gravado.Width = 120
+        '
+        'dgc2Importe_percepcion_iva
+        '
+        Me.dgc2Importe_percepcion_iva.DataPropertyName = "MONTO_PERCEPCION_IVA"
+        DataGridViewCellStyle17.Alignment = System.Windows.Forms.DataGridViewContentAlignment.MiddleRight
+        DataGridViewCellStyle17.Format = "#,###,##0.00"
+        Me.dgc2Importe_percepcion_iva.DefaultCellStyle = DataGridViewCellStyle17
+        Me.dgc2Importe_percepcion_iva.HeaderText = "PERCEPCION IVA"
+        Me.dgc2Importe_percepcion_iva.Name = "dgc2Importe_percepcion_iva"
+        Me.dgc2Importe_percepcion_iva.ReadOnly = True
+        Me.dgc2Importe_percepcion_iva.Width = 120
+        '
+        'dgc2Importe_Percepcion_iibb
+        '
+        Me.dgc2Importe_Percepcion_iibb.DataPropertyName = "MONTO_PERCEPCION_IIBB"
+        DataGridViewCellStyle18.Alignment = System.Windows.Forms.DataGridViewContentAlignment.MiddleRight
+        DataGridViewCellStyle18.Format = "#,###,##0.00"
+        Me.dgc2Importe_Percepcion_iibb.DefaultCellStyle = DataGridViewCellStyle18
+        Me.dgc2Importe_Percepcion_iibb.HeaderText = "PERCEPCION IIBB"
+        Me.dgc2Importe_Percepcion_iibb.Name = "dgc2Importe_Percepcion_iibb"
+        Me.dgc2Importe_Percepcion_iibb.ReadOnly = True
+        Me.dgc2Importe_Percepcion_iibb.Width = 120
+        '
+        'dgc2Importe_percepcion_municipal
+        '
+        Me.dgc2Importe_percepcion_municipal.DataPropertyName = "MONTO_PERCEPCION_MUNICIPAL"
+        DataGridViewCellStyle19.Alignment = System.Windows.Forms.DataGridViewContentAlignment.MiddleRight
+        DataGridViewCellStyle19.Format = "###,###,##0.00"
+        Me.dgc2Importe_percepcion_municipal.DefaultCellStyle = DataGridViewCellStyle19
+        Me.dgc2Importe_percepcion_municipal.HeaderText = "PERCEPCION MNPAL"
+        Me.dgc2Importe_percepcion_municipal.Name = "dgc2Importe_percepcion_municipal"
+        Me.dgc2Importe_percepcion_municipal.ReadOnly = True
+        Me.dgc2Importe_percepcion_municipal.Width = 120
+        '
+        'dgc2Importe_percepcion_nacional
+        '
+        Me.dgc2Importe_percepcion_nacional.DataPropertyName = "MONTO_PERCEPCION_NACIONAL"
+        DataGridViewCellStyle20.Alignment = System.Windows.Forms.DataGridViewContentAlignment.MiddleRight
+        DataGridViewCellStyle20.Format = "###,###,##0.00"
+        Me.dgc2Importe_percepcion_nacional.DefaultCellStyle = DataGridViewCellStyle20
+        Me.dgc2Importe_percepcion_nacional.HeaderText = "PERCEPCION NACIONAL"
+        Me.dgc2Importe_percepcion_nacional.Name = "dgc2Importe_percepcion_nacional"
+        Me.dgc2Importe_percepcion_nacional.ReadOnly = True
+        Me.dgc2Importe_percepcion_nacional.Width = 120
+        '
+        'dgc2Importe_impuestos_internos
+        '
+        Me.dgc2Importe_impuestos_internos.DataPropertyName = "MONTO_IMPUESTOS_INTERNOS"
+        DataGridViewCellStyle21.Alignment = System.Windows.Forms.DataGridViewContentAlignment.MiddleRight
+        DataGridViewCellStyle21.Format = "###,###,##0.00"
+        Me.dgc2Importe_impuestos_internos.DefaultCellStyle = DataGridViewCellStyle21
+        Me.dgc2Importe_impuestos_internos.HeaderText = "IMPUESTOS INTERNOS"
+        Me.dgc2Importe_impuestos_internos.Name = "dgc2Importe_impuestos_internos"
+        Me.dgc2Importe_impuestos_internos.ReadOnly = True
+        Me.dgc2Importe_impuestos_internos.Width = 120
+        '
+        'Column2
+        '
+        Me.Column2.DataPropertyName = "MONTO_PAGO_A_CUENTA_IVA"
+        DataGridViewCellStyle10.Alignment = System.Windows.Forms.DataGridViewContentAlignment.MiddleRight
+        DataGridViewCellStyle10.Format = "###,###,##0.00"
+        Me.Column2.DefaultCellStyle = DataGridViewCellStyle10
+        Me.Column2.HeaderText = "PAGO A CTA IVA"
+        Me.Column2.Name = "Column2"
+        Me.Column2.ReadOnly = True
+        '
+        'Column5
+        '
+        Me.Column5.DataPropertyName = "MONTO_OTROS_TRIBUTOS"
+        DataGridViewCellStyle15.Alignment = System.Windows.Forms.DataGridViewContentAlignment.MiddleRight
+        DataGridViewCellStyle15.Format = "###,###,##0.00"
+        Me.Column5.DefaultCellStyle = DataGridViewCellStyle15
+        Me.Column5.HeaderText = "OTROS TRIBUTOS"
+        Me.Column5.Name = "Column5"
+        Me.Column5.ReadOnly = True
+        '
+        'dgc2_importe_total
+        '
+        Me.dgc2_importe_total.DataPropertyName = "MONTO_TOTAL"
+        DataGridViewCellStyle22.Alignment = System.Windows.Forms.DataGridViewContentAlignment.MiddleRight
+        DataGridViewCellStyle22.Format = "#,###,##0.00"
+        Me.dgc2_importe_total.DefaultCellStyle = DataGridViewCellStyle22
+        Me.dgc2_importe_total.HeaderText = "TOTAL"
+        Me.dgc2_importe_total.Name = "dgc2_importe_total"
+        Me.dgc2_importe_total.ReadOnly = True
+        Me.dgc2_importe_total.Width = 120
+        '
+        'dgc1Mes
+        '
+        Me.dgc1Mes.DataPropertyName = "MES"
+        Me.dgc1Mes.HeaderText = "MES"
+        Me.dgc1Mes.Name = "dgc1Mes"
+        Me.dgc1Mes.ReadOnly = True
+        '
+        'dgc1Importe_gravado
+        '
+        Me.dgc1Importe_gravado.DataPropertyName = "SUM_GRAVADO"
+        DataGridViewCellStyle23.Alignment = System.Windows.Forms.DataGridViewContentAlignment.MiddleRight
+        DataGridViewCellStyle23.Format = "#,###,##0.00"
+        Me.dgc1Importe_gravado.DefaultCellStyle = DataGridViewCellStyle23
+        Me.dgc1Importe_gravado.HeaderText = "GRAVADO"
+        Me.dgc1Importe_gravado.Name = "dgc1Importe_gravado"
+        Me.dgc1Importe_gravado.ReadOnly = True
+        Me.dgc1Importe_gravado.Width = 120
+        '
+        'dgc1Importe_iva
+        '
+        Me.dgc1Importe_iva.DataPropertyName = "SUM_IVA"
+        DataGridViewCellStyle24.Alignment = System.Windows.Forms.DataGridViewContentAlignment.MiddleRight
+        DataGridViewCellStyle24.Format = "#,###,##0.00"
+        Me.dgc1Importe_iva.DefaultCellStyle = DataGridViewCellStyle24
+        Me.dgc1Importe_iva.HeaderText = "IVA"
+        Me.dgc1Importe_iva.Name = "dgc1Importe_iva"
+        Me.dgc1Importe_iva.ReadOnly = True
+        Me.dgc1Importe_iva.Width = 120
+        '
+        'dgc1Importe_exento
+        '
+        Me.dgc1Importe_exento.DataPropertyName = "SUM_EXENTO"
+        DataGridViewCellStyle25.Alignment = System.Windows.Forms.DataGridViewContentAlignment.MiddleRight
+        DataGridViewCellStyle25.Format = "#,###,##0.00"
+        Me.dgc1Importe_exento.DefaultCellStyle = DataGridViewCellStyle25
+        Me.dgc1Importe_exento.HeaderText = "EXENTO"
+        Me.dgc1Importe_exento.Name = "dgc1Importe_exento"
+        Me.dgc1Importe_exento.ReadOnly = True
+        Me.dgc1Importe_exento.Width = 120
+        '
+        'dgc1Suma_no_gravado
+        '
+        Me.dgc1Suma_no_gravado.DataPropertyName = "SUM_NO_GRAVADO"
+        DataGridViewCellStyle26.Alignment = System.Windows.Forms.DataGridViewContentAlignment.MiddleRight
+        DataGridViewCellStyle26.Format = "#,###,##0.00"
+        Me.dgc1Suma_no_gravado.DefaultCellStyle = DataGridViewCellStyle26
+        Me.dgc1Suma_no_gravado.HeaderText = "NO GRAVADO"
+        Me.dgc1Suma_no_gravado.Name = "dgc1Suma_no_gravado"
+        Me.dgc1Suma_no_gravado.ReadOnly = True
+        Me.dgc1Suma_no_gravado.Width = 120
+        '
+        'dgc1Importe_percepcion_iva
+        '
+        Me.dgc1Importe_percepcion_iva.DataPropertyName = "SUM_PERCEPCION_IVA"
+        DataGridViewCellStyle27.Alignment = System.Windows.Forms.DataGridViewContentAlignment.MiddleRight
+        DataGridViewCellStyle27.Format = "#,###,##0.00"
+        Me.dgc1Importe_percepcion_iva.DefaultCellStyle = DataGridViewCellStyle27
+        Me.dgc1Importe_percepcion_iva.FillWeight = 120.0!
+        Me.dgc1Importe_percepcion_iva.HeaderText = "PERCEPCION IVA"
+        Me.dgc1Importe_percepcion_iva.Name = "dgc1Importe_percepcion_iva"
+        Me.dgc1Importe_percepcion_iva.ReadOnly = True
+        Me.dgc1Importe_percepcion_iva.Width = 120
+        '
+        'dgc1Importe_percepcion_iibb
+        '
+        Me.dgc1Importe_percepcion_iibb.DataPropertyName = "SUM_PERCEPCION_IIBB"
+        DataGridViewCellStyle28.Alignment = System.Windows.Forms.DataGridViewContentAlignment.MiddleRight
+        DataGridViewCellStyle28.Format = "#,###,##0.00"
+        Me.dgc1Importe_percepcion_iibb.DefaultCellStyle = DataGridViewCellStyle28
+        Me.dgc1Importe_percepcion_iibb.FillWeight = 120.0!
+        Me.dgc1Importe_percepcion_iibb.HeaderText = "PERCEPCION IIBB"
+        Me.dgc1Importe_percepcion_iibb.Name = "dgc1Importe_percepcion_iibb"
+        Me.dgc1Importe_percepcion_iibb.ReadOnly = True
+        Me.dgc1Importe_percepcion_iibb.Width = 120
+        '
+        'dgc1Importe_percepcion_municipal
+        '
+        Me.dgc1Importe_percepcion_municipal.DataPropertyName = "SUM_PERCEPCION_MUNICIPAL"
+        DataGridViewCellStyle29.Alignment = System.Windows.Forms.DataGridViewContentAlignment.MiddleRight
+        DataGridViewCellStyle29.Format = "#,###,##0.00"
+        Me.dgc1Importe_percepcion_municipal.DefaultCellStyle = DataGridViewCellStyle29
+        Me.dgc1Importe_percepcion_municipal.HeaderText = "PERCEPCION MUNICIPAL"
+        Me.dgc1Importe_percepcion_municipal.Name = "dgc1Importe_percepcion_municipal"
+        Me.dgc1Importe_percepcion_municipal.ReadOnly = True
+        Me.dgc1Importe_percepcion_municipal.Width = 120
+        '
+        'dgc1Importe_percepcion_nacional
+        '
+        Me.dgc1Importe_percepcion_nacional.DataPropertyName = "SUM_PERCEPCION_NACIONAL"
+        DataGridViewCellStyle30.Alignment = System.Windows.Forms.DataGridViewContentAlignment.MiddleRight
+        DataGridViewCellStyle30.Format = "#,###,##0.00"
+        Me.dgc1Importe_percepcion_nacional.DefaultCellStyle = DataGridViewCellStyle30
+        Me.dgc1Importe_percepcion_nacional.HeaderText = "PERCEPCION IMP. NAC"
+        Me.dgc1Importe_percepcion_nacional.Name = "dgc1Importe_percepcion_nacional"
+        Me.dgc1Importe_percepcion_nacional.ReadOnly = True
+        Me.dgc1Importe_percepcion_nacional.Width = 120
+        '
+        'dgc1Sum_impuesto_interno
+        '
+        Me.dgc1Sum_impuesto_interno.DataPropertyName = "SUM_IMPUESTO_INTERNO"
+        DataGridViewCellStyle31.Alignment = System.Windows.Forms.DataGridViewContentAlignment.MiddleRight
+        DataGridViewCellStyle31.Format = "#,###,##0.00"
+        Me.dgc1Sum_impuesto_interno.DefaultCellStyle = DataGridViewCellStyle31
+        Me.dgc1Sum_impuesto_interno.HeaderText = "IMPUESTOS INTERNOS"
+        Me.dgc1Sum_impuesto_interno.Name = "dgc1Sum_impuesto_interno"
+        Me.dgc1Sum_impuesto_interno.ReadOnly = True
+        Me.dgc1Sum_impuesto_interno.Width = 120
+        '
+        'Column3
+        '
+        Me.Column3.DataPropertyName = "SUM_PAGO_A_CUENTA_IVA"
+        DataGridViewCellStyle32.Alignment = System.Windows.Forms.DataGridViewContentAlignment.MiddleRight
+        DataGridViewCellStyle32.Format = "#,###,##0.00"
+        Me.Column3.DefaultCellStyle = DataGridViewCellStyle32
+        Me.Column3.HeaderText = "PAGO A CTA IVA"
+        Me.Column3.Name = "Column3"
+        Me.Column3.ReadOnly = True
+        '
+        'Column4
+        '
+        Me.Column4.DataPropertyName = "SUM_OTROS_TRIBUTOS"
+        DataGridViewCellStyle33.Alignment = System.Windows.Forms.DataGridViewContentAlignment.MiddleRight
+        DataGridViewCellStyle33.Format = "###,###,##0.00"
+        Me.Column4.DefaultCellStyle = DataGridViewCellStyle33
+        Me.Column4.HeaderText = "OTROS TRIBUTOS"
+        Me.Column4.Name = "Column4"
+        Me.Column4.ReadOnly = True
+        '
+        'dgc1Importe_total
+        '
+        Me.dgc1Importe_total.DataPropertyName = "SUM_TOTAL"
+        DataGridViewCellStyle34.Alignment = System.Windows.Forms.DataGridViewContentAlignment.MiddleRight
+        DataGridViewCellStyle34.Format = "#,###,##0.00"
+        Me.dgc1Importe_total.DefaultCellStyle = DataGridViewCellStyle34
+        Me.dgc1Importe_total.HeaderText = "TOTAL"
+        Me.dgc1Importe_total.Name = "dgc1Importe_total"
+        Me.dgc1Importe_total.ReadOnly = True
+        Me.dgc1Importe_total.Width = 120
+        '
+        'frmLI_Listados_movimientos_compras_facturas_por_mes
+        '
+        Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 13.0!)
+        Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
+        Me.BackColor = System.Drawing.SystemColors.Control
+        Me.CancelButton = Me.cmdSalir
+        Me.ClientSize = New System.Drawing.Size(984, 562)
+        Me.Controls.Add(Me.dg2)
+        Me.Controls.Add(Me.txtTitulo)
+        Me.Controls.Add(Me.dg1)
+        Me.Controls.Add(Me.Label2)
+        Me.Controls.Add(Me.Label8)
+        Me.Controls.Add(Me.StatusStrip1)
+        Me.Controls.Add(Me.cmdSalir)
+        Me.Name = "frmLI_Listados_movimientos_compras_facturas_por_mes"
+        Me.StartPosition = System.Windows.Forms.FormStartPosition.CenterParent
+        Me.Text = "Listado de comprobantes de compra agrupado por mes"
+        Me.StatusStrip1.ResumeLayout(False)
+        Me.StatusStrip1.PerformLayout()
+        CType(Me.dg1, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.dg2, System.ComponentModel.ISupportInitialize).EndInit()
+        Me.ResumeLayout(False)
+        Me.PerformLayout()
+
+    End Sub
+    Friend WithEvents cmdSalir As System.Windows.Forms.Button
+    Friend WithEvents StatusStrip1 As System.Windows.Forms.StatusStrip
+    Friend WithEvents ToolStripStatusLabel1 As System.Windows.Forms.ToolStripStatusLabel
+    Friend WithEvents Label8 As System.Windows.Forms.Label
+    Friend WithEvents Label2 As System.Windows.Forms.Label
+    Friend WithEvents dg1 As System.Windows.Forms.DataGridView
+    Friend WithEvents txtTitulo As System.Windows.Forms.Label
+    Friend WithEvents RegistrosToolStripStatusLabel As System.Windows.Forms.ToolStripStatusLabel
+    Friend WithEvents TituloToolStripStatusLabel As System.Windows.Forms.ToolStripStatusLabel
+    Friend WithEvents dg2 As System.Windows.Forms.DataGridView
+    Friend WithEvents dgcRegistro As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents dgcFecha_contable As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents dgcTipo_comprobante As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents dgcFecha_emision As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents dgcNumero1 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents dgcNumero2 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents dgcNombre As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents Column1 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents dgc2Cuit As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents dgcTipo_condicion_iva As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents dgcCondicion_venta As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents dgc2Importe_gravado As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents dgc2Importe_iva As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents dgc2Iimporte_exento As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents dgc2Importe_no_gravado As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents dgc2Importe_percepcion_iva As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents dgc2Importe_Percepcion_iibb As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents dgc2Importe_percepcion_municipal As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents dgc2Importe_percepcion_nacional As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents dgc2Importe_impuestos_internos As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents Column2 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents Column5 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents dgc2_importe_total As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents dgc1Mes As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents dgc1Importe_gravado As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents dgc1Importe_iva As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents dgc1Importe_exento As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents dgc1Suma_no_gravado As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents dgc1Importe_percepcion_iva As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents dgc1Importe_percepcion_iibb As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents dgc1Importe_percepcion_municipal As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents dgc1Importe_percepcion_nacional As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents dgc1Sum_impuesto_interno As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents Column3 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents Column4 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents dgc1Importe_total As System.Windows.Forms.DataGridViewTextBoxColumn
+End Class

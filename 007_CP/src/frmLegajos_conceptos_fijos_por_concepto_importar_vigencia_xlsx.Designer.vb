@@ -1,0 +1,192 @@
+<Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
+Partial Class frmLegajos_conceptos_fijos_por_concepto_importar_vigencia_xlsx
+    Inherits System.Windows.Forms.Form
+
+    'Form reemplaza a Dispose para limpiar la lista de componentes.
+    <System.Diagnostics.DebuggerNonUserCode()> _
+    Protected Overrides Sub Dispose(ByVal disposing As Boolean)
+        Try
+            If disposing AndAlso components IsNot Nothing Then
+                components.Dispose()
+            End If
+        Finally
+            MyBase.Dispose(disposing)
+        End Try
+    End Sub
+
+    'Requerido por el Diseñador de Windows Forms
+    Private components As System.ComponentModel.IContainer
+
+    'NOTA: el Diseñador de Windows Forms necesita el siguiente procedimiento
+    'Se puede modificar usando el Diseñador de Windows Forms.  
+    'No lo modifique con el editor de código.
+    <System.Diagnostics.DebuggerStepThrough()> _
+    Private Sub InitializeComponent()
+        Me.dg = New System.Windows.Forms.DataGridView()
+        Me.cmdCancelar = New System.Windows.Forms.Button()
+        Me.cmdGrabar = New System.Windows.Forms.Button()
+        Me.StatusStrip1 = New System.Windows.Forms.StatusStrip()
+        Me.ToolStripStatusLabel1 = New System.Windows.Forms.ToolStripStatusLabel()
+        Me.dgcOk = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.dgcVigenciaLegajo = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.dgcVigenciaNombre = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.dgcVigenciaDesde = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.dgcVigenciaHasta = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.dgcVigenciaMensaje = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.dgcVigenciaComentarios = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.dgcError = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        CType(Me.dg, System.ComponentModel.ISupportInitialize).BeginInit()
+        Me.StatusStrip1.SuspendLayout()
+        Me.SuspendLayout()
+        '
+        'dg
+        '
+        Me.dg.AllowUserToAddRows = False
+        Me.dg.AllowUserToDeleteRows = False
+        Me.dg.Anchor = CType(((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Bottom) _
+            Or System.Windows.Forms.AnchorStyles.Left) _
+            Or System.Windows.Forms.AnchorStyles.Right, System.Windows.Forms.AnchorStyles)
+        Me.dg.BackgroundColor = System.Drawing.Color.White
+        Me.dg.BorderStyle = System.Windows.Forms.BorderStyle.Fixed3D
+        Me.dg.ColumnHeadersHeightSizeMode = System.Windows.Forms.DataGridViewColumnHeadersHeightSizeMode.AutoSize
+        Me.dg.Columns.AddRange(New System.Windows.Forms.DataGridViewColumn() {Me.dgcOk, Me.dgcVigenciaLegajo, Me.dgcVigenciaNombre, Me.dgcVigenciaDesde, Me.dgcVigenciaHasta, Me.dgcVigenciaMensaje, Me.dgcVigenciaComentarios, Me.dgcError})
+        Me.dg.Location = New System.Drawing.Point(0, 1)
+        Me.dg.Name = "dg"
+        Me.dg.ReadOnly = True
+        Me.dg.SelectionMode = System.Windows.Forms.DataGridViewSelectionMode.FullRowSelect
+        Me.dg.Size = New System.Drawing.Size(984, 502)
+        Me.dg.TabIndex = 4
+        '
+        'cmdCancelar
+        '
+        Me.cmdCancelar.Anchor = CType((System.Windows.Forms.AnchorStyles.Bottom Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
+        Me.cmdCancelar.DialogResult = System.Windows.Forms.DialogResult.Cancel
+        Me.cmdCancelar.Location = New System.Drawing.Point(873, 509)
+        Me.cmdCancelar.Name = "cmdCancelar"
+        Me.cmdCancelar.Size = New System.Drawing.Size(99, 28)
+        Me.cmdCancelar.TabIndex = 6
+        Me.cmdCancelar.Text = "&Cancelar"
+        Me.cmdCancelar.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
+        Me.cmdCancelar.UseVisualStyleBackColor = True
+        '
+        'cmdGrabar
+        '
+        Me.cmdGrabar.Anchor = CType((System.Windows.Forms.AnchorStyles.Bottom Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
+        Me.cmdGrabar.Location = New System.Drawing.Point(768, 509)
+        Me.cmdGrabar.Name = "cmdGrabar"
+        Me.cmdGrabar.Size = New System.Drawing.Size(99, 28)
+        Me.cmdGrabar.TabIndex = 5
+        Me.cmdGrabar.Text = "&Grabar"
+        Me.cmdGrabar.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
+        Me.cmdGrabar.UseVisualStyleBackColor = True
+        '
+        'StatusStrip1
+        '
+        Me.StatusStrip1.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.ToolStripStatusLabel1})
+        Me.StatusStrip1.Location = New System.Drawing.Point(0, 540)
+        Me.StatusStrip1.Name = "StatusStrip1"
+        Me.StatusStrip1.Size = New System.Drawing.Size(984, 22)
+        Me.StatusStrip1.TabIndex = 7
+        Me.StatusStrip1.Text = "StatusStrip1"
+        '
+        'ToolStripStatusLabel1
+        '
+        Me.ToolStripStatusLabel1.Name = "ToolStripStatusLabel1"
+        Me.ToolStripStatusLabel1.Size = New System.Drawing.Size(68, 17)
+        Me.ToolStripStatusLabel1.Text = "ESC -> Salir"
+        '
+        'dgcOk
+        '
+        Me.dgcOk.DataPropertyName = "ESTADO"
+        Me.dgcOk.HeaderText = "ESTADO"
+        Me.dgcOk.Name = "dgcOk"
+        Me.dgcOk.ReadOnly = True
+        Me.dgcOk.Resizable = System.Windows.Forms.DataGridViewTriState.[True]
+        Me.dgcOk.Width = 60
+        '
+        'dgcVigenciaLegajo
+        '
+        Me.dgcVigenciaLegajo.DataPropertyName = "LEGAJO"
+        Me.dgcVigenciaLegajo.HeaderText = "LEGAJO"
+        Me.dgcVigenciaLegajo.Name = "dgcVigenciaLegajo"
+        Me.dgcVigenciaLegajo.ReadOnly = True
+        '
+        'dgcVigenciaNombre
+        '
+        Me.dgcVigenciaNombre.DataPropertyName = "NOMBRE"
+        Me.dgcVigenciaNombre.HeaderText = "NOMBRE"
+        Me.dgcVigenciaNombre.Name = "dgcVigenciaNombre"
+        Me.dgcVigenciaNombre.ReadOnly = True
+        Me.dgcVigenciaNombre.Width = 200
+        '
+        'dgcVigenciaDesde
+        '
+        Me.dgcVigenciaDesde.DataPropertyName = "DESDE"
+        Me.dgcVigenciaDesde.HeaderText = "DESDE"
+        Me.dgcVigenciaDesde.Name = "dgcVigenciaDesde"
+        Me.dgcVigenciaDesde.ReadOnly = True
+        '
+        'dgcVigenciaHasta
+        '
+        Me.dgcVigenciaHasta.DataPropertyName = "HASTA"
+        Me.dgcVigenciaHasta.HeaderText = "HASTA"
+        Me.dgcVigenciaHasta.Name = "dgcVigenciaHasta"
+        Me.dgcVigenciaHasta.ReadOnly = True
+        '
+        'dgcVigenciaMensaje
+        '
+        Me.dgcVigenciaMensaje.DataPropertyName = "MENSAJE"
+        Me.dgcVigenciaMensaje.HeaderText = "MENSAJE"
+        Me.dgcVigenciaMensaje.Name = "dgcVigenciaMensaje"
+        Me.dgcVigenciaMensaje.ReadOnly = True
+        Me.dgcVigenciaMensaje.Width = 300
+        '
+        'dgcVigenciaComentarios
+        '
+        Me.dgcVigenciaComentarios.DataPropertyName = "COMENTARIOS"
+        Me.dgcVigenciaComentarios.HeaderText = "COMENTARIOS"
+        Me.dgcVigenciaComentarios.Name = "dgcVigenciaComentarios"
+        Me.dgcVigenciaComentarios.ReadOnly = True
+        Me.dgcVigenciaComentarios.Width = 350
+        '
+        'dgcError
+        '
+        Me.dgcError.DataPropertyName = "ERROR"
+        Me.dgcError.HeaderText = "ERROR"
+        Me.dgcError.Name = "dgcError"
+        Me.dgcError.ReadOnly = True
+        Me.dgcError.Width = 500
+        '
+        'frmLegajos_conceptos_fijos_por_concepto_importar_vigencia_xlsx
+        '
+        Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 13.0!)
+        Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
+        Me.CancelButton = Me.cmdCancelar
+        Me.ClientSize = New System.Drawing.Size(984, 562)
+        Me.Controls.Add(Me.StatusStrip1)
+        Me.Controls.Add(Me.cmdCancelar)
+        Me.Controls.Add(Me.cmdGrabar)
+        Me.Controls.Add(Me.dg)
+        Me.Name = "frmLegajos_conceptos_fijos_por_concepto_importar_vigencia_xlsx"
+        Me.Text = "Importar desde Microsoft Excel"
+        CType(Me.dg, System.ComponentModel.ISupportInitialize).EndInit()
+        Me.StatusStrip1.ResumeLayout(False)
+        Me.StatusStrip1.PerformLayout()
+        Me.ResumeLayout(False)
+        Me.PerformLayout()
+
+    End Sub
+    Friend WithEvents dg As System.Windows.Forms.DataGridView
+    Friend WithEvents cmdCancelar As System.Windows.Forms.Button
+    Friend WithEvents cmdGrabar As System.Windows.Forms.Button
+    Friend WithEvents StatusStrip1 As System.Windows.Forms.StatusStrip
+    Friend WithEvents ToolStripStatusLabel1 As System.Windows.Forms.ToolStripStatusLabel
+    Friend WithEvents dgcOk As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents dgcVigenciaLegajo As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents dgcVigenciaNombre As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents dgcVigenciaDesde As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents dgcVigenciaHasta As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents dgcVigenciaMensaje As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents dgcVigenciaComentarios As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents dgcError As System.Windows.Forms.DataGridViewTextBoxColumn
+End Class

@@ -1,0 +1,136 @@
+<Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
+Partial Class frmListados_archivos_categorias_pantalla_no_agrupado
+    Inherits System.Windows.Forms.Form
+
+    'Form reemplaza a Dispose para limpiar la lista de componentes.
+    <System.Diagnostics.DebuggerNonUserCode()> _
+    Protected Overrides Sub Dispose(ByVal disposing As Boolean)
+        Try
+            If disposing AndAlso components IsNot Nothing Then
+                components.Dispose()
+            End If
+        Finally
+            MyBase.Dispose(disposing)
+        End Try
+    End Sub
+
+    'Requerido por el Diseñador de Windows Forms
+    Private components As System.ComponentModel.IContainer
+
+    'NOTA: el Diseñador de Windows Forms necesita el siguiente procedimiento
+    'Se puede modificar usando el Diseñador de Windows Forms.  
+    'No lo modifique con el editor de código.
+    <System.Diagnostics.DebuggerStepThrough()> _
+    Private Sub InitializeComponent()
+        Dim DataGridViewCellStyle3 As System.Windows.Forms.DataGridViewCellStyle = New System.Windows.Forms.DataGridViewCellStyle()
+        Me.dg = New System.Windows.Forms.DataGridView()
+        Me.StatusStrip1 = New System.Windows.Forms.StatusStrip()
+        Me.ToolStripStatusLabel1 = New System.Windows.Forms.ToolStripStatusLabel()
+        Me.cmdSalir = New System.Windows.Forms.Button()
+        Me.dgcCodigo = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.dgcDescripcion = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.dgcBasico = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.dgcDescripcion_convenio = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        CType(Me.dg, System.ComponentModel.ISupportInitialize).BeginInit()
+        Me.StatusStrip1.SuspendLayout()
+        Me.SuspendLayout()
+        '
+        'dg
+        '
+        Me.dg.AllowUserToAddRows = False
+        Me.dg.AllowUserToDeleteRows = False
+        Me.dg.ColumnHeadersHeightSizeMode = System.Windows.Forms.DataGridViewColumnHeadersHeightSizeMode.AutoSize
+        Me.dg.Columns.AddRange(New System.Windows.Forms.DataGridViewColumn() {Me.dgcCodigo, Me.dgcDescripcion, Me.dgcBasico, Me.dgcDescripcion_convenio})
+        Me.dg.Location = New System.Drawing.Point(12, 12)
+        Me.dg.Name = "dg"
+        Me.dg.ReadOnly = True
+        Me.dg.Size = New System.Drawing.Size(797, 525)
+        Me.dg.TabIndex = 75
+        '
+        'StatusStrip1
+        '
+        Me.StatusStrip1.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.ToolStripStatusLabel1})
+        Me.StatusStrip1.Location = New System.Drawing.Point(0, 540)
+        Me.StatusStrip1.Name = "StatusStrip1"
+        Me.StatusStrip1.Size = New System.Drawing.Size(827, 22)
+        Me.StatusStrip1.TabIndex = 79
+        Me.StatusStrip1.Text = "StatusStrip1"
+        '
+        'ToolStripStatusLabel1
+        '
+        Me.ToolStripStatusLabel1.Name = "ToolStripStatusLabel1"
+        Me.ToolStripStatusLabel1.Size = New System.Drawing.Size(68, 17)
+        Me.ToolStripStatusLabel1.Text = "ESC -> Salir"
+        '
+        'cmdSalir
+        '
+        Me.cmdSalir.Anchor = CType((System.Windows.Forms.AnchorStyles.Bottom Or System.Windows.Forms.AnchorStyles.Left), System.Windows.Forms.AnchorStyles)
+        Me.cmdSalir.DialogResult = System.Windows.Forms.DialogResult.Cancel
+        Me.cmdSalir.Location = New System.Drawing.Point(0, 700)
+        Me.cmdSalir.Name = "cmdSalir"
+        Me.cmdSalir.Size = New System.Drawing.Size(75, 23)
+        Me.cmdSalir.TabIndex = 165
+        Me.cmdSalir.Text = "&Salir"
+        Me.cmdSalir.UseVisualStyleBackColor = True
+        '
+        'dgcCodigo
+        '
+        Me.dgcCodigo.DataPropertyName = "CODIGO"
+        Me.dgcCodigo.HeaderText = "CODIGO"
+        Me.dgcCodigo.Name = "dgcCodigo"
+        Me.dgcCodigo.ReadOnly = True
+        '
+        'dgcDescripcion
+        '
+        Me.dgcDescripcion.DataPropertyName = "DESCRIPCION"
+        Me.dgcDescripcion.HeaderText = "DESCRIPCION"
+        Me.dgcDescripcion.Name = "dgcDescripcion"
+        Me.dgcDescripcion.ReadOnly = True
+        Me.dgcDescripcion.Width = 250
+        '
+        'dgcBasico
+        '
+        Me.dgcBasico.DataPropertyName = "BASICO"
+        DataGridViewCellStyle3.Alignment = System.Windows.Forms.DataGridViewContentAlignment.MiddleRight
+        DataGridViewCellStyle3.Format = "#,###,##0.00######"
+        Me.dgcBasico.DefaultCellStyle = DataGridViewCellStyle3
+        Me.dgcBasico.FillWeight = 200.0!
+        Me.dgcBasico.HeaderText = "BASICO"
+        Me.dgcBasico.Name = "dgcBasico"
+        Me.dgcBasico.ReadOnly = True
+        '
+        'dgcDescripcion_convenio
+        '
+        Me.dgcDescripcion_convenio.DataPropertyName = "DESCRIPCION_CONVENIO"
+        Me.dgcDescripcion_convenio.HeaderText = "CONVENIO"
+        Me.dgcDescripcion_convenio.Name = "dgcDescripcion_convenio"
+        Me.dgcDescripcion_convenio.ReadOnly = True
+        Me.dgcDescripcion_convenio.Width = 250
+        '
+        'frmListados_archivos_categorias_pantalla_no_agrupado
+        '
+        Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 13.0!)
+        Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
+        Me.CancelButton = Me.cmdSalir
+        Me.ClientSize = New System.Drawing.Size(827, 562)
+        Me.Controls.Add(Me.cmdSalir)
+        Me.Controls.Add(Me.StatusStrip1)
+        Me.Controls.Add(Me.dg)
+        Me.Name = "frmListadosArchivosCategorias_pantalla_no_agrupado"
+        Me.Text = "Listado de Categorías"
+        CType(Me.dg, System.ComponentModel.ISupportInitialize).EndInit()
+        Me.StatusStrip1.ResumeLayout(False)
+        Me.StatusStrip1.PerformLayout()
+        Me.ResumeLayout(False)
+        Me.PerformLayout()
+
+    End Sub
+    Friend WithEvents dg As System.Windows.Forms.DataGridView
+    Friend WithEvents StatusStrip1 As System.Windows.Forms.StatusStrip
+    Friend WithEvents ToolStripStatusLabel1 As System.Windows.Forms.ToolStripStatusLabel
+    Friend WithEvents cmdSalir As System.Windows.Forms.Button
+    Friend WithEvents dgcCodigo As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents dgcDescripcion As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents dgcBasico As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents dgcDescripcion_convenio As System.Windows.Forms.DataGridViewTextBoxColumn
+End Class

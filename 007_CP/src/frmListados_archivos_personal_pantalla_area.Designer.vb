@@ -1,0 +1,292 @@
+<Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
+Partial Class frmListados_archivos_personal_pantalla_area
+    Inherits System.Windows.Forms.Form
+
+    'Form reemplaza a Dispose para limpiar la lista de componentes.
+    <System.Diagnostics.DebuggerNonUserCode()> _
+    Protected Overrides Sub Dispose(ByVal disposing As Boolean)
+        Try
+            If disposing AndAlso components IsNot Nothing Then
+                components.Dispose()
+            End If
+        Finally
+            MyBase.Dispose(disposing)
+        End Try
+    End Sub
+
+    'Requerido por el Diseñador de Windows Forms
+    Private components As System.ComponentModel.IContainer
+
+    'NOTA: el Diseñador de Windows Forms necesita el siguiente procedimiento
+    'Se puede modificar usando el Diseñador de Windows Forms.  
+    'No lo modifique con el editor de código.
+    <System.Diagnostics.DebuggerStepThrough()> _
+    Private Sub InitializeComponent()
+        Dim DataGridViewCellStyle1 As System.Windows.Forms.DataGridViewCellStyle = New System.Windows.Forms.DataGridViewCellStyle()
+        Dim DataGridViewCellStyle3 As System.Windows.Forms.DataGridViewCellStyle = New System.Windows.Forms.DataGridViewCellStyle()
+        Me.dg = New System.Windows.Forms.DataGridView()
+        Me.SaveDlg = New System.Windows.Forms.SaveFileDialog()
+        Me.lv = New System.Windows.Forms.ListView()
+        Me.lvc = CType(New System.Windows.Forms.ColumnHeader(), System.Windows.Forms.ColumnHeader)
+        Me.lvcCodigo = CType(New System.Windows.Forms.ColumnHeader(), System.Windows.Forms.ColumnHeader)
+        Me.lvcDescripcion_area = CType(New System.Windows.Forms.ColumnHeader(), System.Windows.Forms.ColumnHeader)
+        Me.cmdSalir = New System.Windows.Forms.Button()
+        Me.StatusStrip1 = New System.Windows.Forms.StatusStrip()
+        Me.ToolStripStatusLabel1 = New System.Windows.Forms.ToolStripStatusLabel()
+        Me.RegistrosToolStripStatusLabel = New System.Windows.Forms.ToolStripStatusLabel()
+        Me.dgcLegajo = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.dgcNombre = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.dgcNacimiento = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.dgcCuil = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.dgcIngreso = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.dgcEgreso = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.dgcEstado_civil = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.dgcTitulo = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.dgcCodigo_categoria = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.dgcDescripcion_categoria = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.Column1 = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.dgcSituacion = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.dgcDescripcion_area = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.dgcCodigo_convenio = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        CType(Me.dg, System.ComponentModel.ISupportInitialize).BeginInit()
+        Me.StatusStrip1.SuspendLayout()
+        Me.SuspendLayout()
+        '
+        'dg
+        '
+        Me.dg.AllowUserToAddRows = False
+        Me.dg.AllowUserToDeleteRows = False
+        Me.dg.Anchor = CType((((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Bottom) _
+            Or System.Windows.Forms.AnchorStyles.Left) _
+            Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
+        Me.dg.BackgroundColor = System.Drawing.Color.White
+        Me.dg.BorderStyle = System.Windows.Forms.BorderStyle.Fixed3D
+        Me.dg.ColumnHeadersHeightSizeMode = System.Windows.Forms.DataGridViewColumnHeadersHeightSizeMode.AutoSize
+        Me.dg.Columns.AddRange(New System.Windows.Forms.DataGridViewColumn() {Me.dgcLegajo, Me.dgcNombre, Me.dgcNacimiento, Me.dgcCuil, Me.dgcIngreso, Me.dgcEgreso, Me.dgcEstado_civil, Me.dgcTitulo, Me.dgcCodigo_categoria, Me.dgcDescripcion_categoria, Me.Column1, Me.dgcSituacion, Me.dgcDescripcion_area, Me.dgcCodigo_convenio})
+        Me.dg.Location = New System.Drawing.Point(12, 112)
+        Me.dg.Name = "dg"
+        Me.dg.ReadOnly = True
+        Me.dg.Size = New System.Drawing.Size(960, 423)
+        Me.dg.TabIndex = 76
+        '
+        'lv
+        '
+        Me.lv.Anchor = CType(((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Left) _
+            Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
+        Me.lv.Columns.AddRange(New System.Windows.Forms.ColumnHeader() {Me.lvc, Me.lvcCodigo, Me.lvcDescripcion_area})
+        Me.lv.FullRowSelect = True
+        Me.lv.GridLines = True
+        Me.lv.HideSelection = False
+        Me.lv.Location = New System.Drawing.Point(12, 12)
+        Me.lv.Name = "lv"
+        Me.lv.Size = New System.Drawing.Size(960, 94)
+        Me.lv.TabIndex = 158
+        Me.lv.UseCompatibleStateImageBehavior = False
+        Me.lv.View = System.Windows.Forms.View.Details
+        '
+        'lvc
+        '
+        Me.lvc.Text = ""
+        Me.lvc.Width = 30
+        '
+        'lvcCodigo
+        '
+        Me.lvcCodigo.Text = "CODIGO"
+        Me.lvcCodigo.Width = 100
+        '
+        'lvcDescripcion_area
+        '
+        Me.lvcDescripcion_area.Text = "DESCRIPCION"
+        Me.lvcDescripcion_area.Width = 400
+        '
+        'cmdSalir
+        '
+        Me.cmdSalir.Anchor = CType((System.Windows.Forms.AnchorStyles.Bottom Or System.Windows.Forms.AnchorStyles.Left), System.Windows.Forms.AnchorStyles)
+        Me.cmdSalir.DialogResult = System.Windows.Forms.DialogResult.Cancel
+        Me.cmdSalir.Location = New System.Drawing.Point(0, 700)
+        Me.cmdSalir.Name = "cmdSalir"
+        Me.cmdSalir.Size = New System.Drawing.Size(75, 23)
+        Me.cmdSalir.TabIndex = 164
+        Me.cmdSalir.Text = "&Salir"
+        Me.cmdSalir.UseVisualStyleBackColor = True
+        '
+        'StatusStrip1
+        '
+        Me.StatusStrip1.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.ToolStripStatusLabel1, Me.RegistrosToolStripStatusLabel})
+        Me.StatusStrip1.Location = New System.Drawing.Point(0, 538)
+        Me.StatusStrip1.Name = "StatusStrip1"
+        Me.StatusStrip1.Size = New System.Drawing.Size(984, 24)
+        Me.StatusStrip1.TabIndex = 165
+        Me.StatusStrip1.Text = "StatusStrip1"
+        '
+        'ToolStripStatusLabel1
+        '
+        Me.ToolStripStatusLabel1.Name = "ToolStripStatusLabel1"
+        Me.ToolStripStatusLabel1.Size = New System.Drawing.Size(68, 19)
+        Me.ToolStripStatusLabel1.Text = "ESC -> Salir"
+        '
+        'RegistrosToolStripStatusLabel
+        '
+        Me.RegistrosToolStripStatusLabel.BorderSides = System.Windows.Forms.ToolStripStatusLabelBorderSides.Left
+        Me.RegistrosToolStripStatusLabel.Name = "RegistrosToolStripStatusLabel"
+        Me.RegistrosToolStripStatusLabel.Size = New System.Drawing.Size(71, 19)
+        Me.RegistrosToolStripStatusLabel.Text = "Registros: 0"
+        '
+        'dgcLegajo
+        '
+        Me.dgcLegajo.DataPropertyName = "LEGAJO"
+        Me.dgcLegajo.HeaderText = "LEGAJO"
+        Me.dgcLegajo.Name = "dgcLegajo"
+        Me.dgcLegajo.ReadOnly = True
+        '
+        'dgcNombre
+        '
+        Me.dgcNombre.DataPropertyName = "NOMBRE"
+        Me.dgcNombre.HeaderText = "NOMBRE"
+        Me.dgcNombre.Name = "dgcNombre"
+        Me.dgcNombre.ReadOnly = True
+        Me.dgcNombre.Width = 200
+        '
+        'dgcNacimiento
+        '
+        Me.dgcNacimiento.DataPropertyName = "FECHA_NACIMIENTO"
+        Me.dgcNacimiento.HeaderText = "NACIMIENTO"
+        Me.dgcNacimiento.Name = "dgcNacimiento"
+        Me.dgcNacimiento.ReadOnly = True
+        '
+        'dgcCuil
+        '
+        Me.dgcCuil.DataPropertyName = "CUIL"
+        Me.dgcCuil.HeaderText = "CUIL"
+        Me.dgcCuil.Name = "dgcCuil"
+        Me.dgcCuil.ReadOnly = True
+        '
+        'dgcIngreso
+        '
+        Me.dgcIngreso.DataPropertyName = "FECHA_INGRESO"
+        DataGridViewCellStyle1.Format = "d"
+        DataGridViewCellStyle1.NullValue = Nothing
+        Me.dgcIngreso.DefaultCellStyle = DataGridViewCellStyle1
+        Me.dgcIngreso.HeaderText = "INGRESO"
+        Me.dgcIngreso.Name = "dgcIngreso"
+        Me.dgcIngreso.ReadOnly = True
+        '
+        'dgcEgreso
+        '
+        Me.dgcEgreso.DataPropertyName = "FECHA_EGRESO"
+        DataGridViewCellStyle3.Format = "d"
+        DataGridViewCellStyle3.NullValue = Nothing
+        Me.dgcEgreso.DefaultCellStyle = DataGridViewCellStyle3
+        Me.dgcEgreso.HeaderText = "EGRESO"
+        Me.dgcEgreso.Name = "dgcEgreso"
+        Me.dgcEgreso.ReadOnly = True
+        Me.dgcEgreso.Width = 80
+        '
+        'dgcEstado_civil
+        '
+        Me.dgcEstado_civil.DataPropertyName = "DESCRIPCION_TIPO_ESTADO_CIVIL"
+        Me.dgcEstado_civil.HeaderText = "ESTADO CIVIL"
+        Me.dgcEstado_civil.Name = "dgcEstado_civil"
+        Me.dgcEstado_civil.ReadOnly = True
+        Me.dgcEstado_civil.Width = 150
+        '
+        'dgcTitulo
+        '
+        Me.dgcTitulo.DataPropertyName = "TITULO"
+        Me.dgcTitulo.HeaderText = "TITULO"
+        Me.dgcTitulo.Name = "dgcTitulo"
+        Me.dgcTitulo.ReadOnly = True
+        Me.dgcTitulo.Width = 120
+        '
+        'dgcCodigo_categoria
+        '
+        Me.dgcCodigo_categoria.DataPropertyName = "CODIGO_CATEGORIA"
+        Me.dgcCodigo_categoria.HeaderText = "CATEGORIA"
+        Me.dgcCodigo_categoria.Name = "dgcCodigo_categoria"
+        Me.dgcCodigo_categoria.ReadOnly = True
+        Me.dgcCodigo_categoria.Width = 120
+        '
+        'dgcDescripcion_categoria
+        '
+        Me.dgcDescripcion_categoria.DataPropertyName = "DESCRIPCION_CATEGORIA"
+        Me.dgcDescripcion_categoria.HeaderText = "DESCRIPCION CATEGORIA"
+        Me.dgcDescripcion_categoria.Name = "dgcDescripcion_categoria"
+        Me.dgcDescripcion_categoria.ReadOnly = True
+        Me.dgcDescripcion_categoria.Width = 200
+        '
+        'Column1
+        '
+        Me.Column1.DataPropertyName = "FUNCION"
+        Me.Column1.HeaderText = "FUNCION"
+        Me.Column1.Name = "Column1"
+        Me.Column1.ReadOnly = True
+        Me.Column1.Width = 200
+        '
+        'dgcSituacion
+        '
+        Me.dgcSituacion.DataPropertyName = "DESCRIPCION_SITUACION_REVISTA"
+        Me.dgcSituacion.HeaderText = "SITUACION"
+        Me.dgcSituacion.Name = "dgcSituacion"
+        Me.dgcSituacion.ReadOnly = True
+        Me.dgcSituacion.Width = 130
+        '
+        'dgcDescripcion_area
+        '
+        Me.dgcDescripcion_area.DataPropertyName = "DESCRIPCION_AREA"
+        Me.dgcDescripcion_area.HeaderText = "AREA"
+        Me.dgcDescripcion_area.Name = "dgcDescripcion_area"
+        Me.dgcDescripcion_area.ReadOnly = True
+        Me.dgcDescripcion_area.Width = 120
+        '
+        'dgcCodigo_convenio
+        '
+        Me.dgcCodigo_convenio.DataPropertyName = "DESCRIPCION_CONVENIO"
+        Me.dgcCodigo_convenio.HeaderText = "CONVENIO"
+        Me.dgcCodigo_convenio.Name = "dgcCodigo_convenio"
+        Me.dgcCodigo_convenio.ReadOnly = True
+        '
+        'frmListados_archivos_personal_pantalla_area
+        '
+        Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 13.0!)
+        Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
+        Me.CancelButton = Me.cmdSalir
+        Me.ClientSize = New System.Drawing.Size(984, 562)
+        Me.Controls.Add(Me.StatusStrip1)
+        Me.Controls.Add(Me.cmdSalir)
+        Me.Controls.Add(Me.lv)
+        Me.Controls.Add(Me.dg)
+        Me.Name = "frmListados_archivos_personal_pantalla_area"
+        Me.StartPosition = System.Windows.Forms.FormStartPosition.CenterParent
+        Me.Text = "Listados de Personal agrupado por Area"
+        CType(Me.dg, System.ComponentModel.ISupportInitialize).EndInit()
+        Me.StatusStrip1.ResumeLayout(False)
+        Me.StatusStrip1.PerformLayout()
+        Me.ResumeLayout(False)
+        Me.PerformLayout()
+
+    End Sub
+    Friend WithEvents dg As System.Windows.Forms.DataGridView
+    Friend WithEvents SaveDlg As System.Windows.Forms.SaveFileDialog
+    Friend WithEvents lv As System.Windows.Forms.ListView
+    Friend WithEvents lvc As System.Windows.Forms.ColumnHeader
+    Friend WithEvents lvcCodigo As System.Windows.Forms.ColumnHeader
+    Friend WithEvents lvcDescripcion_area As System.Windows.Forms.ColumnHeader
+    Friend WithEvents cmdSalir As System.Windows.Forms.Button
+    Friend WithEvents StatusStrip1 As System.Windows.Forms.StatusStrip
+    Friend WithEvents ToolStripStatusLabel1 As System.Windows.Forms.ToolStripStatusLabel
+    Friend WithEvents RegistrosToolStripStatusLabel As System.Windows.Forms.ToolStripStatusLabel
+    Friend WithEvents dgcLegajo As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents dgcNombre As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents dgcNacimiento As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents dgcCuil As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents dgcIngreso As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents dgcEgreso As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents dgcEstado_civil As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents dgcTitulo As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents dgcCodigo_categoria As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents dgcDescripcion_categoria As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents Column1 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents dgcSituacion As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents dgcDescripcion_area As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents dgcCodigo_convenio As System.Windows.Forms.DataGridViewTextBoxColumn
+End Class

@@ -1,0 +1,57 @@
+Partial Class frmMovimientosPeriodosLiquidacionConceptos
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents ToolStripSeparator8 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents BorrarImporteToolStripButton4 As System.Windows.Forms.ToolStripButton
+    Friend WithEvents PorcentajeToolStrip1 As System.Windows.Forms.ToolStrip
+    Friend WithEvents NuevoPorcentajeToolStripButton1 As System.Windows.Forms.ToolStripButton
+    Friend WithEvents ToolStripSeparator13 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents ModificarPorcentajeToolStripButton4 As System.Windows.Forms.ToolStripButton
+    Friend WithEvents ToolStripSeparator14 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents BorrarPorcentajeToolStripButton5 As System.Windows.Forms.ToolStripButton
+    Friend WithEvents PrecioToolStrip1 As System.Windows.Forms.ToolStrip
+    Friend WithEvents NuevoPrecioToolStripButton1 As System.Windows.Forms.ToolStripButton
+    Friend WithEvents ToolStripSeparator19 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents ModificarPrecioToolStripButton4 As System.Windows.Forms.ToolStripButton
+    Friend WithEvents ToolStripSeparator20 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents BorrarPrecioToolStripButton5 As System.Windows.Forms.ToolStripButton
+    Friend WithEvents CantidadToolStrip1 As System.Windows.Forms.ToolStrip
+    Friend WithEvents NuevoCantidadToolStripButton1 As System.Windows.Forms.ToolStripButton
+    Friend WithEvents ToolStripSeparator25 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents ModificarCantidadToolStripButton4 As System.Windows.Forms.ToolStripButton
+    Friend WithEvents ToolStripSeparator26 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents BorrarCantidadToolStripButton5 As System.Windows.Forms.ToolStripButton
+    Friend WithEvents MontoToolStrip1 As System.Windows.Forms.ToolStrip
+    Friend WithEvents NuevoMontoToolStripButton1 As System.Windows.Forms.ToolStripButton
+    Friend WithEvents ToolStripSeparator31 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents ModificarMontoToolStripButton4 As System.Windows.Forms.ToolStripButton
+    Friend WithEvents ToolStripSeparator32 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents BorrarMontoToolStripButton5 As System.Windows.Forms.ToolStripButton
+    Friend WithEvents IncluirToolStrip1 As System.Windows.Forms.ToolStrip
+    Friend WithEvents NuevoIncluirToolStripButton1 As System.Windows.Forms.ToolStripButton
+    Friend WithEvents ToolStripSeparator37 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents ModificarIncluirToolStripButton4 As System.Windows.Forms.ToolStripButton
+    Friend WithEvents ToolStripSeparator38 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents BorrarIncluirToolStripButton5 As System.Windows.Forms.ToolStripButton
+    Friend WithEvents ValidoToolStrip1 As System.Windows.Forms.ToolStrip
+    Friend WithEvents NuevoValidoToolStripButton1 As System.Windows.Forms.ToolStripButton
+    Friend WithEvents ToolStripSeparator43 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents ModificarValidoToolStripButton4 As System.Windows.Forms.ToolStripButton
+    Friend WithEvents ToolStripSeparator44 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents BorrarValidoToolStripButton5 As System.Windows.Forms.ToolStripButton
+    Friend WithEvents dgcCodigoActivo As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents dgcDescripcionActivo As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents dgcComentariosActivo As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents dgcf_alta_activo As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents dgcf_modi_activo As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents dgcUsuario_activo As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents Column18 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents dgcImporteCodigo As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents dgcImporteDescripcion As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents dgcImporteImporte As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents dgcImporteComentarios As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents dgcf_alta_importe As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents dgcf_modi_importe As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents dgcUsuario_importe As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents dgcPorcentajeCodigo As System.Windows.Forms.DataGridViewTextBoxColumn
+End Class

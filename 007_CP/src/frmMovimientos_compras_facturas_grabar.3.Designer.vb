@@ -1,0 +1,53 @@
+Partial Class frmMovimientos_compras_facturas_grabar
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents txtCodigo_jurisdiccion As System.Windows.Forms.ComboBox
+    Friend WithEvents Label28 As System.Windows.Forms.Label
+    Friend WithEvents txtNumero_inscripto_iibb As System.Windows.Forms.TextBox
+    Friend WithEvents Label11 As System.Windows.Forms.Label
+    Friend WithEvents dtpFecha_contable As System.Windows.Forms.DateTimePicker
+    Friend WithEvents Label12 As System.Windows.Forms.Label
+    Friend WithEvents ToolStripSeparator4 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents txtTipo_documento As System.Windows.Forms.ComboBox
+    Friend WithEvents Label13 As System.Windows.Forms.Label
+    Friend WithEvents txtImporte_pago_a_cuenta_iva As System.Windows.Forms.TextBox
+    Friend WithEvents Label15 As System.Windows.Forms.Label
+    Friend WithEvents cmdBuscarProveedor As System.Windows.Forms.Button
+    Friend WithEvents chkAnulado As System.Windows.Forms.CheckBox
+    Friend WithEvents txtCodigo_regimen_percepcion_iva As System.Windows.Forms.TextBox
+    Friend WithEvents Panel2 As System.Windows.Forms.Panel
+    Friend WithEvents StatusStrip2 As System.Windows.Forms.StatusStrip
+    Friend WithEvents ToolStripStatusLabel3 As System.Windows.Forms.ToolStripStatusLabel
+    Friend WithEvents ToolStripStatusLabel4 As System.Windows.Forms.ToolStripStatusLabel
+    Friend WithEvents ToolStripStatusLabel5 As System.Windows.Forms.ToolStripStatusLabel
+    Friend WithEvents cmdBuscarTipoComprobante As System.Windows.Forms.Button
+    Friend WithEvents txtTipo_comprobante_afip As System.Windows.Forms.TextBox
+    Friend WithEvents txtDescripcion_tipo_comprobante As System.Windows.Forms.ComboBox
+    Friend WithEvents ImpuestosToolStripButton1 As System.Windows.Forms.ToolStripButton
+    Friend WithEvents txtImporte_percepcion_iibb As System.Windows.Forms.Label
+    Friend WithEvents txtImporte_percepcion_municipal As System.Windows.Forms.Label
+    Friend WithEvents txtImporte_percepcion_iva As System.Windows.Forms.TextBox
+    Friend WithEvents txtImporte_percepcion_nacional As System.Windows.Forms.TextBox
+    Friend WithEvents txtImporte_iva_computable As System.Windows.Forms.Label
+    Friend WithEvents Label32 As System.Windows.Forms.Label
+    Friend WithEvents ToolStripSeparator3 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents WSConstanciaInscripcionToolStripButton1 As System.Windows.Forms.ToolStripButton
+    Friend WithEvents ToolStripSeparator5 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents AsistenteCombustiblesToolStripButton1 As System.Windows.Forms.ToolStripDropDownButton
+    Friend WithEvents CompraDeCombustibleToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents txtImporte_otros_tributos As System.Windows.Forms.TextBox
+    Friend WithEvents Label10 As System.Windows.Forms.Label
+    Friend WithEvents dgcRenglon As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents dgcCodigo As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents dgcDescripcion As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents dgcImporte_gravado As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents dgcImporte_exento As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents dgcImporte_no_gravado As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents Column2 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents dgcPorcentaje_iva As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents dgcImporte_iva As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents dgcImporte_total As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents ToolStripSeparator6 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents txtDescripcion As System.Windows.Forms.TextBox
+    Friend WithEvents Label18 As System.Windows.Forms.Label
+End Class

@@ -1,0 +1,247 @@
+<Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
+Partial Class frmSJ_Archivos_conceptos_formulas
+    Inherits System.Windows.Forms.Form
+
+    'Form reemplaza a Dispose para limpiar la lista de componentes.
+    <System.Diagnostics.DebuggerNonUserCode()> _
+    Protected Overrides Sub Dispose(ByVal disposing As Boolean)
+        Try
+            If disposing AndAlso components IsNot Nothing Then
+                components.Dispose()
+            End If
+        Finally
+            MyBase.Dispose(disposing)
+        End Try
+    End Sub
+
+    'Requerido por el Diseñador de Windows Forms
+    Private components As System.ComponentModel.IContainer
+
+    'NOTA: el Diseñador de Windows Forms necesita el siguiente procedimiento
+    'Se puede modificar usando el Diseñador de Windows Forms.  
+    'No lo modifique con el editor de código.
+    <System.Diagnostics.DebuggerStepThrough()> _
+    Private Sub InitializeComponent()
+        Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(frmSJ_Archivos_conceptos_formulas))
+        Dim DataGridViewCellStyle1 As System.Windows.Forms.DataGridViewCellStyle = New System.Windows.Forms.DataGridViewCellStyle()
+        Dim DataGridViewCellStyle2 As System.Windows.Forms.DataGridViewCellStyle = New System.Windows.Forms.DataGridViewCellStyle()
+        Me.txtTitulo = New System.Windows.Forms.Label()
+        Me.ToolStrip1 = New System.Windows.Forms.ToolStrip()
+        Me.NuevoToolStripButton = New System.Windows.Forms.ToolStripButton()
+        Me.ToolStripSeparator1 = New System.Windows.Forms.ToolStripSeparator()
+        Me.ModificarToolStripButton = New System.Windows.Forms.ToolStripButton()
+        Me.ToolStripSeparator4 = New System.Windows.Forms.ToolStripSeparator()
+        Me.BorrarToolStripButton = New System.Windows.Forms.ToolStripButton()
+        Me.ToolStripSeparator2 = New System.Windows.Forms.ToolStripSeparator()
+        Me.SalirToolStripButton = New System.Windows.Forms.ToolStripButton()
+        Me.dg1 = New System.Windows.Forms.DataGridView()
+        Me.dgcNombre = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.Column2 = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.dgcF_ALTA = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.dgcF_MODI = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.dgcUSUARIO = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.StatusStrip1 = New System.Windows.Forms.StatusStrip()
+        Me.ToolStripStatusLabel1 = New System.Windows.Forms.ToolStripStatusLabel()
+        Me.RegistrosToolStripStatusLabel = New System.Windows.Forms.ToolStripStatusLabel()
+        Me.ToolStrip1.SuspendLayout()
+        CType(Me.dg1, System.ComponentModel.ISupportInitialize).BeginInit()
+        Me.StatusStrip1.SuspendLayout()
+        Me.SuspendLayout()
+        '
+        'txtTitulo
+        '
+        Me.txtTitulo.BackColor = System.Drawing.Color.SteelBlue
+        Me.txtTitulo.BorderStyle = System.Windows.Forms.BorderStyle.Fixed3D
+        Me.txtTitulo.Dock = System.Windows.Forms.DockStyle.Top
+        Me.txtTitulo.Font = New System.Drawing.Font("Microsoft Sans Serif", 12.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.txtTitulo.ForeColor = System.Drawing.Color.White
+        Me.txtTitulo.Location = New System.Drawing.Point(0, 0)
+        Me.txtTitulo.Name = "txtTitulo"
+        Me.txtTitulo.Size = New System.Drawing.Size(986, 37)
+        Me.txtTitulo.TabIndex = 6
+        Me.txtTitulo.Text = "FUNCIONES DE CALCULO"
+        Me.txtTitulo.TextAlign = System.Drawing.ContentAlignment.MiddleCenter
+        '
+        'ToolStrip1
+        '
+        Me.ToolStrip1.AutoSize = False
+        Me.ToolStrip1.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.NuevoToolStripButton, Me.ToolStripSeparator1, Me.ModificarToolStripButton, Me.ToolStripSeparator4, Me.BorrarToolStripButton, Me.ToolStripSeparator2, Me.SalirToolStripButton})
+        Me.ToolStrip1.Location = New System.Drawing.Point(0, 37)
+        Me.ToolStrip1.Name = "ToolStrip1"
+        Me.ToolStrip1.RenderMode = System.Windows.Forms.ToolStripRenderMode.System
+        Me.ToolStrip1.Size = New System.Drawing.Size(986, 25)
+        Me.ToolStrip1.TabIndex = 7
+        Me.ToolStrip1.Text = "ToolStrip1"
+        '
+        'NuevoToolStripButton
+        '
+        Me.NuevoToolStripButton.Image = CType(resources.GetObject("NuevoToolStripButton.Image"), System.Drawing.Image)
+        Me.NuevoToolStripButton.ImageTransparentColor = System.Drawing.Color.Magenta
+        Me.NuevoToolStripButton.Name = "NuevoToolStripButton"
+        Me.NuevoToolStripButton.Size = New System.Drawing.Size(62, 22)
+        Me.NuevoToolStripButton.Text = "&Nuevo"
+        '
+        'ToolStripSeparator1
+        '
+        Me.ToolStripSeparator1.Name = "ToolStripSeparator1"
+        Me.ToolStripSeparator1.Size = New System.Drawing.Size(6, 25)
+        '
+        'ModificarToolStripButton
+        '
+        Me.ModificarToolStripButton.Image = My.Resources.Resources.pencil
+        Me.ModificarToolStripButton.ImageTransparentColor = System.Drawing.Color.Magenta
+        Me.ModificarToolStripButton.Name = "ModificarToolStripButton"
+        Me.ModificarToolStripButton.Size = New System.Drawing.Size(78, 22)
+        Me.ModificarToolStripButton.Text = "&Modificar"
+        '
+        'ToolStripSeparator4
+        '
+        Me.ToolStripSeparator4.Name = "ToolStripSeparator4"
+        Me.ToolStripSeparator4.Size = New System.Drawing.Size(6, 25)
+        '
+        'BorrarToolStripButton
+        '
+        Me.BorrarToolStripButton.Image = My.Resources.Resources.Cancelar
+        Me.BorrarToolStripButton.ImageTransparentColor = System.Drawing.Color.Magenta
+        Me.BorrarToolStripButton.Name = "BorrarToolStripButton"
+        Me.BorrarToolStripButton.Size = New System.Drawing.Size(59, 22)
+        Me.BorrarToolStripButton.Text = "&Borrar"
+        '
+        'ToolStripSeparator2
+        '
+        Me.ToolStripSeparator2.Name = "ToolStripSeparator2"
+        Me.ToolStripSeparator2.Size = New System.Drawing.Size(6, 25)
+        '
+        'SalirToolStripButton
+        '
+        Me.SalirToolStripButton.Image = My.Resources.Resources.shell32_2211
+        Me.SalirToolStripButton.ImageTransparentColor = System.Drawing.Color.Magenta
+        Me.SalirToolStripButton.Name = "SalirToolStripButton"
+        Me.SalirToolStripButton.Size = New System.Drawing.Size(49, 22)
+        Me.SalirToolStripButton.Text = "&Salir"
+        '
+        'dg1
+        '
+        Me.dg1.AllowUserToAddRows = False
+        Me.dg1.AllowUserToDeleteRows = False
+        Me.dg1.Anchor = CType((((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Bottom) _
+            Or System.Windows.Forms.AnchorStyles.Left) _
+            Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
+        Me.dg1.BackgroundColor = System.Drawing.Color.White
+        Me.dg1.BorderStyle = System.Windows.Forms.BorderStyle.None
+        Me.dg1.ColumnHeadersHeightSizeMode = System.Windows.Forms.DataGridViewColumnHeadersHeightSizeMode.AutoSize
+        Me.dg1.Columns.AddRange(New System.Windows.Forms.DataGridViewColumn() {Me.dgcNombre, Me.Column2, Me.dgcF_ALTA, Me.dgcF_MODI, Me.dgcUSUARIO})
+        Me.dg1.Location = New System.Drawing.Point(0, 62)
+        Me.dg1.Name = "dg1"
+        Me.dg1.ReadOnly = True
+        Me.dg1.ScrollBars = System.Windows.Forms.ScrollBars.Vertical
+        Me.dg1.Size = New System.Drawing.Size(986, 484)
+        Me.dg1.TabIndex = 8
+        '
+        'dgcNombre
+        '
+        Me.dgcNombre.DataPropertyName = "NOMBRE"
+        Me.dgcNombre.HeaderText = "NOMBRE"
+        Me.dgcNombre.Name = "dgcNombre"
+        Me.dgcNombre.ReadOnly = True
+        Me.dgcNombre.Width = 150
+        '
+        'Column2
+        '
+        Me.Column2.DataPropertyName = "FORMULA"
+        Me.Column2.HeaderText = "FORMULA"
+        Me.Column2.Name = "Column2"
+        Me.Column2.ReadOnly = True
+        Me.Column2.Width = 500
+        '
+        'dgcF_ALTA
+        '
+        Me.dgcF_ALTA.DataPropertyName = "F_ALTA"
+        DataGridViewCellStyle1.Format = "d"
+        Me.dgcF_ALTA.DefaultCellStyle = DataGridViewCellStyle1
+        Me.dgcF_ALTA.HeaderText = "F_ALTA"
+        Me.dgcF_ALTA.Name = "dgcF_ALTA"
+        Me.dgcF_ALTA.ReadOnly = True
+        '
+        'dgcF_MODI
+        '
+        Me.dgcF_MODI.DataPropertyName = "F_MODI"
+        DataGridViewCellStyle2.Format = "d"
+        Me.dgcF_MODI.DefaultCellStyle = DataGridViewCellStyle2
+        Me.dgcF_MODI.HeaderText = "F_MODI"
+        Me.dgcF_MODI.Name = "dgcF_MODI"
+        Me.dgcF_MODI.ReadOnly = True
+        '
+        'dgcUSUARIO
+        '
+        Me.dgcUSUARIO.DataPropertyName = "USUARIO"
+        Me.dgcUSUARIO.HeaderText = "USUARIO"
+        Me.dgcUSUARIO.Name = "dgcUSUARIO"
+        Me.dgcUSUARIO.ReadOnly = True
+        '
+        'StatusStrip1
+        '
+        Me.StatusStrip1.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.ToolStripStatusLabel1, Me.RegistrosToolStripStatusLabel})
+        Me.StatusStrip1.Location = New System.Drawing.Point(0, 549)
+        Me.StatusStrip1.Name = "StatusStrip1"
+        Me.StatusStrip1.Size = New System.Drawing.Size(986, 24)
+        Me.StatusStrip1.TabIndex = 9
+        Me.StatusStrip1.Text = "StatusStrip1"
+        '
+        'ToolStripStatusLabel1
+        '
+        Me.ToolStripStatusLabel1.BackColor = System.Drawing.SystemColors.Control
+        Me.ToolStripStatusLabel1.Name = "ToolStripStatusLabel1"
+        Me.ToolStripStatusLabel1.Size = New System.Drawing.Size(68, 19)
+        Me.ToolStripStatusLabel1.Text = "ESC -> Salir"
+        '
+        'RegistrosToolStripStatusLabel
+        '
+        Me.RegistrosToolStripStatusLabel.BackColor = System.Drawing.SystemColors.Control
+        Me.RegistrosToolStripStatusLabel.BorderSides = System.Windows.Forms.ToolStripStatusLabelBorderSides.Left
+        Me.RegistrosToolStripStatusLabel.Name = "RegistrosToolStripStatusLabel"
+        Me.RegistrosToolStripStatusLabel.Size = New System.Drawing.Size(80, 19)
+        Me.RegistrosToolStripStatusLabel.Text = "Registros:      "
+        '
+        'frmSJ_Archivos_conceptos_formulas
+        '
+        Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 13.0!)
+        Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
+        Me.BackColor = System.Drawing.Color.White
+        Me.ClientSize = New System.Drawing.Size(986, 573)
+        Me.Controls.Add(Me.StatusStrip1)
+        Me.Controls.Add(Me.dg1)
+        Me.Controls.Add(Me.ToolStrip1)
+        Me.Controls.Add(Me.txtTitulo)
+        Me.KeyPreview = True
+        Me.Name = "frmSJ_Archivos_conceptos_formulas"
+        Me.Text = "Funciones de cálculo"
+        Me.ToolStrip1.ResumeLayout(False)
+        Me.ToolStrip1.PerformLayout()
+        CType(Me.dg1, System.ComponentModel.ISupportInitialize).EndInit()
+        Me.StatusStrip1.ResumeLayout(False)
+        Me.StatusStrip1.PerformLayout()
+        Me.ResumeLayout(False)
+        Me.PerformLayout()
+
+    End Sub
+    Friend WithEvents txtTitulo As System.Windows.Forms.Label
+    Friend WithEvents ToolStrip1 As System.Windows.Forms.ToolStrip
+    Friend WithEvents NuevoToolStripButton As System.Windows.Forms.ToolStripButton
+    Friend WithEvents ToolStripSeparator1 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents ModificarToolStripButton As System.Windows.Forms.ToolStripButton
+    Friend WithEvents ToolStripSeparator4 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents BorrarToolStripButton As System.Windows.Forms.ToolStripButton
+    Friend WithEvents ToolStripSeparator2 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents SalirToolStripButton As System.Windows.Forms.ToolStripButton
+    Friend WithEvents dg1 As System.Windows.Forms.DataGridView
+    Friend WithEvents StatusStrip1 As System.Windows.Forms.StatusStrip
+    Friend WithEvents ToolStripStatusLabel1 As System.Windows.Forms.ToolStripStatusLabel
+    Friend WithEvents RegistrosToolStripStatusLabel As System.Windows.Forms.ToolStripStatusLabel
+    Friend WithEvents dgcNombre As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents Column2 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents dgcF_ALTA As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents dgcF_MODI As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents dgcUSUARIO As System.Windows.Forms.DataGridViewTextBoxColumn
+
+End Class

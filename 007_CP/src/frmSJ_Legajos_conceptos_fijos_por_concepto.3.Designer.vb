@@ -1,0 +1,71 @@
+Partial Class frmSJ_Legajos_conceptos_fijos_por_concepto
+    Inherits System.Windows.Forms.Form
+
+#Region "Windows Form Designer generated code "
+    Friend WithEvents dgcUsuario_porcentaje As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents dgcPrecioLegajo As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents dgcPrecioNombre As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents dgcPrecioPrecio As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents dgcPrecioComentarios As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents dgcCategoriaPrecio As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents dgcSituacionPrecio As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents dgcAreaPrecio As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents dgcf_alta_precio As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents dgcf_modi_precio As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents dgcUsuario_precio As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents dgcCantidadLegajo As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents dgcCantidadNombre As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents dgcCantidadCantidad As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents dgcCantidadComentarios As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents dgcCategoriaCantidad As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents dgcSituacionCantidad As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents dgcAreaCantidad As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents dgcf_alta_cantidad As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents dgcf_modi_cantidad As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents dgcUsuario_cantidad As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents dgcMontoLegajo As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents dgcMontoNombre As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents dgcMontoMonto As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents dgcMontoComentarios As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents dgcCategoriaMonto As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents dgcSituacionMonto As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents dgcAreaMonto As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents dgcf_alta_monto As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents dgcf_modi_monto As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents dgcUsuario_monto As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents dgcIncluirLegajo As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents dgcIncluirNombre As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents dgcIncluirIncluir As System.Windows.Forms.DataGridViewCheckBoxColumn
+    Friend WithEvents dgcIncluirComentarios As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents dgcCategoriaIncluir As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents dgcSituacionIncluir As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents dgcAreaIncluir As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents dgcf_alta_incluir As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents dgcf_modi_incluir As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents dgcUsuario_incluir As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents dgcValidoLegajo As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents dgcValidoNombre As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents dgcValidoValido As System.Windows.Forms.DataGridViewCheckBoxColumn
+    Friend WithEvents dgcValidoComentarios As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents dgcCategoriaValido As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents dgcSituacionValido As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents dgcAreaValido As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents dgcf_alta_valido As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents dgcf_modi_valido As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents dgcUsuario_valido As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents dgcVigenciaLegajo As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents dgcVigenciaNombre As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents dgcVigenciaDesde As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents dgcVigenciaHasta As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents dgcVigenciaMensaje As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents dgcVigenciaComentarios As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents dgcCategoriaVigencia As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents dgcSituacionVigencia As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents dgcAreaVigencia As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents dgcf_alta_vigencia As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents dgcf_modi_vigencia As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents dgcUsuario_vigencia As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents cmdBuscarConcepto As System.Windows.Forms.Button
+    Friend WithEvents txtDescripcion As System.Windows.Forms.Label
+#End Region
+End Class

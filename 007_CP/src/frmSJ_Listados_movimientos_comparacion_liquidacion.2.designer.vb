@@ -1,0 +1,62 @@
+Partial Class frmSJ_Listados_movimientos_comparacion_liquidacion
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents GroupBox4 As System.Windows.Forms.GroupBox
+    Friend WithEvents Label4 As System.Windows.Forms.Label
+    Friend WithEvents TabControl1 As System.Windows.Forms.TabControl
+    Friend WithEvents TabPage1 As System.Windows.Forms.TabPage
+    Friend WithEvents TabControl2 As System.Windows.Forms.TabControl
+    Friend WithEvents TabPage3 As System.Windows.Forms.TabPage
+    Friend WithEvents TabPage4 As System.Windows.Forms.TabPage
+    Friend WithEvents TabPage7 As System.Windows.Forms.TabPage
+    Friend WithEvents TabPage2 As System.Windows.Forms.TabPage
+    Friend WithEvents TabControl3 As System.Windows.Forms.TabControl
+    Friend WithEvents TabPage5 As System.Windows.Forms.TabPage
+    Friend WithEvents TabPage6 As System.Windows.Forms.TabPage
+    Friend WithEvents TabPage9 As System.Windows.Forms.TabPage
+    Friend WithEvents dgPadronAltas As System.Windows.Forms.DataGridView
+    Friend WithEvents dgPadronBajas As System.Windows.Forms.DataGridView
+    Friend WithEvents dgPadronModificaciones1 As System.Windows.Forms.DataGridView
+    Friend WithEvents dgPadronModificaciones2 As System.Windows.Forms.DataGridView
+    Friend WithEvents Column1 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents Column2 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents Column3 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents dgConceptos_altas1 As System.Windows.Forms.DataGridView
+    Friend WithEvents dgConceptos_altas2 As System.Windows.Forms.DataGridView
+    Friend WithEvents dgConceptos_modificaciones3 As System.Windows.Forms.DataGridView
+    Friend WithEvents DataGridViewTextBoxColumn10 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents DataGridViewTextBoxColumn11 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents DataGridViewTextBoxColumn12 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents dgConceptos_bajas2 As System.Windows.Forms.DataGridView
+    Friend WithEvents dgConceptos_bajas1 As System.Windows.Forms.DataGridView
+    Friend WithEvents dgConceptos_modificaciones2 As System.Windows.Forms.DataGridView
+    Friend WithEvents dgConceptos_modificaciones1 As System.Windows.Forms.DataGridView
+    Friend WithEvents cmdSalir As System.Windows.Forms.Button
+    Friend WithEvents cmdPadronImprimirAltas As System.Windows.Forms.Button
+    Friend WithEvents cmdPadronImprimirBajas As System.Windows.Forms.Button
+    Friend WithEvents cmdPadronImprimirModificaciones As System.Windows.Forms.Button
+    Friend WithEvents cmdConceptosImprimirAltas As System.Windows.Forms.Button
+    Friend WithEvents cmdConceptosImprimirBajas As System.Windows.Forms.Button
+    Friend WithEvents cmdConceptosImprimirModificaciones As System.Windows.Forms.Button
+    Friend WithEvents txtPeriodo As System.Windows.Forms.MaskedTextBox
+    Friend WithEvents txtDescripcion As System.Windows.Forms.Label
+    Friend WithEvents ToolStrip1 As System.Windows.Forms.ToolStrip
+    Friend WithEvents CompararToolStripButton As System.Windows.Forms.ToolStripButton
+    Friend WithEvents CamposToolStripButton As System.Windows.Forms.ToolStripButton
+    Friend WithEvents ToolStripSeparator1 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents SalirToolStripButton As System.Windows.Forms.ToolStripButton
+    Friend WithEvents Column4 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents Column5 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents Column6 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents DataGridViewTextBoxColumn27 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents DataGridViewTextBoxColumn28 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents DataGridViewTextBoxColumn29 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents DataGridViewTextBoxColumn30 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents DataGridViewTextBoxColumn31 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents DataGridViewTextBoxColumn32 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents cmdBuscarPeriodo As System.Windows.Forms.Button
+    Friend WithEvents dgcAltas_legajo_Legajo As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents dgcAltas_legajo_nombre As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents dgcAltas_legajo_codigo_categoria As System.Windows.Forms.DataGridViewTextBoxColumn
+
+End Class

@@ -1,0 +1,541 @@
+Option Explicit On
+Option Strict On
+
+
+Imports CrystalDecisions.Shared
+Imports CrystalDecisions.CrystalReports.Engine
+
+Imports Fenix.SegSql.clsSeguridadSql
+Imports Fenix.PublicFunctions
+Imports Fenix.DB
+
+<Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
+Partial Public Class frmSJ_Listados_movimientos_liquidacion_totales_generales
+    Inherits System.Windows.Forms.Form
+
+    Dim dtPlanillas As New DataTable
+
+    ''' <summary>
+    ''' Controls exist only after InitializeComponent runs, so no member may use them before this
+    ''' call.
+    ''' </summary>
+    Public Sub New()
+        InitializeComponent()
+    End Sub
+
+    'Form reemplaza a Dispose para limpiar la lista de componentes.
+    <System.Diagnostics.DebuggerNonUserCode()> _
+    Protected Overrides Sub Dispose(ByVal disposing As Boolean)
+        ' The Finally block makes the base Dispose run even if disposing the components container
+        ' throws.
+        Try
+            ' When disposing is False the call comes from the finalizer, so managed components
+            ' must not be touched.
+            If disposing AndAlso components IsNot Nothing Then
+                components.Dispose()
+            End If
+        Finally
+            MyBase.Dispose(disposing)
+        End Try
+    End Sub
+
+    'Requerido por el Diseñador de Windows Forms
+    Private components As System.ComponentModel.IContainer
+
+    'NOTA: el Diseñador de Windows Forms necesita el siguiente procedimiento
+    'Se puede modificar usando el Diseñador de Windows Forms.  
+    'No lo modifique con el editor de código.
+    <System.Diagnostics.DebuggerStepThrough()> _
+    Private Sub InitializeComponent()
+        Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(frmSJ_Listados_movimientos_liquidacion_totales_generales))
+        Me.cmdSalir = New System.Windows.Forms.Button()
+        Me.SaveDlg = New System.Windows.Forms.SaveFileDialog()
+        Me.cmdBuscarPeriodo = New System.Windows.Forms.Button()
+        Me.txtPeriodo = New System.Windows.Forms.MaskedTextBox()
+        Me.txtDescripcion = New System.Windows.Forms.Label()
+        Me.StatusStrip1 = New System.Windows.Forms.StatusStrip()
+        Me.ToolStripStatusLabel1 = New System.Windows.Forms.ToolStripStatusLabel()
+        Me.ToolStrip1 = New System.Windows.Forms.ToolStrip()
+        Me.PantallaToolStripButton = New System.Windows.Forms.ToolStripButton()
+        Me.ToolStripSeparator10 = New System.Windows.Forms.ToolStripSeparator()
+        Me.ImpresoraToolStripButton = New System.Windows.Forms.ToolStripButton()
+        Me.ToolStripSeparator1 = New System.Windows.Forms.ToolStripSeparator()
+        Me.ExcelToolStripButton = New System.Windows.Forms.ToolStripButton()
+        Me.ToolStripSeparator2 = New System.Windows.Forms.ToolStripSeparator()
+        Me.SeleccionarTodoToolStripButton = New System.Windows.Forms.ToolStripButton()
+        Me.ToolStripSeparator4 = New System.Windows.Forms.ToolStripSeparator()
+        Me.DeseleccionarTodoToolStripButton = New System.Windows.Forms.ToolStripButton()
+        Me.ToolStripSeparator3 = New System.Windows.Forms.ToolStripSeparator()
+        Me.SalirToolStripButton = New System.Windows.Forms.ToolStripButton()
+        Me.lvPlanillas = New System.Windows.Forms.ListView()
+        Me.lvc = New System.Windows.Forms.ColumnHeader()
+        Me.lvcCodigo_area = New System.Windows.Forms.ColumnHeader()
+        Me.lvcDescripcion_area = New System.Windows.Forms.ColumnHeader()
+        Me.lvcPlanilla = New System.Windows.Forms.ColumnHeader()
+        Me.tc = New System.Windows.Forms.TabControl()
+        Me.TabPagePlanilla = New System.Windows.Forms.TabPage()
+        Me.TabPageArea = New System.Windows.Forms.TabPage()
+        Me.lvAreas = New System.Windows.Forms.ListView()
+        Me.lvcAreas = New System.Windows.Forms.ColumnHeader()
+        Me.lvcAreas_codigo = New System.Windows.Forms.ColumnHeader()
+        Me.lvcAreas_descripcion = New System.Windows.Forms.ColumnHeader()
+        Me.TabPageCategoria = New System.Windows.Forms.TabPage()
+        Me.lvCategorias = New System.Windows.Forms.ListView()
+        Me.ColumnHeader1 = New System.Windows.Forms.ColumnHeader()
+        Me.ColumnHeader2 = New System.Windows.Forms.ColumnHeader()
+        Me.ColumnHeader3 = New System.Windows.Forms.ColumnHeader()
+        Me.TabPageSituacion = New System.Windows.Forms.TabPage()
+        Me.lvSituacion = New System.Windows.Forms.ListView()
+        Me.ColumnHeader4 = New System.Windows.Forms.ColumnHeader()
+        Me.ColumnHeader5 = New System.Windows.Forms.ColumnHeader()
+        Me.ColumnHeader6 = New System.Windows.Forms.ColumnHeader()
+        Me.Label1 = New System.Windows.Forms.Label()
+        Me.StatusStrip1.SuspendLayout()
+        Me.ToolStrip1.SuspendLayout()
+        Me.tc.SuspendLayout()
+        Me.TabPagePlanilla.SuspendLayout()
+        Me.TabPageArea.SuspendLayout()
+        Me.TabPageCategoria.SuspendLayout()
+        Me.TabPageSituacion.SuspendLayout()
+        Me.SuspendLayout()
+        '
+        'cmdSalir
+        '
+        Me.cmdSalir.Anchor = CType((System.Windows.Forms.AnchorStyles.Bottom Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
+        Me.cmdSalir.DialogResult = System.Windows.Forms.DialogResult.Cancel
+        Me.cmdSalir.Location = New System.Drawing.Point(818, 594)
+        Me.cmdSalir.Name = "cmdSalir"
+        Me.cmdSalir.Size = New System.Drawing.Size(100, 27)
+        Me.cmdSalir.TabIndex = 5
+        Me.cmdSalir.Text = "&Salir                "
+        Me.cmdSalir.UseVisualStyleBackColor = True
+        '
+        'cmdBuscarPeriodo
+        '
+        Me.cmdBuscarPeriodo.BackColor = System.Drawing.Color.Transparent
+        Me.cmdBuscarPeriodo.BackgroundImage = My.Resources.Resources.CP_09
+        Me.cmdBuscarPeriodo.BackgroundImageLayout = System.Windows.Forms.ImageLayout.Stretch
+        Me.cmdBuscarPeriodo.FlatAppearance.BorderSize = 0
+        Me.cmdBuscarPeriodo.FlatStyle = System.Windows.Forms.FlatStyle.Flat
+        Me.cmdBuscarPeriodo.ImageKey = "CP 09.ico"
+        Me.cmdBuscarPeriodo.Location = New System.Drawing.Point(173, 44)
+        Me.cmdBuscarPeriodo.Name = "cmdBuscarPeriodo"
+        Me.cmdBuscarPeriodo.Size = New System.Drawing.Size(20, 18)
+        Me.cmdBuscarPeriodo.TabIndex = 16
+        Me.cmdBuscarPeriodo.TabStop = False
+        Me.cmdBuscarPeriodo.UseVisualStyleBackColor = False
+        '
+        'txtPeriodo
+        '
+        Me.txtPeriodo.Location = New System.Drawing.Point(91, 43)
+        Me.txtPeriodo.Mask = "00/0000-00"
+        Me.txtPeriodo.Name = "txtPeriodo"
+        Me.txtPeriodo.Size = New System.Drawing.Size(76, 20)
+        Me.txtPeriodo.TabIndex = 0
+        '
+        'txtDescripcion
+        '
+        Me.txtDescripcion.Anchor = CType(((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Left) _
+            Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
+        Me.txtDescripcion.BackColor = System.Drawing.SystemColors.ButtonFace
+        Me.txtDescripcion.ForeColor = System.Drawing.Color.DarkBlue
+        Me.txtDescripcion.Location = New System.Drawing.Point(203, 44)
+        Me.txtDescripcion.Name = "txtDescripcion"
+        Me.txtDescripcion.Size = New System.Drawing.Size(581, 20)
+        Me.txtDescripcion.TabIndex = 3
+        Me.txtDescripcion.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
+        '
+        'StatusStrip1
+        '
+        Me.StatusStrip1.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.ToolStripStatusLabel1})
+        Me.StatusStrip1.Location = New System.Drawing.Point(0, 534)
+        Me.StatusStrip1.Name = "StatusStrip1"
+        Me.StatusStrip1.Size = New System.Drawing.Size(802, 22)
+        Me.StatusStrip1.TabIndex = 80
+        Me.StatusStrip1.Text = "StatusStrip1"
+        '
+        'ToolStripStatusLabel1
+        '
+        Me.ToolStripStatusLabel1.Name = "ToolStripStatusLabel1"
+        Me.ToolStripStatusLabel1.Size = New System.Drawing.Size(62, 17)
+        Me.ToolStripStatusLabel1.Text = "ESC->Salir"
+        '
+        'ToolStrip1
+        '
+        Me.ToolStrip1.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.PantallaToolStripButton, Me.ToolStripSeparator10, Me.ImpresoraToolStripButton, Me.ToolStripSeparator1, Me.ExcelToolStripButton, Me.ToolStripSeparator2, Me.SeleccionarTodoToolStripButton, Me.ToolStripSeparator4, Me.DeseleccionarTodoToolStripButton, Me.ToolStripSeparator3, Me.SalirToolStripButton})
+        Me.ToolStrip1.Location = New System.Drawing.Point(0, 0)
+        Me.ToolStrip1.Name = "ToolStrip1"
+        Me.ToolStrip1.Size = New System.Drawing.Size(802, 25)
+        Me.ToolStrip1.TabIndex = 87
+        Me.ToolStrip1.Text = "ToolStrip1"
+        '
+        'PantallaToolStripButton
+        '
+        Me.PantallaToolStripButton.Image = CType(resources.GetObject("PantallaToolStripButton.Image"), System.Drawing.Image)
+        Me.PantallaToolStripButton.ImageTransparentColor = System.Drawing.Color.Linen
+        Me.PantallaToolStripButton.Name = "PantallaToolStripButton"
+        Me.PantallaToolStripButton.Size = New System.Drawing.Size(69, 22)
+        Me.PantallaToolStripButton.Text = "&Pantalla"
+        Me.PantallaToolStripButton.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
+        '
+        'ToolStripSeparator10
+        '
+        Me.ToolStripSeparator10.Name = "ToolStripSeparator10"
+        Me.ToolStripSeparator10.Size = New System.Drawing.Size(6, 25)
+        '
+        'ImpresoraToolStripButton
+        '
+        Me.ImpresoraToolStripButton.Image = CType(resources.GetObject("ImpresoraToolStripButton.Image"), System.Drawing.Image)
+        Me.ImpresoraToolStripButton.ImageTransparentColor = System.Drawing.Color.Magenta
+        Me.ImpresoraToolStripButton.Name = "ImpresoraToolStripButton"
+        Me.ImpresoraToolStripButton.Size = New System.Drawing.Size(80, 22)
+        Me.ImpresoraToolStripButton.Text = "&Impresora"
+        '
+        'ToolStripSeparator1
+        '
+        Me.ToolStripSeparator1.Name = "ToolStripSeparator1"
+        Me.ToolStripSeparator1.Size = New System.Drawing.Size(6, 25)
+        '
+        'ExcelToolStripButton
+        '
+        Me.ExcelToolStripButton.Image = CType(resources.GetObject("ExcelToolStripButton.Image"), System.Drawing.Image)
+        Me.ExcelToolStripButton.ImageTransparentColor = System.Drawing.Color.Magenta
+        Me.ExcelToolStripButton.Name = "ExcelToolStripButton"
+        Me.ExcelToolStripButton.Size = New System.Drawing.Size(107, 22)
+        Me.ExcelToolStripButton.Text = "Microsoft Excel"
+        '
+        'ToolStripSeparator2
+        '
+        Me.ToolStripSeparator2.Name = "ToolStripSeparator2"
+        Me.ToolStripSeparator2.Size = New System.Drawing.Size(6, 25)
+        '
+        'SeleccionarTodoToolStripButton
+        '
+        Me.SeleccionarTodoToolStripButton.Image = My.Resources.Resources.check
+        Me.SeleccionarTodoToolStripButton.ImageTransparentColor = System.Drawing.Color.Magenta
+        Me.SeleccionarTodoToolStripButton.Name = "SeleccionarTodoToolStripButton"
+        Me.SeleccionarTodoToolStripButton.Size = New System.Drawing.Size(115, 22)
+        Me.SeleccionarTodoToolStripButton.Text = "Seleccionar todo"
+        '
+        'ToolStripSeparator4
+        '
+        Me.ToolStripSeparator4.Name = "ToolStripSeparator4"
+        Me.ToolStripSeparator4.Size = New System.Drawing.Size(6, 25)
+        '
+        'DeseleccionarTodoToolStripButton
+        '
+        Me.DeseleccionarTodoToolStripButton.Image = My.Resources.Resources.selection
+        Me.DeseleccionarTodoToolStripButton.ImageTransparentColor = System.Drawing.Color.Magenta
+        Me.DeseleccionarTodoToolStripButton.Name = "DeseleccionarTodoToolStripButton"
+        Me.DeseleccionarTodoToolStripButton.Size = New System.Drawing.Size(128, 22)
+        Me.DeseleccionarTodoToolStripButton.Text = "Deseleccionar todo"
+        '
+        'ToolStripSeparator3
+        '
+        Me.ToolStripSeparator3.Name = "ToolStripSeparator3"
+        Me.ToolStripSeparator3.Size = New System.Drawing.Size(6, 25)
+        '
+        'SalirToolStripButton
+        '
+        Me.SalirToolStripButton.Image = My.Resources.Resources.shell32_2211
+        Me.SalirToolStripButton.ImageTransparentColor = System.Drawing.Color.Magenta
+        Me.SalirToolStripButton.Name = "SalirToolStripButton"
+        Me.SalirToolStripButton.Size = New System.Drawing.Size(49, 22)
+        Me.SalirToolStripButton.Text = "&Salir"
+        '
+        'lvPlanillas
+        '
+        Me.lvPlanillas.Anchor = CType((((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Bottom) _
+            Or System.Windows.Forms.AnchorStyles.Left) _
+            Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
+        Me.lvPlanillas.CheckBoxes = True
+        Me.lvPlanillas.Columns.AddRange(New System.Windows.Forms.ColumnHeader() {Me.lvc, Me.lvcCodigo_area, Me.lvcDescripcion_area, Me.lvcPlanilla})
+        Me.lvPlanillas.FullRowSelect = True
+        Me.lvPlanillas.GridLines = True
+        Me.lvPlanillas.HideSelection = False
+        Me.lvPlanillas.Location = New System.Drawing.Point(6, 6)
+        Me.lvPlanillas.Name = "lvPlanillas"
+        Me.lvPlanillas.Size = New System.Drawing.Size(761, 409)
+        Me.lvPlanillas.TabIndex = 88
+        Me.lvPlanillas.UseCompatibleStateImageBehavior = False
+        Me.lvPlanillas.View = System.Windows.Forms.View.Details
+        '
+        'lvc
+        '
+        Me.lvc.Text = ""
+        Me.lvc.Width = 30
+        '
+        'lvcCodigo_area
+        '
+        Me.lvcCodigo_area.Text = "CODIGO"
+        Me.lvcCodigo_area.Width = 100
+        '
+        'lvcDescripcion_area
+        '
+        Me.lvcDescripcion_area.Text = "AREA"
+        Me.lvcDescripcion_area.Width = 300
+        '
+        'lvcPlanilla
+        '
+        Me.lvcPlanilla.Text = "Nº DE PLANILLA"
+        Me.lvcPlanilla.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
+        Me.lvcPlanilla.Width = 100
+        '
+        'tc
+        '
+        Me.tc.Anchor = CType((((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Bottom) _
+            Or System.Windows.Forms.AnchorStyles.Left) _
+            Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
+        Me.tc.Controls.Add(Me.TabPagePlanilla)
+        Me.tc.Controls.Add(Me.TabPageArea)
+        Me.tc.Controls.Add(Me.TabPageCategoria)
+        Me.tc.Controls.Add(Me.TabPageSituacion)
+        Me.tc.Location = New System.Drawing.Point(12, 84)
+        Me.tc.Name = "tc"
+        Me.tc.SelectedIndex = 0
+        Me.tc.Size = New System.Drawing.Size(778, 447)
+        Me.tc.TabIndex = 89
+        '
+        'TabPagePlanilla
+        '
+        Me.TabPagePlanilla.Controls.Add(Me.lvPlanillas)
+        Me.TabPagePlanilla.Location = New System.Drawing.Point(4, 22)
+        Me.TabPagePlanilla.Name = "TabPagePlanilla"
+        Me.TabPagePlanilla.Padding = New System.Windows.Forms.Padding(3)
+        Me.TabPagePlanilla.Size = New System.Drawing.Size(770, 421)
+        Me.TabPagePlanilla.TabIndex = 0
+        Me.TabPagePlanilla.Text = "Agrupado por planilla"
+        Me.TabPagePlanilla.UseVisualStyleBackColor = True
+        '
+        'TabPageArea
+        '
+        Me.TabPageArea.Controls.Add(Me.lvAreas)
+        Me.TabPageArea.Location = New System.Drawing.Point(4, 22)
+        Me.TabPageArea.Name = "TabPageArea"
+        Me.TabPageArea.Padding = New System.Windows.Forms.Padding(3)
+        Me.TabPageArea.Size = New System.Drawing.Size(770, 421)
+        Me.TabPageArea.TabIndex = 1
+        Me.TabPageArea.Text = "Agrupado por area"
+        Me.TabPageArea.UseVisualStyleBackColor = True
+        '
+        'lvAreas
+        '
+        Me.lvAreas.Anchor = CType((((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Bottom) _
+            Or System.Windows.Forms.AnchorStyles.Left) _
+            Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
+        Me.lvAreas.CheckBoxes = True
+        Me.lvAreas.Columns.AddRange(New System.Windows.Forms.ColumnHeader() {Me.lvcAreas, Me.lvcAreas_codigo, Me.lvcAreas_descripcion})
+        Me.lvAreas.FullRowSelect = True
+        Me.lvAreas.GridLines = True
+        Me.lvAreas.HideSelection = False
+        Me.lvAreas.Location = New System.Drawing.Point(9, 6)
+        Me.lvAreas.Name = "lvAreas"
+        Me.lvAreas.Size = New System.Drawing.Size(750, 409)
+        Me.lvAreas.TabIndex = 89
+        Me.lvAreas.UseCompatibleStateImageBehavior = False
+        Me.lvAreas.View = System.Windows.Forms.View.Details
+        '
+        'lvcAreas
+        '
+        Me.lvcAreas.Text = ""
+        Me.lvcAreas.Width = 30
+        '
+        'lvcAreas_codigo
+        '
+        Me.lvcAreas_codigo.Text = "CODIGO"
+        Me.lvcAreas_codigo.Width = 100
+        '
+        'lvcAreas_descripcion
+        '
+        Me.lvcAreas_descripcion.Text = "DESCRIPCION"
+        Me.lvcAreas_descripcion.Width = 300
+        '
+        'TabPageCategoria
+        '
+        Me.TabPageCategoria.Controls.Add(Me.lvCategorias)
+        Me.TabPageCategoria.Location = New System.Drawing.Point(4, 22)
+        Me.TabPageCategoria.Name = "TabPageCategoria"
+        Me.TabPageCategoria.Size = New System.Drawing.Size(770, 421)
+        Me.TabPageCategoria.TabIndex = 2
+        Me.TabPageCategoria.Text = "Agrupado por categoria"
+        Me.TabPageCategoria.UseVisualStyleBackColor = True
+        '
+        'lvCategorias
+        '
+        Me.lvCategorias.Anchor = CType((((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Bottom) _
+            Or System.Windows.Forms.AnchorStyles.Left) _
+            Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
+        Me.lvCategorias.CheckBoxes = True
+        Me.lvCategorias.Columns.AddRange(New System.Windows.Forms.ColumnHeader() {Me.ColumnHeader1, Me.ColumnHeader2, Me.ColumnHeader3})
+        Me.lvCategorias.FullRowSelect = True
+        Me.lvCategorias.GridLines = True
+        Me.lvCategorias.HideSelection = False
+        Me.lvCategorias.Location = New System.Drawing.Point(9, 6)
+        Me.lvCategorias.Name = "lvCategorias"
+        Me.lvCategorias.Size = New System.Drawing.Size(750, 409)
+        Me.lvCategorias.TabIndex = 90
+        Me.lvCategorias.UseCompatibleStateImageBehavior = False
+        Me.lvCategorias.View = System.Windows.Forms.View.Details
+        '
+        'ColumnHeader1
+        '
+        Me.ColumnHeader1.Text = ""
+        Me.ColumnHeader1.Width = 30
+        '
+        'ColumnHeader2
+        '
+        Me.ColumnHeader2.Text = "CODIGO"
+        Me.ColumnHeader2.Width = 100
+        '
+        'ColumnHeader3
+        '
+        Me.ColumnHeader3.Text = "DESCRIPCION"
+        Me.ColumnHeader3.Width = 300
+        '
+        'TabPageSituacion
+        '
+        Me.TabPageSituacion.Controls.Add(Me.lvSituacion)
+        Me.TabPageSituacion.Location = New System.Drawing.Point(4, 22)
+        Me.TabPageSituacion.Name = "TabPageSituacion"
+        Me.TabPageSituacion.Size = New System.Drawing.Size(770, 421)
+        Me.TabPageSituacion.TabIndex = 3
+        Me.TabPageSituacion.Text = "Agrupado por situación de revista"
+        Me.TabPageSituacion.UseVisualStyleBackColor = True
+        '
+        'lvSituacion
+        '
+        Me.lvSituacion.Anchor = CType((((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Bottom) _
+            Or System.Windows.Forms.AnchorStyles.Left) _
+            Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
+        Me.lvSituacion.CheckBoxes = True
+        Me.lvSituacion.Columns.AddRange(New System.Windows.Forms.ColumnHeader() {Me.ColumnHeader4, Me.ColumnHeader5, Me.ColumnHeader6})
+        Me.lvSituacion.FullRowSelect = True
+        Me.lvSituacion.GridLines = True
+        Me.lvSituacion.HideSelection = False
+        Me.lvSituacion.Location = New System.Drawing.Point(9, 6)
+        Me.lvSituacion.Name = "lvSituacion"
+        Me.lvSituacion.Size = New System.Drawing.Size(750, 409)
+        Me.lvSituacion.TabIndex = 90
+        Me.lvSituacion.UseCompatibleStateImageBehavior = False
+        Me.lvSituacion.View = System.Windows.Forms.View.Details
+        '
+        'ColumnHeader4
+        '
+        Me.ColumnHeader4.Text = ""
+        Me.ColumnHeader4.Width = 30
+        '
+        'ColumnHeader5
+        '
+        Me.ColumnHeader5.Text = "CODIGO"
+        Me.ColumnHeader5.Width = 100
+        '
+        'ColumnHeader6
+        '
+        Me.ColumnHeader6.Text = "DESCRIPCION"
+        Me.ColumnHeader6.Width = 300
+        '
+        'Label1
+        '
+        Me.Label1.AutoSize = True
+        Me.Label1.ForeColor = System.Drawing.Color.Navy
+        Me.Label1.Location = New System.Drawing.Point(13, 46)
+        Me.Label1.Name = "Label1"
+        Me.Label1.Size = New System.Drawing.Size(56, 13)
+        Me.Label1.TabIndex = 90
+        Me.Label1.Text = "PERIODO"
+        '
+        'frmSJ_Listados_movimientos_liquidacion_totales_generales
+        '
+        Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 13.0!)
+        Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
+        Me.BackColor = System.Drawing.Color.White
+        Me.CancelButton = Me.cmdSalir
+        Me.ClientSize = New System.Drawing.Size(802, 556)
+        Me.Controls.Add(Me.Label1)
+        Me.Controls.Add(Me.cmdBuscarPeriodo)
+        Me.Controls.Add(Me.tc)
+        Me.Controls.Add(Me.txtPeriodo)
+        Me.Controls.Add(Me.ToolStrip1)
+        Me.Controls.Add(Me.txtDescripcion)
+        Me.Controls.Add(Me.StatusStrip1)
+        Me.Controls.Add(Me.cmdSalir)
+        Me.Name = "frmSJ_Listados_movimientos_liquidacion_totales_generales"
+        Me.Text = "Totales generales por período"
+        Me.StatusStrip1.ResumeLayout(False)
+        Me.StatusStrip1.PerformLayout()
+        Me.ToolStrip1.ResumeLayout(False)
+        Me.ToolStrip1.PerformLayout()
+        Me.tc.ResumeLayout(False)
+        Me.TabPagePlanilla.ResumeLayout(False)
+        Me.TabPageArea.ResumeLayout(False)
+        Me.TabPageCategoria.ResumeLayout(False)
+        Me.TabPageSituacion.ResumeLayout(False)
+        Me.ResumeLayout(False)
+        Me.PerformLayout()
+
+    End Sub
+    ''' <summary>
+    ''' This button is the form's CancelButton with DialogResult Cancel, so pressing Esc triggers
+    ''' it, matching the "ESC-&gt;Salir" status text.
+    ''' </summary>
+    Friend WithEvents cmdSalir As System.Windows.Forms.Button
+    Friend WithEvents SaveDlg As System.Windows.Forms.SaveFileDialog
+    Friend WithEvents ImageList1 As System.Windows.Forms.ImageList
+    Friend WithEvents txtDescripcion As System.Windows.Forms.Label
+    Friend WithEvents ImageList2 As System.Windows.Forms.ImageList
+    ''' <summary>
+    ''' The mask needs eight digits with fixed "/" and "-" separators. With the default text mask
+    ''' format, Text includes those separators.
+    ''' </summary>
+    Friend WithEvents txtPeriodo As System.Windows.Forms.MaskedTextBox
+    ''' <summary>
+    ''' TabStop is False, so keyboard tabbing skips this button and it is reached only by mouse.
+    ''' </summary>
+    Friend WithEvents cmdBuscarPeriodo As System.Windows.Forms.Button
+    Friend WithEvents StatusStrip1 As System.Windows.Forms.StatusStrip
+    Friend WithEvents ToolStripStatusLabel1 As System.Windows.Forms.ToolStripStatusLabel
+    Friend WithEvents ToolStrip1 As System.Windows.Forms.ToolStrip
+    Friend WithEvents PantallaToolStripButton As System.Windows.Forms.ToolStripButton
+    Friend WithEvents ToolStripSeparator10 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents ImpresoraToolStripButton As System.Windows.Forms.ToolStripButton
+    Friend WithEvents ToolStripSeparator1 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents ExcelToolStripButton As System.Windows.Forms.ToolStripButton
+    ''' <summary>
+    ''' The blank first column, 30 pixels wide, holds the check box. The remaining columns are code,
+    ''' area and pay sheet number.
+    ''' </summary>
+    Friend WithEvents lvPlanillas As System.Windows.Forms.ListView
+    Friend WithEvents lvc As System.Windows.Forms.ColumnHeader
+    Friend WithEvents lvcDescripcion_area As System.Windows.Forms.ColumnHeader
+    Friend WithEvents lvcPlanilla As System.Windows.Forms.ColumnHeader
+    Friend WithEvents lvcCodigo_area As System.Windows.Forms.ColumnHeader
+    Friend WithEvents ToolStripSeparator2 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents SeleccionarTodoToolStripButton As System.Windows.Forms.ToolStripButton
+    Friend WithEvents ToolStripSeparator3 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents SalirToolStripButton As System.Windows.Forms.ToolStripButton
+    ''' <summary>
+    ''' Pages sit at indexes 0 to 3: pay sheet, area, category and situation. The first page is
+    ''' selected at start.
+    ''' </summary>
+    Friend WithEvents tc As System.Windows.Forms.TabControl
+    Friend WithEvents TabPagePlanilla As System.Windows.Forms.TabPage
+    Friend WithEvents TabPageArea As System.Windows.Forms.TabPage
+    Friend WithEvents lvAreas As System.Windows.Forms.ListView
+    Friend WithEvents lvcAreas As System.Windows.Forms.ColumnHeader
+    Friend WithEvents lvcAreas_codigo As System.Windows.Forms.ColumnHeader
+    Friend WithEvents lvcAreas_descripcion As System.Windows.Forms.ColumnHeader
+    Friend WithEvents TabPageCategoria As System.Windows.Forms.TabPage
+    Friend WithEvents lvCategorias As System.Windows.Forms.ListView
+    Friend WithEvents ColumnHeader1 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents ColumnHeader2 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents ColumnHeader3 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents TabPageSituacion As System.Windows.Forms.TabPage
+    Friend WithEvents lvSituacion As System.Windows.Forms.ListView
+    Friend WithEvents ColumnHeader4 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents ColumnHeader5 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents ColumnHeader6 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents ToolStripSeparator4 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents DeseleccionarTodoToolStripButton As System.Windows.Forms.ToolStripButton
+    Friend WithEvents Label1 As System.Windows.Forms.Label
+
+End Class

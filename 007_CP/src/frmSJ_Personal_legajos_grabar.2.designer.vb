@@ -1,0 +1,54 @@
+Partial Class frmSJ_Personal_legajos_grabar
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents Panel2 As System.Windows.Forms.Panel
+    Friend WithEvents cmdCancelar As System.Windows.Forms.Button
+    Friend WithEvents cmdGrabar As System.Windows.Forms.Button
+    Friend WithEvents tbControl As System.Windows.Forms.TabControl
+    Friend WithEvents TabGeneral As System.Windows.Forms.TabPage
+    Friend WithEvents txtCP As System.Windows.Forms.TextBox
+    Friend WithEvents Label12 As System.Windows.Forms.Label
+    Friend WithEvents txtLocalidad As System.Windows.Forms.TextBox
+    Friend WithEvents Label11 As System.Windows.Forms.Label
+    Friend WithEvents txtDomicilio As System.Windows.Forms.TextBox
+    Friend WithEvents Label10 As System.Windows.Forms.Label
+    Friend WithEvents txtTipo_estado_civil As System.Windows.Forms.ComboBox
+    Friend WithEvents Label9 As System.Windows.Forms.Label
+    Friend WithEvents Label7 As System.Windows.Forms.Label
+    Friend WithEvents txtTipo_sexo As System.Windows.Forms.ComboBox
+    Friend WithEvents Label6 As System.Windows.Forms.Label
+    Friend WithEvents txtNacimiento As System.Windows.Forms.MaskedTextBox
+    Friend WithEvents Label2 As System.Windows.Forms.Label
+    Friend WithEvents txtNumero_documento As System.Windows.Forms.TextBox
+    Friend WithEvents Label5 As System.Windows.Forms.Label
+    Friend WithEvents txtTipo_documento As System.Windows.Forms.ComboBox
+    Friend WithEvents Label4 As System.Windows.Forms.Label
+    Friend WithEvents TabFormaPago As System.Windows.Forms.TabPage
+    Friend WithEvents TabSICOSS1 As System.Windows.Forms.TabPage
+    Friend WithEvents txtNacionalidad As System.Windows.Forms.TextBox
+    Friend WithEvents dgcTipo_documento As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents Label26 As System.Windows.Forms.Label
+    Friend WithEvents txtCaja_tipo As System.Windows.Forms.TextBox
+    Friend WithEvents label456 As System.Windows.Forms.Label
+    Friend WithEvents txtCr_sucursal As System.Windows.Forms.TextBox
+    Friend WithEvents Label25 As System.Windows.Forms.Label
+    Friend WithEvents txtSICOSS_codigo_contratacion As System.Windows.Forms.TextBox
+    Friend WithEvents Label31 As System.Windows.Forms.Label
+    Friend WithEvents txtSICOSS_Codigo_actividad As System.Windows.Forms.TextBox
+    Friend WithEvents Label30 As System.Windows.Forms.Label
+    Friend WithEvents txtSICOSS_Codigo_siniestrado As System.Windows.Forms.TextBox
+    Friend WithEvents Label29 As System.Windows.Forms.Label
+    Friend WithEvents txtSICOSS_Codigo_condicion As System.Windows.Forms.TextBox
+    Friend WithEvents Label28 As System.Windows.Forms.Label
+    Friend WithEvents Label35 As System.Windows.Forms.Label
+    Friend WithEvents txtAdherentes_OS As System.Windows.Forms.Label
+    Friend WithEvents Label34 As System.Windows.Forms.Label
+    Friend WithEvents txtSICOSS_Corresponde_reduccion As System.Windows.Forms.CheckBox
+    Friend WithEvents txtSICOSS_Codigo_os As System.Windows.Forms.TextBox
+    Friend WithEvents Label33 As System.Windows.Forms.Label
+    Friend WithEvents txtSICOSS_Localidad As System.Windows.Forms.TextBox
+    Friend WithEvents Label32 As System.Windows.Forms.Label
+    Friend WithEvents Label1 As System.Windows.Forms.Label
+    Friend WithEvents Label3 As System.Windows.Forms.Label
+    Friend WithEvents txtLegajo As System.Windows.Forms.TextBox
+End Class
