@@ -1,0 +1,14 @@
+#!/bin/bash
+# Starts what the program and the tests talk to, when not already running:
+# PostgreSQL 15 and the stand-ins of stubs/ (each listens on 127.0.0.1 only).
+set -euo pipefail
+ROOT="$(cd "$(dirname "$0")/.." && pwd)"
+RUN="$ROOT/.run"; mkdir -p "$RUN"
+
+# PostgreSQL (Debian's cluster 15/main), and the role the SQL Server stand-in uses.
+if ! pg_lsclusters -h 2>/dev/null | grep -q ' online'; then
+  pg_ctlcluster 15 main start
+fi
+for i in $(seq 1 30); do pg_isready -q -h 127.0.0.1 && break; sleep 1; done
+su postgres -c "psql -tAc \"SELECT 1 FROM pg_roles WHERE rolname='cp'\"" | grep -q 1 || \
+  su postgres -c "psql -qc \"CREATE ROLE cp LOGIN SUPERUSER PASSWORD 'cp'\""
