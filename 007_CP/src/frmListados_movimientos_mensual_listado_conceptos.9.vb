@@ -302,7 +302,7 @@ Partial Public Class frmListados_movimientos_mensual_listado_conceptos
             End Select
             ' Sender address, credentials, host, port and SSL all come from the stored parameters.
             ' The sender display name is the company name for the current CUIT record.
-            SEND_MAIL(oPARAMETROS.SELECT_SMTP_USUARIO, oPARAMETROS.SELECT_SMTP_PASSWORD, oPARAMETROS.SELECT_SMTP_HOST, oPARAMETROS.SELECT_SMTP_PUERTO, oPARAMETROS.SELECT_SMTP_ENABLE_SSL, destino, oPARAMETROS.SELECT_SMTP_EMAIL, oTABLA_CUIT.SELECT_NOMBRE(REGISTRO_CUIT), asunto, cuerpo, FILE_NAME)
+            SEND_MAIL(oPARAMETROS.SELECT_SMTP_USUARIO, oPARAMETROS.SELECT_SMTP_PASSWORD, oPARAMETROS.SELECT_SMTP_HOST, oPARAMETROS.SELECT_SMTP_PUERTO, oPARAMETROS.SELECT_SMTP_ENABLE_SSL, destino, oPARAMETROS.SELECT_SMTP_EMAIL, oTABLA_CUIT.SELECT_NOMBRE(REGISTRO_CUIT), asunto, cuerpo, {FILE_NAME})
         Catch ex As Exception
             MessageBox.Show(ex.Message, "ATENCION", MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
@@ -372,7 +372,7 @@ Partial Public Class frmListados_movimientos_mensual_listado_conceptos
                 Case "Agrupado por Liquidación"
                     Exportar_excel_periodo(FILE_NAME)
             End Select
-            SEND_MAIL(oPARAMETROS.SELECT_SMTP_USUARIO, oPARAMETROS.SELECT_SMTP_PASSWORD, oPARAMETROS.SELECT_SMTP_HOST, oPARAMETROS.SELECT_SMTP_PUERTO, oPARAMETROS.SELECT_SMTP_ENABLE_SSL, destino, oPARAMETROS.SELECT_SMTP_EMAIL, oTABLA_CUIT.SELECT_NOMBRE(REGISTRO_CUIT), asunto, cuerpo, FILE_NAME)
+            SEND_MAIL(oPARAMETROS.SELECT_SMTP_USUARIO, oPARAMETROS.SELECT_SMTP_PASSWORD, oPARAMETROS.SELECT_SMTP_HOST, oPARAMETROS.SELECT_SMTP_PUERTO, oPARAMETROS.SELECT_SMTP_ENABLE_SSL, destino, oPARAMETROS.SELECT_SMTP_EMAIL, oTABLA_CUIT.SELECT_NOMBRE(REGISTRO_CUIT), asunto, cuerpo, {FILE_NAME})
         Catch ex As Exception
             MessageBox.Show(ex.Message, "ATENCION", MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try

@@ -1,0 +1,34 @@
+Public Class crListados_archivos_personal_categoria
+    Inherits CrystalDecisions.CrystalReports.Engine.ReportClass
+
+    Public Sub New()
+        MyBase.New()
+    End Sub
+
+    Public Overrides Property ResourceName() As String
+        Get
+            Return "crListados_archivos_personal_categoria.rpt"
+        End Get
+        Set(ByVal value As String)
+            ' Do nothing
+        End Set
+    End Property
+
+    Public Overrides Property NewGenerator() As Boolean
+        Get
+            Return True
+        End Get
+        Set(ByVal value As Boolean)
+            ' Do nothing
+        End Set
+    End Property
+
+    Public Overrides Property FullResourceName() As String
+        Get
+            Return "CP.crListados_archivos_personal_categoria.rpt"
+        End Get
+        Set(ByVal value As String)
+            ' Do nothing
+        End Set
+    End Property
+End Class

@@ -1,0 +1,2 @@
+Public Class frmProgreso
+End Class
