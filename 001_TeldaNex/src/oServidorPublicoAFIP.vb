@@ -13,7 +13,7 @@ Public Class oServidorPublicoAFIP
 
         Dim Web As New WebClient
         Dim Respuesta As String
-        Respuesta = Web.DownloadString(URL_SR_PERSONA_V2 & cuit)
+        Respuesta = Web.DownloadString(My.Settings.URL_SR_PERSONA_V2 & cuit)
 
         Dim js = New DataContractJsonSerializer(GetType(ClassContribuyenteAFIP))
         Dim info As ClassContribuyenteAFIP

@@ -7,7 +7,7 @@ Namespace My
     <Global.System.Runtime.CompilerServices.CompilerGeneratedAttribute(),  _
      Global.System.CodeDom.Compiler.GeneratedCodeAttribute("Microsoft.VisualStudio.Editors.SettingsDesigner.SettingsSingleFileGenerator", "10.0.0.0"),  _
      Global.System.ComponentModel.EditorBrowsableAttribute(Global.System.ComponentModel.EditorBrowsableState.Advanced)>  _
-    Partial Friend NotInheritable Class [MySettings]
+    Partial Public NotInheritable Class [MySettings]
         Inherits Global.System.Configuration.ApplicationSettingsBase
         
         Private Shared defaultInstance As [MySettings] = CType(Global.System.Configuration.ApplicationSettingsBase.Synchronized(New [MySettings]()),  _
@@ -42,6 +42,15 @@ Namespace My
                 End If
 #End If
                 Return defaultInstance
+            End Get
+        End Property
+
+        <Global.System.Configuration.ApplicationScopedSettingAttribute(),  _
+         Global.System.Configuration.SpecialSettingAttribute(Global.System.Configuration.SpecialSetting.WebServiceUrl),  _
+         Global.System.Configuration.DefaultSettingValueAttribute(Global.TeldaNex.Module1.URL_SR_PERSONA_V2)>  _
+        Public ReadOnly Property URL_SR_PERSONA_V2() As String
+            Get
+                Return CType(Me("URL_SR_PERSONA_V2"),String)
             End Get
         End Property
     End Class
