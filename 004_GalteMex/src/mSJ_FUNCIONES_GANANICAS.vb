@@ -188,7 +188,7 @@ Public Module mSJ_FUNCIONES_GANANICAS
                 CMD.Parameters.AddWithValue("@DESDE", Left(periodo_fiscal, 4) & "/01")
                 CMD.Parameters.AddWithValue("@HASTA", periodo_fiscal)
                 CMD.Parameters.AddWithValue("@LEGAJO", legajo)
-                CMD.Parameters.AddWithValue("@TIPO_GANANCIAS", TiposSJGanancias.DeduccionEspecial)
+                CMD.Parameters.AddWithValue("@TIPO_GANANCIAS", SJ_TiposConceptoGananciaENUM.IncrementoDeduccionEspecial)
 
                 Dim LECTOR As SqlDataReader = CMD.ExecuteReader()
 

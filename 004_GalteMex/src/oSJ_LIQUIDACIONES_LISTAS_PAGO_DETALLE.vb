@@ -360,7 +360,7 @@ Public Class oSJ_LIQUIDACIONES_LISTAS_PAGO_DETALLE
             SJ_LIQUIDACIONES_LISTAS_PAGO_DETALLE.MES = @MES AND 
             SJ_LIQUIDACIONES_LISTAS_PAGO_DETALLE.LIQUIDACION = @LIQUIDACION AND 
             SJ_LIQUIDACIONES_LISTAS_PAGO_DETALLE.LEGAJO = @LEGAJO AND
-            SJ_LIQUIDACIONES_LISTAS_PAGO.FORMA_PAGO = " & FormaPagoEnum.CHEQUE, cnx)
+            SJ_LIQUIDACIONES_LISTAS_PAGO.FORMA_PAGO = " & SJ_TiposSicossFormaPagoENUM.Cheque, cnx)
 
             cmd.Parameters.AddWithValue("@REGISTRO_CUIT", REGISTRO_CUIT)
             cmd.Parameters.AddWithValue("@ANIO", anio)
@@ -410,7 +410,7 @@ Public Class oSJ_LIQUIDACIONES_LISTAS_PAGO_DETALLE
          SJ_LIQUIDACIONES_LISTAS_PAGO_DETALLE.MES = @MES AND 
          SJ_LIQUIDACIONES_LISTAS_PAGO_DETALLE.LIQUIDACION = @LIQUIDACION AND 
          SJ_LIQUIDACIONES_LISTAS_PAGO_DETALLE.LEGAJO = @LEGAJO AND
-         FORMA_PAGO <> " & FormaPagoEnum.CHEQUE, cnx)
+         FORMA_PAGO <> " & SJ_TiposSicossFormaPagoENUM.Cheque, cnx)
 
             cmd.Parameters.AddWithValue("@REGISTRO_CUIT", REGISTRO_CUIT)
             cmd.Parameters.AddWithValue("@ANIO", anio)
