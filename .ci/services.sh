@@ -12,3 +12,12 @@ fi
 for i in $(seq 1 30); do pg_isready -q -h 127.0.0.1 && break; sleep 1; done
 su postgres -c "psql -tAc \"SELECT 1 FROM pg_roles WHERE rolname='cp'\"" | grep -q 1 || \
   su postgres -c "psql -qc \"CREATE ROLE cp LOGIN SUPERUSER PASSWORD 'cp'\""
+
+# --- SQL Server stand-in (stubs/SqlServer): TDS on 127.0.0.1:1433, browser on UDP 1434, data in PostgreSQL ---
+if ! (exec 3<>/dev/tcp/127.0.0.1/1433) 2>/dev/null; then
+  SQLDLL="$ROOT/stubs/SqlServer/bin/Debug/SqlServer.dll"
+  [ -f "$SQLDLL" ] || dotnet build "$ROOT/stubs/SqlServer/SqlServer.vbproj" -nologo -v q
+  nohup dotnet "$SQLDLL" >"$RUN/sqlserver.log" 2>&1 &
+  for i in $(seq 1 60); do (exec 3<>/dev/tcp/127.0.0.1/1433) 2>/dev/null && break; sleep 0.5; done
+fi
+# --- end SQL Server stand-in ---
