@@ -522,6 +522,9 @@ Class Conexion
           Return True
       End Select
       Dim sql = s.Sql
+      If s.Accion = AccionEspecial.Renombrar Then
+        sql = Traductor.Renombrar(s.Argumentos.Select(Function(a) If(a.StartsWith("'"), a.Substring(1), Convert.ToString(ValorParametro(valores, a)))).ToList())
+      End If
       If s.EsDdl Then ColumnasTinyint.TryRemove(pg.Database, Nothing)
       If s.IndiceNombre IsNot Nothing Then
         ' Index names are per table in SQL Server and per schema in PostgreSQL.
@@ -538,11 +541,7 @@ Class Conexion
       If trs IsNot Nothing Then lote.BatchCommands.Add(New NpgsqlBatchCommand("SAVEPOINT tsql"))
       Dim cmd As New NpgsqlBatchCommand(sql)
       For Each nombre In s.Parametros
-        Dim v As Object = Nothing
-        If valores Is Nothing OrElse Not valores.TryGetValue(nombre, v) Then
-          Throw New ErrorTds(137, "Must declare the scalar variable """ & nombre & """.", 15)
-        End If
-        cmd.Parameters.Add(Parametros.ParaPostgres(v))
+        cmd.Parameters.Add(Parametros.ParaPostgres(ValorParametro(valores, nombre)))
       Next
       lote.BatchCommands.Add(cmd)
       If trs IsNot Nothing Then lote.BatchCommands.Add(New NpgsqlBatchCommand("RELEASE SAVEPOINT tsql"))
@@ -594,6 +593,14 @@ Class Conexion
     End Try
     w.Done(token, 2 Or If(enProc, 1, 0), 0, 0)
     Return False
+  End Function
+
+  Shared Function ValorParametro(valores As Dictionary(Of String, Object), nombre As String) As Object
+    Dim v As Object = Nothing
+    If valores Is Nothing OrElse Not valores.TryGetValue(nombre, v) Then
+      Throw New ErrorTds(137, "Must declare the scalar variable """ & nombre & """.", 15)
+    End If
+    Return v
   End Function
 
   Shared Function NumeroSqlServer(estado As String) As Integer

@@ -17,6 +17,7 @@ Public Enum AccionEspecial
   Nada
   CrearBase
   DeshabilitarClaves
+  Renombrar
 End Enum
 
 Public Class Sentencia
@@ -29,6 +30,7 @@ Public Class Sentencia
   Public EsDdl As Boolean
   Public IndiceNombre As String
   Public IndiceTabla As String
+  Public Argumentos As List(Of String)
 End Class
 
 Public Module Traductor
@@ -318,6 +320,15 @@ Public Module Traductor
     t(k).Salida = TipoPostgres(t(k).Texto, largo)
   End Sub
 
+  ' sp_rename 'table', 'new' or 'table.column', 'new'[, 'COLUMN'] as ALTER TABLE ... RENAME.
+  Public Function Renombrar(args As List(Of String)) As String
+    Dim partes = args(0).Split("."c).Where(Function(p) Not p.Trim("["c, "]"c).Equals("dbo", StringComparison.OrdinalIgnoreCase)).Select(Function(p) p.Trim("["c, "]"c).ToUpperInvariant()).ToList()
+    If partes.Count > 1 Then
+      Return "ALTER TABLE " & Comillas(partes(0)) & " RENAME COLUMN " & Comillas(partes(1)) & " TO " & Comillas(args(1).ToUpperInvariant())
+    End If
+    Return "ALTER TABLE " & Comillas(partes(0)) & " RENAME TO " & Comillas(args(1).ToUpperInvariant())
+  End Function
+
   Function TraducirSentencia(t As List(Of Token)) As Sentencia
     Dim s As New Sentencia
     Dim primera = If(t.Count > 0, t(0).Mayus, "")
@@ -338,14 +349,13 @@ Public Module Traductor
       Return s
     End If
     If primera = "SP_RENAME" OrElse ((primera = "EXEC" OrElse primera = "EXECUTE") AndAlso segunda = "SP_RENAME") Then
-      Dim args = t.Where(Function(x) x.Tipo = TT.Cadena).Select(Function(x) x.Texto).ToList()
-      Dim partes = args(0).Split("."c).Where(Function(p) Not p.Equals("dbo", StringComparison.OrdinalIgnoreCase)).Select(Function(p) p.Trim("["c, "]"c).ToUpperInvariant()).ToList()
-      If partes.Count > 1 Then
-        s.Sql = "ALTER TABLE " & Comillas(partes(0)) & " RENAME COLUMN " & Comillas(partes(1)) & " TO " & Comillas(args(1).ToUpperInvariant())
-      Else
-        s.Sql = "ALTER TABLE " & Comillas(partes(0)) & " RENAME TO " & Comillas(args(1).ToUpperInvariant())
-      End If
+      s.Argumentos = t.Where(Function(x) x.Tipo = TT.Cadena OrElse x.Tipo = TT.Parametro).Select(Function(x) If(x.Tipo = TT.Parametro, x.Mayus, "'" & x.Texto)).ToList()
       s.EsDdl = True
+      If t.Exists(Function(x) x.Tipo = TT.Parametro) Then
+        s.Accion = AccionEspecial.Renombrar
+      Else
+        s.Sql = Renombrar(s.Argumentos.Select(Function(a) a.Substring(1)).ToList())
+      End If
       Return s
     End If
     Select Case primera
@@ -521,7 +531,7 @@ Public Module Traductor
     Dim k = 0
     While k < t.Count
       Dim x = t(k)
-      If x.Es("CLUSTERED") OrElse x.Es("NONCLUSTERED") Then
+      If x.Es("CLUSTERED") OrElse x.Es("NONCLUSTERED") OrElse ((x.Es("ASC") OrElse x.Es("DESC")) AndAlso t(1).Es("TABLE")) Then
         t.RemoveAt(k)
         Continue While
       End If
@@ -575,13 +585,13 @@ Public Module Traductor
           Case TT.Cadena
             texto = "'" & x.Texto.Replace("'", "''") & "'"
           Case TT.Parametro
-            Dim nombre = x.Mayus
-            Dim i = s.Parametros.IndexOf(nombre)
-            If i < 0 Then
-              s.Parametros.Add(nombre)
-              i = s.Parametros.Count - 1
+            ' Each use of a parameter gets its own $n, so that PostgreSQL infers each use's type on its own
+            ' (SQL Server converts one typed value wherever it is used).
+            s.Parametros.Add(x.Mayus)
+            texto = "$" & s.Parametros.Count
+            If anterior IsNot Nothing AndAlso anterior.Es("CASE") AndAlso k + 2 < t.Count AndAlso t(k + 1).Es("WHEN") AndAlso t(k + 2).Tipo = TT.Numero Then
+              texto &= "::numeric"
             End If
-            texto = "$" & (i + 1)
           Case Else
             texto = x.Texto
         End Select
