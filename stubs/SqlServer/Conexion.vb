@@ -586,7 +586,7 @@ Class Conexion
       w.ErrorSql(ex.Numero, ex.Clase, ex.Message)
     Catch ex As PostgresException
       w.ErrorSql(NumeroSqlServer(ex.SqlState), 16, ex.MessageText & If(Valor("Debug") = "1", " [" & s.Sql & "]", ""))
-      If Valor("Debug") = "1" Then Console.WriteLine("ERROR " & ex.SqlState & " " & ex.MessageText & vbLf & "  " & s.Sql)
+      Console.WriteLine("ERROR " & ex.SqlState & " " & ex.MessageText & vbLf & "  " & s.Sql)
     Catch ex As Exception
       w.ErrorSql(50000, 16, ex.Message)
       Console.WriteLine("ERROR " & ex.ToString() & vbLf & "  " & s.Sql)

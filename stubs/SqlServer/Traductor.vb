@@ -443,6 +443,10 @@ Public Module Traductor
         t.Insert(fin + 1, Palabra(tipoPg))
         t.RemoveRange(j2 + 2, coma - j2 - 1)
         x.Salida = "CAST"
+      ElseIf x.Es("COUNT") AndAlso j2 + 1 < t.Count AndAlso t(j2 + 1).EsSimbolo("(") Then
+        ' COUNT is int in SQL Server, bigint in PostgreSQL.
+        Dim fin = Cierre(t, j2 + 1)
+        If fin < t.Count Then t.Insert(fin + 1, New Token(TT.Simbolo, "::int"))
       ElseIf x.Es("DATEDIFF") AndAlso j2 + 2 < t.Count AndAlso t(j2 + 1).EsSimbolo("(") AndAlso t(j2 + 2).Tipo = TT.Palabra Then
         t(j2 + 2) = New Token(TT.Cadena, t(j2 + 2).Mayus)
       ElseIf x.Es("LIKE") Then
