@@ -579,7 +579,6 @@ Class Conexion
         Case TipoSentencia.Actualizacion : comando = &HC5
       End Select
       Dim conCuenta = If(comando <> 0, &H10, 0)
-      If s.EsDdl Then Traductor.OlvidarTraducciones()
       w.Done(token, masBit Or conCuenta, comando, Math.Max(filas, 0))
       Return True
     Catch ex As ErrorTds

@@ -104,10 +104,6 @@ Public Module Traductor
     Return r
   End Function
 
-  Public Sub OlvidarTraducciones()
-    Cache.Clear()
-  End Sub
-
   Function Tokenizar(s As String) As List(Of Token)
     Dim r As New List(Of Token)
     Dim i = 0
