@@ -105,7 +105,7 @@ Module Parametros
         p += 1
         If largo = 0 Then Return DBNull.Value
         Dim positivo = m(p) = 1
-        Dim mag(largo - 1) As Byte
+        Dim mag(largo - 1) As Byte ' magnitude, plus a zero byte so that BigInteger reads it as positive
         Buffer.BlockCopy(m, p + 1, mag, 0, largo - 1)
         p += largo
         Dim v As New BigInteger(mag)
