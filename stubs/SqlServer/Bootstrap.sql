@@ -8,6 +8,7 @@ CREATE FUNCTION isnull(anycompatible, anycompatible) RETURNS anycompatible LANGU
 CREATE FUNCTION isnull(boolean, integer) RETURNS boolean LANGUAGE sql IMMUTABLE AS 'SELECT coalesce($1, $2 <> 0)';
 CREATE FUNCTION str(numeric) RETURNS text LANGUAGE sql IMMUTABLE AS
   $$SELECT CASE WHEN $1 IS NULL THEN NULL WHEN length(round($1)::text) > 10 THEN '**********' ELSE lpad(round($1)::text, 10) END$$;
+CREATE FUNCTION str(double precision) RETURNS text LANGUAGE sql IMMUTABLE AS 'SELECT str($1::numeric)';
 CREATE FUNCTION ltrim(numeric) RETURNS text LANGUAGE sql IMMUTABLE AS 'SELECT round($1)::text';
 CREATE FUNCTION year(timestamp)  RETURNS int LANGUAGE sql IMMUTABLE AS 'SELECT extract(year  FROM $1)::int';
 CREATE FUNCTION month(timestamp) RETURNS int LANGUAGE sql IMMUTABLE AS 'SELECT extract(month FROM $1)::int';
