@@ -6,7 +6,8 @@ Module BaseDatos
   Private Bootstrap As String
 
   Function Cadena(base As String) As String
-    Dim b As New NpgsqlConnectionStringBuilder(Valor("Postgres")) With {.Database = base}
+    ' No command timeout here: the client's own CommandTimeout (an attention) decides, as with SQL Server.
+    Dim b As New NpgsqlConnectionStringBuilder(Valor("Postgres")) With {.Database = base, .CommandTimeout = 0}
     Return b.ConnectionString
   End Function
 
