@@ -21,3 +21,11 @@ if ! (exec 3<>/dev/tcp/127.0.0.1/8480) 2>/dev/null; then
   for i in $(seq 1 30); do (exec 3<>/dev/tcp/127.0.0.1/8480) 2>/dev/null && break; sleep 1; done
 fi
 # --- end stubs/Services
+# --- SQL Server stand-in (stubs/SqlServer): TDS on 127.0.0.1:1433, browser on UDP 1434, data in PostgreSQL ---
+if ! (exec 3<>/dev/tcp/127.0.0.1/1433) 2>/dev/null; then
+  SQLDLL="$ROOT/stubs/SqlServer/bin/Debug/SqlServer.dll"
+  [ -f "$SQLDLL" ] || dotnet build "$ROOT/stubs/SqlServer/SqlServer.vbproj" -nologo -v q
+  nohup dotnet "$SQLDLL" >"$RUN/sqlserver.log" 2>&1 &
+  for i in $(seq 1 60); do (exec 3<>/dev/tcp/127.0.0.1/1433) 2>/dev/null && break; sleep 0.5; done
+fi
+# --- end SQL Server stand-in ---
