@@ -34,7 +34,7 @@ Public Module M_LEGAJOS
 
         ' Preschool, primary and secondary use the lower schooling age limit; tertiary and
         ' university use the upper one.
-        Dim EDAD_MAX As Int16 = oTABLA_CUIT.get_SJ_EDAD_ESCOLARIDAD_INFERIOR(REGISTRO_CUIT)
+        Dim EDAD_MAX As Int16 = oTABLA_CUIT.SJ_EDAD_ESCOLARIDAD_INFERIOR(REGISTRO_CUIT)
         Using CONEXION_SQL As New SqlClient.SqlConnection(CADENA_CONEXION_SQLSERVER)
             CONEXION_SQL.Open()
             ' Integer.MinValue is the "all groups" marker. It appends "1 = 1", so the
@@ -58,13 +58,13 @@ Public Module M_LEGAJOS
                         ' certificate is demanded or its certificate type is 2. A record for a
                         ' year before N never counts. anio_lectivo must not be NULL on matching
                         ' rows, or CShort throws.
-                        If CShort(REGISTROS_EXISTENTES.Item("anio_lectivo")) > oTABLA_CUIT.get_SJ_ANIO_LECTIVO(REGISTRO_CUIT) Then
+                        If CShort(REGISTROS_EXISTENTES.Item("anio_lectivo")) > oTABLA_CUIT.SJ_ANIO_LECTIVO(REGISTRO_CUIT) Then
                             HIJOSPREN += 1
-                        ElseIf CShort(REGISTROS_EXISTENTES.Item("anio_lectivo")) = oTABLA_CUIT.get_SJ_ANIO_LECTIVO(REGISTRO_CUIT) And Not oTABLA_CUIT.get_SJ_CONSTANCIA_FINALIZACION(REGISTRO_CUIT) Then
+                        ElseIf CShort(REGISTROS_EXISTENTES.Item("anio_lectivo")) = oTABLA_CUIT.SJ_ANIO_LECTIVO(REGISTRO_CUIT) And Not oTABLA_CUIT.SJ_CONSTANCIA_FINALIZACION(REGISTRO_CUIT) Then
                             ' Same year as configured, and the company does not demand a
                             ' finalization certificate.
                             HIJOSPREN += 1
-                        ElseIf CShort(REGISTROS_EXISTENTES.Item("anio_lectivo")) = oTABLA_CUIT.get_SJ_ANIO_LECTIVO(REGISTRO_CUIT) And CType(REGISTROS_EXISTENTES.Item("tipo_constancia_escolar"), Byte) = 2 Then '2= completo
+                        ElseIf CShort(REGISTROS_EXISTENTES.Item("anio_lectivo")) = oTABLA_CUIT.SJ_ANIO_LECTIVO(REGISTRO_CUIT) And CType(REGISTROS_EXISTENTES.Item("tipo_constancia_escolar"), Byte) = 2 Then '2= completo
                             HIJOSPREN += 1
                         End If
                     End If
@@ -99,11 +99,11 @@ Public Module M_LEGAJOS
                 While REGISTROS_EXISTENTES.Read
                     EDAD_FAMILIAR = CalculaEdad(REGISTROS_EXISTENTES.Item("FECHA_NACIMIENTO"), LIQD())
                     ' Same school-year rule as HIJOSPREN, applied without any age check.
-                    If CShort(REGISTROS_EXISTENTES.Item("anio_lectivo")) > oTABLA_CUIT.get_SJ_ANIO_LECTIVO(REGISTRO_CUIT) Then
+                    If CShort(REGISTROS_EXISTENTES.Item("anio_lectivo")) > oTABLA_CUIT.SJ_ANIO_LECTIVO(REGISTRO_CUIT) Then
                         HIJOSPREIN += 1
-                    ElseIf CShort(REGISTROS_EXISTENTES.Item("anio_lectivo")) = oTABLA_CUIT.get_SJ_ANIO_LECTIVO(REGISTRO_CUIT) And Not oTABLA_CUIT.get_SJ_CONSTANCIA_FINALIZACION(REGISTRO_CUIT) Then
+                    ElseIf CShort(REGISTROS_EXISTENTES.Item("anio_lectivo")) = oTABLA_CUIT.SJ_ANIO_LECTIVO(REGISTRO_CUIT) And Not oTABLA_CUIT.SJ_CONSTANCIA_FINALIZACION(REGISTRO_CUIT) Then
                         HIJOSPREIN += 1
-                    ElseIf CShort(REGISTROS_EXISTENTES.Item("anio_lectivo")) = oTABLA_CUIT.get_SJ_ANIO_LECTIVO(REGISTRO_CUIT) And CType(REGISTROS_EXISTENTES.Item("tipo_constancia_escolar"), Byte) = 2 Then '2= completol
+                    ElseIf CShort(REGISTROS_EXISTENTES.Item("anio_lectivo")) = oTABLA_CUIT.SJ_ANIO_LECTIVO(REGISTRO_CUIT) And CType(REGISTROS_EXISTENTES.Item("tipo_constancia_escolar"), Byte) = 2 Then '2= completol
                         HIJOSPREIN += 1
                     End If
                 End While
@@ -137,7 +137,7 @@ Public Module M_LEGAJOS
         Dim EMPLEADOS_FAM_HIJOS As String
 
         ' Primary uses the same lower age limit as preschool.
-        Dim EDAD_MAX As Int16 = oTABLA_CUIT.get_SJ_EDAD_ESCOLARIDAD_INFERIOR(REGISTRO_CUIT)
+        Dim EDAD_MAX As Int16 = oTABLA_CUIT.SJ_EDAD_ESCOLARIDAD_INFERIOR(REGISTRO_CUIT)
         Using CONEXION_SQL As New SqlClient.SqlConnection(CADENA_CONEXION_SQLSERVER)
             CONEXION_SQL.Open()
             ' Same query shape as HIJOSPREN; only ESTUDIO differs.
@@ -149,11 +149,11 @@ Public Module M_LEGAJOS
                 Dim REGISTROS_EXISTENTES As SqlClient.SqlDataReader = COMANDO_SQL.ExecuteReader
                 While REGISTROS_EXISTENTES.Read
                     If CalculaEdad(REGISTROS_EXISTENTES.Item("FECHA_NACIMIENTO"), LIQD()) <= EDAD_MAX Then
-                        If CShort(REGISTROS_EXISTENTES.Item("anio_lectivo")) > oTABLA_CUIT.get_SJ_ANIO_LECTIVO(REGISTRO_CUIT) Then
+                        If CShort(REGISTROS_EXISTENTES.Item("anio_lectivo")) > oTABLA_CUIT.SJ_ANIO_LECTIVO(REGISTRO_CUIT) Then
                             HIJOSPRIN += 1
-                        ElseIf CShort(REGISTROS_EXISTENTES.Item("anio_lectivo")) = oTABLA_CUIT.get_SJ_ANIO_LECTIVO(REGISTRO_CUIT) And Not oTABLA_CUIT.get_SJ_CONSTANCIA_FINALIZACION(REGISTRO_CUIT) Then
+                        ElseIf CShort(REGISTROS_EXISTENTES.Item("anio_lectivo")) = oTABLA_CUIT.SJ_ANIO_LECTIVO(REGISTRO_CUIT) And Not oTABLA_CUIT.SJ_CONSTANCIA_FINALIZACION(REGISTRO_CUIT) Then
                             HIJOSPRIN += 1
-                        ElseIf CShort(REGISTROS_EXISTENTES.Item("anio_lectivo")) = oTABLA_CUIT.get_SJ_ANIO_LECTIVO(REGISTRO_CUIT) And CType(REGISTROS_EXISTENTES.Item("tipo_constancia_escolar"), Byte) = 2 Then '2= completo
+                        ElseIf CShort(REGISTROS_EXISTENTES.Item("anio_lectivo")) = oTABLA_CUIT.SJ_ANIO_LECTIVO(REGISTRO_CUIT) And CType(REGISTROS_EXISTENTES.Item("tipo_constancia_escolar"), Byte) = 2 Then '2= completo
                             HIJOSPRIN += 1
                         End If
                     End If
@@ -185,11 +185,11 @@ Public Module M_LEGAJOS
                 While REGISTROS_EXISTENTES.Read
 
                     ' Same school-year rule as HIJOSPREN.
-                    If CShort(REGISTROS_EXISTENTES.Item("anio_lectivo")) > oTABLA_CUIT.get_SJ_ANIO_LECTIVO(REGISTRO_CUIT) Then
+                    If CShort(REGISTROS_EXISTENTES.Item("anio_lectivo")) > oTABLA_CUIT.SJ_ANIO_LECTIVO(REGISTRO_CUIT) Then
                         HIJOSPRIIN += 1
-                    ElseIf CShort(REGISTROS_EXISTENTES.Item("anio_lectivo")) = oTABLA_CUIT.get_SJ_ANIO_LECTIVO(REGISTRO_CUIT) And Not oTABLA_CUIT.get_SJ_CONSTANCIA_FINALIZACION(REGISTRO_CUIT) Then
+                    ElseIf CShort(REGISTROS_EXISTENTES.Item("anio_lectivo")) = oTABLA_CUIT.SJ_ANIO_LECTIVO(REGISTRO_CUIT) And Not oTABLA_CUIT.SJ_CONSTANCIA_FINALIZACION(REGISTRO_CUIT) Then
                         HIJOSPRIIN += 1
-                    ElseIf CShort(REGISTROS_EXISTENTES.Item("anio_lectivo")) = oTABLA_CUIT.get_SJ_ANIO_LECTIVO(REGISTRO_CUIT) And CType(REGISTROS_EXISTENTES.Item("tipo_constancia_escolar"), Byte) = 2 Then '2= completol
+                    ElseIf CShort(REGISTROS_EXISTENTES.Item("anio_lectivo")) = oTABLA_CUIT.SJ_ANIO_LECTIVO(REGISTRO_CUIT) And CType(REGISTROS_EXISTENTES.Item("tipo_constancia_escolar"), Byte) = 2 Then '2= completol
                         HIJOSPRIIN += 1
                     End If
                 End While
@@ -222,7 +222,7 @@ Public Module M_LEGAJOS
         Dim EMPLEADOS_FAM_HIJOS As String
 
         ' Secondary still uses the lower age limit, not the upper one used from tertiary on.
-        Dim EDAD_MAX As Int16 = oTABLA_CUIT.get_SJ_EDAD_ESCOLARIDAD_INFERIOR(REGISTRO_CUIT)
+        Dim EDAD_MAX As Int16 = oTABLA_CUIT.SJ_EDAD_ESCOLARIDAD_INFERIOR(REGISTRO_CUIT)
         Using CONEXION_SQL As New SqlClient.SqlConnection(CADENA_CONEXION_SQLSERVER)
             CONEXION_SQL.Open()
             ' Same query shape as HIJOSPREN; only ESTUDIO differs.
@@ -234,11 +234,11 @@ Public Module M_LEGAJOS
                 Dim REGISTROS_EXISTENTES As SqlClient.SqlDataReader = COMANDO_SQL.ExecuteReader
                 While REGISTROS_EXISTENTES.Read
                     If CalculaEdad(REGISTROS_EXISTENTES.Item("FECHA_NACIMIENTO"), LIQD()) <= EDAD_MAX Then
-                        If CShort(REGISTROS_EXISTENTES.Item("anio_lectivo")) > oTABLA_CUIT.get_SJ_ANIO_LECTIVO(REGISTRO_CUIT) Then
+                        If CShort(REGISTROS_EXISTENTES.Item("anio_lectivo")) > oTABLA_CUIT.SJ_ANIO_LECTIVO(REGISTRO_CUIT) Then
                             HIJOSSECN += 1
-                        ElseIf CShort(REGISTROS_EXISTENTES.Item("anio_lectivo")) = oTABLA_CUIT.get_SJ_ANIO_LECTIVO(REGISTRO_CUIT) And Not oTABLA_CUIT.get_SJ_CONSTANCIA_FINALIZACION(REGISTRO_CUIT) Then
+                        ElseIf CShort(REGISTROS_EXISTENTES.Item("anio_lectivo")) = oTABLA_CUIT.SJ_ANIO_LECTIVO(REGISTRO_CUIT) And Not oTABLA_CUIT.SJ_CONSTANCIA_FINALIZACION(REGISTRO_CUIT) Then
                             HIJOSSECN += 1
-                        ElseIf CShort(REGISTROS_EXISTENTES.Item("anio_lectivo")) = oTABLA_CUIT.get_SJ_ANIO_LECTIVO(REGISTRO_CUIT) And CType(REGISTROS_EXISTENTES.Item("tipo_constancia_escolar"), Byte) = 2 Then '2= completo
+                        ElseIf CShort(REGISTROS_EXISTENTES.Item("anio_lectivo")) = oTABLA_CUIT.SJ_ANIO_LECTIVO(REGISTRO_CUIT) And CType(REGISTROS_EXISTENTES.Item("tipo_constancia_escolar"), Byte) = 2 Then '2= completo
                             HIJOSSECN += 1
                         End If
                     End If
@@ -270,11 +270,11 @@ Public Module M_LEGAJOS
                 Dim REGISTROS_EXISTENTES As SqlClient.SqlDataReader = COMANDO_SQL.ExecuteReader
                 While REGISTROS_EXISTENTES.Read
                     ' Same school-year rule as HIJOSPREN.
-                    If CShort(REGISTROS_EXISTENTES.Item("anio_lectivo")) > oTABLA_CUIT.get_SJ_ANIO_LECTIVO(REGISTRO_CUIT) Then
+                    If CShort(REGISTROS_EXISTENTES.Item("anio_lectivo")) > oTABLA_CUIT.SJ_ANIO_LECTIVO(REGISTRO_CUIT) Then
                         HIJOSSECIN += 1
-                    ElseIf CShort(REGISTROS_EXISTENTES.Item("anio_lectivo")) = oTABLA_CUIT.get_SJ_ANIO_LECTIVO(REGISTRO_CUIT) And Not oTABLA_CUIT.get_SJ_CONSTANCIA_FINALIZACION(REGISTRO_CUIT) Then
+                    ElseIf CShort(REGISTROS_EXISTENTES.Item("anio_lectivo")) = oTABLA_CUIT.SJ_ANIO_LECTIVO(REGISTRO_CUIT) And Not oTABLA_CUIT.SJ_CONSTANCIA_FINALIZACION(REGISTRO_CUIT) Then
                         HIJOSSECIN += 1
-                    ElseIf CShort(REGISTROS_EXISTENTES.Item("anio_lectivo")) = oTABLA_CUIT.get_SJ_ANIO_LECTIVO(REGISTRO_CUIT) And CType(REGISTROS_EXISTENTES.Item("tipo_constancia_escolar"), Byte) = 2 Then '2= completo
+                    ElseIf CShort(REGISTROS_EXISTENTES.Item("anio_lectivo")) = oTABLA_CUIT.SJ_ANIO_LECTIVO(REGISTRO_CUIT) And CType(REGISTROS_EXISTENTES.Item("tipo_constancia_escolar"), Byte) = 2 Then '2= completo
                         HIJOSSECIN += 1
                     End If
                 End While
@@ -306,7 +306,7 @@ Public Module M_LEGAJOS
         Dim EMPLEADOS_FAM_HIJOS As String
 
         ' Tertiary switches to the upper schooling age limit.
-        Dim EDAD_MAX As Int16 = oTABLA_CUIT.get_SJ_EDAD_ESCOLARIDAD_SUPERIOR(REGISTRO_CUIT)
+        Dim EDAD_MAX As Int16 = oTABLA_CUIT.SJ_EDAD_ESCOLARIDAD_SUPERIOR(REGISTRO_CUIT)
 
         Using CONEXION_SQL As New SqlClient.SqlConnection(CADENA_CONEXION_SQLSERVER)
             CONEXION_SQL.Open()
@@ -319,11 +319,11 @@ Public Module M_LEGAJOS
                 Dim REGISTROS_EXISTENTES As SqlClient.SqlDataReader = COMANDO_SQL.ExecuteReader
                 While REGISTROS_EXISTENTES.Read
                     If CalculaEdad(REGISTROS_EXISTENTES.Item("FECHA_NACIMIENTO"), LIQD()) <= EDAD_MAX Then
-                        If CShort(REGISTROS_EXISTENTES.Item("anio_lectivo")) > oTABLA_CUIT.get_SJ_ANIO_LECTIVO(REGISTRO_CUIT) Then
+                        If CShort(REGISTROS_EXISTENTES.Item("anio_lectivo")) > oTABLA_CUIT.SJ_ANIO_LECTIVO(REGISTRO_CUIT) Then
                             HIJOSTERN += 1
-                        ElseIf CShort(REGISTROS_EXISTENTES.Item("anio_lectivo")) = oTABLA_CUIT.get_SJ_ANIO_LECTIVO(REGISTRO_CUIT) And Not oTABLA_CUIT.get_SJ_CONSTANCIA_FINALIZACION(REGISTRO_CUIT) Then
+                        ElseIf CShort(REGISTROS_EXISTENTES.Item("anio_lectivo")) = oTABLA_CUIT.SJ_ANIO_LECTIVO(REGISTRO_CUIT) And Not oTABLA_CUIT.SJ_CONSTANCIA_FINALIZACION(REGISTRO_CUIT) Then
                             HIJOSTERN += 1
-                        ElseIf CShort(REGISTROS_EXISTENTES.Item("anio_lectivo")) = oTABLA_CUIT.get_SJ_ANIO_LECTIVO(REGISTRO_CUIT) And CType(REGISTROS_EXISTENTES.Item("tipo_constancia_escolar"), Byte) = 2 Then '2= completo
+                        ElseIf CShort(REGISTROS_EXISTENTES.Item("anio_lectivo")) = oTABLA_CUIT.SJ_ANIO_LECTIVO(REGISTRO_CUIT) And CType(REGISTROS_EXISTENTES.Item("tipo_constancia_escolar"), Byte) = 2 Then '2= completo
                             HIJOSTERN += 1
                         End If
                     End If
@@ -355,11 +355,11 @@ Public Module M_LEGAJOS
                 Dim REGISTROS_EXISTENTES As SqlClient.SqlDataReader = COMANDO_SQL.ExecuteReader
                 While REGISTROS_EXISTENTES.Read
                     ' Same school-year rule as HIJOSPREN.
-                    If CShort(REGISTROS_EXISTENTES.Item("anio_lectivo")) > oTABLA_CUIT.get_SJ_ANIO_LECTIVO(REGISTRO_CUIT) Then
+                    If CShort(REGISTROS_EXISTENTES.Item("anio_lectivo")) > oTABLA_CUIT.SJ_ANIO_LECTIVO(REGISTRO_CUIT) Then
                         HIJOSTERIN += 1
-                    ElseIf CShort(REGISTROS_EXISTENTES.Item("anio_lectivo")) = oTABLA_CUIT.get_SJ_ANIO_LECTIVO(REGISTRO_CUIT) And Not oTABLA_CUIT.get_SJ_CONSTANCIA_FINALIZACION(REGISTRO_CUIT) Then
+                    ElseIf CShort(REGISTROS_EXISTENTES.Item("anio_lectivo")) = oTABLA_CUIT.SJ_ANIO_LECTIVO(REGISTRO_CUIT) And Not oTABLA_CUIT.SJ_CONSTANCIA_FINALIZACION(REGISTRO_CUIT) Then
                         HIJOSTERIN += 1
-                    ElseIf CShort(REGISTROS_EXISTENTES.Item("anio_lectivo")) = oTABLA_CUIT.get_SJ_ANIO_LECTIVO(REGISTRO_CUIT) And CType(REGISTROS_EXISTENTES.Item("tipo_constancia_escolar"), Byte) = 2 Then '2= completol
+                    ElseIf CShort(REGISTROS_EXISTENTES.Item("anio_lectivo")) = oTABLA_CUIT.SJ_ANIO_LECTIVO(REGISTRO_CUIT) And CType(REGISTROS_EXISTENTES.Item("tipo_constancia_escolar"), Byte) = 2 Then '2= completol
                         HIJOSTERIN += 1
                     End If
                 End While
@@ -392,7 +392,7 @@ Public Module M_LEGAJOS
         Dim EMPLEADOS_FAM_HIJOS As String
 
         ' University uses the same upper age limit as tertiary.
-        Dim EDAD_MAX As Int16 = oTABLA_CUIT.get_SJ_EDAD_ESCOLARIDAD_SUPERIOR(REGISTRO_CUIT)
+        Dim EDAD_MAX As Int16 = oTABLA_CUIT.SJ_EDAD_ESCOLARIDAD_SUPERIOR(REGISTRO_CUIT)
 
         Using CONEXION_SQL As New SqlClient.SqlConnection(CADENA_CONEXION_SQLSERVER)
             CONEXION_SQL.Open()
@@ -405,11 +405,11 @@ Public Module M_LEGAJOS
                 Dim REGISTROS_EXISTENTES As SqlClient.SqlDataReader = COMANDO_SQL.ExecuteReader
                 While REGISTROS_EXISTENTES.Read
                     If CalculaEdad(REGISTROS_EXISTENTES.Item("FECHA_NACIMIENTO"), LIQD()) <= EDAD_MAX Then
-                        If CShort(REGISTROS_EXISTENTES.Item("anio_lectivo")) > oTABLA_CUIT.get_SJ_ANIO_LECTIVO(REGISTRO_CUIT) Then
+                        If CShort(REGISTROS_EXISTENTES.Item("anio_lectivo")) > oTABLA_CUIT.SJ_ANIO_LECTIVO(REGISTRO_CUIT) Then
                             HIJOSUNIN += 1
-                        ElseIf CShort(REGISTROS_EXISTENTES.Item("anio_lectivo")) = oTABLA_CUIT.get_SJ_ANIO_LECTIVO(REGISTRO_CUIT) And Not oTABLA_CUIT.get_SJ_CONSTANCIA_FINALIZACION(REGISTRO_CUIT) Then
+                        ElseIf CShort(REGISTROS_EXISTENTES.Item("anio_lectivo")) = oTABLA_CUIT.SJ_ANIO_LECTIVO(REGISTRO_CUIT) And Not oTABLA_CUIT.SJ_CONSTANCIA_FINALIZACION(REGISTRO_CUIT) Then
                             HIJOSUNIN += 1
-                        ElseIf CShort(REGISTROS_EXISTENTES.Item("anio_lectivo")) = oTABLA_CUIT.get_SJ_ANIO_LECTIVO(REGISTRO_CUIT) And CType(REGISTROS_EXISTENTES.Item("tipo_constancia_escolar"), Byte) = 2 Then '2= completo
+                        ElseIf CShort(REGISTROS_EXISTENTES.Item("anio_lectivo")) = oTABLA_CUIT.SJ_ANIO_LECTIVO(REGISTRO_CUIT) And CType(REGISTROS_EXISTENTES.Item("tipo_constancia_escolar"), Byte) = 2 Then '2= completo
                             HIJOSUNIN += 1
                         End If
                     End If
@@ -441,11 +441,11 @@ Public Module M_LEGAJOS
                 Dim REGISTROS_EXISTENTES As SqlClient.SqlDataReader = COMANDO_SQL.ExecuteReader
                 While REGISTROS_EXISTENTES.Read
                     ' Same school-year rule as HIJOSPREN.
-                    If CShort(REGISTROS_EXISTENTES.Item("anio_lectivo")) > oTABLA_CUIT.get_SJ_ANIO_LECTIVO(REGISTRO_CUIT) Then
+                    If CShort(REGISTROS_EXISTENTES.Item("anio_lectivo")) > oTABLA_CUIT.SJ_ANIO_LECTIVO(REGISTRO_CUIT) Then
                         HIJOSUNIIN += 1
-                    ElseIf CShort(REGISTROS_EXISTENTES.Item("anio_lectivo")) = oTABLA_CUIT.get_SJ_ANIO_LECTIVO(REGISTRO_CUIT) And Not oTABLA_CUIT.get_SJ_CONSTANCIA_FINALIZACION(REGISTRO_CUIT) Then
+                    ElseIf CShort(REGISTROS_EXISTENTES.Item("anio_lectivo")) = oTABLA_CUIT.SJ_ANIO_LECTIVO(REGISTRO_CUIT) And Not oTABLA_CUIT.SJ_CONSTANCIA_FINALIZACION(REGISTRO_CUIT) Then
                         HIJOSUNIIN += 1
-                    ElseIf CShort(REGISTROS_EXISTENTES.Item("anio_lectivo")) = oTABLA_CUIT.get_SJ_ANIO_LECTIVO(REGISTRO_CUIT) And CType(REGISTROS_EXISTENTES.Item("tipo_constancia_escolar"), Byte) = 2 Then '2= completol
+                    ElseIf CShort(REGISTROS_EXISTENTES.Item("anio_lectivo")) = oTABLA_CUIT.SJ_ANIO_LECTIVO(REGISTRO_CUIT) And CType(REGISTROS_EXISTENTES.Item("tipo_constancia_escolar"), Byte) = 2 Then '2= completol
                         HIJOSUNIIN += 1
                     End If
                 End While

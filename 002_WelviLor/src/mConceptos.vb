@@ -79,7 +79,7 @@ Public Module mConceptos
     End Function
 
     Public Function TOTRE() As Decimal
-        Return TOTTIPO(mSJ_TIPOS.SJ_TiposConceptoENUM.REMUNERATIVA)
+        Return TOTTIPO(mSJ_TIPOS.SJ_TiposConceptoENUM.Remunerativo)
     End Function
 
     Public Function TOTDS() As Decimal
@@ -87,19 +87,19 @@ Public Module mConceptos
     End Function
 
     Public Function TOTSA() As Decimal
-        Return TOTTIPO(mSJ_TIPOS.SJ_TiposConceptoENUM.PASIVO)
+        Return TOTTIPO(mSJ_TIPOS.SJ_TiposConceptoENUM.SAC)
     End Function
 
     Public Function TOTNR() As Decimal
-        Return TOTTIPO(mSJ_TIPOS.SJ_TiposConceptoENUM.NORMAL)
+        Return TOTTIPO(mSJ_TIPOS.SJ_TiposConceptoENUM.NoRemunerativo)
     End Function
 
     Public Function TOTRD() As Decimal
-        Return TOTTIPO(mSJ_TIPOS.SJ_TiposConceptoENUM.APORTES_PATRONALES)
+        Return TOTTIPO(mSJ_TIPOS.SJ_TiposConceptoENUM.Redondeo)
     End Function
 
     Public Function TOTAF() As Decimal
-        Return TOTTIPO(mSJ_TIPOS.SJ_TiposConceptoENUM.AGUINALDO)
+        Return TOTTIPO(mSJ_TIPOS.SJ_TiposConceptoENUM.AsignacionFamiliar)
     End Function
 
     Public Function TOTRT() As Decimal
@@ -107,11 +107,11 @@ Public Module mConceptos
     End Function
 
     Public Function TOTCT() As Decimal
-        Return TOTTIPO(mSJ_TIPOS.SJ_TiposConceptoENUM.CORTE_TOTAL)
+        Return TOTTIPO(mSJ_TIPOS.SJ_TiposConceptoENUM.Contribucion)
     End Function
 
     Public Function TOTPS() As Decimal
-        Return TOTTIPO(mSJ_TIPOS.SJ_TiposConceptoENUM.PREAVISO)
+        Return TOTTIPO(mSJ_TIPOS.SJ_TiposConceptoENUM.ProvisionSAC)
     End Function
 
     Public Function TOTOT() As Decimal
@@ -163,14 +163,14 @@ Public Module mConceptos
     End Function
 
     Public Function TMRE(ByVal anio As Short, ByVal mes As Short) As Decimal
-        Return TMTIPO(anio, mes, mSJ_TIPOS.SJ_TiposConceptoENUM.REMUNERATIVA)
+        Return TMTIPO(anio, mes, mSJ_TIPOS.SJ_TiposConceptoENUM.Remunerativo)
     End Function
 
     ''' <summary>
     ''' The parameterless overloads use the current mPeriodo year and month.
     ''' </summary>
     Public Function TMRE() As Decimal
-        Return TMTIPO(mPeriodo.ANIO, mPeriodo.MES, mSJ_TIPOS.SJ_TiposConceptoENUM.REMUNERATIVA)
+        Return TMTIPO(mPeriodo.ANIO, mPeriodo.MES, mSJ_TIPOS.SJ_TiposConceptoENUM.Remunerativo)
     End Function
 
     Public Function TMDS(ByVal anio As Short, ByVal mes As Short) As Decimal
@@ -182,35 +182,35 @@ Public Module mConceptos
     End Function
 
     Public Function TMSA(ByVal anio As Short, ByVal mes As Short) As Decimal
-        Return TMTIPO(anio, mes, mSJ_TIPOS.SJ_TiposConceptoENUM.PASIVO)
+        Return TMTIPO(anio, mes, mSJ_TIPOS.SJ_TiposConceptoENUM.SAC)
     End Function
 
     Public Function TMSA() As Decimal
-        Return TMTIPO(mPeriodo.ANIO, mPeriodo.MES, mSJ_TIPOS.SJ_TiposConceptoENUM.PASIVO)
+        Return TMTIPO(mPeriodo.ANIO, mPeriodo.MES, mSJ_TIPOS.SJ_TiposConceptoENUM.SAC)
     End Function
 
     Public Function TMNR(ByVal anio As Short, ByVal mes As Short) As Decimal
-        Return TMTIPO(anio, mes, mSJ_TIPOS.SJ_TiposConceptoENUM.NORMAL)
+        Return TMTIPO(anio, mes, mSJ_TIPOS.SJ_TiposConceptoENUM.NoRemunerativo)
     End Function
 
     Public Function TMNR() As Decimal
-        Return TMTIPO(mPeriodo.ANIO, mPeriodo.MES, mSJ_TIPOS.SJ_TiposConceptoENUM.NORMAL)
+        Return TMTIPO(mPeriodo.ANIO, mPeriodo.MES, mSJ_TIPOS.SJ_TiposConceptoENUM.NoRemunerativo)
     End Function
 
     Public Function TMRD(ByVal anio As Short, ByVal mes As Short) As Decimal
-        Return TMTIPO(anio, mes, mSJ_TIPOS.SJ_TiposConceptoENUM.APORTES_PATRONALES)
+        Return TMTIPO(anio, mes, mSJ_TIPOS.SJ_TiposConceptoENUM.Redondeo)
     End Function
 
     Public Function TMRD() As Decimal
-        Return TMTIPO(mPeriodo.ANIO, mPeriodo.MES, mSJ_TIPOS.SJ_TiposConceptoENUM.APORTES_PATRONALES)
+        Return TMTIPO(mPeriodo.ANIO, mPeriodo.MES, mSJ_TIPOS.SJ_TiposConceptoENUM.Redondeo)
     End Function
 
     Public Function TMAF(ByVal anio As Short, ByVal mes As Short) As Decimal
-        Return TMTIPO(anio, mes, mSJ_TIPOS.SJ_TiposConceptoENUM.AGUINALDO)
+        Return TMTIPO(anio, mes, mSJ_TIPOS.SJ_TiposConceptoENUM.AsignacionFamiliar)
     End Function
 
     Public Function TMAF() As Decimal
-        Return TMTIPO(mPeriodo.ANIO, mPeriodo.MES, mSJ_TIPOS.SJ_TiposConceptoENUM.AGUINALDO)
+        Return TMTIPO(mPeriodo.ANIO, mPeriodo.MES, mSJ_TIPOS.SJ_TiposConceptoENUM.AsignacionFamiliar)
     End Function
 
     Public Function TMRT(ByVal anio As Short, ByVal mes As Short) As Decimal
@@ -222,20 +222,20 @@ Public Module mConceptos
     End Function
 
     Public Function TMCT(ByVal anio As Short, ByVal mes As Short) As Decimal
-        Return TMTIPO(anio, mes, mSJ_TIPOS.SJ_TiposConceptoENUM.CORTE_TOTAL)
+        Return TMTIPO(anio, mes, mSJ_TIPOS.SJ_TiposConceptoENUM.Contribucion)
     End Function
 
     Public Function TMCT() As Decimal
-        Return TMTIPO(mPeriodo.ANIO, mPeriodo.MES, mSJ_TIPOS.SJ_TiposConceptoENUM.CORTE_TOTAL)
+        Return TMTIPO(mPeriodo.ANIO, mPeriodo.MES, mSJ_TIPOS.SJ_TiposConceptoENUM.Contribucion)
     End Function
 
     Public Function TMPS(ByVal anio As Short, ByVal mes As Short) As Decimal
-        Return TMTIPO(anio, mes, mSJ_TIPOS.SJ_TiposConceptoENUM.PREAVISO)
+        Return TMTIPO(anio, mes, mSJ_TIPOS.SJ_TiposConceptoENUM.ProvisionSAC)
     End Function
 
 
     Public Function TMPS() As Decimal
-        Return TMTIPO(mPeriodo.ANIO, mPeriodo.MES, mSJ_TIPOS.SJ_TiposConceptoENUM.PREAVISO)
+        Return TMTIPO(mPeriodo.ANIO, mPeriodo.MES, mSJ_TIPOS.SJ_TiposConceptoENUM.ProvisionSAC)
     End Function
 
     Public Function TMOT(ByVal anio As Short, ByVal mes As Short) As Decimal

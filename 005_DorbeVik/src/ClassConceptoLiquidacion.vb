@@ -1221,7 +1221,7 @@ Public Class ClassConceptoLiquidacion
     Public Function IMP(pCodigo As Integer) As Decimal
         ' The collection is keyed by the code as text, e.g. 120 becomes "120". The result
         ' comes from the Valor function, so a failed calculation and Incluir 0 apply as usual.
-        If ColeccionConceptosLiquidacion.Contains(pCodigo.ToString) Then
+        If ColeccionConceptosLiquidacion.ContainsKey(pCodigo) Then
             Return CType(ColeccionConceptosLiquidacion.Item(pCodigo.ToString), ClassConceptoLiquidacion).ValorImporte
         Else
             ' Err.Raise throws, so the Return below is never reached when the concept is
@@ -1239,7 +1239,7 @@ Public Class ClassConceptoLiquidacion
     ''' <remarks></remarks>
     Public Function POR(pCodigo As Integer) As Decimal
         ' Same lookup and error as IMP, returning ValorPorcentaje.
-        If ColeccionConceptosLiquidacion.Contains(pCodigo.ToString) Then
+        If ColeccionConceptosLiquidacion.ContainsKey(pCodigo) Then
             Return CType(ColeccionConceptosLiquidacion.Item(pCodigo.ToString), ClassConceptoLiquidacion).ValorPorcentaje
         Else
             Err.Raise(vbObjectError + 513, "Librería de Código estático", "El concepto al que se hace referencia no existe.")
@@ -1255,7 +1255,7 @@ Public Class ClassConceptoLiquidacion
     ''' <remarks></remarks>
     Public Function PRE(pCodigo As Integer) As Decimal
         ' Same lookup and error as IMP, returning ValorPrecio.
-        If ColeccionConceptosLiquidacion.Contains(pCodigo.ToString) Then
+        If ColeccionConceptosLiquidacion.ContainsKey(pCodigo) Then
             Return CType(ColeccionConceptosLiquidacion.Item(pCodigo.ToString), ClassConceptoLiquidacion).ValorPrecio
         Else
             Err.Raise(vbObjectError + 513, "Librería de Código estático", "El concepto al que se hace referencia no existe.")
@@ -1271,7 +1271,7 @@ Public Class ClassConceptoLiquidacion
     ''' <remarks></remarks>
     Public Function CAN(pCodigo As Integer) As Decimal
         ' Same lookup and error as IMP, returning ValorCantidad.
-        If ColeccionConceptosLiquidacion.Contains(pCodigo.ToString) Then
+        If ColeccionConceptosLiquidacion.ContainsKey(pCodigo) Then
             Return CType(ColeccionConceptosLiquidacion.Item(pCodigo.ToString), ClassConceptoLiquidacion).ValorCantidad
         Else
             Err.Raise(vbObjectError + 513, "Librería de Código estático", "El concepto al que se hace referencia no existe.")

@@ -14,7 +14,7 @@ Public Class ClassGanancias
     Dim mes As Short
     Dim legajo As Long
     Dim tipo_liquidacion As TiposLiquidacionGananciasENUM
-    Dim _CONCEPTOS As Collection
+    Dim _CONCEPTOS As Dictionary(Of Integer, ClassConceptoLiquidacion)
 
     ''' <summary>
     ''' Each array has indices 0 to 12. The index is the calendar month, and 0 is never used.
@@ -276,17 +276,17 @@ Public Class ClassGanancias
         ' The in-memory concepts only count when SJ_MES_ACTIVADO is not later than mes.
         If SJ_MES_ACTIVADO <= mes Then
             If Not _CONCEPTOS Is Nothing Then
-                For Each CONCEPTO As ClassConceptoLiquidacion In _CONCEPTOS
+                For Each CONCEPTO As ClassConceptoLiquidacion In _CONCEPTOS.Values
                     Select Case CONCEPTO.tipo_ganancias
-                        Case SJ_TiposConceptoGananciaENUM.CONCEPTO_GANANCIAS_REMUNERACION_BRUTA_SUJETA_A_APORTES
+                        Case SJ_TiposConceptoGananciaENUM.RemuneracionBruta
                             Select Case CONCEPTO.tipo
-                                Case SJ_TiposConceptoENUM.UNO
+                                Case SJ_TiposConceptoENUM.Remunerativo
                                     remuneracion_con_descuento(mes) += CONCEPTO.ValorMonto
-                                Case SJ_TiposConceptoENUM.DOS
+                                Case SJ_TiposConceptoENUM.Descuento
                                     remuneracion_con_descuento(mes) -= CONCEPTO.ValorMonto
-                                Case SJ_TiposConceptoENUM.TRES
+                                Case SJ_TiposConceptoENUM.SAC
                                     remuneracion_con_descuento(mes) += CONCEPTO.ValorMonto
-                                Case SJ_TiposConceptoENUM.CUATRO
+                                Case SJ_TiposConceptoENUM.NoRemunerativo
                                     ' Pay without contributions is split by computa_SAC into the
                                     ' part that counts toward SAC and the part that does not.
                                     If CONCEPTO.computa_SAC Then
@@ -295,66 +295,66 @@ Public Class ClassGanancias
                                         remuneracion_sin_descuento_no_computable_sac(mes) += CONCEPTO.ValorMonto
                                     End If
                             End Select
-                        Case SJ_TiposConceptoGananciaENUM.CONCEPTO_GANANCIAS_REMUNERACION_BRUTA_SUJETA_A_APORTES_NO_HABITUAL
+                        Case SJ_TiposConceptoGananciaENUM.RemuneracionBrutaNoHabitual
                             Select Case CONCEPTO.tipo
-                                Case SJ_TiposConceptoENUM.UNO
+                                Case SJ_TiposConceptoENUM.Remunerativo
                                     remuneracion_con_descuento_no_habitual(mes) += CONCEPTO.ValorMonto
-                                Case SJ_TiposConceptoENUM.DOS
+                                Case SJ_TiposConceptoENUM.Descuento
                                     remuneracion_con_descuento_no_habitual(mes) -= CONCEPTO.ValorMonto
-                                Case SJ_TiposConceptoENUM.TRES
+                                Case SJ_TiposConceptoENUM.SAC
                                     remuneracion_con_descuento_no_habitual(mes) += CONCEPTO.ValorMonto
-                                Case SJ_TiposConceptoENUM.CUATRO
+                                Case SJ_TiposConceptoENUM.NoRemunerativo
                                     remuneracion_sin_descuento_no_habitual(mes) += CONCEPTO.ValorMonto
                             End Select
-                        Case SJ_TiposConceptoGananciaENUM.CONCEPTO_GANANCIAS_HORAS_EXTRAS_DIAS_HABILES_COMPUTABLES
-                            If CONCEPTO.tipo <> SJ_TiposConceptoENUM.DOS Then
+                        Case SJ_TiposConceptoGananciaENUM.HorasExtrasGravadas
+                            If CONCEPTO.tipo <> SJ_TiposConceptoENUM.Descuento Then
                                 horas_extras_dias_habiles(mes) += CONCEPTO.ValorMonto
                             Else
                                 horas_extras_dias_habiles(mes) -= CONCEPTO.ValorMonto
                             End If
-                        Case SJ_TiposConceptoGananciaENUM.CONCEPTO_GANANCIAS_HORAS_EXTRAS_DIAS_NO_HABILES_COMPUTABLES
-                            If CONCEPTO.tipo <> SJ_TiposConceptoENUM.DOS Then
+                        Case SJ_TiposConceptoGananciaENUM.HorasExtrasExentas
+                            If CONCEPTO.tipo <> SJ_TiposConceptoENUM.Descuento Then
                                 horas_extras_dias_no_habiles(mes) += CONCEPTO.ValorMonto
                             Else
                                 horas_extras_dias_no_habiles(mes) -= CONCEPTO.ValorMonto
                             End If
-                        Case SJ_TiposConceptoGananciaENUM.CONCEPTO_GANANCIAS_REMUNERACION_MOVILIDAD_VIATICOS_COMPUTABLES
-                            If CONCEPTO.tipo <> SJ_TiposConceptoENUM.DOS Then
+                        Case SJ_TiposConceptoGananciaENUM.MovilidadViaticosGravado
+                            If CONCEPTO.tipo <> SJ_TiposConceptoENUM.Descuento Then
                                 remuneracion_movilidad_viaticos(mes) += CONCEPTO.ValorMonto
                             Else
                                 remuneracion_movilidad_viaticos(mes) -= CONCEPTO.ValorMonto
                             End If
-                        Case SJ_TiposConceptoGananciaENUM.CONCEPTO_GANANCIAS_REMUNERACION_MOVILIDAD_VIATICOS_EXENTO_COMPUTABLES
-                            If CONCEPTO.tipo <> SJ_TiposConceptoENUM.DOS Then
+                        Case SJ_TiposConceptoGananciaENUM.MovilidadViaticosExento
+                            If CONCEPTO.tipo <> SJ_TiposConceptoENUM.Descuento Then
                                 remuneracion_movilidad_viaticos_exento(mes) += CONCEPTO.ValorMonto
                             Else
                                 remuneracion_movilidad_viaticos_exento(mes) -= CONCEPTO.ValorMonto
                             End If
-                        Case SJ_TiposConceptoGananciaENUM.CONCEPTO_GANANCIAS_MATERIAL_DIDACTICO_COMPUTABLES
-                            If CONCEPTO.tipo <> SJ_TiposConceptoENUM.DOS Then
+                        Case SJ_TiposConceptoGananciaENUM.MaterialDidacticoGravado
+                            If CONCEPTO.tipo <> SJ_TiposConceptoENUM.Descuento Then
                                 remuneracion_material_didactico(mes) += CONCEPTO.ValorMonto
                             Else
                                 remuneracion_material_didactico(mes) -= CONCEPTO.ValorMonto
                             End If
-                        Case SJ_TiposConceptoGananciaENUM.CONCEPTO_GANANCIAS_MATERIAL_DIDACTICO_EXENTO_COMPUTABLES
-                            If CONCEPTO.tipo <> SJ_TiposConceptoENUM.DOS Then
+                        Case SJ_TiposConceptoGananciaENUM.MaterialDidacticoExento
+                            If CONCEPTO.tipo <> SJ_TiposConceptoENUM.Descuento Then
                                 remuneracion_material_didactico_exento(mes) += CONCEPTO.ValorMonto
                             Else
                                 remuneracion_material_didactico_exento(mes) -= CONCEPTO.ValorMonto
                             End If
-                        Case SJ_TiposConceptoGananciaENUM.CONCEPTO_GANANCIAS_DIFERENCIA_SAC_EJERCICIOS_ANTERIORES
+                        Case SJ_TiposConceptoGananciaENUM.SAC
                             ' SAC from earlier years is only taken from in-memory concepts when
                             ' mes is 12.
                             If mes = 12 Then
-                                If CONCEPTO.tipo <> SJ_TiposConceptoENUM.DOS Then
+                                If CONCEPTO.tipo <> SJ_TiposConceptoENUM.Descuento Then
                                     remuneracion_sac_con_descuento(mes) += CONCEPTO.ValorMonto
                                 Else
                                     remuneracion_sac_con_descuento(mes) -= CONCEPTO.ValorMonto
                                 End If
                             End If
-                        Case SJ_TiposConceptoGananciaENUM.CONCEPTO_GANANCIAS_SAC_EJERCICIOS_ANTERIORES
+                        Case SJ_TiposConceptoGananciaENUM.SACNoRemunerativo
                             If mes = 12 Then
-                                If CONCEPTO.tipo <> SJ_TiposConceptoENUM.DOS Then
+                                If CONCEPTO.tipo <> SJ_TiposConceptoENUM.Descuento Then
                                     remuneracion_sac_sin_descuento(mes) += CONCEPTO.ValorMonto
                                 Else
                                     remuneracion_sac_sin_descuento(mes) -= CONCEPTO.ValorMonto
@@ -363,42 +363,34 @@ Public Class ClassGanancias
                         ' Concepts marked prorratear_ganancias go to the non-habitual arrays,
                         ' which CalcularProrrateosConceptosNoHabituales spreads over the rest of
                         ' the year. Unmarked concepts count in full in their own month.
-                        Case SJ_TiposConceptoGananciaENUM.CONCEPTO_GANANCIAS_RETENCIONES_F_572_JUBILACION
+                        Case SJ_TiposConceptoGananciaENUM.RetencionJubilatoria
                             If CONCEPTO.prorratear_ganancias = False Then
                                 ju(mes) += CONCEPTO.ValorMonto
                             Else
                                 ju_no_habitual(mes) += CONCEPTO.ValorMonto
                             End If
-                        Case SJ_TiposConceptoGananciaENUM.CONCEPTO_GANANCIAS_RETENCIONES_F_572_OBRA_SOCIAL
+                        Case SJ_TiposConceptoGananciaENUM.RetencionObraSocial
                             If CONCEPTO.prorratear_ganancias = False Then
                                 os(mes) += CONCEPTO.ValorMonto
                             Else
                                 os_no_habitual(mes) += CONCEPTO.ValorMonto
                             End If
-                        Case SJ_TiposConceptoGananciaENUM.CONCEPTO_GANANCIAS_RETENCIONES_F_572_CUOTA_SINDICAL
+                        Case SJ_TiposConceptoGananciaENUM.RetencionSindical
                             If CONCEPTO.prorratear_ganancias = False Then
                                 gr(mes) += CONCEPTO.ValorMonto
                             Else
                                 gr_no_habitual(mes) += CONCEPTO.ValorMonto
                             End If
-                        Case SJ_TiposConceptoGananciaENUM.CONCEPTO_GANANCIAS_RETENCIONES_F_572_OBRA_SOCIAL_SIMILAR_CATEGORIA
+                        Case SJ_TiposConceptoGananciaENUM.RetencionObligatoriaOtros
                             otros_descuentos(mes) += CONCEPTO.ValorMonto
-                        Case SJ_TiposConceptoGananciaENUM.CONCEPTO_GANANCIAS_INCREMENTO_DEDUCCION_ESPECIAL_MONO_TRIBUTO
+                        Case SJ_TiposConceptoGananciaENUM.IncrementoDeduccionEspecial
                             incrementoDeduccionEspecial(mes) += CONCEPTO.ValorMonto
                         ' These types are matched but add nothing to any array in this
                         ' calculation.
-                        Case SJ_TiposConceptoGananciaENUM.CONCEPTO_GANANCIAS_REMUNERACION_BRUTA_NO_SUJETA_A_APORTES
-                        Case SJ_TiposConceptoGananciaENUM.CONCEPTO_GANANCIAS_INDUMENTARIA
-                        Case SJ_TiposConceptoGananciaENUM.CONCEPTO_GANANCIAS_ADICIONAL_POR_VIVIENDA
-                        Case SJ_TiposConceptoGananciaENUM.CONCEPTO_GANANCIAS_FALLO_CAJA
-                        Case SJ_TiposConceptoGananciaENUM.CONCEPTO_GANANCIAS_DEVOLUCION_BASICO
-                        Case SJ_TiposConceptoGananciaENUM.CONCEPTO_GANANCIAS_DEVOLUCION_HORAS_EXTRAS
-                        Case SJ_TiposConceptoGananciaENUM.CONCEPTO_GANANCIAS_DEVOLUCION_ADICIONAL_VIVIENDA
-                        Case SJ_TiposConceptoGananciaENUM.CONCEPTO_GANANCIAS_DEVOLUCION_FALLO_CAJA
-                        Case SJ_TiposConceptoGananciaENUM.CONCEPTO_GANANCIAS_DEVOLUCION_IMPUESTO_GANANCIAS
-                        Case SJ_TiposConceptoGananciaENUM.CONCEPTO_GANANCIAS_DEVOLUCION_LEY_20628
-                        Case SJ_TiposConceptoGananciaENUM.CONCEPTO_GANANCIAS_INCREMENTO_DEDUCCION_ESPECIAL
-                        Case SJ_TiposConceptoGananciaENUM.CONCEPTO_GANANCIAS_RETENCION_DEL_MES
+                        Case SJ_TiposConceptoGananciaENUM.RemuneracionExentaExcluidasHorasExtras
+                        Case SJ_TiposConceptoGananciaENUM.DevolucionRetencionGananciasNoComputableRTGA
+                        Case SJ_TiposConceptoGananciaENUM.IncrementoDeduccionEspecial
+                        Case SJ_TiposConceptoGananciaENUM.RetencionGananciasEjercicio
                     End Select
                 Next
             End If
@@ -418,15 +410,15 @@ Public Class ClassGanancias
                         ' same enums as the in-memory path, so a code must mean the same thing in
                         ' both.
                         Select Case CType(dt.Item("tipo_ganancias"), SJ_TiposConceptoGananciaENUM)
-                            Case SJ_TiposConceptoGananciaENUM.CONCEPTO_GANANCIAS_REMUNERACION_BRUTA_SUJETA_A_APORTES
+                            Case SJ_TiposConceptoGananciaENUM.RemuneracionBruta
                                 Select Case CType(dt.Item("TIPO"), SJ_TiposConceptoENUM)
-                                    Case SJ_TiposConceptoENUM.UNO
+                                    Case SJ_TiposConceptoENUM.Remunerativo
                                         remuneracion_con_descuento(mes_ciclo) += CDec(dt.Item("MONTO"))
-                                    Case SJ_TiposConceptoENUM.DOS
+                                    Case SJ_TiposConceptoENUM.Descuento
                                         remuneracion_con_descuento(mes_ciclo) -= CDec(dt.Item("MONTO"))
-                                    Case SJ_TiposConceptoENUM.TRES
+                                    Case SJ_TiposConceptoENUM.SAC
                                         remuneracion_con_descuento(mes_ciclo) += CDec(dt.Item("MONTO"))
-                                    Case SJ_TiposConceptoENUM.CUATRO
+                                    Case SJ_TiposConceptoENUM.NoRemunerativo
                                         If dt.Item("SAC") Then
                                             remuneracion_sin_descuento_computable_sac(mes_ciclo) += CDec(dt.Item("MONTO"))
                                         Else
@@ -435,112 +427,104 @@ Public Class ClassGanancias
                                 End Select
                             ' For this type only TIPO UNO adds and DOS subtracts; rows with any
                             ' other TIPO leave the arrays unchanged.
-                            Case SJ_TiposConceptoGananciaENUM.CONCEPTO_GANANCIAS_REMUNERACION_MOVILIDAD_VIATICOS_COMPUTABLES
+                            Case SJ_TiposConceptoGananciaENUM.MovilidadViaticosGravado
                                 Select Case CType(dt.Item("TIPO"), SJ_TiposConceptoENUM)
-                                    Case SJ_TiposConceptoENUM.UNO
+                                    Case SJ_TiposConceptoENUM.Remunerativo
                                         remuneracion_movilidad_viaticos(mes_ciclo) += CDec(dt.Item("MONTO"))
-                                    Case SJ_TiposConceptoENUM.DOS
+                                    Case SJ_TiposConceptoENUM.Descuento
                                         remuneracion_movilidad_viaticos(mes_ciclo) -= CDec(dt.Item("MONTO"))
                                 End Select
-                            Case SJ_TiposConceptoGananciaENUM.CONCEPTO_GANANCIAS_REMUNERACION_MOVILIDAD_VIATICOS_EXENTO_COMPUTABLES
+                            Case SJ_TiposConceptoGananciaENUM.MovilidadViaticosExento
                                 Select Case CType(dt.Item("TIPO"), SJ_TiposConceptoENUM)
-                                    Case SJ_TiposConceptoENUM.UNO
+                                    Case SJ_TiposConceptoENUM.Remunerativo
                                         remuneracion_movilidad_viaticos_exento(mes_ciclo) += CDec(dt.Item("MONTO"))
-                                    Case SJ_TiposConceptoENUM.DOS
+                                    Case SJ_TiposConceptoENUM.Descuento
                                         remuneracion_movilidad_viaticos_exento(mes_ciclo) -= CDec(dt.Item("MONTO"))
                                 End Select
 
-                            Case SJ_TiposConceptoGananciaENUM.CONCEPTO_GANANCIAS_MATERIAL_DIDACTICO_COMPUTABLES
+                            Case SJ_TiposConceptoGananciaENUM.MaterialDidacticoGravado
                                 Select Case CType(dt.Item("TIPO"), SJ_TiposConceptoENUM)
-                                    Case SJ_TiposConceptoENUM.UNO
+                                    Case SJ_TiposConceptoENUM.Remunerativo
                                         remuneracion_material_didactico_empleadores(mes_ciclo) += CDec(dt.Item("MONTO"))
-                                    Case SJ_TiposConceptoENUM.DOS
+                                    Case SJ_TiposConceptoENUM.Descuento
                                         remuneracion_material_didactico_empleadores(mes_ciclo) -= CDec(dt.Item("MONTO"))
                                 End Select
 
-                            Case SJ_TiposConceptoGananciaENUM.CONCEPTO_GANANCIAS_MATERIAL_DIDACTICO_EXENTO_COMPUTABLES
+                            Case SJ_TiposConceptoGananciaENUM.MaterialDidacticoExento
                                 Select Case CType(dt.Item("TIPO"), SJ_TiposConceptoENUM)
-                                    Case SJ_TiposConceptoENUM.UNO
+                                    Case SJ_TiposConceptoENUM.Remunerativo
                                         remuneracion_material_didactico_exento_empleadores(mes_ciclo) += CDec(dt.Item("MONTO"))
-                                    Case SJ_TiposConceptoENUM.DOS
+                                    Case SJ_TiposConceptoENUM.Descuento
                                         remuneracion_material_didactico_exento_empleadores(mes_ciclo) -= CDec(dt.Item("MONTO"))
                                 End Select
 
-                            Case SJ_TiposConceptoGananciaENUM.CONCEPTO_GANANCIAS_HORAS_EXTRAS_DIAS_HABILES_COMPUTABLES
-                                If CType(dt.Item("TIPO"), SJ_TiposConceptoENUM) <> SJ_TiposConceptoENUM.DOS Then
+                            Case SJ_TiposConceptoGananciaENUM.HorasExtrasGravadas
+                                If CType(dt.Item("TIPO"), SJ_TiposConceptoENUM) <> SJ_TiposConceptoENUM.Descuento Then
                                     horas_extras_dias_habiles(mes_ciclo) += CDec(dt.Item("MONTO"))
                                 Else
                                     horas_extras_dias_habiles(mes_ciclo) -= CDec(dt.Item("MONTO"))
                                 End If
-                            Case SJ_TiposConceptoGananciaENUM.CONCEPTO_GANANCIAS_HORAS_EXTRAS_DIAS_NO_HABILES_COMPUTABLES
-                                If CType(dt.Item("TIPO"), SJ_TiposConceptoENUM) <> SJ_TiposConceptoENUM.DOS Then
+                            Case SJ_TiposConceptoGananciaENUM.HorasExtrasExentas
+                                If CType(dt.Item("TIPO"), SJ_TiposConceptoENUM) <> SJ_TiposConceptoENUM.Descuento Then
                                     horas_extras_dias_no_habiles(mes_ciclo) += CDec(dt.Item("MONTO"))
                                 Else
                                     horas_extras_dias_no_habiles(mes_ciclo) -= CDec(dt.Item("MONTO"))
                                 End If
 
-                            Case SJ_TiposConceptoGananciaENUM.CONCEPTO_GANANCIAS_REMUNERACION_BRUTA_SUJETA_A_APORTES_NO_HABITUAL
+                            Case SJ_TiposConceptoGananciaENUM.RemuneracionBrutaNoHabitual
                                 Select Case CType(dt.Item("TIPO"), SJ_TiposConceptoENUM)
-                                    Case SJ_TiposConceptoENUM.UNO
+                                    Case SJ_TiposConceptoENUM.Remunerativo
                                         remuneracion_con_descuento_no_habitual(mes_ciclo) += CDec(dt.Item("MONTO"))
-                                    Case SJ_TiposConceptoENUM.DOS
+                                    Case SJ_TiposConceptoENUM.Descuento
                                         remuneracion_con_descuento_no_habitual(mes_ciclo) -= CDec(dt.Item("MONTO"))
-                                    Case SJ_TiposConceptoENUM.TRES
+                                    Case SJ_TiposConceptoENUM.SAC
                                         remuneracion_con_descuento_no_habitual(mes_ciclo) += CDec(dt.Item("MONTO"))
-                                    Case SJ_TiposConceptoENUM.CUATRO
+                                    Case SJ_TiposConceptoENUM.NoRemunerativo
                                         remuneracion_sin_descuento_no_habitual(mes_ciclo) += CDec(dt.Item("MONTO"))
                                 End Select
                             ' Stored SAC rows from earlier years count in whatever month they were
                             ' paid, not only in December.
-                            Case SJ_TiposConceptoGananciaENUM.CONCEPTO_GANANCIAS_DIFERENCIA_SAC_EJERCICIOS_ANTERIORES
-                                If CType(dt.Item("TIPO"), SJ_TiposConceptoENUM) <> SJ_TiposConceptoENUM.DOS Then
+                            Case SJ_TiposConceptoGananciaENUM.SAC
+                                If CType(dt.Item("TIPO"), SJ_TiposConceptoENUM) <> SJ_TiposConceptoENUM.Descuento Then
                                     remuneracion_sac_con_descuento(mes_ciclo) += CDec(dt.Item("MONTO"))
                                 Else
                                     remuneracion_sac_con_descuento(mes_ciclo) -= CDec(dt.Item("MONTO"))
                                 End If
-                            Case SJ_TiposConceptoGananciaENUM.CONCEPTO_GANANCIAS_SAC_EJERCICIOS_ANTERIORES
-                                If CType(dt.Item("TIPO"), SJ_TiposConceptoENUM) <> SJ_TiposConceptoENUM.DOS Then
+                            Case SJ_TiposConceptoGananciaENUM.SACNoRemunerativo
+                                If CType(dt.Item("TIPO"), SJ_TiposConceptoENUM) <> SJ_TiposConceptoENUM.Descuento Then
                                     remuneracion_sac_sin_descuento(mes_ciclo) += CDec(dt.Item("MONTO"))
                                 Else
                                     remuneracion_sac_sin_descuento(mes_ciclo) -= CDec(dt.Item("MONTO"))
                                 End If
 
-                            Case SJ_TiposConceptoGananciaENUM.CONCEPTO_GANANCIAS_RETENCIONES_F_572_JUBILACION
+                            Case SJ_TiposConceptoGananciaENUM.RetencionJubilatoria
                                 If dt.Item("PRORRATEAR_GANANCIAS") = False Then
                                     ju(mes_ciclo) += CDec(dt.Item("MONTO"))
                                 Else
                                     ju_no_habitual(mes_ciclo) += CDec(dt.Item("MONTO"))
                                 End If
-                            Case SJ_TiposConceptoGananciaENUM.CONCEPTO_GANANCIAS_RETENCIONES_F_572_OBRA_SOCIAL
+                            Case SJ_TiposConceptoGananciaENUM.RetencionObraSocial
                                 If dt.Item("PRORRATEAR_GANANCIAS") = False Then
                                     os(mes_ciclo) += CDec(dt.Item("MONTO"))
                                 Else
                                     os_no_habitual(mes_ciclo) += CDec(dt.Item("MONTO"))
                                 End If
 
-                            Case SJ_TiposConceptoGananciaENUM.CONCEPTO_GANANCIAS_RETENCIONES_F_572_CUOTA_SINDICAL
+                            Case SJ_TiposConceptoGananciaENUM.RetencionSindical
                                 If dt.Item("PRORRATEAR_GANANCIAS") = False Then
                                     gr(mes_ciclo) += CDec(dt.Item("MONTO"))
                                 Else
                                     gr_no_habitual(mes_ciclo) += CDec(dt.Item("MONTO"))
                                 End If
 
-                            Case SJ_TiposConceptoGananciaENUM.CONCEPTO_GANANCIAS_RETENCIONES_F_572_OBRA_SOCIAL_SIMILAR_CATEGORIA
+                            Case SJ_TiposConceptoGananciaENUM.RetencionObligatoriaOtros
                                 otros_descuentos(mes_ciclo) += CDec(dt.Item("MONTO"))
-                            Case SJ_TiposConceptoGananciaENUM.CONCEPTO_GANANCIAS_INCREMENTO_DEDUCCION_ESPECIAL_MONO_TRIBUTO
+                            Case SJ_TiposConceptoGananciaENUM.IncrementoDeduccionEspecial
                                 incrementoDeduccionEspecial(mes_ciclo) += CDec(dt.Item("MONTO"))
 
-                            Case SJ_TiposConceptoGananciaENUM.CONCEPTO_GANANCIAS_REMUNERACION_BRUTA_NO_SUJETA_A_APORTES
-                            Case SJ_TiposConceptoGananciaENUM.CONCEPTO_GANANCIAS_INDUMENTARIA
-                            Case SJ_TiposConceptoGananciaENUM.CONCEPTO_GANANCIAS_ADICIONAL_POR_VIVIENDA
-                            Case SJ_TiposConceptoGananciaENUM.CONCEPTO_GANANCIAS_FALLO_CAJA
-                            Case SJ_TiposConceptoGananciaENUM.CONCEPTO_GANANCIAS_DEVOLUCION_BASICO
-                            Case SJ_TiposConceptoGananciaENUM.CONCEPTO_GANANCIAS_DEVOLUCION_HORAS_EXTRAS
-                            Case SJ_TiposConceptoGananciaENUM.CONCEPTO_GANANCIAS_DEVOLUCION_ADICIONAL_VIVIENDA
-                            Case SJ_TiposConceptoGananciaENUM.CONCEPTO_GANANCIAS_DEVOLUCION_FALLO_CAJA
-                            Case SJ_TiposConceptoGananciaENUM.CONCEPTO_GANANCIAS_DEVOLUCION_IMPUESTO_GANANCIAS
-                            Case SJ_TiposConceptoGananciaENUM.CONCEPTO_GANANCIAS_DEVOLUCION_LEY_20628
-                            Case SJ_TiposConceptoGananciaENUM.CONCEPTO_GANANCIAS_INCREMENTO_DEDUCCION_ESPECIAL
+                            Case SJ_TiposConceptoGananciaENUM.RemuneracionExentaExcluidasHorasExtras
+                            Case SJ_TiposConceptoGananciaENUM.DevolucionRetencionGananciasNoComputableRTGA
+                            Case SJ_TiposConceptoGananciaENUM.IncrementoDeduccionEspecial
                         End Select
                     Loop
                 End Using
@@ -815,7 +799,7 @@ Public Class ClassGanancias
     Private Sub LeerDeduccionesPersonales()
         ' LIQUIDACION_FINAL_12 takes the December amounts whatever mes is; other types take the
         ' amounts for mes.
-        If Me.tipo_liquidacion <> TiposLiquidacionGananciasENUM.LIQUIDACION_FINAL_12 Then
+        If Me.tipo_liquidacion <> TiposLiquidacionGananciasENUM.Final Then
             mes_deducciones = mes
         Else
             mes_deducciones = 12
@@ -1175,7 +1159,7 @@ Public Class ClassGanancias
     ''' concepts that are not yet stored; Nothing means only stored payslips are read. Returns this
     ''' month's withholding and fills the RESULTADO fields.
     ''' </summary>
-    Public Function Calcular(p_legajo As Long, p_anio As Short, p_mes As Short, p_tipo_liquidacion As TiposLiquidacionGananciasENUM, oCONCEPTOS As Collection) As Decimal
+    Public Function Calcular(p_legajo As Long, p_anio As Short, p_mes As Short, p_tipo_liquidacion As TiposLiquidacionGananciasENUM, oCONCEPTOS As Dictionary(Of Integer, ClassConceptoLiquidacion)) As Decimal
         Me.anio = p_anio
         Me.mes = p_mes
         Me.legajo = p_legajo
@@ -1447,7 +1431,7 @@ Public Class ClassGanancias
             ' use the provision. In December every month uses the SAC paid. LIQUIDACION_FINAL_12
             ' always uses the provision. Months 6 and 12 never get a provision, so wherever the
             ' provision is chosen for them it is the 0 set in Calcular.
-            If Me.tipo_liquidacion <> TiposLiquidacionGananciasENUM.LIQUIDACION_FINAL_12 Then
+            If Me.tipo_liquidacion <> TiposLiquidacionGananciasENUM.Final Then
                 If mes <= 5 Then
                     sac_con_descuento_mes = remuneracion_provision_sac_con_descuento(i_mes)
                     sac_sin_descuento_mes = remuneracion_provision_sac_sin_descuento(i_mes)
@@ -1666,7 +1650,7 @@ Public Class ClassGanancias
         ' With a month gross of 300000 and 35 percent, the cap is 105000. A negative amount stays
         ' under a non-negative cap and is returned as is. Other liquidation types return the
         ' uncapped amount.
-        If tipo_liquidacion = TiposLiquidacionGananciasENUM.LIQUIDACION_FINAL_OBLIGATORIA Then
+        If tipo_liquidacion = TiposLiquidacionGananciasENUM.Informativa Then
             If retencion_antes_del_tope_porcentaje_maximo <= remuneracion_bruta_mes * porcentaje_maximo_retenible / 100 Then
                 retencion_ganancias_del_mes = retencion_antes_del_tope_porcentaje_maximo
             Else
@@ -1780,7 +1764,7 @@ Public Class ClassGanancias
 
         ' LIQUIDACION_ANUAL always ends on 31 December. Other types end on the leaving date when
         ' that is on or before 31 December of anio.
-        If Me.tipo_liquidacion = TiposLiquidacionGananciasENUM.LIQUIDACION_ANUAL Then
+        If Me.tipo_liquidacion = TiposLiquidacionGananciasENUM.Anual Then
             RESULTADO_FECHA_HASTA = DateSerial(anio, 12, 31)
         Else
             ' SELECT_EGRESO returns Nothing, the default Date, when FECHA_EGRESO is NULL.
@@ -1844,7 +1828,7 @@ Public Class ClassGanancias
             ' semester-average tests as the accumulated gross. Outside LIQUIDACION_FINAL_12, the
             ' provision is shown while mes is before the SAC month (mes < 6 or mes < 12) and the
             ' SAC paid from then on. LIQUIDACION_FINAL_12 shows the SAC paid.
-            If Me.tipo_liquidacion <> TiposLiquidacionGananciasENUM.LIQUIDACION_FINAL_12 Then
+            If Me.tipo_liquidacion <> TiposLiquidacionGananciasENUM.Final Then
                 If mes_acumuladorCUADRO3 <= 6 Then
                     If remuneracion_bruta_promedio_primer_semestre > PRIMER_LIMITE_SUELDO_NETO1 Then
                         If mes < 6 Then
@@ -2013,10 +1997,10 @@ Public Class ClassGanancias
     ''' Runs a full calculation on a new instance as LIQUIDACION_FINAL_OBLIGATORIA and returns only
     ''' the tax determined; this instance's fields are left as they were.
     ''' </summary>
-    Public Function Impuesto(legajo As Long, anio As Short, mes As Short, tipo_liquidacion As TiposLiquidacionGananciasENUM, oCONCEPTOS As Collection) As Decimal
+    Public Function Impuesto(legajo As Long, anio As Short, mes As Short, tipo_liquidacion As TiposLiquidacionGananciasENUM, oCONCEPTOS As Dictionary(Of Integer, ClassConceptoLiquidacion)) As Decimal
 
         Dim oG As New ClassGanancias
-        oG.Calcular(legajo, anio, mes, TiposLiquidacionGananciasENUM.LIQUIDACION_FINAL_OBLIGATORIA, oCONCEPTOS)
+        oG.Calcular(legajo, anio, mes, TiposLiquidacionGananciasENUM.Informativa, oCONCEPTOS)
         Return oG.RESULTADO_IMPUESTO_DETERMINADO
     End Function
 
@@ -2027,7 +2011,7 @@ Public Class ClassGanancias
     Public Function IncrementoDeduccionEspecialUnoMensualLey20628(legajo As Long, anio As Short, mes As Short) As Decimal
 
         Dim oG As New ClassGanancias
-        oG.Calcular(legajo, anio, mes, TiposLiquidacionGananciasENUM.LIQUIDACION_FINAL_OBLIGATORIA, Nothing)
+        oG.Calcular(legajo, anio, mes, TiposLiquidacionGananciasENUM.Informativa, Nothing)
         Return oG.RESULTADO_INCREMENTO_DEDUCCION_ESPECIAL_UNO_LEY20628
     End Function
     ''' <summary>

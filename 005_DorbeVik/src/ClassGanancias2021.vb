@@ -9,7 +9,7 @@ Public Class ClassGanancias2021
     Private mes As Int16
     Private legajo As Int64
     Private tipo_liquidacion As mSJ_TIPOS.TiposLiquidacionGananciasENUM
-    Private _CONCEPTOS As Collection
+    Private _CONCEPTOS As Dictionary(Of Integer, ClassConceptoLiquidacion)
     Private remuneracion_con_descuento(12) As Decimal
     Private remuneracion_sin_descuento_computable_sac(12) As Decimal
     Private remuneracion_sin_descuento_no_computable_sac(12) As Decimal
@@ -208,19 +208,19 @@ Public Class ClassGanancias2021
         ' therefore added on top of those from the collection.
         If SJ_MES_ACTIVADO <= mes Then
             If Not _CONCEPTOS Is Nothing Then
-                For Each concepto As ClassConceptoLiquidacion In _CONCEPTOS
+                For Each concepto As ClassConceptoLiquidacion In _CONCEPTOS.Values
                     Select Case concepto.tipo_ganancias
-                        Case mSJ_TIPOS.SJ_TiposConceptoGananciaENUM.REMUNERACION_SUJETA
+                        Case mSJ_TIPOS.SJ_TiposConceptoGananciaENUM.RemuneracionBruta
                             Select Case concepto.tipo
-                                Case mSJ_TIPOS.SJ_TiposConceptoENUM.HABER
+                                Case mSJ_TIPOS.SJ_TiposConceptoENUM.Remunerativo
                                     ' HABER and HABER_EXENTO both add and DESCUENTO_IMPOSITIVO
                                     ' subtracts; any other tipo leaves the array as it is.
                                     remuneracion_con_descuento(mes) += concepto.ValorMonto
-                                Case mSJ_TIPOS.SJ_TiposConceptoENUM.DESCUENTO_IMPOSITIVO
+                                Case mSJ_TIPOS.SJ_TiposConceptoENUM.Descuento
                                     remuneracion_con_descuento(mes) -= concepto.ValorMonto
-                                Case mSJ_TIPOS.SJ_TiposConceptoENUM.HABER_EXENTO
+                                Case mSJ_TIPOS.SJ_TiposConceptoENUM.SAC
                                     remuneracion_con_descuento(mes) += concepto.ValorMonto
-                                Case mSJ_TIPOS.SJ_TiposConceptoENUM.HABER_BONO_PRODUCTIVIDAD_L27269
+                                Case mSJ_TIPOS.SJ_TiposConceptoENUM.NoRemunerativo
                                     ' The productivity bonus is kept in two arrays according to
                                     ' whether it counts for SAC.
                                     If concepto.computa_SAC Then
@@ -229,72 +229,72 @@ Public Class ClassGanancias2021
                                         remuneracion_sin_descuento_no_computable_sac(mes) += concepto.ValorMonto
                                     End If
                             End Select
-                        Case mSJ_TIPOS.SJ_TiposConceptoGananciaENUM.REMUNERACION_NO_HABITUAL_SUJETA
+                        Case mSJ_TIPOS.SJ_TiposConceptoGananciaENUM.RemuneracionBrutaNoHabitual
                             Select Case concepto.tipo
-                                Case mSJ_TIPOS.SJ_TiposConceptoENUM.HABER
+                                Case mSJ_TIPOS.SJ_TiposConceptoENUM.Remunerativo
                                     remuneracion_con_descuento_no_habitual(mes) += concepto.ValorMonto
-                                Case mSJ_TIPOS.SJ_TiposConceptoENUM.DESCUENTO_IMPOSITIVO
+                                Case mSJ_TIPOS.SJ_TiposConceptoENUM.Descuento
                                     remuneracion_con_descuento_no_habitual(mes) -= concepto.ValorMonto
-                                Case mSJ_TIPOS.SJ_TiposConceptoENUM.HABER_EXENTO
+                                Case mSJ_TIPOS.SJ_TiposConceptoENUM.SAC
                                     remuneracion_con_descuento_no_habitual(mes) += concepto.ValorMonto
-                                Case mSJ_TIPOS.SJ_TiposConceptoENUM.HABER_BONO_PRODUCTIVIDAD_L27269
+                                Case mSJ_TIPOS.SJ_TiposConceptoENUM.NoRemunerativo
                                     remuneracion_sin_descuento_no_habitual(mes) += concepto.ValorMonto
                             End Select
-                        Case mSJ_TIPOS.SJ_TiposConceptoGananciaENUM.HORAS_EXTRAS_DIAS_HABILES
-                            If concepto.tipo <> mSJ_TIPOS.SJ_TiposConceptoENUM.DESCUENTO_IMPOSITIVO Then
+                        Case mSJ_TIPOS.SJ_TiposConceptoGananciaENUM.HorasExtrasGravadas
+                            If concepto.tipo <> mSJ_TIPOS.SJ_TiposConceptoENUM.Descuento Then
                                 horas_extras_dias_habiles(mes) += concepto.ValorMonto
                             Else
                                 horas_extras_dias_habiles(mes) -= concepto.ValorMonto
                             End If
-                        Case mSJ_TIPOS.SJ_TiposConceptoGananciaENUM.HORAS_EXTRAS_DIAS_NO_HABILES
-                            If concepto.tipo <> mSJ_TIPOS.SJ_TiposConceptoENUM.DESCUENTO_IMPOSITIVO Then
+                        Case mSJ_TIPOS.SJ_TiposConceptoGananciaENUM.HorasExtrasExentas
+                            If concepto.tipo <> mSJ_TIPOS.SJ_TiposConceptoENUM.Descuento Then
                                 horas_extras_dias_no_habiles(mes) += concepto.ValorMonto
                             Else
                                 horas_extras_dias_no_habiles(mes) -= concepto.ValorMonto
                             End If
-                        Case mSJ_TIPOS.SJ_TiposConceptoGananciaENUM.VIATICOS_SUJETOS
-                            If concepto.tipo <> mSJ_TIPOS.SJ_TiposConceptoENUM.DESCUENTO_IMPOSITIVO Then
+                        Case mSJ_TIPOS.SJ_TiposConceptoGananciaENUM.MovilidadViaticosGravado
+                            If concepto.tipo <> mSJ_TIPOS.SJ_TiposConceptoENUM.Descuento Then
                                 remuneracion_movilidad_viaticos(mes) += concepto.ValorMonto
                             Else
                                 remuneracion_movilidad_viaticos(mes) -= concepto.ValorMonto
                             End If
-                        Case mSJ_TIPOS.SJ_TiposConceptoGananciaENUM.VIATICOS_NO_SUJETOS
-                            If concepto.tipo <> mSJ_TIPOS.SJ_TiposConceptoENUM.DESCUENTO_IMPOSITIVO Then
+                        Case mSJ_TIPOS.SJ_TiposConceptoGananciaENUM.MovilidadViaticosExento
+                            If concepto.tipo <> mSJ_TIPOS.SJ_TiposConceptoENUM.Descuento Then
                                 remuneracion_movilidad_viaticos_exento(mes) += concepto.ValorMonto
                             Else
                                 remuneracion_movilidad_viaticos_exento(mes) -= concepto.ValorMonto
                             End If
-                        Case mSJ_TIPOS.SJ_TiposConceptoGananciaENUM.MATERIAL_DIDACTICO_SUJETO
-                            If concepto.tipo <> mSJ_TIPOS.SJ_TiposConceptoENUM.DESCUENTO_IMPOSITIVO Then
+                        Case mSJ_TIPOS.SJ_TiposConceptoGananciaENUM.MaterialDidacticoGravado
+                            If concepto.tipo <> mSJ_TIPOS.SJ_TiposConceptoENUM.Descuento Then
                                 remuneracion_material_didactico(mes) += concepto.ValorMonto
                             Else
                                 remuneracion_material_didactico(mes) -= concepto.ValorMonto
                             End If
-                        Case mSJ_TIPOS.SJ_TiposConceptoGananciaENUM.MATERIAL_DIDACTICO_NO_SUJETO
-                            If concepto.tipo <> mSJ_TIPOS.SJ_TiposConceptoENUM.DESCUENTO_IMPOSITIVO Then
+                        Case mSJ_TIPOS.SJ_TiposConceptoGananciaENUM.MaterialDidacticoExento
+                            If concepto.tipo <> mSJ_TIPOS.SJ_TiposConceptoENUM.Descuento Then
                                 remuneracion_material_didactico_exento(mes) += concepto.ValorMonto
                             Else
                                 remuneracion_material_didactico_exento(mes) -= concepto.ValorMonto
                             End If
-                        Case mSJ_TIPOS.SJ_TiposConceptoGananciaENUM.SAC_CON_DESCUENTO
+                        Case mSJ_TIPOS.SJ_TiposConceptoGananciaENUM.SAC
                             ' From the collection, SAC counts only when mes is 12. The stored pass
                             ' below keeps SAC in whatever month it was paid.
                             If mes = 12 Then
-                                If concepto.tipo <> mSJ_TIPOS.SJ_TiposConceptoENUM.DESCUENTO_IMPOSITIVO Then
+                                If concepto.tipo <> mSJ_TIPOS.SJ_TiposConceptoENUM.Descuento Then
                                     remuneracion_sac_con_descuento(mes) += concepto.ValorMonto
                                 Else
                                     remuneracion_sac_con_descuento(mes) -= concepto.ValorMonto
                                 End If
                             End If
-                        Case mSJ_TIPOS.SJ_TiposConceptoGananciaENUM.SAC_SIN_DESCUENTO
+                        Case mSJ_TIPOS.SJ_TiposConceptoGananciaENUM.SACNoRemunerativo
                             If mes = 12 Then
-                                If concepto.tipo <> mSJ_TIPOS.SJ_TiposConceptoENUM.DESCUENTO_IMPOSITIVO Then
+                                If concepto.tipo <> mSJ_TIPOS.SJ_TiposConceptoENUM.Descuento Then
                                     remuneracion_sac_sin_descuento(mes) += concepto.ValorMonto
                                 Else
                                     remuneracion_sac_sin_descuento(mes) -= concepto.ValorMonto
                                 End If
                             End If
-                        Case mSJ_TIPOS.SJ_TiposConceptoGananciaENUM.JUBILACION
+                        Case mSJ_TIPOS.SJ_TiposConceptoGananciaENUM.RetencionJubilatoria
                             ' Amounts flagged prorratear_ganancias go to the _no_habitual arrays,
                             ' which CalcularProrrateosConceptosNoHabituales spreads over the rest
                             ' of the year.
@@ -303,35 +303,22 @@ Public Class ClassGanancias2021
                             Else
                                 ju_no_habitual(mes) += concepto.ValorMonto
                             End If
-                        Case mSJ_TIPOS.SJ_TiposConceptoGananciaENUM.OBRA_SOCIAL
+                        Case mSJ_TIPOS.SJ_TiposConceptoGananciaENUM.RetencionObraSocial
                             If concepto.prorratear_ganancias = False Then
                                 os(mes) += concepto.ValorMonto
                             Else
                                 os_no_habitual(mes) += concepto.ValorMonto
                             End If
-                        Case mSJ_TIPOS.SJ_TiposConceptoGananciaENUM.CUOTA_SINDICAL
+                        Case mSJ_TIPOS.SJ_TiposConceptoGananciaENUM.RetencionSindical
                             If concepto.prorratear_ganancias = False Then
                                 gr(mes) += concepto.ValorMonto
                             Else
                                 gr_no_habitual(mes) += concepto.ValorMonto
                             End If
-                        Case mSJ_TIPOS.SJ_TiposConceptoGananciaENUM.OTROS_DESCUENTOS
+                        Case mSJ_TIPOS.SJ_TiposConceptoGananciaENUM.RetencionObligatoriaOtros
                             otros_descuentos(mes) += concepto.ValorMonto
-                        Case mSJ_TIPOS.SJ_TiposConceptoGananciaENUM.DEDUCCION_ESPECIAL_INCREMENTADA_UNO_LEY20628
+                        Case mSJ_TIPOS.SJ_TiposConceptoGananciaENUM.IncrementoDeduccionEspecial
                             incrementoDeduccionEspecial(mes) += concepto.ValorMonto
-                        ' These kinds add nothing to any array in this pass.
-                        Case mSJ_TIPOS.SJ_TiposConceptoGananciaENUM.SEGURO_VIDA_ANUAL
-                        Case mSJ_TIPOS.SJ_TiposConceptoGananciaENUM.TOPE_SEGURO_DE_VIDA
-                        Case mSJ_TIPOS.SJ_TiposConceptoGananciaENUM.DEDUCCIONES_PERSONALES
-                        Case mSJ_TIPOS.SJ_TiposConceptoGananciaENUM.FALLO_CAJA
-                        Case mSJ_TIPOS.SJ_TiposConceptoGananciaENUM.REY
-                        Case mSJ_TIPOS.SJ_TiposConceptoGananciaENUM.COMPENSACION_GASTOS_TELETRABAJO
-                        Case mSJ_TIPOS.SJ_TiposConceptoGananciaENUM.RENTAS_DE_CUARTA_CATEGORIA
-                        Case mSJ_TIPOS.SJ_TiposConceptoGananciaENUM.AGUINALDO_PROVISORIO
-                        Case mSJ_TIPOS.SJ_TiposConceptoGananciaENUM.AJUSTE_REMUNERACION
-                        Case mSJ_TIPOS.SJ_TiposConceptoGananciaENUM.RENTAS_VITALICIAS_ALIMENTARIAS
-                        Case mSJ_TIPOS.SJ_TiposConceptoGananciaENUM.RENTAS_DE_QUINTA_CATEGORIA
-                        Case mSJ_TIPOS.SJ_TiposConceptoGananciaENUM.PAGO_CUENTA
                     End Select
                 Next
             End If
@@ -355,15 +342,15 @@ Public Class ClassGanancias2021
                         ' A field name with no exact match is looked up again without regard to
                         ' case, so tipo_ganancias finds TIPO_GANANCIAS.
                         Select Case CType(_Sql_Reader("tipo_ganancias"), mSJ_TIPOS.SJ_TiposConceptoGananciaENUM)
-                            Case mSJ_TIPOS.SJ_TiposConceptoGananciaENUM.REMUNERACION_SUJETA
+                            Case mSJ_TIPOS.SJ_TiposConceptoGananciaENUM.RemuneracionBruta
                                 Select Case CType(_Sql_Reader("TIPO"), mSJ_TIPOS.SJ_TiposConceptoENUM)
-                                    Case mSJ_TIPOS.SJ_TiposConceptoENUM.HABER
+                                    Case mSJ_TIPOS.SJ_TiposConceptoENUM.Remunerativo
                                         remuneracion_con_descuento(x_mes) += CDec(_Sql_Reader("MONTO"))
-                                    Case mSJ_TIPOS.SJ_TiposConceptoENUM.DESCUENTO_IMPOSITIVO
+                                    Case mSJ_TIPOS.SJ_TiposConceptoENUM.Descuento
                                         remuneracion_con_descuento(x_mes) -= CDec(_Sql_Reader("MONTO"))
-                                    Case mSJ_TIPOS.SJ_TiposConceptoENUM.HABER_EXENTO
+                                    Case mSJ_TIPOS.SJ_TiposConceptoENUM.SAC
                                         remuneracion_con_descuento(x_mes) += CDec(_Sql_Reader("MONTO"))
-                                    Case mSJ_TIPOS.SJ_TiposConceptoENUM.HABER_BONO_PRODUCTIVIDAD_L27269
+                                    Case mSJ_TIPOS.SJ_TiposConceptoENUM.NoRemunerativo
                                         If _Sql_Reader("SAC") Then
                                             remuneracion_sin_descuento_computable_sac(x_mes) += CDec(_Sql_Reader("MONTO"))
                                         Else
@@ -372,102 +359,91 @@ Public Class ClassGanancias2021
                                 End Select
                             ' Here only HABER adds and DESCUENTO_IMPOSITIVO subtracts. Unlike the
                             ' collection pass, other tipos are ignored.
-                            Case mSJ_TIPOS.SJ_TiposConceptoGananciaENUM.VIATICOS_SUJETOS
+                            Case mSJ_TIPOS.SJ_TiposConceptoGananciaENUM.MovilidadViaticosGravado
                                 Select Case CType(_Sql_Reader("TIPO"), mSJ_TIPOS.SJ_TiposConceptoENUM)
-                                    Case mSJ_TIPOS.SJ_TiposConceptoENUM.HABER
+                                    Case mSJ_TIPOS.SJ_TiposConceptoENUM.Remunerativo
                                         remuneracion_movilidad_viaticos(x_mes) += CDec(_Sql_Reader("MONTO"))
-                                    Case mSJ_TIPOS.SJ_TiposConceptoENUM.DESCUENTO_IMPOSITIVO
+                                    Case mSJ_TIPOS.SJ_TiposConceptoENUM.Descuento
                                         remuneracion_movilidad_viaticos(x_mes) -= CDec(_Sql_Reader("MONTO"))
                                 End Select
-                            Case mSJ_TIPOS.SJ_TiposConceptoGananciaENUM.VIATICOS_NO_SUJETOS
+                            Case mSJ_TIPOS.SJ_TiposConceptoGananciaENUM.MovilidadViaticosExento
                                 Select Case CType(_Sql_Reader("TIPO"), mSJ_TIPOS.SJ_TiposConceptoENUM)
-                                    Case mSJ_TIPOS.SJ_TiposConceptoENUM.HABER
+                                    Case mSJ_TIPOS.SJ_TiposConceptoENUM.Remunerativo
                                         remuneracion_movilidad_viaticos_exento(x_mes) += CDec(_Sql_Reader("MONTO"))
-                                    Case mSJ_TIPOS.SJ_TiposConceptoENUM.DESCUENTO_IMPOSITIVO
+                                    Case mSJ_TIPOS.SJ_TiposConceptoENUM.Descuento
                                         remuneracion_movilidad_viaticos_exento(x_mes) -= CDec(_Sql_Reader("MONTO"))
                                 End Select
-                            Case mSJ_TIPOS.SJ_TiposConceptoGananciaENUM.MATERIAL_DIDACTICO_SUJETO
+                            Case mSJ_TIPOS.SJ_TiposConceptoGananciaENUM.MaterialDidacticoGravado
                                 Select Case CType(_Sql_Reader("TIPO"), mSJ_TIPOS.SJ_TiposConceptoENUM)
-                                    Case mSJ_TIPOS.SJ_TiposConceptoENUM.HABER
+                                    Case mSJ_TIPOS.SJ_TiposConceptoENUM.Remunerativo
                                         remuneracion_material_didactico_empleadores(x_mes) += CDec(_Sql_Reader("MONTO"))
-                                    Case mSJ_TIPOS.SJ_TiposConceptoENUM.DESCUENTO_IMPOSITIVO
+                                    Case mSJ_TIPOS.SJ_TiposConceptoENUM.Descuento
                                         remuneracion_material_didactico_empleadores(x_mes) -= CDec(_Sql_Reader("MONTO"))
                                 End Select
-                            Case mSJ_TIPOS.SJ_TiposConceptoGananciaENUM.MATERIAL_DIDACTICO_NO_SUJETO
+                            Case mSJ_TIPOS.SJ_TiposConceptoGananciaENUM.MaterialDidacticoExento
                                 Select Case CType(_Sql_Reader("TIPO"), mSJ_TIPOS.SJ_TiposConceptoENUM)
-                                    Case mSJ_TIPOS.SJ_TiposConceptoENUM.HABER
+                                    Case mSJ_TIPOS.SJ_TiposConceptoENUM.Remunerativo
                                         remuneracion_material_didactico_exento_empleadores(x_mes) += CDec(_Sql_Reader("MONTO"))
-                                    Case mSJ_TIPOS.SJ_TiposConceptoENUM.DESCUENTO_IMPOSITIVO
+                                    Case mSJ_TIPOS.SJ_TiposConceptoENUM.Descuento
                                         remuneracion_material_didactico_exento_empleadores(x_mes) -= CDec(_Sql_Reader("MONTO"))
                                 End Select
-                            Case mSJ_TIPOS.SJ_TiposConceptoGananciaENUM.HORAS_EXTRAS_DIAS_HABILES
-                                If CType(_Sql_Reader("TIPO"), mSJ_TIPOS.SJ_TiposConceptoENUM) <> mSJ_TIPOS.SJ_TiposConceptoENUM.DESCUENTO_IMPOSITIVO Then
+                            Case mSJ_TIPOS.SJ_TiposConceptoGananciaENUM.HorasExtrasGravadas
+                                If CType(_Sql_Reader("TIPO"), mSJ_TIPOS.SJ_TiposConceptoENUM) <> mSJ_TIPOS.SJ_TiposConceptoENUM.Descuento Then
                                     horas_extras_dias_habiles(x_mes) += CDec(_Sql_Reader("MONTO"))
                                 Else
                                     horas_extras_dias_habiles(x_mes) -= CDec(_Sql_Reader("MONTO"))
                                 End If
-                            Case mSJ_TIPOS.SJ_TiposConceptoGananciaENUM.HORAS_EXTRAS_DIAS_NO_HABILES
-                                If CType(_Sql_Reader("TIPO"), mSJ_TIPOS.SJ_TiposConceptoENUM) <> mSJ_TIPOS.SJ_TiposConceptoENUM.DESCUENTO_IMPOSITIVO Then
+                            Case mSJ_TIPOS.SJ_TiposConceptoGananciaENUM.HorasExtrasExentas
+                                If CType(_Sql_Reader("TIPO"), mSJ_TIPOS.SJ_TiposConceptoENUM) <> mSJ_TIPOS.SJ_TiposConceptoENUM.Descuento Then
                                     horas_extras_dias_no_habiles(x_mes) += CDec(_Sql_Reader("MONTO"))
                                 Else
                                     horas_extras_dias_no_habiles(x_mes) -= CDec(_Sql_Reader("MONTO"))
                                 End If
-                            Case mSJ_TIPOS.SJ_TiposConceptoGananciaENUM.REMUNERACION_NO_HABITUAL_SUJETA
+                            Case mSJ_TIPOS.SJ_TiposConceptoGananciaENUM.RemuneracionBrutaNoHabitual
                                 Select Case CType(_Sql_Reader("TIPO"), mSJ_TIPOS.SJ_TiposConceptoENUM)
-                                    Case mSJ_TIPOS.SJ_TiposConceptoENUM.HABER
+                                    Case mSJ_TIPOS.SJ_TiposConceptoENUM.Remunerativo
                                         remuneracion_con_descuento_no_habitual(x_mes) += CDec(_Sql_Reader("MONTO"))
-                                    Case mSJ_TIPOS.SJ_TiposConceptoENUM.DESCUENTO_IMPOSITIVO
+                                    Case mSJ_TIPOS.SJ_TiposConceptoENUM.Descuento
                                         remuneracion_con_descuento_no_habitual(x_mes) -= CDec(_Sql_Reader("MONTO"))
-                                    Case mSJ_TIPOS.SJ_TiposConceptoENUM.HABER_EXENTO
+                                    Case mSJ_TIPOS.SJ_TiposConceptoENUM.SAC
                                         remuneracion_con_descuento_no_habitual(x_mes) += CDec(_Sql_Reader("MONTO"))
-                                    Case mSJ_TIPOS.SJ_TiposConceptoENUM.HABER_BONO_PRODUCTIVIDAD_L27269
+                                    Case mSJ_TIPOS.SJ_TiposConceptoENUM.NoRemunerativo
                                         remuneracion_sin_descuento_no_habitual(x_mes) += CDec(_Sql_Reader("MONTO"))
                                 End Select
-                            Case mSJ_TIPOS.SJ_TiposConceptoGananciaENUM.SAC_CON_DESCUENTO
-                                If CType(_Sql_Reader("TIPO"), mSJ_TIPOS.SJ_TiposConceptoENUM) <> mSJ_TIPOS.SJ_TiposConceptoENUM.DESCUENTO_IMPOSITIVO Then
+                            Case mSJ_TIPOS.SJ_TiposConceptoGananciaENUM.SAC
+                                If CType(_Sql_Reader("TIPO"), mSJ_TIPOS.SJ_TiposConceptoENUM) <> mSJ_TIPOS.SJ_TiposConceptoENUM.Descuento Then
                                     remuneracion_sac_con_descuento(x_mes) += CDec(_Sql_Reader("MONTO"))
                                 Else
                                     remuneracion_sac_con_descuento(x_mes) -= CDec(_Sql_Reader("MONTO"))
                                 End If
-                            Case mSJ_TIPOS.SJ_TiposConceptoGananciaENUM.SAC_SIN_DESCUENTO
-                                If CType(_Sql_Reader("TIPO"), mSJ_TIPOS.SJ_TiposConceptoENUM) <> mSJ_TIPOS.SJ_TiposConceptoENUM.DESCUENTO_IMPOSITIVO Then
+                            Case mSJ_TIPOS.SJ_TiposConceptoGananciaENUM.SACNoRemunerativo
+                                If CType(_Sql_Reader("TIPO"), mSJ_TIPOS.SJ_TiposConceptoENUM) <> mSJ_TIPOS.SJ_TiposConceptoENUM.Descuento Then
                                     remuneracion_sac_sin_descuento(x_mes) += CDec(_Sql_Reader("MONTO"))
                                 Else
                                     remuneracion_sac_sin_descuento(x_mes) -= CDec(_Sql_Reader("MONTO"))
                                 End If
-                            Case mSJ_TIPOS.SJ_TiposConceptoGananciaENUM.JUBILACION
+                            Case mSJ_TIPOS.SJ_TiposConceptoGananciaENUM.RetencionJubilatoria
                                 If CBool(_Sql_Reader("PRORRATEAR_GANANCIAS")) = False Then
                                     ju(x_mes) += CDec(_Sql_Reader("MONTO"))
                                 Else
                                     ju_no_habitual(x_mes) += CDec(_Sql_Reader("MONTO"))
                                 End If
-                            Case mSJ_TIPOS.SJ_TiposConceptoGananciaENUM.OBRA_SOCIAL
+                            Case mSJ_TIPOS.SJ_TiposConceptoGananciaENUM.RetencionObraSocial
                                 If CBool(_Sql_Reader("PRORRATEAR_GANANCIAS")) = False Then
                                     os(x_mes) += CDec(_Sql_Reader("MONTO"))
                                 Else
                                     os_no_habitual(x_mes) += CDec(_Sql_Reader("MONTO"))
                                 End If
-                            Case mSJ_TIPOS.SJ_TiposConceptoGananciaENUM.CUOTA_SINDICAL
+                            Case mSJ_TIPOS.SJ_TiposConceptoGananciaENUM.RetencionSindical
                                 If CBool(_Sql_Reader("PRORRATEAR_GANANCIAS")) = False Then
                                     gr(x_mes) += CDec(_Sql_Reader("MONTO"))
                                 Else
                                     gr_no_habitual(x_mes) += CDec(_Sql_Reader("MONTO"))
                                 End If
-                            Case mSJ_TIPOS.SJ_TiposConceptoGananciaENUM.OTROS_DESCUENTOS
+                            Case mSJ_TIPOS.SJ_TiposConceptoGananciaENUM.RetencionObligatoriaOtros
                                 otros_descuentos(x_mes) += CDec(_Sql_Reader("MONTO"))
-                            Case mSJ_TIPOS.SJ_TiposConceptoGananciaENUM.DEDUCCION_ESPECIAL_INCREMENTADA_UNO_LEY20628
+                            Case mSJ_TIPOS.SJ_TiposConceptoGananciaENUM.IncrementoDeduccionEspecial
                                 incrementoDeduccionEspecial(x_mes) += CDec(_Sql_Reader("MONTO"))
-                            Case mSJ_TIPOS.SJ_TiposConceptoGananciaENUM.SEGURO_VIDA_ANUAL
-                            Case mSJ_TIPOS.SJ_TiposConceptoGananciaENUM.TOPE_SEGURO_DE_VIDA
-                            Case mSJ_TIPOS.SJ_TiposConceptoGananciaENUM.DEDUCCIONES_PERSONALES
-                            Case mSJ_TIPOS.SJ_TiposConceptoGananciaENUM.FALLO_CAJA
-                            Case mSJ_TIPOS.SJ_TiposConceptoGananciaENUM.REY
-                            Case mSJ_TIPOS.SJ_TiposConceptoGananciaENUM.COMPENSACION_GASTOS_TELETRABAJO
-                            Case mSJ_TIPOS.SJ_TiposConceptoGananciaENUM.RENTAS_DE_CUARTA_CATEGORIA
-                            Case mSJ_TIPOS.SJ_TiposConceptoGananciaENUM.AGUINALDO_PROVISORIO
-                            Case mSJ_TIPOS.SJ_TiposConceptoGananciaENUM.AJUSTE_REMUNERACION
-                            Case mSJ_TIPOS.SJ_TiposConceptoGananciaENUM.RENTAS_VITALICIAS_ALIMENTARIAS
-                            Case mSJ_TIPOS.SJ_TiposConceptoGananciaENUM.RENTAS_DE_QUINTA_CATEGORIA
                         End Select
                     End While
                     ' The reader is closed before the next month's command runs on this
@@ -732,7 +708,7 @@ Public Class ClassGanancias2021
         ' Buscamos el Tope Imposible tomando el Mes actual para las Liquidaciones sin TOPE HISTÓRICO
         ' Buscamos el Tope Imposible tomando el Mes actual para las Liquidaciones sin TOPE HISTÓRICO
         ' Buscamos el Tope Imposible tomando el Mes actual para las Liquidaciones sin TOPE HISTÓRICO
-        If tipo_liquidacion <> mSJ_TIPOS.TiposLiquidacionGananciasENUM.LIQUIDACIONES_FINALES Then
+        If tipo_liquidacion <> mSJ_TIPOS.TiposLiquidacionGananciasENUM.Final Then
             ' Final liquidations take the December row of the table; all others take the row for
             ' mes.
             mes_deducciones = mes
@@ -1110,7 +1086,7 @@ Public Class ClassGanancias2021
     ''' p_mes is used as an array index and as a Decimal divisor, so it must be 1 to 12; 0 makes the
     ''' mes divisions throw DivideByZeroException.
     ''' </summary>
-    Public Function Calcular(p_legajo As Int64, p_anio As Int16, p_mes As Int16, p_tipo_liquidacion As mSJ_TIPOS.TiposLiquidacionGananciasENUM, oCONCEPTOS As Collection) As Decimal
+    Public Function Calcular(p_legajo As Int64, p_anio As Int16, p_mes As Int16, p_tipo_liquidacion As mSJ_TIPOS.TiposLiquidacionGananciasENUM, oCONCEPTOS As Dictionary(Of Integer, ClassConceptoLiquidacion)) As Decimal
         anio = p_anio
         mes = p_mes
         legajo = p_legajo
@@ -1585,7 +1561,7 @@ Public Class ClassGanancias2021
         retencion_antes_del_tope_porcentaje_maximo = impuesto_determinado - retenciones_ganancias_del_ejercicio - retenciones_ganancias_del_ejercicio_empleadores - ajuste_ganancias_siguiente_ejercicio
 
         ' VERIFICAMOS SI TIPO DE EMPLEADOS TOPE MAXIMO PERMITIDO PARA DESCUENTO DEL SUELDO NETO MENSUAL SUJETO A IMPUESTO GANANCIAS, CASO EMPLEADOS DE ESCUELAS SOLO PUEDE GRAVAR EL 15% COMO MÁXIMO
-        If tipo_liquidacion = mSJ_TIPOS.TiposLiquidacionGananciasENUM.LIQUIDACIONES_ANUALES Then
+        If tipo_liquidacion = mSJ_TIPOS.TiposLiquidacionGananciasENUM.Anual Then
             ' The cap applies only to LIQUIDACIONES_ANUALES and equals remuneracion_sujeta_mensual
             ' × porcentaje_maximo_retenible / 100. For example, 200000 at 35 caps the withholding
             ' at 70000. A negative amount is below the cap and passes through unchanged.
@@ -1719,7 +1695,7 @@ Public Class ClassGanancias2021
 
         ' Monthly liquidations always report to 31 December. Others stop at the leaving date when
         ' one is set and falls within the year.
-        If tipo_liquidacion = mSJ_TIPOS.TiposLiquidacionGananciasENUM.LIQUIDACIONES_MENSUALES Then
+        If tipo_liquidacion = mSJ_TIPOS.TiposLiquidacionGananciasENUM.Nulo Then
             RESULTADO_FECHA_HASTA = DateSerial(anio, 12, 31)
         Else
             ' #12:00:00 AM# is the default Date value, taken here as no leaving date.
@@ -1900,9 +1876,9 @@ Public Class ClassGanancias2021
     ''' Runs a full calculation on a new instance as LIQUIDACIONES_ANUALES and returns only the
     ''' determined tax. This instance's fields are left untouched.
     ''' </summary>
-    Public Function Impuesto(legajo As Int64, anio As Int16, mes As Int16, tipo_liquidacion As mSJ_TIPOS.TiposLiquidacionGananciasENUM, oCONCEPTOS As Collection) As Decimal
+    Public Function Impuesto(legajo As Int64, anio As Int16, mes As Int16, tipo_liquidacion As mSJ_TIPOS.TiposLiquidacionGananciasENUM, oCONCEPTOS As Dictionary(Of Integer, ClassConceptoLiquidacion)) As Decimal
         Dim Clase As New ClassGanancias2021
-        Clase.Calcular(legajo, anio, mes, mSJ_TIPOS.TiposLiquidacionGananciasENUM.LIQUIDACIONES_ANUALES, oCONCEPTOS)
+        Clase.Calcular(legajo, anio, mes, mSJ_TIPOS.TiposLiquidacionGananciasENUM.Anual, oCONCEPTOS)
         Return Clase.RESULTADO_IMPUESTO_DETERMINADO
     End Function
 
@@ -1913,7 +1889,7 @@ Public Class ClassGanancias2021
     ''' </summary>
     Public Function IncrementoDeduccionEspecialUnoMensualLey20628_2021(legajo As Int64, anio As Int16, mes As Int16) As Decimal
         Dim Clase As New ClassGanancias2021
-        Clase.Calcular(legajo, anio, mes, mSJ_TIPOS.TiposLiquidacionGananciasENUM.LIQUIDACIONES_ANUALES, Nothing)
+        Clase.Calcular(legajo, anio, mes, mSJ_TIPOS.TiposLiquidacionGananciasENUM.Anual, Nothing)
         Return Clase.RESULTADO_INCREMENTO_DEDUCCION_ESPECIAL_UNO_LEY20628
     End Function
 

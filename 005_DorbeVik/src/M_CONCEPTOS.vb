@@ -9,19 +9,19 @@ Imports GalteMex.mSJ_TIPOS
 Public Module M_CONCEPTOS
 
     ''' <summary>
-    ''' Holds the concepts of the payslip being calculated, keyed by the code's decimal text. It
-    ''' must be set before any in-memory helper runs, because Contains and For Each on Nothing
+    ''' Holds the concepts of the payslip being calculated, keyed by the code. It
+    ''' must be set before any in-memory helper runs, because ContainsKey and For Each on Nothing
     ''' throw.
     ''' </summary>
-    Public ColeccionConceptosLiquidacion As Collection
+    Public ColeccionConceptosLiquidacion As Dictionary(Of Integer, ClassConceptoLiquidacion)
 
     ''' <summary>
-    ''' Reads one in-memory concept by code. Items must have been added with Codigo.ToString as
+    ''' Reads one in-memory concept by code. Items must have been added with Codigo as
     ''' their key, or the lookup misses.
     ''' </summary>
     Function CON(Codigo As Integer) As Decimal
 
-        If ColeccionConceptosLiquidacion.Contains(Codigo.ToString) Then
+        If ColeccionConceptosLiquidacion.ContainsKey(Codigo) Then
             CON = CType(ColeccionConceptosLiquidacion(Codigo.ToString), ClassConceptoLiquidacion).ValorMonto()
         Else
             ' Err.Raise throws, so the assignment below runs only when the caller resumes after
@@ -310,7 +310,7 @@ Public Module M_CONCEPTOS
     ''' </summary>
     Function TMNT() As Decimal
 
-        Return TMTIPO(SJ_TiposConceptoENUM.sj_remunerativo) - TMTIPO(SJ_TiposConceptoENUM.sj_descuento) + TMTIPO(SJ_TiposConceptoENUM.sj_sueldo_anual) + TMTIPO(SJ_TiposConceptoENUM.sj_no_remunerativo) + TMTIPO(SJ_TiposConceptoENUM.sj_remunerativo_dejo) + TMTIPO(SJ_TiposConceptoENUM.sj_asignacion_familiar) - TMTIPO(SJ_TiposConceptoENUM.sj_retencion)
+        Return TMTIPO(SJ_TiposConceptoENUM.Remunerativo) - TMTIPO(SJ_TiposConceptoENUM.Descuento) + TMTIPO(SJ_TiposConceptoENUM.SAC) + TMTIPO(SJ_TiposConceptoENUM.NoRemunerativo) + TMTIPO(SJ_TiposConceptoENUM.Redondeo) + TMTIPO(SJ_TiposConceptoENUM.AsignacionFamiliar) - TMTIPO(SJ_TiposConceptoENUM.Retencion)
 
     End Function
 
@@ -349,67 +349,67 @@ Public Module M_CONCEPTOS
     ''' </summary>
     Function TPRE(desde As String, hasta As String) As Decimal
 
-        Return TPTIPO(SJ_TiposConceptoENUM.sj_remunerativo, desde, hasta)
+        Return TPTIPO(SJ_TiposConceptoENUM.Remunerativo, desde, hasta)
 
     End Function
 
     Function TPDS(desde As String, hasta As String) As Decimal
 
-        Return TPTIPO(SJ_TiposConceptoENUM.sj_descuento, desde, hasta)
+        Return TPTIPO(SJ_TiposConceptoENUM.Descuento, desde, hasta)
 
     End Function
 
     Function TPSA(desde As String, hasta As String) As Decimal
 
-        Return TPTIPO(SJ_TiposConceptoENUM.sj_sueldo_anual, desde, hasta)
+        Return TPTIPO(SJ_TiposConceptoENUM.SAC, desde, hasta)
 
     End Function
 
     Function TPNR(desde As String, hasta As String) As Decimal
 
-        Return TPTIPO(SJ_TiposConceptoENUM.sj_no_remunerativo, desde, hasta)
+        Return TPTIPO(SJ_TiposConceptoENUM.NoRemunerativo, desde, hasta)
 
     End Function
 
     Function TPRD(desde As String, hasta As String) As Decimal
 
-        Return TPTIPO(SJ_TiposConceptoENUM.sj_remunerativo_dejo, desde, hasta)
+        Return TPTIPO(SJ_TiposConceptoENUM.Redondeo, desde, hasta)
 
     End Function
 
     Function TPAF(desde As String, hasta As String) As Decimal
 
-        Return TPTIPO(SJ_TiposConceptoENUM.sj_asignacion_familiar, desde, hasta)
+        Return TPTIPO(SJ_TiposConceptoENUM.AsignacionFamiliar, desde, hasta)
 
     End Function
 
     Function TPRT(desde As String, hasta As String) As Decimal
 
-        Return TPTIPO(SJ_TiposConceptoENUM.sj_retencion, desde, hasta)
+        Return TPTIPO(SJ_TiposConceptoENUM.Retencion, desde, hasta)
 
     End Function
 
     Function TPCT(desde As String, hasta As String) As Decimal
 
-        Return TPTIPO(SJ_TiposConceptoENUM.sj_contribucion, desde, hasta)
+        Return TPTIPO(SJ_TiposConceptoENUM.Contribucion, desde, hasta)
 
     End Function
 
     Function TPPS(desde As String, hasta As String) As Decimal
 
-        Return TPTIPO(SJ_TiposConceptoENUM.sj_presentismo, desde, hasta)
+        Return TPTIPO(SJ_TiposConceptoENUM.ProvisionSAC, desde, hasta)
 
     End Function
 
     Function TPNT(desde As String, hasta As String) As Decimal
 
-        Return TPTIPO(SJ_TiposConceptoENUM.sj_neto, desde, hasta)
+        Return TPTIPO(SJ_TiposConceptoENUM.Neto, desde, hasta)
 
     End Function
 
     Function TPOT(desde As String, hasta As String) As Decimal
 
-        Return TPTIPO(SJ_TiposConceptoENUM.sj_otros, desde, hasta)
+        Return TPTIPO(SJ_TiposConceptoENUM.Otro, desde, hasta)
 
     End Function
 
@@ -419,68 +419,68 @@ Public Module M_CONCEPTOS
     ''' </summary>
     Function TOTRE() As Decimal
 
-        Return TOTTIPO(SJ_TiposConceptoENUM.sj_remunerativo)
+        Return TOTTIPO(SJ_TiposConceptoENUM.Remunerativo)
 
     End Function
 
     Function TOTDS() As Decimal
 
-        Return TOTTIPO(SJ_TiposConceptoENUM.sj_descuento)
+        Return TOTTIPO(SJ_TiposConceptoENUM.Descuento)
 
     End Function
 
     Function TOTSA() As Decimal
 
-        Return TOTTIPO(SJ_TiposConceptoENUM.sj_sueldo_anual)
+        Return TOTTIPO(SJ_TiposConceptoENUM.SAC)
 
     End Function
 
     Function TOTNR() As Decimal
 
-        Return TOTTIPO(SJ_TiposConceptoENUM.sj_no_remunerativo)
+        Return TOTTIPO(SJ_TiposConceptoENUM.NoRemunerativo)
 
     End Function
 
     Function TOTRD() As Decimal
 
-        Return TOTTIPO(SJ_TiposConceptoENUM.sj_remunerativo_dejo)
+        Return TOTTIPO(SJ_TiposConceptoENUM.Redondeo)
 
     End Function
 
 
     Function TOTAF() As Decimal
 
-        Return TOTTIPO(SJ_TiposConceptoENUM.sj_asignacion_familiar)
+        Return TOTTIPO(SJ_TiposConceptoENUM.AsignacionFamiliar)
 
     End Function
 
     Function TOTRT() As Decimal
 
-        Return TOTTIPO(SJ_TiposConceptoENUM.sj_retencion)
+        Return TOTTIPO(SJ_TiposConceptoENUM.Retencion)
 
     End Function
 
     Function TOTCT() As Decimal
 
-        Return TOTTIPO(SJ_TiposConceptoENUM.sj_contribucion)
+        Return TOTTIPO(SJ_TiposConceptoENUM.Contribucion)
 
     End Function
 
     Function TOTPS() As Decimal
 
-        Return TOTTIPO(SJ_TiposConceptoENUM.sj_presentismo)
+        Return TOTTIPO(SJ_TiposConceptoENUM.ProvisionSAC)
 
     End Function
 
     Function TOTNT() As Decimal
 
-        Return TOTTIPO(SJ_TiposConceptoENUM.sj_neto)
+        Return TOTTIPO(SJ_TiposConceptoENUM.Neto)
 
     End Function
 
     Function TOTOT() As Decimal
 
-        Return TOTTIPO(SJ_TiposConceptoENUM.sj_otros)
+        Return TOTTIPO(SJ_TiposConceptoENUM.Otro)
 
     End Function
 
@@ -494,7 +494,7 @@ Public Module M_CONCEPTOS
 
         Dim suma As Decimal = 0
         ' Recorre todos los conceptos
-        For Each CLL As ClassConceptoLiquidacion In ColeccionConceptosLiquidacion
+        For Each CLL As ClassConceptoLiquidacion In ColeccionConceptosLiquidacion.Values
             If CLL.tipo = tipo Then
                 suma = suma + CLL.ValorMonto()
                 If FALLA_CALCULO Then Return Decimal.MinValue
@@ -513,7 +513,7 @@ Public Module M_CONCEPTOS
     ''' </summary>
     Function NETO() As Decimal
 
-        Return TOTTIPO(SJ_TiposConceptoENUM.sj_remunerativo) - TOTTIPO(SJ_TiposConceptoENUM.sj_descuento) + TOTTIPO(SJ_TiposConceptoENUM.sj_sueldo_anual) + TOTTIPO(SJ_TiposConceptoENUM.sj_no_remunerativo) + TOTTIPO(SJ_TiposConceptoENUM.sj_remunerativo_dejo) + TOTTIPO(SJ_TiposConceptoENUM.sj_asignacion_familiar) - TOTTIPO(SJ_TiposConceptoENUM.sj_retencion)
+        Return TOTTIPO(SJ_TiposConceptoENUM.Remunerativo) - TOTTIPO(SJ_TiposConceptoENUM.Descuento) + TOTTIPO(SJ_TiposConceptoENUM.SAC) + TOTTIPO(SJ_TiposConceptoENUM.NoRemunerativo) + TOTTIPO(SJ_TiposConceptoENUM.Redondeo) + TOTTIPO(SJ_TiposConceptoENUM.AsignacionFamiliar) - TOTTIPO(SJ_TiposConceptoENUM.Retencion)
 
     End Function
 
@@ -523,7 +523,7 @@ Public Module M_CONCEPTOS
     ''' </summary>
     Function COMPROMISO() As Decimal
 
-        Return TOTTIPO(SJ_TiposConceptoENUM.sj_remunerativo) - TOTTIPO(SJ_TiposConceptoENUM.sj_descuento) + TOTTIPO(SJ_TiposConceptoENUM.sj_sueldo_anual) + TOTTIPO(SJ_TiposConceptoENUM.sj_no_remunerativo) + TOTTIPO(SJ_TiposConceptoENUM.sj_remunerativo_dejo) + TOTTIPO(SJ_TiposConceptoENUM.sj_asignacion_familiar) + TOTTIPO(SJ_TiposConceptoENUM.sj_contribucion) + TOTTIPO(SJ_TiposConceptoENUM.sj_presentismo)
+        Return TOTTIPO(SJ_TiposConceptoENUM.Remunerativo) - TOTTIPO(SJ_TiposConceptoENUM.Descuento) + TOTTIPO(SJ_TiposConceptoENUM.SAC) + TOTTIPO(SJ_TiposConceptoENUM.NoRemunerativo) + TOTTIPO(SJ_TiposConceptoENUM.Redondeo) + TOTTIPO(SJ_TiposConceptoENUM.AsignacionFamiliar) + TOTTIPO(SJ_TiposConceptoENUM.Contribucion) + TOTTIPO(SJ_TiposConceptoENUM.ProvisionSAC)
 
     End Function
 
@@ -534,7 +534,7 @@ Public Module M_CONCEPTOS
 
         Dim suma As Decimal = 0
         ' Recorre todos los conceptos
-        For Each CLL As ClassConceptoLiquidacion In ColeccionConceptosLiquidacion
+        For Each CLL As ClassConceptoLiquidacion In ColeccionConceptosLiquidacion.Values
             If CLL.tipo_sicoss = Tipo Then
                 suma += CLL.ValorCantidad
                 If FALLA_CALCULO Then Return 0
@@ -549,67 +549,67 @@ Public Module M_CONCEPTOS
     ''' </summary>
     Function TDJRE() As Decimal
 
-        Return TOTDJ(SJ_TiposDejosENUM.sj_dejo_remunerativo)
+        Return TOTDJ(SJ_TiposDejosENUM.Remunerativo)
 
     End Function
 
     Function TDJNR() As Decimal
 
-        Return TOTDJ(SJ_TiposDejosENUM.sj_dejo_no_remunerativo)
+        Return TOTDJ(SJ_TiposDejosENUM.Noremunerativo)
 
     End Function
 
     Function TDJSA() As Decimal
 
-        Return TOTDJ(SJ_TiposDejosENUM.sj_dejo_sueldo_anual)
+        Return TOTDJ(SJ_TiposDejosENUM.SAC)
 
     End Function
 
     Function TDJAPADHOS() As Decimal
 
-        Return TOTDJ(SJ_TiposDejosENUM.sj_dejo_descuento_aporte_adherentes_os)
+        Return TOTDJ(SJ_TiposDejosENUM.AporteAdherenteObraSocial)
 
     End Function
 
     Function TDJAPADHSF() As Decimal
 
-        Return TOTDJ(SJ_TiposDejosENUM.sj_dejo_descuento_aporte_adherentes_sfid)
+        Return TOTDJ(SJ_TiposDejosENUM.AporteAdherenteServicioFunebre)
 
     End Function
 
     Function TDJAPJU() As Decimal
 
-        Return TOTDJ(SJ_TiposDejosENUM.sj_dejo_descuento_aporte_jubilacion)
+        Return TOTDJ(SJ_TiposDejosENUM.AporteJubilatorio)
 
     End Function
 
     Function TDJAPOS() As Decimal
 
-        Return TOTDJ(SJ_TiposDejosENUM.sj_dejo_descuento_aporte_os)
+        Return TOTDJ(SJ_TiposDejosENUM.AporteObraSocial)
 
     End Function
 
     Function TDJAPSF() As Decimal
 
-        Return TOTDJ(SJ_TiposDejosENUM.sj_dejo_descuento_aporte_sfid)
+        Return TOTDJ(SJ_TiposDejosENUM.AporteServicioFunebre)
 
     End Function
 
     Function TDJOTRT() As Decimal
 
-        Return TOTDJ(SJ_TiposDejosENUM.sj_dejo_descuento_otras_retenciones)
+        Return TOTDJ(SJ_TiposDejosENUM.OtrasRetenciones)
 
     End Function
 
     Function TDJCTJU() As Decimal
 
-        Return TOTDJ(SJ_TiposDejosENUM.sj_dejo_contribucion_jubilacion)
+        Return TOTDJ(SJ_TiposDejosENUM.ContribucionJubilatoria)
 
     End Function
 
     Function TDJCTOS() As Decimal
 
-        Return TOTDJ(SJ_TiposDejosENUM.sj_dejo_contribucion_os)
+        Return TOTDJ(SJ_TiposDejosENUM.ContribucionObraSocial)
 
     End Function
 
@@ -621,9 +621,9 @@ Public Module M_CONCEPTOS
 
         Dim suma As Decimal = 0
         ' Recorre todos los conceptos
-        For Each CLL As ClassConceptoLiquidacion In ColeccionConceptosLiquidacion
+        For Each CLL As ClassConceptoLiquidacion In ColeccionConceptosLiquidacion.Values
             If CLL.tipo_dejos = pTipo_dejos Then
-                If CLL.tipo <> SJ_TiposConceptoENUM.sj_descuento Then
+                If CLL.tipo <> SJ_TiposConceptoENUM.Descuento Then
                     suma += CLL.ValorMonto
                 Else
                     suma -= CLL.ValorMonto
@@ -641,122 +641,122 @@ Public Module M_CONCEPTOS
     ''' </summary>
     Function TMRE(anio As Short, mes As Short) As Decimal
 
-        Return TMTIPO(anio, mes, SJ_TiposConceptoENUM.sj_remunerativo)
+        Return TMTIPO(anio, mes, SJ_TiposConceptoENUM.Remunerativo)
 
     End Function
 
     Function TMRE() As Decimal
 
-        Return TMTIPO(M_PERIODO.ANIO, M_PERIODO.MES, SJ_TiposConceptoENUM.sj_remunerativo)
+        Return TMTIPO(M_PERIODO.ANIO, M_PERIODO.MES, SJ_TiposConceptoENUM.Remunerativo)
 
     End Function
 
     Function TMDS(anio As Short, mes As Short) As Decimal
 
-        Return TMTIPO(anio, mes, SJ_TiposConceptoENUM.sj_descuento)
+        Return TMTIPO(anio, mes, SJ_TiposConceptoENUM.Descuento)
 
     End Function
 
     Function TMDS() As Decimal
 
-        Return TMTIPO(M_PERIODO.ANIO, M_PERIODO.MES, SJ_TiposConceptoENUM.sj_descuento)
+        Return TMTIPO(M_PERIODO.ANIO, M_PERIODO.MES, SJ_TiposConceptoENUM.Descuento)
 
     End Function
 
     Function TMSA(anio As Short, mes As Short) As Decimal
 
-        Return TMTIPO(anio, mes, SJ_TiposConceptoENUM.sj_sueldo_anual)
+        Return TMTIPO(anio, mes, SJ_TiposConceptoENUM.SAC)
 
     End Function
 
     Function TMSA() As Decimal
 
-        Return TMTIPO(M_PERIODO.ANIO, M_PERIODO.MES, SJ_TiposConceptoENUM.sj_sueldo_anual)
+        Return TMTIPO(M_PERIODO.ANIO, M_PERIODO.MES, SJ_TiposConceptoENUM.SAC)
 
     End Function
 
     Function TMNR(anio As Short, mes As Short) As Decimal
 
-        Return TMTIPO(anio, mes, SJ_TiposConceptoENUM.sj_no_remunerativo)
+        Return TMTIPO(anio, mes, SJ_TiposConceptoENUM.NoRemunerativo)
 
     End Function
 
     Function TMNR() As Decimal
 
-        Return TMTIPO(M_PERIODO.ANIO, M_PERIODO.MES, SJ_TiposConceptoENUM.sj_no_remunerativo)
+        Return TMTIPO(M_PERIODO.ANIO, M_PERIODO.MES, SJ_TiposConceptoENUM.NoRemunerativo)
 
     End Function
 
     Function TMRD(anio As Short, mes As Short) As Decimal
 
-        Return TMTIPO(anio, mes, SJ_TiposConceptoENUM.sj_remunerativo_dejo)
+        Return TMTIPO(anio, mes, SJ_TiposConceptoENUM.Redondeo)
 
     End Function
 
     Function TMRD() As Decimal
 
-        Return TMTIPO(M_PERIODO.ANIO, M_PERIODO.MES, SJ_TiposConceptoENUM.sj_remunerativo_dejo)
+        Return TMTIPO(M_PERIODO.ANIO, M_PERIODO.MES, SJ_TiposConceptoENUM.Redondeo)
 
     End Function
 
 
     Function TMAF(anio As Short, mes As Short) As Decimal
 
-        Return TMTIPO(anio, mes, SJ_TiposConceptoENUM.sj_asignacion_familiar)
+        Return TMTIPO(anio, mes, SJ_TiposConceptoENUM.AsignacionFamiliar)
 
     End Function
 
     Function TMAF() As Decimal
 
-        Return TMTIPO(M_PERIODO.ANIO, M_PERIODO.MES, SJ_TiposConceptoENUM.sj_asignacion_familiar)
+        Return TMTIPO(M_PERIODO.ANIO, M_PERIODO.MES, SJ_TiposConceptoENUM.AsignacionFamiliar)
 
     End Function
 
     Function TMRT(anio As Short, mes As Short) As Decimal
 
-        Return TMTIPO(anio, mes, SJ_TiposConceptoENUM.sj_retencion)
+        Return TMTIPO(anio, mes, SJ_TiposConceptoENUM.Retencion)
 
     End Function
 
     Function TMRT() As Decimal
 
-        Return TMTIPO(M_PERIODO.ANIO, M_PERIODO.MES, SJ_TiposConceptoENUM.sj_retencion)
+        Return TMTIPO(M_PERIODO.ANIO, M_PERIODO.MES, SJ_TiposConceptoENUM.Retencion)
 
     End Function
 
     Function TMCT(anio As Short, mes As Short) As Decimal
 
-        Return TMTIPO(anio, mes, SJ_TiposConceptoENUM.sj_contribucion)
+        Return TMTIPO(anio, mes, SJ_TiposConceptoENUM.Contribucion)
 
     End Function
 
     Function TMCT() As Decimal
 
-        Return TMTIPO(M_PERIODO.ANIO, M_PERIODO.MES, SJ_TiposConceptoENUM.sj_contribucion)
+        Return TMTIPO(M_PERIODO.ANIO, M_PERIODO.MES, SJ_TiposConceptoENUM.Contribucion)
 
     End Function
 
     Function TMPS(anio As Short, mes As Short) As Decimal
 
-        Return TMTIPO(anio, mes, SJ_TiposConceptoENUM.sj_presentismo)
+        Return TMTIPO(anio, mes, SJ_TiposConceptoENUM.ProvisionSAC)
 
     End Function
 
     Function TMPS() As Decimal
 
-        Return TMTIPO(M_PERIODO.ANIO, M_PERIODO.MES, SJ_TiposConceptoENUM.sj_presentismo)
+        Return TMTIPO(M_PERIODO.ANIO, M_PERIODO.MES, SJ_TiposConceptoENUM.ProvisionSAC)
 
     End Function
 
     Function TMOT(anio As Short, mes As Short) As Decimal
 
-        Return TMTIPO(anio, mes, SJ_TiposConceptoENUM.sj_otros)
+        Return TMTIPO(anio, mes, SJ_TiposConceptoENUM.Otro)
 
     End Function
 
     Function TMOT() As Decimal
 
-        Return TMTIPO(M_PERIODO.ANIO, M_PERIODO.MES, SJ_TiposConceptoENUM.sj_otros)
+        Return TMTIPO(M_PERIODO.ANIO, M_PERIODO.MES, SJ_TiposConceptoENUM.Otro)
 
     End Function
 
@@ -814,7 +814,7 @@ Public Module M_CONCEPTOS
         Dim Ri_Maxima_Sin_Topes_Sin_Redondeo As Decimal = 0
 
         ' Recorre todos los conceptos
-        For Each clc As ClassConceptoLiquidacion In ColeccionConceptosLiquidacion
+        For Each clc As ClassConceptoLiquidacion In ColeccionConceptosLiquidacion.Values
             If clc.tipo_sicoss = 10 Or
                 clc.tipo_sicoss = 12 Or
                 clc.tipo_sicoss = 13 Or
@@ -822,7 +822,7 @@ Public Module M_CONCEPTOS
                 clc.tipo_sicoss = 18 Or
                 clc.tipo_sicoss = 3 Then
                 If clc.sicoss_ri(i) Then
-                    If clc.tipo <> SJ_TiposConceptoENUM.sj_descuento Then
+                    If clc.tipo <> SJ_TiposConceptoENUM.Descuento Then
                         Ri_Maxima_Sin_Topes_Sin_Redondeo += clc.ValorMonto()
                     Else
                         Ri_Maxima_Sin_Topes_Sin_Redondeo -= clc.ValorMonto()
@@ -846,10 +846,10 @@ Public Module M_CONCEPTOS
         Dim Ri_Maxima_Sin_Topes_Sin_Redondeo As Decimal = 0
 
         ' Recorre todos los conceptos
-        For Each clc As ClassConceptoLiquidacion In ColeccionConceptosLiquidacion
+        For Each clc As ClassConceptoLiquidacion In ColeccionConceptosLiquidacion.Values
             If clc.tipo_sicoss = 11 Then
                 If clc.sicoss_ri(i) Then
-                    If clc.tipo <> SJ_TiposConceptoENUM.sj_descuento Then
+                    If clc.tipo <> SJ_TiposConceptoENUM.Descuento Then
                         Ri_Maxima_Sin_Topes_Sin_Redondeo += clc.ValorMonto()
                     Else
                         Ri_Maxima_Sin_Topes_Sin_Redondeo -= clc.ValorMonto()
@@ -871,10 +871,10 @@ Public Module M_CONCEPTOS
         Dim Ri_Maxima_Sin_Topes_Sin_Redondeo As Decimal = 0
 
         ' Recorre todos los conceptos
-        For Each clc As ClassConceptoLiquidacion In ColeccionConceptosLiquidacion
+        For Each clc As ClassConceptoLiquidacion In ColeccionConceptosLiquidacion.Values
             If clc.tipo_sicoss = 14 Then
                 If clc.sicoss_ri(i) Then
-                    If clc.tipo <> SJ_TiposConceptoENUM.sj_descuento Then
+                    If clc.tipo <> SJ_TiposConceptoENUM.Descuento Then
                         Ri_Maxima_Sin_Topes_Sin_Redondeo += clc.ValorMonto()
                     Else
                         Ri_Maxima_Sin_Topes_Sin_Redondeo -= clc.ValorMonto()
@@ -896,10 +896,10 @@ Public Module M_CONCEPTOS
         Dim Ri_Maxima_Sin_Topes_Sin_Redondeo As Decimal = 0
 
         ' Recorre todos los conceptos
-        For Each clc As ClassConceptoLiquidacion In ColeccionConceptosLiquidacion
+        For Each clc As ClassConceptoLiquidacion In ColeccionConceptosLiquidacion.Values
             If clc.tipo_sicoss = 32 Then
                 If clc.sicoss_ri(i) Then
-                    If clc.tipo <> SJ_TiposConceptoENUM.sj_descuento Then
+                    If clc.tipo <> SJ_TiposConceptoENUM.Descuento Then
                         Ri_Maxima_Sin_Topes_Sin_Redondeo += clc.ValorMonto()
                     Else
                         Ri_Maxima_Sin_Topes_Sin_Redondeo -= clc.ValorMonto()
@@ -921,10 +921,10 @@ Public Module M_CONCEPTOS
         Dim Ri_Maxima_Sin_Topes_Sin_Redondeo As Decimal = 0
 
         ' Recorre todos los conceptos
-        For Each clc As ClassConceptoLiquidacion In ColeccionConceptosLiquidacion
+        For Each clc As ClassConceptoLiquidacion In ColeccionConceptosLiquidacion.Values
             If clc.tipo_sicoss = 0 Then
                 If clc.sicoss_ri(i) Then
-                    If clc.tipo <> SJ_TiposConceptoENUM.sj_descuento Then
+                    If clc.tipo <> SJ_TiposConceptoENUM.Descuento Then
                         Ri_Maxima_Sin_Topes_Sin_Redondeo += clc.ValorMonto()
                     Else
                         Ri_Maxima_Sin_Topes_Sin_Redondeo -= clc.ValorMonto()
@@ -955,7 +955,7 @@ Public Module M_CONCEPTOS
             ' saved row. The join to SJ_LIQUIDACIONES_RECIBOS keeps only rows whose payslip header
             ' exists. i is spliced into the column name, so it must name an existing
             ' SICOSS_TIPOREM column (1 to 9 in TMRISU's select list), or the query fails.
-            Sentencia = "SELECT SUM(MONTO * CASE WHEN SJ_TABLA_CONCEPTOS.TIPO = " + CType(SJ_TiposConceptoENUM.sj_descuento, Byte).ToString + " THEN -1 ELSE 1 END) AS SUMA_MONTO " +
+            Sentencia = "SELECT SUM(MONTO * CASE WHEN SJ_TABLA_CONCEPTOS.TIPO = " + CType(SJ_TiposConceptoENUM.Descuento, Byte).ToString + " THEN -1 ELSE 1 END) AS SUMA_MONTO " +
                                 "FROM SJ_LIQUIDACIONES_RECIBOS_CONCEPTOS INNER JOIN " +
                                     "SJ_LIQUIDACIONES_RECIBOS ON SJ_LIQUIDACIONES_RECIBOS.REGISTRO_CUIT = SJ_LIQUIDACIONES_RECIBOS_CONCEPTOS.REGISTRO_CUIT AND " +
                                         "SJ_LIQUIDACIONES_RECIBOS.ANIO = SJ_LIQUIDACIONES_RECIBOS_CONCEPTOS.ANIO AND " +
@@ -1004,7 +1004,7 @@ Public Module M_CONCEPTOS
         Using Conexion As New SqlClient.SqlConnection(CADENA_CONEXION_SQLSERVER)
             Conexion.Open()
             Dim Sentencia As String
-            Sentencia = "SELECT SUM(MONTO * CASE WHEN SJ_TABLA_CONCEPTOS.TIPO = " + CType(SJ_TiposConceptoENUM.sj_descuento, Byte).ToString + " THEN -1 ELSE 1 END) AS SUMA_MONTO " +
+            Sentencia = "SELECT SUM(MONTO * CASE WHEN SJ_TABLA_CONCEPTOS.TIPO = " + CType(SJ_TiposConceptoENUM.Descuento, Byte).ToString + " THEN -1 ELSE 1 END) AS SUMA_MONTO " +
                                 "FROM SJ_LIQUIDACIONES_RECIBOS_CONCEPTOS INNER JOIN " +
                                     "SJ_LIQUIDACIONES_RECIBOS ON SJ_LIQUIDACIONES_RECIBOS.REGISTRO_CUIT = SJ_LIQUIDACIONES_RECIBOS_CONCEPTOS.REGISTRO_CUIT AND " +
                                         "SJ_LIQUIDACIONES_RECIBOS.ANIO = SJ_LIQUIDACIONES_RECIBOS_CONCEPTOS.ANIO AND " +
@@ -1051,7 +1051,7 @@ Public Module M_CONCEPTOS
         Using Conexion As New SqlClient.SqlConnection(CADENA_CONEXION_SQLSERVER)
             Conexion.Open()
             Dim Sentencia As String
-            Sentencia = "SELECT SUM(MONTO * CASE WHEN SJ_TABLA_CONCEPTOS.TIPO = " + CType(SJ_TiposConceptoENUM.sj_descuento, Byte).ToString + " THEN -1 ELSE 1 END) AS SUMA_MONTO " +
+            Sentencia = "SELECT SUM(MONTO * CASE WHEN SJ_TABLA_CONCEPTOS.TIPO = " + CType(SJ_TiposConceptoENUM.Descuento, Byte).ToString + " THEN -1 ELSE 1 END) AS SUMA_MONTO " +
                                 "FROM SJ_LIQUIDACIONES_RECIBOS_CONCEPTOS INNER JOIN " +
                                     "SJ_LIQUIDACIONES_RECIBOS ON SJ_LIQUIDACIONES_RECIBOS.REGISTRO_CUIT = SJ_LIQUIDACIONES_RECIBOS_CONCEPTOS.REGISTRO_CUIT AND " +
                                         "SJ_LIQUIDACIONES_RECIBOS.ANIO = SJ_LIQUIDACIONES_RECIBOS_CONCEPTOS.ANIO AND " +
@@ -1121,7 +1121,7 @@ Public Module M_CONCEPTOS
                             CType(Lector("tipo_sicoss"), Byte) = 13 Or
                             CType(Lector("tipo_sicoss"), Byte) = 17 Or
                             CType(Lector("tipo_sicoss"), Byte) = 18) Then
-                        If CType(Lector("tipo"), Byte) <> SJ_TiposConceptoENUM.sj_descuento Then
+                        If CType(Lector("tipo"), Byte) <> SJ_TiposConceptoENUM.Descuento Then
                             momentrem = Lector("monto")
                         Else
                             momentrem = -CDec(Lector("monto"))
@@ -1158,7 +1158,7 @@ Public Module M_CONCEPTOS
                 Do While Lector.Read
                     If CType(Lector("sicoss_tiporem" & i), Boolean) And (
                             CType(Lector("tipo_sicoss"), Byte) = 11) Then
-                        If CType(Lector("tipo"), Byte) <> SJ_TiposConceptoENUM.sj_descuento Then
+                        If CType(Lector("tipo"), Byte) <> SJ_TiposConceptoENUM.Descuento Then
                             momentrem = Lector("monto")
                         Else
                             momentrem = -CDec(Lector("monto"))
@@ -1195,7 +1195,7 @@ Public Module M_CONCEPTOS
                 Do While Lector.Read
                     If CType(Lector("sicoss_tiporem" & i), Boolean) And (
                             CType(Lector("tipo_sicoss"), Byte) = 14) Then
-                        If CType(Lector("tipo"), Byte) <> SJ_TiposConceptoENUM.sj_descuento Then
+                        If CType(Lector("tipo"), Byte) <> SJ_TiposConceptoENUM.Descuento Then
                             momentrem = Lector("monto")
                         Else
                             momentrem = -CDec(Lector("monto"))
@@ -1232,7 +1232,7 @@ Public Module M_CONCEPTOS
                 Do While Lector.Read
                     If CType(Lector("sicoss_tiporem" & i), Boolean) And (
                             CType(Lector("tipo_sicoss"), Byte) = 0) Then
-                        If CType(Lector("tipo"), Byte) <> SJ_TiposConceptoENUM.sj_descuento Then
+                        If CType(Lector("tipo"), Byte) <> SJ_TiposConceptoENUM.Descuento Then
                             momentrem = Lector("monto")
                         Else
                             momentrem = -CDec(Lector("monto"))
@@ -1293,7 +1293,7 @@ Public Module M_CONCEPTOS
         Using Conexion As New SqlClient.SqlConnection(CADENA_CONEXION_SQLSERVER)
             Conexion.Open()
             Dim Sentencia As String
-            Sentencia = "SELECT SUM(CASE WHEN TIPO <> " + CType(SJ_TiposConceptoENUM.sj_descuento, Byte).ToString + " THEN MONTO ELSE -1 * MONTO END) FROM SJ_LIQUIDACIONES_RECIBOS_CONCEPTOS " +
+            Sentencia = "SELECT SUM(CASE WHEN TIPO <> " + CType(SJ_TiposConceptoENUM.Descuento, Byte).ToString + " THEN MONTO ELSE -1 * MONTO END) FROM SJ_LIQUIDACIONES_RECIBOS_CONCEPTOS " +
                         "WHERE REGISTRO_CUIT = " + REGISTRO_CUIT.ToString + " AND ANIO = " + M_PERIODO.ANIO.ToString + " AND MES = " + M_PERIODO.MES.ToString + " AND LEGAJO = " + M_LEGAJOS.LEGAJO.ToString + " AND " +
                         "CODIGO_CUENTA = " + codigo_cuenta.ToString
             Using Comando As New SqlClient.SqlCommand(Sentencia, Conexion)
@@ -1317,7 +1317,7 @@ Public Module M_CONCEPTOS
     Function TCTA(codigo_cuenta As Integer) As Decimal
 
         Dim suma As Decimal = 0
-        For Each clc As ClassConceptoLiquidacion In ColeccionConceptosLiquidacion
+        For Each clc As ClassConceptoLiquidacion In ColeccionConceptosLiquidacion.Values
             If clc.Activo AndAlso
                 Not IsDBNull(clc.codigo_cuenta) Then
                 ' The stored account code is converted to Integer before the comparison.

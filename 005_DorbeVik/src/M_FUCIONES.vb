@@ -1,7 +1,7 @@
 Imports GalteMex.mSJ_TIPOS
 Imports System.Data.SqlClient
 Imports GalteMex
-Module M_FUCIONES
+Public Module M_FUCIONES
     Public Const SI As Boolean = True
     Public Const NO As Boolean = False
 

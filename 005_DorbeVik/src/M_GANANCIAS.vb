@@ -1,7 +1,7 @@
 Imports GalteMex.mSJ_TIPOS
 Imports System.Data.SqlClient
 Imports GalteMex
-Module M_GANANCIAS
+Public Module M_GANANCIAS
     '_______________________________________________________________________________
     '
     ' RTGA: Retencion Ganancias normal
@@ -10,11 +10,11 @@ Module M_GANANCIAS
     Public Function RTGA() As Decimal
         ' Uses the current LEGAJO, ANIO and MES and the concepts of the settlement in progress.
         Dim obj As New ClassGanancias
-        Return obj.Calcular(LEGAJO, ANIO, MES, TiposLiquidacionGananciasENUM.Normal, ColeccionConceptosLiquidacion)
+        Return obj.Calcular(LEGAJO, ANIO, MES, TiposLiquidacionGananciasENUM.Nulo, ColeccionConceptosLiquidacion)
     End Function
     Public Function IMGA(p_anio As Int16, p_mes As Int16) As Decimal
         Dim obj As New ClassGanancias
-        Return obj.Impuesto(LEGAJO, p_anio, p_mes, TiposLiquidacionGananciasENUM.Normal, ColeccionConceptosLiquidacion)
+        Return obj.Impuesto(LEGAJO, p_anio, p_mes, TiposLiquidacionGananciasENUM.Nulo, ColeccionConceptosLiquidacion)
     End Function
     '_______________________________________________________________________________
     '
@@ -26,7 +26,7 @@ Module M_GANANCIAS
         ' year and with no concept collection. Later months return 0.
         If MES <= 3 Then ' Este concepto sólo puede aparecer en Marzo, la primera liquidación donde se lo debe realizar
             Dim obj As New ClassGanancias2021
-            Return obj.Calcular(LEGAJO, ANIO - 1, 12, TiposLiquidacionGananciasENUM.EjercicioAnual, Nothing)
+            Return obj.Calcular(LEGAJO, ANIO - 1, 12, TiposLiquidacionGananciasENUM.Anual, Nothing)
         Else
             Return 0
         End If
@@ -108,7 +108,7 @@ Module M_GANANCIAS
         consulta =
          "
       SELECT 
-      SUM(CASE WHEN TIPO <> " & mSJ_TIPOS.ConceptoTipoGananciasENUM.BAJA & " THEN MONTO ELSE -MONTO END) 
+      SUM(CASE WHEN TIPO <> " & mSJ_TIPOS.SJ_TiposConceptoENUM.Descuento & " THEN MONTO ELSE -MONTO END) 
       FROM SJ_LIQUIDACIONES_RECIBOS_CONCEPTOS 
       WHERE 
       REGISTRO_CUIT = @REGISTRO_CUIT AND 

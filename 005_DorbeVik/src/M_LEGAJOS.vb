@@ -467,9 +467,9 @@ Public Module M_LEGAJOS
         Using sConn As New SqlConnection(CADENA_CONEXION_SQLSERVER)
             sConn.Open()
             Dim ledad_hijo_se As Short, ledad_hijo_ce As Short, lconstancia_finalizacion As Boolean
-            ledad_hijo_se = get_SJ_EDAD_HIJO_SE(REGISTRO_CUIT)
-            ledad_hijo_ce = get_SJ_EDAD_HIJO_CE(REGISTRO_CUIT)
-            lconstancia_finalizacion = get_SJ_CONSTANCIA_FINALIZACION(REGISTRO_CUIT)
+            ledad_hijo_se = SJ_EDAD_HIJO_SE(REGISTRO_CUIT)
+            ledad_hijo_ce = SJ_EDAD_HIJO_CE(REGISTRO_CUIT)
+            lconstancia_finalizacion = SJ_CONSTANCIA_FINALIZACION(REGISTRO_CUIT)
             ' The ALTA cutoff is the last day of the period month: DateSerial with day 0 of month
             ' MES + 1 gives it, e.g. MES 4 gives 30 April and MES 12 gives 31 December of the same
             ' year. The yyyyMMdd form makes the text comparison follow date order.
@@ -488,16 +488,16 @@ Public Module M_LEGAJOS
                         lhijosN = lhijosN + 1
                     Else
                         If ledad <= ledad_hijo_ce AndAlso sRd("estudio").ToString <> "" And CByte(sRd("tipo_constancia_escolar")) <> 0 Then
-                            If CShort(sRd("anio_lectivo")) > get_SJ_ANIO_LECTIVO(REGISTRO_CUIT) Then
+                            If CShort(sRd("anio_lectivo")) > SJ_ANIO_LECTIVO(REGISTRO_CUIT) Then
                                 lhijosN = lhijosN + 1
                             Else
                                 ' In the configured school year, type 1 counts only while the
                                 ' finalization flag is off, and type 2 counts regardless of the
                                 ' flag.
-                                If CShort(sRd("anio_lectivo")) = get_SJ_ANIO_LECTIVO(REGISTRO_CUIT) AndAlso CByte(sRd("tipo_constancia_escolar")) = 1 And lconstancia_finalizacion = False Then
+                                If CShort(sRd("anio_lectivo")) = SJ_ANIO_LECTIVO(REGISTRO_CUIT) AndAlso CByte(sRd("tipo_constancia_escolar")) = 1 And lconstancia_finalizacion = False Then
                                     lhijosN = lhijosN + 1
                                 Else
-                                    If CShort(sRd("anio_lectivo")) = get_SJ_ANIO_LECTIVO(REGISTRO_CUIT) AndAlso CByte(sRd("tipo_constancia_escolar")) = 2 Then
+                                    If CShort(sRd("anio_lectivo")) = SJ_ANIO_LECTIVO(REGISTRO_CUIT) AndAlso CByte(sRd("tipo_constancia_escolar")) = 2 Then
                                         lhijosN = lhijosN + 1
                                     End If
                                 End If
@@ -537,12 +537,12 @@ Public Module M_LEGAJOS
         Dim lnutretotal As Integer = 0
         Dim ledad_hijo_se As Short, ledad_hijo_ce As Short, ledad_estudia_fn_desde As Short, ledad_estudia_fn_hasta As Short, ledad_no_estudia_fn_hasta As Short, ledad_estudia_fn_hasta_con_constancia As Short
         Dim lresultado As Integer
-        ledad_hijo_se = get_SJ_EDAD_HIJO_SE(REGISTRO_CUIT)
-        ledad_hijo_ce = get_SJ_EDAD_HIJO_CE(REGISTRO_CUIT)
-        ledad_estudia_fn_desde = get_SJ_EDAD_GENERA_FN_DESDE(REGISTRO_CUIT)
-        ledad_estudia_fn_hasta = get_SJ_EDAD_GENERA_FN_HASTA(REGISTRO_CUIT)
-        ledad_no_estudia_fn_hasta = get_SJ_EDAD_COBRA_FN_NO_ESTUDIA(REGISTRO_CUIT)
-        ledad_estudia_fn_hasta_con_constancia = get_SJ_EDAD_COBRA_FN_ESTUDIA(REGISTRO_CUIT)
+        ledad_hijo_se = SJ_EDAD_HIJO_SE(REGISTRO_CUIT)
+        ledad_hijo_ce = SJ_EDAD_HIJO_CE(REGISTRO_CUIT)
+        ledad_estudia_fn_desde = SJ_EDAD_GENERA_FN_DESDE(REGISTRO_CUIT)
+        ledad_estudia_fn_hasta = SJ_EDAD_GENERA_FN_HASTA(REGISTRO_CUIT)
+        ledad_no_estudia_fn_hasta = SJ_EDAD_COBRA_FN_NO_ESTUDIA(REGISTRO_CUIT)
+        ledad_estudia_fn_hasta_con_constancia = SJ_EDAD_COBRA_FN_ESTUDIA(REGISTRO_CUIT)
         Dim contadorN As Integer = 0, contadorNT As Integer = 0
         ' A prenatal case counts as one in contadorN from the start, so it lowers the reduction
         ' applied at the end by one.
@@ -570,13 +570,13 @@ Public Module M_LEGAJOS
                     ' the same year, it is valid as type 1 only while the finalization flag is
                     ' off, and always valid as type 2.
                     If ledad <= ledad_hijo_ce AndAlso CByte(sRd("tipo_constancia_escolar")) <> 0 Then 'hay constancia IES
-                        If CShort(sRd("anio_lectivo")) > get_SJ_ANIO_LECTIVO(REGISTRO_CUIT) Then
+                        If CShort(sRd("anio_lectivo")) > SJ_ANIO_LECTIVO(REGISTRO_CUIT) Then
                             constancia_escolar_con_certificado = True
                         Else
-                            If CShort(sRd("anio_lectivo")) = get_SJ_ANIO_LECTIVO(REGISTRO_CUIT) AndAlso CByte(sRd("tipo_constancia_escolar")) = 1 And get_SJ_CONSTANCIA_FINALIZACION(REGISTRO_CUIT) = False Then
+                            If CShort(sRd("anio_lectivo")) = SJ_ANIO_LECTIVO(REGISTRO_CUIT) AndAlso CByte(sRd("tipo_constancia_escolar")) = 1 And SJ_CONSTANCIA_FINALIZACION(REGISTRO_CUIT) = False Then
                                 constancia_escolar_con_certificado = True
                             Else
-                                If CShort(sRd("anio_lectivo")) = get_SJ_ANIO_LECTIVO(REGISTRO_CUIT) AndAlso CByte(sRd("tipo_constancia_escolar")) = 2 Then
+                                If CShort(sRd("anio_lectivo")) = SJ_ANIO_LECTIVO(REGISTRO_CUIT) AndAlso CByte(sRd("tipo_constancia_escolar")) = 2 Then
                                     constancia_escolar_con_certificado = True
                                 End If
                             End If
@@ -630,7 +630,7 @@ Public Module M_LEGAJOS
     Public Function HIJOSPREN(Optional grupo_familiar As Integer = Int32.MinValue) As Short
         Dim lhijosN As Short = 0
         Dim ledad_hijo_ie As Short
-        ledad_hijo_ie = get_SJ_EDAD_ESCOLARIDAD_INFERIOR(REGISTRO_CUIT)
+        ledad_hijo_ie = SJ_EDAD_ESCOLARIDAD_INFERIOR(REGISTRO_CUIT)
         Using sConn As New SqlConnection(CADENA_CONEXION_SQLSERVER)
             sConn.Open()
             Using sCmd As New SqlCommand("SELECT * FROM SJ_TABLA_LEGAJOS_FAMILIARES WHERE REGISTRO_CUIT = " & REGISTRO_CUIT & " AND LEGAJO = " & LEGAJO & " AND ACTIVO = 1 AND (GRUPO_FAMILIAR = " & grupo_familiar & " OR " & IIf(grupo_familiar = Int32.MinValue, "1 = 1", "1 = 0").ToString & ") AND NOT FECHA_NACIMIENTO IS NULL AND (PARENTESCO = 'HIJO' OR PARENTESCO = 'FAMILIAR A CARGO') AND SALUD = 'NORMAL' AND ESTUDIO = 'PREESCOLAR' AND TIPO_CONSTANCIA_ESCOLAR <> 0 AND ALTA <= '" & Format(DateSerial(M_PERIODO.ANIO, M_PERIODO.MES + 1, 0), "yyyyMMdd") & "'", sConn)
@@ -638,16 +638,16 @@ Public Module M_LEGAJOS
                 sRd = sCmd.ExecuteReader
                 While sRd.Read
                     If CalculaEdad(CDate(sRd("FECHA_NACIMIENTO")), M_PERIODO.LIQD) <= ledad_hijo_ie Then
-                        If CShort(sRd("anio_lectivo")) > get_SJ_ANIO_LECTIVO(REGISTRO_CUIT) Then
+                        If CShort(sRd("anio_lectivo")) > SJ_ANIO_LECTIVO(REGISTRO_CUIT) Then
                             lhijosN = lhijosN + 1
                         Else
                             ' Unlike HIJOSN, in the configured school year any non-zero
                             ' certificate type counts while the finalization flag is off. Type 2
                             ' then counts even with the flag on.
-                            If CShort(sRd("anio_lectivo")) = get_SJ_ANIO_LECTIVO(REGISTRO_CUIT) AndAlso get_SJ_CONSTANCIA_FINALIZACION(REGISTRO_CUIT) = False Then
+                            If CShort(sRd("anio_lectivo")) = SJ_ANIO_LECTIVO(REGISTRO_CUIT) AndAlso SJ_CONSTANCIA_FINALIZACION(REGISTRO_CUIT) = False Then
                                 lhijosN = lhijosN + 1
                             Else
-                                If CShort(sRd("anio_lectivo")) = get_SJ_ANIO_LECTIVO(REGISTRO_CUIT) AndAlso CByte(sRd("tipo_constancia_escolar")) = 2 Then
+                                If CShort(sRd("anio_lectivo")) = SJ_ANIO_LECTIVO(REGISTRO_CUIT) AndAlso CByte(sRd("tipo_constancia_escolar")) = 2 Then
                                     lhijosN = lhijosN + 1
                                 End If
                             End If
@@ -672,13 +672,13 @@ Public Module M_LEGAJOS
                 sRd = sCmd.ExecuteReader
                 While sRd.Read
                     CalculaEdad(CDate(sRd("FECHA_NACIMIENTO")), M_PERIODO.LIQD)
-                    If CShort(sRd("anio_lectivo")) > get_SJ_ANIO_LECTIVO(REGISTRO_CUIT) Then
+                    If CShort(sRd("anio_lectivo")) > SJ_ANIO_LECTIVO(REGISTRO_CUIT) Then
                         lhijosIN = lhijosIN + 1
                     Else
-                        If CShort(sRd("anio_lectivo")) = get_SJ_ANIO_LECTIVO(REGISTRO_CUIT) AndAlso get_SJ_CONSTANCIA_FINALIZACION(REGISTRO_CUIT) = False Then
+                        If CShort(sRd("anio_lectivo")) = SJ_ANIO_LECTIVO(REGISTRO_CUIT) AndAlso SJ_CONSTANCIA_FINALIZACION(REGISTRO_CUIT) = False Then
                             lhijosIN = lhijosIN + 1
                         Else
-                            If CShort(sRd("anio_lectivo")) = get_SJ_ANIO_LECTIVO(REGISTRO_CUIT) AndAlso CByte(sRd("tipo_constancia_escolar")) = 2 Then
+                            If CShort(sRd("anio_lectivo")) = SJ_ANIO_LECTIVO(REGISTRO_CUIT) AndAlso CByte(sRd("tipo_constancia_escolar")) = 2 Then
                                 lhijosIN = lhijosIN + 1
                             End If
                         End If
@@ -698,7 +698,7 @@ Public Module M_LEGAJOS
     Public Function HIJOSPRIN(Optional grupo_familiar As Integer = Int32.MinValue) As Short
         Dim lhijosN As Short = 0
         Dim ledad_hijo_ie As Short
-        ledad_hijo_ie = get_SJ_EDAD_ESCOLARIDAD_INFERIOR(REGISTRO_CUIT)
+        ledad_hijo_ie = SJ_EDAD_ESCOLARIDAD_INFERIOR(REGISTRO_CUIT)
         Using sConn As New SqlConnection(CADENA_CONEXION_SQLSERVER)
             sConn.Open()
             Using sCmd As New SqlCommand("SELECT * FROM SJ_TABLA_LEGAJOS_FAMILIARES WHERE REGISTRO_CUIT = " & REGISTRO_CUIT & " AND LEGAJO = " & LEGAJO & " AND ACTIVO = 1 AND (GRUPO_FAMILIAR = " & grupo_familiar & " OR " & IIf(grupo_familiar = Int32.MinValue, "1 = 1", "1 = 0").ToString & ") AND NOT FECHA_NACIMIENTO IS NULL AND (PARENTESCO = 'HIJO' OR PARENTESCO = 'FAMILIAR A CARGO') AND SALUD = 'NORMAL' AND ESTUDIO = 'PRIMARIA' AND TIPO_CONSTANCIA_ESCOLAR <> 0 AND ALTA <= '" & Format(DateSerial(M_PERIODO.ANIO, M_PERIODO.MES + 1, 0), "yyyyMMdd") & "'", sConn)
@@ -706,13 +706,13 @@ Public Module M_LEGAJOS
                 sRd = sCmd.ExecuteReader
                 While sRd.Read
                     If CalculaEdad(CDate(sRd("FECHA_NACIMIENTO")), M_PERIODO.LIQD) <= ledad_hijo_ie Then
-                        If CShort(sRd("anio_lectivo")) > get_SJ_ANIO_LECTIVO(REGISTRO_CUIT) Then
+                        If CShort(sRd("anio_lectivo")) > SJ_ANIO_LECTIVO(REGISTRO_CUIT) Then
                             lhijosN = lhijosN + 1
                         Else
-                            If CShort(sRd("anio_lectivo")) = get_SJ_ANIO_LECTIVO(REGISTRO_CUIT) AndAlso get_SJ_CONSTANCIA_FINALIZACION(REGISTRO_CUIT) = False Then
+                            If CShort(sRd("anio_lectivo")) = SJ_ANIO_LECTIVO(REGISTRO_CUIT) AndAlso SJ_CONSTANCIA_FINALIZACION(REGISTRO_CUIT) = False Then
                                 lhijosN = lhijosN + 1
                             Else
-                                If CShort(sRd("anio_lectivo")) = get_SJ_ANIO_LECTIVO(REGISTRO_CUIT) AndAlso CByte(sRd("tipo_constancia_escolar")) = 2 Then
+                                If CShort(sRd("anio_lectivo")) = SJ_ANIO_LECTIVO(REGISTRO_CUIT) AndAlso CByte(sRd("tipo_constancia_escolar")) = 2 Then
                                     lhijosN = lhijosN + 1
                                 End If
                             End If
@@ -736,13 +736,13 @@ Public Module M_LEGAJOS
                 Dim sRd As SqlDataReader
                 sRd = sCmd.ExecuteReader
                 While sRd.Read
-                    If CShort(sRd("anio_lectivo")) > get_SJ_ANIO_LECTIVO(REGISTRO_CUIT) Then
+                    If CShort(sRd("anio_lectivo")) > SJ_ANIO_LECTIVO(REGISTRO_CUIT) Then
                         lhijosIN = lhijosIN + 1
                     Else
-                        If CShort(sRd("anio_lectivo")) = get_SJ_ANIO_LECTIVO(REGISTRO_CUIT) AndAlso get_SJ_CONSTANCIA_FINALIZACION(REGISTRO_CUIT) = False Then
+                        If CShort(sRd("anio_lectivo")) = SJ_ANIO_LECTIVO(REGISTRO_CUIT) AndAlso SJ_CONSTANCIA_FINALIZACION(REGISTRO_CUIT) = False Then
                             lhijosIN = lhijosIN + 1
                         Else
-                            If CShort(sRd("anio_lectivo")) = get_SJ_ANIO_LECTIVO(REGISTRO_CUIT) AndAlso CByte(sRd("tipo_constancia_escolar")) = 2 Then
+                            If CShort(sRd("anio_lectivo")) = SJ_ANIO_LECTIVO(REGISTRO_CUIT) AndAlso CByte(sRd("tipo_constancia_escolar")) = 2 Then
                                 lhijosIN = lhijosIN + 1
                             End If
                         End If
@@ -760,7 +760,7 @@ Public Module M_LEGAJOS
     Public Function HIJOSSECN(Optional grupo_familiar As Integer = Int32.MinValue) As Short 'No incapacitados
         Dim lhijosN As Short = 0
         Dim ledad_hijo_ie As Short
-        ledad_hijo_ie = get_SJ_EDAD_ESCOLARIDAD_INFERIOR(REGISTRO_CUIT)
+        ledad_hijo_ie = SJ_EDAD_ESCOLARIDAD_INFERIOR(REGISTRO_CUIT)
         Using sConn As New SqlConnection(CADENA_CONEXION_SQLSERVER)
             sConn.Open()
             Using sCmd As New SqlCommand("SELECT * FROM SJ_TABLA_LEGAJOS_FAMILIARES WHERE REGISTRO_CUIT = " & REGISTRO_CUIT & " AND LEGAJO = " & LEGAJO & " AND ACTIVO = 1 AND (GRUPO_FAMILIAR = " & grupo_familiar & " OR " & IIf(grupo_familiar = Int32.MinValue, "1 = 1", "1 = 0").ToString & ") AND NOT FECHA_NACIMIENTO IS NULL AND (PARENTESCO = 'HIJO' OR PARENTESCO = 'FAMILIAR A CARGO') AND SALUD = 'NORMAL' AND ESTUDIO = 'SECUNDARIA' AND TIPO_CONSTANCIA_ESCOLAR <> 0 AND ALTA <= '" & Format(DateSerial(M_PERIODO.ANIO, M_PERIODO.MES + 1, 0), "yyyyMMdd") & "'", sConn)
@@ -768,13 +768,13 @@ Public Module M_LEGAJOS
                 sRd = sCmd.ExecuteReader
                 While sRd.Read
                     If CalculaEdad(CDate(sRd("FECHA_NACIMIENTO")), M_PERIODO.LIQD) <= ledad_hijo_ie Then
-                        If CShort(sRd("anio_lectivo")) > get_SJ_ANIO_LECTIVO(REGISTRO_CUIT) Then
+                        If CShort(sRd("anio_lectivo")) > SJ_ANIO_LECTIVO(REGISTRO_CUIT) Then
                             lhijosN = lhijosN + 1
                         Else
-                            If CShort(sRd("anio_lectivo")) = get_SJ_ANIO_LECTIVO(REGISTRO_CUIT) AndAlso get_SJ_CONSTANCIA_FINALIZACION(REGISTRO_CUIT) = False Then
+                            If CShort(sRd("anio_lectivo")) = SJ_ANIO_LECTIVO(REGISTRO_CUIT) AndAlso SJ_CONSTANCIA_FINALIZACION(REGISTRO_CUIT) = False Then
                                 lhijosN = lhijosN + 1
                             Else
-                                If CShort(sRd("anio_lectivo")) = get_SJ_ANIO_LECTIVO(REGISTRO_CUIT) AndAlso CByte(sRd("tipo_constancia_escolar")) = 2 Then
+                                If CShort(sRd("anio_lectivo")) = SJ_ANIO_LECTIVO(REGISTRO_CUIT) AndAlso CByte(sRd("tipo_constancia_escolar")) = 2 Then
                                     lhijosN = lhijosN + 1
                                 End If
                             End If
@@ -798,13 +798,13 @@ Public Module M_LEGAJOS
                 Dim sRd As SqlDataReader
                 sRd = sCmd.ExecuteReader
                 While sRd.Read
-                    If CShort(sRd("anio_lectivo")) > get_SJ_ANIO_LECTIVO(REGISTRO_CUIT) Then
+                    If CShort(sRd("anio_lectivo")) > SJ_ANIO_LECTIVO(REGISTRO_CUIT) Then
                         lhijosIN = lhijosIN + 1
                     Else
-                        If CShort(sRd("anio_lectivo")) = get_SJ_ANIO_LECTIVO(REGISTRO_CUIT) AndAlso get_SJ_CONSTANCIA_FINALIZACION(REGISTRO_CUIT) = False Then
+                        If CShort(sRd("anio_lectivo")) = SJ_ANIO_LECTIVO(REGISTRO_CUIT) AndAlso SJ_CONSTANCIA_FINALIZACION(REGISTRO_CUIT) = False Then
                             lhijosIN = lhijosIN + 1
                         Else
-                            If CShort(sRd("anio_lectivo")) = get_SJ_ANIO_LECTIVO(REGISTRO_CUIT) AndAlso CByte(sRd("tipo_constancia_escolar")) = 2 Then
+                            If CShort(sRd("anio_lectivo")) = SJ_ANIO_LECTIVO(REGISTRO_CUIT) AndAlso CByte(sRd("tipo_constancia_escolar")) = 2 Then
                                 lhijosIN = lhijosIN + 1
                             End If
                         End If
@@ -828,7 +828,7 @@ Public Module M_LEGAJOS
     Public Function HIJOSTERN(Optional grupo_familiar As Integer = Int32.MinValue) As Short 'No incapacitados
         Dim lhijosN As Short = 0
         Dim ledad_hijo_ie_sup As Short
-        ledad_hijo_ie_sup = get_SJ_EDAD_ESCOLARIDAD_SUPERIOR(REGISTRO_CUIT)
+        ledad_hijo_ie_sup = SJ_EDAD_ESCOLARIDAD_SUPERIOR(REGISTRO_CUIT)
         Using sConn As New SqlConnection(CADENA_CONEXION_SQLSERVER)
             sConn.Open()
             Using sCmd As New SqlCommand("SELECT * FROM SJ_TABLA_LEGAJOS_FAMILIARES WHERE REGISTRO_CUIT = " & REGISTRO_CUIT & " AND LEGAJO = " & LEGAJO & " AND ACTIVO = 1 AND (GRUPO_FAMILIAR = " & grupo_familiar & " OR " & IIf(grupo_familiar = Int32.MinValue, "1 = 1", "1 = 0").ToString & ") AND NOT FECHA_NACIMIENTO IS NULL AND (PARENTESCO = 'HIJO' OR PARENTESCO = 'FAMILIAR A CARGO') AND SALUD = 'NORMAL' AND ESTUDIO = 'TERCIARIO' AND TIPO_CONSTANCIA_ESCOLAR <> 0 AND ALTA <= '" & Format(DateSerial(M_PERIODO.ANIO, M_PERIODO.MES + 1, 0), "yyyyMMdd") & "'", sConn)
@@ -836,13 +836,13 @@ Public Module M_LEGAJOS
                 sRd = sCmd.ExecuteReader
                 While sRd.Read
                     If CalculaEdad(CDate(sRd("FECHA_NACIMIENTO")), M_PERIODO.LIQD) <= ledad_hijo_ie_sup Then
-                        If CShort(sRd("anio_lectivo")) > get_SJ_ANIO_LECTIVO(REGISTRO_CUIT) Then
+                        If CShort(sRd("anio_lectivo")) > SJ_ANIO_LECTIVO(REGISTRO_CUIT) Then
                             lhijosN = lhijosN + 1
                         Else
-                            If CShort(sRd("anio_lectivo")) = get_SJ_ANIO_LECTIVO(REGISTRO_CUIT) AndAlso get_SJ_CONSTANCIA_FINALIZACION(REGISTRO_CUIT) = False Then
+                            If CShort(sRd("anio_lectivo")) = SJ_ANIO_LECTIVO(REGISTRO_CUIT) AndAlso SJ_CONSTANCIA_FINALIZACION(REGISTRO_CUIT) = False Then
                                 lhijosN = lhijosN + 1
                             Else
-                                If CShort(sRd("anio_lectivo")) = get_SJ_ANIO_LECTIVO(REGISTRO_CUIT) AndAlso CByte(sRd("tipo_constancia_escolar")) = 2 Then
+                                If CShort(sRd("anio_lectivo")) = SJ_ANIO_LECTIVO(REGISTRO_CUIT) AndAlso CByte(sRd("tipo_constancia_escolar")) = 2 Then
                                     lhijosN = lhijosN + 1
                                 End If
                             End If
@@ -866,13 +866,13 @@ Public Module M_LEGAJOS
                 Dim sRd As SqlDataReader
                 sRd = sCmd.ExecuteReader
                 While sRd.Read
-                    If CShort(sRd("anio_lectivo")) > get_SJ_ANIO_LECTIVO(REGISTRO_CUIT) Then
+                    If CShort(sRd("anio_lectivo")) > SJ_ANIO_LECTIVO(REGISTRO_CUIT) Then
                         lhijosIN = lhijosIN + 1
                     Else
-                        If CShort(sRd("anio_lectivo")) = get_SJ_ANIO_LECTIVO(REGISTRO_CUIT) AndAlso get_SJ_CONSTANCIA_FINALIZACION(REGISTRO_CUIT) = False Then
+                        If CShort(sRd("anio_lectivo")) = SJ_ANIO_LECTIVO(REGISTRO_CUIT) AndAlso SJ_CONSTANCIA_FINALIZACION(REGISTRO_CUIT) = False Then
                             lhijosIN = lhijosIN + 1
                         Else
-                            If CShort(sRd("anio_lectivo")) = get_SJ_ANIO_LECTIVO(REGISTRO_CUIT) AndAlso CByte(sRd("tipo_constancia_escolar")) = 2 Then
+                            If CShort(sRd("anio_lectivo")) = SJ_ANIO_LECTIVO(REGISTRO_CUIT) AndAlso CByte(sRd("tipo_constancia_escolar")) = 2 Then
                                 lhijosIN = lhijosIN + 1
                             End If
                         End If
@@ -890,7 +890,7 @@ Public Module M_LEGAJOS
     Public Function HIJOSUNIN(Optional grupo_familiar As Integer = Int32.MinValue) As Short
         Dim lhijosN As Short = 0
         Dim ledad_hijo_ie_sup As Short
-        ledad_hijo_ie_sup = get_SJ_EDAD_ESCOLARIDAD_SUPERIOR(REGISTRO_CUIT)
+        ledad_hijo_ie_sup = SJ_EDAD_ESCOLARIDAD_SUPERIOR(REGISTRO_CUIT)
         Using sConn As New SqlConnection(CADENA_CONEXION_SQLSERVER)
             sConn.Open()
             Using sCmd As New SqlCommand("SELECT * FROM SJ_TABLA_LEGAJOS_FAMILIARES WHERE REGISTRO_CUIT = " & REGISTRO_CUIT & " AND LEGAJO = " & LEGAJO & " AND ACTIVO = 1 AND (GRUPO_FAMILIAR = " & grupo_familiar & " OR " & IIf(grupo_familiar = Int32.MinValue, "1 = 1", "1 = 0").ToString & ") AND NOT FECHA_NACIMIENTO IS NULL AND (PARENTESCO = 'HIJO' OR PARENTESCO = 'FAMILIAR A CARGO') AND SALUD = 'NORMAL' AND ESTUDIO = 'UNIVERSIDAD' AND TIPO_CONSTANCIA_ESCOLAR <>0 AND ALTA <= '" & Format(DateSerial(M_PERIODO.ANIO, M_PERIODO.MES + 1, 0), "yyyyMMdd") & "'", sConn)
@@ -898,13 +898,13 @@ Public Module M_LEGAJOS
                 sRd = sCmd.ExecuteReader
                 While sRd.Read
                     If CalculaEdad(CDate(sRd("FECHA_NACIMIENTO")), M_PERIODO.LIQD) <= ledad_hijo_ie_sup Then
-                        If CShort(sRd("anio_lectivo")) > get_SJ_ANIO_LECTIVO(REGISTRO_CUIT) Then
+                        If CShort(sRd("anio_lectivo")) > SJ_ANIO_LECTIVO(REGISTRO_CUIT) Then
                             lhijosN = lhijosN + 1
                         Else
-                            If CShort(sRd("anio_lectivo")) = get_SJ_ANIO_LECTIVO(REGISTRO_CUIT) AndAlso get_SJ_CONSTANCIA_FINALIZACION(REGISTRO_CUIT) = False Then
+                            If CShort(sRd("anio_lectivo")) = SJ_ANIO_LECTIVO(REGISTRO_CUIT) AndAlso SJ_CONSTANCIA_FINALIZACION(REGISTRO_CUIT) = False Then
                                 lhijosN = lhijosN + 1
                             Else
-                                If CShort(sRd("anio_lectivo")) = get_SJ_ANIO_LECTIVO(REGISTRO_CUIT) AndAlso CByte(sRd("tipo_constancia_escolar")) = 2 Then
+                                If CShort(sRd("anio_lectivo")) = SJ_ANIO_LECTIVO(REGISTRO_CUIT) AndAlso CByte(sRd("tipo_constancia_escolar")) = 2 Then
                                     lhijosN = lhijosN + 1
                                 End If
                             End If
@@ -928,13 +928,13 @@ Public Module M_LEGAJOS
                 Dim sRd As SqlDataReader
                 sRd = sCmd.ExecuteReader
                 While sRd.Read
-                    If CShort(sRd("anio_lectivo")) > get_SJ_ANIO_LECTIVO(REGISTRO_CUIT) Then
+                    If CShort(sRd("anio_lectivo")) > SJ_ANIO_LECTIVO(REGISTRO_CUIT) Then
                         lhijosIN = lhijosIN + 1
                     Else
-                        If CShort(sRd("anio_lectivo")) = get_SJ_ANIO_LECTIVO(REGISTRO_CUIT) AndAlso get_SJ_CONSTANCIA_FINALIZACION(REGISTRO_CUIT) = False Then
+                        If CShort(sRd("anio_lectivo")) = SJ_ANIO_LECTIVO(REGISTRO_CUIT) AndAlso SJ_CONSTANCIA_FINALIZACION(REGISTRO_CUIT) = False Then
                             lhijosIN = lhijosIN + 1
                         Else
-                            If CShort(sRd("anio_lectivo")) = get_SJ_ANIO_LECTIVO(REGISTRO_CUIT) AndAlso CByte(sRd("tipo_constancia_escolar")) = 2 Then
+                            If CShort(sRd("anio_lectivo")) = SJ_ANIO_LECTIVO(REGISTRO_CUIT) AndAlso CByte(sRd("tipo_constancia_escolar")) = 2 Then
                                 lhijosIN = lhijosIN + 1
                             End If
                         End If
@@ -1061,7 +1061,7 @@ Public Module M_LEGAJOS
                 ' In the month being liquidated, the concepts computed in this run are added from
                 ' memory, using the same sign rule as the stored rows.
                 If pAnio = M_PERIODO.ANIO And M_PERIODO.MES = lmes Then
-                    For Each oConcepto In M_CONCEPTOS.ColeccionConceptosLiquidacion
+                    For Each oConcepto In M_CONCEPTOS.ColeccionConceptosLiquidacion.Values
                         If oConcepto.computa_SAC Then
                             If oConcepto.tipo <> 2 Then
                                 lmonto += CDbl(oConcepto.ValorMonto())
@@ -1135,7 +1135,7 @@ Public Module M_LEGAJOS
                     End If
                 End While
                 If pAnio = M_PERIODO.ANIO And M_PERIODO.MES = lmes Then
-                    For Each oConcepto In M_CONCEPTOS.ColeccionConceptosLiquidacion
+                    For Each oConcepto In M_CONCEPTOS.ColeccionConceptosLiquidacion.Values
                         If oConcepto.computa_SAC Then
                             If oConcepto.tipo = 1 Then
                                 lmonto_total += oConcepto.ValorMonto()
@@ -1215,7 +1215,7 @@ Public Module M_LEGAJOS
                     End If
                 End While
                 If pAnio = M_PERIODO.ANIO And M_PERIODO.MES = lmes Then
-                    For Each oConcepto In M_CONCEPTOS.ColeccionConceptosLiquidacion
+                    For Each oConcepto In M_CONCEPTOS.ColeccionConceptosLiquidacion.Values
                         If oConcepto.computa_SAC Then
                             If oConcepto.tipo = 1 Then
                                 lmonto_total += oConcepto.ValorMonto()
@@ -1291,7 +1291,7 @@ Public Module M_LEGAJOS
                     End If
                 End While
                 If pAnio = M_PERIODO.ANIO And M_PERIODO.MES = lmes Then
-                    For Each oConcepto In M_CONCEPTOS.ColeccionConceptosLiquidacion
+                    For Each oConcepto In M_CONCEPTOS.ColeccionConceptosLiquidacion.Values
                         If oConcepto.computa_SAC Then
                             If oConcepto.tipo = 1 Then
                                 lmonto_total += oConcepto.ValorMonto()
@@ -1362,7 +1362,7 @@ Public Module M_LEGAJOS
                     End If
                 End While
                 If pAnio = M_PERIODO.ANIO And M_PERIODO.MES = lmes Then
-                    For Each oConcepto In M_CONCEPTOS.ColeccionConceptosLiquidacion
+                    For Each oConcepto In M_CONCEPTOS.ColeccionConceptosLiquidacion.Values
                         If oConcepto.computa_SAC Then
                             If oConcepto.tipo = 1 Then
                                 lmonto_total += oConcepto.ValorMonto()
