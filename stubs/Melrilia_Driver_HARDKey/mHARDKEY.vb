@@ -14,22 +14,22 @@ Public Module mHARDKEY
     ''' </summary>
     Public HARDKeyEstado As String = "00001"
 
-    Private CONEXION As String = ""
+    Private TIPO_CONEXION As String = ""
 
     ''' <summary>
     ''' Sets the kind of connection: LOCAL, LAN or IP.
     ''' </summary>
     Public Sub HARDKeyIniciar(ByVal conexion As String)
-        CONEXION = conexion
+        TIPO_CONEXION = conexion
         HARDKeyEstado = "00001"
     End Sub
 
     Public Sub HARDKeyIniciarConexion(ByVal modulo As Integer)
-        SinLlave("conexión " & CONEXION)
+        SinLlave("conexión " & TIPO_CONEXION)
     End Sub
 
     Public Function HARDKeyModuloHabilitado(ByVal modulo As Integer) As Boolean
-        SinLlave("conexión " & CONEXION)
+        SinLlave("conexión " & TIPO_CONEXION)
         Return False
     End Function
 

@@ -49,13 +49,13 @@ Public Module Module1
     End Sub
 
     ''' <summary>
-    ''' Appends one line: date and time, kind of dialog, caption and text (line breaks as " / ").
+    ''' Appends one line: date and time, kind of dialog, caption and text (its lines joined by " / ").
     ''' A log that cannot be written does not stop the dialog.
     ''' </summary>
     Private Sub GrabarDialogo(ByVal tipo As String, ByVal titulo As String, ByVal texto As String)
         If NOMBRE_ARCHVIVO_DIALOGOS_CP_LOG = "" Then Exit Sub
-        Dim linea As String = Format(Now, "yyyy-MM-dd HH:mm:ss") & vbTab & tipo & vbTab & titulo & vbTab & texto
-        linea = linea.Replace(vbCrLf, " / ").Replace(vbLf, " / ").Replace(vbCr, " / ")
+        Dim renglones() As String = texto.Split({vbCr, vbLf}, StringSplitOptions.RemoveEmptyEntries)
+        Dim linea As String = Format(Now, "yyyy-MM-dd HH:mm:ss") & vbTab & tipo & vbTab & titulo & vbTab & String.Join(" / ", renglones)
         Try
             IO.File.AppendAllText(NOMBRE_ARCHVIVO_DIALOGOS_CP_LOG, linea & vbNewLine)
         Catch exLog As Exception
