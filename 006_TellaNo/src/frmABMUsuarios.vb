@@ -77,6 +77,10 @@ Public Class frmABMUsuarios
         txtEmail.Text = row("EMAIL").ToString
         txtContrasenia.Text = ""
         txtConfirmacion.Text = ""
+    End Sub
+
+    Private Sub txtUsuario_TextChanged(sender As Object, e As EventArgs) Handles txtUsuario.TextChanged
+        ' A name that is not yet a user starts with no group checked.
         MarcarGruposUsuario()
     End Sub
 
