@@ -5,6 +5,10 @@ Public Module SJ_Module1
   Public SJ_ANIO_ACTIVADO As Short
   Public SJ_MES_ACTIVADO As Short
   Public SJ_LIQUIDACION_ACTIVADO As Short
+  ''' <summary>
+  ''' Upper bound 12 gives thirteen slots, indexed 0 through 12, shared program-wide.
+  ''' </summary>
+  Public aTIPOS_MES(12) As String
 
   Public Function SJ_PERIODO_ACTIVO() As String
     ' -32768 in the year means no period is active, which returns an empty string. Month 3 is

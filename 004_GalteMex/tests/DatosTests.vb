@@ -144,4 +144,61 @@ Public Class DatosTests
         Assert.Equal(901S, CShort(impuestos.Rows(0)("TIPO_JURISDICCION_IIBB")))
     End Sub
 
+    ''' <summary>
+    ''' A journal entry on a sub-account: the account and the group above it count as imputed
+    ''' until the entry is deleted; an update replaces the lines.
+    ''' </summary>
+    <Fact>
+    Public Sub AsientoImputaLaCuentaYSuGrupoHastaQueSeBorra()
+        AltaEmpresa("30744444448", "CONTABLE SA")
+        CG_EJERCICIO = 1
+        Dim grupo, caja, ventas, registro As Integer
+        Dim ds As New DataSetCG_ASIENTOS
+        Using cn As New SqlConnection(CADENA_CONEXION_SQLSERVER)
+            cn.Open()
+            Dim tr As SqlTransaction = cn.BeginTransaction
+            grupo = oCG_TABLA_CUENTAS.INSERT(tr, "1", "ACTIVO", mCG_TIPOS.CG_TiposCuentaENUM.Activo, Integer.MinValue, False, mCG_TIPOS.CG_TiposValorCuentaENUM.Monetario, False, Integer.MinValue)
+            caja = oCG_TABLA_CUENTAS.INSERT(tr, "1.1", "CAJA", mCG_TIPOS.CG_TiposCuentaENUM.Activo, grupo, True, mCG_TIPOS.CG_TiposValorCuentaENUM.Monetario, False, Integer.MinValue)
+            ventas = oCG_TABLA_CUENTAS.INSERT(tr, "4.1", "VENTAS", mCG_TIPOS.CG_TiposCuentaENUM.Ingreso, Integer.MinValue, True, mCG_TIPOS.CG_TiposValorCuentaENUM.Monetario, False, Integer.MinValue)
+            For Each cuenta As Integer In {caja, ventas}
+                Dim linea As DataSetCG_ASIENTOS.CG_ASIENTOS_IMPUTACIONESRow = ds.CG_ASIENTOS_IMPUTACIONES.NewCG_ASIENTOS_IMPUTACIONESRow
+                linea.RENGLON = ds.CG_ASIENTOS_IMPUTACIONES.Count + 1
+                linea.REGISTRO_CUENTA = cuenta
+                linea.IMPORTE_DEBE = If(cuenta = caja, 500D, 0D)
+                linea.IMPORTE_HABER = If(cuenta = caja, 0D, 500D)
+                linea.DESCRIPCION = ""
+                ds.CG_ASIENTOS_IMPUTACIONES.AddCG_ASIENTOS_IMPUTACIONESRow(linea)
+            Next
+            registro = oCG_ASIENTOS.INSERT(tr, 1, #3/31/2024#, "VENTA CONTADO", mCG_TIPOS.CG_TiposAsientoAutomaticoENUM.Manual, #3/31/2024#, ds)
+            tr.Commit()
+        End Using
+
+        Assert.True(oCG_ASIENTOS_IMPUTACIONES.CUENTA_IMPUTADA(grupo))
+        Assert.True(oCG_ASIENTOS_IMPUTACIONES.CUENTA_IMPUTADA(ventas))
+        Assert.Equal(mCG_TIPOS.CG_TiposAsientoAutomaticoENUM.Manual, oCG_ASIENTOS.SELECT_TIPO_AUTOMATICO(registro))
+        Dim asiento As DataTable = Leer(oCG_ASIENTOS.SQL(10) & " WHERE CG_ASIENTOS.REGISTRO_CUIT = @REGISTRO_CUIT AND REGISTRO = @REGISTRO", registro)
+        Assert.Equal("VENTA CONTADO", asiento.Rows(0)("DESCRIPCION").ToString)
+        Assert.False(IsDBNull(asiento.Rows(0)("DESCRIPCION_TIPO_AUTOMATICO")))
+
+        Using cn As New SqlConnection(CADENA_CONEXION_SQLSERVER)
+            cn.Open()
+            Dim tr As SqlTransaction = cn.BeginTransaction
+            ds.CG_ASIENTOS_IMPUTACIONES(1).Delete()
+            ds.AcceptChanges()
+            oCG_ASIENTOS.UPDATE(tr, registro, 1, #3/31/2024#, "VENTA CONTADO", mCG_TIPOS.CG_TiposAsientoAutomaticoENUM.Manual, #3/31/2024#, ds)
+            tr.Commit()
+        End Using
+        Assert.False(oCG_ASIENTOS_IMPUTACIONES.CUENTA_IMPUTADA(ventas))
+        Assert.True(oCG_ASIENTOS_IMPUTACIONES.CUENTA_IMPUTADA(grupo))
+
+        Using cn As New SqlConnection(CADENA_CONEXION_SQLSERVER)
+            cn.Open()
+            Dim tr As SqlTransaction = cn.BeginTransaction
+            oCG_ASIENTOS.DELETE(tr, registro)
+            tr.Commit()
+        End Using
+        Assert.False(oCG_ASIENTOS_IMPUTACIONES.CUENTA_IMPUTADA(grupo))
+        Assert.Equal(0, oCG_ASIENTOS.SELECT_COUNT)
+    End Sub
+
 End Class
