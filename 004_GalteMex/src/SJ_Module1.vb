@@ -1,14 +1,14 @@
 Public Module SJ_Module1
+  ''' <summary>
+  ''' Upper bound 12 gives thirteen slots, indexed 0 through 12, shared program-wide.
+  ''' </summary>
+  Public aTIPOS_MES(12) As String
 
   '    Este modulo calcula el mes y el año activado actualmente.
   '  Y establece las variables globales del periodo activado con valores de INICIALES -32768.
   Public SJ_ANIO_ACTIVADO As Short
   Public SJ_MES_ACTIVADO As Short
   Public SJ_LIQUIDACION_ACTIVADO As Short
-  ''' <summary>
-  ''' Upper bound 12 gives thirteen slots, indexed 0 through 12, shared program-wide.
-  ''' </summary>
-  Public aTIPOS_MES(12) As String
 
   Public Function SJ_PERIODO_ACTIVO() As String
     ' -32768 in the year means no period is active, which returns an empty string. Month 3 is
