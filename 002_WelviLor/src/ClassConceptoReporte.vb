@@ -13,7 +13,6 @@ Public Class ClassConceptoReporte
     End Sub
 
     Private Function Renglon() As DataRow
-        If dtRecibosConceptos.PrimaryKey.Length = 0 Then Return Nothing
         Return dtRecibosConceptos.Rows.Find(Codigo)
     End Function
 
