@@ -1,4 +1,3 @@
-Imports System.Data.SqlClient
 Imports GalteMex
 Imports Xunit
 
