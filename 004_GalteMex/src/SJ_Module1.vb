@@ -1,4 +1,8 @@
 Public Module SJ_Module1
+  ''' <summary>
+  ''' Upper bound 12 gives thirteen slots, indexed 0 through 12, shared program-wide.
+  ''' </summary>
+  Public aTIPOS_MES(12) As String
 
   '    Este modulo calcula el mes y el año activado actualmente.
   '  Y establece las variables globales del periodo activado con valores de INICIALES -32768.

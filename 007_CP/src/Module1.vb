@@ -249,7 +249,7 @@ Module Module1
         Mayusculas
     End Enum
 
-    Public Sub KeyPressed(ByRef e As System.Windows.Forms.KeyPressEventArgs, ByVal Tipo As KeyPressedEnum)
+    Public Sub KeyPressed(ByRef e As System.Windows.Forms.KeyPressEventArgs, Optional ByVal Tipo As KeyPressedEnum = KeyPressedEnum.Otros)
 
         If e.KeyChar = Chr(Keys.Enter) Then
             e.Handled = True

@@ -50,10 +50,10 @@ Public Class frmAyudaInformacionSistema
             Me.txtFecha_version_reciente.Text = Format(wsversiones.FechaVersionCP(), "dd/MM/yyyy")
             Me.txtComentarios_version_reciente.Text = wsversiones.ResumenVersionCP()
 
-            Dim versionInstalada As Version = Nothing
-            Dim versionReciente As Version = Nothing
+            Dim versionInstalada As System.Version = Nothing
+            Dim versionReciente As System.Version = Nothing
             Dim desactualizada As Boolean
-            If Version.TryParse(Application.ProductVersion, versionInstalada) AndAlso Version.TryParse(Me.txtVersion_reciente.Text, versionReciente) Then
+            If System.Version.TryParse(Application.ProductVersion, versionInstalada) AndAlso System.Version.TryParse(Me.txtVersion_reciente.Text, versionReciente) Then
                 desactualizada = versionInstalada < versionReciente
             Else
                 desactualizada = Application.ProductVersion < Me.txtVersion_reciente.Text

@@ -12,7 +12,7 @@ Public Class frmCG_Movimientos_automaticos_li
 		InitializeComponent()
 
 		' Agregue cualquier inicialización después de la llamada a InitializeComponent().
-		If oSEGURIDAD_USUARIOS_GRUPOS.EXISTE(Module1.USUARIO, "SUPERVISORES") Then
+		If oSEGURIDAD_USUARIOS_GRUPOS.EXISTE(GalteMex.Module1.USUARIO, "SUPERVISORES") Then
 			dgcF_alta.Visible = True
 			dgcF_modi.Visible = True
 			dgcUsuario.Visible = True
@@ -77,8 +77,8 @@ Public Class frmCG_Movimientos_automaticos_li
 					Using da As New SqlDataAdapter(SQL, CADENA_CONEXION_SQLSERVER)
 						da.SelectCommand.Parameters.AddWithValue("@REGISTRO_CUIT", REGISTRO_CUIT)
 						da.SelectCommand.Parameters.AddWithValue("@TIPO", ROW_RESUMEN.TIPO_AUTOMATICO)
-						da.SelectCommand.Parameters.AddWithValue("@ANIO", Module1.GetAnioPeriodo(.txtPeriodo.Text))
-						da.SelectCommand.Parameters.AddWithValue("@MES", Module1.GetMesPeriodo(.txtPeriodo.Text))
+						da.SelectCommand.Parameters.AddWithValue("@ANIO", GalteMex.Module1.GetAnioPeriodo(.txtPeriodo.Text))
+						da.SelectCommand.Parameters.AddWithValue("@MES", GalteMex.Module1.GetMesPeriodo(.txtPeriodo.Text))
 						Dim dtLINEAS As New DataTable
 						da.Fill(dtLINEAS)
 						dtREGISTROS.ImportRow(dtLINEAS.Rows(0))

@@ -20,7 +20,7 @@ Public Class frmHabilitacionLicenciausoRemotaFingerprint
             Dim ws As New TABLA_LLAVES
             ws.Url = oConfiguracionLocal.wsLLAVES
             Dim fecha_vence As Date = ws.SELECT_TABLA_LLAVES_FECHA_VENCE_LICENCIA_USO_FINGERPRINT(oConfiguracionLocal.NUMERO_ABONADO, oFingerPrintPC.GetUniqueSystemFingerprint)
-            oConfiguracionLocal.LICENCIA_FINGERPRINT = oEncripta.EncriptaDES(Format(fecha_vence, "dd/MM/yyyy") & Right(New String("0"c, 12) & oConfiguracionLocal.NUMERO_ABONADO, 12) + oFingerPrintPC.GetUniqueSystemFingerprint, oEncripta.KeyDES, oEncripta.KeyDES)
+            oConfiguracionLocal.LICENCIA_FINGERPRINT = oEncripta.EncriptaDES(Format(fecha_vence, "dd/MM/yyyy") & Strings.Right(New String("0"c, 12) & oConfiguracionLocal.NUMERO_ABONADO, 12) + oFingerPrintPC.GetUniqueSystemFingerprint, oEncripta.KeyDES, oEncripta.KeyDES)
             oConfiguracionLocal.Grabar()
             If (fecha_vence >= Today) Then
                 MessageBox.Show("La habilitación ha sido realizada con éxito." & vbNewLine & "Próximo vencimiento el " & Format(fecha_vence, "dd/MM/yyyy"), "ATENCION", MessageBoxButtons.OK, MessageBoxIcon.Information)

@@ -22,8 +22,8 @@ Partial Public Class frmLI_Herramientas_compras_importar_libre_iva_afip
     ''' the constructor body. The lookup tables are read once and are not refreshed while the screen
     ''' stays open.
     ''' </summary>
-    Dim dTIPOS_COMPROBANTE = oLI_TIPOS_COMPROBANTE.SELECT_ALL()
-    Dim dTABLA_CONCEPTOS = oLI_TABLA_CONCEPTOS.SELECT_ALL()
+    Dim dTIPOS_COMPROBANTE As DataTable = oLI_TIPOS_COMPROBANTE.SELECT_ALL()
+    Dim dTABLA_CONCEPTOS As DataTable = oLI_TABLA_CONCEPTOS.SELECT_ALL()
     Dim drowTABLA_CUITS As DataRow = oTABLA_CUIT.SELECT_ALL(REGISTRO_CUIT)
     ''' <summary>
     ''' The period row comes from the active year and month at the moment the form is built. If the

@@ -296,15 +296,15 @@ Partial Public Class frmLI_Herramientas_compras_importar_libre_iva_afip
                             ' first 50.
                             Dim X_NOMBRE As String
                             If persona.datosGenerales.nombre <> ""
-                                X_NOMBRE = Left(persona.datosGenerales.apellido & ", " & persona.datosGenerales.nombre, 50)
+                                X_NOMBRE = Strings.Left(persona.datosGenerales.apellido & ", " & persona.datosGenerales.nombre, 50)
                             ElseIf persona.datosGenerales.razonSocial <> "" Then
-                                X_NOMBRE = Left(persona.datosGenerales.razonSocial, 50)
+                                X_NOMBRE = Strings.Left(persona.datosGenerales.razonSocial, 50)
                             Else
                                 X_NOMBRE = oRow.NOMBRE
                             End If
 
                             ' Cut to 50 characters, like the name.
-                            Dim X_DIRECCION As String = Left(persona.datosGenerales.domicilioFiscal.direccion, 50)
+                            Dim X_DIRECCION As String = Strings.Left(persona.datosGenerales.domicilioFiscal.direccion, 50)
                             Dim X_CODIGO_POSTAL As String = persona.datosGenerales.domicilioFiscal.codPostal
                             Dim X_CODIGO_PROVINCIA As Short = oLI_TIPOS_PROVINCIAS.SELECT_CODIGO(persona.datosGenerales.domicilioFiscal.idProvincia)
 

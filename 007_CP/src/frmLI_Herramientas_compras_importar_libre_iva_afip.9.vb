@@ -54,7 +54,7 @@ Está seguro?", "HERRAMIENTAS > VENTAS > Importar mis comprobantes de venta", Me
                                             ' The name is cut to 50 characters. For example, a
                                             ' 62-character name keeps only its first 50.
                                             oLI_TABLA_PERSONAS.INSERT(tr, _
-                                                               Left(.NOMBRE, 50), _
+                                                               Strings.Left(.NOMBRE, 50), _
                                                                tipo_condicion_iva, _
                                                                TipoCondicionIIBB(tipo_condicion_iva), _
                                                                mLI_TIPOS.TiposRegistrosPersonasENUM.Clientes_Proveedores, _
@@ -66,7 +66,7 @@ Está seguro?", "HERRAMIENTAS > VENTAS > Importar mis comprobantes de venta", Me
                                                                         .NUMERO_DOCUMENTO)
                                             oLI_TABLA_PERSONAS.UPDATE(tr, _
                                                                registro_LI_PERSONA, _
-                                                               Left(.NOMBRE, 50), _
+                                                               Strings.Left(.NOMBRE, 50), _
                                                                tipo_condicion_iva, _
                                                                TipoCondicionIIBB(tipo_condicion_iva), _
                                                                mLI_TIPOS.TiposRegistrosPersonasENUM.Clientes_Proveedores, _

@@ -42,7 +42,7 @@ Public Class frmLI_Listados_movimientos_compras_facturas_por_condicion_iva
              TIPO_CONDICION_IVA = @TIPO_CONDICION_IVA 
              HAVING COUNT(*) > 0"
 
-            Using da As New SqlDataAdapter(sql, Module1.CADENA_CONEXION_SQLSERVER)
+            Using da As New SqlDataAdapter(sql, GalteMex.Module1.CADENA_CONEXION_SQLSERVER)
                 ' SubItems(1) must hold a numeric code, since the same text is parsed as Short
                 ' below.
                 da.SelectCommand.Parameters.AddWithValue("@TIPO_CONDICION_IVA", lvPorCondicionIVA.CheckedItems(i).SubItems(1).Text)
@@ -102,8 +102,8 @@ Public Class frmLI_Listados_movimientos_compras_facturas_por_condicion_iva
             col.SortMode = DataGridViewColumnSortMode.NotSortable
         Next
 
-        dg1.Rows(dg1.Rows.Count - 1).DefaultCellStyle.BackColor = Module1.CONST_COLOR_BACKCOLOR_TOTAL
-        dg1.Rows(dg1.Rows.Count - 1).DefaultCellStyle.ForeColor = Module1.CONST_COLOR_FORECOLOR_TOTAL
+        dg1.Rows(dg1.Rows.Count - 1).DefaultCellStyle.BackColor = GalteMex.Module1.CONST_COLOR_BACKCOLOR_TOTAL
+        dg1.Rows(dg1.Rows.Count - 1).DefaultCellStyle.ForeColor = GalteMex.Module1.CONST_COLOR_FORECOLOR_TOTAL
 
         ' Selecting the first row makes dg2 show that status's invoices on open.
         dg1.CurrentCell = dg1.Rows(0).Cells(0)
@@ -123,7 +123,7 @@ Public Class frmLI_Listados_movimientos_compras_facturas_por_condicion_iva
             ' The last row is the total, which has no single status, so selecting it empties dg2
             ' instead of querying.
             If e.RowIndex < dg1.Rows.Count - 1 Then
-                Using cn As New SqlConnection(Module1.CADENA_CONEXION_SQLSERVER)
+                Using cn As New SqlConnection(GalteMex.Module1.CADENA_CONEXION_SQLSERVER)
                     cn.Open()
 
                     sql = "SELECT * FROM (" & PARAMETRO_SQL & ") AS T WHERE TIPO_CONDICION_IVA = @TIPO_CONDICION_IVA"

@@ -31,7 +31,7 @@ Partial Public Class frmLI_Listados_movimientos_ventas_facturas
         SaveDlg.InitialDirectory = System.Environment.GetFolderPath(Environment.SpecialFolder.MyDocuments)
 
         'valida que escriba o carge un archivo existente y no cancele el dialogo
-        If SaveDlg.ShowDialog() <> Windows.Forms.DialogResult.Cancel Then
+        If SaveDlg.ShowDialog() <> System.Windows.Forms.DialogResult.Cancel Then
 
             DESTINO = SaveDlg.FileName
 
@@ -137,7 +137,7 @@ Partial Public Class frmLI_Listados_movimientos_ventas_facturas
         SaveDlg.InitialDirectory = System.Environment.GetFolderPath(Environment.SpecialFolder.MyDocuments)
 
         'valida que escriba o carge un archivo existente y no cancele el dialogo
-        If SaveDlg.ShowDialog() <> Windows.Forms.DialogResult.Cancel Then
+        If SaveDlg.ShowDialog() <> System.Windows.Forms.DialogResult.Cancel Then
 
             DESTINO = SaveDlg.FileName
 
@@ -232,7 +232,7 @@ Partial Public Class frmLI_Listados_movimientos_ventas_facturas
         SaveDlg.InitialDirectory = System.Environment.GetFolderPath(Environment.SpecialFolder.MyDocuments)
 
         'valida que escriba o carge un archivo existente y no cancele el dialogo
-        If SaveDlg.ShowDialog() <> Windows.Forms.DialogResult.Cancel Then
+        If SaveDlg.ShowDialog() <> System.Windows.Forms.DialogResult.Cancel Then
 
             DESTINO = SaveDlg.FileName
 
@@ -324,7 +324,7 @@ Partial Public Class frmLI_Listados_movimientos_ventas_facturas
         SaveDlg.InitialDirectory = System.Environment.GetFolderPath(Environment.SpecialFolder.MyDocuments)
 
         'valida que escriba o carge un archivo existente y no cancele el dialogo
-        If SaveDlg.ShowDialog() <> Windows.Forms.DialogResult.Cancel Then
+        If SaveDlg.ShowDialog() <> System.Windows.Forms.DialogResult.Cancel Then
 
             DESTINO = SaveDlg.FileName
 

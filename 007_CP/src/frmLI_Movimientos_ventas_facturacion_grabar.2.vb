@@ -5,7 +5,7 @@ Imports GalteMex
 Partial Public Class frmLI_Movimientos_ventas_facturacion_grabar
     Inherits System.Windows.Forms.Form
 
-    Dim cancelado As Boolean = True
+    Public cancelado As Boolean = True
 
     ''' <summary>
     ''' Keys typed in child controls reach this handler only when the form's KeyPreview is set. F12
@@ -496,6 +496,6 @@ Partial Public Class frmLI_Movimientos_ventas_facturacion_grabar
     ''' Field initializers run when the form is constructed, so REGISTRO_CUIT must already hold the
     ''' right company before New is called.
     ''' </summary>
-    Dim drowTABLA_CUITS = oTABLA_CUIT.SELECT_ALL(REGISTRO_CUIT)
+    Dim drowTABLA_CUITS As DataRow = oTABLA_CUIT.SELECT_ALL(REGISTRO_CUIT)
 
 End Class

@@ -164,11 +164,11 @@ Public Class frmListados_movimientos_resultados_brutos
             oDataAdapter.SelectCommand.Parameters.AddWithValue("@REGISTRO_CUIT", REGISTRO_CUIT)
             ' The query rebuilds the range keys from these year and month values. A "desde" later
             ' than "hasta" returns no rows rather than an error.
-            oDataAdapter.SelectCommand.Parameters.AddWithValue("@ANIO_DESDE", Module1.GetAnioPeriodo(txtPeriodo_desde.Text))
-            oDataAdapter.SelectCommand.Parameters.AddWithValue("@MES_DESDE", Module1.GetMesPeriodo(txtPeriodo_desde.Text))
+            oDataAdapter.SelectCommand.Parameters.AddWithValue("@ANIO_DESDE", GalteMex.Module1.GetAnioPeriodo(txtPeriodo_desde.Text))
+            oDataAdapter.SelectCommand.Parameters.AddWithValue("@MES_DESDE", GalteMex.Module1.GetMesPeriodo(txtPeriodo_desde.Text))
 
-            oDataAdapter.SelectCommand.Parameters.AddWithValue("@ANIO_HASTA", Module1.GetAnioPeriodo(txtPeriodo_hasta.Text))
-            oDataAdapter.SelectCommand.Parameters.AddWithValue("@MES_HASTA", Module1.GetMesPeriodo(txtPeriodo_hasta.Text))
+            oDataAdapter.SelectCommand.Parameters.AddWithValue("@ANIO_HASTA", GalteMex.Module1.GetAnioPeriodo(txtPeriodo_hasta.Text))
+            oDataAdapter.SelectCommand.Parameters.AddWithValue("@MES_HASTA", GalteMex.Module1.GetMesPeriodo(txtPeriodo_hasta.Text))
             oDataAdapter.Fill(dsListadosMovimientosResultadosBrutos.RESULTADOS_BRUTOS)
         End Using
         Return dsListadosMovimientosResultadosBrutos

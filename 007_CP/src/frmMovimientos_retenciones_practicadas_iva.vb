@@ -22,7 +22,7 @@ Public Class frmMovimientos_retenciones_practicadas_iva
             Me.dgcUsuario.Visible = False
         End If
 
-        Using CONEXION As New SqlConnection(Module1.CADENA_CONEXION_SQLSERVER)
+        Using CONEXION As New SqlConnection(GalteMex.Module1.CADENA_CONEXION_SQLSERVER)
             CONEXION.Open()
             Dim SQL As String
 
@@ -76,7 +76,7 @@ Public Class frmMovimientos_retenciones_practicadas_iva
                 Exit Sub
             Else
 
-                Using CONEXION As New SqlConnection(Module1.CADENA_CONEXION_SQLSERVER)
+                Using CONEXION As New SqlConnection(GalteMex.Module1.CADENA_CONEXION_SQLSERVER)
 
                     CONEXION.Open()
 
@@ -102,7 +102,7 @@ Public Class frmMovimientos_retenciones_practicadas_iva
 
                 End Using
 
-                Using CONEXION As New SqlConnection(Module1.CADENA_CONEXION_SQLSERVER)
+                Using CONEXION As New SqlConnection(GalteMex.Module1.CADENA_CONEXION_SQLSERVER)
 
                     SQL = oLI_RETENCIONES_PRACTICADAS_IVA.SQL & " WHERE REGISTRO_CUIT = " & REGISTRO_CUIT & " AND REGISTRO = " & REGISTRO
 
@@ -133,7 +133,7 @@ Public Class frmMovimientos_retenciones_practicadas_iva
     Private Sub PeriodoActivoToolStripMenuItem1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PeriodoActivoToolStripMenuItem1.Click
         Dim SQL As String
 
-        Using CONEXION As New SqlConnection(Module1.CADENA_CONEXION_SQLSERVER)
+        Using CONEXION As New SqlConnection(GalteMex.Module1.CADENA_CONEXION_SQLSERVER)
             CONEXION.Open()
 
             SQL = oLI_RETENCIONES_PRACTICADAS_IVA.SQL & " WHERE LI_RETENCIONES_PRACTICADAS_IVA.REGISTRO_CUIT = " & REGISTRO_CUIT & " AND LI_RETENCIONES_PRACTICADAS_IVA.ANIO = " & LI_ANIO_ACTIVADO & " AND LI_RETENCIONES_PRACTICADAS_IVA.MES = " & LI_MES_ACTIVADO & " ORDER BY LI_RETENCIONES_PRACTICADAS_IVA.FECHA, LI_RETENCIONES_PRACTICADAS_IVA.REGISTRO"
@@ -152,7 +152,7 @@ Public Class frmMovimientos_retenciones_practicadas_iva
     Private Sub FiltroHoyToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
         Dim SQL As String
 
-        Using CONEXION As New SqlConnection(Module1.CADENA_CONEXION_SQLSERVER)
+        Using CONEXION As New SqlConnection(GalteMex.Module1.CADENA_CONEXION_SQLSERVER)
             CONEXION.Open()
 
             SQL = oLI_COMPRAS_FACTURAS.SQL & " WHERE LI_RETENCIONES_PRACTICADAS_IVA.REGISTRO_CUIT = " & REGISTRO_CUIT & " AND FECHA = '" & Format(Date.Today, "yyyyMMdd") & "' ORDER BY LI_RETENCIONES_PRACTICADAS_IVA.FECHA, LI_RETENCIONES_PRACTICADAS_IVA.REGISTRO"
@@ -172,7 +172,7 @@ Public Class frmMovimientos_retenciones_practicadas_iva
 
         dtDATAGRID.Rows.Clear()
 
-        Using CONEXION As New SqlConnection(Module1.CADENA_CONEXION_SQLSERVER)
+        Using CONEXION As New SqlConnection(GalteMex.Module1.CADENA_CONEXION_SQLSERVER)
             CONEXION.Open()
 
             SQL = oLI_COMPRAS_FACTURAS.SQL & " WHERE LI_RETENCIONES_PRACTICADAS_IVA.REGISTRO_CUIT = " & REGISTRO_CUIT & " AND FECHA >= '" & Format(DateSerial(Date.Today.Year, Date.Today.Month, Date.Today.Day - Date.Today.DayOfWeek), "yyyyMMdd") & "' AND FECHA <= '" & Format(DateSerial(Date.Today.Year, Date.Today.Month, Date.Today.Day - Date.Today.DayOfWeek + 7), "yyyyMMdd") & "' ORDER BY LI_RETENCIONES_PRACTICADAS_IVA.FECHA, LI_RETENCIONES_PRACTICADAS_IVA.REGISTRO"
@@ -193,7 +193,7 @@ Public Class frmMovimientos_retenciones_practicadas_iva
 
         dtDATAGRID.Rows.Clear()
 
-        Using CONEXION As New SqlConnection(Module1.CADENA_CONEXION_SQLSERVER)
+        Using CONEXION As New SqlConnection(GalteMex.Module1.CADENA_CONEXION_SQLSERVER)
             CONEXION.Open()
 
             SQL = oLI_COMPRAS_FACTURAS.SQL & " WHERE LI_RETENCIONES_PRACTICADAS_IVA.REGISTRO_CUIT = " & REGISTRO_CUIT & " AND LI_RETENCIONES_PRACTICADAS_IVA.FECHA >= '" & Format(DateSerial(Date.Today.Year, Date.Today.Month, 1), "yyyyMMdd") & "' AND LI_RETENCIONES_PRACTICADAS_IVA.FECHA <= '" & Format(DateSerial(Date.Today.Year, Date.Today.Month + 1, 0), "yyyyMMdd") & "'"
@@ -214,7 +214,7 @@ Public Class frmMovimientos_retenciones_practicadas_iva
 
         dtDATAGRID.Rows.Clear()
 
-        Using CONEXION As New SqlConnection(Module1.CADENA_CONEXION_SQLSERVER)
+        Using CONEXION As New SqlConnection(GalteMex.Module1.CADENA_CONEXION_SQLSERVER)
             CONEXION.Open()
 
             SQL = oLI_COMPRAS_FACTURAS.SQL & " WHERE LI_RETENCIONES_PRACTICADAS_IVA.REGISTRO_CUIT = " & REGISTRO_CUIT & " AND FECHA >= '" & Format(DateSerial(Date.Today.Year, 1, 1), "yyyyMMdd") & "' AND FECHA <= '" & Format(DateSerial(Date.Today.Year, 12, 31), "yyyyMMdd") & "' ORDER BY LI_RETENCIONES_PRACTICADAS_IVA.FECHA, LI_RETENCIONES_PRACTICADAS_IVA.REGISTRO"
@@ -238,7 +238,7 @@ Public Class frmMovimientos_retenciones_practicadas_iva
             .ShowDialog()
             If .CANCELADO = False Then
                 dtDATAGRID.Rows.Clear()
-                Using CONEXION As New SqlConnection(Module1.CADENA_CONEXION_SQLSERVER)
+                Using CONEXION As New SqlConnection(GalteMex.Module1.CADENA_CONEXION_SQLSERVER)
                     CONEXION.Open()
                     Dim SQL As String
 
@@ -298,7 +298,7 @@ Public Class frmMovimientos_retenciones_practicadas_iva
         End If
 
         BORRADOS = 0
-        Using CONEXION As New SqlConnection(Module1.CADENA_CONEXION_SQLSERVER)
+        Using CONEXION As New SqlConnection(GalteMex.Module1.CADENA_CONEXION_SQLSERVER)
             'abro conexion 
             CONEXION.Open()
             'inicio una transaccion
@@ -368,7 +368,7 @@ Public Class frmMovimientos_retenciones_practicadas_iva
                 Exit Sub
             Else
 
-                Using CONEXION As New SqlConnection(Module1.CADENA_CONEXION_SQLSERVER)
+                Using CONEXION As New SqlConnection(GalteMex.Module1.CADENA_CONEXION_SQLSERVER)
 
                     CONEXION.Open()
 
@@ -398,7 +398,7 @@ Public Class frmMovimientos_retenciones_practicadas_iva
 
                 dtDATAGRID.AcceptChanges()
 
-                Using CONEXION As New SqlConnection(Module1.CADENA_CONEXION_SQLSERVER)
+                Using CONEXION As New SqlConnection(GalteMex.Module1.CADENA_CONEXION_SQLSERVER)
 
                     SQL = oLI_RETENCIONES_PRACTICADAS_IVA.SQL & " WHERE REGISTRO_CUIT = " & REGISTRO_CUIT & " AND REGISTRO = " & .PARAMETRO_REGISTRO
 

@@ -43,7 +43,7 @@ Partial Class frmSJ_Legajos_conceptos_fijos
                 .cmdBuscarConcepto.Enabled = False
                 .ShowDialog()
                 If .CANCELADO = False Then
-                    Using oSQLCon_sqlserver As New SqlConnection(Module1.CADENA_CONEXION_SQLSERVER)
+                    Using oSQLCon_sqlserver As New SqlConnection(GalteMex.Module1.CADENA_CONEXION_SQLSERVER)
                         oSQLCon_sqlserver.Open()
                         ' If the save throws before Commit, the Using block closes the connection
                         ' and SQL Server rolls back the pending transaction.
@@ -62,7 +62,7 @@ Partial Class frmSJ_Legajos_conceptos_fijos
                     ' would break that key.
                     dgCantidad.Rows.Remove(dgCantidad.CurrentRow)
 
-                    Using oSQLCon_sqlserver As New SqlConnection(Module1.CADENA_CONEXION_SQLSERVER)
+                    Using oSQLCon_sqlserver As New SqlConnection(GalteMex.Module1.CADENA_CONEXION_SQLSERVER)
                         oSQLCon_sqlserver.Open()
                         ' The LEFT JOINs keep the concept row even when its concept, category,
                         ' area or situation is missing. In that case the description columns come
@@ -169,7 +169,7 @@ Partial Class frmSJ_Legajos_conceptos_fijos
                 .ShowDialog()
                 If .CANCELADO = False Then
 
-                    Using oSQLCon_sqlserver As New SqlConnection(Module1.CADENA_CONEXION_SQLSERVER)
+                    Using oSQLCon_sqlserver As New SqlConnection(GalteMex.Module1.CADENA_CONEXION_SQLSERVER)
                         oSQLCon_sqlserver.Open()
                         Dim oSQLTra_sqlserver As SqlTransaction = oSQLCon_sqlserver.BeginTransaction()
 
@@ -178,7 +178,7 @@ Partial Class frmSJ_Legajos_conceptos_fijos
                         oSQLTra_sqlserver.Commit()
                     End Using
 
-                    Using oSQLCon_sqlserver As New SqlConnection(Module1.CADENA_CONEXION_SQLSERVER)
+                    Using oSQLCon_sqlserver As New SqlConnection(GalteMex.Module1.CADENA_CONEXION_SQLSERVER)
                         oSQLCon_sqlserver.Open()
                         Dim strSQL As String = "SELECT SJ_TABLA_LEGAJOS_CONCEPTOS_FIJOS_MONTO.*, SJ_TABLA_CONCEPTOS.DESCRIPCION, SJ_TABLA_LEGAJOS.NOMBRE, SJ_TABLA_CATEGORIAS.DESCRIPCION AS DESCRIPCION_CATEGORIA, SJ_TABLA_SITUACIONES_REVISTA.DESCRIPCION AS DESCRIPCION_SITUACION, SJ_TABLA_AREAS.DESCRIPCION AS DESCRIPCION_AREA FROM SJ_TABLA_LEGAJOS_CONCEPTOS_FIJOS_MONTO LEFT JOIN SJ_TABLA_CONCEPTOS ON SJ_TABLA_CONCEPTOS.CODIGO = SJ_TABLA_LEGAJOS_CONCEPTOS_FIJOS_MONTO.CODIGO LEFT JOIN SJ_TABLA_LEGAJOS ON SJ_TABLA_LEGAJOS.REGISTRO_CUIT = SJ_TABLA_LEGAJOS_CONCEPTOS_FIJOS_MONTO.REGISTRO_CUIT AND SJ_TABLA_LEGAJOS.LEGAJO = SJ_TABLA_LEGAJOS_CONCEPTOS_FIJOS_MONTO.LEGAJO LEFT JOIN SJ_TABLA_CATEGORIAS ON SJ_TABLA_CATEGORIAS.CODIGO = SJ_TABLA_LEGAJOS.CODIGO_CATEGORIA LEFT JOIN SJ_TABLA_AREAS ON SJ_TABLA_AREAS.REGISTRO_CUIT = SJ_TABLA_LEGAJOS_CONCEPTOS_FIJOS_MONTO.REGISTRO_CUIT AND SJ_TABLA_AREAS.CODIGO = SJ_TABLA_LEGAJOS.CODIGO_AREA LEFT JOIN SJ_TABLA_SITUACIONES_REVISTA ON SJ_TABLA_SITUACIONES_REVISTA.CODIGO = SJ_TABLA_LEGAJOS.CODIGO_SITUACION WHERE SJ_TABLA_LEGAJOS_CONCEPTOS_FIJOS_MONTO.REGISTRO_CUIT = @REGISTRO_CUIT AND SJ_TABLA_LEGAJOS_CONCEPTOS_FIJOS_MONTO.LEGAJO = @LEGAJO AND SJ_TABLA_LEGAJOS_CONCEPTOS_FIJOS_MONTO.CODIGO = @CODIGO"
                         Using oSQLDatAda As New SqlDataAdapter(strSQL, oSQLCon_sqlserver)
@@ -233,7 +233,7 @@ Partial Class frmSJ_Legajos_conceptos_fijos
                     ' not share its code with a row already in dtMonto.
                     dgMonto.Rows.Remove(dgMonto.CurrentRow)
 
-                    Using oSQLCon_sqlserver As New SqlConnection(Module1.CADENA_CONEXION_SQLSERVER)
+                    Using oSQLCon_sqlserver As New SqlConnection(GalteMex.Module1.CADENA_CONEXION_SQLSERVER)
                         oSQLCon_sqlserver.Open()
                         Dim oSQLTra_sqlserver As SqlTransaction = oSQLCon_sqlserver.BeginTransaction()
 
@@ -242,7 +242,7 @@ Partial Class frmSJ_Legajos_conceptos_fijos
                         oSQLTra_sqlserver.Commit()
                     End Using
 
-                    Using oSQLCon_sqlserver As New SqlConnection(Module1.CADENA_CONEXION_SQLSERVER)
+                    Using oSQLCon_sqlserver As New SqlConnection(GalteMex.Module1.CADENA_CONEXION_SQLSERVER)
                         oSQLCon_sqlserver.Open()
                         Dim strSQL As String = "SELECT SJ_TABLA_LEGAJOS_CONCEPTOS_FIJOS_MONTO.*, SJ_TABLA_CONCEPTOS.DESCRIPCION, SJ_TABLA_LEGAJOS.NOMBRE, SJ_TABLA_CATEGORIAS.DESCRIPCION AS DESCRIPCION_CATEGORIA, SJ_TABLA_SITUACIONES_REVISTA.DESCRIPCION AS DESCRIPCION_SITUACION, SJ_TABLA_AREAS.DESCRIPCION AS DESCRIPCION_AREA FROM SJ_TABLA_LEGAJOS_CONCEPTOS_FIJOS_MONTO LEFT JOIN SJ_TABLA_CONCEPTOS ON SJ_TABLA_CONCEPTOS.CODIGO = SJ_TABLA_LEGAJOS_CONCEPTOS_FIJOS_MONTO.CODIGO LEFT JOIN SJ_TABLA_LEGAJOS ON SJ_TABLA_LEGAJOS.REGISTRO_CUIT = SJ_TABLA_LEGAJOS_CONCEPTOS_FIJOS_MONTO.REGISTRO_CUIT AND SJ_TABLA_LEGAJOS.LEGAJO = SJ_TABLA_LEGAJOS_CONCEPTOS_FIJOS_MONTO.LEGAJO LEFT JOIN SJ_TABLA_CATEGORIAS ON SJ_TABLA_CATEGORIAS.CODIGO = SJ_TABLA_LEGAJOS.CODIGO_CATEGORIA LEFT JOIN SJ_TABLA_AREAS ON SJ_TABLA_AREAS.REGISTRO_CUIT = SJ_TABLA_LEGAJOS_CONCEPTOS_FIJOS_MONTO.REGISTRO_CUIT AND SJ_TABLA_AREAS.CODIGO = SJ_TABLA_LEGAJOS.CODIGO_AREA LEFT JOIN SJ_TABLA_SITUACIONES_REVISTA ON SJ_TABLA_SITUACIONES_REVISTA.CODIGO = SJ_TABLA_LEGAJOS.CODIGO_SITUACION WHERE SJ_TABLA_LEGAJOS_CONCEPTOS_FIJOS_MONTO.REGISTRO_CUIT = @REGISTRO_CUIT AND SJ_TABLA_LEGAJOS_CONCEPTOS_FIJOS_MONTO.LEGAJO = @LEGAJO AND SJ_TABLA_LEGAJOS_CONCEPTOS_FIJOS_MONTO.CODIGO = @CODIGO"
                         Using oSQLDatAda As New SqlDataAdapter(strSQL, oSQLCon_sqlserver)
@@ -330,7 +330,7 @@ Partial Class frmSJ_Legajos_conceptos_fijos
                 .ShowDialog()
                 If .CANCELADO = False Then
 
-                    Using oSQLCon_sqlserver As New SqlConnection(Module1.CADENA_CONEXION_SQLSERVER)
+                    Using oSQLCon_sqlserver As New SqlConnection(GalteMex.Module1.CADENA_CONEXION_SQLSERVER)
                         oSQLCon_sqlserver.Open()
                         Dim oSQLTra_sqlserver As SqlTransaction = oSQLCon_sqlserver.BeginTransaction()
 
@@ -341,7 +341,7 @@ Partial Class frmSJ_Legajos_conceptos_fijos
                         oSQLTra_sqlserver.Commit()
                     End Using
 
-                    Using oSQLCon_sqlserver As New SqlConnection(Module1.CADENA_CONEXION_SQLSERVER)
+                    Using oSQLCon_sqlserver As New SqlConnection(GalteMex.Module1.CADENA_CONEXION_SQLSERVER)
                         oSQLCon_sqlserver.Open()
                         Dim strSQL As String = "SELECT SJ_TABLA_LEGAJOS_CONCEPTOS_FIJOS_INCLUIR.*, SJ_TABLA_CONCEPTOS.DESCRIPCION, SJ_TABLA_LEGAJOS.NOMBRE, SJ_TABLA_CATEGORIAS.DESCRIPCION AS DESCRIPCION_CATEGORIA, SJ_TABLA_SITUACIONES_REVISTA.DESCRIPCION AS DESCRIPCION_SITUACION, SJ_TABLA_AREAS.DESCRIPCION AS DESCRIPCION_AREA FROM SJ_TABLA_LEGAJOS_CONCEPTOS_FIJOS_INCLUIR LEFT JOIN SJ_TABLA_CONCEPTOS ON SJ_TABLA_CONCEPTOS.CODIGO = SJ_TABLA_LEGAJOS_CONCEPTOS_FIJOS_INCLUIR.CODIGO LEFT JOIN SJ_TABLA_LEGAJOS ON SJ_TABLA_LEGAJOS.REGISTRO_CUIT = SJ_TABLA_LEGAJOS_CONCEPTOS_FIJOS_INCLUIR.REGISTRO_CUIT AND SJ_TABLA_LEGAJOS.LEGAJO = SJ_TABLA_LEGAJOS_CONCEPTOS_FIJOS_INCLUIR.LEGAJO LEFT JOIN SJ_TABLA_CATEGORIAS ON SJ_TABLA_CATEGORIAS.CODIGO = SJ_TABLA_LEGAJOS.CODIGO_CATEGORIA LEFT JOIN SJ_TABLA_AREAS ON SJ_TABLA_AREAS.REGISTRO_CUIT = SJ_TABLA_LEGAJOS_CONCEPTOS_FIJOS_INCLUIR.REGISTRO_CUIT AND SJ_TABLA_AREAS.CODIGO = SJ_TABLA_LEGAJOS.CODIGO_AREA LEFT JOIN SJ_TABLA_SITUACIONES_REVISTA ON SJ_TABLA_SITUACIONES_REVISTA.CODIGO = SJ_TABLA_LEGAJOS.CODIGO_SITUACION WHERE SJ_TABLA_LEGAJOS_CONCEPTOS_FIJOS_INCLUIR.REGISTRO_CUIT = @REGISTRO_CUIT AND SJ_TABLA_LEGAJOS_CONCEPTOS_FIJOS_INCLUIR.LEGAJO = @LEGAJO AND SJ_TABLA_LEGAJOS_CONCEPTOS_FIJOS_INCLUIR.CODIGO = @CODIGO"
                         Using oSQLDatAda As New SqlDataAdapter(strSQL, oSQLCon_sqlserver)

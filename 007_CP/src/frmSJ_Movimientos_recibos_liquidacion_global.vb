@@ -498,7 +498,7 @@ Public Class frmSJ_Movimientos_recibos_liquidacion_global
         dgGrabados.AutoGenerateColumns = False
         dgPendientes.AutoGenerateColumns = False
 
-        Using cn As New SqlConnection(Module1.CADENA_CONEXION_SQLSERVER)
+        Using cn As New SqlConnection(GalteMex.Module1.CADENA_CONEXION_SQLSERVER)
             cn.Open()
             Using daGrabados As New SqlClient.SqlDataAdapter("SELECT SJ_LIQUIDACIONES_RECIBOS.LEGAJO, SJ_LIQUIDACIONES_RECIBOS.NOMBRE, SJ_LIQUIDACIONES_RECIBOS.FECHA FROM SJ_LIQUIDACIONES_RECIBOS WHERE REGISTRO_CUIT = " & REGISTRO_CUIT & " AND ANIO = " & SJ_ANIO_ACTIVADO & " AND MES = " & SJ_MES_ACTIVADO & " AND LIQUIDACION = " & SJ_LIQUIDACION_ACTIVADO & " ORDER BY SJ_LIQUIDACIONES_RECIBOS.NOMBRE", cn)
                 Dim dt As New DataTable
@@ -507,7 +507,7 @@ Public Class frmSJ_Movimientos_recibos_liquidacion_global
             End Using
         End Using
 
-        Using cn As New SqlConnection(Module1.CADENA_CONEXION_SQLSERVER)
+        Using cn As New SqlConnection(GalteMex.Module1.CADENA_CONEXION_SQLSERVER)
             cn.Open()
             Dim Seleccion As String
             Seleccion = "SELECT LEGAJO, VIGENCIA, COMENTARIOS_VIGENCIA, FECHA_INGRESO, FECHA_EGRESO, CODIGO_AREA, CODIGO_PARTICION FROM SJ_TABLA_LEGAJOS WHERE REGISTRO_CUIT = " & REGISTRO_CUIT & " AND ACTIVO = 1 AND EXISTS (SELECT * FROM SJ_TABLA_LEGAJOS_GRUPOS_LIQUIDACION WHERE REGISTRO_CUIT = " & REGISTRO_CUIT & " AND LEGAJO = SJ_TABLA_LEGAJOS.LEGAJO AND SJ_TABLA_LEGAJOS_GRUPOS_LIQUIDACION.GRUPO_LEGAJOS = @GRUPO_LEGAJOS) ORDER BY NOMBRE"

@@ -15,7 +15,7 @@ Friend Class oCG_Buscar_asientos_importados
                 .ShowDialog()
                 If .CANCELADO = False Then
 
-                    Using CN_DB As New SqlConnection(Module1.CADENA_CONEXION_SQLSERVER)
+                    Using CN_DB As New SqlConnection(GalteMex.Module1.CADENA_CONEXION_SQLSERVER)
                         CN_DB.Open()
                         Using SA_BD As New SqlDataAdapter(oCG_AUTOMATICOS_LI.SQL & " WHERE CG_IMPORTACIONES.REGISTRO_CUIT = " & REGISTRO_CUIT & " AND " & .SQL_WHERE, CN_DB)
                             Dim DT_DB As New DataTable

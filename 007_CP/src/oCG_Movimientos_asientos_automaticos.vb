@@ -113,7 +113,7 @@ Public Class oCG_Movimientos_asientos_automaticos
         ' Each index subquery must find at most one row per year and month, or SQL Server rejects
         ' the query. A month with no index row yields NULL, which the outer SUM skips, so those
         ' lines add nothing.
-        Using adp As New SqlClient.SqlDataAdapter(sSQL, Module1.CADENA_CONEXION_SQLSERVER)
+        Using adp As New SqlClient.SqlDataAdapter(sSQL, GalteMex.Module1.CADENA_CONEXION_SQLSERVER)
 
             adp.SelectCommand.Parameters.AddWithValue("@REGISTRO_CUIT", REGISTRO_CUIT)
             adp.SelectCommand.Parameters.AddWithValue("@EJERCICIO", CG_EJERCICIO)
@@ -315,7 +315,7 @@ Public Class oCG_Movimientos_asientos_automaticos
                                  UNION ALL " & SQL_PERIODO & ") AS T GROUP BY CODIGO, DESCRIPCION
                                  HAVING ISNULL(SUM(IMPORTE_AJUSTE), 0) <> 0"
 
-        Using adp As New SqlClient.SqlDataAdapter(sSQL, Module1.CADENA_CONEXION_SQLSERVER)
+        Using adp As New SqlClient.SqlDataAdapter(sSQL, GalteMex.Module1.CADENA_CONEXION_SQLSERVER)
 
             adp.SelectCommand.Parameters.AddWithValue("@REGISTRO_CUIT", REGISTRO_CUIT)
             adp.SelectCommand.Parameters.AddWithValue("@EJERCICIO", CG_EJERCICIO)
@@ -451,7 +451,7 @@ Public Class oCG_Movimientos_asientos_automaticos
                                      CG_TABLA_CUENTAS.DESCRIPCION
                                      HAVING ISNULL(SUM(IMPORTE_HABER - IMPORTE_DEBE), 0) <> 0"
 
-        Using adp As New SqlClient.SqlDataAdapter(sSQL, Module1.CADENA_CONEXION_SQLSERVER)
+        Using adp As New SqlClient.SqlDataAdapter(sSQL, GalteMex.Module1.CADENA_CONEXION_SQLSERVER)
             adp.SelectCommand.Parameters.AddWithValue("@REGISTRO_CUIT", REGISTRO_CUIT)
             adp.SelectCommand.Parameters.AddWithValue("@TIPO", mCG_TIPOS.CG_TiposCuentaENUM.INGRESO)
             adp.SelectCommand.Parameters.AddWithValue("@EJERCICIO", CG_EJERCICIO)
@@ -479,7 +479,7 @@ Public Class oCG_Movimientos_asientos_automaticos
                                     CG_TABLA_CUENTAS.DESCRIPCION
                                     HAVING ISNULL(SUM(IMPORTE_DEBE - IMPORTE_HABER), 0) <> 0"
 
-        Using adp As New SqlClient.SqlDataAdapter(sSQL, Module1.CADENA_CONEXION_SQLSERVER)
+        Using adp As New SqlClient.SqlDataAdapter(sSQL, GalteMex.Module1.CADENA_CONEXION_SQLSERVER)
             adp.SelectCommand.Parameters.AddWithValue("@REGISTRO_CUIT", REGISTRO_CUIT)
             adp.SelectCommand.Parameters.AddWithValue("@TIPO", mCG_TIPOS.CG_TiposCuentaENUM.EGRESO)
             adp.SelectCommand.Parameters.AddWithValue("@EJERCICIO", CG_EJERCICIO)
@@ -627,7 +627,7 @@ Public Class oCG_Movimientos_asientos_automaticos
                            CG_TABLA_CUENTAS.DESCRIPCION
                            HAVING ISNULL(SUM(IMPORTE_HABER - IMPORTE_DEBE), 0) <> 0"
 
-        Using adp As New SqlClient.SqlDataAdapter(sSQL, Module1.CADENA_CONEXION_SQLSERVER)
+        Using adp As New SqlClient.SqlDataAdapter(sSQL, GalteMex.Module1.CADENA_CONEXION_SQLSERVER)
             adp.SelectCommand.Parameters.AddWithValue("@REGISTRO_CUIT", REGISTRO_CUIT)
             adp.SelectCommand.Parameters.AddWithValue("@TIPO_INGRESO", mCG_TIPOS.CG_TiposCuentaENUM.INGRESO)
             adp.SelectCommand.Parameters.AddWithValue("@TIPO_EGRESO", mCG_TIPOS.CG_TiposCuentaENUM.EGRESO)
@@ -732,7 +732,7 @@ Public Class oCG_Movimientos_asientos_automaticos
                            CG_TABLA_CUENTAS.DESCRIPCION
                            HAVING ISNULL(SUM(IMPORTE_HABER - IMPORTE_DEBE), 0) <> 0"
 
-        Using adp As New SqlClient.SqlDataAdapter(sSQL, Module1.CADENA_CONEXION_SQLSERVER)
+        Using adp As New SqlClient.SqlDataAdapter(sSQL, GalteMex.Module1.CADENA_CONEXION_SQLSERVER)
             adp.SelectCommand.Parameters.AddWithValue("@REGISTRO_CUIT", REGISTRO_CUIT)
             adp.SelectCommand.Parameters.AddWithValue("@EJERCICIO_ANTERIOR", CG_EJERCICIO - 1)
             adp.SelectCommand.Parameters.AddWithValue("@TIPO_AUTOMATICO_ASIENTO_CIERRE", mCG_TIPOS.CG_TiposAsientoAutomaticoENUM.ASIENTO_DE_CIERRE)

@@ -5,7 +5,7 @@ Imports GalteMex.Module1
 
 ''' <summary>
 ''' Builds the monthly gross-income data, reports and fixed-layout TXT files for the company
-''' selected in Module1.REGISTRO_CUIT. Every query is restricted to that company.
+''' selected in GalteMex.Module1.REGISTRO_CUIT. Every query is restricted to that company.
 ''' </summary>
 Public Class oDDJJIIBB
 
