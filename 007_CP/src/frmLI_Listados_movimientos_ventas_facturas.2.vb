@@ -416,7 +416,7 @@ Partial Public Class frmLI_Listados_movimientos_ventas_facturas
 
     Private Sub dtpHasta_CloseUp(ByVal sender As Object, ByVal e As System.EventArgs) Handles dtpHasta.CloseUp
         ' Writes the picked date in the same dd/MM/yyyy pattern used by the Load event.
-        txtFecha_hasta.Text = Format(dtpHasta.Value, "dd/MM/yyyy")
+        txtFecha_hasta.Text = Strings.Format(dtpHasta.Value, "dd/MM/yyyy")
         ' Picking a date does not move focus out of the text box, so the lost-focus handler is
         ' called by hand. That way a picked date goes through the same handling as a typed one.
         Call txtFecha_hasta_LostFocus(sender, e)
@@ -424,7 +424,7 @@ Partial Public Class frmLI_Listados_movimientos_ventas_facturas
 
     Private Sub dtpDesde_CloseUp(ByVal sender As Object, ByVal e As System.EventArgs) Handles dtpDesde.CloseUp
         ' Same as the end date: written as dd/MM/yyyy, then the lost-focus handler runs.
-        txtFecha_desde.Text = Format(dtpDesde.Value, "dd/MM/yyyy")
+        txtFecha_desde.Text = Strings.Format(dtpDesde.Value, "dd/MM/yyyy")
         Call txtFecha_desde_LostFocus(sender, e)
     End Sub
 
