@@ -196,14 +196,6 @@ Partial Public Class frmSJ_Movimientos_liquidacion_legajos_conceptos
         End With
     End Sub
 
-    ''' <summary>
-    ''' Wraps a table or column name in brackets and doubles any closing bracket so the name stays
-    ''' one identifier, for example "A]B" becomes "[A]]B]".
-    ''' </summary>
-    Private Shared Function IdentificadorSql(nombre As String) As String
-        Return "[" & nombre.Replace("]", "]]") & "]"
-    End Function
-
     Private Sub ImportarDesdeExcelActivo()
         If oSeguridad.AGREGAR(USUARIO, "SUELDOS Y JORNALES", "MOVIMIENTOS", "CONCEPTOS VARIABLES POR LEGAJO") = False Then Exit Sub
 
