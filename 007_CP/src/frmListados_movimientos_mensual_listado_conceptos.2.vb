@@ -316,7 +316,7 @@ Partial Public Class frmListados_movimientos_mensual_listado_conceptos
     End Sub
 
     Private Sub cmdBuscarConcepto_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmdBuscarConcepto.Click
-        Dim frmfrmSJ_Buscar_conceptos As frmSJ_Buscar_conceptos = My.Forms.frmSJ_Buscar_conceptos
+        Dim frmfrmSJ_Buscar_conceptos As frmSJ_BuscarConceptos2 = My.Forms.frmSJ_BuscarConceptos2
         frmfrmSJ_Buscar_conceptos.ShowDialog()
         If Not frmfrmSJ_Buscar_conceptos.CANCELADO Then
             txtCodigo.Text = frmfrmSJ_Buscar_conceptos.CODIGO.ToString

@@ -750,7 +750,7 @@ Public Class frmListados_movimientos_periodo_exportar_xlsx
                 Nombre = .lv.SelectedItems(0).SubItems(1).Text
                 Using cnn As New System.Data.SqlClient.SqlConnection(CADENA_CONEXION_SQLSERVER)
                     cnn.Open()
-                    Using cmm As New System.Data.SqlClient.SqlCommand("SELECT PLANTILLA FROM PLANTILLAS_XLSX WHERE NOMBRE = @NOMBRE", cnn)
+                    Using cmm As New System.Data.SqlClient.SqlCommand("SELECT PLANTILLA FROM SJ_TABLA_PLANTILLAS_XLSX WHERE NOMBRE = @NOMBRE", cnn)
                         cmm.Parameters.AddWithValue("@NOMBRE", Nombre)
                         ' If no row matches, ExecuteScalar returns Nothing. A NULL PLANTILLA value
                         ' cannot be converted to String and throws here.

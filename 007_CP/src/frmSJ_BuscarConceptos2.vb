@@ -26,6 +26,13 @@ Public Class frmSJ_BuscarConceptos2
 
 
     Private Sub frmBuscarConceptos2_Load(sender As System.Object, e As System.EventArgs) Handles MyBase.Load
+        ' The grid shows every concept; its columns are bound by DataPropertyName.
+        Dim dt As New DataTable
+        Using da As New SqlClient.SqlDataAdapter("SELECT * FROM SJ_TABLA_CONCEPTOS ORDER BY CODIGO", CADENA_CONEXION_SQLSERVER)
+            da.Fill(dt)
+        End Using
+        Me.dg.AutoGenerateColumns = False
+        Me.dg.DataSource = dt
         RegistrosToolStripStatusLabel.Text = "REGISTROS: " + Me.dg.Rows.Count.ToString
     End Sub
 End Class

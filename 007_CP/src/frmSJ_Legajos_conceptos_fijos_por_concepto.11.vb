@@ -459,9 +459,9 @@ Partial Public Class frmSJ_Legajos_conceptos_fijos_por_concepto
             For Each xWsheet In xWb.Sheets
                 ' Names are added to the picker's default instance before it is shown. It is
                 ' disposed below so the next call starts with an empty list.
-                frmBuscarLibroExcel.lb.Items.Add(xWsheet.Name)
+                frmSJ_Buscar_libro_excel.lb.Items.Add(xWsheet.Name)
             Next
-            With frmBuscarLibroExcel
+            With frmSJ_Buscar_libro_excel
                 .ShowDialog()
                 If .Libro <> "" Then
                     Libro = .Libro

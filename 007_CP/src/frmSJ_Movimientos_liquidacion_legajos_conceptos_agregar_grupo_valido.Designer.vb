@@ -20,8 +20,6 @@ Partial Class frmSJ_Movimientos_liquidacion_legajos_conceptos_agregar_grupo_vali
     <System.Diagnostics.DebuggerStepThrough()> _
     Private Sub InitializeComponent()
         Me.Label1 = New System.Windows.Forms.Label
-        Me.txtValido = New System.Windows.Forms.ComboBox
-        Me.Label2 = New System.Windows.Forms.Label
         Me.txtComentarios = New System.Windows.Forms.TextBox
         Me.cmdCancelar = New System.Windows.Forms.Button
         Me.cmdGrabar = New System.Windows.Forms.Button
@@ -35,49 +33,32 @@ Partial Class frmSJ_Movimientos_liquidacion_legajos_conceptos_agregar_grupo_vali
         Me.Label1.ForeColor = System.Drawing.Color.Navy
         Me.Label1.Location = New System.Drawing.Point(12, 15)
         Me.Label1.Name = "Label1"
-        Me.Label1.Text = "VALIDO"
-        '
-        'txtValido
-        '
-        Me.txtValido.Location = New System.Drawing.Point(130, 12)
-        Me.txtValido.Name = "txtValido"
-        Me.txtValido.Size = New System.Drawing.Size(160, 20)
-        Me.txtValido.TabIndex = 2
-        Me.txtValido.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
-        Me.txtValido.Items.AddRange(New Object() {"Válido", "Inválido"})
-        '
-        'Label2
-        '
-        Me.Label2.AutoSize = True
-        Me.Label2.ForeColor = System.Drawing.Color.Navy
-        Me.Label2.Location = New System.Drawing.Point(12, 45)
-        Me.Label2.Name = "Label2"
-        Me.Label2.Text = "COMENTARIOS"
+        Me.Label1.Text = "COMENTARIOS"
         '
         'txtComentarios
         '
-        Me.txtComentarios.Location = New System.Drawing.Point(130, 42)
+        Me.txtComentarios.Location = New System.Drawing.Point(130, 12)
         Me.txtComentarios.Name = "txtComentarios"
         Me.txtComentarios.Size = New System.Drawing.Size(318, 48)
-        Me.txtComentarios.TabIndex = 4
+        Me.txtComentarios.TabIndex = 2
         Me.txtComentarios.Multiline = True
         Me.txtComentarios.MaxLength = 255
         '
         'cmdCancelar
         '
-        Me.cmdCancelar.Location = New System.Drawing.Point(358, 106)
+        Me.cmdCancelar.Location = New System.Drawing.Point(358, 76)
         Me.cmdCancelar.Name = "cmdCancelar"
         Me.cmdCancelar.Size = New System.Drawing.Size(84, 28)
-        Me.cmdCancelar.TabIndex = 5
+        Me.cmdCancelar.TabIndex = 3
         Me.cmdCancelar.Text = "&Cancelar"
         Me.cmdCancelar.UseVisualStyleBackColor = True
         '
         'cmdGrabar
         '
-        Me.cmdGrabar.Location = New System.Drawing.Point(262, 106)
+        Me.cmdGrabar.Location = New System.Drawing.Point(262, 76)
         Me.cmdGrabar.Name = "cmdGrabar"
         Me.cmdGrabar.Size = New System.Drawing.Size(84, 28)
-        Me.cmdGrabar.TabIndex = 6
+        Me.cmdGrabar.TabIndex = 4
         Me.cmdGrabar.Text = "&Grabar"
         Me.cmdGrabar.UseVisualStyleBackColor = True
         '
@@ -97,13 +78,11 @@ Partial Class frmSJ_Movimientos_liquidacion_legajos_conceptos_agregar_grupo_vali
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
         Me.BackColor = System.Drawing.Color.White
         Me.CancelButton = Me.cmdCancelar
-        Me.ClientSize = New System.Drawing.Size(460, 168)
+        Me.ClientSize = New System.Drawing.Size(460, 138)
         Me.Controls.Add(Me.StatusStrip1)
         Me.Controls.Add(Me.cmdGrabar)
         Me.Controls.Add(Me.cmdCancelar)
         Me.Controls.Add(Me.txtComentarios)
-        Me.Controls.Add(Me.Label2)
-        Me.Controls.Add(Me.txtValido)
         Me.Controls.Add(Me.Label1)
         Me.FormBorderStyle = System.Windows.Forms.FormBorderStyle.FixedDialog
         Me.KeyPreview = True
@@ -117,8 +96,6 @@ Partial Class frmSJ_Movimientos_liquidacion_legajos_conceptos_agregar_grupo_vali
 
     End Sub
     Friend WithEvents Label1 As System.Windows.Forms.Label
-    Friend WithEvents txtValido As System.Windows.Forms.ComboBox
-    Friend WithEvents Label2 As System.Windows.Forms.Label
     Friend WithEvents txtComentarios As System.Windows.Forms.TextBox
     Friend WithEvents cmdCancelar As System.Windows.Forms.Button
     Friend WithEvents cmdGrabar As System.Windows.Forms.Button

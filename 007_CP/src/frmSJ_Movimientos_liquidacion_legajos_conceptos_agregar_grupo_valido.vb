@@ -5,12 +5,6 @@ Public Class frmSJ_Movimientos_liquidacion_legajos_conceptos_agregar_grupo_valid
 
     Private Sub cmdGrabar_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdGrabar.Click
 
-        If txtValido.SelectedIndex = -1 Then
-            MessageBox.Show("Seleccione un valor para el campo.", "ATENCION", MessageBoxButtons.OK, MessageBoxIcon.Error)
-            txtValido.Focus()
-            Exit Sub
-        End If
-
         cancelado = False
         Me.Hide()
     End Sub

@@ -4,7 +4,7 @@ Option Explicit On
 Module mSJBuscar_archivos_concepto
 
     Function SJ_Buscar_concepto() As Integer
-        Dim mBuscar As frmSJ_Buscar_conceptos = My.Forms.frmSJ_Buscar_conceptos
+        Dim mBuscar As frmSJ_BuscarConceptos2 = My.Forms.frmSJ_BuscarConceptos2
         mBuscar.ShowDialog()
         If mBuscar.CANCELADO = False Then
             SJ_Buscar_concepto = mBuscar.CODIGO

@@ -1,0 +1,146 @@
+<Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
+Partial Class frmLegajos_conceptos_fijos_vigencia_cambiar_vigencia_hasta
+    Inherits System.Windows.Forms.Form
+
+    'Form overrides dispose to clean up the component list.
+    <System.Diagnostics.DebuggerNonUserCode()> _
+    Protected Overrides Sub Dispose(ByVal disposing As Boolean)
+        Try
+            If disposing AndAlso components IsNot Nothing Then
+                components.Dispose()
+            End If
+        Finally
+            MyBase.Dispose(disposing)
+        End Try
+    End Sub
+
+    'Required by the Windows Form Designer
+    Private components As System.ComponentModel.IContainer
+
+    <System.Diagnostics.DebuggerStepThrough()> _
+    Private Sub InitializeComponent()
+        Me.Label1 = New System.Windows.Forms.Label
+        Me.txtHasta = New System.Windows.Forms.TextBox
+        Me.Label2 = New System.Windows.Forms.Label
+        Me.txtNuevoHasta = New System.Windows.Forms.TextBox
+        Me.Label3 = New System.Windows.Forms.Label
+        Me.txtMensaje = New System.Windows.Forms.TextBox
+        Me.cmdCancelar = New System.Windows.Forms.Button
+        Me.cmdGrabar = New System.Windows.Forms.Button
+        Me.StatusStrip1 = New System.Windows.Forms.StatusStrip
+        Me.ToolStripStatusLabel1 = New System.Windows.Forms.ToolStripStatusLabel
+        Me.SuspendLayout()
+        '
+        'Label1
+        '
+        Me.Label1.AutoSize = True
+        Me.Label1.ForeColor = System.Drawing.Color.Navy
+        Me.Label1.Location = New System.Drawing.Point(12, 15)
+        Me.Label1.Name = "Label1"
+        Me.Label1.Text = "HASTA ACTUAL"
+        '
+        'txtHasta
+        '
+        Me.txtHasta.Location = New System.Drawing.Point(130, 12)
+        Me.txtHasta.Name = "txtHasta"
+        Me.txtHasta.Size = New System.Drawing.Size(70, 20)
+        Me.txtHasta.TabIndex = 2
+        '
+        'Label2
+        '
+        Me.Label2.AutoSize = True
+        Me.Label2.ForeColor = System.Drawing.Color.Navy
+        Me.Label2.Location = New System.Drawing.Point(12, 45)
+        Me.Label2.Name = "Label2"
+        Me.Label2.Text = "NUEVO HASTA (MM/AAAA)"
+        '
+        'txtNuevoHasta
+        '
+        Me.txtNuevoHasta.Location = New System.Drawing.Point(130, 42)
+        Me.txtNuevoHasta.Name = "txtNuevoHasta"
+        Me.txtNuevoHasta.Size = New System.Drawing.Size(70, 20)
+        Me.txtNuevoHasta.TabIndex = 4
+        Me.txtNuevoHasta.MaxLength = 7
+        '
+        'Label3
+        '
+        Me.Label3.AutoSize = True
+        Me.Label3.ForeColor = System.Drawing.Color.Navy
+        Me.Label3.Location = New System.Drawing.Point(12, 75)
+        Me.Label3.Name = "Label3"
+        Me.Label3.Text = "MENSAJE"
+        '
+        'txtMensaje
+        '
+        Me.txtMensaje.Location = New System.Drawing.Point(130, 72)
+        Me.txtMensaje.Name = "txtMensaje"
+        Me.txtMensaje.Size = New System.Drawing.Size(300, 20)
+        Me.txtMensaje.TabIndex = 6
+        Me.txtMensaje.MaxLength = 255
+        '
+        'cmdCancelar
+        '
+        Me.cmdCancelar.Location = New System.Drawing.Point(358, 108)
+        Me.cmdCancelar.Name = "cmdCancelar"
+        Me.cmdCancelar.Size = New System.Drawing.Size(84, 28)
+        Me.cmdCancelar.TabIndex = 7
+        Me.cmdCancelar.Text = "&Cancelar"
+        Me.cmdCancelar.UseVisualStyleBackColor = True
+        '
+        'cmdGrabar
+        '
+        Me.cmdGrabar.Location = New System.Drawing.Point(262, 108)
+        Me.cmdGrabar.Name = "cmdGrabar"
+        Me.cmdGrabar.Size = New System.Drawing.Size(84, 28)
+        Me.cmdGrabar.TabIndex = 8
+        Me.cmdGrabar.Text = "&Grabar"
+        Me.cmdGrabar.UseVisualStyleBackColor = True
+        '
+        'StatusStrip1
+        '
+        Me.StatusStrip1.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.ToolStripStatusLabel1})
+        Me.StatusStrip1.Name = "StatusStrip1"
+        '
+        'ToolStripStatusLabel1
+        '
+        Me.ToolStripStatusLabel1.Name = "ToolStripStatusLabel1"
+        Me.ToolStripStatusLabel1.Text = "F12 -> Grabar   ESC -> Cancelar"
+        '
+        'frmLegajos_conceptos_fijos_vigencia_cambiar_vigencia_hasta
+        '
+        Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 13.0!)
+        Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
+        Me.BackColor = System.Drawing.Color.White
+        Me.CancelButton = Me.cmdCancelar
+        Me.ClientSize = New System.Drawing.Size(460, 170)
+        Me.Controls.Add(Me.StatusStrip1)
+        Me.Controls.Add(Me.cmdGrabar)
+        Me.Controls.Add(Me.cmdCancelar)
+        Me.Controls.Add(Me.txtMensaje)
+        Me.Controls.Add(Me.Label3)
+        Me.Controls.Add(Me.txtNuevoHasta)
+        Me.Controls.Add(Me.Label2)
+        Me.Controls.Add(Me.txtHasta)
+        Me.Controls.Add(Me.Label1)
+        Me.FormBorderStyle = System.Windows.Forms.FormBorderStyle.FixedDialog
+        Me.KeyPreview = True
+        Me.MaximizeBox = False
+        Me.MinimizeBox = False
+        Me.Name = "frmLegajos_conceptos_fijos_vigencia_cambiar_vigencia_hasta"
+        Me.StartPosition = System.Windows.Forms.FormStartPosition.CenterParent
+        Me.Text = "Cambiar vigencia"
+        Me.ResumeLayout(False)
+        Me.PerformLayout()
+
+    End Sub
+    Friend WithEvents Label1 As System.Windows.Forms.Label
+    Friend WithEvents txtHasta As System.Windows.Forms.TextBox
+    Friend WithEvents Label2 As System.Windows.Forms.Label
+    Friend WithEvents txtNuevoHasta As System.Windows.Forms.TextBox
+    Friend WithEvents Label3 As System.Windows.Forms.Label
+    Friend WithEvents txtMensaje As System.Windows.Forms.TextBox
+    Friend WithEvents cmdCancelar As System.Windows.Forms.Button
+    Friend WithEvents cmdGrabar As System.Windows.Forms.Button
+    Friend WithEvents StatusStrip1 As System.Windows.Forms.StatusStrip
+    Friend WithEvents ToolStripStatusLabel1 As System.Windows.Forms.ToolStripStatusLabel
+End Class

@@ -1,0 +1,58 @@
+Imports GalteMex
+
+Public Class frmSJ_Archivos_convenios_grabar
+
+    Public PARAMETRO_CODIGO As Integer
+    ' Stays True unless Grabar passes every check, so closing with Cancelar or ESC reports a cancel.
+    Public CANCELADO As Boolean = True
+
+    ' The combo's index is the unit code saved in SICOSS_UNIDAD_TIEMPO (see UnidadTiempo).
+    Private Sub frmSJ_Archivos_convenios_grabar_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
+        If PARAMETRO_CODIGO <> 0 Then
+            txtCodigo.Text = PARAMETRO_CODIGO.ToString
+            txtCodigo.Enabled = False
+            txtDescripcion.Text = oSJ_TABLA_CONVENIOS.SELECT_DESCRIPCION(PARAMETRO_CODIGO)
+            txtSICOSS_Unidad_tiempo.SelectedIndex = oSJ_TABLA_CONVENIOS.SELECT_SICOSS_UNIDAD_TIEMPO(PARAMETRO_CODIGO)
+        Else
+            txtSICOSS_Unidad_tiempo.SelectedIndex = UnidadTiempo.Dia_30
+        End If
+    End Sub
+
+    Private Sub cmdGrabar_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdGrabar.Click
+        If Not IsNumeric(txtCodigo.Text) OrElse Val(txtCodigo.Text) < 1 Then
+            MessageBox.Show("Código incorrecto.", "ATENCION", MessageBoxButtons.OK, MessageBoxIcon.Error)
+            txtCodigo.Focus()
+            Exit Sub
+        End If
+        If txtCodigo.Enabled AndAlso oSJ_TABLA_CONVENIOS.EXISTE(Integer.Parse(txtCodigo.Text)) Then
+            MessageBox.Show("Registro duplicado.", "ATENCION", MessageBoxButtons.OK, MessageBoxIcon.Error)
+            txtCodigo.Focus()
+            Exit Sub
+        End If
+        If txtDescripcion.Text.Trim = "" Then
+            MessageBox.Show("Falta la descripción.", "ATENCION", MessageBoxButtons.OK, MessageBoxIcon.Error)
+            txtDescripcion.Focus()
+            Exit Sub
+        End If
+        If txtSICOSS_Unidad_tiempo.SelectedIndex = -1 Then
+            MessageBox.Show("Seleccione la unidad de tiempo.", "ATENCION", MessageBoxButtons.OK, MessageBoxIcon.Error)
+            txtSICOSS_Unidad_tiempo.Focus()
+            Exit Sub
+        End If
+
+        CANCELADO = False
+        Me.Hide()
+    End Sub
+
+    Private Sub cmdCancelar_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdCancelar.Click
+        CANCELADO = True
+        Me.Hide()
+    End Sub
+
+    ' KeyPreview is on, so F12 accepts from any control.
+    Private Sub frmSJ_Archivos_convenios_grabar_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
+        If e.KeyCode = Keys.F12 Then
+            cmdGrabar_Click(sender, e)
+        End If
+    End Sub
+End Class
