@@ -105,4 +105,13 @@ Partial Public Class frmLegajos_conceptos_mensuales_por_legajo
         End Try
     End Sub
 
+    ''' <summary>
+    ''' KeyPreview is on, so Escape reaches the form from any control and takes the exit button's path.
+    ''' </summary>
+    Private Sub frmLegajos_conceptos_mensuales_por_legajo_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
+        If e.KeyCode = Keys.Escape Then
+            SalirToolStripButton1_Click(sender, e)
+        End If
+    End Sub
+
 End Class

@@ -5,7 +5,7 @@ Imports TellaNo
 Partial Public Class frmSJ_Menu
     Inherits System.Windows.Forms.Form
 
-    Private Sub frmSM_Menu_Load(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub frmSM_Menu_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
 
         Me.Text = "Sueldos y Jornales - " & System.Windows.Forms.Application.ProductName & " " & Application.ProductVersion
         ' Placing the main window at the top-left corner leaves room for its MDI child windows.
@@ -52,7 +52,6 @@ Partial Public Class frmSJ_Menu
         ' not in the working directory.
         CADENA_CONEXION_TABLAS = "Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" & Application.StartupPath & "\TABLAS.MDB"
 
-        oTABLA_CUIT.SELECT_CUIT(REGISTRO_CUIT)
         NombreBaseDatosToolStripStatusLabel2.Text = oConfiguracionLocal.SERVIDOR_SQLSERVER & "\" & oConfiguracionLocal.INSTANCIA_SQLSERVER & " (" & oConfiguracionLocal.NOMBRE_BASE_DATOS & ")"
         EmpresaToolStripStatusLabel.Text = oTABLA_CUIT.SELECT_NOMBRE(REGISTRO_CUIT)
         UsuarioToolStripStatusLabel.Text = USUARIO
