@@ -111,9 +111,9 @@ Public Class frmListados_movimientos_legajo_conceptos
         oReport.VerifyDatabase()
 
         oReport.SetParameterValue("REGISTRO_CUIT", REGISTRO_CUIT)
-        oReport.SetParameterValue("NOMBRE_EMPRESA", oTABLA_CUIT.get_SELECT_NOMBRE(REGISTRO_CUIT))
+        oReport.SetParameterValue("NOMBRE_EMPRESA", oTABLA_CUIT.SELECT_NOMBRE(REGISTRO_CUIT))
         oReport.SetParameterValue("DIRECCION_EMPRESA", oTABLA_CUIT.SELECT_DIRECCION(REGISTRO_CUIT))
-        oReport.SetParameterValue("CUIT_EMPRESA", oTABLA_CUIT.get_SELECT_CUIT(REGISTRO_CUIT))
+        oReport.SetParameterValue("CUIT_EMPRESA", oTABLA_CUIT.SELECT_CUIT(REGISTRO_CUIT))
         ' The periods reach the report as typed (MM/YYYY), unlike the export query, which converts
         ' them.
         oReport.SetParameterValue("LEGAJO", txtLegajo.Text)
@@ -212,11 +212,11 @@ Public Class frmListados_movimientos_legajo_conceptos
         'añado las cabeceras
         hoja_trabajo.Name = "Hoja1"
 
-        hoja_trabajo.Cells(1, 1) = oTABLA_CUIT.get_SELECT_NOMBRE(REGISTRO_CUIT)
+        hoja_trabajo.Cells(1, 1) = oTABLA_CUIT.SELECT_NOMBRE(REGISTRO_CUIT)
         hoja_trabajo.Cells(2, 1) = oTABLA_CUIT.SELECT_DIRECCION(REGISTRO_CUIT)
         ' The leading apostrophe makes Excel store the CUIT as text, so it is not read as a
         ' number.
-        hoja_trabajo.Cells(3, 1) = "'" & oTABLA_CUIT.get_SELECT_CUIT(REGISTRO_CUIT)
+        hoja_trabajo.Cells(3, 1) = "'" & oTABLA_CUIT.SELECT_CUIT(REGISTRO_CUIT)
 
         hoja_trabajo.Cells(5, 1) = "LISTADO POR CONCEPTO"
 
@@ -347,7 +347,7 @@ Public Class frmListados_movimientos_legajo_conceptos
     Private Sub txtLegajo_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtLegajo.LostFocus
         txtNombre.Text = ""
         If IsNumeric(txtLegajo.Text) Then
-            txtNombre.Text = oSJ_TABLA_LEGAJOS.get_SELECT_NOMBRE(Long.Parse(txtLegajo.Text))
+            txtNombre.Text = oSJ_TABLA_LEGAJOS.SELECT_NOMBRE(Long.Parse(txtLegajo.Text))
         End If
     End Sub
 

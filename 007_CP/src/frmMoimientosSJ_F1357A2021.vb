@@ -430,7 +430,7 @@ Public Class frmMoimientosSJ_F1357A2021
         SaveFileDialog1.DefaultExt = "TXT"
         ' The default name is F1357.<CUIT>.<year as 4 digits>0000.<sequence as 4 digits>. For
         ' example, year 2021 with sequence 1 gives F1357.<CUIT>.20210000.0001.
-        SaveFileDialog1.FileName = "F1357." & oTABLA_CUIT.get_SELECT_CUIT(REGISTRO_CUIT) & "." & Format(Int32.Parse(txtAnio.Text), "0000") & Format(0, "0000") & "." & Format(Secuencia, "0000")
+        SaveFileDialog1.FileName = "F1357." & oTABLA_CUIT.SELECT_CUIT(REGISTRO_CUIT) & "." & Format(Int32.Parse(txtAnio.Text), "0000") & Format(0, "0000") & "." & Format(Secuencia, "0000")
         If SaveFileDialog1.ShowDialog <> Windows.Forms.DialogResult.Cancel Then
             ARCHIVO = SaveFileDialog1.FileName
         Else

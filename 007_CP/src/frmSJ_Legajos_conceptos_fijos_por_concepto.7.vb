@@ -114,7 +114,7 @@ Partial Public Class frmSJ_Legajos_conceptos_fijos_por_concepto
         frm.DataSourceConnections.Item(0).SetLogon(LOGIN_NAME_SQLSERVER, PASSWORD_SQLSERVER)
         frm.Refresh()
         frm.VerifyDatabase()
-        frm.SetParameterValue("NOMBRE_EMPRESA", oTABLA_CUIT.get_SELECT_NOMBRE(REGISTRO_CUIT))
+        frm.SetParameterValue("NOMBRE_EMPRESA", oTABLA_CUIT.SELECT_NOMBRE(REGISTRO_CUIT))
         frm.SetParameterValue("REGISTRO_CUIT", REGISTRO_CUIT)
         frm.SetParameterValue("CODIGO", Integer.Parse(txtCodigo.Text))
         ' frmReportesViewer is a single default instance shared by every print method. A new
@@ -134,7 +134,7 @@ Partial Public Class frmSJ_Legajos_conceptos_fijos_por_concepto
         frm.Refresh()
         frm.VerifyDatabase()
         frm.SetParameterValue("REGISTRO_CUIT", REGISTRO_CUIT)
-        frm.SetParameterValue("NOMBRE_EMPRESA", oTABLA_CUIT.get_SELECT_NOMBRE(REGISTRO_CUIT))
+        frm.SetParameterValue("NOMBRE_EMPRESA", oTABLA_CUIT.SELECT_NOMBRE(REGISTRO_CUIT))
         frm.SetParameterValue("CODIGO", Integer.Parse(txtCodigo.Text))
         frmReportesViewer.crv.ReportSource = frm
         frmReportesViewer.Text = Me.Text & " - Importe"
@@ -148,7 +148,7 @@ Partial Public Class frmSJ_Legajos_conceptos_fijos_por_concepto
         frm.Refresh()
         frm.VerifyDatabase()
         frm.SetParameterValue("REGISTRO_CUIT", REGISTRO_CUIT)
-        frm.SetParameterValue("NOMBRE_EMPRESA", oTABLA_CUIT.get_SELECT_NOMBRE(REGISTRO_CUIT))
+        frm.SetParameterValue("NOMBRE_EMPRESA", oTABLA_CUIT.SELECT_NOMBRE(REGISTRO_CUIT))
         frm.SetParameterValue("CODIGO", Integer.Parse(txtCodigo.Text))
         frmReportesViewer.crv.ReportSource = frm
         frmReportesViewer.Text = Me.Text & " - Porcentaje"
@@ -162,7 +162,7 @@ Partial Public Class frmSJ_Legajos_conceptos_fijos_por_concepto
         frm.Refresh()
         frm.VerifyDatabase()
         frm.SetParameterValue("REGISTRO_CUIT", REGISTRO_CUIT)
-        frm.SetParameterValue("NOMBRE_EMPRESA", oTABLA_CUIT.get_SELECT_NOMBRE(REGISTRO_CUIT))
+        frm.SetParameterValue("NOMBRE_EMPRESA", oTABLA_CUIT.SELECT_NOMBRE(REGISTRO_CUIT))
         frm.SetParameterValue("CODIGO", Integer.Parse(txtCodigo.Text))
         frmReportesViewer.crv.ReportSource = frm
         frmReportesViewer.Text = Me.Text & " - Precio"
@@ -176,7 +176,7 @@ Partial Public Class frmSJ_Legajos_conceptos_fijos_por_concepto
         frm.Refresh()
         frm.VerifyDatabase()
         frm.SetParameterValue("REGISTRO_CUIT", REGISTRO_CUIT)
-        frm.SetParameterValue("NOMBRE_EMPRESA", oTABLA_CUIT.get_SELECT_NOMBRE(REGISTRO_CUIT))
+        frm.SetParameterValue("NOMBRE_EMPRESA", oTABLA_CUIT.SELECT_NOMBRE(REGISTRO_CUIT))
         frm.SetParameterValue("CODIGO", Integer.Parse(txtCodigo.Text))
         frmReportesViewer.crv.ReportSource = frm
         frmReportesViewer.Text = Me.Text & " - Cantidad"
@@ -190,7 +190,7 @@ Partial Public Class frmSJ_Legajos_conceptos_fijos_por_concepto
         frm.Refresh()
         frm.VerifyDatabase()
         frm.SetParameterValue("REGISTRO_CUIT", REGISTRO_CUIT)
-        frm.SetParameterValue("NOMBRE_EMPRESA", oTABLA_CUIT.get_SELECT_NOMBRE(REGISTRO_CUIT))
+        frm.SetParameterValue("NOMBRE_EMPRESA", oTABLA_CUIT.SELECT_NOMBRE(REGISTRO_CUIT))
         frm.SetParameterValue("CODIGO", Integer.Parse(txtCodigo.Text))
         frmReportesViewer.crv.ReportSource = frm
         frmReportesViewer.Text = Me.Text & " - Monto"
@@ -204,7 +204,7 @@ Partial Public Class frmSJ_Legajos_conceptos_fijos_por_concepto
         frm.Refresh()
         frm.VerifyDatabase()
         frm.SetParameterValue("REGISTRO_CUIT", REGISTRO_CUIT)
-        frm.SetParameterValue("NOMBRE_EMPRESA", oTABLA_CUIT.get_SELECT_NOMBRE(REGISTRO_CUIT))
+        frm.SetParameterValue("NOMBRE_EMPRESA", oTABLA_CUIT.SELECT_NOMBRE(REGISTRO_CUIT))
         frm.SetParameterValue("CODIGO", Integer.Parse(txtCodigo.Text))
         frmReportesViewer.crv.ReportSource = frm
         frmReportesViewer.Text = Me.Text & " - Incluir"
@@ -218,7 +218,7 @@ Partial Public Class frmSJ_Legajos_conceptos_fijos_por_concepto
         frm.Refresh()
         frm.VerifyDatabase()
         frm.SetParameterValue("REGISTRO_CUIT", REGISTRO_CUIT)
-        frm.SetParameterValue("NOMBRE_EMPRESA", oTABLA_CUIT.get_SELECT_NOMBRE(REGISTRO_CUIT))
+        frm.SetParameterValue("NOMBRE_EMPRESA", oTABLA_CUIT.SELECT_NOMBRE(REGISTRO_CUIT))
         frm.SetParameterValue("CODIGO", Integer.Parse(txtCodigo.Text))
         frmReportesViewer.crv.ReportSource = frm
         frmReportesViewer.Text = Me.Text & " - Válido"

@@ -369,9 +369,9 @@ Partial Public Class frmSJ_Listados_F931_V42
     Private Sub GenerarToolStripButton1_Click(ByVal sender As Object, ByVal e As EventArgs) Handles GenerarToolStripButton1.Click
         ' The employer type and the maximums are reloaded on every run, so parameter changes apply
         ' without reopening the form.
-        TIPO_EMPLEADOR = oTABLA_CUIT.get_SJ_SICOSS_TIPO_EMPLEADOR(REGISTRO_CUIT)
+        TIPO_EMPLEADOR = oTABLA_CUIT.SJ_SICOSS_TIPO_EMPLEADOR(REGISTRO_CUIT)
         For i = 1 To 11
-            SICOSS_REMUNERACION_MAXIMO(i) = oPARAMETROS.get_SICOSS_REMUNERACION_MAXIMO(i)
+            SICOSS_REMUNERACION_MAXIMO(i) = oPARAMETROS.SICOSS_REMUNERACION_MAXIMO(i)
         Next
         ' ImportRow appends, so all four tables and the warnings must be emptied before a new run.
         dtPadron.Rows.Clear()

@@ -536,7 +536,7 @@ Partial Public Class frmSJ_Listados_F931_V42_docentes
             ' zero-pay check below depends on it.
             situacion = lSICOSS_CODIGO_SITUACION(situaciones)
 
-            oSJ_TABLA_CONVENIOS.SELECT_SICOSS_UNIDAD_TIEMPO(oSJ_TABLA_CATEGORIAS.get_CODIGO_CONVENIO(r_legajos.Item("CODIGO_CATEGORIA")))
+            oSJ_TABLA_CONVENIOS.SELECT_SICOSS_UNIDAD_TIEMPO(oSJ_TABLA_CATEGORIAS.CODIGO_CONVENIO(r_legajos.Item("CODIGO_CATEGORIA")))
             Dim dias_trabajado_del_mes_0930 As Decimal = mSJ_FUNCIONES_LEGAJOS.DiasTrabajadosMes30(CInt(r_legajos.Item("LEGAJO")), SJ_ANIO_ACTIVADO, SJ_MES_ACTIVADO)
             Dim HorasTrabajadaDelMes As Decimal = 0
 

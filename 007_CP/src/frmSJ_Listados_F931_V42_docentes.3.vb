@@ -408,12 +408,12 @@ Partial Public Class frmSJ_Listados_F931_V42_docentes
     Private Sub GenerarToolStripButton1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles GenerarToolStripButton1.Click
 
 
-        TIPO_EMPLEADOR = oTABLA_CUIT.get_SJ_SICOSS_TIPO_EMPLEADOR(REGISTRO_CUIT)
+        TIPO_EMPLEADOR = oTABLA_CUIT.SJ_SICOSS_TIPO_EMPLEADOR(REGISTRO_CUIT)
 
         For i As Integer = 1 To 11
             ' Indices 1 to 11 are filled. The array must already hold at least 12 elements, and
             ' index 0 is never set here.
-            SICOSS_REMUNERACION_MAXIMO(i) = oPARAMETROS.get_SICOSS_REMUNERACION_MAXIMO(i)
+            SICOSS_REMUNERACION_MAXIMO(i) = oPARAMETROS.SICOSS_REMUNERACION_MAXIMO(i)
         Next
 
         ' ImportRow appends rows, so all four tables are emptied first. Otherwise a second run

@@ -8,7 +8,7 @@ Partial Public Class frmSJ_Listados_movimientos_lsd_docentes
     Private Sub frmSJ_ListadosMovimientosLSD_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
 
 
-        TIPO_EMPLEADOR = oTABLA_CUIT.get_SJ_SICOSS_TIPO_EMPLEADOR(REGISTRO_CUIT)
+        TIPO_EMPLEADOR = oTABLA_CUIT.SJ_SICOSS_TIPO_EMPLEADOR(REGISTRO_CUIT)
 
     End Sub
 

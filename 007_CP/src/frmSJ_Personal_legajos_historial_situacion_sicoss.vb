@@ -67,7 +67,7 @@ Public Class frmSJ_Personal_legajos_historial_situacion_sicoss
                     End Using
 
                     'BUSCO EL CUIL DEL LEGAJO
-                    Dim CUIL As String = oSJ_TABLA_LEGAJOS.get_SELECT_CUIL(LEGAJO)
+                    Dim CUIL As String = oSJ_TABLA_LEGAJOS.SELECT_CUIL(LEGAJO)
 
                     ' TRAER LOS REGISTROS CON EL MISMO CUIL
                     Dim dtLegajo As New DataTable
@@ -133,7 +133,7 @@ Public Class frmSJ_Personal_legajos_historial_situacion_sicoss
                 End Using
 
                 'BUSCO EL CUIL DEL LEGAJO
-                Dim CUIL As String = oSJ_TABLA_LEGAJOS.get_SELECT_CUIL(LEGAJO)
+                Dim CUIL As String = oSJ_TABLA_LEGAJOS.SELECT_CUIL(LEGAJO)
 
                 ' TRAER LOS REGISTROS CON EL MISMO CUIL
                 Dim dtLegajo As New DataTable

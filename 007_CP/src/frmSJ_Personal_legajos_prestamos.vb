@@ -110,7 +110,7 @@ Public Class frmSJ_Personal_legajos_prestamos
 
         If Not IsDBNull(dg.CurrentRow.Cells("dgcLegajo_pagador").Value) Then
             frm.txtLegajo_pagador.Text = dg.CurrentRow.Cells("dgcLegajo_pagador").Value.ToString
-            frm.txtNombre_pagador.Text = oSJ_TABLA_LEGAJOS.get_SELECT_NOMBRE(dg.CurrentRow.Cells("dgcLegajo_pagador").Value)
+            frm.txtNombre_pagador.Text = oSJ_TABLA_LEGAJOS.SELECT_NOMBRE(dg.CurrentRow.Cells("dgcLegajo_pagador").Value)
         Else
             frm.txtLegajo_pagador.Text = ""
             frm.txtNombre_pagador.Text = ""
