@@ -12,6 +12,10 @@ Partial Public Class DataSetSJ_Listados_comparacion_periodos
     Private tableMODIFICACIONES_CONCEPTOS1 As MODIFICACIONES_CONCEPTOS1DataTable
     Private tableMODIFICACIONES_CONCEPTOS2 As MODIFICACIONES_CONCEPTOS2DataTable
     Private tableMODIFICACIONES_CONCEPTOS3 As MODIFICACIONES_CONCEPTOS3DataTable
+    Private tableALTAS_PADRON As ALTAS_PADRONDataTable
+    Private tableBAJAS_PADRON As BAJAS_PADRONDataTable
+    Private tableMODIFICACIONES_PADRON1 As MODIFICACIONES_PADRON1DataTable
+    Private tableMODIFICACIONES_PADRON2 As MODIFICACIONES_PADRON2DataTable
 
     Public Sub New()
         MyBase.New()
@@ -31,6 +35,14 @@ Partial Public Class DataSetSJ_Listados_comparacion_periodos
         MyBase.Tables.Add(Me.tableMODIFICACIONES_CONCEPTOS2)
         Me.tableMODIFICACIONES_CONCEPTOS3 = New MODIFICACIONES_CONCEPTOS3DataTable()
         MyBase.Tables.Add(Me.tableMODIFICACIONES_CONCEPTOS3)
+        Me.tableALTAS_PADRON = New ALTAS_PADRONDataTable()
+        MyBase.Tables.Add(Me.tableALTAS_PADRON)
+        Me.tableBAJAS_PADRON = New BAJAS_PADRONDataTable()
+        MyBase.Tables.Add(Me.tableBAJAS_PADRON)
+        Me.tableMODIFICACIONES_PADRON1 = New MODIFICACIONES_PADRON1DataTable()
+        MyBase.Tables.Add(Me.tableMODIFICACIONES_PADRON1)
+        Me.tableMODIFICACIONES_PADRON2 = New MODIFICACIONES_PADRON2DataTable()
+        MyBase.Tables.Add(Me.tableMODIFICACIONES_PADRON2)
         Me.EndInit()
     End Sub
 
@@ -73,6 +85,30 @@ Partial Public Class DataSetSJ_Listados_comparacion_periodos
     Public ReadOnly Property MODIFICACIONES_CONCEPTOS3() As MODIFICACIONES_CONCEPTOS3DataTable
         Get
             Return Me.tableMODIFICACIONES_CONCEPTOS3
+        End Get
+    End Property
+
+    Public ReadOnly Property ALTAS_PADRON() As ALTAS_PADRONDataTable
+        Get
+            Return Me.tableALTAS_PADRON
+        End Get
+    End Property
+
+    Public ReadOnly Property BAJAS_PADRON() As BAJAS_PADRONDataTable
+        Get
+            Return Me.tableBAJAS_PADRON
+        End Get
+    End Property
+
+    Public ReadOnly Property MODIFICACIONES_PADRON1() As MODIFICACIONES_PADRON1DataTable
+        Get
+            Return Me.tableMODIFICACIONES_PADRON1
+        End Get
+    End Property
+
+    Public ReadOnly Property MODIFICACIONES_PADRON2() As MODIFICACIONES_PADRON2DataTable
+        Get
+            Return Me.tableMODIFICACIONES_PADRON2
         End Get
     End Property
 
@@ -2083,6 +2119,1075 @@ Partial Public Class DataSetSJ_Listados_comparacion_periodos
         End Sub
 
         Public ReadOnly Property Row() As MODIFICACIONES_CONCEPTOS3Row
+            Get
+                Return Me.eventRow
+            End Get
+        End Property
+
+        Public ReadOnly Property Action() As Global.System.Data.DataRowAction
+            Get
+                Return Me.eventAction
+            End Get
+        End Property
+    End Class
+
+    Partial Public Class ALTAS_PADRONDataTable
+        Inherits Global.System.Data.TypedTableBase(Of ALTAS_PADRONRow)
+
+        Private columnLEGAJO As Global.System.Data.DataColumn
+        Private columnNOMBRE As Global.System.Data.DataColumn
+        Private columnCUIL As Global.System.Data.DataColumn
+        Private columnDESCRIPCION_CATEGORIA As Global.System.Data.DataColumn
+        Private columnDESCRIPCION_AREA As Global.System.Data.DataColumn
+        Private columnBASICO As Global.System.Data.DataColumn
+        Private columnNETO As Global.System.Data.DataColumn
+
+        Public Sub New()
+            MyBase.New()
+            Me.TableName = "ALTAS_PADRON"
+            Me.BeginInit()
+            Me.InitClass()
+            Me.EndInit()
+        End Sub
+
+        Public ReadOnly Property LEGAJOColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.columnLEGAJO
+            End Get
+        End Property
+
+        Public ReadOnly Property NOMBREColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.columnNOMBRE
+            End Get
+        End Property
+
+        Public ReadOnly Property CUILColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.columnCUIL
+            End Get
+        End Property
+
+        Public ReadOnly Property DESCRIPCION_CATEGORIAColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.columnDESCRIPCION_CATEGORIA
+            End Get
+        End Property
+
+        Public ReadOnly Property DESCRIPCION_AREAColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.columnDESCRIPCION_AREA
+            End Get
+        End Property
+
+        Public ReadOnly Property BASICOColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.columnBASICO
+            End Get
+        End Property
+
+        Public ReadOnly Property NETOColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.columnNETO
+            End Get
+        End Property
+
+        Public ReadOnly Property Count() As Integer
+            Get
+                Return Me.Rows.Count
+            End Get
+        End Property
+
+        Default Public ReadOnly Property Item(ByVal index As Integer) As ALTAS_PADRONRow
+            Get
+                Return CType(Me.Rows(index), ALTAS_PADRONRow)
+            End Get
+        End Property
+
+        Public Event ALTAS_PADRONRowChanging As ALTAS_PADRONRowChangeEventHandler
+        Public Event ALTAS_PADRONRowChanged As ALTAS_PADRONRowChangeEventHandler
+        Public Event ALTAS_PADRONRowDeleting As ALTAS_PADRONRowChangeEventHandler
+        Public Event ALTAS_PADRONRowDeleted As ALTAS_PADRONRowChangeEventHandler
+
+        Public Overloads Sub AddALTAS_PADRONRow(ByVal row As ALTAS_PADRONRow)
+            Me.Rows.Add(row)
+        End Sub
+
+        Private Sub InitClass()
+            Me.columnLEGAJO = New Global.System.Data.DataColumn("LEGAJO", GetType(Long), Nothing, Global.System.Data.MappingType.Element)
+            MyBase.Columns.Add(Me.columnLEGAJO)
+            Me.columnNOMBRE = New Global.System.Data.DataColumn("NOMBRE", GetType(String), Nothing, Global.System.Data.MappingType.Element)
+            MyBase.Columns.Add(Me.columnNOMBRE)
+            Me.columnCUIL = New Global.System.Data.DataColumn("CUIL", GetType(String), Nothing, Global.System.Data.MappingType.Element)
+            MyBase.Columns.Add(Me.columnCUIL)
+            Me.columnDESCRIPCION_CATEGORIA = New Global.System.Data.DataColumn("DESCRIPCION_CATEGORIA", GetType(String), Nothing, Global.System.Data.MappingType.Element)
+            MyBase.Columns.Add(Me.columnDESCRIPCION_CATEGORIA)
+            Me.columnDESCRIPCION_CATEGORIA.Caption = "DESCRIPCION CATEGORIA"
+            Me.columnDESCRIPCION_AREA = New Global.System.Data.DataColumn("DESCRIPCION_AREA", GetType(String), Nothing, Global.System.Data.MappingType.Element)
+            MyBase.Columns.Add(Me.columnDESCRIPCION_AREA)
+            Me.columnDESCRIPCION_AREA.Caption = "DESCRIPCION AREA"
+            Me.columnBASICO = New Global.System.Data.DataColumn("BASICO", GetType(Decimal), Nothing, Global.System.Data.MappingType.Element)
+            MyBase.Columns.Add(Me.columnBASICO)
+            Me.columnNETO = New Global.System.Data.DataColumn("NETO", GetType(Decimal), Nothing, Global.System.Data.MappingType.Element)
+            MyBase.Columns.Add(Me.columnNETO)
+        End Sub
+
+        Friend Sub InitVars()
+            Me.columnLEGAJO = MyBase.Columns("LEGAJO")
+            Me.columnNOMBRE = MyBase.Columns("NOMBRE")
+            Me.columnCUIL = MyBase.Columns("CUIL")
+            Me.columnDESCRIPCION_CATEGORIA = MyBase.Columns("DESCRIPCION_CATEGORIA")
+            Me.columnDESCRIPCION_AREA = MyBase.Columns("DESCRIPCION_AREA")
+            Me.columnBASICO = MyBase.Columns("BASICO")
+            Me.columnNETO = MyBase.Columns("NETO")
+        End Sub
+
+        Public Overrides Function Clone() As Global.System.Data.DataTable
+            Dim cln As ALTAS_PADRONDataTable = CType(MyBase.Clone, ALTAS_PADRONDataTable)
+            cln.InitVars()
+            Return cln
+        End Function
+
+        Protected Overrides Function CreateInstance() As Global.System.Data.DataTable
+            Return New ALTAS_PADRONDataTable()
+        End Function
+
+        Public Function NewALTAS_PADRONRow() As ALTAS_PADRONRow
+            Return CType(Me.NewRow, ALTAS_PADRONRow)
+        End Function
+
+        Protected Overrides Function NewRowFromBuilder(ByVal builder As Global.System.Data.DataRowBuilder) As Global.System.Data.DataRow
+            Return New ALTAS_PADRONRow(builder)
+        End Function
+
+        Protected Overrides Function GetRowType() As Global.System.Type
+            Return GetType(ALTAS_PADRONRow)
+        End Function
+
+        Protected Overrides Sub OnRowChanged(ByVal e As Global.System.Data.DataRowChangeEventArgs)
+            MyBase.OnRowChanged(e)
+            RaiseEvent ALTAS_PADRONRowChanged(Me, New ALTAS_PADRONRowChangeEvent(CType(e.Row, ALTAS_PADRONRow), e.Action))
+        End Sub
+
+        Protected Overrides Sub OnRowChanging(ByVal e As Global.System.Data.DataRowChangeEventArgs)
+            MyBase.OnRowChanging(e)
+            RaiseEvent ALTAS_PADRONRowChanging(Me, New ALTAS_PADRONRowChangeEvent(CType(e.Row, ALTAS_PADRONRow), e.Action))
+        End Sub
+
+        Protected Overrides Sub OnRowDeleted(ByVal e As Global.System.Data.DataRowChangeEventArgs)
+            MyBase.OnRowDeleted(e)
+            RaiseEvent ALTAS_PADRONRowDeleted(Me, New ALTAS_PADRONRowChangeEvent(CType(e.Row, ALTAS_PADRONRow), e.Action))
+        End Sub
+
+        Protected Overrides Sub OnRowDeleting(ByVal e As Global.System.Data.DataRowChangeEventArgs)
+            MyBase.OnRowDeleting(e)
+            RaiseEvent ALTAS_PADRONRowDeleting(Me, New ALTAS_PADRONRowChangeEvent(CType(e.Row, ALTAS_PADRONRow), e.Action))
+        End Sub
+
+    End Class
+
+    Partial Public Class ALTAS_PADRONRow
+        Inherits Global.System.Data.DataRow
+
+        Private tableALTAS_PADRON As ALTAS_PADRONDataTable
+
+        Friend Sub New(ByVal rb As Global.System.Data.DataRowBuilder)
+            MyBase.New(rb)
+            Me.tableALTAS_PADRON = CType(Me.Table, ALTAS_PADRONDataTable)
+        End Sub
+
+        Public Property LEGAJO() As Long
+            Get
+                Try
+                    Return CType(Me(Me.tableALTAS_PADRON.LEGAJOColumn), Long)
+                Catch e As Global.System.InvalidCastException
+                    Throw New Global.System.Data.StrongTypingException("El valor de la columna 'LEGAJO' de la tabla 'ALTAS_PADRON' es DBNull.", e)
+                End Try
+            End Get
+            Set
+                Me(Me.tableALTAS_PADRON.LEGAJOColumn) = value
+            End Set
+        End Property
+
+        Public Property NOMBRE() As String
+            Get
+                Try
+                    Return CType(Me(Me.tableALTAS_PADRON.NOMBREColumn), String)
+                Catch e As Global.System.InvalidCastException
+                    Throw New Global.System.Data.StrongTypingException("El valor de la columna 'NOMBRE' de la tabla 'ALTAS_PADRON' es DBNull.", e)
+                End Try
+            End Get
+            Set
+                Me(Me.tableALTAS_PADRON.NOMBREColumn) = value
+            End Set
+        End Property
+
+        Public Property CUIL() As String
+            Get
+                Try
+                    Return CType(Me(Me.tableALTAS_PADRON.CUILColumn), String)
+                Catch e As Global.System.InvalidCastException
+                    Throw New Global.System.Data.StrongTypingException("El valor de la columna 'CUIL' de la tabla 'ALTAS_PADRON' es DBNull.", e)
+                End Try
+            End Get
+            Set
+                Me(Me.tableALTAS_PADRON.CUILColumn) = value
+            End Set
+        End Property
+
+        Public Property DESCRIPCION_CATEGORIA() As String
+            Get
+                Try
+                    Return CType(Me(Me.tableALTAS_PADRON.DESCRIPCION_CATEGORIAColumn), String)
+                Catch e As Global.System.InvalidCastException
+                    Throw New Global.System.Data.StrongTypingException("El valor de la columna 'DESCRIPCION_CATEGORIA' de la tabla 'ALTAS_PADRON' es DBNull.", e)
+                End Try
+            End Get
+            Set
+                Me(Me.tableALTAS_PADRON.DESCRIPCION_CATEGORIAColumn) = value
+            End Set
+        End Property
+
+        Public Property DESCRIPCION_AREA() As String
+            Get
+                Try
+                    Return CType(Me(Me.tableALTAS_PADRON.DESCRIPCION_AREAColumn), String)
+                Catch e As Global.System.InvalidCastException
+                    Throw New Global.System.Data.StrongTypingException("El valor de la columna 'DESCRIPCION_AREA' de la tabla 'ALTAS_PADRON' es DBNull.", e)
+                End Try
+            End Get
+            Set
+                Me(Me.tableALTAS_PADRON.DESCRIPCION_AREAColumn) = value
+            End Set
+        End Property
+
+        Public Property BASICO() As Decimal
+            Get
+                Try
+                    Return CType(Me(Me.tableALTAS_PADRON.BASICOColumn), Decimal)
+                Catch e As Global.System.InvalidCastException
+                    Throw New Global.System.Data.StrongTypingException("El valor de la columna 'BASICO' de la tabla 'ALTAS_PADRON' es DBNull.", e)
+                End Try
+            End Get
+            Set
+                Me(Me.tableALTAS_PADRON.BASICOColumn) = value
+            End Set
+        End Property
+
+        Public Property NETO() As Decimal
+            Get
+                Try
+                    Return CType(Me(Me.tableALTAS_PADRON.NETOColumn), Decimal)
+                Catch e As Global.System.InvalidCastException
+                    Throw New Global.System.Data.StrongTypingException("El valor de la columna 'NETO' de la tabla 'ALTAS_PADRON' es DBNull.", e)
+                End Try
+            End Get
+            Set
+                Me(Me.tableALTAS_PADRON.NETOColumn) = value
+            End Set
+        End Property
+
+    End Class
+
+    Public Delegate Sub ALTAS_PADRONRowChangeEventHandler(ByVal sender As Object, ByVal e As ALTAS_PADRONRowChangeEvent)
+
+    Public Class ALTAS_PADRONRowChangeEvent
+        Inherits Global.System.EventArgs
+
+        Private eventRow As ALTAS_PADRONRow
+        Private eventAction As Global.System.Data.DataRowAction
+
+        Public Sub New(ByVal row As ALTAS_PADRONRow, ByVal action As Global.System.Data.DataRowAction)
+            MyBase.New()
+            Me.eventRow = row
+            Me.eventAction = action
+        End Sub
+
+        Public ReadOnly Property Row() As ALTAS_PADRONRow
+            Get
+                Return Me.eventRow
+            End Get
+        End Property
+
+        Public ReadOnly Property Action() As Global.System.Data.DataRowAction
+            Get
+                Return Me.eventAction
+            End Get
+        End Property
+    End Class
+
+    Partial Public Class BAJAS_PADRONDataTable
+        Inherits Global.System.Data.TypedTableBase(Of BAJAS_PADRONRow)
+
+        Private columnLEGAJO As Global.System.Data.DataColumn
+        Private columnNOMBRE As Global.System.Data.DataColumn
+        Private columnCUIL As Global.System.Data.DataColumn
+        Private columnDESCRIPCION_CATEGORIA As Global.System.Data.DataColumn
+        Private columnDESCRIPCION_AREA As Global.System.Data.DataColumn
+        Private columnBASICO As Global.System.Data.DataColumn
+        Private columnNETO As Global.System.Data.DataColumn
+
+        Public Sub New()
+            MyBase.New()
+            Me.TableName = "BAJAS_PADRON"
+            Me.BeginInit()
+            Me.InitClass()
+            Me.EndInit()
+        End Sub
+
+        Public ReadOnly Property LEGAJOColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.columnLEGAJO
+            End Get
+        End Property
+
+        Public ReadOnly Property NOMBREColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.columnNOMBRE
+            End Get
+        End Property
+
+        Public ReadOnly Property CUILColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.columnCUIL
+            End Get
+        End Property
+
+        Public ReadOnly Property DESCRIPCION_CATEGORIAColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.columnDESCRIPCION_CATEGORIA
+            End Get
+        End Property
+
+        Public ReadOnly Property DESCRIPCION_AREAColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.columnDESCRIPCION_AREA
+            End Get
+        End Property
+
+        Public ReadOnly Property BASICOColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.columnBASICO
+            End Get
+        End Property
+
+        Public ReadOnly Property NETOColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.columnNETO
+            End Get
+        End Property
+
+        Public ReadOnly Property Count() As Integer
+            Get
+                Return Me.Rows.Count
+            End Get
+        End Property
+
+        Default Public ReadOnly Property Item(ByVal index As Integer) As BAJAS_PADRONRow
+            Get
+                Return CType(Me.Rows(index), BAJAS_PADRONRow)
+            End Get
+        End Property
+
+        Public Event BAJAS_PADRONRowChanging As BAJAS_PADRONRowChangeEventHandler
+        Public Event BAJAS_PADRONRowChanged As BAJAS_PADRONRowChangeEventHandler
+        Public Event BAJAS_PADRONRowDeleting As BAJAS_PADRONRowChangeEventHandler
+        Public Event BAJAS_PADRONRowDeleted As BAJAS_PADRONRowChangeEventHandler
+
+        Public Overloads Sub AddBAJAS_PADRONRow(ByVal row As BAJAS_PADRONRow)
+            Me.Rows.Add(row)
+        End Sub
+
+        Private Sub InitClass()
+            Me.columnLEGAJO = New Global.System.Data.DataColumn("LEGAJO", GetType(Long), Nothing, Global.System.Data.MappingType.Element)
+            MyBase.Columns.Add(Me.columnLEGAJO)
+            Me.columnNOMBRE = New Global.System.Data.DataColumn("NOMBRE", GetType(String), Nothing, Global.System.Data.MappingType.Element)
+            MyBase.Columns.Add(Me.columnNOMBRE)
+            Me.columnCUIL = New Global.System.Data.DataColumn("CUIL", GetType(String), Nothing, Global.System.Data.MappingType.Element)
+            MyBase.Columns.Add(Me.columnCUIL)
+            Me.columnDESCRIPCION_CATEGORIA = New Global.System.Data.DataColumn("DESCRIPCION_CATEGORIA", GetType(String), Nothing, Global.System.Data.MappingType.Element)
+            MyBase.Columns.Add(Me.columnDESCRIPCION_CATEGORIA)
+            Me.columnDESCRIPCION_CATEGORIA.Caption = "DESCRIPCION CATEGORIA"
+            Me.columnDESCRIPCION_AREA = New Global.System.Data.DataColumn("DESCRIPCION_AREA", GetType(String), Nothing, Global.System.Data.MappingType.Element)
+            MyBase.Columns.Add(Me.columnDESCRIPCION_AREA)
+            Me.columnDESCRIPCION_AREA.Caption = "DESCRIPCION AREA"
+            Me.columnBASICO = New Global.System.Data.DataColumn("BASICO", GetType(Decimal), Nothing, Global.System.Data.MappingType.Element)
+            MyBase.Columns.Add(Me.columnBASICO)
+            Me.columnNETO = New Global.System.Data.DataColumn("NETO", GetType(Decimal), Nothing, Global.System.Data.MappingType.Element)
+            MyBase.Columns.Add(Me.columnNETO)
+        End Sub
+
+        Friend Sub InitVars()
+            Me.columnLEGAJO = MyBase.Columns("LEGAJO")
+            Me.columnNOMBRE = MyBase.Columns("NOMBRE")
+            Me.columnCUIL = MyBase.Columns("CUIL")
+            Me.columnDESCRIPCION_CATEGORIA = MyBase.Columns("DESCRIPCION_CATEGORIA")
+            Me.columnDESCRIPCION_AREA = MyBase.Columns("DESCRIPCION_AREA")
+            Me.columnBASICO = MyBase.Columns("BASICO")
+            Me.columnNETO = MyBase.Columns("NETO")
+        End Sub
+
+        Public Overrides Function Clone() As Global.System.Data.DataTable
+            Dim cln As BAJAS_PADRONDataTable = CType(MyBase.Clone, BAJAS_PADRONDataTable)
+            cln.InitVars()
+            Return cln
+        End Function
+
+        Protected Overrides Function CreateInstance() As Global.System.Data.DataTable
+            Return New BAJAS_PADRONDataTable()
+        End Function
+
+        Public Function NewBAJAS_PADRONRow() As BAJAS_PADRONRow
+            Return CType(Me.NewRow, BAJAS_PADRONRow)
+        End Function
+
+        Protected Overrides Function NewRowFromBuilder(ByVal builder As Global.System.Data.DataRowBuilder) As Global.System.Data.DataRow
+            Return New BAJAS_PADRONRow(builder)
+        End Function
+
+        Protected Overrides Function GetRowType() As Global.System.Type
+            Return GetType(BAJAS_PADRONRow)
+        End Function
+
+        Protected Overrides Sub OnRowChanged(ByVal e As Global.System.Data.DataRowChangeEventArgs)
+            MyBase.OnRowChanged(e)
+            RaiseEvent BAJAS_PADRONRowChanged(Me, New BAJAS_PADRONRowChangeEvent(CType(e.Row, BAJAS_PADRONRow), e.Action))
+        End Sub
+
+        Protected Overrides Sub OnRowChanging(ByVal e As Global.System.Data.DataRowChangeEventArgs)
+            MyBase.OnRowChanging(e)
+            RaiseEvent BAJAS_PADRONRowChanging(Me, New BAJAS_PADRONRowChangeEvent(CType(e.Row, BAJAS_PADRONRow), e.Action))
+        End Sub
+
+        Protected Overrides Sub OnRowDeleted(ByVal e As Global.System.Data.DataRowChangeEventArgs)
+            MyBase.OnRowDeleted(e)
+            RaiseEvent BAJAS_PADRONRowDeleted(Me, New BAJAS_PADRONRowChangeEvent(CType(e.Row, BAJAS_PADRONRow), e.Action))
+        End Sub
+
+        Protected Overrides Sub OnRowDeleting(ByVal e As Global.System.Data.DataRowChangeEventArgs)
+            MyBase.OnRowDeleting(e)
+            RaiseEvent BAJAS_PADRONRowDeleting(Me, New BAJAS_PADRONRowChangeEvent(CType(e.Row, BAJAS_PADRONRow), e.Action))
+        End Sub
+
+    End Class
+
+    Partial Public Class BAJAS_PADRONRow
+        Inherits Global.System.Data.DataRow
+
+        Private tableBAJAS_PADRON As BAJAS_PADRONDataTable
+
+        Friend Sub New(ByVal rb As Global.System.Data.DataRowBuilder)
+            MyBase.New(rb)
+            Me.tableBAJAS_PADRON = CType(Me.Table, BAJAS_PADRONDataTable)
+        End Sub
+
+        Public Property LEGAJO() As Long
+            Get
+                Try
+                    Return CType(Me(Me.tableBAJAS_PADRON.LEGAJOColumn), Long)
+                Catch e As Global.System.InvalidCastException
+                    Throw New Global.System.Data.StrongTypingException("El valor de la columna 'LEGAJO' de la tabla 'BAJAS_PADRON' es DBNull.", e)
+                End Try
+            End Get
+            Set
+                Me(Me.tableBAJAS_PADRON.LEGAJOColumn) = value
+            End Set
+        End Property
+
+        Public Property NOMBRE() As String
+            Get
+                Try
+                    Return CType(Me(Me.tableBAJAS_PADRON.NOMBREColumn), String)
+                Catch e As Global.System.InvalidCastException
+                    Throw New Global.System.Data.StrongTypingException("El valor de la columna 'NOMBRE' de la tabla 'BAJAS_PADRON' es DBNull.", e)
+                End Try
+            End Get
+            Set
+                Me(Me.tableBAJAS_PADRON.NOMBREColumn) = value
+            End Set
+        End Property
+
+        Public Property CUIL() As String
+            Get
+                Try
+                    Return CType(Me(Me.tableBAJAS_PADRON.CUILColumn), String)
+                Catch e As Global.System.InvalidCastException
+                    Throw New Global.System.Data.StrongTypingException("El valor de la columna 'CUIL' de la tabla 'BAJAS_PADRON' es DBNull.", e)
+                End Try
+            End Get
+            Set
+                Me(Me.tableBAJAS_PADRON.CUILColumn) = value
+            End Set
+        End Property
+
+        Public Property DESCRIPCION_CATEGORIA() As String
+            Get
+                Try
+                    Return CType(Me(Me.tableBAJAS_PADRON.DESCRIPCION_CATEGORIAColumn), String)
+                Catch e As Global.System.InvalidCastException
+                    Throw New Global.System.Data.StrongTypingException("El valor de la columna 'DESCRIPCION_CATEGORIA' de la tabla 'BAJAS_PADRON' es DBNull.", e)
+                End Try
+            End Get
+            Set
+                Me(Me.tableBAJAS_PADRON.DESCRIPCION_CATEGORIAColumn) = value
+            End Set
+        End Property
+
+        Public Property DESCRIPCION_AREA() As String
+            Get
+                Try
+                    Return CType(Me(Me.tableBAJAS_PADRON.DESCRIPCION_AREAColumn), String)
+                Catch e As Global.System.InvalidCastException
+                    Throw New Global.System.Data.StrongTypingException("El valor de la columna 'DESCRIPCION_AREA' de la tabla 'BAJAS_PADRON' es DBNull.", e)
+                End Try
+            End Get
+            Set
+                Me(Me.tableBAJAS_PADRON.DESCRIPCION_AREAColumn) = value
+            End Set
+        End Property
+
+        Public Property BASICO() As Decimal
+            Get
+                Try
+                    Return CType(Me(Me.tableBAJAS_PADRON.BASICOColumn), Decimal)
+                Catch e As Global.System.InvalidCastException
+                    Throw New Global.System.Data.StrongTypingException("El valor de la columna 'BASICO' de la tabla 'BAJAS_PADRON' es DBNull.", e)
+                End Try
+            End Get
+            Set
+                Me(Me.tableBAJAS_PADRON.BASICOColumn) = value
+            End Set
+        End Property
+
+        Public Property NETO() As Decimal
+            Get
+                Try
+                    Return CType(Me(Me.tableBAJAS_PADRON.NETOColumn), Decimal)
+                Catch e As Global.System.InvalidCastException
+                    Throw New Global.System.Data.StrongTypingException("El valor de la columna 'NETO' de la tabla 'BAJAS_PADRON' es DBNull.", e)
+                End Try
+            End Get
+            Set
+                Me(Me.tableBAJAS_PADRON.NETOColumn) = value
+            End Set
+        End Property
+
+    End Class
+
+    Public Delegate Sub BAJAS_PADRONRowChangeEventHandler(ByVal sender As Object, ByVal e As BAJAS_PADRONRowChangeEvent)
+
+    Public Class BAJAS_PADRONRowChangeEvent
+        Inherits Global.System.EventArgs
+
+        Private eventRow As BAJAS_PADRONRow
+        Private eventAction As Global.System.Data.DataRowAction
+
+        Public Sub New(ByVal row As BAJAS_PADRONRow, ByVal action As Global.System.Data.DataRowAction)
+            MyBase.New()
+            Me.eventRow = row
+            Me.eventAction = action
+        End Sub
+
+        Public ReadOnly Property Row() As BAJAS_PADRONRow
+            Get
+                Return Me.eventRow
+            End Get
+        End Property
+
+        Public ReadOnly Property Action() As Global.System.Data.DataRowAction
+            Get
+                Return Me.eventAction
+            End Get
+        End Property
+    End Class
+
+    Partial Public Class MODIFICACIONES_PADRON1DataTable
+        Inherits Global.System.Data.TypedTableBase(Of MODIFICACIONES_PADRON1Row)
+
+        Private columnLEGAJO As Global.System.Data.DataColumn
+        Private columnNOMBRE As Global.System.Data.DataColumn
+        Private columnCUIL As Global.System.Data.DataColumn
+        Private columnDESCRIPCION_CATEGORIA As Global.System.Data.DataColumn
+        Private columnDESCRIPCION_AREA As Global.System.Data.DataColumn
+        Private columnBASICO As Global.System.Data.DataColumn
+        Private columnNETO As Global.System.Data.DataColumn
+
+        Public Sub New()
+            MyBase.New()
+            Me.TableName = "MODIFICACIONES_PADRON1"
+            Me.BeginInit()
+            Me.InitClass()
+            Me.EndInit()
+        End Sub
+
+        Public ReadOnly Property LEGAJOColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.columnLEGAJO
+            End Get
+        End Property
+
+        Public ReadOnly Property NOMBREColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.columnNOMBRE
+            End Get
+        End Property
+
+        Public ReadOnly Property CUILColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.columnCUIL
+            End Get
+        End Property
+
+        Public ReadOnly Property DESCRIPCION_CATEGORIAColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.columnDESCRIPCION_CATEGORIA
+            End Get
+        End Property
+
+        Public ReadOnly Property DESCRIPCION_AREAColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.columnDESCRIPCION_AREA
+            End Get
+        End Property
+
+        Public ReadOnly Property BASICOColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.columnBASICO
+            End Get
+        End Property
+
+        Public ReadOnly Property NETOColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.columnNETO
+            End Get
+        End Property
+
+        Public ReadOnly Property Count() As Integer
+            Get
+                Return Me.Rows.Count
+            End Get
+        End Property
+
+        Default Public ReadOnly Property Item(ByVal index As Integer) As MODIFICACIONES_PADRON1Row
+            Get
+                Return CType(Me.Rows(index), MODIFICACIONES_PADRON1Row)
+            End Get
+        End Property
+
+        Public Event MODIFICACIONES_PADRON1RowChanging As MODIFICACIONES_PADRON1RowChangeEventHandler
+        Public Event MODIFICACIONES_PADRON1RowChanged As MODIFICACIONES_PADRON1RowChangeEventHandler
+        Public Event MODIFICACIONES_PADRON1RowDeleting As MODIFICACIONES_PADRON1RowChangeEventHandler
+        Public Event MODIFICACIONES_PADRON1RowDeleted As MODIFICACIONES_PADRON1RowChangeEventHandler
+
+        Public Overloads Sub AddMODIFICACIONES_PADRON1Row(ByVal row As MODIFICACIONES_PADRON1Row)
+            Me.Rows.Add(row)
+        End Sub
+
+        Private Sub InitClass()
+            Me.columnLEGAJO = New Global.System.Data.DataColumn("LEGAJO", GetType(Long), Nothing, Global.System.Data.MappingType.Element)
+            MyBase.Columns.Add(Me.columnLEGAJO)
+            Me.columnNOMBRE = New Global.System.Data.DataColumn("NOMBRE", GetType(String), Nothing, Global.System.Data.MappingType.Element)
+            MyBase.Columns.Add(Me.columnNOMBRE)
+            Me.columnCUIL = New Global.System.Data.DataColumn("CUIL", GetType(String), Nothing, Global.System.Data.MappingType.Element)
+            MyBase.Columns.Add(Me.columnCUIL)
+            Me.columnDESCRIPCION_CATEGORIA = New Global.System.Data.DataColumn("DESCRIPCION_CATEGORIA", GetType(String), Nothing, Global.System.Data.MappingType.Element)
+            MyBase.Columns.Add(Me.columnDESCRIPCION_CATEGORIA)
+            Me.columnDESCRIPCION_CATEGORIA.Caption = "DESCRIPCION CATEGORIA"
+            Me.columnDESCRIPCION_AREA = New Global.System.Data.DataColumn("DESCRIPCION_AREA", GetType(String), Nothing, Global.System.Data.MappingType.Element)
+            MyBase.Columns.Add(Me.columnDESCRIPCION_AREA)
+            Me.columnDESCRIPCION_AREA.Caption = "DESCRIPCION AREA"
+            Me.columnBASICO = New Global.System.Data.DataColumn("BASICO", GetType(Decimal), Nothing, Global.System.Data.MappingType.Element)
+            MyBase.Columns.Add(Me.columnBASICO)
+            Me.columnNETO = New Global.System.Data.DataColumn("NETO", GetType(Decimal), Nothing, Global.System.Data.MappingType.Element)
+            MyBase.Columns.Add(Me.columnNETO)
+        End Sub
+
+        Friend Sub InitVars()
+            Me.columnLEGAJO = MyBase.Columns("LEGAJO")
+            Me.columnNOMBRE = MyBase.Columns("NOMBRE")
+            Me.columnCUIL = MyBase.Columns("CUIL")
+            Me.columnDESCRIPCION_CATEGORIA = MyBase.Columns("DESCRIPCION_CATEGORIA")
+            Me.columnDESCRIPCION_AREA = MyBase.Columns("DESCRIPCION_AREA")
+            Me.columnBASICO = MyBase.Columns("BASICO")
+            Me.columnNETO = MyBase.Columns("NETO")
+        End Sub
+
+        Public Overrides Function Clone() As Global.System.Data.DataTable
+            Dim cln As MODIFICACIONES_PADRON1DataTable = CType(MyBase.Clone, MODIFICACIONES_PADRON1DataTable)
+            cln.InitVars()
+            Return cln
+        End Function
+
+        Protected Overrides Function CreateInstance() As Global.System.Data.DataTable
+            Return New MODIFICACIONES_PADRON1DataTable()
+        End Function
+
+        Public Function NewMODIFICACIONES_PADRON1Row() As MODIFICACIONES_PADRON1Row
+            Return CType(Me.NewRow, MODIFICACIONES_PADRON1Row)
+        End Function
+
+        Protected Overrides Function NewRowFromBuilder(ByVal builder As Global.System.Data.DataRowBuilder) As Global.System.Data.DataRow
+            Return New MODIFICACIONES_PADRON1Row(builder)
+        End Function
+
+        Protected Overrides Function GetRowType() As Global.System.Type
+            Return GetType(MODIFICACIONES_PADRON1Row)
+        End Function
+
+        Protected Overrides Sub OnRowChanged(ByVal e As Global.System.Data.DataRowChangeEventArgs)
+            MyBase.OnRowChanged(e)
+            RaiseEvent MODIFICACIONES_PADRON1RowChanged(Me, New MODIFICACIONES_PADRON1RowChangeEvent(CType(e.Row, MODIFICACIONES_PADRON1Row), e.Action))
+        End Sub
+
+        Protected Overrides Sub OnRowChanging(ByVal e As Global.System.Data.DataRowChangeEventArgs)
+            MyBase.OnRowChanging(e)
+            RaiseEvent MODIFICACIONES_PADRON1RowChanging(Me, New MODIFICACIONES_PADRON1RowChangeEvent(CType(e.Row, MODIFICACIONES_PADRON1Row), e.Action))
+        End Sub
+
+        Protected Overrides Sub OnRowDeleted(ByVal e As Global.System.Data.DataRowChangeEventArgs)
+            MyBase.OnRowDeleted(e)
+            RaiseEvent MODIFICACIONES_PADRON1RowDeleted(Me, New MODIFICACIONES_PADRON1RowChangeEvent(CType(e.Row, MODIFICACIONES_PADRON1Row), e.Action))
+        End Sub
+
+        Protected Overrides Sub OnRowDeleting(ByVal e As Global.System.Data.DataRowChangeEventArgs)
+            MyBase.OnRowDeleting(e)
+            RaiseEvent MODIFICACIONES_PADRON1RowDeleting(Me, New MODIFICACIONES_PADRON1RowChangeEvent(CType(e.Row, MODIFICACIONES_PADRON1Row), e.Action))
+        End Sub
+
+    End Class
+
+    Partial Public Class MODIFICACIONES_PADRON1Row
+        Inherits Global.System.Data.DataRow
+
+        Private tableMODIFICACIONES_PADRON1 As MODIFICACIONES_PADRON1DataTable
+
+        Friend Sub New(ByVal rb As Global.System.Data.DataRowBuilder)
+            MyBase.New(rb)
+            Me.tableMODIFICACIONES_PADRON1 = CType(Me.Table, MODIFICACIONES_PADRON1DataTable)
+        End Sub
+
+        Public Property LEGAJO() As Long
+            Get
+                Try
+                    Return CType(Me(Me.tableMODIFICACIONES_PADRON1.LEGAJOColumn), Long)
+                Catch e As Global.System.InvalidCastException
+                    Throw New Global.System.Data.StrongTypingException("El valor de la columna 'LEGAJO' de la tabla 'MODIFICACIONES_PADRON1' es DBNull.", e)
+                End Try
+            End Get
+            Set
+                Me(Me.tableMODIFICACIONES_PADRON1.LEGAJOColumn) = value
+            End Set
+        End Property
+
+        Public Property NOMBRE() As String
+            Get
+                Try
+                    Return CType(Me(Me.tableMODIFICACIONES_PADRON1.NOMBREColumn), String)
+                Catch e As Global.System.InvalidCastException
+                    Throw New Global.System.Data.StrongTypingException("El valor de la columna 'NOMBRE' de la tabla 'MODIFICACIONES_PADRON1' es DBNull.", e)
+                End Try
+            End Get
+            Set
+                Me(Me.tableMODIFICACIONES_PADRON1.NOMBREColumn) = value
+            End Set
+        End Property
+
+        Public Property CUIL() As String
+            Get
+                Try
+                    Return CType(Me(Me.tableMODIFICACIONES_PADRON1.CUILColumn), String)
+                Catch e As Global.System.InvalidCastException
+                    Throw New Global.System.Data.StrongTypingException("El valor de la columna 'CUIL' de la tabla 'MODIFICACIONES_PADRON1' es DBNull.", e)
+                End Try
+            End Get
+            Set
+                Me(Me.tableMODIFICACIONES_PADRON1.CUILColumn) = value
+            End Set
+        End Property
+
+        Public Property DESCRIPCION_CATEGORIA() As String
+            Get
+                Try
+                    Return CType(Me(Me.tableMODIFICACIONES_PADRON1.DESCRIPCION_CATEGORIAColumn), String)
+                Catch e As Global.System.InvalidCastException
+                    Throw New Global.System.Data.StrongTypingException("El valor de la columna 'DESCRIPCION_CATEGORIA' de la tabla 'MODIFICACIONES_PADRON1' es DBNull.", e)
+                End Try
+            End Get
+            Set
+                Me(Me.tableMODIFICACIONES_PADRON1.DESCRIPCION_CATEGORIAColumn) = value
+            End Set
+        End Property
+
+        Public Property DESCRIPCION_AREA() As String
+            Get
+                Try
+                    Return CType(Me(Me.tableMODIFICACIONES_PADRON1.DESCRIPCION_AREAColumn), String)
+                Catch e As Global.System.InvalidCastException
+                    Throw New Global.System.Data.StrongTypingException("El valor de la columna 'DESCRIPCION_AREA' de la tabla 'MODIFICACIONES_PADRON1' es DBNull.", e)
+                End Try
+            End Get
+            Set
+                Me(Me.tableMODIFICACIONES_PADRON1.DESCRIPCION_AREAColumn) = value
+            End Set
+        End Property
+
+        Public Property BASICO() As Decimal
+            Get
+                Try
+                    Return CType(Me(Me.tableMODIFICACIONES_PADRON1.BASICOColumn), Decimal)
+                Catch e As Global.System.InvalidCastException
+                    Throw New Global.System.Data.StrongTypingException("El valor de la columna 'BASICO' de la tabla 'MODIFICACIONES_PADRON1' es DBNull.", e)
+                End Try
+            End Get
+            Set
+                Me(Me.tableMODIFICACIONES_PADRON1.BASICOColumn) = value
+            End Set
+        End Property
+
+        Public Property NETO() As Decimal
+            Get
+                Try
+                    Return CType(Me(Me.tableMODIFICACIONES_PADRON1.NETOColumn), Decimal)
+                Catch e As Global.System.InvalidCastException
+                    Throw New Global.System.Data.StrongTypingException("El valor de la columna 'NETO' de la tabla 'MODIFICACIONES_PADRON1' es DBNull.", e)
+                End Try
+            End Get
+            Set
+                Me(Me.tableMODIFICACIONES_PADRON1.NETOColumn) = value
+            End Set
+        End Property
+
+    End Class
+
+    Public Delegate Sub MODIFICACIONES_PADRON1RowChangeEventHandler(ByVal sender As Object, ByVal e As MODIFICACIONES_PADRON1RowChangeEvent)
+
+    Public Class MODIFICACIONES_PADRON1RowChangeEvent
+        Inherits Global.System.EventArgs
+
+        Private eventRow As MODIFICACIONES_PADRON1Row
+        Private eventAction As Global.System.Data.DataRowAction
+
+        Public Sub New(ByVal row As MODIFICACIONES_PADRON1Row, ByVal action As Global.System.Data.DataRowAction)
+            MyBase.New()
+            Me.eventRow = row
+            Me.eventAction = action
+        End Sub
+
+        Public ReadOnly Property Row() As MODIFICACIONES_PADRON1Row
+            Get
+                Return Me.eventRow
+            End Get
+        End Property
+
+        Public ReadOnly Property Action() As Global.System.Data.DataRowAction
+            Get
+                Return Me.eventAction
+            End Get
+        End Property
+    End Class
+
+    Partial Public Class MODIFICACIONES_PADRON2DataTable
+        Inherits Global.System.Data.TypedTableBase(Of MODIFICACIONES_PADRON2Row)
+
+        Private columnLEGAJO As Global.System.Data.DataColumn
+        Private columnCAMPO As Global.System.Data.DataColumn
+        Private columnVALOR_ACTUAL As Global.System.Data.DataColumn
+        Private columnVALOR_ANTERIOR As Global.System.Data.DataColumn
+
+        Public Sub New()
+            MyBase.New()
+            Me.TableName = "MODIFICACIONES_PADRON2"
+            Me.BeginInit()
+            Me.InitClass()
+            Me.EndInit()
+        End Sub
+
+        Public ReadOnly Property LEGAJOColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.columnLEGAJO
+            End Get
+        End Property
+
+        Public ReadOnly Property CAMPOColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.columnCAMPO
+            End Get
+        End Property
+
+        Public ReadOnly Property VALOR_ACTUALColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.columnVALOR_ACTUAL
+            End Get
+        End Property
+
+        Public ReadOnly Property VALOR_ANTERIORColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.columnVALOR_ANTERIOR
+            End Get
+        End Property
+
+        Public ReadOnly Property Count() As Integer
+            Get
+                Return Me.Rows.Count
+            End Get
+        End Property
+
+        Default Public ReadOnly Property Item(ByVal index As Integer) As MODIFICACIONES_PADRON2Row
+            Get
+                Return CType(Me.Rows(index), MODIFICACIONES_PADRON2Row)
+            End Get
+        End Property
+
+        Public Event MODIFICACIONES_PADRON2RowChanging As MODIFICACIONES_PADRON2RowChangeEventHandler
+        Public Event MODIFICACIONES_PADRON2RowChanged As MODIFICACIONES_PADRON2RowChangeEventHandler
+        Public Event MODIFICACIONES_PADRON2RowDeleting As MODIFICACIONES_PADRON2RowChangeEventHandler
+        Public Event MODIFICACIONES_PADRON2RowDeleted As MODIFICACIONES_PADRON2RowChangeEventHandler
+
+        Public Overloads Sub AddMODIFICACIONES_PADRON2Row(ByVal row As MODIFICACIONES_PADRON2Row)
+            Me.Rows.Add(row)
+        End Sub
+
+        Private Sub InitClass()
+            Me.columnLEGAJO = New Global.System.Data.DataColumn("LEGAJO", GetType(Long), Nothing, Global.System.Data.MappingType.Element)
+            MyBase.Columns.Add(Me.columnLEGAJO)
+            Me.columnCAMPO = New Global.System.Data.DataColumn("CAMPO", GetType(String), Nothing, Global.System.Data.MappingType.Element)
+            MyBase.Columns.Add(Me.columnCAMPO)
+            Me.columnVALOR_ACTUAL = New Global.System.Data.DataColumn("VALOR_ACTUAL", GetType(String), Nothing, Global.System.Data.MappingType.Element)
+            MyBase.Columns.Add(Me.columnVALOR_ACTUAL)
+            Me.columnVALOR_ANTERIOR = New Global.System.Data.DataColumn("VALOR_ANTERIOR", GetType(String), Nothing, Global.System.Data.MappingType.Element)
+            MyBase.Columns.Add(Me.columnVALOR_ANTERIOR)
+        End Sub
+
+        Friend Sub InitVars()
+            Me.columnLEGAJO = MyBase.Columns("LEGAJO")
+            Me.columnCAMPO = MyBase.Columns("CAMPO")
+            Me.columnVALOR_ACTUAL = MyBase.Columns("VALOR_ACTUAL")
+            Me.columnVALOR_ANTERIOR = MyBase.Columns("VALOR_ANTERIOR")
+        End Sub
+
+        Public Overrides Function Clone() As Global.System.Data.DataTable
+            Dim cln As MODIFICACIONES_PADRON2DataTable = CType(MyBase.Clone, MODIFICACIONES_PADRON2DataTable)
+            cln.InitVars()
+            Return cln
+        End Function
+
+        Protected Overrides Function CreateInstance() As Global.System.Data.DataTable
+            Return New MODIFICACIONES_PADRON2DataTable()
+        End Function
+
+        Public Function NewMODIFICACIONES_PADRON2Row() As MODIFICACIONES_PADRON2Row
+            Return CType(Me.NewRow, MODIFICACIONES_PADRON2Row)
+        End Function
+
+        Protected Overrides Function NewRowFromBuilder(ByVal builder As Global.System.Data.DataRowBuilder) As Global.System.Data.DataRow
+            Return New MODIFICACIONES_PADRON2Row(builder)
+        End Function
+
+        Protected Overrides Function GetRowType() As Global.System.Type
+            Return GetType(MODIFICACIONES_PADRON2Row)
+        End Function
+
+        Protected Overrides Sub OnRowChanged(ByVal e As Global.System.Data.DataRowChangeEventArgs)
+            MyBase.OnRowChanged(e)
+            RaiseEvent MODIFICACIONES_PADRON2RowChanged(Me, New MODIFICACIONES_PADRON2RowChangeEvent(CType(e.Row, MODIFICACIONES_PADRON2Row), e.Action))
+        End Sub
+
+        Protected Overrides Sub OnRowChanging(ByVal e As Global.System.Data.DataRowChangeEventArgs)
+            MyBase.OnRowChanging(e)
+            RaiseEvent MODIFICACIONES_PADRON2RowChanging(Me, New MODIFICACIONES_PADRON2RowChangeEvent(CType(e.Row, MODIFICACIONES_PADRON2Row), e.Action))
+        End Sub
+
+        Protected Overrides Sub OnRowDeleted(ByVal e As Global.System.Data.DataRowChangeEventArgs)
+            MyBase.OnRowDeleted(e)
+            RaiseEvent MODIFICACIONES_PADRON2RowDeleted(Me, New MODIFICACIONES_PADRON2RowChangeEvent(CType(e.Row, MODIFICACIONES_PADRON2Row), e.Action))
+        End Sub
+
+        Protected Overrides Sub OnRowDeleting(ByVal e As Global.System.Data.DataRowChangeEventArgs)
+            MyBase.OnRowDeleting(e)
+            RaiseEvent MODIFICACIONES_PADRON2RowDeleting(Me, New MODIFICACIONES_PADRON2RowChangeEvent(CType(e.Row, MODIFICACIONES_PADRON2Row), e.Action))
+        End Sub
+
+    End Class
+
+    Partial Public Class MODIFICACIONES_PADRON2Row
+        Inherits Global.System.Data.DataRow
+
+        Private tableMODIFICACIONES_PADRON2 As MODIFICACIONES_PADRON2DataTable
+
+        Friend Sub New(ByVal rb As Global.System.Data.DataRowBuilder)
+            MyBase.New(rb)
+            Me.tableMODIFICACIONES_PADRON2 = CType(Me.Table, MODIFICACIONES_PADRON2DataTable)
+        End Sub
+
+        Public Property LEGAJO() As Long
+            Get
+                Try
+                    Return CType(Me(Me.tableMODIFICACIONES_PADRON2.LEGAJOColumn), Long)
+                Catch e As Global.System.InvalidCastException
+                    Throw New Global.System.Data.StrongTypingException("El valor de la columna 'LEGAJO' de la tabla 'MODIFICACIONES_PADRON2' es DBNull.", e)
+                End Try
+            End Get
+            Set
+                Me(Me.tableMODIFICACIONES_PADRON2.LEGAJOColumn) = value
+            End Set
+        End Property
+
+        Public Property CAMPO() As String
+            Get
+                Try
+                    Return CType(Me(Me.tableMODIFICACIONES_PADRON2.CAMPOColumn), String)
+                Catch e As Global.System.InvalidCastException
+                    Throw New Global.System.Data.StrongTypingException("El valor de la columna 'CAMPO' de la tabla 'MODIFICACIONES_PADRON2' es DBNull.", e)
+                End Try
+            End Get
+            Set
+                Me(Me.tableMODIFICACIONES_PADRON2.CAMPOColumn) = value
+            End Set
+        End Property
+
+        Public Property VALOR_ACTUAL() As String
+            Get
+                Try
+                    Return CType(Me(Me.tableMODIFICACIONES_PADRON2.VALOR_ACTUALColumn), String)
+                Catch e As Global.System.InvalidCastException
+                    Throw New Global.System.Data.StrongTypingException("El valor de la columna 'VALOR_ACTUAL' de la tabla 'MODIFICACIONES_PADRON2' es DBNull.", e)
+                End Try
+            End Get
+            Set
+                Me(Me.tableMODIFICACIONES_PADRON2.VALOR_ACTUALColumn) = value
+            End Set
+        End Property
+
+        Public Property VALOR_ANTERIOR() As String
+            Get
+                Try
+                    Return CType(Me(Me.tableMODIFICACIONES_PADRON2.VALOR_ANTERIORColumn), String)
+                Catch e As Global.System.InvalidCastException
+                    Throw New Global.System.Data.StrongTypingException("El valor de la columna 'VALOR_ANTERIOR' de la tabla 'MODIFICACIONES_PADRON2' es DBNull.", e)
+                End Try
+            End Get
+            Set
+                Me(Me.tableMODIFICACIONES_PADRON2.VALOR_ANTERIORColumn) = value
+            End Set
+        End Property
+
+    End Class
+
+    Public Delegate Sub MODIFICACIONES_PADRON2RowChangeEventHandler(ByVal sender As Object, ByVal e As MODIFICACIONES_PADRON2RowChangeEvent)
+
+    Public Class MODIFICACIONES_PADRON2RowChangeEvent
+        Inherits Global.System.EventArgs
+
+        Private eventRow As MODIFICACIONES_PADRON2Row
+        Private eventAction As Global.System.Data.DataRowAction
+
+        Public Sub New(ByVal row As MODIFICACIONES_PADRON2Row, ByVal action As Global.System.Data.DataRowAction)
+            MyBase.New()
+            Me.eventRow = row
+            Me.eventAction = action
+        End Sub
+
+        Public ReadOnly Property Row() As MODIFICACIONES_PADRON2Row
             Get
                 Return Me.eventRow
             End Get
