@@ -1,5 +1,6 @@
 Imports Microsoft.Office.Interop
 Imports GalteMex
+Imports GalteMex.oTABLA_CUIT
 Imports TellaNo
 
 ''' <summary>

@@ -15,7 +15,7 @@ Partial Public Class frmListados_movimientos_comparacion_periodos
 
         Dim REPORTE As New crListados_movimientos_comparacion_periodos_baja_conceptos
 
-        Dim strDescripcionLiquidacion As String = get_SELECT_DESCRIPCION(SJ_ANIO_ACTIVADO, SJ_MES_ACTIVADO, SJ_LIQUIDACION_ACTIVADO)
+        Dim strDescripcionLiquidacion As String = SELECT_DESCRIPCION(SJ_ANIO_ACTIVADO, SJ_MES_ACTIVADO, SJ_LIQUIDACION_ACTIVADO)
         Dim strComentarios As String = SELECT_COMENTARIOS(SJ_ANIO_ACTIVADO, SJ_MES_ACTIVADO, SJ_LIQUIDACION_ACTIVADO)
 
         ' Parameters are set after Refresh because Refresh discards parameter values already
@@ -24,7 +24,7 @@ Partial Public Class frmListados_movimientos_comparacion_periodos
         REPORTE.Refresh()
         REPORTE.VerifyDatabase()
 
-        REPORTE.SetParameterValue("NOMBRE_EMPRESA", get_SELECT_NOMBRE(REGISTRO_CUIT))
+        REPORTE.SetParameterValue("NOMBRE_EMPRESA", SELECT_NOMBRE(REGISTRO_CUIT))
         REPORTE.SetParameterValue("DIRECCION_EMPRESA", SELECT_DIRECCION(REGISTRO_CUIT))
 
         REPORTE.SetParameterValue("PERIODO_REFERENCIA", txtPeriodo.Text & " - " & txtDescripcion.Text)
@@ -48,7 +48,7 @@ Partial Public Class frmListados_movimientos_comparacion_periodos
 
         Dim REPORTE As New crListados_movimientos_comparacion_periodos_modificacion_conceptos
 
-        Dim strDescripcionLiquidacion As String = get_SELECT_DESCRIPCION(SJ_ANIO_ACTIVADO, SJ_MES_ACTIVADO, SJ_LIQUIDACION_ACTIVADO)
+        Dim strDescripcionLiquidacion As String = SELECT_DESCRIPCION(SJ_ANIO_ACTIVADO, SJ_MES_ACTIVADO, SJ_LIQUIDACION_ACTIVADO)
         Dim strComentarios As String = SELECT_COMENTARIOS(SJ_ANIO_ACTIVADO, SJ_MES_ACTIVADO, SJ_LIQUIDACION_ACTIVADO)
 
         ' Same dataset and parameter order as the baja report. Only the report class and window
@@ -57,7 +57,7 @@ Partial Public Class frmListados_movimientos_comparacion_periodos
         REPORTE.Refresh()
         REPORTE.VerifyDatabase()
 
-        REPORTE.SetParameterValue("NOMBRE_EMPRESA", get_SELECT_NOMBRE(REGISTRO_CUIT))
+        REPORTE.SetParameterValue("NOMBRE_EMPRESA", SELECT_NOMBRE(REGISTRO_CUIT))
         REPORTE.SetParameterValue("DIRECCION_EMPRESA", SELECT_DIRECCION(REGISTRO_CUIT))
 
         REPORTE.SetParameterValue("PERIODO_REFERENCIA", txtPeriodo.Text & " - " & txtDescripcion.Text)
