@@ -221,4 +221,13 @@ Partial Public Class frmSJ_Menu
         ConceptosVariablesdeLiquidacionToolStripMenuItem_Click(sender, e)
     End Sub
 
+    Private Sub SeguridadLoguinToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SeguridadLoguinToolStripMenuItem.Click
+        If oSeguridad.Login() = False Then
+            Exit Sub
+        End If
+
+        ' The user may have changed, so the status label shows the one now logged in.
+        Me.UsuarioToolStripStatusLabel.Text = USUARIO
+    End Sub
+
 End Class
