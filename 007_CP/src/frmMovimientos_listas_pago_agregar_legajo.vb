@@ -7,7 +7,7 @@ Public Class frmMovimientos_listas_pago_agregar_legajo
     Public cancelado As Boolean = True
 
     Private Sub cmdBuscarLegajo_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdBuscarLegajo.Click
-        Dim codigo As Long = oSJ_BuscarLegajo.Buscar(True)
+        Dim codigo As Long = oSJ_BuscarLegajo.Buscar(True, False)
         If codigo <> 0 Then
             txtLegajo1.Text = codigo.ToString
             txtLegajo2.Text = oSJ_TABLA_LEGAJOS.SELECT_NOMBRE(codigo)

@@ -335,11 +335,11 @@ Partial Public Class frmSJ_Archivos_conceptos_datos
             ' SelectionStart is 0-based and Left/Mid are 1-based. With "A+B", SelectionStart 2,
             ' SelectionLength 1 and "F()", the result is "A+" & "F()" & Mid("A+B", 4) = "A+F()".
             If txtFormula_importe.SelectionLength > 0 Then
-                txtFormula_importe.Text = Left(txtFormula_importe.Text, txtFormula_importe.SelectionStart) &
+                txtFormula_importe.Text = Strings.Left(txtFormula_importe.Text, txtFormula_importe.SelectionStart) &
                     FRM.funcion &
                     Mid(txtFormula_importe.Text, txtFormula_importe.SelectionStart + txtFormula_importe.SelectionLength + 1)
             Else
-                txtFormula_importe.Text = Left(txtFormula_importe.Text, txtFormula_importe.SelectionStart) &
+                txtFormula_importe.Text = Strings.Left(txtFormula_importe.Text, txtFormula_importe.SelectionStart) &
                     FRM.funcion &
                     Mid(txtFormula_importe.Text, txtFormula_importe.SelectionStart + 1)
             End If

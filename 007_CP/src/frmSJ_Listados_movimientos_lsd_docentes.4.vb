@@ -389,10 +389,10 @@ Partial Public Class frmSJ_Listados_movimientos_lsd_docentes
                 sw.Write(Format(dr.LEGAJO, "0000000000"))
 
                 'Dependencia LIBRE DESCRIPCIÓN
-                sw.Write(Left(dr.DEPENDENCIA & Space(50), 50))
+                sw.Write(Strings.Left(dr.DEPENDENCIA & Space(50), 50))
 
                 'CBU DOCENTES
-                sw.Write(Left(dr.CBU & Space(22), 22))
+                sw.Write(Strings.Left(dr.CBU & Space(22), 22))
 
                 'Cantidad de días de topes Ejemplo: 026 Cantidad de días licencia sin goce y llena con ceros '000'
                 sw.Write(Format(dr.CANTIDAD_DIAS_TOPES, "000"))

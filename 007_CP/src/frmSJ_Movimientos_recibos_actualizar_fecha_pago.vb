@@ -1,5 +1,3 @@
-Option Strict On
-
 Public Class frmSJ_Movimientos_recibos_actualizar_fecha_pago
 
     ' Stays True unless Grabar passes every check, so closing with Cancelar or ESC reports a cancel.
