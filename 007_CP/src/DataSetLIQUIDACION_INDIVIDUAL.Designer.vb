@@ -811,17 +811,17 @@ Partial Public Class DataSetLIQUIDACION_INDIVIDUAL
             MyBase.Columns.Add(Me.columnCANTIDAD_IMPRESA)
             Me.columnPRECIO_IMPRESO = New Global.System.Data.DataColumn("PRECIO_IMPRESO", GetType(String), Nothing, Global.System.Data.MappingType.Element)
             MyBase.Columns.Add(Me.columnPRECIO_IMPRESO)
-            Me.columnREMUNERATIVOS = New Global.System.Data.DataColumn("REMUNERATIVOS", GetType(Decimal), Nothing, Global.System.Data.MappingType.Element)
+            Me.columnREMUNERATIVOS = New Global.System.Data.DataColumn("REMUNERATIVOS", GetType(String), Nothing, Global.System.Data.MappingType.Element)
             MyBase.Columns.Add(Me.columnREMUNERATIVOS)
-            Me.columnNO_REMUNERATIVOS = New Global.System.Data.DataColumn("NO_REMUNERATIVOS", GetType(Decimal), Nothing, Global.System.Data.MappingType.Element)
+            Me.columnNO_REMUNERATIVOS = New Global.System.Data.DataColumn("NO_REMUNERATIVOS", GetType(String), Nothing, Global.System.Data.MappingType.Element)
             MyBase.Columns.Add(Me.columnNO_REMUNERATIVOS)
-            Me.columnASIGNACIONES_FAMILIARES = New Global.System.Data.DataColumn("ASIGNACIONES_FAMILIARES", GetType(Decimal), Nothing, Global.System.Data.MappingType.Element)
+            Me.columnASIGNACIONES_FAMILIARES = New Global.System.Data.DataColumn("ASIGNACIONES_FAMILIARES", GetType(String), Nothing, Global.System.Data.MappingType.Element)
             MyBase.Columns.Add(Me.columnASIGNACIONES_FAMILIARES)
-            Me.columnRETENCIONES = New Global.System.Data.DataColumn("RETENCIONES", GetType(Decimal), Nothing, Global.System.Data.MappingType.Element)
+            Me.columnRETENCIONES = New Global.System.Data.DataColumn("RETENCIONES", GetType(String), Nothing, Global.System.Data.MappingType.Element)
             MyBase.Columns.Add(Me.columnRETENCIONES)
-            Me.columnCONTRIBUCIONES = New Global.System.Data.DataColumn("CONTRIBUCIONES", GetType(Decimal), Nothing, Global.System.Data.MappingType.Element)
+            Me.columnCONTRIBUCIONES = New Global.System.Data.DataColumn("CONTRIBUCIONES", GetType(String), Nothing, Global.System.Data.MappingType.Element)
             MyBase.Columns.Add(Me.columnCONTRIBUCIONES)
-            Me.columnOTROS = New Global.System.Data.DataColumn("OTROS", GetType(Decimal), Nothing, Global.System.Data.MappingType.Element)
+            Me.columnOTROS = New Global.System.Data.DataColumn("OTROS", GetType(String), Nothing, Global.System.Data.MappingType.Element)
             MyBase.Columns.Add(Me.columnOTROS)
             Me.columnIMPORTE = New Global.System.Data.DataColumn("IMPORTE", GetType(Decimal), Nothing, Global.System.Data.MappingType.Element)
             MyBase.Columns.Add(Me.columnIMPORTE)
@@ -991,10 +991,10 @@ Partial Public Class DataSetLIQUIDACION_INDIVIDUAL
             End Set
         End Property
 
-        Public Property REMUNERATIVOS() As Decimal
+        Public Property REMUNERATIVOS() As String
             Get
                 Try
-                    Return CType(Me(Me.tableDATAGRID.REMUNERATIVOSColumn), Decimal)
+                    Return CType(Me(Me.tableDATAGRID.REMUNERATIVOSColumn), String)
                 Catch e As Global.System.InvalidCastException
                     Throw New Global.System.Data.StrongTypingException("El valor de la columna 'REMUNERATIVOS' de la tabla 'DATAGRID' es DBNull.", e)
                 End Try
@@ -1004,10 +1004,10 @@ Partial Public Class DataSetLIQUIDACION_INDIVIDUAL
             End Set
         End Property
 
-        Public Property NO_REMUNERATIVOS() As Decimal
+        Public Property NO_REMUNERATIVOS() As String
             Get
                 Try
-                    Return CType(Me(Me.tableDATAGRID.NO_REMUNERATIVOSColumn), Decimal)
+                    Return CType(Me(Me.tableDATAGRID.NO_REMUNERATIVOSColumn), String)
                 Catch e As Global.System.InvalidCastException
                     Throw New Global.System.Data.StrongTypingException("El valor de la columna 'NO_REMUNERATIVOS' de la tabla 'DATAGRID' es DBNull.", e)
                 End Try
@@ -1017,10 +1017,10 @@ Partial Public Class DataSetLIQUIDACION_INDIVIDUAL
             End Set
         End Property
 
-        Public Property ASIGNACIONES_FAMILIARES() As Decimal
+        Public Property ASIGNACIONES_FAMILIARES() As String
             Get
                 Try
-                    Return CType(Me(Me.tableDATAGRID.ASIGNACIONES_FAMILIARESColumn), Decimal)
+                    Return CType(Me(Me.tableDATAGRID.ASIGNACIONES_FAMILIARESColumn), String)
                 Catch e As Global.System.InvalidCastException
                     Throw New Global.System.Data.StrongTypingException("El valor de la columna 'ASIGNACIONES_FAMILIARES' de la tabla 'DATAGRID' es DBNull.", e)
                 End Try
@@ -1030,10 +1030,10 @@ Partial Public Class DataSetLIQUIDACION_INDIVIDUAL
             End Set
         End Property
 
-        Public Property RETENCIONES() As Decimal
+        Public Property RETENCIONES() As String
             Get
                 Try
-                    Return CType(Me(Me.tableDATAGRID.RETENCIONESColumn), Decimal)
+                    Return CType(Me(Me.tableDATAGRID.RETENCIONESColumn), String)
                 Catch e As Global.System.InvalidCastException
                     Throw New Global.System.Data.StrongTypingException("El valor de la columna 'RETENCIONES' de la tabla 'DATAGRID' es DBNull.", e)
                 End Try
@@ -1043,10 +1043,10 @@ Partial Public Class DataSetLIQUIDACION_INDIVIDUAL
             End Set
         End Property
 
-        Public Property CONTRIBUCIONES() As Decimal
+        Public Property CONTRIBUCIONES() As String
             Get
                 Try
-                    Return CType(Me(Me.tableDATAGRID.CONTRIBUCIONESColumn), Decimal)
+                    Return CType(Me(Me.tableDATAGRID.CONTRIBUCIONESColumn), String)
                 Catch e As Global.System.InvalidCastException
                     Throw New Global.System.Data.StrongTypingException("El valor de la columna 'CONTRIBUCIONES' de la tabla 'DATAGRID' es DBNull.", e)
                 End Try
@@ -1056,10 +1056,10 @@ Partial Public Class DataSetLIQUIDACION_INDIVIDUAL
             End Set
         End Property
 
-        Public Property OTROS() As Decimal
+        Public Property OTROS() As String
             Get
                 Try
-                    Return CType(Me(Me.tableDATAGRID.OTROSColumn), Decimal)
+                    Return CType(Me(Me.tableDATAGRID.OTROSColumn), String)
                 Catch e As Global.System.InvalidCastException
                     Throw New Global.System.Data.StrongTypingException("El valor de la columna 'OTROS' de la tabla 'DATAGRID' es DBNull.", e)
                 End Try

@@ -181,9 +181,9 @@ Partial Public Class DataSetListados_movimientos_legajos_recibos
             MyBase.Columns.Add(Me.columnCODIGO)
             Me.columnDESCRIPCION = New Global.System.Data.DataColumn("DESCRIPCION", GetType(String), Nothing, Global.System.Data.MappingType.Element)
             MyBase.Columns.Add(Me.columnDESCRIPCION)
-            Me.columnCANTIDAD_IMPRESA = New Global.System.Data.DataColumn("CANTIDAD_IMPRESA", GetType(String), Nothing, Global.System.Data.MappingType.Element)
+            Me.columnCANTIDAD_IMPRESA = New Global.System.Data.DataColumn("CANTIDAD_IMPRESA", GetType(Decimal), Nothing, Global.System.Data.MappingType.Element)
             MyBase.Columns.Add(Me.columnCANTIDAD_IMPRESA)
-            Me.columnPRECIO_IMPRESO = New Global.System.Data.DataColumn("PRECIO_IMPRESO", GetType(String), Nothing, Global.System.Data.MappingType.Element)
+            Me.columnPRECIO_IMPRESO = New Global.System.Data.DataColumn("PRECIO_IMPRESO", GetType(Decimal), Nothing, Global.System.Data.MappingType.Element)
             MyBase.Columns.Add(Me.columnPRECIO_IMPRESO)
             Me.columnREMUNERATIVO = New Global.System.Data.DataColumn("REMUNERATIVO", GetType(Decimal), Nothing, Global.System.Data.MappingType.Element)
             MyBase.Columns.Add(Me.columnREMUNERATIVO)
@@ -324,10 +324,10 @@ Partial Public Class DataSetListados_movimientos_legajos_recibos
             End Set
         End Property
 
-        Public Property CANTIDAD_IMPRESA() As String
+        Public Property CANTIDAD_IMPRESA() As Decimal
             Get
                 Try
-                    Return CType(Me(Me.tableRECIBO.CANTIDAD_IMPRESAColumn), String)
+                    Return CType(Me(Me.tableRECIBO.CANTIDAD_IMPRESAColumn), Decimal)
                 Catch e As Global.System.InvalidCastException
                     Throw New Global.System.Data.StrongTypingException("El valor de la columna 'CANTIDAD_IMPRESA' de la tabla 'RECIBO' es DBNull.", e)
                 End Try
@@ -337,10 +337,10 @@ Partial Public Class DataSetListados_movimientos_legajos_recibos
             End Set
         End Property
 
-        Public Property PRECIO_IMPRESO() As String
+        Public Property PRECIO_IMPRESO() As Decimal
             Get
                 Try
-                    Return CType(Me(Me.tableRECIBO.PRECIO_IMPRESOColumn), String)
+                    Return CType(Me(Me.tableRECIBO.PRECIO_IMPRESOColumn), Decimal)
                 Catch e As Global.System.InvalidCastException
                     Throw New Global.System.Data.StrongTypingException("El valor de la columna 'PRECIO_IMPRESO' de la tabla 'RECIBO' es DBNull.", e)
                 End Try

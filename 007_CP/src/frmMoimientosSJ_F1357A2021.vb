@@ -442,7 +442,7 @@ Public Class frmMoimientosSJ_F1357A2021
         ' Month 0 selects the yearly settlements, the same month used by INSERT, DELETE and the
         ' report.
         oMovimientosF135DDJJ.PARAMETRO_MES = 0
-        oMovimientosF135DDJJ.PARAMETRO_TIPO = GalteMex.mSJ_TIPOS.TiposLiquidacionGananciasENUM.LIQUIDACION_INDIVIDUAL_ANUAL
+        oMovimientosF135DDJJ.PARAMETRO_TIPO = GalteMex.mSJ_TIPOS.TiposLiquidacionGananciasENUM.Anual
         oMovimientosF135DDJJ.PARAMETRO_SECUENCIA = Secuencia
         oMovimientosF135DDJJ.PARAMETRO_ARCHIVO = ARCHIVO
         oMovimientosF135DDJJ.Generar()
@@ -471,7 +471,7 @@ Public Class frmMoimientosSJ_F1357A2021
         End Using
 
         Dim CLASE_GANANCIAS As New DorbeVik.ClassGanancias2021
-        CLASE_GANANCIAS.Calcular(legajo, anio, 12, mSJ_TIPOS.TiposLiquidacionGananciasENUM.LIQUIDACION_INDIVIDUAL_ANUAL, Nothing)
+        CLASE_GANANCIAS.Calcular(legajo, anio, 12, mSJ_TIPOS.TiposLiquidacionGananciasENUM.Anual, Nothing)
 
         Using cn As New SqlClient.SqlConnection(CADENA_CONEXION_SQLSERVER)
             cn.Open()
@@ -482,7 +482,7 @@ Public Class frmMoimientosSJ_F1357A2021
             ' Arguments are positional and must keep the order of the INSERT parameters. The total
             ' remuneration passed here is gravada plus exenta, for example 900000 + 100000 =
             ' 1000000.
-            oSJ_F1357.INSERT(TRANSACCION, anio, 0, mSJ_TIPOS.TiposLiquidacionGananciasENUM.LIQUIDACION_INDIVIDUAL_ANUAL, legajo, DR("nombre").ToString,
+            oSJ_F1357.INSERT(TRANSACCION, anio, 0, mSJ_TIPOS.TiposLiquidacionGananciasENUM.Anual, legajo, DR("nombre").ToString,
                              CLASE_GANANCIAS.RESULTADO_FECHA_DESDE,
                              CLASE_GANANCIAS.RESULTADO_FECHA_HASTA,
                              CLASE_GANANCIAS.RESULTADO_MESES,

@@ -35,7 +35,7 @@ Public Class frmMovimientosF1357F_Tipo
 
     Private Sub ToolStripButton5_Click(sender As Object, e As EventArgs) Handles CancelarToolStripButton5.Click
 
-        TIPO = mSJ_TIPOS.TiposLiquidacionGananciasENUM.Ninguno
+        TIPO = mSJ_TIPOS.TiposLiquidacionGananciasENUM.Nulo
 
         CANCELADO = True
         Me.Hide()

@@ -110,7 +110,7 @@ Public Class frmMovimientos_listas_pago
          SJ_LIQUIDACIONES_LISTAS_PAGO.ANIO = @ANIO AND 
          SJ_LIQUIDACIONES_LISTAS_PAGO.MES = @MES AND 
          SJ_LIQUIDACIONES_LISTAS_PAGO.LIQUIDACION = @LIQUIDACION AND 
-         SJ_LIQUIDACIONES_LISTAS_PAGO.FORMA_PAGO <> " & mSJ_TIPOS.SJ_TiposSicossFormaPagoENUM.Acreditacion_bancaria, cn)
+         SJ_LIQUIDACIONES_LISTAS_PAGO.FORMA_PAGO <> " & mSJ_TIPOS.SJ_TiposSicossFormaPagoENUM.Acreditacion, cn)
                 cm.Parameters.AddWithValue("@REGISTRO_CUIT", REGISTRO_CUIT)
                 cm.Parameters.AddWithValue("@ANIO", GetAnioPeriodo(txtPeriodo.Text))
                 cm.Parameters.AddWithValue("@MES", GetMesPeriodo(txtPeriodo.Text))
@@ -151,7 +151,7 @@ Public Class frmMovimientos_listas_pago
             SJ_LIQUIDACIONES_LISTAS_PAGO.ANIO = @ANIO AND 
             SJ_LIQUIDACIONES_LISTAS_PAGO.MES = @MES AND 
             SJ_LIQUIDACIONES_LISTAS_PAGO.LIQUIDACION = @LIQUIDACION AND 
-            SJ_LIQUIDACIONES_LISTAS_PAGO.FORMA_PAGO = " & mSJ_TIPOS.SJ_TiposSicossFormaPagoENUM.Acreditacion_bancaria, cn)
+            SJ_LIQUIDACIONES_LISTAS_PAGO.FORMA_PAGO = " & mSJ_TIPOS.SJ_TiposSicossFormaPagoENUM.Acreditacion, cn)
                 cm.Parameters.AddWithValue("@REGISTRO_CUIT", REGISTRO_CUIT)
                 cm.Parameters.AddWithValue("@ANIO", GetAnioPeriodo(txtPeriodo.Text))
                 cm.Parameters.AddWithValue("@MES", GetMesPeriodo(txtPeriodo.Text))
@@ -616,7 +616,7 @@ Public Class frmMovimientos_listas_pago
         End If
 
         ' Valida que sea tipo de forma de pago bancario
-        If oSJ_LIQUIDACIONES_LISTAS_PAGO.SELECT_FORMA_PAGO(GetAnioPeriodo(txtPeriodo.Text), GetMesPeriodo(txtPeriodo.Text), GetLiquidacionPeriodo(txtPeriodo.Text), Short.Parse(lv.SelectedItems(0).SubItems(1).Text)) <> mSJ_TIPOS.SJ_TiposSicossFormaPagoENUM.Acreditacion_bancaria Then
+        If oSJ_LIQUIDACIONES_LISTAS_PAGO.SELECT_FORMA_PAGO(GetAnioPeriodo(txtPeriodo.Text), GetMesPeriodo(txtPeriodo.Text), GetLiquidacionPeriodo(txtPeriodo.Text), Short.Parse(lv.SelectedItems(0).SubItems(1).Text)) <> mSJ_TIPOS.SJ_TiposSicossFormaPagoENUM.Acreditacion Then
             MostrarError("La forma de pago establecida no es acreditación bancaria.", "MOVIMIENTOS > LISTAS DE PAGO", "", Nothing)
             Exit Sub
         End If
@@ -854,7 +854,7 @@ Public Class frmMovimientos_listas_pago
                 End If
 
                 ' Valida que sea tipo de forma de pago bancario
-                If oSJ_LIQUIDACIONES_LISTAS_PAGO.SELECT_FORMA_PAGO(GetAnioPeriodo(txtPeriodo.Text), GetMesPeriodo(txtPeriodo.Text), GetLiquidacionPeriodo(txtPeriodo.Text), Short.Parse(lv.SelectedItems(0).SubItems(1).Text)) = mSJ_TIPOS.SJ_TiposSicossFormaPagoENUM.Acreditacion_bancaria Then
+                If oSJ_LIQUIDACIONES_LISTAS_PAGO.SELECT_FORMA_PAGO(GetAnioPeriodo(txtPeriodo.Text), GetMesPeriodo(txtPeriodo.Text), GetLiquidacionPeriodo(txtPeriodo.Text), Short.Parse(lv.SelectedItems(0).SubItems(1).Text)) = mSJ_TIPOS.SJ_TiposSicossFormaPagoENUM.Acreditacion Then
                     If oSJ_TABLA_LEGAJOS.SELECT_CR_CUENTA(Long.Parse(.txtLegajo1.Text)) = "" Then
                         MessageBox.Show("No se ha cargado la caja de ahorro.", "ATENCION", MessageBoxButtons.OK, MessageBoxIcon.Error)
                         Exit Sub
@@ -1004,7 +1004,7 @@ Public Class frmMovimientos_listas_pago
                     ElseIf _importe > _saldo Then
                         sError.Append("EL IMPORTE SUPERA EL SALDO" & vbCrLf)
                         ' Valida que sea tipo de forma de pago bancario
-                    ElseIf oSJ_LIQUIDACIONES_LISTAS_PAGO.SELECT_FORMA_PAGO(GetAnioPeriodo(txtPeriodo.Text), GetMesPeriodo(txtPeriodo.Text), GetLiquidacionPeriodo(txtPeriodo.Text), Short.Parse(lv.SelectedItems(0).SubItems(1).Text)) = mSJ_TIPOS.SJ_TiposSicossFormaPagoENUM.Acreditacion_bancaria Then
+                    ElseIf oSJ_LIQUIDACIONES_LISTAS_PAGO.SELECT_FORMA_PAGO(GetAnioPeriodo(txtPeriodo.Text), GetMesPeriodo(txtPeriodo.Text), GetLiquidacionPeriodo(txtPeriodo.Text), Short.Parse(lv.SelectedItems(0).SubItems(1).Text)) = mSJ_TIPOS.SJ_TiposSicossFormaPagoENUM.Acreditacion Then
                         If oSJ_TABLA_LEGAJOS.SELECT_CR_CUENTA(CLng(dro.Item("legajo"))) = "" Then
                             sError.Append("NO POSEE UNA CAJA DE AHORRO O NO ESTÁ CARGADA" & vbCrLf)
                         ElseIf oSJ_TABLA_LEGAJOS.SELECT_CR_SUCURSAL(CLng(dro.Item("legajo"))) = "" Then

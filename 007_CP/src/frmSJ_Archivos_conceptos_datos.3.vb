@@ -402,7 +402,7 @@ Partial Public Class frmSJ_Archivos_conceptos_datos
     ''' </summary>
     Private Function ValidaImporte() As Boolean
         oCompiladorLiquidacion.IniciaCompilador()
-        oCompiladorLiquidacion.GeneraClaseConceptoDinamico(Int32.Parse(txtCodigo.Text), txtDescripcion.Text, CByte(txtTipo.SelectedValue), CByte(txtTipo_dejos.SelectedValue), chkPrint_porcentaje.Checked, chkPrint_precio.Checked, chkPrint_cantidad.Checked, "0.00", "SI", "SI", txtFormula_importe.Text, "0.00", "0.00", "0.00", chkSAC.Checked, True, mSJ_TIPOS.SJ_TiposConceptoSicossENUM.Omitido, txtMensaje_valido.Text, 0, False, False, False, False, False, False, False, False, False, False)
+        oCompiladorLiquidacion.GeneraClaseConceptoDinamico(Int32.Parse(txtCodigo.Text), txtDescripcion.Text, CByte(txtTipo.SelectedValue), CByte(txtTipo_dejos.SelectedValue), chkPrint_porcentaje.Checked, chkPrint_precio.Checked, chkPrint_cantidad.Checked, "0.00", "SI", "SI", txtFormula_importe.Text, "0.00", "0.00", "0.00", chkSAC.Checked, True, mSJ_TIPOS.SJ_TiposConceptoSicossENUM.Otros, txtMensaje_valido.Text, 0, False, False, False, False, False, False, False, False, False, False)
         oCompiladorLiquidacion.GenerarFuncionesDinamicas()
         Dim compiló As Boolean = oCompiladorLiquidacion.CompilarCodigoDinamico()
         oCompiladorLiquidacion.TerminaCompilador()
@@ -412,7 +412,7 @@ Partial Public Class frmSJ_Archivos_conceptos_datos
     Private Function ValidaPorcentaje() As Boolean
         oCompiladorLiquidacion.IniciaCompilador()
 
-        oCompiladorLiquidacion.GeneraClaseConceptoDinamico(Int32.Parse(txtCodigo.Text), txtDescripcion.Text, CByte(txtTipo.SelectedValue), CByte(txtTipo_dejos.SelectedValue), chkPrint_porcentaje.Checked, chkPrint_precio.Checked, chkPrint_cantidad.Checked, "0.00", "SI", "SI", "0.00", txtFormula_porcentaje.Text, "0.00", "0.00", chkSAC.Checked, True, mSJ_TIPOS.SJ_TiposConceptoSicossENUM.Omitido, txtMensaje_valido.Text, 0, False, False, False, False, False, False, False, False, False, False)
+        oCompiladorLiquidacion.GeneraClaseConceptoDinamico(Int32.Parse(txtCodigo.Text), txtDescripcion.Text, CByte(txtTipo.SelectedValue), CByte(txtTipo_dejos.SelectedValue), chkPrint_porcentaje.Checked, chkPrint_precio.Checked, chkPrint_cantidad.Checked, "0.00", "SI", "SI", "0.00", txtFormula_porcentaje.Text, "0.00", "0.00", chkSAC.Checked, True, mSJ_TIPOS.SJ_TiposConceptoSicossENUM.Otros, txtMensaje_valido.Text, 0, False, False, False, False, False, False, False, False, False, False)
         oCompiladorLiquidacion.GenerarFuncionesDinamicas()
         Dim compiló As Boolean = oCompiladorLiquidacion.CompilarCodigoDinamico()
         oCompiladorLiquidacion.TerminaCompilador()
@@ -421,7 +421,7 @@ Partial Public Class frmSJ_Archivos_conceptos_datos
 
     Private Function ValidaPrecio() As Boolean
         oCompiladorLiquidacion.IniciaCompilador()
-        oCompiladorLiquidacion.GeneraClaseConceptoDinamico(Int32.Parse(txtCodigo.Text), txtDescripcion.Text, CByte(txtTipo.SelectedValue), CByte(txtTipo_dejos.SelectedValue), chkPrint_porcentaje.Checked, chkPrint_precio.Checked, chkPrint_cantidad.Checked, "0.00", "SI", "SI", "0.00", "0.00", txtFormula_precio.Text, "0.00", chkSAC.Checked, True, mSJ_TIPOS.SJ_TiposConceptoSicossENUM.Omitido, txtMensaje_valido.Text, 0, False, False, False, False, False, False, False, False, False, False)
+        oCompiladorLiquidacion.GeneraClaseConceptoDinamico(Int32.Parse(txtCodigo.Text), txtDescripcion.Text, CByte(txtTipo.SelectedValue), CByte(txtTipo_dejos.SelectedValue), chkPrint_porcentaje.Checked, chkPrint_precio.Checked, chkPrint_cantidad.Checked, "0.00", "SI", "SI", "0.00", "0.00", txtFormula_precio.Text, "0.00", chkSAC.Checked, True, mSJ_TIPOS.SJ_TiposConceptoSicossENUM.Otros, txtMensaje_valido.Text, 0, False, False, False, False, False, False, False, False, False, False)
         oCompiladorLiquidacion.GenerarFuncionesDinamicas()
         Dim compiló As Boolean = oCompiladorLiquidacion.CompilarCodigoDinamico()
         oCompiladorLiquidacion.TerminaCompilador()
@@ -430,7 +430,7 @@ Partial Public Class frmSJ_Archivos_conceptos_datos
 
     Private Function ValidaCantidad() As Boolean
         oCompiladorLiquidacion.IniciaCompilador()
-        oCompiladorLiquidacion.GeneraClaseConceptoDinamico(Int32.Parse(txtCodigo.Text), txtDescripcion.Text, CByte(txtTipo.SelectedValue), CByte(txtTipo_dejos.SelectedValue), chkPrint_porcentaje.Checked, chkPrint_precio.Checked, chkPrint_cantidad.Checked, "0.00", "SI", "SI", "0.00", "0.00", "0.00", txtFormula_cantidad.Text, chkSAC.Checked, True, mSJ_TIPOS.SJ_TiposConceptoSicossENUM.Omitido, txtMensaje_valido.Text, 0, False, False, False, False, False, False, False, False, False, False)
+        oCompiladorLiquidacion.GeneraClaseConceptoDinamico(Int32.Parse(txtCodigo.Text), txtDescripcion.Text, CByte(txtTipo.SelectedValue), CByte(txtTipo_dejos.SelectedValue), chkPrint_porcentaje.Checked, chkPrint_precio.Checked, chkPrint_cantidad.Checked, "0.00", "SI", "SI", "0.00", "0.00", "0.00", txtFormula_cantidad.Text, chkSAC.Checked, True, mSJ_TIPOS.SJ_TiposConceptoSicossENUM.Otros, txtMensaje_valido.Text, 0, False, False, False, False, False, False, False, False, False, False)
         oCompiladorLiquidacion.GenerarFuncionesDinamicas()
         Dim compiló As Boolean = oCompiladorLiquidacion.CompilarCodigoDinamico()
         oCompiladorLiquidacion.TerminaCompilador()
@@ -443,7 +443,7 @@ Partial Public Class frmSJ_Archivos_conceptos_datos
     ''' </summary>
     Private Function ValidaMonto() As Boolean
         oCompiladorLiquidacion.IniciaCompilador()
-        oCompiladorLiquidacion.GeneraClaseConceptoDinamico(Int32.Parse(txtCodigo.Text), txtDescripcion.Text, CByte(txtTipo.SelectedValue), CByte(txtTipo_dejos.SelectedValue), chkPrint_porcentaje.Checked, chkPrint_precio.Checked, chkPrint_cantidad.Checked, txtFormula_monto.Text, "SI", "SI", "0.00", "0.00", "0.00", txtFormula_cantidad.Text, chkSAC.Checked, True, mSJ_TIPOS.SJ_TiposConceptoSicossENUM.Omitido, txtMensaje_valido.Text, 0, False, False, False, False, False, False, False, False, False, False)
+        oCompiladorLiquidacion.GeneraClaseConceptoDinamico(Int32.Parse(txtCodigo.Text), txtDescripcion.Text, CByte(txtTipo.SelectedValue), CByte(txtTipo_dejos.SelectedValue), chkPrint_porcentaje.Checked, chkPrint_precio.Checked, chkPrint_cantidad.Checked, txtFormula_monto.Text, "SI", "SI", "0.00", "0.00", "0.00", txtFormula_cantidad.Text, chkSAC.Checked, True, mSJ_TIPOS.SJ_TiposConceptoSicossENUM.Otros, txtMensaje_valido.Text, 0, False, False, False, False, False, False, False, False, False, False)
         oCompiladorLiquidacion.GenerarFuncionesDinamicas()
         Dim compiló As Boolean = oCompiladorLiquidacion.CompilarCodigoDinamico()
         oCompiladorLiquidacion.TerminaCompilador()
@@ -455,7 +455,7 @@ Partial Public Class frmSJ_Archivos_conceptos_datos
     ''' </summary>
     Private Function ValidaIncluir() As Boolean
         oCompiladorLiquidacion.IniciaCompilador()
-        oCompiladorLiquidacion.GeneraClaseConceptoDinamico(Int32.Parse(txtCodigo.Text), txtDescripcion.Text, CByte(txtTipo.SelectedValue), CByte(txtTipo_dejos.SelectedValue), chkPrint_porcentaje.Checked, chkPrint_precio.Checked, chkPrint_cantidad.Checked, "0.00", txtFormula_incluir.Text, "SI", "0.00", "0.00", "0.00", "0.00", chkSAC.Checked, True, mSJ_TIPOS.SJ_TiposConceptoSicossENUM.Omitido, txtMensaje_valido.Text, 0, False, False, False, False, False, False, False, False, False, False)
+        oCompiladorLiquidacion.GeneraClaseConceptoDinamico(Int32.Parse(txtCodigo.Text), txtDescripcion.Text, CByte(txtTipo.SelectedValue), CByte(txtTipo_dejos.SelectedValue), chkPrint_porcentaje.Checked, chkPrint_precio.Checked, chkPrint_cantidad.Checked, "0.00", txtFormula_incluir.Text, "SI", "0.00", "0.00", "0.00", "0.00", chkSAC.Checked, True, mSJ_TIPOS.SJ_TiposConceptoSicossENUM.Otros, txtMensaje_valido.Text, 0, False, False, False, False, False, False, False, False, False, False)
         oCompiladorLiquidacion.GenerarFuncionesDinamicas()
         Dim compiló As Boolean = oCompiladorLiquidacion.CompilarCodigoDinamico()
         oCompiladorLiquidacion.TerminaCompilador()
@@ -467,7 +467,7 @@ Partial Public Class frmSJ_Archivos_conceptos_datos
     ''' </summary>
     Private Function ValidaValido() As Boolean
         oCompiladorLiquidacion.IniciaCompilador()
-        oCompiladorLiquidacion.GeneraClaseConceptoDinamico(Int32.Parse(txtCodigo.Text), txtDescripcion.Text, CByte(txtTipo.SelectedValue), CByte(txtTipo_dejos.SelectedValue), chkPrint_porcentaje.Checked, chkPrint_precio.Checked, chkPrint_cantidad.Checked, "0.00", "SI", txtFormula_valido.Text, "0.00", "0.00", "0.00", "0.00", chkSAC.Checked, True, mSJ_TIPOS.SJ_TiposConceptoSicossENUM.Omitido, txtMensaje_valido.Text, 0, False, False, False, False, False, False, False, False, False, False)
+        oCompiladorLiquidacion.GeneraClaseConceptoDinamico(Int32.Parse(txtCodigo.Text), txtDescripcion.Text, CByte(txtTipo.SelectedValue), CByte(txtTipo_dejos.SelectedValue), chkPrint_porcentaje.Checked, chkPrint_precio.Checked, chkPrint_cantidad.Checked, "0.00", "SI", txtFormula_valido.Text, "0.00", "0.00", "0.00", "0.00", chkSAC.Checked, True, mSJ_TIPOS.SJ_TiposConceptoSicossENUM.Otros, txtMensaje_valido.Text, 0, False, False, False, False, False, False, False, False, False, False)
         oCompiladorLiquidacion.GenerarFuncionesDinamicas()
         Dim compiló As Boolean = oCompiladorLiquidacion.CompilarCodigoDinamico()
         oCompiladorLiquidacion.TerminaCompilador()

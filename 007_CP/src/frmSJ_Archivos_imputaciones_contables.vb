@@ -76,10 +76,10 @@ Public Class frmSJ_Archivos_imputaciones_contables
         End Using
 
         'Lee código de la cuenta de acreditación contable usada para el SUELDO NETO
-        txtCodigo_cuenta_neto.Text = oSJ_TABLA_IMPUTACIONES_CONTABLES_FIJAS.SELECT_CODIGO(SJ_TiposImputacionContableFijosENUM.SJ_IMPUTACION_CONTABLE_SUELDO_neto)
+        txtCodigo_cuenta_neto.Text = oSJ_TABLA_IMPUTACIONES_CONTABLES_FIJAS.SELECT_CODIGO(SJ_TiposImputacionContableFijosENUM.Neto)
 
         'Lee código de la cuenta de acreditación contable usada para las contribuciones
-        txtCodigo_cuenta_contribuciones.Text = oSJ_TABLA_IMPUTACIONES_CONTABLES_FIJAS.SELECT_CODIGO(SJ_TiposImputacionContableFijosENUM.SJ_IMPUTACION_CONTABLE_SUELDO_contribuciones)
+        txtCodigo_cuenta_contribuciones.Text = oSJ_TABLA_IMPUTACIONES_CONTABLES_FIJAS.SELECT_CODIGO(SJ_TiposImputacionContableFijosENUM.Contribuciones)
 
     End Sub
 
@@ -127,10 +127,10 @@ Public Class frmSJ_Archivos_imputaciones_contables
             Next
 
             'Imputaciones fijas
-            oSJ_TABLA_IMPUTACIONES_CONTABLES_FIJAS.UPDATE(transaccion, SJ_TiposImputacionContableFijosENUM.SJ_IMPUTACION_CONTABLE_SUELDO_neto, txtCodigo_cuenta_neto.Text)
+            oSJ_TABLA_IMPUTACIONES_CONTABLES_FIJAS.UPDATE(transaccion, SJ_TiposImputacionContableFijosENUM.Neto, txtCodigo_cuenta_neto.Text)
             ' Fixed accounts are written with UPDATE only, with no existence check as for the
             ' concepts above.
-            oSJ_TABLA_IMPUTACIONES_CONTABLES_FIJAS.UPDATE(transaccion, SJ_TiposImputacionContableFijosENUM.SJ_IMPUTACION_CONTABLE_SUELDO_contribuciones, txtCodigo_cuenta_contribuciones.Text)
+            oSJ_TABLA_IMPUTACIONES_CONTABLES_FIJAS.UPDATE(transaccion, SJ_TiposImputacionContableFijosENUM.Contribuciones, txtCodigo_cuenta_contribuciones.Text)
 
             'Aplica los cambios
             transaccion.Commit()

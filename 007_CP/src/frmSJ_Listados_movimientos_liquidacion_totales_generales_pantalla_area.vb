@@ -104,7 +104,7 @@ Public Class frmSJ_Listados_movimientos_liquidacion_totales_generales_pantalla_a
                     Case mSJ_TIPOS.SJ_TiposConceptoENUM.REMUNERATIVO
                         total_generales_rw.REMUNERATIVO = prestacion_dts.Item("suma_monto")
                         remunerativo += prestacion_dts.Item("suma_monto")
-                    Case mSJ_TIPOS.SJ_TiposConceptoENUM.DESCUENTO_REMUNERATIVO
+                    Case mSJ_TIPOS.SJ_TiposConceptoENUM.Descuento
                         ' The grid shows the discount as a negative amount in the REMUNERATIVO
                         ' column. The accumulator keeps it positive and subtracts it in the
                         ' totals, so the sign must not be flipped twice.
@@ -117,27 +117,27 @@ Public Class frmSJ_Listados_movimientos_liquidacion_totales_generales_pantalla_a
                         total_generales_rw.ORDEN = 20000000 + CLng(prestacion_dts.Item("codigo"))
                         total_generales_rw.SAC = CDec(prestacion_dts.Item("suma_monto"))
                         sac += prestacion_dts.Item("suma_monto")
-                    Case mSJ_TIPOS.SJ_TiposConceptoENUM.NO_REMUNERATIVO_SIN_AP
+                    Case mSJ_TIPOS.SJ_TiposConceptoENUM.NoRemunerativo
                         total_generales_rw.ORDEN = 30000000 + CLng(prestacion_dts.Item("codigo"))
                         total_generales_rw.NO_REMUNERATIVO = CDec(prestacion_dts.Item("suma_monto"))
                         suma_noremunerativo += prestacion_dts.Item("suma_monto")
-                    Case mSJ_TIPOS.SJ_TiposConceptoENUM.NO_REMUNERATIVO_CON_AP
+                    Case mSJ_TIPOS.SJ_TiposConceptoENUM.Redondeo
                         total_generales_rw.ORDEN = 40000000 + CLng(prestacion_dts.Item("codigo"))
                         total_generales_rw.NO_REMUNERATIVO = CDec(prestacion_dts.Item("suma_monto"))
                         no_remunerativo_sin_ap += prestacion_dts.Item("suma_monto")
-                    Case mSJ_TIPOS.SJ_TiposConceptoENUM.ASIGNACION_FAMILIAR
+                    Case mSJ_TIPOS.SJ_TiposConceptoENUM.AsignacionFamiliar
                         total_generales_rw.ORDEN = 50000000 + CLng(prestacion_dts.Item("codigo"))
                         total_generales_rw.ASIGNACION_FAMILIAR = CDec(prestacion_dts.Item("suma_monto"))
                         suma_asignacionfamiliar += prestacion_dts.Item("suma_monto")
-                    Case mSJ_TIPOS.SJ_TiposConceptoENUM.RETENCIONES_PREVISIONALES
+                    Case mSJ_TIPOS.SJ_TiposConceptoENUM.Retencion
                         total_generales_rw.ORDEN = 60000000 + CLng(prestacion_dts.Item("codigo"))
                         total_generales_rw.RETENCION = CDec(prestacion_dts.Item("suma_monto"))
                         suma_retencion += prestacion_dts.Item("suma_monto")
-                    Case mSJ_TIPOS.SJ_TiposConceptoENUM.CONTRIBUCIONES
+                    Case mSJ_TIPOS.SJ_TiposConceptoENUM.Contribucion
                         total_generales_rw.ORDEN = 70000000 + CLng(prestacion_dts.Item("codigo"))
                         total_generales_rw.CONTRIBUCION = CDec(prestacion_dts.Item("suma_monto"))
                         suma_contribucion += prestacion_dts.Item("suma_monto")
-                    Case mSJ_TIPOS.SJ_TiposConceptoENUM.PROVISIONES_SAC
+                    Case mSJ_TIPOS.SJ_TiposConceptoENUM.ProvisionSAC
                         total_generales_rw.ORDEN = 80000000 + CLng(prestacion_dts.Item("codigo"))
                         total_generales_rw.PROVISION_SAC = CDec(prestacion_dts.Item("suma_monto"))
                         suma_provisionsac += prestacion_dts.Item("suma_monto")

@@ -104,27 +104,27 @@ Public Class frmSJ_Listados_movimientos_liquidacion_totales_generales_pantalla_c
                     Case SJ_TiposConceptoENUM.REMUNERATIVO
                         row.REMUNERATIVO = CDec(dr("suma_monto"))
                         VL_REMUNERATIVO = VL_REMUNERATIVO + CDec(dr("suma_monto"))
-                    Case SJ_TiposConceptoENUM.REMUNERATIVO_AP
+                    Case SJ_TiposConceptoENUM.Descuento
                         ' Amounts of this type show as negative in the pay column and are
                         ' subtracted in the pay-with-contributions total, so each row agrees with
                         ' the total.
                         row.REMUNERATIVO = -CDec(dr("suma_monto"))
                         VL_REMUNERATIVO_AP = VL_REMUNERATIVO_AP + CDec(dr("suma_monto"))
-                    Case SJ_TiposConceptoENUM.REMUNERATIVO_SAC
+                    Case SJ_TiposConceptoENUM.SAC
                         row.ORDEN = 20000000 + CLng(dr("codigo"))
                         row.SAC = CDec(dr("suma_monto"))
                         VL_REMUNERATIVO_SAC = VL_REMUNERATIVO_SAC + CDec(dr("suma_monto"))
-                    Case SJ_TiposConceptoENUM.NO_REMUNERATIVO
+                    Case SJ_TiposConceptoENUM.NoRemunerativo
                         row.ORDEN = 30000000 + CLng(dr("codigo"))
                         row.NO_REMUNERATIVO = CDec(dr("suma_monto"))
                         VL_NO_REMUNERATIVO = VL_NO_REMUNERATIVO + CDec(dr("suma_monto"))
-                    Case SJ_TiposConceptoENUM.NO_REMUNERATIVO_EXENTO
+                    Case SJ_TiposConceptoENUM.Redondeo
                         row.ORDEN = 40000000 + CLng(dr("codigo"))
                         ' Exempt amounts share the NO_REMUNERATIVO column with plain ones. Only
                         ' the accumulators keep them apart, and the label adds both.
                         row.NO_REMUNERATIVO = CDec(dr("suma_monto"))
                         VL_NO_REMUNERATIVO_EXENTO = VL_NO_REMUNERATIVO_EXENTO + CDec(dr("suma_monto"))
-                    Case SJ_TiposConceptoENUM.ASIGNACION_FAMILIAR
+                    Case SJ_TiposConceptoENUM.AsignacionFamiliar
                         row.ORDEN = 50000000 + CLng(dr("codigo"))
                         row.ASIGNACION_FAMILIAR = CDec(dr("suma_monto"))
                         VL_ASIGNACION_FAMILIAR = VL_ASIGNACION_FAMILIAR + CDec(dr("suma_monto"))
@@ -136,7 +136,7 @@ Public Class frmSJ_Listados_movimientos_liquidacion_totales_generales_pantalla_c
                         row.ORDEN = 70000000 + CLng(dr("codigo"))
                         row.CONTRIBUCION = CDec(dr("suma_monto"))
                         VL_CONTRIBUCION = VL_CONTRIBUCION + CDec(dr("suma_monto"))
-                    Case SJ_TiposConceptoENUM.PROVISION_SAC
+                    Case SJ_TiposConceptoENUM.ProvisionSAC
                         row.ORDEN = 80000000 + CLng(dr("codigo"))
                         row.PROVISION_SAC = CDec(dr("suma_monto"))
                         VL_PROVISION_SAC = VL_PROVISION_SAC + CDec(dr("suma_monto"))

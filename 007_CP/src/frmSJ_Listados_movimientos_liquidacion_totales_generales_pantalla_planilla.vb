@@ -106,7 +106,7 @@ Public Class frmSJ_Listados_movimientos_liquidacion_totales_generales_pantalla_p
                     Case mSJ_TIPOS.SJ_TiposConceptoENUM.REMUNERATIVO
                         T_R("remunerativo") = DR("suma_monto")
                         TOT_REM = TOT_REM + DR("suma_monto")
-                    Case mSJ_TIPOS.SJ_TiposConceptoENUM.DESCUENTOS
+                    Case mSJ_TIPOS.SJ_TiposConceptoENUM.Descuento
                         ' Discounts appear as negative amounts in the same column as paid
                         ' concepts. The total keeps them positive and subtracts them later, so the
                         ' column sum matches the label.
@@ -116,18 +116,18 @@ Public Class frmSJ_Listados_movimientos_liquidacion_totales_generales_pantalla_p
                         T_R("orden") = 20000000 + DR("codigo")
                         T_R("sac") = DR("suma_monto")
                         TOT_SAC = TOT_SAC + DR("suma_monto")
-                    Case mSJ_TIPOS.SJ_TiposConceptoENUM.NO_REMUNERATIVO
+                    Case mSJ_TIPOS.SJ_TiposConceptoENUM.NoRemunerativo
                         T_R("orden") = 30000000 + DR("codigo")
                         T_R("no_remunerativo") = DR("suma_monto")
                         TOT_NOREM = TOT_NOREM + DR("suma_monto")
-                    Case mSJ_TIPOS.SJ_TiposConceptoENUM.NO_REMUNERATIVO_SIN_APORTE
+                    Case mSJ_TIPOS.SJ_TiposConceptoENUM.Redondeo
                         T_R("orden") = 40000000 + DR("codigo")
                         ' Both kinds of pay without contributions share one column and one label.
                         ' They keep separate bands (30000000 and 40000000) so they stay apart in
                         ' the sort.
                         T_R("no_remunerativo") = DR("suma_monto")
                         TOT_NOREMA = TOT_NOREMA + DR("suma_monto")
-                    Case mSJ_TIPOS.SJ_TiposConceptoENUM.ASIGNACION_FAMILIAR
+                    Case mSJ_TIPOS.SJ_TiposConceptoENUM.AsignacionFamiliar
                         T_R("orden") = 50000000 + DR("codigo")
                         T_R("asignacion_familiar") = DR("suma_monto")
                         TOT_ASIGFAM = TOT_ASIGFAM + DR("suma_monto")
@@ -139,7 +139,7 @@ Public Class frmSJ_Listados_movimientos_liquidacion_totales_generales_pantalla_p
                         T_R("orden") = 70000000 + DR("codigo")
                         T_R("contribucion") = DR("suma_monto")
                         TOT_CONTR = TOT_CONTR + DR("suma_monto")
-                    Case mSJ_TIPOS.SJ_TiposConceptoENUM.PROVISION
+                    Case mSJ_TIPOS.SJ_TiposConceptoENUM.ProvisionSAC
                         T_R("orden") = 80000000 + DR("codigo")
                         T_R("provision_sac") = DR("suma_monto")
                         TOT_PROV_SAC = TOT_PROV_SAC + DR("suma_monto")
@@ -261,22 +261,22 @@ Public Class frmSJ_Listados_movimientos_liquidacion_totales_generales_pantalla_p
                 Case mSJ_TIPOS.SJ_TiposConceptoENUM.REMUNERATIVO
                     T_R.REMUNERATIVO = CDec(DR("suma_monto"))
                     TOT_REM_AGRUPADO = TOT_REM_AGRUPADO + CDec(DR("suma_monto"))
-                Case mSJ_TIPOS.SJ_TiposConceptoENUM.DESCUENTOS
+                Case mSJ_TIPOS.SJ_TiposConceptoENUM.Descuento
                     T_R.REMUNERATIVO = -CDec(DR("suma_monto"))
                     TOT_DESC_AGRUPADO = TOT_DESC_AGRUPADO + CDec(DR("suma_monto"))
                 Case mSJ_TIPOS.SJ_TiposConceptoENUM.SAC
                     T_R("orden") = 20000000 + CLng(DR("codigo"))
                     T_R.SAC = CDec(DR("suma_monto"))
                     TOT_SAC_AGRUPADO = TOT_SAC_AGRUPADO + CDec(DR("suma_monto"))
-                Case mSJ_TIPOS.SJ_TiposConceptoENUM.NO_REMUNERATIVO
+                Case mSJ_TIPOS.SJ_TiposConceptoENUM.NoRemunerativo
                     T_R("orden") = 30000000 + CLng(DR("codigo"))
                     T_R.NO_REMUNERATIVO = CDec(DR("suma_monto"))
                     TOT_NOREM_AGRUPADO = TOT_NOREM_AGRUPADO + CDec(DR("suma_monto"))
-                Case mSJ_TIPOS.SJ_TiposConceptoENUM.NO_REMUNERATIVO_SIN_APORTE
+                Case mSJ_TIPOS.SJ_TiposConceptoENUM.Redondeo
                     T_R("orden") = 40000000 + CLng(DR("codigo"))
                     T_R.NO_REMUNERATIVO = CDec(DR("suma_monto"))
                     TOT_NOREMA_AGRUPADO = TOT_NOREMA_AGRUPADO + CDec(DR("suma_monto"))
-                Case mSJ_TIPOS.SJ_TiposConceptoENUM.ASIGNACION_FAMILIAR
+                Case mSJ_TIPOS.SJ_TiposConceptoENUM.AsignacionFamiliar
                     T_R.ORDEN = 50000000 + CLng(DR("codigo"))
                     T_R.ASIGNACION_FAMILIAR = CDec(DR("suma_monto"))
                     TOT_ASIGFAM_AGRUPADO = TOT_ASIGFAM_AGRUPADO + CDec(DR("suma_monto"))
@@ -288,7 +288,7 @@ Public Class frmSJ_Listados_movimientos_liquidacion_totales_generales_pantalla_p
                     T_R.ORDEN = 70000000 + CLng(DR("codigo"))
                     T_R.CONTRIBUCION = CDec(DR("suma_monto"))
                     TOT_CONTR_AGRUPADO = TOT_CONTR_AGRUPADO + CDec(DR("suma_monto"))
-                Case mSJ_TIPOS.SJ_TiposConceptoENUM.PROVISION
+                Case mSJ_TIPOS.SJ_TiposConceptoENUM.ProvisionSAC
                     T_R.ORDEN = 80000000 + CLng(DR("codigo"))
                     T_R.PROVISION_SAC = CDec(DR("suma_monto"))
                     TOT_PROV_SAC_AGRUPADO = TOT_PROV_SAC_AGRUPADO + CDec(DR("suma_monto"))

@@ -131,15 +131,15 @@ Public Class frmSJ_Listados_movimientos_liquidacion_totales_generales_pantalla_s
                     _RowNew.ORDEN = 20000000 + CLng(_RowRecibos("codigo"))
                     _RowNew.SAC = CDec(_RowRecibos("suma_monto"))
                     _TOTAL_SAC += CDec(_RowRecibos("suma_monto"))
-                Case SJ_TiposConceptoENUM.NO_REMUNERATIVO
+                Case SJ_TiposConceptoENUM.NoRemunerativo
                     _RowNew.ORDEN = 30000000 + CLng(_RowRecibos("codigo"))
                     _RowNew.NO_REMUNERATIVO = CDec(_RowRecibos("suma_monto"))
                     _TOTAL_NO_REMUNERATIVO_GENERALES += CDec(_RowRecibos("suma_monto"))
-                Case SJ_TiposConceptoENUM.NO_REMUNERATIVO_COMPENSATORIO
+                Case SJ_TiposConceptoENUM.Redondeo
                     _RowNew.ORDEN = 40000000 + CLng(_RowRecibos("codigo"))
                     _RowNew.NO_REMUNERATIVO = CDec(_RowRecibos("suma_monto"))
                     _TOTAL_NO_REMUNERATIVO_COMPENSATORIO += CDec(_RowRecibos("suma_monto"))
-                Case SJ_TiposConceptoENUM.NO_REMUNERATIVO_ASIGNACION_FAMILIAR
+                Case SJ_TiposConceptoENUM.AsignacionFamiliar
                     _RowNew.ORDEN = 50000000 + CLng(_RowRecibos("codigo"))
                     _RowNew.ASIGNACION_FAMILIAR = CDec(_RowRecibos("suma_monto"))
                     _TOTAL_NO_REMUNERATIVO_ASIGNACION_FAMILIAR += CDec(_RowRecibos("suma_monto"))
@@ -151,7 +151,7 @@ Public Class frmSJ_Listados_movimientos_liquidacion_totales_generales_pantalla_s
                     _RowNew.ORDEN = 70000000 + CLng(_RowRecibos("codigo"))
                     _RowNew.CONTRIBUCION = CDec(_RowRecibos("suma_monto"))
                     _TOTAL_CONTRIBUCION += CDec(_RowRecibos("suma_monto"))
-                Case SJ_TiposConceptoENUM.PROVISION_SAC
+                Case SJ_TiposConceptoENUM.ProvisionSAC
                     _RowNew.ORDEN = 80000000 + CLng(_RowRecibos("codigo"))
                     _RowNew.PROVISION_SAC = CDec(_RowRecibos("suma_monto"))
                     _TOTAL_PROVISION_SAC += CDec(_RowRecibos("suma_monto"))

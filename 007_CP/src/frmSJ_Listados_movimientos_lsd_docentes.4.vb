@@ -335,9 +335,9 @@ Partial Public Class frmSJ_Listados_movimientos_lsd_docentes
         'Tipo período del mes que se informa. Para levantamiento de información
         If IDENTIFICACION_ENVIO = "SJ" Then
             Select Case oSJ_TABLA_GLOBAL_TIPOS_LIQUIDACION.SELECT_TIPO_PERIODO_LSD(oSJ_LIQUIDACIONES.SELECT_TIPO_LIQUIDACION(SJ_ANIO_ACTIVADO, SJ_MES_ACTIVADO, SJ_LIQUIDACION_ACTIVADO))
-                Case SJ_TiposPeriodoLibroSueldosDigitalNUM.MENSUAL : sw.Write("M")
-                Case SJ_TiposPeriodoLibroSueldosDigitalNUM.QUINCENAL : sw.Write("Q")
-                Case SJ_TiposPeriodoLibroSueldosDigitalNUM.SAC : sw.Write("S")
+                Case SJ_TiposPeriodoLibroSueldosDigitalNUM.Mes : sw.Write("M")
+                Case SJ_TiposPeriodoLibroSueldosDigitalNUM.Quincena : sw.Write("Q")
+                Case SJ_TiposPeriodoLibroSueldosDigitalNUM.Semana : sw.Write("S")
             End Select
         Else
             ' One space stands in for the one-letter M/Q/S code.

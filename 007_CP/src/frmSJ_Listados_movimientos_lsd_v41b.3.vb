@@ -253,7 +253,7 @@ Partial Public Class frmSJ_Listados_movimientos_lsd_v41b
             ' Signed total of concepts flagged SICOSS_TIPOREMT: discounts subtract and every other
             ' concept type adds. Example: a 500000 remunerative concept and a 20000 discount give
             ' 480000. No matching rows gives NULL, reported as 0.
-            Dim SQLSUMA_SICOSS_REMUNERACION_TOTAL As String = "SELECT SUM(CASE WHEN SJ_LIQUIDACIONES_RECIBOS_CONCEPTOS.TIPO <> " & SJ_TiposConceptoENUM.DESCUENTOS & " THEN MONTO ELSE -1 * MONTO END) AS SUMA_REMUNERACION_TOTAL " &
+            Dim SQLSUMA_SICOSS_REMUNERACION_TOTAL As String = "SELECT SUM(CASE WHEN SJ_LIQUIDACIONES_RECIBOS_CONCEPTOS.TIPO <> " & SJ_TiposConceptoENUM.Descuento & " THEN MONTO ELSE -1 * MONTO END) AS SUMA_REMUNERACION_TOTAL " &
             "FROM SJ_LIQUIDACIONES_RECIBOS_CONCEPTOS " &
             "INNER JOIN SJ_TABLA_CONCEPTOS ON SJ_TABLA_CONCEPTOS.CODIGO = SJ_LIQUIDACIONES_RECIBOS_CONCEPTOS.CODIGO " &
             "INNER JOIN SJ_LIQUIDACIONES_RECIBOS ON SJ_LIQUIDACIONES_RECIBOS.REGISTRO_CUIT = SJ_LIQUIDACIONES_RECIBOS_CONCEPTOS.REGISTRO_CUIT AND " &
@@ -288,7 +288,7 @@ Partial Public Class frmSJ_Listados_movimientos_lsd_v41b
             ' Returns one row per TIPO_SICOSS, added into REMUNERACION_TIPO at the index equal to
             ' that code. Every TIPO_SICOSS used by a paid concept must therefore lie between 0 and
             ' 32. Discount concepts subtract.
-            Dim SQLSUMA_REMUNERACION_TIPO As String = "SELECT SJ_TABLA_CONCEPTOS.TIPO_SICOSS, SUM(CASE WHEN SJ_TABLA_CONCEPTOS.TIPO <> " & SJ_TiposConceptoENUM.DESCUENTOS & " THEN SJ_LIQUIDACIONES_RECIBOS_CONCEPTOS.MONTO ELSE -1 * SJ_LIQUIDACIONES_RECIBOS_CONCEPTOS.MONTO END) AS SUMA_TIPOREM " &
+            Dim SQLSUMA_REMUNERACION_TIPO As String = "SELECT SJ_TABLA_CONCEPTOS.TIPO_SICOSS, SUM(CASE WHEN SJ_TABLA_CONCEPTOS.TIPO <> " & SJ_TiposConceptoENUM.Descuento & " THEN SJ_LIQUIDACIONES_RECIBOS_CONCEPTOS.MONTO ELSE -1 * SJ_LIQUIDACIONES_RECIBOS_CONCEPTOS.MONTO END) AS SUMA_TIPOREM " &
                 "FROM SJ_LIQUIDACIONES_RECIBOS_CONCEPTOS " &
                 "INNER JOIN SJ_TABLA_CONCEPTOS ON SJ_TABLA_CONCEPTOS.CODIGO = SJ_LIQUIDACIONES_RECIBOS_CONCEPTOS.CODIGO " &
                 "INNER JOIN SJ_LIQUIDACIONES_RECIBOS ON SJ_LIQUIDACIONES_RECIBOS.REGISTRO_CUIT = SJ_LIQUIDACIONES_RECIBOS_CONCEPTOS.REGISTRO_CUIT AND " &
@@ -460,7 +460,7 @@ Partial Public Class frmSJ_Listados_movimientos_lsd_v41b
                     ' Part A covers concepts flagged for this base whose TIPO_SICOSS is in the
                     ' listed set. Part B takes type 11 and part C type 14, so a type 11 or type 14
                     ' concept counts only in its own part. Discount concepts subtract.
-                    Dim SQLSUMA_REMUNERACION As String = "SELECT SUM(CASE WHEN SJ_LIQUIDACIONES_RECIBOS_CONCEPTOS.TIPO <> " & SJ_TiposConceptoENUM.DESCUENTOS & " THEN MONTO ELSE -1 * MONTO END) AS SUMA_MONTO " &
+                    Dim SQLSUMA_REMUNERACION As String = "SELECT SUM(CASE WHEN SJ_LIQUIDACIONES_RECIBOS_CONCEPTOS.TIPO <> " & SJ_TiposConceptoENUM.Descuento & " THEN MONTO ELSE -1 * MONTO END) AS SUMA_MONTO " &
                     "FROM SJ_LIQUIDACIONES_RECIBOS_CONCEPTOS " &
                     "INNER JOIN SJ_TABLA_CONCEPTOS ON SJ_TABLA_CONCEPTOS.CODIGO = SJ_LIQUIDACIONES_RECIBOS_CONCEPTOS.CODIGO " &
                     "INNER JOIN SJ_LIQUIDACIONES_RECIBOS ON SJ_LIQUIDACIONES_RECIBOS.REGISTRO_CUIT = SJ_LIQUIDACIONES_RECIBOS_CONCEPTOS.REGISTRO_CUIT AND " &
@@ -502,7 +502,7 @@ Partial Public Class frmSJ_Listados_movimientos_lsd_v41b
                         End If
                     End Using
 
-                    Dim SQLSUMA_ADELANTO_VACACIONES As String = "SELECT SUM(CASE WHEN SJ_LIQUIDACIONES_RECIBOS_CONCEPTOS.TIPO <> " & SJ_TiposConceptoENUM.DESCUENTOS & " THEN MONTO ELSE -1 * MONTO END) AS SUMA_MONTO " &
+                    Dim SQLSUMA_ADELANTO_VACACIONES As String = "SELECT SUM(CASE WHEN SJ_LIQUIDACIONES_RECIBOS_CONCEPTOS.TIPO <> " & SJ_TiposConceptoENUM.Descuento & " THEN MONTO ELSE -1 * MONTO END) AS SUMA_MONTO " &
                     "FROM SJ_LIQUIDACIONES_RECIBOS_CONCEPTOS " &
                     "INNER JOIN SJ_TABLA_CONCEPTOS ON SJ_TABLA_CONCEPTOS.CODIGO = SJ_LIQUIDACIONES_RECIBOS_CONCEPTOS.CODIGO " &
                     "INNER JOIN SJ_LIQUIDACIONES_RECIBOS ON SJ_LIQUIDACIONES_RECIBOS.REGISTRO_CUIT = SJ_LIQUIDACIONES_RECIBOS_CONCEPTOS.REGISTRO_CUIT And " &
@@ -537,7 +537,7 @@ Partial Public Class frmSJ_Listados_movimientos_lsd_v41b
                         DRSUMA_ADELANTO_VACACIONES.Close()
                     End Using
 
-                    Dim SQLSUMAREM_IMPO_LRT As String = "SELECT SUM(CANTIDAD) AS SUMA_CANTIDAD, SUM(CASE WHEN SJ_LIQUIDACIONES_RECIBOS_CONCEPTOS.TIPO <> " & SJ_TiposConceptoENUM.DESCUENTOS & " THEN SJ_LIQUIDACIONES_RECIBOS_CONCEPTOS.MONTO ELSE -1 * SJ_LIQUIDACIONES_RECIBOS_CONCEPTOS.MONTO END) AS SUMA_MONTO " &
+                    Dim SQLSUMAREM_IMPO_LRT As String = "SELECT SUM(CANTIDAD) AS SUMA_CANTIDAD, SUM(CASE WHEN SJ_LIQUIDACIONES_RECIBOS_CONCEPTOS.TIPO <> " & SJ_TiposConceptoENUM.Descuento & " THEN SJ_LIQUIDACIONES_RECIBOS_CONCEPTOS.MONTO ELSE -1 * SJ_LIQUIDACIONES_RECIBOS_CONCEPTOS.MONTO END) AS SUMA_MONTO " &
                     "FROM SJ_LIQUIDACIONES_RECIBOS_CONCEPTOS " &
                     "INNER JOIN SJ_TABLA_CONCEPTOS ON SJ_TABLA_CONCEPTOS.CODIGO = SJ_LIQUIDACIONES_RECIBOS_CONCEPTOS.CODIGO " &
                     "INNER JOIN SJ_LIQUIDACIONES_RECIBOS ON SJ_LIQUIDACIONES_RECIBOS.REGISTRO_CUIT = SJ_LIQUIDACIONES_RECIBOS_CONCEPTOS.REGISTRO_CUIT And " &
@@ -574,7 +574,7 @@ Partial Public Class frmSJ_Listados_movimientos_lsd_v41b
                     End Using
 
                     If i = 11 Then
-                        Dim SQLSUMAADI_SAC_PROP As String = "SELECT SUM(CASE WHEN SJ_LIQUIDACIONES_RECIBOS_CONCEPTOS.TIPO <> " & SJ_TiposConceptoENUM.DESCUENTOS & " THEN MONTO ELSE -1 * MONTO END) AS SUMA_MONTO " &
+                        Dim SQLSUMAADI_SAC_PROP As String = "SELECT SUM(CASE WHEN SJ_LIQUIDACIONES_RECIBOS_CONCEPTOS.TIPO <> " & SJ_TiposConceptoENUM.Descuento & " THEN MONTO ELSE -1 * MONTO END) AS SUMA_MONTO " &
                         "FROM SJ_LIQUIDACIONES_RECIBOS_CONCEPTOS " &
                         "INNER JOIN SJ_TABLA_CONCEPTOS ON SJ_TABLA_CONCEPTOS.CODIGO = SJ_LIQUIDACIONES_RECIBOS_CONCEPTOS.CODIGO " &
                         "INNER JOIN SJ_LIQUIDACIONES_RECIBOS ON SJ_LIQUIDACIONES_RECIBOS.REGISTRO_CUIT = SJ_LIQUIDACIONES_RECIBOS_CONCEPTOS.REGISTRO_CUIT And " &
@@ -949,7 +949,7 @@ Partial Public Class frmSJ_Listados_movimientos_lsd_v41b
             "SJ_LIQUIDACIONES_RECIBOS_CONCEPTOS.MES = " & SJ_MES_ACTIVADO & " AND " &
             "SJ_LIQUIDACIONES_RECIBOS_CONCEPTOS.LIQUIDACION <= " & SJ_LIQUIDACION_ACTIVADO & " AND " &
             "SJ_LIQUIDACIONES_RECIBOS_CONCEPTOS.LEGAJO = " & legajo & " AND " &
-            "SJ_TABLA_CONCEPTOS.TIPO = " & SJ_TiposConceptoENUM.REMUNERATIVOS
+            "SJ_TABLA_CONCEPTOS.TIPO = " & SJ_TiposConceptoENUM.Remunerativo
 
             Using sqlCmd As New SqlCommand(STR_REMUNERATIVOS, sqlConn)
                 Dim DR_REMUNERATIVOS As SqlClient.SqlDataReader
@@ -977,7 +977,7 @@ Partial Public Class frmSJ_Listados_movimientos_lsd_v41b
             "SJ_LIQUIDACIONES_RECIBOS_CONCEPTOS.MES = " & SJ_MES_ACTIVADO & " AND " &
             "SJ_LIQUIDACIONES_RECIBOS_CONCEPTOS.LIQUIDACION <= " & SJ_LIQUIDACION_ACTIVADO & " AND " &
             "SJ_LIQUIDACIONES_RECIBOS_CONCEPTOS.LEGAJO = " & legajo & " AND " &
-            "SJ_TABLA_CONCEPTOS.TIPO = " & SJ_TiposConceptoENUM.DESCUENTOS
+            "SJ_TABLA_CONCEPTOS.TIPO = " & SJ_TiposConceptoENUM.Descuento
 
             Using sqlCmd As New SqlCommand(STR_DESCUENTOS, sqlConn)
 
@@ -1034,7 +1034,7 @@ Partial Public Class frmSJ_Listados_movimientos_lsd_v41b
             "SJ_LIQUIDACIONES_RECIBOS_CONCEPTOS.MES = " & SJ_MES_ACTIVADO & " AND " &
             "SJ_LIQUIDACIONES_RECIBOS_CONCEPTOS.LIQUIDACION <= " & SJ_LIQUIDACION_ACTIVADO & " AND " &
             "SJ_LIQUIDACIONES_RECIBOS_CONCEPTOS.LEGAJO = " & legajo & " AND " &
-            "SJ_TABLA_CONCEPTOS.TIPO = " & SJ_TiposConceptoENUM.NO_REMUNERATIVOS
+            "SJ_TABLA_CONCEPTOS.TIPO = " & SJ_TiposConceptoENUM.NoRemunerativo
 
             Using sqlCmd As New SqlCommand(STR_NO_REMUNERATIVOS, sqlConn)
                 Dim DR_NO_REMUNERATIVOS As SqlClient.SqlDataReader
@@ -1084,7 +1084,7 @@ Partial Public Class frmSJ_Listados_movimientos_lsd_v41b
 
             ' Takes type 22 concepts of the five listed TIPOs, signed, and only for employees with
             ' SICOSS_OMITIR_931 = 0.
-            Dim SQL_TIPO_SICOSS_OTROS As String = "SELECT SUM(CASE WHEN SJ_LIQUIDACIONES_RECIBOS_CONCEPTOS.TIPO <> " & SJ_TiposConceptoENUM.DESCUENTOS & " THEN MONTO ELSE -1 * MONTO END) " &
+            Dim SQL_TIPO_SICOSS_OTROS As String = "SELECT SUM(CASE WHEN SJ_LIQUIDACIONES_RECIBOS_CONCEPTOS.TIPO <> " & SJ_TiposConceptoENUM.Descuento & " THEN MONTO ELSE -1 * MONTO END) " &
             "FROM SJ_LIQUIDACIONES_RECIBOS_CONCEPTOS " &
             "INNER JOIN SJ_TABLA_LEGAJOS ON SJ_TABLA_LEGAJOS.REGISTRO_CUIT = SJ_LIQUIDACIONES_RECIBOS_CONCEPTOS.REGISTRO_CUIT AND " &
             "SJ_TABLA_LEGAJOS.LEGAJO = SJ_LIQUIDACIONES_RECIBOS_CONCEPTOS.LEGAJO " &
@@ -1097,10 +1097,10 @@ Partial Public Class frmSJ_Listados_movimientos_lsd_v41b
             "SJ_LIQUIDACIONES_RECIBOS_CONCEPTOS.LEGAJO = " & legajo & " AND " &
             "SJ_TABLA_LEGAJOS.SICOSS_OMITIR_931 = 0 AND " &
             "SJ_TABLA_CONCEPTOS.TIPO_SICOSS = " & 22 &
-            " AND (SJ_TABLA_CONCEPTOS.TIPO = " & SJ_TiposConceptoENUM.REMUNERATIVOS &
-            " OR SJ_TABLA_CONCEPTOS.TIPO = " & SJ_TiposConceptoENUM.DESCUENTOS &
+            " AND (SJ_TABLA_CONCEPTOS.TIPO = " & SJ_TiposConceptoENUM.Remunerativo &
+            " OR SJ_TABLA_CONCEPTOS.TIPO = " & SJ_TiposConceptoENUM.Descuento &
             " OR SJ_TABLA_CONCEPTOS.TIPO = " & SJ_TiposConceptoENUM.SAC &
-            " OR SJ_TABLA_CONCEPTOS.TIPO = " & SJ_TiposConceptoENUM.NO_REMUNERATIVOS &
+            " OR SJ_TABLA_CONCEPTOS.TIPO = " & SJ_TiposConceptoENUM.NoRemunerativo &
             " OR SJ_TABLA_CONCEPTOS.TIPO = " & SJ_TiposConceptoENUM.REDONDEO & ")"
 
             Using sqlCmd As New SqlCommand(SQL_TIPO_SICOSS_OTROS, sqlConn)
@@ -1123,7 +1123,7 @@ Partial Public Class frmSJ_Listados_movimientos_lsd_v41b
 
             ' For employees with SICOSS_OMITIR_931 = 1, every concept of the five listed TIPOs is
             ' taken, whatever its TIPO_SICOSS.
-            Dim SQL_TIPO_SICOSS_OTROS_DESCONTADOS_NO_RETENIDOS As String = "SELECT SUM(CASE WHEN SJ_LIQUIDACIONES_RECIBOS_CONCEPTOS.TIPO <> " & SJ_TiposConceptoENUM.DESCUENTOS & " THEN MONTO ELSE -1 * MONTO END) " &
+            Dim SQL_TIPO_SICOSS_OTROS_DESCONTADOS_NO_RETENIDOS As String = "SELECT SUM(CASE WHEN SJ_LIQUIDACIONES_RECIBOS_CONCEPTOS.TIPO <> " & SJ_TiposConceptoENUM.Descuento & " THEN MONTO ELSE -1 * MONTO END) " &
             "FROM SJ_LIQUIDACIONES_RECIBOS_CONCEPTOS " &
             "INNER JOIN SJ_TABLA_LEGAJOS ON SJ_TABLA_LEGAJOS.REGISTRO_CUIT = SJ_LIQUIDACIONES_RECIBOS_CONCEPTOS.REGISTRO_CUIT AND " &
             "SJ_TABLA_LEGAJOS.LEGAJO = SJ_LIQUIDACIONES_RECIBOS_CONCEPTOS.LEGAJO " &
@@ -1135,10 +1135,10 @@ Partial Public Class frmSJ_Listados_movimientos_lsd_v41b
             "SJ_LIQUIDACIONES_RECIBOS_CONCEPTOS.LIQUIDACION <= " & SJ_LIQUIDACION_ACTIVADO & " AND " &
             "SJ_LIQUIDACIONES_RECIBOS_CONCEPTOS.LEGAJO = " & legajo & " AND " &
             "SJ_TABLA_LEGAJOS.SICOSS_OMITIR_931 = 1 AND " &
-                "(SJ_TABLA_CONCEPTOS.TIPO = " & SJ_TiposConceptoENUM.REMUNERATIVOS &
-                " OR SJ_TABLA_CONCEPTOS.TIPO = " & SJ_TiposConceptoENUM.DESCUENTOS &
+                "(SJ_TABLA_CONCEPTOS.TIPO = " & SJ_TiposConceptoENUM.Remunerativo &
+                " OR SJ_TABLA_CONCEPTOS.TIPO = " & SJ_TiposConceptoENUM.Descuento &
                 " OR SJ_TABLA_CONCEPTOS.TIPO = " & SJ_TiposConceptoENUM.SAC &
-                " OR SJ_TABLA_CONCEPTOS.TIPO = " & SJ_TiposConceptoENUM.NO_REMUNERATIVOS &
+                " OR SJ_TABLA_CONCEPTOS.TIPO = " & SJ_TiposConceptoENUM.NoRemunerativo &
                 " OR SJ_TABLA_CONCEPTOS.TIPO = " & SJ_TiposConceptoENUM.REDONDEO & ")"
 
             Using sqlCmd As New SqlCommand(SQL_TIPO_SICOSS_OTROS_DESCONTADOS_NO_RETENIDOS, sqlConn)
@@ -1159,7 +1159,7 @@ Partial Public Class frmSJ_Listados_movimientos_lsd_v41b
                 DR.Close()
             End Using
 
-            Dim SQL_TIPO_SICOSS_OTROS_DESCONTADOS_ANTERIORES_AL_2005_NO_RETENIDOS As String = "SELECT SUM(CASE WHEN SJ_LIQUIDACIONES_RECIBOS_CONCEPTOS.TIPO <> " & SJ_TiposConceptoENUM.DESCUENTOS & " THEN MONTO ELSE -1 * MONTO END) " &
+            Dim SQL_TIPO_SICOSS_OTROS_DESCONTADOS_ANTERIORES_AL_2005_NO_RETENIDOS As String = "SELECT SUM(CASE WHEN SJ_LIQUIDACIONES_RECIBOS_CONCEPTOS.TIPO <> " & SJ_TiposConceptoENUM.Descuento & " THEN MONTO ELSE -1 * MONTO END) " &
             "FROM SJ_LIQUIDACIONES_RECIBOS_CONCEPTOS " &
             "INNER JOIN SJ_TABLA_LEGAJOS ON SJ_TABLA_LEGAJOS.REGISTRO_CUIT = SJ_LIQUIDACIONES_RECIBOS_CONCEPTOS.REGISTRO_CUIT AND " &
             "SJ_TABLA_LEGAJOS.LEGAJO = SJ_LIQUIDACIONES_RECIBOS_CONCEPTOS.LEGAJO " &
@@ -1172,10 +1172,10 @@ Partial Public Class frmSJ_Listados_movimientos_lsd_v41b
             "SJ_LIQUIDACIONES_RECIBOS_CONCEPTOS.LEGAJO = " & legajo & " AND " &
             "SJ_TABLA_LEGAJOS.SICOSS_OMITIR_931 = 0 AND " &
             "SJ_TABLA_CONCEPTOS.TIPO_SICOSS = " & 23 &
-            " AND (SJ_TABLA_CONCEPTOS.TIPO = " & SJ_TiposConceptoENUM.REMUNERATIVOS &
-            " OR SJ_TABLA_CONCEPTOS.TIPO = " & SJ_TiposConceptoENUM.DESCUENTOS &
+            " AND (SJ_TABLA_CONCEPTOS.TIPO = " & SJ_TiposConceptoENUM.Remunerativo &
+            " OR SJ_TABLA_CONCEPTOS.TIPO = " & SJ_TiposConceptoENUM.Descuento &
             " OR SJ_TABLA_CONCEPTOS.TIPO = " & SJ_TiposConceptoENUM.SAC &
-            " OR SJ_TABLA_CONCEPTOS.TIPO = " & SJ_TiposConceptoENUM.NO_REMUNERATIVOS &
+            " OR SJ_TABLA_CONCEPTOS.TIPO = " & SJ_TiposConceptoENUM.NoRemunerativo &
             " OR SJ_TABLA_CONCEPTOS.TIPO = " & SJ_TiposConceptoENUM.REDONDEO & ")"
 
             Using sqlCmd As New SqlCommand(SQL_TIPO_SICOSS_OTROS_DESCONTADOS_ANTERIORES_AL_2005_NO_RETENIDOS, sqlConn)

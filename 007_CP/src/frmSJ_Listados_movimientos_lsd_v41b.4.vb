@@ -291,11 +291,11 @@ Partial Public Class frmSJ_Listados_movimientos_lsd_v41b
                                                                             SJ_ANIO_ACTIVADO, _
                                                                             SJ_MES_ACTIVADO, _
                                                                             SJ_LIQUIDACION_ACTIVADO))
-                Case mSJ_TIPOS.SJ_TiposPeriodoLibroSueldosDigitalNUM.MENSUAL
+                Case mSJ_TIPOS.SJ_TiposPeriodoLibroSueldosDigitalNUM.Mes
                     sw.Write("M")
-                Case mSJ_TIPOS.SJ_TiposPeriodoLibroSueldosDigitalNUM.QUINCENAL
+                Case mSJ_TIPOS.SJ_TiposPeriodoLibroSueldosDigitalNUM.Quincena
                     sw.Write("Q")
-                Case mSJ_TIPOS.SJ_TiposPeriodoLibroSueldosDigitalNUM.SEMANAL
+                Case mSJ_TIPOS.SJ_TiposPeriodoLibroSueldosDigitalNUM.Semana
                     sw.Write("S")    'cambio REALIZADO A FECHA 22-09-2011 sin comunicación aún de AFIP
             End Select
         Else

@@ -188,25 +188,25 @@ Partial Public Class frmSJ_Listados_movimientos_periodos_totales_generales
                     Select Case CType(Reg("tipo"), SJ_TiposConceptoENUM)
                         Case SJ_TiposConceptoENUM.Remunerativo
                             Reg_Datos("remunerativo") = Reg("suma_monto")
-                        Case SJ_TiposConceptoENUM.Deduccion
+                        Case SJ_TiposConceptoENUM.Descuento
                             ' Deductions share the remunerative column with a negated sign, so
                             ' summing that column gives remunerative income net of deductions.
                             Reg_Datos("remunerativo") = -CDec(Reg("suma_monto"))
                         Case SJ_TiposConceptoENUM.SAC
                             Reg_Datos("sac") = Reg("suma_monto")
-                        Case SJ_TiposConceptoENUM.NO_Remunerativo
+                        Case SJ_TiposConceptoENUM.NoRemunerativo
                             Reg_Datos("no_remunerativo") = Reg("suma_monto")
                         ' Both non-remunerative types land in the same column and are not told
                         ' apart on the sheet.
-                        Case SJ_TiposConceptoENUM.No_remunerativo_no_debitar_presupuesto
+                        Case SJ_TiposConceptoENUM.Redondeo
                             Reg_Datos("no_remunerativo") = Reg("suma_monto")
-                        Case SJ_TiposConceptoENUM.Asignacion_familiar
+                        Case SJ_TiposConceptoENUM.AsignacionFamiliar
                             Reg_Datos("asignacion_familiar") = Reg("suma_monto")
                         Case SJ_TiposConceptoENUM.Retencion
                             Reg_Datos("retencion") = Reg("suma_monto")
                         Case SJ_TiposConceptoENUM.Contribucion
                             Reg_Datos("contribucion") = Reg("suma_monto")
-                        Case SJ_TiposConceptoENUM.Provision_SAC
+                        Case SJ_TiposConceptoENUM.ProvisionSAC
                             Reg_Datos("provision_sac") = Reg("suma_monto")
                     End Select
                     Tabla_Exportar.Rows.Add(Reg_Datos)
@@ -388,21 +388,21 @@ Partial Public Class frmSJ_Listados_movimientos_periodos_totales_generales
                 Select Case CUShort(Reg("tipo"))
                     Case SJ_TiposConceptoENUM.Remunerativo
                         Reg_Datos("remunerativo") = Reg("suma_monto")
-                    Case SJ_TiposConceptoENUM.Deduccion
+                    Case SJ_TiposConceptoENUM.Descuento
                         Reg_Datos("remunerativo") = -CDec(Reg("suma_monto"))
                     Case SJ_TiposConceptoENUM.SAC
                         Reg_Datos("sac") = Reg("suma_monto")
-                    Case SJ_TiposConceptoENUM.NO_Remunerativo
+                    Case SJ_TiposConceptoENUM.NoRemunerativo
                         Reg_Datos("no_remunerativo") = Reg("suma_monto")
-                    Case SJ_TiposConceptoENUM.No_remunerativo_no_debitar_presupuesto
+                    Case SJ_TiposConceptoENUM.Redondeo
                         Reg_Datos("no_remunerativo") = Reg("suma_monto")
-                    Case SJ_TiposConceptoENUM.Asignacion_familiar
+                    Case SJ_TiposConceptoENUM.AsignacionFamiliar
                         Reg_Datos("asignacion_familiar") = Reg("suma_monto")
                     Case SJ_TiposConceptoENUM.Retencion
                         Reg_Datos("retencion") = Reg("suma_monto")
                     Case SJ_TiposConceptoENUM.Contribucion
                         Reg_Datos("contribucion") = Reg("suma_monto")
-                    Case SJ_TiposConceptoENUM.Provision_SAC
+                    Case SJ_TiposConceptoENUM.ProvisionSAC
                         Reg_Datos("provision_sac") = Reg("suma_monto")
                 End Select
                 Tabla_Exportar.Rows.Add(Reg_Datos)

@@ -151,15 +151,15 @@ Public Class frmSJ_Listados_movimientos_periodos_totales_generales_pantalla_situ
                         ' the formula, so the two sort together by code.
                         dtrTotal.Item("orden") = 20000000 + CLng(dtrConcepto.Item("CODIGO"))
                         dtrTotal.Item("SAC") = dtrConcepto.Item("SUMA_MONTO") : sumaSa_Gral += CDec(dtrConcepto.Item("SUMA_MONTO"))
-                    Case mSJ_TIPOS.SJ_TiposConceptoENUM.NO_REMUNERATIVO
+                    Case mSJ_TIPOS.SJ_TiposConceptoENUM.NoRemunerativo
                         dtrTotal.Item("orden") = 30000000 + CLng(dtrConcepto.Item("CODIGO"))
                         dtrTotal.Item("NO_REMUNERATIVO") = dtrConcepto.Item("SUMA_MONTO") : sumaNo_Gral += CDec(dtrConcepto.Item("SUMA_MONTO"))
-                    Case mSJ_TIPOS.SJ_TiposConceptoENUM.NO_REMUNERATIVO_DESCUENTO
+                    Case mSJ_TIPOS.SJ_TiposConceptoENUM.Redondeo
                         dtrTotal.Item("orden") = 40000000 + CLng(dtrConcepto.Item("CODIGO"))
                         ' Unlike type 2, this amount is neither negated here nor subtracted in the
                         ' totals. It enters every total with the sign stored in MONTO.
                         dtrTotal.Item("NO_REMUNERATIVO") = dtrConcepto.Item("SUMA_MONTO") : sumaND_Gral += CDec(dtrConcepto.Item("SUMA_MONTO"))
-                    Case mSJ_TIPOS.SJ_TiposConceptoENUM.ASIGNACION
+                    Case mSJ_TIPOS.SJ_TiposConceptoENUM.AsignacionFamiliar
                         dtrTotal.Item("orden") = 50000000 + CLng(dtrConcepto.Item("CODIGO"))
                         dtrTotal.Item("ASIGNACION_FAMILIAR") = dtrConcepto.Item("SUMA_MONTO") : sumaAs_Gral += CDec(dtrConcepto.Item("SUMA_MONTO"))
                     Case mSJ_TIPOS.SJ_TiposConceptoENUM.RETENCION
@@ -168,7 +168,7 @@ Public Class frmSJ_Listados_movimientos_periodos_totales_generales_pantalla_situ
                     Case mSJ_TIPOS.SJ_TiposConceptoENUM.CONTRIBUCION
                         dtrTotal.Item("orden") = 70000000 + CLng(dtrConcepto.Item("CODIGO"))
                         dtrTotal.Item("CONTRIBUCION") = dtrConcepto.Item("SUMA_MONTO") : sumaCo_Gral += CDec(dtrConcepto.Item("SUMA_MONTO"))
-                    Case mSJ_TIPOS.SJ_TiposConceptoENUM.PROVISION_SAC
+                    Case mSJ_TIPOS.SJ_TiposConceptoENUM.ProvisionSAC
                         ' Provision rows share the 70,000,000 band with contributions and sort
                         ' among them by code.
                         dtrTotal.Item("orden") = 70000000 + CLng(dtrConcepto.Item("CODIGO"))

@@ -370,7 +370,7 @@ Public Class frmSJ_Movimientos_liquidacion_legajos_conceptos_importar_recibos
 
         ' Variable restricts the copy to slip rows whose CALCULO_ column for this field holds the
         ' Variable member.
-        Importar(TiposSJCalculoCampoENUM.Variable)
+        Importar(TiposSJCalculoCampoENUM.Manual)
 
         MostrarInformacion("Proceso concluido.", "MOVIMIENTOS > CONCEPTOS VARIABLES > Importar desde recibos")
 

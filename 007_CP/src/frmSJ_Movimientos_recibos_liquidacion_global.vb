@@ -407,12 +407,12 @@ Public Class frmSJ_Movimientos_recibos_liquidacion_global
                 ' calculation runs before the transaction opens.
                 If oSJ_LIQUIDACIONES.SELECT_TIPO_LIQUIDACION(SJ_ANIO_ACTIVADO, SJ_MES_ACTIVADO, SJ_LIQUIDACION_ACTIVADO) <> "FINAL" Then
                     If SJ_MES_ACTIVADO < 12 Then
-                        oConceptoGanancias.Calcular(legajo, SJ_ANIO_ACTIVADO, SJ_MES_ACTIVADO, mSJ_TIPOS.TiposLiquidacionGananciasENUM.TiposLiquidacionGanancias_MENSUAL, M_CONCEPTOS.ColeccionConceptosLiquidacion)
+                        oConceptoGanancias.Calcular(legajo, SJ_ANIO_ACTIVADO, SJ_MES_ACTIVADO, mSJ_TIPOS.TiposLiquidacionGananciasENUM.Nulo, M_CONCEPTOS.ColeccionConceptosLiquidacion)
                     Else
-                        oConceptoGanancias.Calcular(legajo, SJ_ANIO_ACTIVADO, SJ_MES_ACTIVADO, mSJ_TIPOS.TiposLiquidacionGananciasENUM.TiposLiquidacionGanancias_PROYECCION, M_CONCEPTOS.ColeccionConceptosLiquidacion)
+                        oConceptoGanancias.Calcular(legajo, SJ_ANIO_ACTIVADO, SJ_MES_ACTIVADO, mSJ_TIPOS.TiposLiquidacionGananciasENUM.Anual, M_CONCEPTOS.ColeccionConceptosLiquidacion)
                     End If
                 Else
-                    oConceptoGanancias.Calcular(legajo, SJ_ANIO_ACTIVADO, SJ_MES_ACTIVADO, mSJ_TIPOS.TiposLiquidacionGananciasENUM.TiposLiquidacionGanancias_FINAL, M_CONCEPTOS.ColeccionConceptosLiquidacion)
+                    oConceptoGanancias.Calcular(legajo, SJ_ANIO_ACTIVADO, SJ_MES_ACTIVADO, mSJ_TIPOS.TiposLiquidacionGananciasENUM.Final, M_CONCEPTOS.ColeccionConceptosLiquidacion)
                 End If
             End If
 

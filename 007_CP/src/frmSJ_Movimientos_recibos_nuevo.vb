@@ -226,7 +226,7 @@ Public Class frmSJ_Movimientos_recibos_nuevo
 
                     _totalSAC += rowCONCEPTO.MONTO
 
-                Case SJ_TiposConceptoENUM.DescuentoRemunerativo
+                Case SJ_TiposConceptoENUM.Descuento
 
                     ' Remunerative discounts are stored positive. They are shown negated and
                     ' subtracted from the remunerative total.
@@ -235,7 +235,7 @@ Public Class frmSJ_Movimientos_recibos_nuevo
                     _totalrr -= rowCONCEPTO.MONTO
 
                 ' Both non-remunerative types share one column and one total.
-                Case SJ_TiposConceptoENUM.NoRemunerativo, SJ_TiposConceptoENUM.ImportesNoSijpNoRemunerativos
+                Case SJ_TiposConceptoENUM.NoRemunerativo, SJ_TiposConceptoENUM.Redondeo
                     view.NO_REMUNERATIVOS = Format(rowCONCEPTO.MONTO, "#,###,##0.00")
                     _totalRNR_1 += rowCONCEPTO.MONTO
                 Case SJ_TiposConceptoENUM.AsignacionFamiliar
@@ -244,11 +244,11 @@ Public Class frmSJ_Movimientos_recibos_nuevo
                 Case SJ_TiposConceptoENUM.Retencion
                     view.RETENCIONES = Format(rowCONCEPTO.MONTO, "#,###,##0.00")
                     _totalRT += rowCONCEPTO.MONTO
-                Case SJ_TiposConceptoENUM.Aporte
+                Case SJ_TiposConceptoENUM.Contribucion
                     view.CONTRIBUCIONES = Format(rowCONCEPTO.MONTO, "#,###,##0.00")
                     _totalAP += rowCONCEPTO.MONTO
                 ' These three types go to OTROS, which is outside the net.
-                Case SJ_TiposConceptoENUM.OtroDescuento, SJ_TiposConceptoENUM.AporteSindical, SJ_TiposConceptoENUM.NoImpacta
+                Case SJ_TiposConceptoENUM.Otro, SJ_TiposConceptoENUM.Neto, SJ_TiposConceptoENUM.ProvisionSAC
                     view.OTROS = Format(rowCONCEPTO.MONTO, "#,###,##0.00")
                     _totalOT += rowCONCEPTO.MONTO
 
@@ -659,12 +659,12 @@ Public Class frmSJ_Movimientos_recibos_nuevo
                 Exit Sub
             End If
         End If
-        If M_CONCEPTOS.TSICOSS(SJ_TiposConceptoSicossENUM.Sueldos_adicionales) < Decimal.Zero Then
+        If M_CONCEPTOS.TSICOSS(SJ_TiposConceptoSicossENUM.Adicionales) < Decimal.Zero Then
             If MessageBox.Show("El monto acumulado de tipo Adicionales arrojo negativo. Los valores negativos son rechazados por SICOSS." & vbNewLine & vbNewLine & "Continúa?", "ATENCION", MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button2) = Windows.Forms.DialogResult.No Then
                 Exit Sub
             End If
         End If
-        If M_CONCEPTOS.TSICOSS(SJ_TiposConceptoSicossENUM.Sueldos_premios) < Decimal.Zero Then
+        If M_CONCEPTOS.TSICOSS(SJ_TiposConceptoSicossENUM.Premios) < Decimal.Zero Then
             If MessageBox.Show("El monto acumulado de tipo Premios arrojo negativo. Los valores negativos son rechazados por SICOSS." & vbNewLine & vbNewLine & "Continúa?", "ATENCION", MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button2) = Windows.Forms.DialogResult.No Then
                 Exit Sub
             End If
@@ -689,7 +689,7 @@ Public Class frmSJ_Movimientos_recibos_nuevo
                 Exit Sub
             End If
         End If
-        If M_CONCEPTOS.TSICOSS(SJ_TiposConceptoSicossENUM.No_Remunerativo) < Decimal.Zero Then
+        If M_CONCEPTOS.TSICOSS(SJ_TiposConceptoSicossENUM.Noremunerativo) < Decimal.Zero Then
             If MessageBox.Show("El monto acumulado de tipo No Remunerativo arrojo negativo. Los valores negativos son rechazados por SICOSS." & vbNewLine & vbNewLine & "Continúa?", "ATENCION", MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button2) = Windows.Forms.DialogResult.No Then
                 Exit Sub
             End If
@@ -720,13 +720,13 @@ Public Class frmSJ_Movimientos_recibos_nuevo
 
             If oSJ_LIQUIDACIONES.SELECT_TIPO_LIQUIDACION(SJ_ANIO_ACTIVADO, SJ_MES_ACTIVADO, SJ_LIQUIDACION_ACTIVADO) <> "FINAL" Then
                 If SJ_MES_ACTIVADO < 12 Then
-                    objGanancias.Calcular(nroLegajo, SJ_ANIO_ACTIVADO, SJ_MES_ACTIVADO, TiposLiquidacionGananciasENUM.Parcial_mensual, ColeccionConceptosLiquidacion)
+                    objGanancias.Calcular(nroLegajo, SJ_ANIO_ACTIVADO, SJ_MES_ACTIVADO, TiposLiquidacionGananciasENUM.Nulo, ColeccionConceptosLiquidacion)
                 Else
-                    objGanancias.Calcular(nroLegajo, SJ_ANIO_ACTIVADO, SJ_MES_ACTIVADO, TiposLiquidacionGananciasENUM.Mes_por_mes, ColeccionConceptosLiquidacion)
+                    objGanancias.Calcular(nroLegajo, SJ_ANIO_ACTIVADO, SJ_MES_ACTIVADO, TiposLiquidacionGananciasENUM.Anual, ColeccionConceptosLiquidacion)
 
                 End If
             Else
-                objGanancias.Calcular(nroLegajo, SJ_ANIO_ACTIVADO, SJ_MES_ACTIVADO, TiposLiquidacionGananciasENUM.Parcial_normal, ColeccionConceptosLiquidacion)
+                objGanancias.Calcular(nroLegajo, SJ_ANIO_ACTIVADO, SJ_MES_ACTIVADO, TiposLiquidacionGananciasENUM.Final, ColeccionConceptosLiquidacion)
 
             End If
 

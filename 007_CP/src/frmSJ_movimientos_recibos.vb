@@ -206,7 +206,7 @@ Public Class frmSJ_movimientos_recibos
 
         If oSeguridad.IMPRIMIR(USUARIO, "SUELDOS Y JORNALES", "MOVIMIENTOS", "RECIBOS") Then
 
-            If oTABLA_CUIT.TIPO_FORMATO_RECIBO(REGISTRO_CUIT) = mSJ_TIPOS.SJ_TiposformatoReciboENUM.SIN_DEFINIR Then
+            If oTABLA_CUIT.TIPO_FORMATO_RECIBO(REGISTRO_CUIT) = mSJ_TIPOS.SJ_TiposformatoReciboENUM.Indefinido Then
                 MessageBox.Show("Configure el formato que se debe utilizar por Archivos->Parámetros.", "ATENCION", MessageBoxButtons.OK, MessageBoxIcon.Error)
                 Return
             End If
@@ -394,7 +394,7 @@ Public Class frmSJ_movimientos_recibos
 
         If oSeguridad.IMPRIMIR(USUARIO, "SUELDOS Y JORNALES", "MOVIMIENTOS", "RECIBOS") Then
 
-            If oTABLA_CUIT.TIPO_FORMATO_RECIBO(REGISTRO_CUIT) = mSJ_TIPOS.SJ_TiposformatoReciboENUM.SIN_DEFINIR Then
+            If oTABLA_CUIT.TIPO_FORMATO_RECIBO(REGISTRO_CUIT) = mSJ_TIPOS.SJ_TiposformatoReciboENUM.Indefinido Then
                 MessageBox.Show("Configure el formato que se debe utilizar por Archivos->Parámetros.", "ATENCION", MessageBoxButtons.OK, MessageBoxIcon.Error)
                 Return
             End If
