@@ -1,5 +1,4 @@
 Imports TellaNo
-Imports WelviLor
 Imports Melrilia_Logger.Module1
 Imports GalteMex.Module1
 Imports GalteMex

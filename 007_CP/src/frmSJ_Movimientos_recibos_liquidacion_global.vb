@@ -1,7 +1,6 @@
 Imports System.Data.SqlClient
 Imports GalteMex
 Imports DorbeVik
-Imports WelviLor
 
 Public Class frmSJ_Movimientos_recibos_liquidacion_global
 
