@@ -145,3 +145,17 @@ End Enum
 Public Enum CondicionActivo As Short
     NO_ACTIVADO = 0
 End Enum
+
+''' <summary>
+''' Paper orientation of a user report (cInformeXML.Orientacion, kept in its XML), in the printer's
+''' own codes: 1 portrait, 2 landscape.
+''' </summary>
+Public Enum TipoOrientacionPapel As Integer
+    Vertical = 1
+    Horizontal = 2
+End Enum
+
+Public Enum tipo_orientacion As Integer
+    Vertical = TipoOrientacionPapel.Vertical
+    Horizontal = TipoOrientacionPapel.Horizontal
+End Enum
