@@ -1,0 +1,210 @@
+''' <summary>
+''' Sales totals by gross-income jurisdiction.
+''' </summary>
+Partial Public Class DataSetLI_Listados_movimientos_ventas_facturas_por_jurisdiccion
+    Inherits DataSet
+
+    Private tableJURISDICCIONES As JURISDICCIONESDataTable
+
+    Public Sub New()
+        MyBase.New()
+        Me.DataSetName = "DataSetLI_Listados_movimientos_ventas_facturas_por_jurisdiccion"
+        Me.tableJURISDICCIONES = New JURISDICCIONESDataTable()
+        Me.Tables.Add(Me.tableJURISDICCIONES)
+    End Sub
+
+    Public ReadOnly Property JURISDICCIONES() As JURISDICCIONESDataTable
+        Get
+            Return Me.tableJURISDICCIONES
+        End Get
+    End Property
+
+    Partial Public Class JURISDICCIONESDataTable
+        Inherits TypedTableBase(Of JURISDICCIONESRow)
+
+        Public Sub New()
+            MyBase.New()
+            Me.TableName = "JURISDICCIONES"
+            Me.Columns.Add("CODIGO", GetType(Short))
+            Me.Columns.Add("NOMBRE", GetType(String))
+            Me.Columns.Add("SUM_GRAVADO", GetType(Decimal))
+            Me.Columns.Add("SUM_EXENTO", GetType(Decimal))
+            Me.Columns.Add("SUM_IVA", GetType(Decimal))
+            Me.Columns.Add("SUM_NO_GRAVADO", GetType(Decimal))
+            Me.Columns.Add("SUM_PERCEPCION_IVA", GetType(Decimal))
+            Me.Columns.Add("SUM_PERCEPCION_IIBB", GetType(Decimal))
+            Me.Columns.Add("SUM_PERCEPCION_MUNICIPAL", GetType(Decimal))
+            Me.Columns.Add("SUM_PERCEPCION_NACIONAL", GetType(Decimal))
+            Me.Columns.Add("SUM_IMPUESTO_INTERNO", GetType(Decimal))
+            Me.Columns.Add("SUM_PERCEPCION_IVA_NO_CATEGORIZADO", GetType(Decimal))
+            Me.Columns.Add("SUM_OTROS_TRIBUTOS", GetType(Decimal))
+            Me.Columns.Add("SUM_TOTAL", GetType(Decimal))
+        End Sub
+
+        Public ReadOnly Property Count() As Integer
+            Get
+                Return Me.Rows.Count
+            End Get
+        End Property
+
+        Default Public ReadOnly Property Item(ByVal index As Integer) As JURISDICCIONESRow
+            Get
+                Return CType(Me.Rows(index), JURISDICCIONESRow)
+            End Get
+        End Property
+
+        Public Function NewJURISDICCIONESRow() As JURISDICCIONESRow
+            Return CType(Me.NewRow(), JURISDICCIONESRow)
+        End Function
+
+        Public Sub AddJURISDICCIONESRow(ByVal row As JURISDICCIONESRow)
+            Me.Rows.Add(row)
+        End Sub
+
+        Protected Overrides Function CreateInstance() As DataTable
+            Return New JURISDICCIONESDataTable()
+        End Function
+
+        Protected Overrides Function NewRowFromBuilder(ByVal builder As DataRowBuilder) As DataRow
+            Return New JURISDICCIONESRow(builder)
+        End Function
+
+        Protected Overrides Function GetRowType() As Type
+            Return GetType(JURISDICCIONESRow)
+        End Function
+    End Class
+
+    Partial Public Class JURISDICCIONESRow
+        Inherits DataRow
+
+        Friend Sub New(ByVal rb As DataRowBuilder)
+            MyBase.New(rb)
+        End Sub
+
+        Public Property CODIGO() As Short
+            Get
+                Return CType(Me("CODIGO"), Short)
+            End Get
+            Set(ByVal value As Short)
+                Me("CODIGO") = value
+            End Set
+        End Property
+
+        Public Property NOMBRE() As String
+            Get
+                Return CType(Me("NOMBRE"), String)
+            End Get
+            Set(ByVal value As String)
+                Me("NOMBRE") = value
+            End Set
+        End Property
+
+        Public Property SUM_GRAVADO() As Decimal
+            Get
+                Return CType(Me("SUM_GRAVADO"), Decimal)
+            End Get
+            Set(ByVal value As Decimal)
+                Me("SUM_GRAVADO") = value
+            End Set
+        End Property
+
+        Public Property SUM_EXENTO() As Decimal
+            Get
+                Return CType(Me("SUM_EXENTO"), Decimal)
+            End Get
+            Set(ByVal value As Decimal)
+                Me("SUM_EXENTO") = value
+            End Set
+        End Property
+
+        Public Property SUM_IVA() As Decimal
+            Get
+                Return CType(Me("SUM_IVA"), Decimal)
+            End Get
+            Set(ByVal value As Decimal)
+                Me("SUM_IVA") = value
+            End Set
+        End Property
+
+        Public Property SUM_NO_GRAVADO() As Decimal
+            Get
+                Return CType(Me("SUM_NO_GRAVADO"), Decimal)
+            End Get
+            Set(ByVal value As Decimal)
+                Me("SUM_NO_GRAVADO") = value
+            End Set
+        End Property
+
+        Public Property SUM_PERCEPCION_IVA() As Decimal
+            Get
+                Return CType(Me("SUM_PERCEPCION_IVA"), Decimal)
+            End Get
+            Set(ByVal value As Decimal)
+                Me("SUM_PERCEPCION_IVA") = value
+            End Set
+        End Property
+
+        Public Property SUM_PERCEPCION_IIBB() As Decimal
+            Get
+                Return CType(Me("SUM_PERCEPCION_IIBB"), Decimal)
+            End Get
+            Set(ByVal value As Decimal)
+                Me("SUM_PERCEPCION_IIBB") = value
+            End Set
+        End Property
+
+        Public Property SUM_PERCEPCION_MUNICIPAL() As Decimal
+            Get
+                Return CType(Me("SUM_PERCEPCION_MUNICIPAL"), Decimal)
+            End Get
+            Set(ByVal value As Decimal)
+                Me("SUM_PERCEPCION_MUNICIPAL") = value
+            End Set
+        End Property
+
+        Public Property SUM_PERCEPCION_NACIONAL() As Decimal
+            Get
+                Return CType(Me("SUM_PERCEPCION_NACIONAL"), Decimal)
+            End Get
+            Set(ByVal value As Decimal)
+                Me("SUM_PERCEPCION_NACIONAL") = value
+            End Set
+        End Property
+
+        Public Property SUM_IMPUESTO_INTERNO() As Decimal
+            Get
+                Return CType(Me("SUM_IMPUESTO_INTERNO"), Decimal)
+            End Get
+            Set(ByVal value As Decimal)
+                Me("SUM_IMPUESTO_INTERNO") = value
+            End Set
+        End Property
+
+        Public Property SUM_PERCEPCION_IVA_NO_CATEGORIZADO() As Decimal
+            Get
+                Return CType(Me("SUM_PERCEPCION_IVA_NO_CATEGORIZADO"), Decimal)
+            End Get
+            Set(ByVal value As Decimal)
+                Me("SUM_PERCEPCION_IVA_NO_CATEGORIZADO") = value
+            End Set
+        End Property
+
+        Public Property SUM_OTROS_TRIBUTOS() As Decimal
+            Get
+                Return CType(Me("SUM_OTROS_TRIBUTOS"), Decimal)
+            End Get
+            Set(ByVal value As Decimal)
+                Me("SUM_OTROS_TRIBUTOS") = value
+            End Set
+        End Property
+
+        Public Property SUM_TOTAL() As Decimal
+            Get
+                Return CType(Me("SUM_TOTAL"), Decimal)
+            End Get
+            Set(ByVal value As Decimal)
+                Me("SUM_TOTAL") = value
+            End Set
+        End Property
+    End Class
+End Class
