@@ -307,11 +307,11 @@ Partial Public Class DataSetLI_Movimientos_compras_facturas
             End Set
         End Property
 
-        Public Property TIPO_JURISDICCION_IIBB() As Short
+        Public Property TIPO_JURISDICCION_IIBB() As Object
             Get
-                Return CType(Me("TIPO_JURISDICCION_IIBB"), Short)
+                Return Me("TIPO_JURISDICCION_IIBB")
             End Get
-            Set(ByVal value As Short)
+            Set(ByVal value As Object)
                 Me("TIPO_JURISDICCION_IIBB") = value
             End Set
         End Property

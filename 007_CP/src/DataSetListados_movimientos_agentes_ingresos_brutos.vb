@@ -39,12 +39,12 @@ Partial Public Class DataSetListados_movimientos_agentes_ingresos_brutos
             Me.Columns.Add("BASE_IMPONIBLE", GetType(Decimal))
             Me.Columns.Add("ALICUOTA", GetType(Decimal))
             Me.Columns.Add("IMPORTE", GetType(Decimal))
-            Me.Columns.Add("TIPO_ASOCIADO", GetType(Object))
-            Me.Columns.Add("DESCRIPCION_TIPO_COMPROBANTE_ASOCIADO", GetType(Object))
-            Me.Columns.Add("NUMERO1_ASOCIADO", GetType(Object))
-            Me.Columns.Add("NUMERO2_ASOCIADO", GetType(Object))
-            Me.Columns.Add("FECHA_ASOCIADO", GetType(Object))
-            Me.Columns.Add("NUMERO_DOCUMENTO_ASOCIADO", GetType(Object))
+            Me.Columns.Add("TIPO_ASOCIADO", GetType(Short))
+            Me.Columns.Add("DESCRIPCION_TIPO_COMPROBANTE_ASOCIADO", GetType(String))
+            Me.Columns.Add("NUMERO1_ASOCIADO", GetType(Integer))
+            Me.Columns.Add("NUMERO2_ASOCIADO", GetType(Integer))
+            Me.Columns.Add("FECHA_ASOCIADO", GetType(Date))
+            Me.Columns.Add("NUMERO_DOCUMENTO_ASOCIADO", GetType(String))
         End Sub
 
         Public ReadOnly Property Count() As Integer

@@ -1,0 +1,130 @@
+<Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()>
+Partial Class frmLI_Movimientos_compras_facturas_grabar_datos_corredor
+    Inherits System.Windows.Forms.Form
+
+    'Form reemplaza a Dispose para limpiar la lista de componentes.
+    <System.Diagnostics.DebuggerNonUserCode()>
+    Protected Overrides Sub Dispose(ByVal disposing As Boolean)
+        Try
+            If disposing AndAlso components IsNot Nothing Then
+                components.Dispose()
+            End If
+        Finally
+            MyBase.Dispose(disposing)
+        End Try
+    End Sub
+
+    'Requerido por el Diseñador de Windows Forms
+    Private components As System.ComponentModel.IContainer
+
+    <System.Diagnostics.DebuggerStepThrough()>
+    Private Sub InitializeComponent()
+        Me.Label1 = New System.Windows.Forms.Label()
+        Me.txtCUIT_Corredor = New System.Windows.Forms.TextBox()
+        Me.Label2 = New System.Windows.Forms.Label()
+        Me.txtDenominacion_corredor = New System.Windows.Forms.TextBox()
+        Me.Label3 = New System.Windows.Forms.Label()
+        Me.txtIMPORTE_IVA_Comision = New System.Windows.Forms.TextBox()
+        Me.cmdCancelar = New System.Windows.Forms.Button()
+        Me.cmdAceptar = New System.Windows.Forms.Button()
+        Me.SuspendLayout()
+        '
+        'Label1
+        '
+        Me.Label1.AutoSize = True
+        Me.Label1.Location = New System.Drawing.Point(12, 15)
+        Me.Label1.Text = "CUIT del corredor:"
+        Me.Label1.Name = "Label1"
+        Me.Label1.TabIndex = 0
+        '
+        'txtCUIT_Corredor
+        '
+        Me.txtCUIT_Corredor.Location = New System.Drawing.Point(150, 12)
+        Me.txtCUIT_Corredor.Size = New System.Drawing.Size(120, 20)
+        Me.txtCUIT_Corredor.Name = "txtCUIT_Corredor"
+        Me.txtCUIT_Corredor.TabIndex = 1
+        '
+        'Label2
+        '
+        Me.Label2.AutoSize = True
+        Me.Label2.Location = New System.Drawing.Point(12, 41)
+        Me.Label2.Text = "Denominación:"
+        Me.Label2.Name = "Label2"
+        Me.Label2.TabIndex = 2
+        '
+        'txtDenominacion_corredor
+        '
+        Me.txtDenominacion_corredor.Location = New System.Drawing.Point(150, 38)
+        Me.txtDenominacion_corredor.Size = New System.Drawing.Size(250, 20)
+        Me.txtDenominacion_corredor.Name = "txtDenominacion_corredor"
+        Me.txtDenominacion_corredor.TabIndex = 3
+        '
+        'Label3
+        '
+        Me.Label3.AutoSize = True
+        Me.Label3.Location = New System.Drawing.Point(12, 67)
+        Me.Label3.Text = "IVA comisión:"
+        Me.Label3.Name = "Label3"
+        Me.Label3.TabIndex = 4
+        '
+        'txtIMPORTE_IVA_Comision
+        '
+        Me.txtIMPORTE_IVA_Comision.Location = New System.Drawing.Point(150, 64)
+        Me.txtIMPORTE_IVA_Comision.Size = New System.Drawing.Size(120, 20)
+        Me.txtIMPORTE_IVA_Comision.Name = "txtIMPORTE_IVA_Comision"
+        Me.txtIMPORTE_IVA_Comision.TabIndex = 5
+        '
+        'cmdCancelar
+        '
+        Me.cmdCancelar.Location = New System.Drawing.Point(318, 98)
+        Me.cmdCancelar.Size = New System.Drawing.Size(84, 25)
+        Me.cmdCancelar.Text = "&Cancelar"
+        Me.cmdCancelar.UseVisualStyleBackColor = True
+        Me.cmdCancelar.Name = "cmdCancelar"
+        Me.cmdCancelar.TabIndex = 6
+        '
+        'cmdAceptar
+        '
+        Me.cmdAceptar.Location = New System.Drawing.Point(222, 98)
+        Me.cmdAceptar.Size = New System.Drawing.Size(84, 25)
+        Me.cmdAceptar.Text = "&Aceptar"
+        Me.cmdAceptar.UseVisualStyleBackColor = True
+        Me.cmdAceptar.Name = "cmdAceptar"
+        Me.cmdAceptar.TabIndex = 7
+        '
+        'frmLI_Movimientos_compras_facturas_grabar_datos_corredor
+        '
+        Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 13.0!)
+        Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
+        Me.CancelButton = Me.cmdCancelar
+        Me.ClientSize = New System.Drawing.Size(420, 135)
+        Me.Controls.Add(Me.cmdAceptar)
+        Me.Controls.Add(Me.cmdCancelar)
+        Me.Controls.Add(Me.txtIMPORTE_IVA_Comision)
+        Me.Controls.Add(Me.Label3)
+        Me.Controls.Add(Me.txtDenominacion_corredor)
+        Me.Controls.Add(Me.Label2)
+        Me.Controls.Add(Me.txtCUIT_Corredor)
+        Me.Controls.Add(Me.Label1)
+        Me.FormBorderStyle = System.Windows.Forms.FormBorderStyle.FixedDialog
+        Me.KeyPreview = True
+        Me.MaximizeBox = False
+        Me.MinimizeBox = False
+        Me.Name = "frmLI_Movimientos_compras_facturas_grabar_datos_corredor"
+        Me.StartPosition = System.Windows.Forms.FormStartPosition.CenterScreen
+        Me.Text = "Datos del corredor"
+        Me.ResumeLayout(False)
+        Me.PerformLayout()
+
+    End Sub
+
+    Friend WithEvents Label1 As System.Windows.Forms.Label
+    Friend WithEvents txtCUIT_Corredor As System.Windows.Forms.TextBox
+    Friend WithEvents Label2 As System.Windows.Forms.Label
+    Friend WithEvents txtDenominacion_corredor As System.Windows.Forms.TextBox
+    Friend WithEvents Label3 As System.Windows.Forms.Label
+    Friend WithEvents txtIMPORTE_IVA_Comision As System.Windows.Forms.TextBox
+    Friend WithEvents cmdCancelar As System.Windows.Forms.Button
+    Friend WithEvents cmdAceptar As System.Windows.Forms.Button
+
+End Class
