@@ -115,7 +115,7 @@ Public Class frmLI_Movimientos_periodos_actividades_grabar
 
         ' Only new records are checked, because editing cannot change the activity.
         If PARAMETRO_REGISTRO = 0 Then
-            If EXISTE(PARAMETRO_ANIO, PARAMETRO_MES, CInt(txtRegistro_actividad.SelectedValue)) Then
+            If GalteMex.oLI_PERIODOS_ACTIVIDADES.EXISTE(PARAMETRO_ANIO, PARAMETRO_MES, CInt(txtRegistro_actividad.SelectedValue)) Then
                 MessageBox.Show("Registro duplicado.", "ATENCION", MessageBoxButtons.OK, MessageBoxIcon.Error)
                 txtRegistro_actividad.Focus()
                 Exit Sub
