@@ -1,0 +1,109 @@
+<Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()>
+Partial Class frmIVA_Buscar_items_venta_sin_precio1
+    Inherits System.Windows.Forms.Form
+
+    'Form reemplaza a Dispose para limpiar la lista de componentes.
+    <System.Diagnostics.DebuggerNonUserCode()>
+    Protected Overrides Sub Dispose(ByVal disposing As Boolean)
+        Try
+            If disposing AndAlso components IsNot Nothing Then
+                components.Dispose()
+            End If
+        Finally
+            MyBase.Dispose(disposing)
+        End Try
+    End Sub
+
+    'Requerido por el Diseñador de Windows Forms
+    Private components As System.ComponentModel.IContainer
+
+    <System.Diagnostics.DebuggerStepThrough()>
+    Private Sub InitializeComponent()
+        Me.Label1 = New System.Windows.Forms.Label()
+        Me.txtCodigo = New System.Windows.Forms.TextBox()
+        Me.Label2 = New System.Windows.Forms.Label()
+        Me.txtDescripcion = New System.Windows.Forms.TextBox()
+        Me.cmdCancelar = New System.Windows.Forms.Button()
+        Me.cmdAceptar = New System.Windows.Forms.Button()
+        Me.SuspendLayout()
+        '
+        'Label1
+        '
+        Me.Label1.AutoSize = True
+        Me.Label1.Location = New System.Drawing.Point(12, 15)
+        Me.Label1.Text = "Código:"
+        Me.Label1.Name = "Label1"
+        Me.Label1.TabIndex = 0
+        '
+        'txtCodigo
+        '
+        Me.txtCodigo.Location = New System.Drawing.Point(150, 12)
+        Me.txtCodigo.Size = New System.Drawing.Size(120, 20)
+        Me.txtCodigo.Name = "txtCodigo"
+        Me.txtCodigo.TabIndex = 1
+        '
+        'Label2
+        '
+        Me.Label2.AutoSize = True
+        Me.Label2.Location = New System.Drawing.Point(12, 41)
+        Me.Label2.Text = "Descripción:"
+        Me.Label2.Name = "Label2"
+        Me.Label2.TabIndex = 2
+        '
+        'txtDescripcion
+        '
+        Me.txtDescripcion.Location = New System.Drawing.Point(150, 38)
+        Me.txtDescripcion.Size = New System.Drawing.Size(250, 20)
+        Me.txtDescripcion.Name = "txtDescripcion"
+        Me.txtDescripcion.TabIndex = 3
+        '
+        'cmdCancelar
+        '
+        Me.cmdCancelar.Location = New System.Drawing.Point(318, 72)
+        Me.cmdCancelar.Size = New System.Drawing.Size(84, 25)
+        Me.cmdCancelar.Text = "&Cancelar"
+        Me.cmdCancelar.UseVisualStyleBackColor = True
+        Me.cmdCancelar.Name = "cmdCancelar"
+        Me.cmdCancelar.TabIndex = 4
+        '
+        'cmdAceptar
+        '
+        Me.cmdAceptar.Location = New System.Drawing.Point(222, 72)
+        Me.cmdAceptar.Size = New System.Drawing.Size(84, 25)
+        Me.cmdAceptar.Text = "&Aceptar"
+        Me.cmdAceptar.UseVisualStyleBackColor = True
+        Me.cmdAceptar.Name = "cmdAceptar"
+        Me.cmdAceptar.TabIndex = 5
+        '
+        'frmIVA_Buscar_items_venta_sin_precio1
+        '
+        Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 13.0!)
+        Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
+        Me.CancelButton = Me.cmdCancelar
+        Me.ClientSize = New System.Drawing.Size(420, 109)
+        Me.Controls.Add(Me.cmdAceptar)
+        Me.Controls.Add(Me.cmdCancelar)
+        Me.Controls.Add(Me.txtDescripcion)
+        Me.Controls.Add(Me.Label2)
+        Me.Controls.Add(Me.txtCodigo)
+        Me.Controls.Add(Me.Label1)
+        Me.FormBorderStyle = System.Windows.Forms.FormBorderStyle.FixedDialog
+        Me.KeyPreview = True
+        Me.MaximizeBox = False
+        Me.MinimizeBox = False
+        Me.Name = "frmIVA_Buscar_items_venta_sin_precio1"
+        Me.StartPosition = System.Windows.Forms.FormStartPosition.CenterScreen
+        Me.Text = "Buscar item de venta"
+        Me.ResumeLayout(False)
+        Me.PerformLayout()
+
+    End Sub
+
+    Friend WithEvents Label1 As System.Windows.Forms.Label
+    Friend WithEvents txtCodigo As System.Windows.Forms.TextBox
+    Friend WithEvents Label2 As System.Windows.Forms.Label
+    Friend WithEvents txtDescripcion As System.Windows.Forms.TextBox
+    Friend WithEvents cmdCancelar As System.Windows.Forms.Button
+    Friend WithEvents cmdAceptar As System.Windows.Forms.Button
+
+End Class
