@@ -306,13 +306,13 @@ Partial Public Class frmLI_Herramientas_compras_importar_libre_iva_afip
 
                         ' Keeps at most one IIBB row in the taxes table. The row is added only for
                         ' a non-zero percepción and carries the row's jurisdiction code.
-                        If dsFACTURA.COMPRAS_FACTURAS_IMPUESTOS.Select("TIPO = " & CByte(TipoImpuesto.Iibb).ToString).Count = 0 Then
+                        If dsFACTURA.COMPRAS_FACTURAS_IMPUESTOS.Select("TIPO = " & CByte(mLI_TIPOS.LI_TiposImpuestosENUM.PERCEPCION_IIBB).ToString).Count = 0 Then
                             If myRowIMPORTADO.IMPORTE_PERCEPCION_IIBB <> 0 Then
                                 Dim ROW_COMPRAS_FACTURAS_IMPUESTOS As GalteMex.DataSetLI_COMPRAS_FACTURAS.COMPRAS_FACTURAS_IMPUESTOSRow
                                 ROW_COMPRAS_FACTURAS_IMPUESTOS = dsFACTURA.COMPRAS_FACTURAS_IMPUESTOS.NewCOMPRAS_FACTURAS_IMPUESTOSRow
                                 ROW_COMPRAS_FACTURAS_IMPUESTOS.RENGLON = dsFACTURA.COMPRAS_FACTURAS_IMPUESTOS.Rows.Count + 1
-                                ROW_COMPRAS_FACTURAS_IMPUESTOS.TIPO = TipoImpuesto.Iibb
-                                ROW_COMPRAS_FACTURAS_IMPUESTOS.DESCRIPCION = oLI_TIPOS_IMPUESTOS.SELECT_DESCRIPCION(TipoImpuesto.Iibb)
+                                ROW_COMPRAS_FACTURAS_IMPUESTOS.TIPO = mLI_TIPOS.LI_TiposImpuestosENUM.PERCEPCION_IIBB
+                                ROW_COMPRAS_FACTURAS_IMPUESTOS.DESCRIPCION = oLI_TIPOS_IMPUESTOS.SELECT_DESCRIPCION(mLI_TIPOS.LI_TiposImpuestosENUM.PERCEPCION_IIBB)
                                 ROW_COMPRAS_FACTURAS_IMPUESTOS.TIPO_JURISDICCION_IIBB = myRowIMPORTADO.X_CODIGO_JURISDICCION
                                 ROW_COMPRAS_FACTURAS_IMPUESTOS.JURISDICCION_MUNICIPAL = ""
                                 ROW_COMPRAS_FACTURAS_IMPUESTOS.IMPORTE = myRowIMPORTADO.IMPORTE_PERCEPCION_IIBB
