@@ -123,11 +123,11 @@ Partial Public Class DataSetLI_Herramientas_compras_importar_libro_iva
             End Set
         End Property
 
-        Public Property FECHA() As Date
+        Public Property FECHA() As Object
             Get
-                Return CType(Me("FECHA"), Date)
+                Return Me("FECHA")
             End Get
-            Set(ByVal value As Date)
+            Set(ByVal value As Object)
                 Me("FECHA") = value
             End Set
         End Property

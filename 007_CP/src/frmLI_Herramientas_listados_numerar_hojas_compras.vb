@@ -1,5 +1,5 @@
 Imports GalteMex
-Imports GalteMex.ADODB_CP
+Imports GalteMex.oTABLA_CUIT
 
 Imports CrystalDecisions
 Imports CrystalDecisions.ReportSource

@@ -134,9 +134,9 @@ Public Class frmLI_Listados_archivos_personas
             cr.VerifyDatabase()
             ' These four parameter names must exist in the report definition. Each call reads the
             ' company data again from the database.
-            cr.SetParameterValue("NOMBRE_EMPRESA", oTABLA_CUIT.get_SELECT_NOMBRE(REGISTRO_CUIT))
+            cr.SetParameterValue("NOMBRE_EMPRESA", oTABLA_CUIT.SELECT_NOMBRE(REGISTRO_CUIT))
             cr.SetParameterValue("DIRECCION_EMPRESA", oTABLA_CUIT.SELECT_DIRECCION(REGISTRO_CUIT))
-            cr.SetParameterValue("CUIT_EMPRESA", oTABLA_CUIT.get_SELECT_CUIT(REGISTRO_CUIT))
+            cr.SetParameterValue("CUIT_EMPRESA", oTABLA_CUIT.SELECT_CUIT(REGISTRO_CUIT))
             cr.SetParameterValue("NOMBRE_SOFTWARE", Application.ProductName)
 
             ' ShowDialog blocks until the viewer closes, so the cursor is not reset until then.
@@ -191,9 +191,9 @@ Public Class frmLI_Listados_archivos_personas
             cr.DataSourceConnections.Item(0).SetLogon(LOGIN_NAME_SQLSERVER, PASSWORD_SQLSERVER)
             cr.Database.Tables("PERSONAS").SetDataSource(ds.PERSONAS)
             cr.VerifyDatabase()
-            cr.SetParameterValue("NOMBRE_EMPRESA", oTABLA_CUIT.get_SELECT_NOMBRE(REGISTRO_CUIT))
+            cr.SetParameterValue("NOMBRE_EMPRESA", oTABLA_CUIT.SELECT_NOMBRE(REGISTRO_CUIT))
             cr.SetParameterValue("DIRECCION_EMPRESA", oTABLA_CUIT.SELECT_DIRECCION(REGISTRO_CUIT))
-            cr.SetParameterValue("CUIT_EMPRESA", oTABLA_CUIT.get_SELECT_CUIT(REGISTRO_CUIT))
+            cr.SetParameterValue("CUIT_EMPRESA", oTABLA_CUIT.SELECT_CUIT(REGISTRO_CUIT))
             cr.SetParameterValue("NOMBRE_SOFTWARE", Application.ProductName)
 
             frmReportesViewer.crv.ReportSource = cr
@@ -262,9 +262,9 @@ Public Class frmLI_Listados_archivos_personas
             cr.DataSourceConnections.Item(0).SetLogon(LOGIN_NAME_SQLSERVER, PASSWORD_SQLSERVER)
             cr.Database.Tables("PERSONAS").SetDataSource(ds.PERSONAS)
             cr.VerifyDatabase()
-            cr.SetParameterValue("NOMBRE_EMPRESA", oTABLA_CUIT.get_SELECT_NOMBRE(REGISTRO_CUIT))
+            cr.SetParameterValue("NOMBRE_EMPRESA", oTABLA_CUIT.SELECT_NOMBRE(REGISTRO_CUIT))
             cr.SetParameterValue("DIRECCION_EMPRESA", oTABLA_CUIT.SELECT_DIRECCION(REGISTRO_CUIT))
-            cr.SetParameterValue("CUIT_EMPRESA", oTABLA_CUIT.get_SELECT_CUIT(REGISTRO_CUIT))
+            cr.SetParameterValue("CUIT_EMPRESA", oTABLA_CUIT.SELECT_CUIT(REGISTRO_CUIT))
             cr.SetParameterValue("NOMBRE_SOFTWARE", Application.ProductName)
 
             frmReportesViewer.crv.ReportSource = cr
@@ -427,11 +427,11 @@ Public Class frmLI_Listados_archivos_personas
             pagina = CType(libro.Sheets(1), Microsoft.Office.Interop.Excel.Worksheet)
 
             'ENCABEZAD
-            pagina.Cells(1, 1) = oTABLA_CUIT.get_SELECT_NOMBRE(REGISTRO_CUIT)
+            pagina.Cells(1, 1) = oTABLA_CUIT.SELECT_NOMBRE(REGISTRO_CUIT)
             pagina.Cells(2, 1) = oTABLA_CUIT.SELECT_DIRECCION(REGISTRO_CUIT) & " - " & oTABLA_CUIT.SELECT_LOCALIDAD(REGISTRO_CUIT) & " - " & oLI_TIPOS_PROVINCIAS.SELECT_NOMBRE(oTABLA_CUIT.SELECT_CODIGO_PROVINCIA(REGISTRO_CUIT))
             ' The leading apostrophe makes Excel store the cell as text, so the CUIT is not
             ' reinterpreted as a number.
-            pagina.Cells(3, 1) = "'CUIT: " & oTABLA_CUIT.get_SELECT_CUIT(REGISTRO_CUIT)
+            pagina.Cells(3, 1) = "'CUIT: " & oTABLA_CUIT.SELECT_CUIT(REGISTRO_CUIT)
             pagina.Cells(5, 1) = "LISTADO DE PERSONAS"
             pagina.Range(pagina.Cells(5, 1), pagina.Cells(5, 1)).Font.Underline = Microsoft.Office.Interop.Excel.XlUnderlineStyle.xlUnderlineStyleSingle
 
@@ -547,9 +547,9 @@ Public Class frmLI_Listados_archivos_personas
                 ' group name goes in row 8 instead.
                 pag_I.Name = (I + 1).ToString
                 'ENCABEZAD
-                pag_I.Cells(1, 1) = oTABLA_CUIT.get_SELECT_NOMBRE(REGISTRO_CUIT)
+                pag_I.Cells(1, 1) = oTABLA_CUIT.SELECT_NOMBRE(REGISTRO_CUIT)
                 pag_I.Cells(2, 1) = oTABLA_CUIT.SELECT_DIRECCION(REGISTRO_CUIT) & " - " & oTABLA_CUIT.SELECT_LOCALIDAD(REGISTRO_CUIT) & " - " & oLI_TIPOS_PROVINCIAS.SELECT_NOMBRE(oTABLA_CUIT.SELECT_CODIGO_PROVINCIA(REGISTRO_CUIT))
-                pag_I.Cells(3, 1) = "'CUIT: " & oTABLA_CUIT.get_SELECT_CUIT(REGISTRO_CUIT)
+                pag_I.Cells(3, 1) = "'CUIT: " & oTABLA_CUIT.SELECT_CUIT(REGISTRO_CUIT)
                 pag_I.Cells(5, 1) = "LISTADO DE PERSONAS POR CONDICION EN IVA"
                 pag_I.Range(pag_I.Cells(5, 1), pag_I.Cells(5, 1)).Font.Underline = Microsoft.Office.Interop.Excel.XlUnderlineStyle.xlUnderlineStyleSingle
 
@@ -649,9 +649,9 @@ Public Class frmLI_Listados_archivos_personas
                 End If
                 pag_I.Name = (I + 1).ToString
                 'ENCABEZAD
-                pag_I.Cells(1, 1) = oTABLA_CUIT.get_SELECT_NOMBRE(REGISTRO_CUIT)
+                pag_I.Cells(1, 1) = oTABLA_CUIT.SELECT_NOMBRE(REGISTRO_CUIT)
                 pag_I.Cells(2, 1) = oTABLA_CUIT.SELECT_DIRECCION(REGISTRO_CUIT) & " - " & oTABLA_CUIT.SELECT_LOCALIDAD(REGISTRO_CUIT) & " - " & oLI_TIPOS_PROVINCIAS.SELECT_NOMBRE(oTABLA_CUIT.SELECT_CODIGO_PROVINCIA(REGISTRO_CUIT))
-                pag_I.Cells(3, 1) = "'CUIT: " & oTABLA_CUIT.get_SELECT_CUIT(REGISTRO_CUIT)
+                pag_I.Cells(3, 1) = "'CUIT: " & oTABLA_CUIT.SELECT_CUIT(REGISTRO_CUIT)
                 pag_I.Cells(5, 1) = "LISTADO DE PERSONAS POR PROVINCIA"
                 pag_I.Range(pag_I.Cells(5, 1), pag_I.Cells(5, 1)).Font.Underline = Microsoft.Office.Interop.Excel.XlUnderlineStyle.xlUnderlineStyleSingle
 

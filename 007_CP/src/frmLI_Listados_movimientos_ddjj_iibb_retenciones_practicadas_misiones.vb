@@ -78,10 +78,10 @@ Public Class frmLI_Listados_movimientos_ddjj_iibb_retenciones_practicadas_mision
 
             Dim hoja_trabajo As Excel.Worksheet = CType(libro.Worksheets(1), Excel.Worksheet)
 
-            hoja_trabajo.Cells(1, 1) = oTABLA_CUIT.get_SELECT_NOMBRE(REGISTRO_CUIT)
+            hoja_trabajo.Cells(1, 1) = oTABLA_CUIT.SELECT_NOMBRE(REGISTRO_CUIT)
             hoja_trabajo.Cells(2, 1) = oTABLA_CUIT.SELECT_DIRECCION(REGISTRO_CUIT)
             ' The leading apostrophe makes Excel keep the CUIT as text, not as a number.
-            hoja_trabajo.Cells(3, 1) = "'CUIT: " + oTABLA_CUIT.get_SELECT_CUIT(REGISTRO_CUIT)
+            hoja_trabajo.Cells(3, 1) = "'CUIT: " + oTABLA_CUIT.SELECT_CUIT(REGISTRO_CUIT)
 
             hoja_trabajo.Cells(5, 1) = "LISTADO DE RETENCIONES IIBB PRACTICADAS"
             hoja_trabajo.Range(hoja_trabajo.Cells(5, 1), hoja_trabajo.Cells(5, 1)).Font.Underline = Microsoft.Office.Interop.Excel.XlUnderlineStyle.xlUnderlineStyleSingle

@@ -321,7 +321,7 @@ Public Class frmLI_Movimientos_ventas_facturacion
         '-----------------------------------------------------------------------------------------------------------
         'activo conexión por hardkey
         If oConexionHARDKEY.VerificarConexionHARDKey() = False Then Exit Sub
-        If oTABLA_CUIT.get_SELECT_CUIT(REGISTRO_CUIT) = CONST_DEMO_CUIT Then
+        If oTABLA_CUIT.SELECT_CUIT(REGISTRO_CUIT) = CONST_DEMO_CUIT Then
             If oLI_VENTAS_FACTURAS.SELECT_COUNT() > CONST_DEMO_MAXIMOS Then
                 MessageBox.Show("Ha llegado al máximo de registros admitidos por demo (" & CONST_DEMO_MAXIMOS & ")", _
                 "ATENCION", MessageBoxButtons.OK, MessageBoxIcon.Information)

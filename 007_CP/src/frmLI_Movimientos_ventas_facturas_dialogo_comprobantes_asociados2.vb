@@ -32,7 +32,7 @@ Public Class frmLI_Movimientos_ventas_facturas_dialogo_comprobantes_asociados2
         txtTipo.ValueMember = "TIPO"
 
         ' Pre-fills the company's own CUIT, which the user may overwrite.
-        txtNumero_cuit.Text = oTABLA_CUIT.get_SELECT_CUIT(REGISTRO_CUIT)
+        txtNumero_cuit.Text = oTABLA_CUIT.SELECT_CUIT(REGISTRO_CUIT)
     End Sub
 
 

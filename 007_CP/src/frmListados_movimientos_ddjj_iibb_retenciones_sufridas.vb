@@ -92,10 +92,10 @@ Public Class frmListados_movimientos_ddjj_iibb_retenciones_sufridas
             ' With alerts off, SaveAs overwrites an existing file without asking.
             oExcel.DisplayAlerts = False
             oSheet = oBook.Worksheets(1)
-            oSheet.Cells(1, 1) = oTABLA_CUIT.get_SELECT_NOMBRE(REGISTRO_CUIT)
-            oSheet.Cells(2, 1) = oTABLA_CUIT.SELECT_DIRECCION(REGISTRO_CUIT) & " - " & oTABLA_CUIT.SELECT_LOCALIDAD(REGISTRO_CUIT) & " - " & oTIPOS_PROVINCIAS.get_SELECT_NOMBRE(oTABLA_CUIT.SELECT_CODIGO_PROVINCIA(REGISTRO_CUIT))
+            oSheet.Cells(1, 1) = oTABLA_CUIT.SELECT_NOMBRE(REGISTRO_CUIT)
+            oSheet.Cells(2, 1) = oTABLA_CUIT.SELECT_DIRECCION(REGISTRO_CUIT) & " - " & oTABLA_CUIT.SELECT_LOCALIDAD(REGISTRO_CUIT) & " - " & oTIPOS_PROVINCIAS.SELECT_NOMBRE(oTABLA_CUIT.SELECT_CODIGO_PROVINCIA(REGISTRO_CUIT))
             ' The leading apostrophe is Excel's text marker and is not shown in the cell.
-            oSheet.Cells(3, 1) = "'CUIT: " & oTABLA_CUIT.get_SELECT_CUIT(REGISTRO_CUIT)
+            oSheet.Cells(3, 1) = "'CUIT: " & oTABLA_CUIT.SELECT_CUIT(REGISTRO_CUIT)
             oSheet.Cells(5, 1) = "LISTADO DE RETENCIONES"
             oSheet.Range(oSheet.Cells(5, 1), oSheet.Cells(5, 1)).Font.Underline = Microsoft.Office.Interop.Excel.XlUnderlineStyle.xlUnderlineStyleSingle
             oSheet.Cells(6, 1) = "PERIODO: " & Format(PARAMETRO_MES, "00") & "/" & PARAMETRO_ANIO.ToString("0000")
