@@ -64,7 +64,7 @@ Partial Public Class DataSetLI_Herramientas_compras_importar_libro_iva
             Me.Columns.Add("X_IMPORTE_PERCEPCION_IVA", GetType(Decimal))
             Me.Columns.Add("X_IMPORTE_OTROS_TRIBUTOS", GetType(Decimal))
             Me.Columns.Add("X_EXISTE_PERSONA", GetType(Boolean))
-            Me.Columns.Add("X_CONTROL", GetType(Boolean))
+            Me.Columns.Add("X_CONTROL", GetType(String))
             Me.Columns.Add("X_ERRORR", GetType(Boolean))
             Me.Columns.Add("X_OBSERVACIONES", GetType(String))
             Me.PrimaryKey = New DataColumn() {Me.Columns("RENGLON")}
@@ -465,11 +465,11 @@ Partial Public Class DataSetLI_Herramientas_compras_importar_libro_iva
             End Set
         End Property
 
-        Public Property X_CONTROL() As Boolean
+        Public Property X_CONTROL() As String
             Get
-                Return CType(Me("X_CONTROL"), Boolean)
+                Return CType(Me("X_CONTROL"), String)
             End Get
-            Set(ByVal value As Boolean)
+            Set(ByVal value As String)
                 Me("X_CONTROL") = value
             End Set
         End Property
