@@ -9,11 +9,6 @@ Imports Sylania_Mensajes_Pantalla
 Partial Public Class frmLI_Herramientas_compras_importar_libre_iva_afip
     Inherits System.Windows.Forms.Form
 
-    ''' <summary>
-    ''' This must be loaded before conversion, one row per TIPO_AFIP, with the TIPO, LETRA, SIGNO
-    ''' and DISCRIMINA_IVA columns.
-    ''' </summary>
-    Dim dTIPOS_COMPROBANTE As DataTable
 
 #Region "LEER EXCEL"
 

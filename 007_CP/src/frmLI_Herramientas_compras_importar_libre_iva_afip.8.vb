@@ -11,8 +11,6 @@ Imports GalteMex.mLI_TIPOS
 Partial Public Class frmLI_Herramientas_compras_importar_libre_iva_afip
     Inherits System.Windows.Forms.Form
 
-    Dim dTIPOS_COMPROBANTE As DataTable
-    Dim dTABLA_CONCEPTOS As DataTable
 
     ''' <summary>
     ''' Returns the jurisdiction of the most recently added purchase invoice (by F_ALTA) for this

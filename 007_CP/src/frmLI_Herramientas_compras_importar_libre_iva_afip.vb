@@ -93,8 +93,6 @@ Partial Public Class frmLI_Herramientas_compras_importar_libre_iva_afip
     ''' </summary>
     Dim oLoginTiket As FE.ClassLoginTicket
 
-    Dim dTIPOS_COMPROBANTE As DataTable
-    Dim dTABLA_CONCEPTOS As DataTable
     ''' <summary>
     ''' Unassigned DateTime fields hold DateTime.MinValue (1 January of year 1), so a range check
     ''' made before both are set compares against that value.

@@ -5,7 +5,7 @@ Imports GalteMex
 Partial Public Class frmLI_Movimientos_ventas_facturacion_grabar
     Inherits System.Windows.Forms.Form
 
-    Dim cancelado As Boolean = True
+    Public cancelado As Boolean = True
 
     ''' <summary>
     ''' Keys typed in child controls reach this handler only when the form's KeyPreview is set. F12

@@ -58,9 +58,4 @@ Partial Public Class frmLI_Movimientos_ventas_facturacion_grabar
     ''' </summary>
     Dim DESCUENTO As Decimal 'solo para AFIP
 
-    ''' <summary>
-    ''' Nothing until a row is assigned. Read it only after checking for Nothing.
-    ''' </summary>
-    Dim drowTABLA_CUITS As DataRow
-
 End Class
