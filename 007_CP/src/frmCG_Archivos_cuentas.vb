@@ -42,7 +42,7 @@ Public Class frmCG_Archivos_cuentas
       Dim registro_cuenta_superior As Integer
 
       If frm.txtCodigo_cuenta_superior.Text <> "" Then
-        registro_cuenta_superior = GalteMex.oCG_TABLA_CUENTAS.get_REGISTRO(frm.txtCodigo_cuenta_superior.Text)
+        registro_cuenta_superior = GalteMex.oCG_TABLA_CUENTAS.REGISTRO(frm.txtCodigo_cuenta_superior.Text)
       Else
         ' Integer.MinValue stands for "no parent" throughout this form; PoblarArbol turns it into
         ' REGISTRO_CUENTA_SUPERIOR IS NULL.
@@ -107,7 +107,7 @@ Public Class frmCG_Archivos_cuentas
         Melrilia_Logger.Module1.MostrarError("Seleccione un registro.", "ARCHIVOS > CUENTAS > Borrar", "", Nothing)
         Exit Sub
       Else
-        registro = oCG_TABLA_CUENTAS.get_REGISTRO(dg.CurrentRow.Cells("dgcCodigo").Value.ToString())
+        registro = oCG_TABLA_CUENTAS.REGISTRO(dg.CurrentRow.Cells("dgcCodigo").Value.ToString())
       End If
     End If
 
@@ -122,7 +122,7 @@ Public Class frmCG_Archivos_cuentas
       Dim registro_cuenta_superior As Integer
 
       If frm.txtCodigo_cuenta_superior.Text <> "" Then
-        registro_cuenta_superior = GalteMex.oCG_TABLA_CUENTAS.get_REGISTRO(frm.txtCodigo_cuenta_superior.Text)
+        registro_cuenta_superior = GalteMex.oCG_TABLA_CUENTAS.REGISTRO(frm.txtCodigo_cuenta_superior.Text)
       Else
         registro_cuenta_superior = Integer.MinValue
       End If

@@ -24,7 +24,7 @@ Public Class frmCG_Movimientos_registros_plantillas
         End If
 
         Dim SQL As String
-        SQL = oCG_REGISTROS_PLANTILLA.get_SQL(10000) _
+        SQL = oCG_REGISTROS_PLANTILLA.SQL(10000) _
         & " WHERE CG_REGISTROS_PLANTILLA.REGISTRO_CUIT = " & REGISTRO_CUIT _
         & " AND CG_REGISTROS_PLANTILLA.EJERCICIO = " & CG_EJERCICIO _
         & " ORDER BY REGISTRO DESC"
@@ -112,7 +112,7 @@ Public Class frmCG_Movimientos_registros_plantillas
                 Using SQL_CONEXION As New SqlClient.SqlConnection(CADENA_CONEXION_SQLSERVER)
                     SQL_CONEXION.Open()
                     Dim SQL As String
-                    SQL = oCG_REGISTROS_PLANTILLA.get_SQL(Long.MinValue) _
+                    SQL = oCG_REGISTROS_PLANTILLA.SQL(Long.MinValue) _
                     & " WHERE CG_TABLA_PLANTILLAS.REGISTRO_CUIT = " & REGISTRO_CUIT _
                     & " AND EJERCICIO = " & CG_EJERCICIO _
                     & " AND " & .SQL_WHERE
@@ -139,7 +139,7 @@ Public Class frmCG_Movimientos_registros_plantillas
             If .CANCELADO = False Then
                 Using SQL_CONEXION As New SqlClient.SqlConnection(CADENA_CONEXION_SQLSERVER)
                     Dim SQL As String
-                    SQL = oCG_REGISTROS_PLANTILLA.get_SQL(Long.MinValue) _
+                    SQL = oCG_REGISTROS_PLANTILLA.SQL(Long.MinValue) _
                     & " WHERE CG_REGISTROS_PLANTILLA.REGISTRO_CUIT = " & REGISTRO_CUIT _
                     & " AND CG_REGISTROS_PLANTILLA.EJERCICIO = " & CG_EJERCICIO _
                     & " AND " & .SQL_WHERE
@@ -184,7 +184,7 @@ Public Class frmCG_Movimientos_registros_plantillas
                 End Using
 
                 Dim SQL As String
-                SQL = oCG_REGISTROS_PLANTILLA.get_SQL(Long.MinValue) _
+                SQL = oCG_REGISTROS_PLANTILLA.SQL(Long.MinValue) _
                     & " WHERE CG_REGISTROS_PLANTILLA.REGISTRO_CUIT = " & REGISTRO_CUIT _
                     & " AND CG_REGISTROS_PLANTILLA.EJERCICIO = " & CG_EJERCICIO _
                     & " AND CG_REGISTROS_PLANTILLA.REGISTRO = " & vREGISTRO
@@ -248,7 +248,7 @@ Public Class frmCG_Movimientos_registros_plantillas
                 End Using
 
                 Dim SQL As String
-                SQL = oCG_REGISTROS_PLANTILLA.get_SQL(Long.MinValue) _
+                SQL = oCG_REGISTROS_PLANTILLA.SQL(Long.MinValue) _
                     & " WHERE CG_REGISTROS_PLANTILLA.REGISTRO_CUIT = " & REGISTRO_CUIT _
                     & " AND CG_REGISTROS_PLANTILLA.EJERCICIO = " & CG_EJERCICIO _
                     & " AND CG_REGISTROS_PLANTILLA.REGISTRO = " & vREGISTRO
@@ -340,7 +340,7 @@ Public Class frmCG_Movimientos_registros_plantillas
                                 vCODIGO_CUENTA = oCG_TABLA_PLANTILLAS_CAMPOS.SELECT_CODIGO_CUENTA(vREGISTRO_PLANTILLA, FilaCAMPO("NOMBRE").ToString)
                                 If oCG_TABLA_CUENTAS.EXISTE(vCODIGO_CUENTA) = True Then
 
-                                    vREGISTRO_CUENTA = oCG_TABLA_CUENTAS.get_REGISTRO(vCODIGO_CUENTA)
+                                    vREGISTRO_CUENTA = oCG_TABLA_CUENTAS.REGISTRO(vCODIGO_CUENTA)
 
                                     vTIPO_IMPUTACION = oCG_TABLA_PLANTILLAS_CAMPOS.SELECT_TIPO_IMPUTACION(vREGISTRO_PLANTILLA, FilaCAMPO("NOMBRE").ToString)
 

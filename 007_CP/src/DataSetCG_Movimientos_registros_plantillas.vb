@@ -1,0 +1,103 @@
+''' <summary>
+''' Template fields with the amount typed for one template record (frmCG_Movimientos_registros_plantillas_grabar), keyed
+''' by NOMBRE. IMPORTE_CARGADO holds the amount as the grid shows it.
+''' </summary>
+Partial Public Class DataSetCG_Movimientos_registros_plantillas
+    Inherits DataSet
+
+    Public Sub New()
+        MyBase.New()
+        Me.DataSetName = "DataSetCG_Movimientos_registros_plantillas"
+        Me.Tables.Add(New CAMPOSDataTable())
+    End Sub
+
+    Public ReadOnly Property CAMPOS() As CAMPOSDataTable
+        Get
+            Return CType(Me.Tables("CAMPOS"), CAMPOSDataTable)
+        End Get
+    End Property
+
+    Partial Public Class CAMPOSDataTable
+        Inherits TypedTableBase(Of CAMPOSRow)
+
+        Public Sub New()
+            MyBase.New()
+            Me.TableName = "CAMPOS"
+            Me.Columns.Add("NOMBRE", GetType(String))
+            Me.Columns.Add("IMPORTE_CARGADO", GetType(String))
+            Me.Columns.Add("ORDEN", GetType(Short))
+            Me.PrimaryKey = New DataColumn() {Me.Columns("NOMBRE")}
+        End Sub
+
+        Public ReadOnly Property Count() As Integer
+            Get
+                Return Me.Rows.Count
+            End Get
+        End Property
+
+        Default Public ReadOnly Property Item(ByVal index As Integer) As CAMPOSRow
+            Get
+                Return CType(Me.Rows(index), CAMPOSRow)
+            End Get
+        End Property
+
+        Public Function NewCAMPOSRow() As CAMPOSRow
+            Return CType(Me.NewRow(), CAMPOSRow)
+        End Function
+
+        Public Sub AddCAMPOSRow(ByVal row As CAMPOSRow)
+            Me.Rows.Add(row)
+        End Sub
+
+        Public Function FindByNOMBRE(ByVal nombre As String) As CAMPOSRow
+            Return CType(Me.Rows.Find(New Object() {nombre}), CAMPOSRow)
+        End Function
+
+        Protected Overrides Function CreateInstance() As DataTable
+            Return New CAMPOSDataTable()
+        End Function
+
+        Protected Overrides Function NewRowFromBuilder(ByVal builder As DataRowBuilder) As DataRow
+            Return New CAMPOSRow(builder)
+        End Function
+
+        Protected Overrides Function GetRowType() As Type
+            Return GetType(CAMPOSRow)
+        End Function
+    End Class
+
+    Partial Public Class CAMPOSRow
+        Inherits DataRow
+
+        Friend Sub New(ByVal rb As DataRowBuilder)
+            MyBase.New(rb)
+        End Sub
+
+        Public Property NOMBRE() As String
+            Get
+                Return CType(Me("NOMBRE"), String)
+            End Get
+            Set(ByVal value As String)
+                Me("NOMBRE") = value
+            End Set
+        End Property
+
+        Public Property IMPORTE_CARGADO() As String
+            Get
+                Return CType(Me("IMPORTE_CARGADO"), String)
+            End Get
+            Set(ByVal value As String)
+                Me("IMPORTE_CARGADO") = value
+            End Set
+        End Property
+
+        Public Property ORDEN() As Short
+            Get
+                Return CType(Me("ORDEN"), Short)
+            End Get
+            Set(ByVal value As Short)
+                Me("ORDEN") = value
+            End Set
+        End Property
+    End Class
+End Class
