@@ -240,24 +240,24 @@ Partial Public Class frmSJ_Listados_movimientos_liquidacion_totales_generales
                     ' remunerative total. Types 4 and 5 share NO_REMUNERATIVO. A type matching no
                     ' case (for example 0) still adds a row, with its quantity and all amounts at
                     ' 0.
-                    Select Case CType(dr_recibo_general("tipo"), GalteMex.oSJ_DEFINICIONES.TIPO_CONCEPTO_REMUNERACION)
-                        Case GalteMex.oSJ_DEFINICIONES.TIPO_CONCEPTO_REMUNERACION._01_IMPORTE_REMUNERATIVO
+                    Select Case CType(dr_recibo_general("tipo"), mSJ_TIPOS.SJ_TiposConceptoENUM)
+                        Case mSJ_TIPOS.SJ_TiposConceptoENUM.Remunerativo
                             drDestino("REMUNERATIVO") = dr_recibo_general("suma_monto")
-                        Case GalteMex.oSJ_DEFINICIONES.TIPO_CONCEPTO_REMUNERACION._02_DESCUENTO_RECUPERO_RESTO_SALARIAL
+                        Case mSJ_TIPOS.SJ_TiposConceptoENUM.Descuento
                             drDestino("REMUNERATIVO") = -CDec(dr_recibo_general("suma_monto"))
-                        Case GalteMex.oSJ_DEFINICIONES.TIPO_CONCEPTO_REMUNERACION._03_PROV_SUELDO_ANUAL_COMPL_SAC
+                        Case mSJ_TIPOS.SJ_TiposConceptoENUM.SAC
                             drDestino("SAC") = dr_recibo_general("suma_monto")
-                        Case GalteMex.oSJ_DEFINICIONES.TIPO_CONCEPTO_REMUNERACION._04_IMPORTE_NO_REMUNERATIVO
+                        Case mSJ_TIPOS.SJ_TiposConceptoENUM.NoRemunerativo
                             drDestino("NO_REMUNERATIVO") = dr_recibo_general("suma_monto")
-                        Case GalteMex.oSJ_DEFINICIONES.TIPO_CONCEPTO_REMUNERACION._05_AUMENTO_SALARIAL_NO_REMUNERATIVO
+                        Case mSJ_TIPOS.SJ_TiposConceptoENUM.Redondeo
                             drDestino("NO_REMUNERATIVO") = dr_recibo_general("suma_monto")
-                        Case GalteMex.oSJ_DEFINICIONES.TIPO_CONCEPTO_REMUNERACION._06_ASIGNACION_FAMILIAR
+                        Case mSJ_TIPOS.SJ_TiposConceptoENUM.AsignacionFamiliar
                             drDestino("ASIGNACION_FAMILIAR") = dr_recibo_general("suma_monto")
-                        Case GalteMex.oSJ_DEFINICIONES.TIPO_CONCEPTO_REMUNERACION._07_RETENCION
+                        Case mSJ_TIPOS.SJ_TiposConceptoENUM.Retencion
                             drDestino("RETENCION") = dr_recibo_general("suma_monto")
-                        Case GalteMex.oSJ_DEFINICIONES.TIPO_CONCEPTO_REMUNERACION._08_CONTRIBUCION_PATRONAL
+                        Case mSJ_TIPOS.SJ_TiposConceptoENUM.Contribucion
                             drDestino("CONTRIBUCION") = dr_recibo_general("suma_monto")
-                        Case GalteMex.oSJ_DEFINICIONES.TIPO_CONCEPTO_REMUNERACION._09_PROVISION_SAC_PATRONAL
+                        Case mSJ_TIPOS.SJ_TiposConceptoENUM.ProvisionSAC
                             drDestino("PROVISION_SAC") = dr_recibo_general("suma_monto")
                     End Select
                     ' This mapping is repeated for the total sheet, so keep the two copies
@@ -465,24 +465,24 @@ Partial Public Class frmSJ_Listados_movimientos_liquidacion_totales_generales
 
                 drDestino("ORDEN") = 10000000 * CInt(dr_recibo_general("tipo")) + CLng(dr_recibo_general("codigo"))
 
-                Select Case CType(dr_recibo_general("tipo"), GalteMex.oSJ_DEFINICIONES.TIPO_CONCEPTO_REMUNERACION)
-                    Case GalteMex.oSJ_DEFINICIONES.TIPO_CONCEPTO_REMUNERACION._01_IMPORTE_REMUNERATIVO
+                Select Case CType(dr_recibo_general("tipo"), mSJ_TIPOS.SJ_TiposConceptoENUM)
+                    Case mSJ_TIPOS.SJ_TiposConceptoENUM.Remunerativo
                         drDestino("REMUNERATIVO") = dr_recibo_general("suma_monto")
-                    Case GalteMex.oSJ_DEFINICIONES.TIPO_CONCEPTO_REMUNERACION._02_DESCUENTO_RECUPERO_RESTO_SALARIAL
+                    Case mSJ_TIPOS.SJ_TiposConceptoENUM.Descuento
                         drDestino("REMUNERATIVO") = -CDec(dr_recibo_general("suma_monto"))
-                    Case GalteMex.oSJ_DEFINICIONES.TIPO_CONCEPTO_REMUNERACION._03_PROV_SUELDO_ANUAL_COMPL_SAC
+                    Case mSJ_TIPOS.SJ_TiposConceptoENUM.SAC
                         drDestino("SAC") = dr_recibo_general("suma_monto")
-                    Case GalteMex.oSJ_DEFINICIONES.TIPO_CONCEPTO_REMUNERACION._04_IMPORTE_NO_REMUNERATIVO
+                    Case mSJ_TIPOS.SJ_TiposConceptoENUM.NoRemunerativo
                         drDestino("NO_REMUNERATIVO") = dr_recibo_general("suma_monto")
-                    Case GalteMex.oSJ_DEFINICIONES.TIPO_CONCEPTO_REMUNERACION._05_AUMENTO_SALARIAL_NO_REMUNERATIVO
+                    Case mSJ_TIPOS.SJ_TiposConceptoENUM.Redondeo
                         drDestino("NO_REMUNERATIVO") = dr_recibo_general("suma_monto")
-                    Case GalteMex.oSJ_DEFINICIONES.TIPO_CONCEPTO_REMUNERACION._06_ASIGNACION_FAMILIAR
+                    Case mSJ_TIPOS.SJ_TiposConceptoENUM.AsignacionFamiliar
                         drDestino("ASIGNACION_FAMILIAR") = dr_recibo_general("suma_monto")
-                    Case GalteMex.oSJ_DEFINICIONES.TIPO_CONCEPTO_REMUNERACION._07_RETENCION
+                    Case mSJ_TIPOS.SJ_TiposConceptoENUM.Retencion
                         drDestino("RETENCION") = dr_recibo_general("suma_monto")
-                    Case GalteMex.oSJ_DEFINICIONES.TIPO_CONCEPTO_REMUNERACION._08_CONTRIBUCION_PATRONAL
+                    Case mSJ_TIPOS.SJ_TiposConceptoENUM.Contribucion
                         drDestino("CONTRIBUCION") = dr_recibo_general("suma_monto")
-                    Case GalteMex.oSJ_DEFINICIONES.TIPO_CONCEPTO_REMUNERACION._09_PROVISION_SAC_PATRONAL
+                    Case mSJ_TIPOS.SJ_TiposConceptoENUM.ProvisionSAC
                         drDestino("PROVISION_SAC") = dr_recibo_general("suma_monto")
                 End Select
                 ds.TOTALES_GENERALES.Rows.Add(drDestino)
