@@ -141,19 +141,19 @@ Partial Public Class DataSetLISTADOS_FAECYS
             MyBase.Columns.Add(Me.columnNOMBRE)
             Me.columnAPELLIDO = New Global.System.Data.DataColumn("APELLIDO", GetType(String), Nothing, Global.System.Data.MappingType.Element)
             MyBase.Columns.Add(Me.columnAPELLIDO)
-            Me.columnINGRESO = New Global.System.Data.DataColumn("INGRESO", GetType(String), Nothing, Global.System.Data.MappingType.Element)
+            Me.columnINGRESO = New Global.System.Data.DataColumn("INGRESO", GetType(Date), Nothing, Global.System.Data.MappingType.Element)
             MyBase.Columns.Add(Me.columnINGRESO)
             Me.columnCUIL = New Global.System.Data.DataColumn("CUIL", GetType(String), Nothing, Global.System.Data.MappingType.Element)
             MyBase.Columns.Add(Me.columnCUIL)
-            Me.columnCATEGORIA = New Global.System.Data.DataColumn("CATEGORIA", GetType(String), Nothing, Global.System.Data.MappingType.Element)
+            Me.columnCATEGORIA = New Global.System.Data.DataColumn("CATEGORIA", GetType(Integer), Nothing, Global.System.Data.MappingType.Element)
             MyBase.Columns.Add(Me.columnCATEGORIA)
             Me.columnREMUNERACION = New Global.System.Data.DataColumn("REMUNERACION", GetType(Decimal), Nothing, Global.System.Data.MappingType.Element)
             MyBase.Columns.Add(Me.columnREMUNERACION)
-            Me.columnMEDIA_JORNADA = New Global.System.Data.DataColumn("MEDIA_JORNADA", GetType(String), Nothing, Global.System.Data.MappingType.Element)
+            Me.columnMEDIA_JORNADA = New Global.System.Data.DataColumn("MEDIA JORNADA", GetType(Boolean), Nothing, Global.System.Data.MappingType.Element)
             MyBase.Columns.Add(Me.columnMEDIA_JORNADA)
-            Me.columnLICENCIA = New Global.System.Data.DataColumn("LICENCIA", GetType(String), Nothing, Global.System.Data.MappingType.Element)
+            Me.columnLICENCIA = New Global.System.Data.DataColumn("LICENCIA", GetType(Boolean), Nothing, Global.System.Data.MappingType.Element)
             MyBase.Columns.Add(Me.columnLICENCIA)
-            Me.columnAFILIADO = New Global.System.Data.DataColumn("AFILIADO", GetType(String), Nothing, Global.System.Data.MappingType.Element)
+            Me.columnAFILIADO = New Global.System.Data.DataColumn("AFILIADO", GetType(Boolean), Nothing, Global.System.Data.MappingType.Element)
             MyBase.Columns.Add(Me.columnAFILIADO)
         End Sub
 
@@ -166,7 +166,7 @@ Partial Public Class DataSetLISTADOS_FAECYS
             Me.columnCUIL = MyBase.Columns("CUIL")
             Me.columnCATEGORIA = MyBase.Columns("CATEGORIA")
             Me.columnREMUNERACION = MyBase.Columns("REMUNERACION")
-            Me.columnMEDIA_JORNADA = MyBase.Columns("MEDIA_JORNADA")
+            Me.columnMEDIA_JORNADA = MyBase.Columns("MEDIA JORNADA")
             Me.columnLICENCIA = MyBase.Columns("LICENCIA")
             Me.columnAFILIADO = MyBase.Columns("AFILIADO")
         End Sub
@@ -277,10 +277,10 @@ Partial Public Class DataSetLISTADOS_FAECYS
             End Set
         End Property
 
-        Public Property INGRESO() As String
+        Public Property INGRESO() As Date
             Get
                 Try
-                    Return CType(Me(Me.tablePADRON.INGRESOColumn), String)
+                    Return CType(Me(Me.tablePADRON.INGRESOColumn), Date)
                 Catch e As Global.System.InvalidCastException
                     Throw New Global.System.Data.StrongTypingException("El valor de la columna 'INGRESO' de la tabla 'PADRON' es DBNull.", e)
                 End Try
@@ -303,10 +303,10 @@ Partial Public Class DataSetLISTADOS_FAECYS
             End Set
         End Property
 
-        Public Property CATEGORIA() As String
+        Public Property CATEGORIA() As Integer
             Get
                 Try
-                    Return CType(Me(Me.tablePADRON.CATEGORIAColumn), String)
+                    Return CType(Me(Me.tablePADRON.CATEGORIAColumn), Integer)
                 Catch e As Global.System.InvalidCastException
                     Throw New Global.System.Data.StrongTypingException("El valor de la columna 'CATEGORIA' de la tabla 'PADRON' es DBNull.", e)
                 End Try
@@ -329,10 +329,10 @@ Partial Public Class DataSetLISTADOS_FAECYS
             End Set
         End Property
 
-        Public Property MEDIA_JORNADA() As String
+        Public Property MEDIA_JORNADA() As Boolean
             Get
                 Try
-                    Return CType(Me(Me.tablePADRON.MEDIA_JORNADAColumn), String)
+                    Return CType(Me(Me.tablePADRON.MEDIA_JORNADAColumn), Boolean)
                 Catch e As Global.System.InvalidCastException
                     Throw New Global.System.Data.StrongTypingException("El valor de la columna 'MEDIA_JORNADA' de la tabla 'PADRON' es DBNull.", e)
                 End Try
@@ -342,10 +342,10 @@ Partial Public Class DataSetLISTADOS_FAECYS
             End Set
         End Property
 
-        Public Property LICENCIA() As String
+        Public Property LICENCIA() As Boolean
             Get
                 Try
-                    Return CType(Me(Me.tablePADRON.LICENCIAColumn), String)
+                    Return CType(Me(Me.tablePADRON.LICENCIAColumn), Boolean)
                 Catch e As Global.System.InvalidCastException
                     Throw New Global.System.Data.StrongTypingException("El valor de la columna 'LICENCIA' de la tabla 'PADRON' es DBNull.", e)
                 End Try
@@ -355,10 +355,10 @@ Partial Public Class DataSetLISTADOS_FAECYS
             End Set
         End Property
 
-        Public Property AFILIADO() As String
+        Public Property AFILIADO() As Boolean
             Get
                 Try
-                    Return CType(Me(Me.tablePADRON.AFILIADOColumn), String)
+                    Return CType(Me(Me.tablePADRON.AFILIADOColumn), Boolean)
                 Catch e As Global.System.InvalidCastException
                     Throw New Global.System.Data.StrongTypingException("El valor de la columna 'AFILIADO' de la tabla 'PADRON' es DBNull.", e)
                 End Try

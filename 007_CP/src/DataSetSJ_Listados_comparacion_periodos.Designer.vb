@@ -43,6 +43,9 @@ Partial Public Class DataSetSJ_Listados_comparacion_periodos
         MyBase.Tables.Add(Me.tableMODIFICACIONES_PADRON1)
         Me.tableMODIFICACIONES_PADRON2 = New MODIFICACIONES_PADRON2DataTable()
         MyBase.Tables.Add(Me.tableMODIFICACIONES_PADRON2)
+        MyBase.Relations.Add(New Global.System.Data.DataRelation("ALTAS_CONCEPTOS1_ALTAS_CONCEPTOS2", Me.tableALTAS_CONCEPTOS1.Columns("CODIGO"), Me.tableALTAS_CONCEPTOS2.Columns("CODIGO"), False))
+        MyBase.Relations.Add(New Global.System.Data.DataRelation("BAJAS_CONCEPTOS1_BAJAS_CONCEPTOS2", Me.tableBAJAS_CONCEPTOS1.Columns("CODIGO"), Me.tableBAJAS_CONCEPTOS2.Columns("CODIGO"), False))
+        MyBase.Relations.Add(New Global.System.Data.DataRelation("MODIFICACIONES_PADRON1_MODIFICACIONES_PADRON2", Me.tableMODIFICACIONES_PADRON1.Columns("LEGAJO"), Me.tableMODIFICACIONES_PADRON2.Columns("LEGAJO"), False))
         Me.EndInit()
     End Sub
 
@@ -2136,11 +2139,10 @@ Partial Public Class DataSetSJ_Listados_comparacion_periodos
 
         Private columnLEGAJO As Global.System.Data.DataColumn
         Private columnNOMBRE As Global.System.Data.DataColumn
-        Private columnCUIL As Global.System.Data.DataColumn
         Private columnDESCRIPCION_CATEGORIA As Global.System.Data.DataColumn
-        Private columnDESCRIPCION_AREA As Global.System.Data.DataColumn
-        Private columnBASICO As Global.System.Data.DataColumn
-        Private columnNETO As Global.System.Data.DataColumn
+        Private columnDESCRIPCION_SITUACION As Global.System.Data.DataColumn
+        Private columnFECHA_INGRESO As Global.System.Data.DataColumn
+        Private columnFECHA_EGRESO As Global.System.Data.DataColumn
 
         Public Sub New()
             MyBase.New()
@@ -2162,33 +2164,27 @@ Partial Public Class DataSetSJ_Listados_comparacion_periodos
             End Get
         End Property
 
-        Public ReadOnly Property CUILColumn() As Global.System.Data.DataColumn
-            Get
-                Return Me.columnCUIL
-            End Get
-        End Property
-
         Public ReadOnly Property DESCRIPCION_CATEGORIAColumn() As Global.System.Data.DataColumn
             Get
                 Return Me.columnDESCRIPCION_CATEGORIA
             End Get
         End Property
 
-        Public ReadOnly Property DESCRIPCION_AREAColumn() As Global.System.Data.DataColumn
+        Public ReadOnly Property DESCRIPCION_SITUACIONColumn() As Global.System.Data.DataColumn
             Get
-                Return Me.columnDESCRIPCION_AREA
+                Return Me.columnDESCRIPCION_SITUACION
             End Get
         End Property
 
-        Public ReadOnly Property BASICOColumn() As Global.System.Data.DataColumn
+        Public ReadOnly Property FECHA_INGRESOColumn() As Global.System.Data.DataColumn
             Get
-                Return Me.columnBASICO
+                Return Me.columnFECHA_INGRESO
             End Get
         End Property
 
-        Public ReadOnly Property NETOColumn() As Global.System.Data.DataColumn
+        Public ReadOnly Property FECHA_EGRESOColumn() As Global.System.Data.DataColumn
             Get
-                Return Me.columnNETO
+                Return Me.columnFECHA_EGRESO
             End Get
         End Property
 
@@ -2218,28 +2214,25 @@ Partial Public Class DataSetSJ_Listados_comparacion_periodos
             MyBase.Columns.Add(Me.columnLEGAJO)
             Me.columnNOMBRE = New Global.System.Data.DataColumn("NOMBRE", GetType(String), Nothing, Global.System.Data.MappingType.Element)
             MyBase.Columns.Add(Me.columnNOMBRE)
-            Me.columnCUIL = New Global.System.Data.DataColumn("CUIL", GetType(String), Nothing, Global.System.Data.MappingType.Element)
-            MyBase.Columns.Add(Me.columnCUIL)
             Me.columnDESCRIPCION_CATEGORIA = New Global.System.Data.DataColumn("DESCRIPCION_CATEGORIA", GetType(String), Nothing, Global.System.Data.MappingType.Element)
             MyBase.Columns.Add(Me.columnDESCRIPCION_CATEGORIA)
             Me.columnDESCRIPCION_CATEGORIA.Caption = "DESCRIPCION CATEGORIA"
-            Me.columnDESCRIPCION_AREA = New Global.System.Data.DataColumn("DESCRIPCION_AREA", GetType(String), Nothing, Global.System.Data.MappingType.Element)
-            MyBase.Columns.Add(Me.columnDESCRIPCION_AREA)
-            Me.columnDESCRIPCION_AREA.Caption = "DESCRIPCION AREA"
-            Me.columnBASICO = New Global.System.Data.DataColumn("BASICO", GetType(Decimal), Nothing, Global.System.Data.MappingType.Element)
-            MyBase.Columns.Add(Me.columnBASICO)
-            Me.columnNETO = New Global.System.Data.DataColumn("NETO", GetType(Decimal), Nothing, Global.System.Data.MappingType.Element)
-            MyBase.Columns.Add(Me.columnNETO)
+            Me.columnDESCRIPCION_SITUACION = New Global.System.Data.DataColumn("DESCRIPCION_SITUACION", GetType(String), Nothing, Global.System.Data.MappingType.Element)
+            MyBase.Columns.Add(Me.columnDESCRIPCION_SITUACION)
+            Me.columnDESCRIPCION_SITUACION.Caption = "DESCRIPCION SITUACION"
+            Me.columnFECHA_INGRESO = New Global.System.Data.DataColumn("FECHA_INGRESO", GetType(Date), Nothing, Global.System.Data.MappingType.Element)
+            MyBase.Columns.Add(Me.columnFECHA_INGRESO)
+            Me.columnFECHA_EGRESO = New Global.System.Data.DataColumn("FECHA_EGRESO", GetType(Date), Nothing, Global.System.Data.MappingType.Element)
+            MyBase.Columns.Add(Me.columnFECHA_EGRESO)
         End Sub
 
         Friend Sub InitVars()
             Me.columnLEGAJO = MyBase.Columns("LEGAJO")
             Me.columnNOMBRE = MyBase.Columns("NOMBRE")
-            Me.columnCUIL = MyBase.Columns("CUIL")
             Me.columnDESCRIPCION_CATEGORIA = MyBase.Columns("DESCRIPCION_CATEGORIA")
-            Me.columnDESCRIPCION_AREA = MyBase.Columns("DESCRIPCION_AREA")
-            Me.columnBASICO = MyBase.Columns("BASICO")
-            Me.columnNETO = MyBase.Columns("NETO")
+            Me.columnDESCRIPCION_SITUACION = MyBase.Columns("DESCRIPCION_SITUACION")
+            Me.columnFECHA_INGRESO = MyBase.Columns("FECHA_INGRESO")
+            Me.columnFECHA_EGRESO = MyBase.Columns("FECHA_EGRESO")
         End Sub
 
         Public Overrides Function Clone() As Global.System.Data.DataTable
@@ -2322,19 +2315,6 @@ Partial Public Class DataSetSJ_Listados_comparacion_periodos
             End Set
         End Property
 
-        Public Property CUIL() As String
-            Get
-                Try
-                    Return CType(Me(Me.tableALTAS_PADRON.CUILColumn), String)
-                Catch e As Global.System.InvalidCastException
-                    Throw New Global.System.Data.StrongTypingException("El valor de la columna 'CUIL' de la tabla 'ALTAS_PADRON' es DBNull.", e)
-                End Try
-            End Get
-            Set
-                Me(Me.tableALTAS_PADRON.CUILColumn) = value
-            End Set
-        End Property
-
         Public Property DESCRIPCION_CATEGORIA() As String
             Get
                 Try
@@ -2348,42 +2328,42 @@ Partial Public Class DataSetSJ_Listados_comparacion_periodos
             End Set
         End Property
 
-        Public Property DESCRIPCION_AREA() As String
+        Public Property DESCRIPCION_SITUACION() As String
             Get
                 Try
-                    Return CType(Me(Me.tableALTAS_PADRON.DESCRIPCION_AREAColumn), String)
+                    Return CType(Me(Me.tableALTAS_PADRON.DESCRIPCION_SITUACIONColumn), String)
                 Catch e As Global.System.InvalidCastException
-                    Throw New Global.System.Data.StrongTypingException("El valor de la columna 'DESCRIPCION_AREA' de la tabla 'ALTAS_PADRON' es DBNull.", e)
+                    Throw New Global.System.Data.StrongTypingException("El valor de la columna 'DESCRIPCION_SITUACION' de la tabla 'ALTAS_PADRON' es DBNull.", e)
                 End Try
             End Get
             Set
-                Me(Me.tableALTAS_PADRON.DESCRIPCION_AREAColumn) = value
+                Me(Me.tableALTAS_PADRON.DESCRIPCION_SITUACIONColumn) = value
             End Set
         End Property
 
-        Public Property BASICO() As Decimal
+        Public Property FECHA_INGRESO() As Date
             Get
                 Try
-                    Return CType(Me(Me.tableALTAS_PADRON.BASICOColumn), Decimal)
+                    Return CType(Me(Me.tableALTAS_PADRON.FECHA_INGRESOColumn), Date)
                 Catch e As Global.System.InvalidCastException
-                    Throw New Global.System.Data.StrongTypingException("El valor de la columna 'BASICO' de la tabla 'ALTAS_PADRON' es DBNull.", e)
+                    Throw New Global.System.Data.StrongTypingException("El valor de la columna 'FECHA_INGRESO' de la tabla 'ALTAS_PADRON' es DBNull.", e)
                 End Try
             End Get
             Set
-                Me(Me.tableALTAS_PADRON.BASICOColumn) = value
+                Me(Me.tableALTAS_PADRON.FECHA_INGRESOColumn) = value
             End Set
         End Property
 
-        Public Property NETO() As Decimal
+        Public Property FECHA_EGRESO() As Date
             Get
                 Try
-                    Return CType(Me(Me.tableALTAS_PADRON.NETOColumn), Decimal)
+                    Return CType(Me(Me.tableALTAS_PADRON.FECHA_EGRESOColumn), Date)
                 Catch e As Global.System.InvalidCastException
-                    Throw New Global.System.Data.StrongTypingException("El valor de la columna 'NETO' de la tabla 'ALTAS_PADRON' es DBNull.", e)
+                    Throw New Global.System.Data.StrongTypingException("El valor de la columna 'FECHA_EGRESO' de la tabla 'ALTAS_PADRON' es DBNull.", e)
                 End Try
             End Get
             Set
-                Me(Me.tableALTAS_PADRON.NETOColumn) = value
+                Me(Me.tableALTAS_PADRON.FECHA_EGRESOColumn) = value
             End Set
         End Property
 
@@ -2421,11 +2401,10 @@ Partial Public Class DataSetSJ_Listados_comparacion_periodos
 
         Private columnLEGAJO As Global.System.Data.DataColumn
         Private columnNOMBRE As Global.System.Data.DataColumn
-        Private columnCUIL As Global.System.Data.DataColumn
         Private columnDESCRIPCION_CATEGORIA As Global.System.Data.DataColumn
-        Private columnDESCRIPCION_AREA As Global.System.Data.DataColumn
-        Private columnBASICO As Global.System.Data.DataColumn
-        Private columnNETO As Global.System.Data.DataColumn
+        Private columnDESCRIPCION_SITUACION As Global.System.Data.DataColumn
+        Private columnFECHA_INGRESO As Global.System.Data.DataColumn
+        Private columnFECHA_EGRESO As Global.System.Data.DataColumn
 
         Public Sub New()
             MyBase.New()
@@ -2447,33 +2426,27 @@ Partial Public Class DataSetSJ_Listados_comparacion_periodos
             End Get
         End Property
 
-        Public ReadOnly Property CUILColumn() As Global.System.Data.DataColumn
-            Get
-                Return Me.columnCUIL
-            End Get
-        End Property
-
         Public ReadOnly Property DESCRIPCION_CATEGORIAColumn() As Global.System.Data.DataColumn
             Get
                 Return Me.columnDESCRIPCION_CATEGORIA
             End Get
         End Property
 
-        Public ReadOnly Property DESCRIPCION_AREAColumn() As Global.System.Data.DataColumn
+        Public ReadOnly Property DESCRIPCION_SITUACIONColumn() As Global.System.Data.DataColumn
             Get
-                Return Me.columnDESCRIPCION_AREA
+                Return Me.columnDESCRIPCION_SITUACION
             End Get
         End Property
 
-        Public ReadOnly Property BASICOColumn() As Global.System.Data.DataColumn
+        Public ReadOnly Property FECHA_INGRESOColumn() As Global.System.Data.DataColumn
             Get
-                Return Me.columnBASICO
+                Return Me.columnFECHA_INGRESO
             End Get
         End Property
 
-        Public ReadOnly Property NETOColumn() As Global.System.Data.DataColumn
+        Public ReadOnly Property FECHA_EGRESOColumn() As Global.System.Data.DataColumn
             Get
-                Return Me.columnNETO
+                Return Me.columnFECHA_EGRESO
             End Get
         End Property
 
@@ -2503,28 +2476,25 @@ Partial Public Class DataSetSJ_Listados_comparacion_periodos
             MyBase.Columns.Add(Me.columnLEGAJO)
             Me.columnNOMBRE = New Global.System.Data.DataColumn("NOMBRE", GetType(String), Nothing, Global.System.Data.MappingType.Element)
             MyBase.Columns.Add(Me.columnNOMBRE)
-            Me.columnCUIL = New Global.System.Data.DataColumn("CUIL", GetType(String), Nothing, Global.System.Data.MappingType.Element)
-            MyBase.Columns.Add(Me.columnCUIL)
             Me.columnDESCRIPCION_CATEGORIA = New Global.System.Data.DataColumn("DESCRIPCION_CATEGORIA", GetType(String), Nothing, Global.System.Data.MappingType.Element)
             MyBase.Columns.Add(Me.columnDESCRIPCION_CATEGORIA)
             Me.columnDESCRIPCION_CATEGORIA.Caption = "DESCRIPCION CATEGORIA"
-            Me.columnDESCRIPCION_AREA = New Global.System.Data.DataColumn("DESCRIPCION_AREA", GetType(String), Nothing, Global.System.Data.MappingType.Element)
-            MyBase.Columns.Add(Me.columnDESCRIPCION_AREA)
-            Me.columnDESCRIPCION_AREA.Caption = "DESCRIPCION AREA"
-            Me.columnBASICO = New Global.System.Data.DataColumn("BASICO", GetType(Decimal), Nothing, Global.System.Data.MappingType.Element)
-            MyBase.Columns.Add(Me.columnBASICO)
-            Me.columnNETO = New Global.System.Data.DataColumn("NETO", GetType(Decimal), Nothing, Global.System.Data.MappingType.Element)
-            MyBase.Columns.Add(Me.columnNETO)
+            Me.columnDESCRIPCION_SITUACION = New Global.System.Data.DataColumn("DESCRIPCION_SITUACION", GetType(String), Nothing, Global.System.Data.MappingType.Element)
+            MyBase.Columns.Add(Me.columnDESCRIPCION_SITUACION)
+            Me.columnDESCRIPCION_SITUACION.Caption = "DESCRIPCION SITUACION"
+            Me.columnFECHA_INGRESO = New Global.System.Data.DataColumn("FECHA_INGRESO", GetType(Date), Nothing, Global.System.Data.MappingType.Element)
+            MyBase.Columns.Add(Me.columnFECHA_INGRESO)
+            Me.columnFECHA_EGRESO = New Global.System.Data.DataColumn("FECHA_EGRESO", GetType(Date), Nothing, Global.System.Data.MappingType.Element)
+            MyBase.Columns.Add(Me.columnFECHA_EGRESO)
         End Sub
 
         Friend Sub InitVars()
             Me.columnLEGAJO = MyBase.Columns("LEGAJO")
             Me.columnNOMBRE = MyBase.Columns("NOMBRE")
-            Me.columnCUIL = MyBase.Columns("CUIL")
             Me.columnDESCRIPCION_CATEGORIA = MyBase.Columns("DESCRIPCION_CATEGORIA")
-            Me.columnDESCRIPCION_AREA = MyBase.Columns("DESCRIPCION_AREA")
-            Me.columnBASICO = MyBase.Columns("BASICO")
-            Me.columnNETO = MyBase.Columns("NETO")
+            Me.columnDESCRIPCION_SITUACION = MyBase.Columns("DESCRIPCION_SITUACION")
+            Me.columnFECHA_INGRESO = MyBase.Columns("FECHA_INGRESO")
+            Me.columnFECHA_EGRESO = MyBase.Columns("FECHA_EGRESO")
         End Sub
 
         Public Overrides Function Clone() As Global.System.Data.DataTable
@@ -2607,19 +2577,6 @@ Partial Public Class DataSetSJ_Listados_comparacion_periodos
             End Set
         End Property
 
-        Public Property CUIL() As String
-            Get
-                Try
-                    Return CType(Me(Me.tableBAJAS_PADRON.CUILColumn), String)
-                Catch e As Global.System.InvalidCastException
-                    Throw New Global.System.Data.StrongTypingException("El valor de la columna 'CUIL' de la tabla 'BAJAS_PADRON' es DBNull.", e)
-                End Try
-            End Get
-            Set
-                Me(Me.tableBAJAS_PADRON.CUILColumn) = value
-            End Set
-        End Property
-
         Public Property DESCRIPCION_CATEGORIA() As String
             Get
                 Try
@@ -2633,42 +2590,42 @@ Partial Public Class DataSetSJ_Listados_comparacion_periodos
             End Set
         End Property
 
-        Public Property DESCRIPCION_AREA() As String
+        Public Property DESCRIPCION_SITUACION() As String
             Get
                 Try
-                    Return CType(Me(Me.tableBAJAS_PADRON.DESCRIPCION_AREAColumn), String)
+                    Return CType(Me(Me.tableBAJAS_PADRON.DESCRIPCION_SITUACIONColumn), String)
                 Catch e As Global.System.InvalidCastException
-                    Throw New Global.System.Data.StrongTypingException("El valor de la columna 'DESCRIPCION_AREA' de la tabla 'BAJAS_PADRON' es DBNull.", e)
+                    Throw New Global.System.Data.StrongTypingException("El valor de la columna 'DESCRIPCION_SITUACION' de la tabla 'BAJAS_PADRON' es DBNull.", e)
                 End Try
             End Get
             Set
-                Me(Me.tableBAJAS_PADRON.DESCRIPCION_AREAColumn) = value
+                Me(Me.tableBAJAS_PADRON.DESCRIPCION_SITUACIONColumn) = value
             End Set
         End Property
 
-        Public Property BASICO() As Decimal
+        Public Property FECHA_INGRESO() As Date
             Get
                 Try
-                    Return CType(Me(Me.tableBAJAS_PADRON.BASICOColumn), Decimal)
+                    Return CType(Me(Me.tableBAJAS_PADRON.FECHA_INGRESOColumn), Date)
                 Catch e As Global.System.InvalidCastException
-                    Throw New Global.System.Data.StrongTypingException("El valor de la columna 'BASICO' de la tabla 'BAJAS_PADRON' es DBNull.", e)
+                    Throw New Global.System.Data.StrongTypingException("El valor de la columna 'FECHA_INGRESO' de la tabla 'BAJAS_PADRON' es DBNull.", e)
                 End Try
             End Get
             Set
-                Me(Me.tableBAJAS_PADRON.BASICOColumn) = value
+                Me(Me.tableBAJAS_PADRON.FECHA_INGRESOColumn) = value
             End Set
         End Property
 
-        Public Property NETO() As Decimal
+        Public Property FECHA_EGRESO() As Date
             Get
                 Try
-                    Return CType(Me(Me.tableBAJAS_PADRON.NETOColumn), Decimal)
+                    Return CType(Me(Me.tableBAJAS_PADRON.FECHA_EGRESOColumn), Date)
                 Catch e As Global.System.InvalidCastException
-                    Throw New Global.System.Data.StrongTypingException("El valor de la columna 'NETO' de la tabla 'BAJAS_PADRON' es DBNull.", e)
+                    Throw New Global.System.Data.StrongTypingException("El valor de la columna 'FECHA_EGRESO' de la tabla 'BAJAS_PADRON' es DBNull.", e)
                 End Try
             End Get
             Set
-                Me(Me.tableBAJAS_PADRON.NETOColumn) = value
+                Me(Me.tableBAJAS_PADRON.FECHA_EGRESOColumn) = value
             End Set
         End Property
 
@@ -2706,11 +2663,10 @@ Partial Public Class DataSetSJ_Listados_comparacion_periodos
 
         Private columnLEGAJO As Global.System.Data.DataColumn
         Private columnNOMBRE As Global.System.Data.DataColumn
-        Private columnCUIL As Global.System.Data.DataColumn
         Private columnDESCRIPCION_CATEGORIA As Global.System.Data.DataColumn
-        Private columnDESCRIPCION_AREA As Global.System.Data.DataColumn
-        Private columnBASICO As Global.System.Data.DataColumn
-        Private columnNETO As Global.System.Data.DataColumn
+        Private columnDESCRIPCION_SITUACION As Global.System.Data.DataColumn
+        Private columnFECHA_INGRESO As Global.System.Data.DataColumn
+        Private columnFECHA_EGRESO As Global.System.Data.DataColumn
 
         Public Sub New()
             MyBase.New()
@@ -2732,33 +2688,27 @@ Partial Public Class DataSetSJ_Listados_comparacion_periodos
             End Get
         End Property
 
-        Public ReadOnly Property CUILColumn() As Global.System.Data.DataColumn
-            Get
-                Return Me.columnCUIL
-            End Get
-        End Property
-
         Public ReadOnly Property DESCRIPCION_CATEGORIAColumn() As Global.System.Data.DataColumn
             Get
                 Return Me.columnDESCRIPCION_CATEGORIA
             End Get
         End Property
 
-        Public ReadOnly Property DESCRIPCION_AREAColumn() As Global.System.Data.DataColumn
+        Public ReadOnly Property DESCRIPCION_SITUACIONColumn() As Global.System.Data.DataColumn
             Get
-                Return Me.columnDESCRIPCION_AREA
+                Return Me.columnDESCRIPCION_SITUACION
             End Get
         End Property
 
-        Public ReadOnly Property BASICOColumn() As Global.System.Data.DataColumn
+        Public ReadOnly Property FECHA_INGRESOColumn() As Global.System.Data.DataColumn
             Get
-                Return Me.columnBASICO
+                Return Me.columnFECHA_INGRESO
             End Get
         End Property
 
-        Public ReadOnly Property NETOColumn() As Global.System.Data.DataColumn
+        Public ReadOnly Property FECHA_EGRESOColumn() As Global.System.Data.DataColumn
             Get
-                Return Me.columnNETO
+                Return Me.columnFECHA_EGRESO
             End Get
         End Property
 
@@ -2788,28 +2738,25 @@ Partial Public Class DataSetSJ_Listados_comparacion_periodos
             MyBase.Columns.Add(Me.columnLEGAJO)
             Me.columnNOMBRE = New Global.System.Data.DataColumn("NOMBRE", GetType(String), Nothing, Global.System.Data.MappingType.Element)
             MyBase.Columns.Add(Me.columnNOMBRE)
-            Me.columnCUIL = New Global.System.Data.DataColumn("CUIL", GetType(String), Nothing, Global.System.Data.MappingType.Element)
-            MyBase.Columns.Add(Me.columnCUIL)
             Me.columnDESCRIPCION_CATEGORIA = New Global.System.Data.DataColumn("DESCRIPCION_CATEGORIA", GetType(String), Nothing, Global.System.Data.MappingType.Element)
             MyBase.Columns.Add(Me.columnDESCRIPCION_CATEGORIA)
             Me.columnDESCRIPCION_CATEGORIA.Caption = "DESCRIPCION CATEGORIA"
-            Me.columnDESCRIPCION_AREA = New Global.System.Data.DataColumn("DESCRIPCION_AREA", GetType(String), Nothing, Global.System.Data.MappingType.Element)
-            MyBase.Columns.Add(Me.columnDESCRIPCION_AREA)
-            Me.columnDESCRIPCION_AREA.Caption = "DESCRIPCION AREA"
-            Me.columnBASICO = New Global.System.Data.DataColumn("BASICO", GetType(Decimal), Nothing, Global.System.Data.MappingType.Element)
-            MyBase.Columns.Add(Me.columnBASICO)
-            Me.columnNETO = New Global.System.Data.DataColumn("NETO", GetType(Decimal), Nothing, Global.System.Data.MappingType.Element)
-            MyBase.Columns.Add(Me.columnNETO)
+            Me.columnDESCRIPCION_SITUACION = New Global.System.Data.DataColumn("DESCRIPCION_SITUACION", GetType(String), Nothing, Global.System.Data.MappingType.Element)
+            MyBase.Columns.Add(Me.columnDESCRIPCION_SITUACION)
+            Me.columnDESCRIPCION_SITUACION.Caption = "DESCRIPCION SITUACION"
+            Me.columnFECHA_INGRESO = New Global.System.Data.DataColumn("FECHA_INGRESO", GetType(Date), Nothing, Global.System.Data.MappingType.Element)
+            MyBase.Columns.Add(Me.columnFECHA_INGRESO)
+            Me.columnFECHA_EGRESO = New Global.System.Data.DataColumn("FECHA_EGRESO", GetType(Date), Nothing, Global.System.Data.MappingType.Element)
+            MyBase.Columns.Add(Me.columnFECHA_EGRESO)
         End Sub
 
         Friend Sub InitVars()
             Me.columnLEGAJO = MyBase.Columns("LEGAJO")
             Me.columnNOMBRE = MyBase.Columns("NOMBRE")
-            Me.columnCUIL = MyBase.Columns("CUIL")
             Me.columnDESCRIPCION_CATEGORIA = MyBase.Columns("DESCRIPCION_CATEGORIA")
-            Me.columnDESCRIPCION_AREA = MyBase.Columns("DESCRIPCION_AREA")
-            Me.columnBASICO = MyBase.Columns("BASICO")
-            Me.columnNETO = MyBase.Columns("NETO")
+            Me.columnDESCRIPCION_SITUACION = MyBase.Columns("DESCRIPCION_SITUACION")
+            Me.columnFECHA_INGRESO = MyBase.Columns("FECHA_INGRESO")
+            Me.columnFECHA_EGRESO = MyBase.Columns("FECHA_EGRESO")
         End Sub
 
         Public Overrides Function Clone() As Global.System.Data.DataTable
@@ -2892,19 +2839,6 @@ Partial Public Class DataSetSJ_Listados_comparacion_periodos
             End Set
         End Property
 
-        Public Property CUIL() As String
-            Get
-                Try
-                    Return CType(Me(Me.tableMODIFICACIONES_PADRON1.CUILColumn), String)
-                Catch e As Global.System.InvalidCastException
-                    Throw New Global.System.Data.StrongTypingException("El valor de la columna 'CUIL' de la tabla 'MODIFICACIONES_PADRON1' es DBNull.", e)
-                End Try
-            End Get
-            Set
-                Me(Me.tableMODIFICACIONES_PADRON1.CUILColumn) = value
-            End Set
-        End Property
-
         Public Property DESCRIPCION_CATEGORIA() As String
             Get
                 Try
@@ -2918,42 +2852,42 @@ Partial Public Class DataSetSJ_Listados_comparacion_periodos
             End Set
         End Property
 
-        Public Property DESCRIPCION_AREA() As String
+        Public Property DESCRIPCION_SITUACION() As String
             Get
                 Try
-                    Return CType(Me(Me.tableMODIFICACIONES_PADRON1.DESCRIPCION_AREAColumn), String)
+                    Return CType(Me(Me.tableMODIFICACIONES_PADRON1.DESCRIPCION_SITUACIONColumn), String)
                 Catch e As Global.System.InvalidCastException
-                    Throw New Global.System.Data.StrongTypingException("El valor de la columna 'DESCRIPCION_AREA' de la tabla 'MODIFICACIONES_PADRON1' es DBNull.", e)
+                    Throw New Global.System.Data.StrongTypingException("El valor de la columna 'DESCRIPCION_SITUACION' de la tabla 'MODIFICACIONES_PADRON1' es DBNull.", e)
                 End Try
             End Get
             Set
-                Me(Me.tableMODIFICACIONES_PADRON1.DESCRIPCION_AREAColumn) = value
+                Me(Me.tableMODIFICACIONES_PADRON1.DESCRIPCION_SITUACIONColumn) = value
             End Set
         End Property
 
-        Public Property BASICO() As Decimal
+        Public Property FECHA_INGRESO() As Date
             Get
                 Try
-                    Return CType(Me(Me.tableMODIFICACIONES_PADRON1.BASICOColumn), Decimal)
+                    Return CType(Me(Me.tableMODIFICACIONES_PADRON1.FECHA_INGRESOColumn), Date)
                 Catch e As Global.System.InvalidCastException
-                    Throw New Global.System.Data.StrongTypingException("El valor de la columna 'BASICO' de la tabla 'MODIFICACIONES_PADRON1' es DBNull.", e)
+                    Throw New Global.System.Data.StrongTypingException("El valor de la columna 'FECHA_INGRESO' de la tabla 'MODIFICACIONES_PADRON1' es DBNull.", e)
                 End Try
             End Get
             Set
-                Me(Me.tableMODIFICACIONES_PADRON1.BASICOColumn) = value
+                Me(Me.tableMODIFICACIONES_PADRON1.FECHA_INGRESOColumn) = value
             End Set
         End Property
 
-        Public Property NETO() As Decimal
+        Public Property FECHA_EGRESO() As Date
             Get
                 Try
-                    Return CType(Me(Me.tableMODIFICACIONES_PADRON1.NETOColumn), Decimal)
+                    Return CType(Me(Me.tableMODIFICACIONES_PADRON1.FECHA_EGRESOColumn), Date)
                 Catch e As Global.System.InvalidCastException
-                    Throw New Global.System.Data.StrongTypingException("El valor de la columna 'NETO' de la tabla 'MODIFICACIONES_PADRON1' es DBNull.", e)
+                    Throw New Global.System.Data.StrongTypingException("El valor de la columna 'FECHA_EGRESO' de la tabla 'MODIFICACIONES_PADRON1' es DBNull.", e)
                 End Try
             End Get
             Set
-                Me(Me.tableMODIFICACIONES_PADRON1.NETOColumn) = value
+                Me(Me.tableMODIFICACIONES_PADRON1.FECHA_EGRESOColumn) = value
             End Set
         End Property
 

@@ -163,15 +163,15 @@ Partial Public Class DataSetSJ_Listados_movimientos_ddjj_uocra
             MyBase.Columns.Add(Me.columnBRUTO_FCL)
             Me.columnFECHA_INGRESO = New Global.System.Data.DataColumn("FECHA_INGRESO", GetType(Date), Nothing, Global.System.Data.MappingType.Element)
             MyBase.Columns.Add(Me.columnFECHA_INGRESO)
-            Me.columnFECHA_EGRESO = New Global.System.Data.DataColumn("FECHA_EGRESO", GetType(Date), Nothing, Global.System.Data.MappingType.Element)
+            Me.columnFECHA_EGRESO = New Global.System.Data.DataColumn("FECHA_EGRESO", GetType(Object), Nothing, Global.System.Data.MappingType.Element)
             MyBase.Columns.Add(Me.columnFECHA_EGRESO)
             Me.columnCP = New Global.System.Data.DataColumn("CP", GetType(String), Nothing, Global.System.Data.MappingType.Element)
             MyBase.Columns.Add(Me.columnCP)
-            Me.columnUOCRA_CONVENIO = New Global.System.Data.DataColumn("UOCRA_CONVENIO", GetType(String), Nothing, Global.System.Data.MappingType.Element)
+            Me.columnUOCRA_CONVENIO = New Global.System.Data.DataColumn("UOCRA_CONVENIO", GetType(Integer), Nothing, Global.System.Data.MappingType.Element)
             MyBase.Columns.Add(Me.columnUOCRA_CONVENIO)
-            Me.columnUOCRA_CATEGORIA = New Global.System.Data.DataColumn("UOCRA_CATEGORIA", GetType(String), Nothing, Global.System.Data.MappingType.Element)
+            Me.columnUOCRA_CATEGORIA = New Global.System.Data.DataColumn("UOCRA_CATEGORIA", GetType(Integer), Nothing, Global.System.Data.MappingType.Element)
             MyBase.Columns.Add(Me.columnUOCRA_CATEGORIA)
-            Me.columnUOCRA_ADMIN_PUBLICA = New Global.System.Data.DataColumn("UOCRA_ADMIN_PUBLICA", GetType(String), Nothing, Global.System.Data.MappingType.Element)
+            Me.columnUOCRA_ADMIN_PUBLICA = New Global.System.Data.DataColumn("UOCRA_ADMIN_PUBLICA", GetType(Boolean), Nothing, Global.System.Data.MappingType.Element)
             MyBase.Columns.Add(Me.columnUOCRA_ADMIN_PUBLICA)
         End Sub
 
@@ -349,10 +349,10 @@ Partial Public Class DataSetSJ_Listados_movimientos_ddjj_uocra
             End Set
         End Property
 
-        Public Property FECHA_EGRESO() As Date
+        Public Property FECHA_EGRESO() As Object
             Get
                 Try
-                    Return CType(Me(Me.tableDDJJ_UOCRA.FECHA_EGRESOColumn), Date)
+                    Return CType(Me(Me.tableDDJJ_UOCRA.FECHA_EGRESOColumn), Object)
                 Catch e As Global.System.InvalidCastException
                     Throw New Global.System.Data.StrongTypingException("El valor de la columna 'FECHA_EGRESO' de la tabla 'DDJJ_UOCRA' es DBNull.", e)
                 End Try
@@ -375,10 +375,10 @@ Partial Public Class DataSetSJ_Listados_movimientos_ddjj_uocra
             End Set
         End Property
 
-        Public Property UOCRA_CONVENIO() As String
+        Public Property UOCRA_CONVENIO() As Integer
             Get
                 Try
-                    Return CType(Me(Me.tableDDJJ_UOCRA.UOCRA_CONVENIOColumn), String)
+                    Return CType(Me(Me.tableDDJJ_UOCRA.UOCRA_CONVENIOColumn), Integer)
                 Catch e As Global.System.InvalidCastException
                     Throw New Global.System.Data.StrongTypingException("El valor de la columna 'UOCRA_CONVENIO' de la tabla 'DDJJ_UOCRA' es DBNull.", e)
                 End Try
@@ -388,10 +388,10 @@ Partial Public Class DataSetSJ_Listados_movimientos_ddjj_uocra
             End Set
         End Property
 
-        Public Property UOCRA_CATEGORIA() As String
+        Public Property UOCRA_CATEGORIA() As Integer
             Get
                 Try
-                    Return CType(Me(Me.tableDDJJ_UOCRA.UOCRA_CATEGORIAColumn), String)
+                    Return CType(Me(Me.tableDDJJ_UOCRA.UOCRA_CATEGORIAColumn), Integer)
                 Catch e As Global.System.InvalidCastException
                     Throw New Global.System.Data.StrongTypingException("El valor de la columna 'UOCRA_CATEGORIA' de la tabla 'DDJJ_UOCRA' es DBNull.", e)
                 End Try
@@ -401,10 +401,10 @@ Partial Public Class DataSetSJ_Listados_movimientos_ddjj_uocra
             End Set
         End Property
 
-        Public Property UOCRA_ADMIN_PUBLICA() As String
+        Public Property UOCRA_ADMIN_PUBLICA() As Boolean
             Get
                 Try
-                    Return CType(Me(Me.tableDDJJ_UOCRA.UOCRA_ADMIN_PUBLICAColumn), String)
+                    Return CType(Me(Me.tableDDJJ_UOCRA.UOCRA_ADMIN_PUBLICAColumn), Boolean)
                 Catch e As Global.System.InvalidCastException
                     Throw New Global.System.Data.StrongTypingException("El valor de la columna 'UOCRA_ADMIN_PUBLICA' de la tabla 'DDJJ_UOCRA' es DBNull.", e)
                 End Try

@@ -236,37 +236,37 @@ Partial Public Class DataSetSJ_Listados_movimientos_sicore
             MyBase.Columns.Add(Me.columnGRID_IMPORTE_RETENCION)
             Me.columnGRID_FECHA = New Global.System.Data.DataColumn("GRID_FECHA", GetType(Date), Nothing, Global.System.Data.MappingType.Element)
             MyBase.Columns.Add(Me.columnGRID_FECHA)
-            Me.columnGRID_NUMERO_RECIBO = New Global.System.Data.DataColumn("GRID_NUMERO_RECIBO", GetType(String), Nothing, Global.System.Data.MappingType.Element)
+            Me.columnGRID_NUMERO_RECIBO = New Global.System.Data.DataColumn("GRID_NUMERO_RECIBO", GetType(Long), Nothing, Global.System.Data.MappingType.Element)
             MyBase.Columns.Add(Me.columnGRID_NUMERO_RECIBO)
-            Me.columnCODIGO_COMPROBANTE = New Global.System.Data.DataColumn("CODIGO_COMPROBANTE", GetType(String), Nothing, Global.System.Data.MappingType.Element)
+            Me.columnCODIGO_COMPROBANTE = New Global.System.Data.DataColumn("CODIGO_COMPROBANTE", GetType(Short), Nothing, Global.System.Data.MappingType.Element)
             MyBase.Columns.Add(Me.columnCODIGO_COMPROBANTE)
-            Me.columnFECHA_EMISION_COMPROBANTE = New Global.System.Data.DataColumn("FECHA_EMISION_COMPROBANTE", GetType(String), Nothing, Global.System.Data.MappingType.Element)
+            Me.columnFECHA_EMISION_COMPROBANTE = New Global.System.Data.DataColumn("FECHA_EMISION_COMPROBANTE", GetType(Date), Nothing, Global.System.Data.MappingType.Element)
             MyBase.Columns.Add(Me.columnFECHA_EMISION_COMPROBANTE)
-            Me.columnNUMERO_COMPROBANTE = New Global.System.Data.DataColumn("NUMERO_COMPROBANTE", GetType(String), Nothing, Global.System.Data.MappingType.Element)
+            Me.columnNUMERO_COMPROBANTE = New Global.System.Data.DataColumn("NUMERO_COMPROBANTE", GetType(Long), Nothing, Global.System.Data.MappingType.Element)
             MyBase.Columns.Add(Me.columnNUMERO_COMPROBANTE)
-            Me.columnIMPORTE_COMPROBANTE = New Global.System.Data.DataColumn("IMPORTE_COMPROBANTE", GetType(String), Nothing, Global.System.Data.MappingType.Element)
+            Me.columnIMPORTE_COMPROBANTE = New Global.System.Data.DataColumn("IMPORTE_COMPROBANTE", GetType(Decimal), Nothing, Global.System.Data.MappingType.Element)
             MyBase.Columns.Add(Me.columnIMPORTE_COMPROBANTE)
-            Me.columnCODIGO_IMPUESTO = New Global.System.Data.DataColumn("CODIGO_IMPUESTO", GetType(String), Nothing, Global.System.Data.MappingType.Element)
+            Me.columnCODIGO_IMPUESTO = New Global.System.Data.DataColumn("CODIGO_IMPUESTO", GetType(Short), Nothing, Global.System.Data.MappingType.Element)
             MyBase.Columns.Add(Me.columnCODIGO_IMPUESTO)
-            Me.columnCODIGO_REGIMEN = New Global.System.Data.DataColumn("CODIGO_REGIMEN", GetType(String), Nothing, Global.System.Data.MappingType.Element)
+            Me.columnCODIGO_REGIMEN = New Global.System.Data.DataColumn("CODIGO_REGIMEN", GetType(Short), Nothing, Global.System.Data.MappingType.Element)
             MyBase.Columns.Add(Me.columnCODIGO_REGIMEN)
-            Me.columnCODIGO_OPERACION = New Global.System.Data.DataColumn("CODIGO_OPERACION", GetType(String), Nothing, Global.System.Data.MappingType.Element)
+            Me.columnCODIGO_OPERACION = New Global.System.Data.DataColumn("CODIGO_OPERACION", GetType(Short), Nothing, Global.System.Data.MappingType.Element)
             MyBase.Columns.Add(Me.columnCODIGO_OPERACION)
-            Me.columnBASE_CALCULO = New Global.System.Data.DataColumn("BASE_CALCULO", GetType(String), Nothing, Global.System.Data.MappingType.Element)
+            Me.columnBASE_CALCULO = New Global.System.Data.DataColumn("BASE_CALCULO", GetType(Decimal), Nothing, Global.System.Data.MappingType.Element)
             MyBase.Columns.Add(Me.columnBASE_CALCULO)
-            Me.columnFECHA_EMISION_RETENCION = New Global.System.Data.DataColumn("FECHA_EMISION_RETENCION", GetType(String), Nothing, Global.System.Data.MappingType.Element)
+            Me.columnFECHA_EMISION_RETENCION = New Global.System.Data.DataColumn("FECHA_EMISION_RETENCION", GetType(Date), Nothing, Global.System.Data.MappingType.Element)
             MyBase.Columns.Add(Me.columnFECHA_EMISION_RETENCION)
-            Me.columnCODIGO_CONDICION = New Global.System.Data.DataColumn("CODIGO_CONDICION", GetType(String), Nothing, Global.System.Data.MappingType.Element)
+            Me.columnCODIGO_CONDICION = New Global.System.Data.DataColumn("CODIGO_CONDICION", GetType(Short), Nothing, Global.System.Data.MappingType.Element)
             MyBase.Columns.Add(Me.columnCODIGO_CONDICION)
             Me.columnRETENCION_SUSPENDIDOS = New Global.System.Data.DataColumn("RETENCION_SUSPENDIDOS", GetType(String), Nothing, Global.System.Data.MappingType.Element)
             MyBase.Columns.Add(Me.columnRETENCION_SUSPENDIDOS)
-            Me.columnIMPORTE_RETENCION = New Global.System.Data.DataColumn("IMPORTE_RETENCION", GetType(String), Nothing, Global.System.Data.MappingType.Element)
+            Me.columnIMPORTE_RETENCION = New Global.System.Data.DataColumn("IMPORTE_RETENCION", GetType(Decimal), Nothing, Global.System.Data.MappingType.Element)
             MyBase.Columns.Add(Me.columnIMPORTE_RETENCION)
-            Me.columnPORCENTAJE_EXCLUSION = New Global.System.Data.DataColumn("PORCENTAJE_EXCLUSION", GetType(String), Nothing, Global.System.Data.MappingType.Element)
+            Me.columnPORCENTAJE_EXCLUSION = New Global.System.Data.DataColumn("PORCENTAJE_EXCLUSION", GetType(Decimal), Nothing, Global.System.Data.MappingType.Element)
             MyBase.Columns.Add(Me.columnPORCENTAJE_EXCLUSION)
             Me.columnFECHA_BOLETIN = New Global.System.Data.DataColumn("FECHA_BOLETIN", GetType(String), Nothing, Global.System.Data.MappingType.Element)
             MyBase.Columns.Add(Me.columnFECHA_BOLETIN)
-            Me.columnTIPO_DOCUMENTO = New Global.System.Data.DataColumn("TIPO_DOCUMENTO", GetType(String), Nothing, Global.System.Data.MappingType.Element)
+            Me.columnTIPO_DOCUMENTO = New Global.System.Data.DataColumn("TIPO_DOCUMENTO", GetType(Short), Nothing, Global.System.Data.MappingType.Element)
             MyBase.Columns.Add(Me.columnTIPO_DOCUMENTO)
             Me.columnNUMERO_DOCUMENTO = New Global.System.Data.DataColumn("NUMERO_DOCUMENTO", GetType(String), Nothing, Global.System.Data.MappingType.Element)
             MyBase.Columns.Add(Me.columnNUMERO_DOCUMENTO)
@@ -433,10 +433,10 @@ Partial Public Class DataSetSJ_Listados_movimientos_sicore
             End Set
         End Property
 
-        Public Property GRID_NUMERO_RECIBO() As String
+        Public Property GRID_NUMERO_RECIBO() As Long
             Get
                 Try
-                    Return CType(Me(Me.tableSICORE.GRID_NUMERO_RECIBOColumn), String)
+                    Return CType(Me(Me.tableSICORE.GRID_NUMERO_RECIBOColumn), Long)
                 Catch e As Global.System.InvalidCastException
                     Throw New Global.System.Data.StrongTypingException("El valor de la columna 'GRID_NUMERO_RECIBO' de la tabla 'SICORE' es DBNull.", e)
                 End Try
@@ -446,10 +446,10 @@ Partial Public Class DataSetSJ_Listados_movimientos_sicore
             End Set
         End Property
 
-        Public Property CODIGO_COMPROBANTE() As String
+        Public Property CODIGO_COMPROBANTE() As Short
             Get
                 Try
-                    Return CType(Me(Me.tableSICORE.CODIGO_COMPROBANTEColumn), String)
+                    Return CType(Me(Me.tableSICORE.CODIGO_COMPROBANTEColumn), Short)
                 Catch e As Global.System.InvalidCastException
                     Throw New Global.System.Data.StrongTypingException("El valor de la columna 'CODIGO_COMPROBANTE' de la tabla 'SICORE' es DBNull.", e)
                 End Try
@@ -459,10 +459,10 @@ Partial Public Class DataSetSJ_Listados_movimientos_sicore
             End Set
         End Property
 
-        Public Property FECHA_EMISION_COMPROBANTE() As String
+        Public Property FECHA_EMISION_COMPROBANTE() As Date
             Get
                 Try
-                    Return CType(Me(Me.tableSICORE.FECHA_EMISION_COMPROBANTEColumn), String)
+                    Return CType(Me(Me.tableSICORE.FECHA_EMISION_COMPROBANTEColumn), Date)
                 Catch e As Global.System.InvalidCastException
                     Throw New Global.System.Data.StrongTypingException("El valor de la columna 'FECHA_EMISION_COMPROBANTE' de la tabla 'SICORE' es DBNull.", e)
                 End Try
@@ -472,10 +472,10 @@ Partial Public Class DataSetSJ_Listados_movimientos_sicore
             End Set
         End Property
 
-        Public Property NUMERO_COMPROBANTE() As String
+        Public Property NUMERO_COMPROBANTE() As Long
             Get
                 Try
-                    Return CType(Me(Me.tableSICORE.NUMERO_COMPROBANTEColumn), String)
+                    Return CType(Me(Me.tableSICORE.NUMERO_COMPROBANTEColumn), Long)
                 Catch e As Global.System.InvalidCastException
                     Throw New Global.System.Data.StrongTypingException("El valor de la columna 'NUMERO_COMPROBANTE' de la tabla 'SICORE' es DBNull.", e)
                 End Try
@@ -485,10 +485,10 @@ Partial Public Class DataSetSJ_Listados_movimientos_sicore
             End Set
         End Property
 
-        Public Property IMPORTE_COMPROBANTE() As String
+        Public Property IMPORTE_COMPROBANTE() As Decimal
             Get
                 Try
-                    Return CType(Me(Me.tableSICORE.IMPORTE_COMPROBANTEColumn), String)
+                    Return CType(Me(Me.tableSICORE.IMPORTE_COMPROBANTEColumn), Decimal)
                 Catch e As Global.System.InvalidCastException
                     Throw New Global.System.Data.StrongTypingException("El valor de la columna 'IMPORTE_COMPROBANTE' de la tabla 'SICORE' es DBNull.", e)
                 End Try
@@ -498,10 +498,10 @@ Partial Public Class DataSetSJ_Listados_movimientos_sicore
             End Set
         End Property
 
-        Public Property CODIGO_IMPUESTO() As String
+        Public Property CODIGO_IMPUESTO() As Short
             Get
                 Try
-                    Return CType(Me(Me.tableSICORE.CODIGO_IMPUESTOColumn), String)
+                    Return CType(Me(Me.tableSICORE.CODIGO_IMPUESTOColumn), Short)
                 Catch e As Global.System.InvalidCastException
                     Throw New Global.System.Data.StrongTypingException("El valor de la columna 'CODIGO_IMPUESTO' de la tabla 'SICORE' es DBNull.", e)
                 End Try
@@ -511,10 +511,10 @@ Partial Public Class DataSetSJ_Listados_movimientos_sicore
             End Set
         End Property
 
-        Public Property CODIGO_REGIMEN() As String
+        Public Property CODIGO_REGIMEN() As Short
             Get
                 Try
-                    Return CType(Me(Me.tableSICORE.CODIGO_REGIMENColumn), String)
+                    Return CType(Me(Me.tableSICORE.CODIGO_REGIMENColumn), Short)
                 Catch e As Global.System.InvalidCastException
                     Throw New Global.System.Data.StrongTypingException("El valor de la columna 'CODIGO_REGIMEN' de la tabla 'SICORE' es DBNull.", e)
                 End Try
@@ -524,10 +524,10 @@ Partial Public Class DataSetSJ_Listados_movimientos_sicore
             End Set
         End Property
 
-        Public Property CODIGO_OPERACION() As String
+        Public Property CODIGO_OPERACION() As Short
             Get
                 Try
-                    Return CType(Me(Me.tableSICORE.CODIGO_OPERACIONColumn), String)
+                    Return CType(Me(Me.tableSICORE.CODIGO_OPERACIONColumn), Short)
                 Catch e As Global.System.InvalidCastException
                     Throw New Global.System.Data.StrongTypingException("El valor de la columna 'CODIGO_OPERACION' de la tabla 'SICORE' es DBNull.", e)
                 End Try
@@ -537,10 +537,10 @@ Partial Public Class DataSetSJ_Listados_movimientos_sicore
             End Set
         End Property
 
-        Public Property BASE_CALCULO() As String
+        Public Property BASE_CALCULO() As Decimal
             Get
                 Try
-                    Return CType(Me(Me.tableSICORE.BASE_CALCULOColumn), String)
+                    Return CType(Me(Me.tableSICORE.BASE_CALCULOColumn), Decimal)
                 Catch e As Global.System.InvalidCastException
                     Throw New Global.System.Data.StrongTypingException("El valor de la columna 'BASE_CALCULO' de la tabla 'SICORE' es DBNull.", e)
                 End Try
@@ -550,10 +550,10 @@ Partial Public Class DataSetSJ_Listados_movimientos_sicore
             End Set
         End Property
 
-        Public Property FECHA_EMISION_RETENCION() As String
+        Public Property FECHA_EMISION_RETENCION() As Date
             Get
                 Try
-                    Return CType(Me(Me.tableSICORE.FECHA_EMISION_RETENCIONColumn), String)
+                    Return CType(Me(Me.tableSICORE.FECHA_EMISION_RETENCIONColumn), Date)
                 Catch e As Global.System.InvalidCastException
                     Throw New Global.System.Data.StrongTypingException("El valor de la columna 'FECHA_EMISION_RETENCION' de la tabla 'SICORE' es DBNull.", e)
                 End Try
@@ -563,10 +563,10 @@ Partial Public Class DataSetSJ_Listados_movimientos_sicore
             End Set
         End Property
 
-        Public Property CODIGO_CONDICION() As String
+        Public Property CODIGO_CONDICION() As Short
             Get
                 Try
-                    Return CType(Me(Me.tableSICORE.CODIGO_CONDICIONColumn), String)
+                    Return CType(Me(Me.tableSICORE.CODIGO_CONDICIONColumn), Short)
                 Catch e As Global.System.InvalidCastException
                     Throw New Global.System.Data.StrongTypingException("El valor de la columna 'CODIGO_CONDICION' de la tabla 'SICORE' es DBNull.", e)
                 End Try
@@ -589,10 +589,10 @@ Partial Public Class DataSetSJ_Listados_movimientos_sicore
             End Set
         End Property
 
-        Public Property IMPORTE_RETENCION() As String
+        Public Property IMPORTE_RETENCION() As Decimal
             Get
                 Try
-                    Return CType(Me(Me.tableSICORE.IMPORTE_RETENCIONColumn), String)
+                    Return CType(Me(Me.tableSICORE.IMPORTE_RETENCIONColumn), Decimal)
                 Catch e As Global.System.InvalidCastException
                     Throw New Global.System.Data.StrongTypingException("El valor de la columna 'IMPORTE_RETENCION' de la tabla 'SICORE' es DBNull.", e)
                 End Try
@@ -602,10 +602,10 @@ Partial Public Class DataSetSJ_Listados_movimientos_sicore
             End Set
         End Property
 
-        Public Property PORCENTAJE_EXCLUSION() As String
+        Public Property PORCENTAJE_EXCLUSION() As Decimal
             Get
                 Try
-                    Return CType(Me(Me.tableSICORE.PORCENTAJE_EXCLUSIONColumn), String)
+                    Return CType(Me(Me.tableSICORE.PORCENTAJE_EXCLUSIONColumn), Decimal)
                 Catch e As Global.System.InvalidCastException
                     Throw New Global.System.Data.StrongTypingException("El valor de la columna 'PORCENTAJE_EXCLUSION' de la tabla 'SICORE' es DBNull.", e)
                 End Try
@@ -628,10 +628,10 @@ Partial Public Class DataSetSJ_Listados_movimientos_sicore
             End Set
         End Property
 
-        Public Property TIPO_DOCUMENTO() As String
+        Public Property TIPO_DOCUMENTO() As Short
             Get
                 Try
-                    Return CType(Me(Me.tableSICORE.TIPO_DOCUMENTOColumn), String)
+                    Return CType(Me(Me.tableSICORE.TIPO_DOCUMENTOColumn), Short)
                 Catch e As Global.System.InvalidCastException
                     Throw New Global.System.Data.StrongTypingException("El valor de la columna 'TIPO_DOCUMENTO' de la tabla 'SICORE' es DBNull.", e)
                 End Try
