@@ -1,6 +1,7 @@
 ' Part of the SQL Server stand-in (stubs/SqlServer): reads the typed values of RPC parameters and hands
 ' them to PostgreSQL as text of unspecified type, so that PostgreSQL infers each type from its context
-' as SQL Server converts implicitly (a string compared with a number, 'yyyyMMdd' with a date, bit 1/0).
+' as SQL Server converts implicitly (a string compared with a number, 'yyyyMMdd' with a date, bit 1/0);
+' fractional numbers go as numeric or double.
 Imports System.Globalization
 Imports System.Numerics
 
@@ -195,17 +196,16 @@ Module Parametros
       p.Value = DBNull.Value
       Return p
     End If
+    ' Fractional numbers go typed, so that an int column compared with one is widened as SQL Server does.
+    If TypeOf v Is Decimal Then
+      Return New NpgsqlParameter With {.NpgsqlDbType = NpgsqlTypes.NpgsqlDbType.Numeric, .Value = v}
+    ElseIf TypeOf v Is Double OrElse TypeOf v Is Single Then
+      Return New NpgsqlParameter With {.NpgsqlDbType = NpgsqlTypes.NpgsqlDbType.Double, .Value = Convert.ToDouble(v)}
+    End If
     Dim s As String
     Select Case True
       Case TypeOf v Is Boolean
         s = If(CBool(v), "1", "0")
-      Case TypeOf v Is Decimal
-        Dim d = CDec(v)
-        s = If(d = Decimal.Truncate(d), Decimal.Truncate(d).ToString(Inv), d.ToString(Inv))
-      Case TypeOf v Is Double
-        s = CDbl(v).ToString("R", Inv)
-      Case TypeOf v Is Single
-        s = CSng(v).ToString("R", Inv)
       Case TypeOf v Is DateTime
         s = CDate(v).ToString("yyyy-MM-dd HH:mm:ss.fff", Inv)
       Case TypeOf v Is Byte()
