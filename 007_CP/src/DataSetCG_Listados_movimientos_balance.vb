@@ -1,6 +1,6 @@
 ''' <summary>
-''' Trial balance rows, one per account (cBalance_sumas_y_saldos). ACTIVO to PATRIMONIO start at 0: each row sets only the
-''' column of its account type, and the totals add all five.
+''' Trial balance rows, one per account (cBalance_sumas_y_saldos). NIVEL and ACTIVO to PATRIMONIO start at 0: each row sets
+''' only the column of its account type, the totals add all five, and the totals row passes the level filter.
 ''' </summary>
 Partial Public Class DataSetCG_Listados_movimientos_balance
     Inherits DataSet
@@ -26,7 +26,7 @@ Partial Public Class DataSetCG_Listados_movimientos_balance
             Me.Columns.Add("CODIGO", GetType(String))
             Me.Columns.Add("DESCRIPCION", GetType(String))
             Me.Columns.Add("IMPUTABLE", GetType(Boolean))
-            Me.Columns.Add("NIVEL", GetType(Byte))
+            Me.Columns.Add("NIVEL", GetType(Byte)).DefaultValue = CByte(0)
             Me.Columns.Add("IMPORTE_DEBE", GetType(Decimal))
             Me.Columns.Add("IMPORTE_HABER", GetType(Decimal))
             Me.Columns.Add("CANTIDAD_ASIENTOS", GetType(Integer))
