@@ -174,13 +174,13 @@ Friend Class cBalance_sumas_y_saldos
                 da.SelectCommand.Parameters.AddWithValue("@REGISTRO_CUENTA", registro_cuenta)
 
                 da.SelectCommand.Parameters.AddWithValue("@EXCLUIR_ASIENTO_AJUSTES_X_INFLACION", PARAMETRO_EXCLUIR_AJUSTE_X_INFLACION)
-                da.SelectCommand.Parameters.AddWithValue("@TIPO_AJUSTE_POR_INFLACION", CG_TiposAsientoAutomaticoENUM.CG_Ajuste_por_inflacion)
+                da.SelectCommand.Parameters.AddWithValue("@TIPO_AJUSTE_POR_INFLACION", CG_TiposAsientoAutomaticoENUM.AjustePorInflacion)
 
                 da.SelectCommand.Parameters.AddWithValue("@EXCLUIR_ASIENTO_REFUNDICION", PARAMETRO_EXCLUIR_ASIENTO_REFUNDICION)
-                da.SelectCommand.Parameters.AddWithValue("@TIPO_REFUNDICION", CG_TiposAsientoAutomaticoENUM.CG_Refundicion)
+                da.SelectCommand.Parameters.AddWithValue("@TIPO_REFUNDICION", CG_TiposAsientoAutomaticoENUM.Refundicion)
 
                 da.SelectCommand.Parameters.AddWithValue("@INCLUIR_ASIENTO_CIERRE", PARAMETRO_INCLUIR_ASIENTO_CIERRE)
-                da.SelectCommand.Parameters.AddWithValue("@TIPO_CIERRE", CG_TiposAsientoAutomaticoENUM.CG_Cierre)
+                da.SelectCommand.Parameters.AddWithValue("@TIPO_CIERRE", CG_TiposAsientoAutomaticoENUM.Cierre)
 
                 da.Fill(tablaasientos)
             End Using
@@ -241,15 +241,15 @@ Friend Class cBalance_sumas_y_saldos
                 ' debit. For example, an asset with debe 300 and haber 500 shows -200. Types not
                 ' listed leave all five columns unset.
                 Select Case CType(dr("TIPO"), CG_TiposCuentaENUM)
-                    Case CG_TiposCuentaENUM.CG_Activo
+                    Case CG_TiposCuentaENUM.Activo
                         row.ACTIVO = debe - haber
-                    Case CG_TiposCuentaENUM.CG_Pasivo
+                    Case CG_TiposCuentaENUM.Pasivo
                         row.PASIVO = haber - debe
-                    Case CG_TiposCuentaENUM.CG_Ingreso
+                    Case CG_TiposCuentaENUM.Ingreso
                         row.INGRESO = haber - debe
-                    Case CG_TiposCuentaENUM.CG_Egreso
+                    Case CG_TiposCuentaENUM.Egreso
                         row.EGRESO = debe - haber
-                    Case CG_TiposCuentaENUM.CG_Patrimonio
+                    Case CG_TiposCuentaENUM.PatrimonioNeto
                         row.PATRIMONIO = haber - debe
                 End Select
 

@@ -140,7 +140,7 @@ Public Class frmCG_Archivos_cuentas_grabar
                         txtTipo_valor.SelectedValue = LECTOR("TIPO_VALOR")
                     Else
                         ' A null TIPO_VALOR is shown as Sin.
-                        txtTipo_valor.SelectedValue = mCG_TIPOS.CG_TiposValorCuentaENUM.Sin
+                        txtTipo_valor.SelectedValue = mCG_TIPOS.CG_TiposValorCuentaENUM.Nulo
                     End If
                     chkAjuste_automatico.Checked = CBool(LECTOR("AJUSTE_AUTOMATICO"))
                     If Not (REGISTRO_CUENTA_AJUSTE = Integer.MinValue) Then
@@ -275,7 +275,7 @@ Public Class frmCG_Archivos_cuentas_grabar
 
         End If
         ' An imputable account must have a real value type, not Sin.
-        If chkImputable.Checked AndAlso CByte(txtTipo_valor.SelectedValue) = mCG_TIPOS.CG_TiposValorCuentaENUM.Sin Then
+        If chkImputable.Checked AndAlso CByte(txtTipo_valor.SelectedValue) = mCG_TIPOS.CG_TiposValorCuentaENUM.Nulo Then
             MostrarError("Indique el tipo de valor.", "ARCHIVOS > CUENTAS > Grabar", "", Nothing)
             txtTipo_valor.Focus()
             Exit Sub
@@ -284,7 +284,7 @@ Public Class frmCG_Archivos_cuentas_grabar
         ' its adjustment account is cleared. Setting SelectedValue also runs
         ' txtTipo_valor_SelectedIndexChanged, which disables the adjustment controls.
         If Not chkImputable.Checked Then
-            txtTipo_valor.SelectedValue = mCG_TIPOS.CG_TiposValorCuentaENUM.Sin
+            txtTipo_valor.SelectedValue = mCG_TIPOS.CG_TiposValorCuentaENUM.Nulo
             txtCodigo_cuenta_ajuste.Text = ""
         End If
         ' The RECPAM checks for automatic adjustment run only when editing. A new account with the
@@ -358,7 +358,7 @@ Public Class frmCG_Archivos_cuentas_grabar
         If Not (txtTipo_valor.SelectedValue Is Nothing) Then
             Dim tipo_ As mCG_TIPOS.CG_TiposValorCuentaENUM = CByte(txtTipo_valor.SelectedValue)
             Select Case tipo_
-                Case mCG_TIPOS.CG_TiposValorCuentaENUM.Sin, mCG_TIPOS.CG_TiposValorCuentaENUM.TiposValorCuentasRubro
+                Case mCG_TIPOS.CG_TiposValorCuentaENUM.Nulo, mCG_TIPOS.CG_TiposValorCuentaENUM.TiposValorCuentasRubro
                     txtCodigo_cuenta_ajuste.Enabled = False
                     cmdBuscar_cuenta_ajuste.Enabled = False
                 Case mCG_TIPOS.CG_TiposValorCuentaENUM.CuenicoPositivo

@@ -35,7 +35,7 @@ Public Class frmCG_Movimientos_asientos_automaticos_apertura
             Using dbCMD As New SqlClient.SqlCommand("SELECT * FROM CG_ASIENTOS WHERE REGISTRO_CUIT = @REGISTRO_CUIT AND EJERCICIO = @EJERCICIO AND TIPO_AUTOMATICO = @TIPO_AUTOMATICO", dbCON)
                 dbCMD.Parameters.AddWithValue("@REGISTRO_CUIT", REGISTRO_CUIT)
                 dbCMD.Parameters.AddWithValue("@EJERCICIO", CG_EJERCICIO)
-                dbCMD.Parameters.AddWithValue("@TIPO_AUTOMATICO", mCG_TIPOS.CG_TiposAsientoAutomaticoENUM.ASIENTOS_DE_APERTURA)
+                dbCMD.Parameters.AddWithValue("@TIPO_AUTOMATICO", mCG_TIPOS.CG_TiposAsientoAutomaticoENUM.Apertura)
                 ' ExecuteScalar reads the first column of the first matching row; with no match it
                 ' returns Nothing, which converts to 0 and lets generation continue.
                 Dim n As Integer = dbCMD.ExecuteScalar()
@@ -110,7 +110,7 @@ Public Class frmCG_Movimientos_asientos_automaticos_apertura
         Using dbAdapter As New SqlClient.SqlDataAdapter(oCG_ASIENTOS.SQL(Integer.MinValue) & " WHERE EJERCICIO = @EJERCICIO AND TIPO_AUTOMATICO = @TIPO_AUTOMATICO", CADENA_CONEXION_SQLSERVER)
             dbAdapter.SelectCommand.Parameters.AddWithValue("@REGISTRO_CUIT", REGISTRO_CUIT)
             dbAdapter.SelectCommand.Parameters.AddWithValue("@EJERCICIO", CG_EJERCICIO)
-            dbAdapter.SelectCommand.Parameters.AddWithValue("@TIPO_AUTOMATICO", mCG_TIPOS.CG_TiposAsientoAutomaticoENUM.ASIENTOS_DE_APERTURA)
+            dbAdapter.SelectCommand.Parameters.AddWithValue("@TIPO_AUTOMATICO", mCG_TIPOS.CG_TiposAsientoAutomaticoENUM.Apertura)
             dbAdapter.Fill(dtREGISTROS)
         End Using
 

@@ -394,7 +394,7 @@ Public Class frmCG_Movimientos_asientos_grabar
                 PARAMETRO_REGISTRO = oCG_ASIENTOS.INSERT(ts, _
                                                          numero, _
                                                          fecha, txtDescripcion.Text(), _
-                                                         mCG_TIPOS.CG_TiposAsientoAutomaticoENUM.no, _
+                                                         mCG_TIPOS.CG_TiposAsientoAutomaticoENUM.Manual, _
                                                          fecha, _
                                                          dsCG_ASIENTOS)
             Else
@@ -402,7 +402,7 @@ Public Class frmCG_Movimientos_asientos_grabar
                                     PARAMETRO_REGISTRO, _
                                     numero, _
                                     fecha, txtDescripcion.Text(), _
-                                    mCG_TIPOS.CG_TiposAsientoAutomaticoENUM.no, _
+                                    mCG_TIPOS.CG_TiposAsientoAutomaticoENUM.Manual, _
                                     FECHA_ORIGEN, _
                                     dsCG_ASIENTOS)
             End If

@@ -23,11 +23,11 @@ Public Class frmCG_Movimientos_automaticos_iva_grabar
         x.SubItems.Add("Genera el asiento de Compras crédito la cuenta de proveedores.")
         x.SubItems.Add("")
         '
-        x = lv.Items.Add(CStr(mCG_TIPOS.CG_TiposAsientoAutomaticoENUM.RETENCIONES_SUFRIDAS), "", 0)
+        x = lv.Items.Add(CStr(mCG_TIPOS.CG_TiposAsientoAutomaticoENUM.RetencionesSufridas), "", 0)
         x.SubItems.Add("Retenciones sufridas.")
         x.SubItems.Add("")
         '
-        x = lv.Items.Add(CStr(mCG_TIPOS.CG_TiposAsientoAutomaticoENUM.RETENCIONES_PRACTICADAS), "", 0)
+        x = lv.Items.Add(CStr(mCG_TIPOS.CG_TiposAsientoAutomaticoENUM.RetencionesPracticadas), "", 0)
         x.SubItems.Add("Retenciones practicadas.")
         x.SubItems.Add("")
         '
@@ -114,30 +114,30 @@ Public Class frmCG_Movimientos_automaticos_iva_grabar
             End If
         End If
         '
-        If lv.Items.Item(CStr(mCG_TIPOS.CG_TiposAsientoAutomaticoENUM.RETENCIONES_SUFRIDAS)).Checked Then
+        If lv.Items.Item(CStr(mCG_TIPOS.CG_TiposAsientoAutomaticoENUM.RetencionesSufridas)).Checked Then
             bR = oCG_Movimientos_automaticos_iva.CalcularImputacionRetencionesSufridas()
             If bR Then
-                oCG_Movimientos_automaticos_iva.CalcularImputacionesResumidas(mCG_TIPOS.CG_TiposAsientoAutomaticoENUM.RETENCIONES_SUFRIDAS, _
+                oCG_Movimientos_automaticos_iva.CalcularImputacionesResumidas(mCG_TIPOS.CG_TiposAsientoAutomaticoENUM.RetencionesSufridas, _
                                                              "RETENCIOENS SUFRIDAS DEL PERIODO " & Me.txtPeriodo.Text)
 
-                lv.Items.Item(CStr(mCG_TIPOS.CG_TiposAsientoAutomaticoENUM.RETENCIONES_SUFRIDAS)).SubItems(2).Text = "√"
+                lv.Items.Item(CStr(mCG_TIPOS.CG_TiposAsientoAutomaticoENUM.RetencionesSufridas)).SubItems(2).Text = "√"
 
             Else
-                lv.Items.Item(CStr(mCG_TIPOS.CG_TiposAsientoAutomaticoENUM.RETENCIONES_SUFRIDAS)).SubItems(2).Text = "X - " & oCG_Movimientos_automaticos_iva.LAST_ERROR
+                lv.Items.Item(CStr(mCG_TIPOS.CG_TiposAsientoAutomaticoENUM.RetencionesSufridas)).SubItems(2).Text = "X - " & oCG_Movimientos_automaticos_iva.LAST_ERROR
 
             End If
         End If
         '
-        If lv.Items.Item(CStr(mCG_TIPOS.CG_TiposAsientoAutomaticoENUM.RETENCIONES_PRACTICADAS)).Checked Then
+        If lv.Items.Item(CStr(mCG_TIPOS.CG_TiposAsientoAutomaticoENUM.RetencionesPracticadas)).Checked Then
             bR = oCG_Movimientos_automaticos_iva.CalcularImputacionRetencionesPracticadas()
             If bR Then
-                oCG_Movimientos_automaticos_iva.CalcularImputacionesResumidas(mCG_TIPOS.CG_TiposAsientoAutomaticoENUM.RETENCIONES_PRACTICADAS, _
+                oCG_Movimientos_automaticos_iva.CalcularImputacionesResumidas(mCG_TIPOS.CG_TiposAsientoAutomaticoENUM.RetencionesPracticadas, _
                                                              "RETENCIOENS PRACTICADAS DEL PERIODO " & Me.txtPeriodo.Text)
 
-                lv.Items.Item(CStr(mCG_TIPOS.CG_TiposAsientoAutomaticoENUM.RETENCIONES_PRACTICADAS)).SubItems(2).Text = "√"
+                lv.Items.Item(CStr(mCG_TIPOS.CG_TiposAsientoAutomaticoENUM.RetencionesPracticadas)).SubItems(2).Text = "√"
 
             Else
-                lv.Items.Item(CStr(mCG_TIPOS.CG_TiposAsientoAutomaticoENUM.RETENCIONES_PRACTICADAS)).SubItems(2).Text = "X - " & oCG_Movimientos_automaticos_iva.LAST_ERROR
+                lv.Items.Item(CStr(mCG_TIPOS.CG_TiposAsientoAutomaticoENUM.RetencionesPracticadas)).SubItems(2).Text = "X - " & oCG_Movimientos_automaticos_iva.LAST_ERROR
 
             End If
         End If

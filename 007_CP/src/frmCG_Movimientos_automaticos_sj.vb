@@ -55,8 +55,8 @@ Partial Public Class frmCG_Movimientos_automaticos_sj
         Using da As New SqlClient.SqlDataAdapter(SQL, CADENA_CONEXION_SQLSERVER)
             da.SelectCommand.Parameters.AddWithValue("@REGISTRO_CUIT", REGISTRO_CUIT)
             da.SelectCommand.Parameters.AddWithValue("@EJERCICIO", CG_EJERCICIO)
-            da.SelectCommand.Parameters.AddWithValue("@TIPO_AUTOMATICO_SUELDOS", CG_TiposAsientoAutomaticoENUM.SUELDOS)
-            da.SelectCommand.Parameters.AddWithValue("@TIPO_AUTOMATICO_CONTRIBUCIONES", CG_TiposAsientoAutomaticoENUM.CONTRIBUCIONES)
+            da.SelectCommand.Parameters.AddWithValue("@TIPO_AUTOMATICO_SUELDOS", CG_TiposAsientoAutomaticoENUM.SueldosDevengados)
+            da.SelectCommand.Parameters.AddWithValue("@TIPO_AUTOMATICO_CONTRIBUCIONES", CG_TiposAsientoAutomaticoENUM.ContribucionesDevengadas)
 
             ' Fill adds to whatever rows are already there, so the table is emptied first to avoid
             ' keeping old rows.
@@ -108,8 +108,8 @@ Partial Public Class frmCG_Movimientos_automaticos_sj
                 Using da As New SqlClient.SqlDataAdapter(SQL, CADENA_CONEXION_SQLSERVER)
                     da.SelectCommand.Parameters.AddWithValue("@REGISTRO_CUIT", REGISTRO_CUIT)
                     da.SelectCommand.Parameters.AddWithValue("@EJERCICIO", CG_EJERCICIO)
-                    da.SelectCommand.Parameters.AddWithValue("@TIPO_AUTOMATICO_SUELDOS", CG_TiposAsientoAutomaticoENUM.SUELDOS)
-                    da.SelectCommand.Parameters.AddWithValue("@TIPO_AUTOMATICO_CONTRIBUCIONES", CG_TiposAsientoAutomaticoENUM.CONTRIBUCIONES)
+                    da.SelectCommand.Parameters.AddWithValue("@TIPO_AUTOMATICO_SUELDOS", CG_TiposAsientoAutomaticoENUM.SueldosDevengados)
+                    da.SelectCommand.Parameters.AddWithValue("@TIPO_AUTOMATICO_CONTRIBUCIONES", CG_TiposAsientoAutomaticoENUM.ContribucionesDevengadas)
 
                     dtREGISTROS.Rows.Clear()
                     da.Fill(dtREGISTROS)

@@ -56,7 +56,7 @@ Public Class oCG_MOVIMIENTOS_AUTOMATICOS_SJ
                 Dim drASIENTO As DataSetCG_Movimientos_automaticos_sj_grabar.ASIENTOSRow
                 drASIENTO = dsASIENTOS.ASIENTOS.NewASIENTOSRow
                 drASIENTO.NUMERO = NUMERO_ASIENTO
-                drASIENTO.TIPO_AUTOMATICO = mCG_TIPOS.CG_TiposAsientoAutomaticoENUM.SJ_Sueldos
+                drASIENTO.TIPO_AUTOMATICO = mCG_TIPOS.CG_TiposAsientoAutomaticoENUM.SueldosDevengados
                 drASIENTO.ANIO = ANIO
                 drASIENTO.MES = MES
                 ' Day 0 of the following month is the last day of MES. MES 2 gives the 28th or
@@ -92,7 +92,7 @@ Public Class oCG_MOVIMIENTOS_AUTOMATICOS_SJ
                     DA.SelectCommand.Parameters.AddWithValue("@REGISTRO_CUIT", REGISTRO_CUIT)
                     DA.SelectCommand.Parameters.AddWithValue("@ANIO", ANIO)
                     DA.SelectCommand.Parameters.AddWithValue("@MES", MES)
-                    DA.SelectCommand.Parameters.AddWithValue("@TIPO", mSJ_TIPOS.SJ_TiposConceptoENUM.SJ_TC_REMUNERATIVO)
+                    DA.SelectCommand.Parameters.AddWithValue("@TIPO", mSJ_TIPOS.SJ_TiposConceptoENUM.Remunerativo)
                     Dim DT As New DataTable
                     DA.Fill(DT)
                     For IND As Integer = 0 To DT.Rows.Count - 1
@@ -154,7 +154,7 @@ Public Class oCG_MOVIMIENTOS_AUTOMATICOS_SJ
                     DA.SelectCommand.Parameters.AddWithValue("@REGISTRO_CUIT", REGISTRO_CUIT)
                     DA.SelectCommand.Parameters.AddWithValue("@ANIO", ANIO)
                     DA.SelectCommand.Parameters.AddWithValue("@MES", MES)
-                    DA.SelectCommand.Parameters.AddWithValue("@TIPO", mSJ_TIPOS.SJ_TiposConceptoENUM.SJ_TC_NO_REMUNERATIVO)
+                    DA.SelectCommand.Parameters.AddWithValue("@TIPO", mSJ_TIPOS.SJ_TiposConceptoENUM.NoRemunerativo)
                     Dim DT As New DataTable
                     DA.Fill(DT)
                     For IND As Integer = 0 To DT.Rows.Count - 1
@@ -477,7 +477,7 @@ Public Class oCG_MOVIMIENTOS_AUTOMATICOS_SJ
                 Dim CODIGO_CUENTA_AJUSTE As String
                 ' The net account comes from the fixed mappings, not from a concept. It must pass
                 ' oCG_TABLA_CUENTAS.EXISTE, or no net line is added.
-                CODIGO_CUENTA_AJUSTE = oSJ_TABLA_IMPUTACIONES_CONTABLES_FIJAS.SELECT_CODIGO(mSJ_TIPOS.SJ_TiposImputacionContableFijosENUM.SJ_ICF_NETO)
+                CODIGO_CUENTA_AJUSTE = oSJ_TABLA_IMPUTACIONES_CONTABLES_FIJAS.SELECT_CODIGO(mSJ_TIPOS.SJ_TiposImputacionContableFijosENUM.Neto)
                 If Not oCG_TABLA_CUENTAS.EXISTE(CODIGO_CUENTA_AJUSTE) Then
                     LAST_ERROR = "Código de cuenta " & CODIGO_CUENTA_AJUSTE & " asignado para el importe NETO es inexistente."
                     Return False
@@ -588,7 +588,7 @@ Public Class oCG_MOVIMIENTOS_AUTOMATICOS_SJ
                 Dim drASIENTO As DataSetCG_Movimientos_automaticos_sj_grabar.ASIENTOSRow
                 drASIENTO = dsASIENTOS.ASIENTOS.NewASIENTOSRow
                 drASIENTO.NUMERO = NUMERO_ASIENTO
-                drASIENTO.TIPO_AUTOMATICO = mCG_TIPOS.CG_TiposAsientoAutomaticoENUM.SJ_Contribuciones
+                drASIENTO.TIPO_AUTOMATICO = mCG_TIPOS.CG_TiposAsientoAutomaticoENUM.ContribucionesDevengadas
                 drASIENTO.ANIO = ANIO
                 drASIENTO.MES = MES
                 drASIENTO.FECHA = DateSerial(ANIO, MES + 1, 0)
@@ -619,7 +619,7 @@ Public Class oCG_MOVIMIENTOS_AUTOMATICOS_SJ
                     DA.SelectCommand.Parameters.AddWithValue("@REGISTRO_CUIT", REGISTRO_CUIT)
                     DA.SelectCommand.Parameters.AddWithValue("@ANIO", ANIO)
                     DA.SelectCommand.Parameters.AddWithValue("@MES", MES)
-                    DA.SelectCommand.Parameters.AddWithValue("@TIPO", mSJ_TIPOS.SJ_TiposConceptoENUM.SJ_TC_CONTRIBUCIONES)
+                    DA.SelectCommand.Parameters.AddWithValue("@TIPO", mSJ_TIPOS.SJ_TiposConceptoENUM.Contribucion)
                     Dim DT As New DataTable
                     DA.Fill(DT)
                     For IND As Integer = 0 To DT.Rows.Count - 1
@@ -661,7 +661,7 @@ Public Class oCG_MOVIMIENTOS_AUTOMATICOS_SJ
                 Dim CODIGO_CUENTA_AJUSTE As String
                 ' The contributions-payable account comes from the fixed mappings and must pass
                 ' oCG_TABLA_CUENTAS.EXISTE before any line is posted to it.
-                CODIGO_CUENTA_AJUSTE = oSJ_TABLA_IMPUTACIONES_CONTABLES_FIJAS.SELECT_CODIGO(mSJ_TIPOS.SJ_TiposImputacionContableFijosENUM.SJ_ICF_CONTRIBUCIONES_A_PAGAR)
+                CODIGO_CUENTA_AJUSTE = oSJ_TABLA_IMPUTACIONES_CONTABLES_FIJAS.SELECT_CODIGO(mSJ_TIPOS.SJ_TiposImputacionContableFijosENUM.Contribuciones)
                 If Not oCG_TABLA_CUENTAS.EXISTE(CODIGO_CUENTA_AJUSTE) Then
                     LAST_ERROR = "Código de cuenta " & CODIGO_CUENTA_AJUSTE & " asignado para el crédito de  Contribucines a pagar es inexistente."
                     Return False

@@ -119,7 +119,7 @@ Public Class oCG_Movimientos_asientos_automaticos
             adp.SelectCommand.Parameters.AddWithValue("@EJERCICIO", CG_EJERCICIO)
             ' Only non-monetary accounts are adjusted here; the direct method works on monetary
             ' ones.
-            adp.SelectCommand.Parameters.AddWithValue("@TIPO_VALOR", mCG_TIPOS.CG_TiposValorCuentaENUM.NO_MONETARIO)
+            adp.SelectCommand.Parameters.AddWithValue("@TIPO_VALOR", mCG_TIPOS.CG_TiposValorCuentaENUM.Otros)
             adp.SelectCommand.Parameters.AddWithValue("@MES_INICIO", mes_inicio)
             adp.SelectCommand.Parameters.AddWithValue("@ANIO_INICIO", anio_inicio)
             adp.SelectCommand.Parameters.AddWithValue("@MES_CIERRE", mes_cierre)
@@ -140,7 +140,7 @@ Public Class oCG_Movimientos_asientos_automaticos
             ' dsASIENTOS was just recreated, so this number is always 1. It only links the lines
             ' to the header in memory and is replaced by the database number when saved.
             rASIENTO.NUMERO = dsASIENTOS.ASIENTOS.Rows.Count + 1
-            rASIENTO.TIPO_AUTOMATICO = mCG_TIPOS.CG_TiposAsientoAutomaticoENUM.ASIENTO_RESULTADO_AJUSTE
+            rASIENTO.TIPO_AUTOMATICO = mCG_TIPOS.CG_TiposAsientoAutomaticoENUM.AjustePorInflacion
             ' Day 0 of the following month is the last day of the closing month. Month 12 rolls to
             ' 13 and still yields 31 December of anio_cierre, and month 2 gives 28 or 29 as the
             ' year requires.
@@ -338,7 +338,7 @@ Public Class oCG_Movimientos_asientos_automaticos
             Dim rASIENTO As DataSetCG_Movimientos_automaticos_cierre.ASIENTOSRow
             rASIENTO = dsASIENTOS.ASIENTOS.NewASIENTOSRow
             rASIENTO.NUMERO = dsASIENTOS.ASIENTOS.Rows.Count + 1
-            rASIENTO.TIPO_AUTOMATICO = mCG_TIPOS.CG_TiposAsientoAutomaticoENUM.ASIENTO_RESULTADO_AJUSTE
+            rASIENTO.TIPO_AUTOMATICO = mCG_TIPOS.CG_TiposAsientoAutomaticoENUM.AjustePorInflacion
             rASIENTO.DESCRIPCION = "MÉTODO DIRECTO POR REEXPRESIÓN DE CUENTAS MONETARIAS"
             rASIENTO.FECHA = DateSerial(anio_cierre, mes_cierre + 1, 0)
             dsASIENTOS.ASIENTOS.AddASIENTOSRow(rASIENTO)
@@ -496,7 +496,7 @@ Public Class oCG_Movimientos_asientos_automaticos
             Dim rASIENTO As DataSetCG_Movimientos_automaticos_cierre.ASIENTOSRow
             rASIENTO = dsASIENTOS.ASIENTOS.NewASIENTOSRow
             rASIENTO.NUMERO = dsASIENTOS.ASIENTOS.Rows.Count + 1
-            rASIENTO.TIPO_AUTOMATICO = mCG_TIPOS.CG_TiposAsientoAutomaticoENUM.ASIENTO_REFUNDICION
+            rASIENTO.TIPO_AUTOMATICO = mCG_TIPOS.CG_TiposAsientoAutomaticoENUM.Refundicion
             rASIENTO.DESCRIPCION = "ASIENTO DE REFUNDICION"
             rASIENTO.FECHA = oCG_EJERCICIOS.SELECT_FECHA_HASTA()
             dsASIENTOS.ASIENTOS.AddASIENTOSRow(rASIENTO)
@@ -646,7 +646,7 @@ Public Class oCG_Movimientos_asientos_automaticos
         ' which gives an entry with no lines.
         rASIENTO = dsASIENTOS.ASIENTOS.NewASIENTOSRow
         rASIENTO.NUMERO = dsASIENTOS.ASIENTOS.Rows.Count + 1
-        rASIENTO.TIPO_AUTOMATICO = mCG_TIPOS.CG_TiposAsientoAutomaticoENUM.ASIENTO_DE_CIERRE
+        rASIENTO.TIPO_AUTOMATICO = mCG_TIPOS.CG_TiposAsientoAutomaticoENUM.Cierre
         rASIENTO.DESCRIPCION = "ASIENTO DE CIERRE"
         rASIENTO.FECHA = oCG_EJERCICIOS.SELECT_FECHA_HASTA()
         dsASIENTOS.ASIENTOS.AddASIENTOSRow(rASIENTO)
@@ -735,7 +735,7 @@ Public Class oCG_Movimientos_asientos_automaticos
         Using adp As New SqlClient.SqlDataAdapter(sSQL, GalteMex.Module1.CADENA_CONEXION_SQLSERVER)
             adp.SelectCommand.Parameters.AddWithValue("@REGISTRO_CUIT", REGISTRO_CUIT)
             adp.SelectCommand.Parameters.AddWithValue("@EJERCICIO_ANTERIOR", CG_EJERCICIO - 1)
-            adp.SelectCommand.Parameters.AddWithValue("@TIPO_AUTOMATICO_ASIENTO_CIERRE", mCG_TIPOS.CG_TiposAsientoAutomaticoENUM.ASIENTO_DE_CIERRE)
+            adp.SelectCommand.Parameters.AddWithValue("@TIPO_AUTOMATICO_ASIENTO_CIERRE", mCG_TIPOS.CG_TiposAsientoAutomaticoENUM.Cierre)
             adp.Fill(tSUMAS)
         End Using
 
@@ -756,7 +756,7 @@ Public Class oCG_Movimientos_asientos_automaticos
         Dim rASIENTO As DataSetCG_Movimientos_automaticos_cierre.ASIENTOSRow
         rASIENTO = dsASIENTOS.ASIENTOS.NewASIENTOSRow
         rASIENTO.NUMERO = dsASIENTOS.ASIENTOS.Rows.Count + 1
-        rASIENTO.TIPO_AUTOMATICO = mCG_TIPOS.CG_TiposAsientoAutomaticoENUM.ASIENTO_DE_APERTURA
+        rASIENTO.TIPO_AUTOMATICO = mCG_TIPOS.CG_TiposAsientoAutomaticoENUM.Apertura
         rASIENTO.DESCRIPCION = "ASIENTO DE APERTURA"
         rASIENTO.FECHA = oCG_EJERCICIOS.SELECT_FECHA_DESDE()
         dsASIENTOS.ASIENTOS.AddASIENTOSRow(rASIENTO)

@@ -1175,7 +1175,7 @@ Public Class oCG_Movimientos_automaticos_iva
     ''' contra line on code 99.
     ''' </summary>
     Public Shared Function CalcularImputacionRetencionesSufridas() As Boolean
-        If oCG_AUTOMATICOS_LI.EXISTE(mCG_TIPOS.CG_TiposAsientoAutomaticoENUM.RETENCIONES_SUFRIDAS, ANIO, MES) Then
+        If oCG_AUTOMATICOS_LI.EXISTE(mCG_TIPOS.CG_TiposAsientoAutomaticoENUM.RetencionesSufridas, ANIO, MES) Then
             LAST_ERROR = "Asiento de compras existente."
             Return False
         End If
@@ -1187,7 +1187,7 @@ Public Class oCG_Movimientos_automaticos_iva
         '-------------
         Dim rowASIENTO As DataSetCG_Movimientos_automaticos_iva_grabar.ASIENTOSRow = dsASIENTOS_DETALLADO.ASIENTOS.NewASIENTOSRow
         rowASIENTO.NUMERO = NUMERO_ASIENTO_DETALLADO
-        rowASIENTO.TIPO_AUTOMATICO = mCG_TIPOS.CG_TiposAsientoAutomaticoENUM.RETENCIONES_SUFRIDAS
+        rowASIENTO.TIPO_AUTOMATICO = mCG_TIPOS.CG_TiposAsientoAutomaticoENUM.RetencionesSufridas
         rowASIENTO.ANIO = ANIO
         rowASIENTO.MES = MES
         ' This is the last day of MES, the same as in the summary entries.
@@ -1375,7 +1375,7 @@ Public Class oCG_Movimientos_automaticos_iva
     ''' </summary>
     Public Shared Function CalcularImputacionRetencionesPracticadas() As Boolean
         ' Stops when the entry for this type and period already exists.
-        If oCG_AUTOMATICOS_LI.EXISTE(mCG_TIPOS.CG_TiposAsientoAutomaticoENUM.RETENCIONES_PRACTICADAS, ANIO, MES) Then
+        If oCG_AUTOMATICOS_LI.EXISTE(mCG_TIPOS.CG_TiposAsientoAutomaticoENUM.RetencionesPracticadas, ANIO, MES) Then
             LAST_ERROR = "Asiento de compras existente."
             Return False
         End If
@@ -1387,7 +1387,7 @@ Public Class oCG_Movimientos_automaticos_iva
         '-------------
         Dim rowASIENTO As DataSetCG_Movimientos_automaticos_iva_grabar.ASIENTOSRow = dsASIENTOS_DETALLADO.ASIENTOS.NewASIENTOSRow
         rowASIENTO.NUMERO = NUMERO_ASIENTO_DETALLADO
-        rowASIENTO.TIPO_AUTOMATICO = mCG_TIPOS.CG_TiposAsientoAutomaticoENUM.RETENCIONES_PRACTICADAS
+        rowASIENTO.TIPO_AUTOMATICO = mCG_TIPOS.CG_TiposAsientoAutomaticoENUM.RetencionesPracticadas
         rowASIENTO.ANIO = ANIO
         rowASIENTO.MES = MES
         rowASIENTO.FECHA = DateSerial(ANIO, MES + 1, 0)
