@@ -139,7 +139,7 @@ Public Class frmCG_Archivos_cuentas_grabar
                     If Not LECTOR("TIPO_VALOR") Is DBNull.Value Then
                         txtTipo_valor.SelectedValue = LECTOR("TIPO_VALOR")
                     Else
-                        ' A null TIPO_VALOR is shown as Sin.
+                        ' A null TIPO_VALOR is shown as Nulo.
                         txtTipo_valor.SelectedValue = mCG_TIPOS.CG_TiposValorCuentaENUM.Nulo
                     End If
                     chkAjuste_automatico.Checked = CBool(LECTOR("AJUSTE_AUTOMATICO"))
@@ -274,13 +274,13 @@ Public Class frmCG_Archivos_cuentas_grabar
             End If
 
         End If
-        ' An imputable account must have a real value type, not Sin.
+        ' An imputable account must have a real value type, not Nulo.
         If chkImputable.Checked AndAlso CByte(txtTipo_valor.SelectedValue) = mCG_TIPOS.CG_TiposValorCuentaENUM.Nulo Then
             MostrarError("Indique el tipo de valor.", "ARCHIVOS > CUENTAS > Grabar", "", Nothing)
             txtTipo_valor.Focus()
             Exit Sub
         End If
-        ' A non-imputable account keeps no inflation data, so its value type goes back to Sin and
+        ' A non-imputable account keeps no inflation data, so its value type goes back to Nulo and
         ' its adjustment account is cleared. Setting SelectedValue also runs
         ' txtTipo_valor_SelectedIndexChanged, which disables the adjustment controls.
         If Not chkImputable.Checked Then
@@ -304,9 +304,9 @@ Public Class frmCG_Archivos_cuentas_grabar
                 End If
             End If
         End If
-        ' Rubro accounts never keep an adjustment account. This matches the controls being
+        ' Monetary accounts never keep an adjustment account. This matches the controls being
         ' disabled for that type.
-        If CByte(txtTipo_valor.SelectedValue) = mCG_TIPOS.CG_TiposValorCuentaENUM.TiposValorCuentasRubro Then
+        If CByte(txtTipo_valor.SelectedValue) = mCG_TIPOS.CG_TiposValorCuentaENUM.Monetario Then
             txtCodigo_cuenta_ajuste.Text = ""
         End If
         ' This is the only place that marks the dialog as confirmed.
@@ -358,10 +358,10 @@ Public Class frmCG_Archivos_cuentas_grabar
         If Not (txtTipo_valor.SelectedValue Is Nothing) Then
             Dim tipo_ As mCG_TIPOS.CG_TiposValorCuentaENUM = CByte(txtTipo_valor.SelectedValue)
             Select Case tipo_
-                Case mCG_TIPOS.CG_TiposValorCuentaENUM.Nulo, mCG_TIPOS.CG_TiposValorCuentaENUM.TiposValorCuentasRubro
+                Case mCG_TIPOS.CG_TiposValorCuentaENUM.Nulo, mCG_TIPOS.CG_TiposValorCuentaENUM.Monetario
                     txtCodigo_cuenta_ajuste.Enabled = False
                     cmdBuscar_cuenta_ajuste.Enabled = False
-                Case mCG_TIPOS.CG_TiposValorCuentaENUM.CuenicoPositivo
+                Case mCG_TIPOS.CG_TiposValorCuentaENUM.Otros
                     txtCodigo_cuenta_ajuste.Enabled = True
                     cmdBuscar_cuenta_ajuste.Enabled = True
             End Select
@@ -409,7 +409,7 @@ Public Class frmCG_Archivos_cuentas_grabar
 
     ''' <summary>
     ''' Toggles all inflation fields together. txtTipo_valor_SelectedIndexChanged may then disable
-    ''' the adjustment account again for Sin and rubro values.
+    ''' the adjustment account again for Nulo and Monetario values.
     ''' </summary>
     Private Sub chkImputable_CheckedChanged(sender As System.Object, e As System.EventArgs) Handles chkImputable.CheckedChanged
         If chkImputable.Checked Then

@@ -169,8 +169,8 @@ Public Class frmCG_Movimientos_asientos
         Dim EJERCICIO As Int16 = dg.CurrentRow.Cells("dgcEjercicio").Value
 
         'SALVO QUE SEA EL TIPO SIN GENERACION 
-        If oCG_ASIENTOS.SELECT_TIPO_AUTOMATICO(REGISTRO) = mCG_TIPOS.CG_TiposAsientoAutomaticoENUM.AMORTIZACION_DE_BIENES_DE_USO Or _
-       oCG_ASIENTOS.SELECT_TIPO_AUTOMATICO(REGISTRO) = mCG_TIPOS.CG_TiposAsientoAutomaticoENUM.REVALUO_DE_BIENES_DE_USO Or _
+        If oCG_ASIENTOS.SELECT_TIPO_AUTOMATICO(REGISTRO) = mCG_TIPOS.CG_TiposAsientoAutomaticoENUM.RetencionesSufridas Or _
+       oCG_ASIENTOS.SELECT_TIPO_AUTOMATICO(REGISTRO) = mCG_TIPOS.CG_TiposAsientoAutomaticoENUM.RetencionesPracticadas Or _
        oCG_ASIENTOS.SELECT_TIPO_AUTOMATICO(REGISTRO) = mCG_TIPOS.CG_TiposAsientoAutomaticoENUM.COMPRAS Or _
        oCG_ASIENTOS.SELECT_TIPO_AUTOMATICO(REGISTRO) = mCG_TIPOS.CG_TiposAsientoAutomaticoENUM.VENTAS Then
 
@@ -278,7 +278,7 @@ Public Class frmCG_Movimientos_asientos
 
         oBuscar_tipo_asiento_automatico.Buscar(TIPO)
 
-        If oBuscar_tipo_asiento_automatico.TIPO_AUTOMATICO = mCG_TIPOS.CG_TiposAsientoAutomaticoENUM.NO_DEFINIDO Then
+        If oBuscar_tipo_asiento_automatico.TIPO_AUTOMATICO = 0 Then
             Exit Sub
         Else
             TIPO = oBuscar_tipo_asiento_automatico.TIPO_AUTOMATICO
