@@ -349,6 +349,14 @@ Public Module mLI_TIPOS
   End Enum
 
   ''' <summary>
+  ''' SIGNO of LI_TIPOS_COMPROBANTE, as oLI_TIPOS_COMPROBANTE.SELECT_SIGNO returns it.
+  ''' </summary>
+  Public Enum LI_TiposSignoENUM As Short
+    Positivo = 1
+    Negativo = -1
+  End Enum
+
+  ''' <summary>
   ''' Nulo is 99 rather than 0, so 0 matches no member.
   ''' </summary>
   Public Enum LI_TiposConceptoFEENUM As Byte

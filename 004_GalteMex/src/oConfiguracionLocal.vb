@@ -303,4 +303,16 @@ Public Class oConfiguracionLocal
     End Set
   End Property
 
+  ''' <summary>
+  ''' The TIPO of LI_TIPOS_VALIDACION_DOCUMENTOS_AFIP; a missing key reads as Preguntar.
+  ''' </summary>
+  Public Shared Property LI_TIPO_VALIDACION_DOCUMENTOS_AFIP As mLI_TIPOS.TiposLIValidacionDocumentosAFIPENUM
+    Get
+      Return CType(DatoEntero("LI_TIPO_VALIDACION_DOCUMENTOS_AFIP"), mLI_TIPOS.TiposLIValidacionDocumentosAFIPENUM)
+    End Get
+    Set(value As mLI_TIPOS.TiposLIValidacionDocumentosAFIPENUM)
+      Dato("LI_TIPO_VALIDACION_DOCUMENTOS_AFIP") = CByte(value).ToString
+    End Set
+  End Property
+
 End Class

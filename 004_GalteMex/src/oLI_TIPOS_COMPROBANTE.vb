@@ -43,7 +43,7 @@ Public Class oLI_TIPOS_COMPROBANTE
     ''' control contador and discrimina IVA. A tipo that already exists violates
     ''' PK_TIPOS_COMPROBANTE and throws.
     ''' </summary>
-    Public Shared Sub INSERT(ByVal trs As SqlClient.SqlTransaction, ByVal tipo As Int16, ByVal descripcion As String, ByVal RIRI As Boolean, ByVal RIOT As Boolean, ByVal OTRI As Boolean, ByVal OTOT As Boolean, ByVal leyenda As String, ByVal letra As String, ByVal descripcion_corta As String, ByVal admite_cta_cte As Boolean, ByVal signo As Short, ByVal tipo_afip As Short, ByVal admite_controlador_fiscal As Boolean, ByVal adminte_factura_electronica As Boolean, ByVal admite_formulario_preimpreso As Boolean, ByVal admite_control_contador As Boolean, ByVal discrimina_iva As Boolean)
+    Public Shared Function INSERT(ByVal trs As SqlClient.SqlTransaction, ByVal tipo As Int16, ByVal descripcion As String, ByVal RIRI As Boolean, ByVal RIOT As Boolean, ByVal OTRI As Boolean, ByVal OTOT As Boolean, ByVal leyenda As String, ByVal letra As String, ByVal descripcion_corta As String, ByVal admite_cta_cte As Boolean, ByVal signo As Short, ByVal tipo_afip As Short, ByVal admite_controlador_fiscal As Boolean, ByVal adminte_factura_electronica As Boolean, ByVal admite_formulario_preimpreso As Boolean, ByVal admite_control_contador As Boolean, ByVal discrimina_iva As Boolean) As oLI_TIPOS_COMPROBANTE_INFO
         Dim cmd As String
         cmd = "
          INSERT INTO 
@@ -116,14 +116,15 @@ Public Class oLI_TIPOS_COMPROBANTE
             dbcmd.Parameters.AddWithValue("@DISCRIMINA_IVA", discrimina_iva)
             dbcmd.ExecuteNonQuery()
         End Using
-    End Sub
+        Return New oLI_TIPOS_COMPROBANTE_INFO With {.TIPO = tipo}
+    End Function
 
 
     ''' <summary>
     ''' Rewrites every column of the row with key tipo; the key itself cannot change here. An
     ''' unknown tipo affects zero rows and raises no error.
     ''' </summary>
-    Public Shared Sub UPDATE(ByVal trs As SqlClient.SqlTransaction, ByVal tipo As Int16, ByVal descripcion As String, ByVal RIRI As Boolean, ByVal RIOT As Boolean, ByVal OTRI As Boolean, ByVal OTOT As Boolean, ByVal leyenda As String, ByVal letra As String, ByVal descripcion_corta As String, ByVal admite_cta_cte As Boolean, ByVal signo As Short, ByVal tipo_afip As Short, ByVal admite_controlador_fiscal As Boolean, ByVal adminte_factura_electronica As Boolean, ByVal admite_formulario_preimpreso As Boolean, ByVal admite_control_contador As Boolean, ByVal discrimina_iva As Boolean)
+    Public Shared Function UPDATE(ByVal trs As SqlClient.SqlTransaction, ByVal tipo As Int16, ByVal descripcion As String, ByVal RIRI As Boolean, ByVal RIOT As Boolean, ByVal OTRI As Boolean, ByVal OTOT As Boolean, ByVal leyenda As String, ByVal letra As String, ByVal descripcion_corta As String, ByVal admite_cta_cte As Boolean, ByVal signo As Short, ByVal tipo_afip As Short, ByVal admite_controlador_fiscal As Boolean, ByVal adminte_factura_electronica As Boolean, ByVal admite_formulario_preimpreso As Boolean, ByVal admite_control_contador As Boolean, ByVal discrimina_iva As Boolean) As oLI_TIPOS_COMPROBANTE_INFO
         Dim cmd As String
         cmd = "
          UPDATE 
@@ -173,7 +174,8 @@ Public Class oLI_TIPOS_COMPROBANTE
             dbcmd.Parameters.AddWithValue("@DISCRIMINA_IVA", discrimina_iva)
             dbcmd.ExecuteNonQuery()
         End Using
-    End Sub
+        Return New oLI_TIPOS_COMPROBANTE_INFO With {.TIPO = tipo}
+    End Function
 
    ''' <summary>
    ''' Returns "" for an unknown tipo and also for a NULL LETRA, since DBNull.ToString gives an

@@ -90,7 +90,7 @@ Public Class frmIVA_Archivos_parametros
 
 
         ' Index 2 marks that the treatment is set to not applicable.
-        If (oTABLA_CUIT.SELECT_LI_TIPO_TRATAMIENTO_FISCAL_CM(REGISTRO_CUIT) = mLI_TIPOS.LI_TiposTratamientoFiscalCMENUM.tc_NO_APLICA) Then
+        If (oTABLA_CUIT.SELECT_LI_TIPO_TRATAMIENTO_FISCAL_CM(REGISTRO_CUIT) = mLI_TIPOS.LI_TiposTratamientoFiscalCMENUM.Nulo) Then
             tv.Nodes(0).Nodes("NodoTipoTratamientoFiscalSIFERE").ImageIndex = 2
             tv.Nodes(0).Nodes("NodoTipoTratamientoFiscalSIFERE").SelectedImageIndex = 2
         Else

@@ -28,7 +28,7 @@ Public Class frmIVA_Buscar_padronA5
 
         Dim oWS As New FE.WSPadronA5.PersonaServiceA5
 
-        oWS.Url = GalteMex.oTIPOS_WEBSERVICES.SELECT_URLWSPADRONA5(GalteMex.mArchivosTipos.TiposWebServicesENUM.WSA5)
+        oWS.Url = GalteMex.oTIPOS_WEBSERVICES.SELECT_URLWSPADRONA5(GalteMex.mArchivosTipos.TiposWebServicesENUM.Produccion)
 
         Try
             Me.Cursor = Cursors.WaitCursor

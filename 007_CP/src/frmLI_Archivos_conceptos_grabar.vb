@@ -59,7 +59,7 @@ Public Class frmLI_Archivos_conceptos_grabar
             ' Adds a row with no description and TIPO = NINGUNO, so "none" can be chosen. Sorting
             ' by TIPO then places it by that value, not at the end.
             DataTable1.Rows.Add(DataTable1.NewRow)
-            DataTable1.Rows.Item(DataTable1.Rows.Count - 1)("tipo") = mLI_TIPOS.LI_TiposDebitoFiscalIVAENUM.NINGUNO
+            DataTable1.Rows.Item(DataTable1.Rows.Count - 1)("tipo") = mLI_TIPOS.LI_TiposDebitoFiscalIVAENUM.Nulo
 
             Dim BindingSource As New BindingSource
             BindingSource.DataSource = DataTable1
@@ -70,7 +70,7 @@ Public Class frmLI_Archivos_conceptos_grabar
             Me.txtTipo_debito_fiscal_iva.DataSource = BindingSource
             ' New concepts start on NINGUNO. In edit mode Load overwrites this with the stored
             ' value.
-            Me.txtTipo_debito_fiscal_iva.SelectedValue = mLI_TIPOS.LI_TiposDebitoFiscalIVAENUM.NINGUNO
+            Me.txtTipo_debito_fiscal_iva.SelectedValue = mLI_TIPOS.LI_TiposDebitoFiscalIVAENUM.Nulo
         End Using
 
         Using SqlDataAdapter2 As New SqlClient.SqlDataAdapter("SELECT * FROM LI_TIPOS_CREDITO_FISCAL_IVA ORDER BY TIPO", CADENA_CONEXION_SQLSERVER)
@@ -79,7 +79,7 @@ Public Class frmLI_Archivos_conceptos_grabar
 
             ' Same "none" row as the debit list, using the credit enum's NINGUNO.
             DataTable2.Rows.Add(DataTable2.NewRow)
-            DataTable2.Rows.Item(DataTable2.Rows.Count - 1)("tipo") = mLI_TIPOS.LI_TiposCreditoFiscalIVAENUM.NINGUNO
+            DataTable2.Rows.Item(DataTable2.Rows.Count - 1)("tipo") = mLI_TIPOS.LI_TiposCreditoFiscalIVAENUM.Nulo
 
             Dim BindingSource As New BindingSource
             BindingSource.DataSource = DataTable2
@@ -88,7 +88,7 @@ Public Class frmLI_Archivos_conceptos_grabar
             Me.txtTipo_credito_fiscal_iva.DisplayMember = "DESCRIPCION"
             Me.txtTipo_credito_fiscal_iva.ValueMember = "TIPO"
             Me.txtTipo_credito_fiscal_iva.DataSource = BindingSource
-            Me.txtTipo_credito_fiscal_iva.SelectedValue = mLI_TIPOS.LI_TiposCreditoFiscalIVAENUM.NINGUNO
+            Me.txtTipo_credito_fiscal_iva.SelectedValue = mLI_TIPOS.LI_TiposCreditoFiscalIVAENUM.Nulo
         End Using
 
 

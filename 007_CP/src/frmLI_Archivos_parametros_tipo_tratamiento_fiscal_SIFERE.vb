@@ -23,7 +23,7 @@ Public Class frmLI_Archivos_parametros_tipo_tratamiento_fiscal_SIFERE
                 ' This extra row saves the VACIO type, which makes each sale ask for its own tax
                 ' treatment.
                 dtDatos.Rows.Add(dtDatos.NewRow)
-                dtDatos.Rows(dtDatos.Rows.Count - 1)("TIPO") = GalteMex.mLI_TIPOS.LI_TiposTratamientoFiscalCMENUM.VACIO
+                dtDatos.Rows(dtDatos.Rows.Count - 1)("TIPO") = GalteMex.mLI_TIPOS.LI_TiposTratamientoFiscalCMENUM.Nulo
                 dtDatos.Rows(dtDatos.Rows.Count - 1)("DESCRIPCION") = "(preguntar en cada venta)"
                 Dim BS As New BindingSource
                 BS.DataSource = dtDatos

@@ -254,13 +254,13 @@ Public Class frmLI_Archivos_personas
                                 If Not persona.datosRegimenGeneral.impuesto Is Nothing Then
                                     For Each imp As FE.WSPadronA5.impuesto In persona.datosRegimenGeneral.impuesto
                                         If imp.idImpuesto = 30 Then 'INSCRIPTO EN ESTE IMPUESTO
-                                            .txtCondicion_iva.SelectedValue = mLI_TIPOS.LI_TiposCondicionIVAENUM.RESPONSABLE_INSCRIPTO
+                                            .txtCondicion_iva.SelectedValue = mLI_TIPOS.LI_TiposCondicionIVAENUM.ResponsableInscripto
                                             Exit For
                                         ElseIf imp.idImpuesto = 32 Then 'EXENTO EN IVA
                                             .txtCondicion_iva.SelectedValue = mLI_TIPOS.LI_TiposCondicionIVAENUM.EXENTO
                                             Exit For
                                         ElseIf imp.idImpuesto = 33 Then
-                                            .txtCondicion_iva.SelectedValue = mLI_TIPOS.LI_TiposCondicionIVAENUM.MONOTRIBUTO_SOCIAL
+                                            .txtCondicion_iva.SelectedValue = mLI_TIPOS.LI_TiposCondicionIVAENUM.MonotributoSocial
                                             Exit For
                                         End If
                                     Next

@@ -233,14 +233,13 @@ Public Class frmLI_Archivos_personas_grabar
         'VERIFICAR QUE LA CONDICION ANTE EL IVA Y EL TIPO DE DOCUMENTO SEAN COMPATIBLES
         Select Case CType(txtCondicion_iva.SelectedValue, mLI_TIPOS.LI_TiposCondicionIVAENUM)
             ' Each of these IVA categories requires a CUIT.
-            Case LI_TiposCondicionIVAENUM.Responsable_Inscripto, LI_TiposCondicionIVAENUM.Monotributista, LI_TiposCondicionIVAENUM.Exento, _
-                 LI_TiposCondicionIVAENUM.RspInsAdhProgFoncap, LI_TiposCondicionIVAENUM.Responsable_Inscripto_Delegacion, LI_TiposCondicionIVAENUM.Otrosproveedores_delearts4Ley27437
+            Case LI_TiposCondicionIVAENUM.ResponsableInscripto, LI_TiposCondicionIVAENUM.Monotributo, LI_TiposCondicionIVAENUM.Exento
                 If CType(txtTipo_documento.SelectedValue, LI_TiposDocumentoENUM) <> LI_TiposDocumentoENUM.CUIT Then
                     MostrarError("Tipo de documento incompatible para responsable inscripto.", "Grabar cliente.", "", Nothing)
                     Exit Sub
                 End If
             ' A final consumer may use any document type except CUIT or CUIL.
-            Case LI_TiposCondicionIVAENUM.Consumidor_Final
+            Case LI_TiposCondicionIVAENUM.ConsumidorFinal
                 If CType(txtTipo_documento.SelectedValue, LI_TiposDocumentoENUM) = LI_TiposDocumentoENUM.CUIT Or CType(txtTipo_documento.SelectedValue, LI_TiposDocumentoENUM) = LI_TiposDocumentoENUM.CUIL Then
                     MostrarError("Tipo de documento incompatible para consumidor final.", "Grabar cliente.", "", Nothing)
                     Exit Sub
@@ -271,7 +270,7 @@ Public Class frmLI_Archivos_personas_grabar
         End If
 
         'CONTROLO QUE ME HAYA INDICADO LA PROVINCIA
-        If txtCodigo_provincia.SelectedValue Is DBNull.Value And CType(txtCondicion_iva.SelectedValue, mLI_TIPOS.LI_TiposCondicionIVAENUM) <> mLI_TIPOS.LI_TiposCondicionIVAENUM.Consumidor_Final Then
+        If txtCodigo_provincia.SelectedValue Is DBNull.Value And CType(txtCondicion_iva.SelectedValue, mLI_TIPOS.LI_TiposCondicionIVAENUM) <> mLI_TIPOS.LI_TiposCondicionIVAENUM.ConsumidorFinal Then
             MessageBox.Show("Indique la provincia de residencia del cliente.", "ATENCION", MessageBoxButtons.OK, MessageBoxIcon.Error)
             txtCodigo_provincia.Focus()
             Exit Sub
@@ -279,7 +278,7 @@ Public Class frmLI_Archivos_personas_grabar
 
 
         'controlo que si es consumidor final tiene que ser DNI mayor o igual a 0
-        If CType(txtCondicion_iva.SelectedValue, mLI_TIPOS.LI_TiposCondicionIVAENUM) = LI_TiposCondicionIVAENUM.Consumidor_Final And CType(txtTipo_documento.SelectedValue, LI_TiposDocumentoENUM) = LI_TiposDocumentoENUM.CUIT Then
+        If CType(txtCondicion_iva.SelectedValue, mLI_TIPOS.LI_TiposCondicionIVAENUM) = LI_TiposCondicionIVAENUM.ConsumidorFinal And CType(txtTipo_documento.SelectedValue, LI_TiposDocumentoENUM) = LI_TiposDocumentoENUM.CUIT Then
             MostrarError("Tipo de documento incompatible con la condición frente al IVA.", "Grabar cliente.", "Para consumidores finales debe elegir un tipo de documento distinto a CUIT.", Nothing)
             txtTipo_documento.Focus()
             Exit Sub
@@ -348,8 +347,8 @@ Public Class frmLI_Archivos_personas_grabar
     Private Sub txtCondicion_iva_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtCondicion_iva.SelectedIndexChanged
         If txtCondicion_iva.SelectedValue Is Nothing Then Exit Sub
 
-        If CType(txtCondicion_iva.SelectedValue, LI_TiposCondicionIVAENUM) = LI_TiposCondicionIVAENUM.Consumidor_Final Then
-            txtTipo_condicion_iibb.SelectedValue = LI_TiposCondicionIIBBENUM.No_inscripto
+        If CType(txtCondicion_iva.SelectedValue, LI_TiposCondicionIVAENUM) = LI_TiposCondicionIVAENUM.ConsumidorFinal Then
+            txtTipo_condicion_iibb.SelectedValue = LI_TiposCondicionIIBBENUM.Otro
             txtTipo_condicion_iibb.Enabled = False
         Else
             txtTipo_condicion_iibb.Enabled = True

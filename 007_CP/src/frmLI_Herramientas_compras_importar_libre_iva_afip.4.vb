@@ -81,7 +81,7 @@ Partial Public Class frmLI_Herramientas_compras_importar_libre_iva_afip
                             ROW_ITEMS.RENGLON = dsFACTURA.COMPRAS_FACTURAS_ITEMS.Count + 1
                             ROW_ITEMS.CODIGO = myRowIMPORTADO.X_CODIGO_CONCEPTO
                             ROW_ITEMS.DESCRIPCION = oLI_TABLA_CONCEPTOS.SELECT_DESCRIPCION(myRowIMPORTADO.X_CODIGO_CONCEPTO)
-                            ROW_ITEMS.TIPO_PORCENTAJE_IVA = mLI_TIPOS.LI_TiposPorcentajeIVAENUM.LI_TiposPorcentajeIVA0
+                            ROW_ITEMS.TIPO_PORCENTAJE_IVA = mLI_TIPOS.LI_TiposPorcentajeIVAENUM.P0000
                             ROW_ITEMS.PORCENTAJE_IVA = 0
                             ROW_ITEMS.IMPORTE_GRAVADO = myRowIMPORTADO.IMPORTE_NETO_0000
                             ROW_ITEMS.IMPORTE_EXENTO = 0
@@ -107,8 +107,8 @@ Partial Public Class frmLI_Herramientas_compras_importar_libre_iva_afip
                             ROW_ITEMS.RENGLON = dsFACTURA.COMPRAS_FACTURAS_ITEMS.Count + 1
                             ROW_ITEMS.CODIGO = myRowIMPORTADO.X_CODIGO_CONCEPTO
                             ROW_ITEMS.DESCRIPCION = oLI_TABLA_CONCEPTOS.SELECT_DESCRIPCION(myRowIMPORTADO.X_CODIGO_CONCEPTO)
-                            ROW_ITEMS.TIPO_PORCENTAJE_IVA = mLI_TIPOS.LI_TiposPorcentajeIVAENUM.LI_TiposPorcentajeIVA25
-                            ROW_ITEMS.PORCENTAJE_IVA = oLI_TIPOS_PORCENTAJE_IVA.SELECT_PORCENTAJE(mLI_TIPOS.LI_TiposPorcentajeIVAENUM.LI_TiposPorcentajeIVA25)
+                            ROW_ITEMS.TIPO_PORCENTAJE_IVA = mLI_TIPOS.LI_TiposPorcentajeIVAENUM.P0250
+                            ROW_ITEMS.PORCENTAJE_IVA = oLI_TIPOS_PORCENTAJE_IVA.SELECT_PORCENTAJE(mLI_TIPOS.LI_TiposPorcentajeIVAENUM.P0250)
                             ROW_ITEMS.IMPORTE_GRAVADO = myRowIMPORTADO.IMPORTE_NETO_0250
                             ROW_ITEMS.IMPORTE_EXENTO = 0
                             ROW_ITEMS.IMPORTE_NO_GRAVADO = 0
@@ -146,8 +146,8 @@ Partial Public Class frmLI_Herramientas_compras_importar_libre_iva_afip
                             ROW_ITEMS.RENGLON = dsFACTURA.COMPRAS_FACTURAS_ITEMS.Count + 1
                             ROW_ITEMS.CODIGO = myRowIMPORTADO.X_CODIGO_CONCEPTO
                             ROW_ITEMS.DESCRIPCION = oLI_TABLA_CONCEPTOS.SELECT_DESCRIPCION(myRowIMPORTADO.X_CODIGO_CONCEPTO)
-                            ROW_ITEMS.TIPO_PORCENTAJE_IVA = mLI_TIPOS.LI_TiposPorcentajeIVAENUM.LI_TiposPorcentajeIVA5
-                            ROW_ITEMS.PORCENTAJE_IVA = oLI_TIPOS_PORCENTAJE_IVA.SELECT_PORCENTAJE(mLI_TIPOS.LI_TiposPorcentajeIVAENUM.LI_TiposPorcentajeIVA5)
+                            ROW_ITEMS.TIPO_PORCENTAJE_IVA = mLI_TIPOS.LI_TiposPorcentajeIVAENUM.P0500
+                            ROW_ITEMS.PORCENTAJE_IVA = oLI_TIPOS_PORCENTAJE_IVA.SELECT_PORCENTAJE(mLI_TIPOS.LI_TiposPorcentajeIVAENUM.P0500)
                             ROW_ITEMS.IMPORTE_GRAVADO = myRowIMPORTADO.IMPORTE_NETO_0500
                             ROW_ITEMS.IMPORTE_EXENTO = 0
                             ROW_ITEMS.IMPORTE_NO_GRAVADO = 0
@@ -175,8 +175,8 @@ Partial Public Class frmLI_Herramientas_compras_importar_libre_iva_afip
                             ROW_ITEMS.RENGLON = dsFACTURA.COMPRAS_FACTURAS_ITEMS.Count + 1
                             ROW_ITEMS.CODIGO = myRowIMPORTADO.X_CODIGO_CONCEPTO
                             ROW_ITEMS.DESCRIPCION = oLI_TABLA_CONCEPTOS.SELECT_DESCRIPCION(myRowIMPORTADO.X_CODIGO_CONCEPTO)
-                            ROW_ITEMS.TIPO_PORCENTAJE_IVA = mLI_TIPOS.LI_TiposPorcentajeIVAENUM.LI_TiposPorcentajeIVA105
-                            ROW_ITEMS.PORCENTAJE_IVA = oLI_TIPOS_PORCENTAJE_IVA.SELECT_PORCENTAJE(mLI_TIPOS.LI_TiposPorcentajeIVAENUM.LI_TiposPorcentajeIVA105)
+                            ROW_ITEMS.TIPO_PORCENTAJE_IVA = mLI_TIPOS.LI_TiposPorcentajeIVAENUM.P1050
+                            ROW_ITEMS.PORCENTAJE_IVA = oLI_TIPOS_PORCENTAJE_IVA.SELECT_PORCENTAJE(mLI_TIPOS.LI_TiposPorcentajeIVAENUM.P1050)
                             ROW_ITEMS.IMPORTE_GRAVADO = myRowIMPORTADO.IMPORTE_NETO_1050
                             ROW_ITEMS.IMPORTE_EXENTO = 0
                             ROW_ITEMS.IMPORTE_NO_GRAVADO = 0
@@ -202,8 +202,8 @@ Partial Public Class frmLI_Herramientas_compras_importar_libre_iva_afip
                             ROW_ITEMS.RENGLON = dsFACTURA.COMPRAS_FACTURAS_ITEMS.Count + 1
                             ROW_ITEMS.CODIGO = myRowIMPORTADO.X_CODIGO_CONCEPTO
                             ROW_ITEMS.DESCRIPCION = oLI_TABLA_CONCEPTOS.SELECT_DESCRIPCION(myRowIMPORTADO.X_CODIGO_CONCEPTO)
-                            ROW_ITEMS.TIPO_PORCENTAJE_IVA = mLI_TIPOS.LI_TiposPorcentajeIVAENUM.LI_TiposPorcentajeIVA21
-                            ROW_ITEMS.PORCENTAJE_IVA = oLI_TIPOS_PORCENTAJE_IVA.SELECT_PORCENTAJE(mLI_TIPOS.LI_TiposPorcentajeIVAENUM.LI_TiposPorcentajeIVA21)
+                            ROW_ITEMS.TIPO_PORCENTAJE_IVA = mLI_TIPOS.LI_TiposPorcentajeIVAENUM.P2100
+                            ROW_ITEMS.PORCENTAJE_IVA = oLI_TIPOS_PORCENTAJE_IVA.SELECT_PORCENTAJE(mLI_TIPOS.LI_TiposPorcentajeIVAENUM.P2100)
                             ROW_ITEMS.IMPORTE_GRAVADO = myRowIMPORTADO.IMPORTE_NETO_2100
                             ROW_ITEMS.IMPORTE_EXENTO = 0
                             ROW_ITEMS.IMPORTE_NO_GRAVADO = 0
@@ -232,8 +232,8 @@ Partial Public Class frmLI_Herramientas_compras_importar_libre_iva_afip
                             ROW_ITEMS.RENGLON = dsFACTURA.COMPRAS_FACTURAS_ITEMS.Count + 1
                             ROW_ITEMS.CODIGO = myRowIMPORTADO.X_CODIGO_CONCEPTO
                             ROW_ITEMS.DESCRIPCION = oLI_TABLA_CONCEPTOS.SELECT_DESCRIPCION(myRowIMPORTADO.X_CODIGO_CONCEPTO)
-                            ROW_ITEMS.TIPO_PORCENTAJE_IVA = mLI_TIPOS.LI_TiposPorcentajeIVAENUM.LI_TiposPorcentajeIVA27
-                            ROW_ITEMS.PORCENTAJE_IVA = oLI_TIPOS_PORCENTAJE_IVA.SELECT_PORCENTAJE(mLI_TIPOS.LI_TiposPorcentajeIVAENUM.LI_TiposPorcentajeIVA27)
+                            ROW_ITEMS.TIPO_PORCENTAJE_IVA = mLI_TIPOS.LI_TiposPorcentajeIVAENUM.P2700
+                            ROW_ITEMS.PORCENTAJE_IVA = oLI_TIPOS_PORCENTAJE_IVA.SELECT_PORCENTAJE(mLI_TIPOS.LI_TiposPorcentajeIVAENUM.P2700)
                             ROW_ITEMS.IMPORTE_GRAVADO = myRowIMPORTADO.IMPORTE_NETO_2700
                             ROW_ITEMS.IMPORTE_EXENTO = 0
                             ROW_ITEMS.IMPORTE_NO_GRAVADO = 0
@@ -261,8 +261,8 @@ Partial Public Class frmLI_Herramientas_compras_importar_libre_iva_afip
                             ROW_ITEMS.RENGLON = dsFACTURA.COMPRAS_FACTURAS_ITEMS.Count + 1
                             ROW_ITEMS.CODIGO = myRowIMPORTADO.X_CODIGO_CONCEPTO
                             ROW_ITEMS.DESCRIPCION = oLI_TABLA_CONCEPTOS.SELECT_DESCRIPCION(myRowIMPORTADO.X_CODIGO_CONCEPTO)
-                            ROW_ITEMS.TIPO_PORCENTAJE_IVA = mLI_TIPOS.LI_TiposPorcentajeIVAENUM.LI_TiposPorcentajeIVAExento
-                            ROW_ITEMS.PORCENTAJE_IVA = oLI_TIPOS_PORCENTAJE_IVA.SELECT_PORCENTAJE(mLI_TIPOS.LI_TiposPorcentajeIVAENUM.LI_TiposPorcentajeIVAExento)
+                            ROW_ITEMS.TIPO_PORCENTAJE_IVA = mLI_TIPOS.LI_TiposPorcentajeIVAENUM.Exento
+                            ROW_ITEMS.PORCENTAJE_IVA = oLI_TIPOS_PORCENTAJE_IVA.SELECT_PORCENTAJE(mLI_TIPOS.LI_TiposPorcentajeIVAENUM.Exento)
                             ' Exento and no gravado items carry their amount as their total with
                             ' IVA 0. They add to the item totals but leave both IVA accumulators
                             ' unchanged.
@@ -287,8 +287,8 @@ Partial Public Class frmLI_Herramientas_compras_importar_libre_iva_afip
                             ROW_ITEMS.RENGLON = dsFACTURA.COMPRAS_FACTURAS_ITEMS.Count + 1
                             ROW_ITEMS.CODIGO = myRowIMPORTADO.X_CODIGO_CONCEPTO
                             ROW_ITEMS.DESCRIPCION = oLI_TABLA_CONCEPTOS.SELECT_DESCRIPCION(myRowIMPORTADO.X_CODIGO_CONCEPTO)
-                            ROW_ITEMS.TIPO_PORCENTAJE_IVA = mLI_TIPOS.LI_TiposPorcentajeIVAENUM.LI_TiposPorcentajeIVANoGrav
-                            ROW_ITEMS.PORCENTAJE_IVA = oLI_TIPOS_PORCENTAJE_IVA.SELECT_PORCENTAJE(mLI_TIPOS.LI_TiposPorcentajeIVAENUM.LI_TiposPorcentajeIVANoGrav)
+                            ROW_ITEMS.TIPO_PORCENTAJE_IVA = mLI_TIPOS.LI_TiposPorcentajeIVAENUM.No_gravado
+                            ROW_ITEMS.PORCENTAJE_IVA = oLI_TIPOS_PORCENTAJE_IVA.SELECT_PORCENTAJE(mLI_TIPOS.LI_TiposPorcentajeIVAENUM.No_gravado)
                             ROW_ITEMS.IMPORTE_GRAVADO = 0
                             ROW_ITEMS.IMPORTE_EXENTO = 0
                             ROW_ITEMS.IMPORTE_NO_GRAVADO = myRowIMPORTADO.IMPORTE_NO_GRAVADO
@@ -369,8 +369,8 @@ Partial Public Class frmLI_Herramientas_compras_importar_libre_iva_afip
                             Exit Sub
                         End If
                         ' graba el comprobante
-                        oLI_COMPRAS_FACTURAS.INSERT(transaccion, LI_ANIO_ACTIVADO, LI_MES_ACTIVADO, myRowIMPORTADO.FECHA, myRowIMPORTADO.FECHA_CONTABLE, myRowIMPORTADO.X_TIPO_COMPROBANTE, SIGNO_TIPO_COMPROBANTE, TIPO_COMPROBANTE, myRowIMPORTADO.PUNTO_VENTA, myRowIMPORTADO.NUMERO, myRowIMPORTADO.X_TIPO_CONDICION_IVA, myRowIMPORTADO.X_TIPO_DOCUMENTO, myRowIMPORTADO.NUMERO_DOCUMENTO, myRowIMPORTADO.NOMBRE, myRowIMPORTADO.X_CODIGO_JURISDICCION, "", mLI_TIPOS.LI_TiposCondicionVentaENUM.REGISTRADO_EN_CUENTA_PARTICULAR_COMPRAS, _
-                                                   myRowIMPORTADO.IMPORTE_GRAVADO, myRowIMPORTADO.IMPORTE_EXENTO, myRowIMPORTADO.IMPORTE_NO_GRAVADO, IMPORTE_TOTAL_IVA, IMPORTE_TOTAL_IVA_COMPUTABLE, myRowIMPORTADO.IMPORTE_IMPUESTOS_INTERNOS, myRowIMPORTADO.IMPORTE_PERCEPCION_IVA + myRowIMPORTADO.X_IMPORTE_PERCEPCION_IVA, myRowIMPORTADO.IMPORTE_PERCEPCION_PERCEPCION_NACIONAL, myRowIMPORTADO.IMPORTE_PERCEPCION_IIBB + myRowIMPORTADO.X_IMPORTE_PERCEPCION_IIBB, myRowIMPORTADO.IMPORTE_PERCEPCION_MUNICIPAL, 0, myRowIMPORTADO.IMPORTE_OTROS_TRIBUTOS + myRowIMPORTADO.X_IMPORTE_OTROS_TRIBUTOS, myRowIMPORTADO.IMPORTE_TOTAL, "IMPORTADO DE LIBRO IVA DIGITAL", 0, "", "", 0, mLI_TIPOS.LI_TiposCargaENUM.DESDE_INTERNET, False, dsFACTURA, 0)
+                        oLI_COMPRAS_FACTURAS.INSERT(transaccion, LI_ANIO_ACTIVADO, LI_MES_ACTIVADO, myRowIMPORTADO.FECHA, myRowIMPORTADO.FECHA_CONTABLE, myRowIMPORTADO.X_TIPO_COMPROBANTE, SIGNO_TIPO_COMPROBANTE, TIPO_COMPROBANTE, myRowIMPORTADO.PUNTO_VENTA, myRowIMPORTADO.NUMERO, myRowIMPORTADO.X_TIPO_CONDICION_IVA, myRowIMPORTADO.X_TIPO_DOCUMENTO, myRowIMPORTADO.NUMERO_DOCUMENTO, myRowIMPORTADO.NOMBRE, myRowIMPORTADO.X_CODIGO_JURISDICCION, "", mLI_TIPOS.LI_TiposCondicionVentaENUM.CuentaCorriente, _
+                                                   myRowIMPORTADO.IMPORTE_GRAVADO, myRowIMPORTADO.IMPORTE_EXENTO, myRowIMPORTADO.IMPORTE_NO_GRAVADO, IMPORTE_TOTAL_IVA, IMPORTE_TOTAL_IVA_COMPUTABLE, myRowIMPORTADO.IMPORTE_IMPUESTOS_INTERNOS, myRowIMPORTADO.IMPORTE_PERCEPCION_IVA + myRowIMPORTADO.X_IMPORTE_PERCEPCION_IVA, myRowIMPORTADO.IMPORTE_PERCEPCION_PERCEPCION_NACIONAL, myRowIMPORTADO.IMPORTE_PERCEPCION_IIBB + myRowIMPORTADO.X_IMPORTE_PERCEPCION_IIBB, myRowIMPORTADO.IMPORTE_PERCEPCION_MUNICIPAL, 0, myRowIMPORTADO.IMPORTE_OTROS_TRIBUTOS + myRowIMPORTADO.X_IMPORTE_OTROS_TRIBUTOS, myRowIMPORTADO.IMPORTE_TOTAL, "IMPORTADO DE LIBRO IVA DIGITAL", 0, "", "", 0, mLI_TIPOS.LI_TiposCargaENUM.ImportadoLibroIva, False, dsFACTURA, 0)
 
 
                     Else
@@ -389,7 +389,7 @@ Partial Public Class frmLI_Herramientas_compras_importar_libre_iva_afip
                             ROW_ITEMS.RENGLON = dsFACTURA.COMPRAS_FACTURAS_ITEMS.Count + 1
                             ROW_ITEMS.CODIGO = myRowIMPORTADO.X_CODIGO_CONCEPTO
                             ROW_ITEMS.DESCRIPCION = oLI_TABLA_CONCEPTOS.SELECT_DESCRIPCION(myRowIMPORTADO.X_CODIGO_CONCEPTO)
-                            ROW_ITEMS.TIPO_PORCENTAJE_IVA = mLI_TIPOS.LI_TiposPorcentajeIVAENUM.LI_TiposPorcentajeIVA0  ' pongo 0 en items porque ingreso el total dle item directamente
+                            ROW_ITEMS.TIPO_PORCENTAJE_IVA = mLI_TIPOS.LI_TiposPorcentajeIVAENUM.P0000  ' pongo 0 en items porque ingreso el total dle item directamente
                             ROW_ITEMS.PORCENTAJE_IVA = 0
                             ' CInt rounds each amount to a whole number before adding, with halves
                             ' going to the even neighbour. So 1210.40 + 254.50 becomes 1210 + 254
@@ -407,8 +407,8 @@ Partial Public Class frmLI_Herramientas_compras_importar_libre_iva_afip
                         End If
 
                         ' graba el comprobante
-                        oLI_COMPRAS_FACTURAS.INSERT(transaccion, LI_ANIO_ACTIVADO, LI_MES_ACTIVADO, myRowIMPORTADO.FECHA, myRowIMPORTADO.FECHA_CONTABLE, myRowIMPORTADO.X_TIPO_COMPROBANTE, SIGNO_TIPO_COMPROBANTE, TIPO_COMPROBANTE, myRowIMPORTADO.PUNTO_VENTA, myRowIMPORTADO.NUMERO, myRowIMPORTADO.X_TIPO_CONDICION_IVA, myRowIMPORTADO.X_TIPO_DOCUMENTO, myRowIMPORTADO.NUMERO_DOCUMENTO, myRowIMPORTADO.NOMBRE, myRowIMPORTADO.X_CODIGO_JURISDICCION, "", mLI_TIPOS.LI_TiposCondicionVentaENUM.REGISTRADO_EN_CUENTA_PARTICULAR_COMPRAS, _
-                                                   myRowIMPORTADO.IMPORTE_GRAVADO + myRowIMPORTADO.IMPORTE_IVA + myRowIMPORTADO.IMPORTE_EXENTO + myRowIMPORTADO.IMPORTE_NO_GRAVADO, 0, 0, 0, 0, 0, myRowIMPORTADO.IMPORTE_PERCEPCION_IVA + myRowIMPORTADO.X_IMPORTE_PERCEPCION_IVA, 0, myRowIMPORTADO.IMPORTE_PERCEPCION_IIBB + myRowIMPORTADO.X_IMPORTE_PERCEPCION_IIBB, 0, 0, myRowIMPORTADO.IMPORTE_OTROS_TRIBUTOS + myRowIMPORTADO.X_IMPORTE_OTROS_TRIBUTOS, myRowIMPORTADO.IMPORTE_TOTAL, "IMPORTADO DE MIS COMPROBANTES CON CLAVE FISCAL", 0, "", "", 0, mLI_TIPOS.LI_TiposCargaENUM.DESDE_INTERNET, False, dsFACTURA, 0)
+                        oLI_COMPRAS_FACTURAS.INSERT(transaccion, LI_ANIO_ACTIVADO, LI_MES_ACTIVADO, myRowIMPORTADO.FECHA, myRowIMPORTADO.FECHA_CONTABLE, myRowIMPORTADO.X_TIPO_COMPROBANTE, SIGNO_TIPO_COMPROBANTE, TIPO_COMPROBANTE, myRowIMPORTADO.PUNTO_VENTA, myRowIMPORTADO.NUMERO, myRowIMPORTADO.X_TIPO_CONDICION_IVA, myRowIMPORTADO.X_TIPO_DOCUMENTO, myRowIMPORTADO.NUMERO_DOCUMENTO, myRowIMPORTADO.NOMBRE, myRowIMPORTADO.X_CODIGO_JURISDICCION, "", mLI_TIPOS.LI_TiposCondicionVentaENUM.CuentaCorriente, _
+                                                   myRowIMPORTADO.IMPORTE_GRAVADO + myRowIMPORTADO.IMPORTE_IVA + myRowIMPORTADO.IMPORTE_EXENTO + myRowIMPORTADO.IMPORTE_NO_GRAVADO, 0, 0, 0, 0, 0, myRowIMPORTADO.IMPORTE_PERCEPCION_IVA + myRowIMPORTADO.X_IMPORTE_PERCEPCION_IVA, 0, myRowIMPORTADO.IMPORTE_PERCEPCION_IIBB + myRowIMPORTADO.X_IMPORTE_PERCEPCION_IIBB, 0, 0, myRowIMPORTADO.IMPORTE_OTROS_TRIBUTOS + myRowIMPORTADO.X_IMPORTE_OTROS_TRIBUTOS, myRowIMPORTADO.IMPORTE_TOTAL, "IMPORTADO DE MIS COMPROBANTES CON CLAVE FISCAL", 0, "", "", 0, mLI_TIPOS.LI_TiposCargaENUM.ImportadoMisComprobantes, False, dsFACTURA, 0)
                     End If
 
 

@@ -16,22 +16,22 @@ Partial Public Class frmLI_Herramientas_compras_importar_libre_iva_afip
     ''' </summary>
     Private Function TraduceCondicionIVA(ByVal oPersona As personaReturn) As LI_TiposCondicionIVAENUM
         'determinar la condición de IVA
-        Dim ResultadoCondicionIva As LI_TiposCondicionIVAENUM = LI_TiposCondicionIVAENUM.NothingX
+        Dim ResultadoCondicionIva As LI_TiposCondicionIVAENUM = LI_TiposCondicionIVAENUM.Nulo
         If oPersona.datosMonotributo IsNot Nothing Then
             For Each i As impuesto In oPersona.datosMonotributo.impuesto
                 If i.idImpuesto = 20 Then
                     'monotributista
-                    ResultadoCondicionIva = LI_TiposCondicionIVAENUM.MONOTRIBUTISTA
+                    ResultadoCondicionIva = LI_TiposCondicionIVAENUM.Monotributo
                     Exit For
                 End If
             Next
         End If
-        If ResultadoCondicionIva = LI_TiposCondicionIVAENUM.NothingX AndAlso oPersona.datosRegimenGeneral IsNot Nothing Then
+        If ResultadoCondicionIva = LI_TiposCondicionIVAENUM.Nulo AndAlso oPersona.datosRegimenGeneral IsNot Nothing Then
             For Each i As impuesto In oPersona.datosRegimenGeneral.impuesto
                 Select Case i.idImpuesto
                     Case 30
                         'Inscripto
-                        ResultadoCondicionIva = LI_TiposCondicionIVAENUM.INSCRIPTO
+                        ResultadoCondicionIva = LI_TiposCondicionIVAENUM.ResponsableInscripto
                         Exit For
                     Case 32
                         'Exento
@@ -39,7 +39,7 @@ Partial Public Class frmLI_Herramientas_compras_importar_libre_iva_afip
                         Exit For
                     Case 33
                         'No categorizado
-                        ResultadoCondicionIva = LI_TiposCondicionIVAENUM.NO_CATEGORIZADO
+                        ResultadoCondicionIva = LI_TiposCondicionIVAENUM.SujetoNoCategorizado
                         Exit For
                 End Select
             Next
@@ -119,11 +119,11 @@ Partial Public Class frmLI_Herramientas_compras_importar_libre_iva_afip
             Case "CDI", "87"
                 Return mLI_TIPOS.LI_TiposDocumentoENUM.CDI
             Case "LC", "90"
-                Return mLI_TIPOS.LI_TiposDocumentoENUM.LIBRETA_CIVICA
+                Return mLI_TIPOS.LI_TiposDocumentoENUM.LC
             Case "LE", "89"
-                Return mLI_TIPOS.LI_TiposDocumentoENUM.LIBRETA_ENROLAMIENTO
+                Return mLI_TIPOS.LI_TiposDocumentoENUM.LE
             Case "PASS", "94"
-                Return mLI_TIPOS.LI_TiposDocumentoENUM.PASSPORT
+                Return mLI_TIPOS.LI_TiposDocumentoENUM.PASAPORTE
             Case Else
                 Return CType(-32768, mLI_TIPOS.LI_TiposDocumentoENUM)
         End Select
@@ -254,7 +254,7 @@ Partial Public Class frmLI_Herramientas_compras_importar_libre_iva_afip
         End If
 
         Dim PadronA5 As New PersonaServiceA5
-        PadronA5.Url = oTIPOS_WEBSERVICES.SELECT_URLWSPADRONA5(mArchivosTipos.TiposWebServicesENUM.PadronA5)
+        PadronA5.Url = oTIPOS_WEBSERVICES.SELECT_URLWSPADRONA5(mArchivosTipos.TiposWebServicesENUM.Produccion)
 
         Me.Cursor = Cursors.WaitCursor
         Dim descargados As Integer = 0
@@ -313,23 +313,23 @@ Partial Public Class frmLI_Herramientas_compras_importar_libre_iva_afip
                             ' Monotributista and inscripto map to LOCAL; exento and no
                             ' categorizado to LOCAL_EXENTO.
                             Dim X_TIPO_CONDICION_IIBB As LI_TiposCondicionIIBBENUM
-                            If X_TIPO_CONDICION_IVA <> LI_TiposCondicionIVAENUM.NothingX Then
+                            If X_TIPO_CONDICION_IVA <> LI_TiposCondicionIVAENUM.Nulo Then
                                 Select Case X_TIPO_CONDICION_IVA
-                                    Case LI_TiposCondicionIVAENUM.MONOTRIBUTISTA,
-                                         LI_TiposCondicionIVAENUM.INSCRIPTO
-                                        X_TIPO_CONDICION_IIBB = LI_TiposCondicionIIBBENUM.LOCAL
+                                    Case LI_TiposCondicionIVAENUM.Monotributo,
+                                         LI_TiposCondicionIVAENUM.ResponsableInscripto
+                                        X_TIPO_CONDICION_IIBB = LI_TiposCondicionIIBBENUM.Inscripto
                                     Case LI_TiposCondicionIVAENUM.EXENTO
-                                        X_TIPO_CONDICION_IIBB = LI_TiposCondicionIIBBENUM.LOCAL_EXENTO
-                                    Case LI_TiposCondicionIVAENUM.NO_CATEGORIZADO
-                                        X_TIPO_CONDICION_IIBB = LI_TiposCondicionIIBBENUM.LOCAL_EXENTO
+                                        X_TIPO_CONDICION_IIBB = LI_TiposCondicionIIBBENUM.Otro
+                                    Case LI_TiposCondicionIVAENUM.SujetoNoCategorizado
+                                        X_TIPO_CONDICION_IIBB = LI_TiposCondicionIIBBENUM.Otro
                                 End Select
                             Else
-                                X_TIPO_CONDICION_IIBB = LI_TiposCondicionIIBBENUM.NothingX
+                                X_TIPO_CONDICION_IIBB = LI_TiposCondicionIIBBENUM.Nulo
                             End If
 
                             ' Without an IVA condition nothing is written to the persons table and
                             ' the row counts as unresolved.
-                            If X_TIPO_CONDICION_IVA <> LI_TiposCondicionIVAENUM.NothingX Then
+                            If X_TIPO_CONDICION_IVA <> LI_TiposCondicionIVAENUM.Nulo Then
 
                                 ' The imported row takes the new name and condition before the
                                 ' database write, so a failure in that write still leaves these

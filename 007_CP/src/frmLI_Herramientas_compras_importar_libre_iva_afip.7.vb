@@ -305,7 +305,7 @@ Partial Public Class frmLI_Herramientas_compras_importar_libre_iva_afip
 
         'AGREGA CONTROL PREVIO 402 - FORZAR COMPROBANTE FISCAL
         If LETRA = "A" Or LETRA = "M" Or LETRA = "B" Then
-            miCONDICION_IVA = LI_TiposCondicionIVAENUM.Responsable_Inscripto
+            miCONDICION_IVA = LI_TiposCondicionIVAENUM.ResponsableInscripto
         Else
             miCONDICION_IVA = rowLI_TABLA_PERSONAS.Item("TIPO_CONDICION_IVA")
         End If
@@ -389,7 +389,7 @@ Partial Public Class frmLI_Herramientas_compras_importar_libre_iva_afip
 
         'AGREGA CONTROL PREVIO 402
         If LETRA = "A" Or LETRA = "M" Or LETRA = "B" Then
-            miCONDICION_IVA = LI_TiposCondicionIVAENUM.Responsable_Inscripto
+            miCONDICION_IVA = LI_TiposCondicionIVAENUM.ResponsableInscripto
         Else
             miCONDICION_IVA = rowLI_TABLA_PERSONAS.Item("TIPO_CONDICION_IVA")
         End If
@@ -425,16 +425,16 @@ Partial Public Class frmLI_Herramientas_compras_importar_libre_iva_afip
 
                 Select Case PREFERENCIAS_IMPORTAR_COMPROBANTES_COMPRA_TRIBUTOS
 
-                    Case oTABLA_CUIT.TiposPreferenciaAfectacionTributo.A_IIBB
+                    Case oTABLA_CUIT.TiposPreferenciaAfectacionTributo.PercepcionIIBB
                         drowIMPORTADO.X_IMPORTE_PERCEPCION_IIBB = RESULTADO_PERCEPCION
 
-                    Case oTABLA_CUIT.TiposPreferenciaAfectacionTributo.A_OTROS_TRIBUTOS
+                    Case oTABLA_CUIT.TiposPreferenciaAfectacionTributo.OtrosImpuestos
                         drowIMPORTADO.X_IMPORTE_OTROS_TRIBUTOS = RESULTADO_PERCEPCION
 
-                    Case oTABLA_CUIT.TiposPreferenciaAfectacionTributo.A_IVA
+                    Case oTABLA_CUIT.TiposPreferenciaAfectacionTributo.PercepcionIVA
                         drowIMPORTADO.X_IMPORTE_PERCEPCION_IVA = RESULTADO_PERCEPCION
 
-                    Case oTABLA_CUIT.TiposPreferenciaAfectacionTributo.CALCULAR_SOBRE_BASES_IMPONIBLES
+                    Case oTABLA_CUIT.TiposPreferenciaAfectacionTributo.PorcentajesParametrizados
 
                         If RESULTADO_PERCEPCION <> 0 Then
 

@@ -29,7 +29,7 @@ Está seguro?", "HERRAMIENTAS > VENTAS > Importar mis comprobantes de venta", Me
                                 ' Letter C vouchers make the supplier a Monotributo; any other
                                 ' letter makes it Inscripto in IVA.
                                 If oLI_TIPOS_COMPROBANTE.SELECT_LETRA(oLI_TIPOS_COMPROBANTE.SELECT_TIPO(TIPO_COMPROBANTE)) <> "C" Then
-                                    tipo_condicion_iva = mLI_TIPOS.LI_TiposCondicionIVAENUM.Inscripto
+                                    tipo_condicion_iva = mLI_TIPOS.LI_TiposCondicionIVAENUM.ResponsableInscripto
                                 Else
                                     tipo_condicion_iva = mLI_TIPOS.LI_TiposCondicionIVAENUM.Monotributo
                                 End If
@@ -57,7 +57,7 @@ Está seguro?", "HERRAMIENTAS > VENTAS > Importar mis comprobantes de venta", Me
                                                                Strings.Left(.NOMBRE, 50), _
                                                                tipo_condicion_iva, _
                                                                TipoCondicionIIBB(tipo_condicion_iva), _
-                                                               mLI_TIPOS.TiposRegistrosPersonasENUM.Clientes_Proveedores, _
+                                                               mLI_TIPOS.LI_TiposDocumentoENUM.CUIT, _
                                                                .NUMERO_DOCUMENTO, "", "", "", "", "", _
                                                                "", "", .X_CODIGO_JURISDICCION, "")
                                         Else
@@ -69,7 +69,7 @@ Está seguro?", "HERRAMIENTAS > VENTAS > Importar mis comprobantes de venta", Me
                                                                Strings.Left(.NOMBRE, 50), _
                                                                tipo_condicion_iva, _
                                                                TipoCondicionIIBB(tipo_condicion_iva), _
-                                                               mLI_TIPOS.TiposRegistrosPersonasENUM.Clientes_Proveedores, _
+                                                               mLI_TIPOS.LI_TiposDocumentoENUM.CUIT, _
                                                                .NUMERO_DOCUMENTO, "", "", "", "", "", _
                                                                "", "", .X_CODIGO_JURISDICCION, "")
                                         End If
@@ -106,7 +106,7 @@ Está seguro?", "HERRAMIENTAS > VENTAS > Importar mis comprobantes de venta", Me
     Private Function TipoCondicionIIBB(ByVal tipo_condicion_iva As mLI_TIPOS.LI_TiposCondicionIVAENUM) _
     As mLI_TIPOS.LI_TiposCondicionIIBBENUM
         Select Case tipo_condicion_iva
-            Case GalteMex.mLI_TIPOS.LI_TiposCondicionIVAENUM.Inscripto, GalteMex.mLI_TIPOS.LI_TiposCondicionIVAENUM.Monotributo, CType(13, GalteMex.mLI_TIPOS.LI_TiposCondicionIVAENUM)
+            Case GalteMex.mLI_TIPOS.LI_TiposCondicionIVAENUM.ResponsableInscripto, GalteMex.mLI_TIPOS.LI_TiposCondicionIVAENUM.Monotributo, CType(13, GalteMex.mLI_TIPOS.LI_TiposCondicionIVAENUM)
                 Return 1
             Case CType(3, GalteMex.mLI_TIPOS.LI_TiposCondicionIVAENUM)
                 Return 2
@@ -277,7 +277,7 @@ Está seguro?", "HERRAMIENTAS > VENTAS > Importar mis comprobantes de venta", Me
 
         ' For an Inscripto period the user is warned first, and the closed-period check comes
         ' after that confirmation.
-        If CByte(drowLI_PERIODOS("TIPO_CONDICION_IVA")) = mLI_TIPOS.LI_TiposCondicionIVAENUM.Inscripto Then
+        If CByte(drowLI_PERIODOS("TIPO_CONDICION_IVA")) = mLI_TIPOS.LI_TiposCondicionIVAENUM.ResponsableInscripto Then
             If Fenix_Mensajes_Pantalla.oMessageBox.MostrarPregunta("Conforme los datos del período los datos a importar corresponden a un Resposable inscripto y para ello está previsto la importación desde CSV de Libro iva digital." & vbCrLf & _
                            "Ignorar y continuar?", "HERRAMIENTAS > COMPRAS > IMPORTAR LIBRO IVA DIGITAL > IMPORTAR MIS COMPROBANTES", MessageBoxDefaultButton.Button2, MessageBoxIcon.Exclamation) = Windows.Forms.DialogResult.No Then
                 Exit Sub

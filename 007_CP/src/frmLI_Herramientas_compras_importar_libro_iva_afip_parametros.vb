@@ -20,7 +20,7 @@ Public Class frmLI_Herramientas_compras_importar_libro_iva_afip_parametros
         ' There is no Case Else, so an unrecognised stored value leaves the designer default
         ' (rbtParametros_porcentaje3) checked.
         Select Case SELECT_LI_PREFERENCIAS_IMPORTAR_COMPROBANTES_COMPRA_TRIBUTOS(REGISTRO_CUIT)
-            Case oTABLA_CUIT.TiposPreferenciaAfectacionTributo.ResultadoNegativo
+            Case oTABLA_CUIT.TiposPreferenciaAfectacionTributo.PercepcionIIBB
                 rbtTodo_iibb0.Checked = True
                 rbtPercepcion_iva1.Checked = False
                 rbtOtros_impuestos2.Checked = False
@@ -35,7 +35,7 @@ Public Class frmLI_Herramientas_compras_importar_libro_iva_afip_parametros
                 rbtPercepcion_iva1.Checked = False
                 rbtOtros_impuestos2.Checked = True
                 rbtParametros_porcentaje3.Checked = False
-            Case oTABLA_CUIT.TiposPreferenciaAfectacionTributo.ParametrosPorcentaje
+            Case oTABLA_CUIT.TiposPreferenciaAfectacionTributo.PorcentajesParametrizados
                 rbtTodo_iibb0.Checked = False
                 rbtPercepcion_iva1.Checked = False
                 rbtOtros_impuestos2.Checked = False
@@ -97,7 +97,7 @@ Public Class frmLI_Herramientas_compras_importar_libro_iva_afip_parametros
         ' the Else branch saves ParametrosPorcentaje.
         If rbtTodo_iibb0.Checked = True Then
             UPDATE_LI_PREFERENCIAS_IMPORTAR_COMPROBANTES_COMPRA_TRIBUTOS(
-                REGISTRO_CUIT, TiposPreferenciaAfectacionTributo.ResultadoNegativo)
+                REGISTRO_CUIT, TiposPreferenciaAfectacionTributo.PercepcionIIBB)
         ElseIf rbtPercepcion_iva1.Checked = True Then
             UPDATE_LI_PREFERENCIAS_IMPORTAR_COMPROBANTES_COMPRA_TRIBUTOS(
                 REGISTRO_CUIT, TiposPreferenciaAfectacionTributo.PercepcionIVA)
@@ -106,7 +106,7 @@ Public Class frmLI_Herramientas_compras_importar_libro_iva_afip_parametros
                 REGISTRO_CUIT, TiposPreferenciaAfectacionTributo.OtrosImpuestos)
         Else
             UPDATE_LI_PREFERENCIAS_IMPORTAR_COMPROBANTES_COMPRA_TRIBUTOS(
-                REGISTRO_CUIT, TiposPreferenciaAfectacionTributo.ParametrosPorcentaje)
+                REGISTRO_CUIT, TiposPreferenciaAfectacionTributo.PorcentajesParametrizados)
         End If
 
         CANCELADO = False

@@ -46,7 +46,7 @@ Public Class frmLI_Herramientas_ventas_importar_mis_comprobantes_afip_parametros
             Exit Sub
         End If
 
-        If GalteMex.oLI_TABLA_CONCEPTOS.SELECT_TIPO_DEBITO_FISCAL_IVA(Me.txtCodigo_concepto.Text) = GalteMex.mLI_TIPOS.LI_TiposDebitoFiscalIVAENUM.NO_DEFINIDO Then
+        If GalteMex.oLI_TABLA_CONCEPTOS.SELECT_TIPO_DEBITO_FISCAL_IVA(Me.txtCodigo_concepto.Text) = GalteMex.mLI_TIPOS.LI_TiposDebitoFiscalIVAENUM.Nulo Then
             Melrilia_Logger.Module1.MostrarError("El concepoto no tiene establecido un Tipo de débito fiscal.", "HERRAMIENTAS > COMPRAS > Importar mis comprobantes de compra", "", Nothing)
             Exit Sub
         End If

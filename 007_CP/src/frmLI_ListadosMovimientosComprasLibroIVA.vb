@@ -220,7 +220,7 @@ Public Class frmLI_ListadosMovimientosComprasLibroIVA
         cr.SetParameterValue("NUMERO_INSCRIPCION_RPC_EMPRESA", oTABLA_CUIT.SELECT_NUMERO_INSCRIPCION_RPC(REGISTRO_CUIT))   ' ENVIA RPC DEL TITULAR.
         ' A physical person gets the title LIBRO IVA COMPRAS; any other person type gets SUBDIARIO
         ' IVA COMPRAS.
-        If (oTABLA_CUIT.SELECT_TIPO_PERSONA(REGISTRO_CUIT) = mLI_TIPOS.LI_TiposPersonaEnum.LI_tp_Fisica) Then
+        If (oTABLA_CUIT.SELECT_TIPO_PERSONA(REGISTRO_CUIT) = mLI_TIPOS.LI_TiposPersonaEnum.Fisica) Then
             cr.SetParameterValue("TITULO1", "LIBRO IVA COMPRAS MES DE: " & oTIPOS_MES.SELECT_DESCRIPCION(GalteMex.Module1.GetMesPeriodo(Me.txtPeriodo.Text)).ToUpper & " DE " & Format(GalteMex.Module1.GetAnioPeriodo(Me.txtPeriodo.Text), "0000"))  ' ENVIA EL TITULO DEL LIBRO IVA.
         Else
             cr.SetParameterValue("TITULO1", "SUBDIARIO IVA COMPRAS MES DE: " & oTIPOS_MES.SELECT_DESCRIPCION(GalteMex.Module1.GetMesPeriodo(Me.txtPeriodo.Text)).ToUpper & " DE " & Format(GalteMex.Module1.GetAnioPeriodo(Me.txtPeriodo.Text), "0000"))  ' ENVIA EL TITULO DEL LIBRO IVA.
@@ -245,7 +245,7 @@ Public Class frmLI_ListadosMovimientosComprasLibroIVA
         crTotales.SetParameterValue("DIRECCION_EMPRESA", oTABLA_CUIT.SELECT_DIRECCION(REGISTRO_CUIT) & oTABLA_CUIT.SELECT_LOCALIDAD(REGISTRO_CUIT) & oTIPOS_PROVINCIAS.SELECT_NOMBRE(oTABLA_CUIT.SELECT_CODIGO_PROVINCIA(REGISTRO_CUIT))) ' ENVIA DIRECCION DEL TITULAR.
         crTotales.SetParameterValue("ACTIVIDAD_EMPRESA", oTABLA_CUIT.SELECT_ACTIVIDAD(REGISTRO_CUIT))   ' ENVIA ACTIVIDAD DEL TITULAR.
         crTotales.SetParameterValue("NUMERO_INSCRIPCION_RPC_EMPRESA", oTABLA_CUIT.SELECT_NUMERO_INSCRIPCION_RPC(REGISTRO_CUIT))   ' ENVIA RPC DEL TITULAR.
-        If (oTABLA_CUIT.SELECT_TIPO_PERSONA(REGISTRO_CUIT) = mLI_TIPOS.LI_TiposPersonaEnum.LI_tp_Fisica) Then
+        If (oTABLA_CUIT.SELECT_TIPO_PERSONA(REGISTRO_CUIT) = mLI_TIPOS.LI_TiposPersonaEnum.Fisica) Then
             crTotales.SetParameterValue("TITULO1", "LIBRO IVA COMPRAS MES DE: " & oTIPOS_MES.SELECT_DESCRIPCION(GalteMex.Module1.GetMesPeriodo(Me.txtPeriodo.Text)).ToUpper & " DE " & Format(GalteMex.Module1.GetAnioPeriodo(Me.txtPeriodo.Text), "0000"))  ' ENVIA EL TITULO DEL LIBRO IVA.
         Else
             crTotales.SetParameterValue("TITULO1", "SUBDIARIO IVA COMPRAS MES DE: " & oTIPOS_MES.SELECT_DESCRIPCION(GalteMex.Module1.GetMesPeriodo(Me.txtPeriodo.Text)).ToUpper & " DE " & Format(GalteMex.Module1.GetAnioPeriodo(Me.txtPeriodo.Text), "0000"))  ' ENVIA EL TITULO DEL LIBRO IVA.
@@ -366,7 +366,7 @@ Public Class frmLI_ListadosMovimientosComprasLibroIVA
         ' The branch follows the IVA condition of the activated period (LI_ANIO_ACTIVADO,
         ' LI_MES_ACTIVADO), not of the period typed in txtPeriodo. The returned text ends after
         ' the joins, so callers append their own WHERE and ORDER BY.
-        If (oLI_PERIODOS.SELECT_TIPO_CONDICION_IVA(LI_ANIO_ACTIVADO, LI_MES_ACTIVADO) = mLI_TIPOS.LI_TiposCondicionIVAENUM.LI_ResponsableInscripto) Then
+        If (oLI_PERIODOS.SELECT_TIPO_CONDICION_IVA(LI_ANIO_ACTIVADO, LI_MES_ACTIVADO) = mLI_TIPOS.LI_TiposCondicionIVAENUM.ResponsableInscripto) Then
             ' In this branch, rows with letter B or TIPO_CONDICION_IVA 2 get 0 in MONTO_GRAVADO,
             ' MONTO_EXENTO and MONTO_NO_GRAVADO. Their three base amounts are summed into
             ' MONTO_MONOTRIBUTO instead. For example, a letter B invoice with 100 gravado, 20

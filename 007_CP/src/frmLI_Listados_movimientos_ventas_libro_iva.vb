@@ -200,7 +200,7 @@ Public Class frmLI_Listados_movimientos_ventas_libro_iva
                 reporte.SetParameterValue("DIRECCION_EMPRESA", oTABLA_CUIT.SELECT_DIRECCION(REGISTRO_CUIT) & oTABLA_CUIT.SELECT_LOCALIDAD(REGISTRO_CUIT) & oTIPOS_PROVINCIAS.SELECT_NOMBRE(oTABLA_CUIT.SELECT_CODIGO_PROVINCIA(REGISTRO_CUIT)))
                 reporte.SetParameterValue("ACTIVIDAD_EMPRESA", oTABLA_CUIT.SELECT_ACTIVIDAD(REGISTRO_CUIT))
                 reporte.SetParameterValue("NUMERO_INSCRIPCION_RPC_EMPRESA", oTABLA_CUIT.SELECT_NUMERO_INSCRIPCION_RPC(REGISTRO_CUIT))
-                If oTABLA_CUIT.SELECT_TIPO_PERSONA(REGISTRO_CUIT) = LI_TiposPersonaEnum.PERSONAFISICA Then
+                If oTABLA_CUIT.SELECT_TIPO_PERSONA(REGISTRO_CUIT) = LI_TiposPersonaEnum.Fisica Then
                     ' A PERSONAFISICA gets the "LIBRO IVA VENTAS" title and any other person type
                     ' gets "SUBDIARIO IVA VENTAS". The year is padded to four digits by "0000".
                     reporte.SetParameterValue("TITULO1", "LIBRO IVA VENTAS MES DE: " & oTIPOS_MES.SELECT_DESCRIPCION(GetMesPeriodo(txtPeriodo.Text)).ToUpper & " DE " & Format(GetAnioPeriodo(txtPeriodo.Text), "0000"))
@@ -226,7 +226,7 @@ Public Class frmLI_Listados_movimientos_ventas_libro_iva
                 reporte.SetParameterValue("LI_COOP_NMN", oTABLA_CUIT.SELECT_LI_COOP_NMN(REGISTRO_CUIT))
                 ' The habilitacion number is always passed as 0 from this screen.
                 reporte.SetParameterValue("LI_NUMERO_HABILITACION_SEACMCEL", 0)
-                If oTABLA_CUIT.SELECT_TIPO_PERSONA(REGISTRO_CUIT) = LI_TiposPersonaEnum.PERSONAFISICA Then
+                If oTABLA_CUIT.SELECT_TIPO_PERSONA(REGISTRO_CUIT) = LI_TiposPersonaEnum.Fisica Then
                     ' Both branches here set the same "MES DE:" title, whatever the person type.
                     reporte.SetParameterValue("TITULO1", "MES DE: " & oTIPOS_MES.SELECT_DESCRIPCION(GetMesPeriodo(txtPeriodo.Text)).ToUpper & " DE " & Format(GetAnioPeriodo(txtPeriodo.Text), "0000"))
                 Else
@@ -269,7 +269,7 @@ Public Class frmLI_Listados_movimientos_ventas_libro_iva
                 reporte.SetParameterValue("DIRECCION_EMPRESA", oTABLA_CUIT.SELECT_DIRECCION(REGISTRO_CUIT) & oTABLA_CUIT.SELECT_LOCALIDAD(REGISTRO_CUIT) & oTIPOS_PROVINCIAS.SELECT_NOMBRE(oTABLA_CUIT.SELECT_CODIGO_PROVINCIA(REGISTRO_CUIT)))
                 reporte.SetParameterValue("ACTIVIDAD_EMPRESA", oTABLA_CUIT.SELECT_ACTIVIDAD(REGISTRO_CUIT))
                 reporte.SetParameterValue("NUMERO_INSCRIPCION_RPC_EMPRESA", oTABLA_CUIT.SELECT_NUMERO_INSCRIPCION_RPC(REGISTRO_CUIT))
-                If oTABLA_CUIT.SELECT_TIPO_PERSONA(REGISTRO_CUIT) = LI_TiposPersonaEnum.PERSONAFISICA Then
+                If oTABLA_CUIT.SELECT_TIPO_PERSONA(REGISTRO_CUIT) = LI_TiposPersonaEnum.Fisica Then
                     reporte.SetParameterValue("TITULO1", "LIBRO IVA VENTAS MES DE: " & oTIPOS_MES.SELECT_DESCRIPCION(GetMesPeriodo(txtPeriodo.Text)).ToUpper & " DE " & Format(GetAnioPeriodo(txtPeriodo.Text), "0000"))
                 Else
                     reporte.SetParameterValue("TITULO1", "SUBDIARIO IVA VENTAS MES DE: " & oTIPOS_MES.SELECT_DESCRIPCION(GetMesPeriodo(txtPeriodo.Text)).ToUpper & " DE " & Format(GetAnioPeriodo(txtPeriodo.Text), "0000"))
@@ -292,7 +292,7 @@ Public Class frmLI_Listados_movimientos_ventas_libro_iva
                 reporte.SetParameterValue("DIRECCION_EMPRESA", oTABLA_CUIT.SELECT_DIRECCION(REGISTRO_CUIT) & oTABLA_CUIT.SELECT_LOCALIDAD(REGISTRO_CUIT) & oTIPOS_PROVINCIAS.SELECT_NOMBRE(oTABLA_CUIT.SELECT_CODIGO_PROVINCIA(REGISTRO_CUIT)))
                 reporte.SetParameterValue("ACTIVIDAD_EMPRESA", oTABLA_CUIT.SELECT_ACTIVIDAD(REGISTRO_CUIT))
                 reporte.SetParameterValue("NUMERO_INSCRIPCION_RPC_EMPRESA", oTABLA_CUIT.SELECT_NUMERO_INSCRIPCION_RPC(REGISTRO_CUIT))
-                If oTABLA_CUIT.SELECT_TIPO_PERSONA(REGISTRO_CUIT) = LI_TiposPersonaEnum.PERSONAFISICA Then
+                If oTABLA_CUIT.SELECT_TIPO_PERSONA(REGISTRO_CUIT) = LI_TiposPersonaEnum.Fisica Then
                     reporte.SetParameterValue("TITULO1", "MES DE: " & oTIPOS_MES.SELECT_DESCRIPCION(GetMesPeriodo(txtPeriodo.Text)).ToUpper & " DE " & Format(GetAnioPeriodo(txtPeriodo.Text), "0000"))
                 Else
                     reporte.SetParameterValue("TITULO1", "MES DE: " & oTIPOS_MES.SELECT_DESCRIPCION(GetMesPeriodo(txtPeriodo.Text)).ToUpper & " DE " & Format(GetAnioPeriodo(txtPeriodo.Text), "0000"))

@@ -221,8 +221,8 @@ Public Class frmLI_Movimientos_compras_facturas_grabar_concepto_A
 
         ' Exempt and non-taxed rates require a zero taxed amount. CByte assumes the rate codes fit
         ' in a byte.
-        If (CByte(txtTipo_porcentaje_iva.SelectedValue) = LI_TiposPorcentajeIVAENUM.Exento_Iva_Venta Or
-            CByte(txtTipo_porcentaje_iva.SelectedValue) = LI_TiposPorcentajeIVAENUM.No_Gravado_Iva_Venta) And Decimal.Parse(txtImporte_gravado.Text) <> 0 Then
+        If (CByte(txtTipo_porcentaje_iva.SelectedValue) = LI_TiposPorcentajeIVAENUM.Exento Or
+            CByte(txtTipo_porcentaje_iva.SelectedValue) = LI_TiposPorcentajeIVAENUM.No_gravado) And Decimal.Parse(txtImporte_gravado.Text) <> 0 Then
             MostrarError("Para ventas exentas no ingrese importes gravados.",
                          "Concepto de venta.",
                          "Cambie el porcentaje de IVA o ingrese cero en el importe gravado.",
@@ -442,16 +442,16 @@ Public Class frmLI_Movimientos_compras_facturas_grabar_concepto_A
                         Decimal.TryParse(txtImporte_exento.Text, IMPORTE_EXENTO) = True AndAlso
                         Decimal.TryParse(txtImporte_no_gravado.Text, IMPORTE_NO_GRAVADO) = True Then
                         Select Case txtTipo_porcentaje_iva.SelectedValue
-                            Case LI_TiposPorcentajeIVAENUM.Iva10, LI_TiposPorcentajeIVAENUM.Iva21, LI_TiposPorcentajeIVAENUM.Iva27, LI_TiposPorcentajeIVAENUM.Iva5
+                            Case LI_TiposPorcentajeIVAENUM.P1050, LI_TiposPorcentajeIVAENUM.P2100, LI_TiposPorcentajeIVAENUM.P2700, LI_TiposPorcentajeIVAENUM.P0500
                                 ' Total 1,310.00 with exento 100.00, no gravado 0 and rate 21:
                                 ' (1,310 − 100) / 1.21 = 1,000.00 gravado and 210.00 IVA.
                                 IMPORTE_GRAVADO = (IMPORTE_TOTAL - IMPORTE_EXENTO - IMPORTE_NO_GRAVADO) / (1 + PORCENTAJE_IVA / 100)
                                 IMPORTE_IVA = IMPORTE_GRAVADO * PORCENTAJE_IVA / 100
                             ' Gravado is not parsed in this path and stays 0, so the total is
                             ' rewritten as exento plus no gravado and the typed total is replaced.
-                            Case LI_TiposPorcentajeIVAENUM.Exento_Iva_Venta 'Exento
+                            Case LI_TiposPorcentajeIVAENUM.Exento 'Exento
                                 IMPORTE_IVA = 0
-                            Case LI_TiposPorcentajeIVAENUM.No_Gravado_Iva_Venta 'No Gravado
+                            Case LI_TiposPorcentajeIVAENUM.No_gravado 'No Gravado
                                 IMPORTE_IVA = 0
                         End Select
                     Else

@@ -411,7 +411,7 @@ Partial Public Class frmLI_Movimientos_ventas_facturacion_grabar
 
         ' DirectCast unboxes only when the boxed TIPO has exactly the enum's underlying type; any
         ' other numeric type throws InvalidCastException.
-        If DirectCast(txtConcepto.SelectedValue, LI_TiposConceptoFEENUM) = LI_TiposConceptoFEENUM.Servicios Or DirectCast(txtConcepto.SelectedValue, LI_TiposConceptoFEENUM) = LI_TiposConceptoFEENUM.Serviciosyproductos Then
+        If DirectCast(txtConcepto.SelectedValue, LI_TiposConceptoFEENUM) = LI_TiposConceptoFEENUM.Servicios Or DirectCast(txtConcepto.SelectedValue, LI_TiposConceptoFEENUM) = LI_TiposConceptoFEENUM.ProductoServicios Then
             txtFecha_desde.Enabled = True
             txtFecha_hasta.Enabled = True
             txtFecha_vencimiento_pago.Enabled = True

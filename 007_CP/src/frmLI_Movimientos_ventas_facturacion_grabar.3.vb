@@ -224,14 +224,14 @@ Partial Public Class frmLI_Movimientos_ventas_facturacion_grabar
         ' The prompt here appears only when the customer is neither Responsable Inscripto nor
         ' Responsable No Inscripto and the letter is A or M. Answering No leaves every block below
         ' unreached, so the method ends with nothing saved and no further message.
-        If Not (CType(txtTipo_condicion_iva.SelectedValue, Byte) <> mLI_TIPOS.LI_TiposCondicionIVAENUM.RESPONSABLE_INSCRIPTOINT And CType(txtTipo_condicion_iva.SelectedValue, Byte) <> mLI_TIPOS.LI_TiposCondicionIVAENUM.RESPONSABLE_NO_INSCRIPTOINT) OrElse Not (oLI_TIPOS_COMPROBANTE.SELECT_LETRA(CType(txtDescripcion_tipo_comprobante.SelectedValue, Short)) = "A" Or oLI_TIPOS_COMPROBANTE.SELECT_LETRA(CType(txtDescripcion_tipo_comprobante.SelectedValue, Short)) = "M") OrElse Windows.Forms.MessageBox.Show(
+        If Not (CType(txtTipo_condicion_iva.SelectedValue, Byte) <> mLI_TIPOS.LI_TiposCondicionIVAENUM.ResponsableInscripto And CType(txtTipo_condicion_iva.SelectedValue, Byte) <> mLI_TIPOS.LI_TiposCondicionIVAENUM.ResponsableNoInscripto) OrElse Not (oLI_TIPOS_COMPROBANTE.SELECT_LETRA(CType(txtDescripcion_tipo_comprobante.SelectedValue, Short)) = "A" Or oLI_TIPOS_COMPROBANTE.SELECT_LETRA(CType(txtDescripcion_tipo_comprobante.SelectedValue, Short)) = "M") OrElse Windows.Forms.MessageBox.Show(
                  "El tipo de comprobante y la condición en IVA del cliente no son compatibles." + vbNewLine + vbNewLine +
                  "Ignorar y continuar?", "ATENCION",
                  MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button2) <> DialogResult.No Then
             ' The second prompt appears only when the active period, looked up by LI_ANIO_ACTIVADO
             ' and LI_MES_ACTIVADO, is Responsable Inscripto, the customer is Responsable
             ' Inscripto, and the letter is neither A nor M. As above, No ends the method silently.
-            If oLI_PERIODOS.SELECT_TIPO_CONDICION_IVA(LI_ANIO_ACTIVADO, LI_MES_ACTIVADO) <> mLI_TIPOS.LI_TiposCondicionIVAENUM.RESPONSABLE_INSCRIPTOINT OrElse CType(txtTipo_condicion_iva.SelectedValue, Byte) <> mLI_TIPOS.LI_TiposCondicionIVAENUM.RESPONSABLE_INSCRIPTOINT OrElse Not (oLI_TIPOS_COMPROBANTE.SELECT_LETRA(CType(txtDescripcion_tipo_comprobante.SelectedValue, Short)) <> "A" And oLI_TIPOS_COMPROBANTE.SELECT_LETRA(CType(txtDescripcion_tipo_comprobante.SelectedValue, Short)) <> "M") OrElse Windows.Forms.MessageBox.Show(
+            If oLI_PERIODOS.SELECT_TIPO_CONDICION_IVA(LI_ANIO_ACTIVADO, LI_MES_ACTIVADO) <> mLI_TIPOS.LI_TiposCondicionIVAENUM.ResponsableInscripto OrElse CType(txtTipo_condicion_iva.SelectedValue, Byte) <> mLI_TIPOS.LI_TiposCondicionIVAENUM.ResponsableInscripto OrElse Not (oLI_TIPOS_COMPROBANTE.SELECT_LETRA(CType(txtDescripcion_tipo_comprobante.SelectedValue, Short)) <> "A" And oLI_TIPOS_COMPROBANTE.SELECT_LETRA(CType(txtDescripcion_tipo_comprobante.SelectedValue, Short)) <> "M") OrElse Windows.Forms.MessageBox.Show(
                     "El tipo de comprobante y la condición en IVA del cliente no son compatibles." + vbNewLine + vbNewLine +
                     "Ignorar y continuar?", "ATENCION",
                     MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button2) <> DialogResult.No Then
@@ -252,10 +252,10 @@ Partial Public Class frmLI_Movimientos_ventas_facturacion_grabar
                     runTIPO_CONDICION_IIBB = oLI_TABLA_PERSONAS.TIPO_CONDICION_IIBB(CType(txtTipo_documento.SelectedValue, Short), txtNumero_documento.Text)
                 Else
                     'DETECTAR EL IVA - CONTADO - INSCRIPTO - EXCENTO
-                    If CType(txtTipo_condicion_iva.SelectedValue, Byte) = mLI_TIPOS.LI_TiposCondicionIVAENUM.RESPONSABLE_INSCRIPTOINT Or CType(txtTipo_condicion_iva.SelectedValue, Byte) = mLI_TIPOS.LI_TiposCondicionIVAENUM.RESPONSABLE_NO_INSCRIPTOINT Then
-                        runTIPO_CONDICION_IIBB = mLI_TIPOS.LI_TiposCondicionIIBBENUM.CONTADOINT
+                    If CType(txtTipo_condicion_iva.SelectedValue, Byte) = mLI_TIPOS.LI_TiposCondicionIVAENUM.ResponsableInscripto Or CType(txtTipo_condicion_iva.SelectedValue, Byte) = mLI_TIPOS.LI_TiposCondicionIVAENUM.ResponsableNoInscripto Then
+                        runTIPO_CONDICION_IIBB = mLI_TIPOS.LI_TiposCondicionIIBBENUM.Inscripto
                     Else
-                        runTIPO_CONDICION_IIBB = mLI_TIPOS.LI_TiposCondicionIIBBENUM.EXCENTOINT
+                        runTIPO_CONDICION_IIBB = mLI_TIPOS.LI_TiposCondicionIIBBENUM.Otro
                     End If
                 End If
 
@@ -276,7 +276,7 @@ Partial Public Class frmLI_Movimientos_ventas_facturacion_grabar
                 Else
                     ' With no concept selected, the default concept is stored and the service
                     ' period dates are left empty.
-                    runCONCEPTO = mLI_TIPOS.LI_TiposConceptoFEENUM.VENTAS_CUIT_AJENONINT
+                    runCONCEPTO = mLI_TIPOS.LI_TiposConceptoFEENUM.Nulo
                     runFECHA_DESDE = Date.MinValue
                     runFECHA_HASTA = Date.MinValue
                 End If
@@ -374,7 +374,7 @@ Partial Public Class frmLI_Movimientos_ventas_facturacion_grabar
                         ' the form treats this invoice as an existing record.
                         If PARAMETRO_REGISTRO = 0 Then
                             'INSERTAR
-                            PARAMETRO_REGISTRO = oLI_VENTAS_FACTURAS.INSERT(oTRANSACTION, UNA_FECHA_COMPROBANTE.Year, UNA_FECHA_COMPROBANTE.Month, UNA_FECHA_COMPROBANTE, CType(drowTABLA_CUITS("TIPO_CONDICION_IVA"), Byte), CType(txtDescripcion_tipo_comprobante.SelectedValue, Short), oLI_TIPOS_COMPROBANTE.SELECT_LETRA(CType(txtDescripcion_tipo_comprobante.SelectedValue, Short)), oLI_TIPOS_COMPROBANTE.SELECT_SIGNO(CType(txtDescripcion_tipo_comprobante.SelectedValue, Short)), NUMERO1, NUMERO2_DESDE, NUMERO2_HASTA, DirectCast(txtTipo_condicion_iva.SelectedValue, mLI_TIPOS.LI_TiposCondicionIVAENUM), runTIPO_CONDICION_IIBB, CType(txtTipo_documento.SelectedValue, Short), txtNumero_documento.Text, txtNombre.Text, runJURISDICCION, DirectCast(txtCondicion_venta.SelectedValue, mLI_TIPOS.LI_TiposCondicionVentaENUM), runCONCEPTO, runFECHA_DESDE, runFECHA_HASTA, runFECHA_VENCIMIENTO_PAGO, DESCUENTO, SUMA_IMPORTE_DESCUENTO, Decimal.Parse(txtImporte_gravado.Text), Decimal.Parse(txtImporte_exento.Text), Decimal.Parse(txtImporte_no_gravado.Text), Decimal.Parse(txtImporte_iva.Text), Decimal.Parse(txtImporte_impuestos_internos.Text), 0, Decimal.Parse(txtImporte_percepcion_iva.Text), Decimal.Parse(txtImporte_percepcion_iibb.Text), Decimal.Parse(txtImporte_percepcion_municipal.Text), Decimal.Parse(txtImporte_percepcion_nacional.Text), Decimal.Parse(txtImporte_otros_tributos.Text), Decimal.Parse(txtImporte_total.Text), txtDescripcion.Text, mLI_TIPOS.LI_TiposCargaENUM.INTERNA_CONSUMO, chkAnulado.Checked, dsVENTAS_FACTURAS, 0)
+                            PARAMETRO_REGISTRO = oLI_VENTAS_FACTURAS.INSERT(oTRANSACTION, UNA_FECHA_COMPROBANTE.Year, UNA_FECHA_COMPROBANTE.Month, UNA_FECHA_COMPROBANTE, CType(drowTABLA_CUITS("TIPO_CONDICION_IVA"), Byte), CType(txtDescripcion_tipo_comprobante.SelectedValue, Short), oLI_TIPOS_COMPROBANTE.SELECT_LETRA(CType(txtDescripcion_tipo_comprobante.SelectedValue, Short)), oLI_TIPOS_COMPROBANTE.SELECT_SIGNO(CType(txtDescripcion_tipo_comprobante.SelectedValue, Short)), NUMERO1, NUMERO2_DESDE, NUMERO2_HASTA, DirectCast(txtTipo_condicion_iva.SelectedValue, mLI_TIPOS.LI_TiposCondicionIVAENUM), runTIPO_CONDICION_IIBB, CType(txtTipo_documento.SelectedValue, Short), txtNumero_documento.Text, txtNombre.Text, runJURISDICCION, DirectCast(txtCondicion_venta.SelectedValue, mLI_TIPOS.LI_TiposCondicionVentaENUM), runCONCEPTO, runFECHA_DESDE, runFECHA_HASTA, runFECHA_VENCIMIENTO_PAGO, DESCUENTO, SUMA_IMPORTE_DESCUENTO, Decimal.Parse(txtImporte_gravado.Text), Decimal.Parse(txtImporte_exento.Text), Decimal.Parse(txtImporte_no_gravado.Text), Decimal.Parse(txtImporte_iva.Text), Decimal.Parse(txtImporte_impuestos_internos.Text), 0, Decimal.Parse(txtImporte_percepcion_iva.Text), Decimal.Parse(txtImporte_percepcion_iibb.Text), Decimal.Parse(txtImporte_percepcion_municipal.Text), Decimal.Parse(txtImporte_percepcion_nacional.Text), Decimal.Parse(txtImporte_otros_tributos.Text), Decimal.Parse(txtImporte_total.Text), txtDescripcion.Text, mLI_TIPOS.LI_TiposCargaENUM.ManualUsuario, chkAnulado.Checked, dsVENTAS_FACTURAS, 0)
                         Else
                             'MODIFICACION
                             oLI_VENTAS_FACTURAS.UPDATE(oTRANSACTION, PARAMETRO_REGISTRO, UNA_FECHA_COMPROBANTE.Year, UNA_FECHA_COMPROBANTE.Month, UNA_FECHA_COMPROBANTE, CType(txtDescripcion_tipo_comprobante.SelectedValue, Short), NUMERO1, NUMERO2_DESDE, NUMERO2_HASTA, DirectCast(txtTipo_condicion_iva.SelectedValue, mLI_TIPOS.LI_TiposCondicionIVAENUM), runTIPO_CONDICION_IIBB, CType(txtTipo_documento.SelectedValue, Short), txtNumero_documento.Text, txtNombre.Text, runJURISDICCION, DirectCast(txtCondicion_venta.SelectedValue, mLI_TIPOS.LI_TiposCondicionVentaENUM), runCONCEPTO, runFECHA_DESDE, runFECHA_HASTA, runFECHA_VENCIMIENTO_PAGO, DESCUENTO, SUMA_IMPORTE_DESCUENTO, Decimal.Parse(txtImporte_gravado.Text), Decimal.Parse(txtImporte_exento.Text), Decimal.Parse(txtImporte_no_gravado.Text), Decimal.Parse(txtImporte_iva.Text), Decimal.Parse(txtImporte_impuestos_internos.Text), 0, Decimal.Parse(txtImporte_percepcion_iva.Text), Decimal.Parse(txtImporte_percepcion_iibb.Text), Decimal.Parse(txtImporte_percepcion_municipal.Text), Decimal.Parse(txtImporte_percepcion_nacional.Text), Decimal.Parse(txtImporte_otros_tributos.Text), Decimal.Parse(txtImporte_total.Text), txtDescripcion.Text, chkAnulado.Checked, dsVENTAS_FACTURAS)

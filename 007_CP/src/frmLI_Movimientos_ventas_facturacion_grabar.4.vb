@@ -122,7 +122,7 @@ Partial Public Class frmLI_Movimientos_ventas_facturacion_grabar
         If TypeOf txtTipo_documento.SelectedValue Is Int16 Then
 
             ' The document number can only be typed for a real document type.
-            If CShort(txtTipo_documento.SelectedValue) <> LI_TiposDocumentoENUM.DocumentoNulo Then
+            If CShort(txtTipo_documento.SelectedValue) <> LI_TiposDocumentoENUM.SIN_IDENTIFICAR Then
                 txtNumero_documento.Enabled = True
             Else
                 txtNumero_documento.Enabled = False
@@ -132,7 +132,7 @@ Partial Public Class frmLI_Movimientos_ventas_facturacion_grabar
 
                 txtNumero_documento.Text = txtNumero_documento.Text.Trim
 
-                If CShort(txtTipo_documento.SelectedValue) <> LI_TiposDocumentoENUM.DocumentoNulo Then
+                If CShort(txtTipo_documento.SelectedValue) <> LI_TiposDocumentoENUM.SIN_IDENTIFICAR Then
 
                     ' Customer data is only filled when that type and number already exist among
                     ' the stored persons. Otherwise the typed values are kept.
@@ -526,11 +526,11 @@ Partial Public Class frmLI_Movimientos_ventas_facturacion_grabar
 
             Select Case drVFI.TIPO
 
-                Case LI_TiposImpuestosENUM.IngresosBrutos
+                Case LI_TiposImpuestosENUM.PERCEPCION_IIBB
 
                     ndImporte_percepcion_iibb = ndImporte_percepcion_iibb + drVFI.IMPORTE
 
-                Case LI_TiposImpuestosENUM.TasaPromocionalCordoba
+                Case LI_TiposImpuestosENUM.PERCEPCION_MUNICIPAL
 
                     ndImporte_percepcion_municipal = ndImporte_percepcion_municipal + drVFI.IMPORTE
 
@@ -582,7 +582,7 @@ Partial Public Class frmLI_Movimientos_ventas_facturacion_grabar
             txtNumero_documento.Text = txtNumero_documento.Text.Trim
 
             ' The lookup is skipped for the null document type, which has no number to search.
-            If CShort(txtTipo_documento.SelectedValue) <> LI_TiposDocumentoENUM.DocumentoNulo Then
+            If CShort(txtTipo_documento.SelectedValue) <> LI_TiposDocumentoENUM.SIN_IDENTIFICAR Then
 
                 If oLI_TABLA_PERSONAS.EXISTE(CShort(txtTipo_documento.SelectedValue), txtNumero_documento.Text) Then
                     MostrarContribuyente()
@@ -647,7 +647,7 @@ Partial Public Class frmLI_Movimientos_ventas_facturacion_grabar
         ' another entry is chosen.
         If txtNombre.SelectedIndex = 1 Then
             txtNumero_documento.Text = ""
-            txtTipo_documento.SelectedValue = LI_TiposDocumentoENUM.DocumentoNulo
+            txtTipo_documento.SelectedValue = LI_TiposDocumentoENUM.SIN_IDENTIFICAR
             txtNombre.Text = "CONSUMIDOR FINAL"
             txtTipo_condicion_iva.SelectedValue = LI_TiposCondicionIVAENUM.ConsumidorFinal
             txtNumero_documento.Enabled = False

@@ -92,7 +92,7 @@ Partial Public Class frmLI_Movimientos_ventas_facturacion_grabar
                     txtNombre.Text = .datosGenerales.apellido & ", " & .datosGenerales.nombre
                     ' The returned idPersona goes into the document number, so the document type
                     ' is set to CUIT to match it.
-                    txtTipo_documento.SelectedValue = mLI_TIPOS.LI_TiposDocumentoENUM.TIPO_CUIT
+                    txtTipo_documento.SelectedValue = mLI_TIPOS.LI_TiposDocumentoENUM.CUIT
                     txtNumero_documento.Text = .datosGenerales.idPersona.ToString.Trim
                     ' 99 marks "not determined"; while it stays 99 the VAT status combo is left as
                     ' the user had it.
@@ -115,7 +115,7 @@ Partial Public Class frmLI_Movimientos_ventas_facturacion_grabar
                         For Each impuesto As WSPadronA5.impuesto In .datosRegimenGeneral.impuesto
                             Select Case impuesto.idImpuesto
                                 Case 30
-                                    TipoCondicionIVA = mLI_TIPOS.LI_TiposCondicionIVAENUM.INSCRIPTO
+                                    TipoCondicionIVA = mLI_TIPOS.LI_TiposCondicionIVAENUM.ResponsableInscripto
                                     Exit For
                                 Case 32
                                     TipoCondicionIVA = mLI_TIPOS.LI_TiposCondicionIVAENUM.EXENTO

@@ -159,7 +159,7 @@ Public Class frmLI_Movimientos_ventas_facturas_tributos_nuevo
 
         ' The CUIT tax type is allowed only when the document type passed in is CUIT. CByte
         ' requires TIPO to fit in a byte.
-        If CByte(txtTipo.SelectedValue) = Module1.LI_TiposImpuestoENUM.CUIT Then
+        If CByte(txtTipo.SelectedValue) = mLI_TIPOS.LI_TiposImpuestosENUM.PERCEPCION_IIBB Then
             If Me.PARAMETRO_TIPO_DOCUMENTO <> LI_TiposDocumentoENUM.CUIT Then
                 MostrarError("Tipo documento debe ser CUIT.", "MOVIMIENTOS > VENTAS > FACTURAS > Impuestos > Aceptar", "", Nothing)
                 Me.txtTipo.Focus()
@@ -299,7 +299,7 @@ Public Class frmLI_Movimientos_ventas_facturas_tributos_nuevo
             Exit Sub
         End If
 
-        If CByte(txtTipo.SelectedValue) = Module1.LI_TiposImpuestoENUM.CUIT Then
+        If CByte(txtTipo.SelectedValue) = mLI_TIPOS.LI_TiposImpuestosENUM.PERCEPCION_IIBB Then
             Dim short_cj As Short = oLI_TABLA_PUNTOS_VENTA.SELECT_CODIGO_JURISDICCION(Me.PARAMETRO_PUNTO_VENTA)
             ' Short.MinValue means the point of sale has no jurisdiction. Whatever the user
             ' entered is kept.

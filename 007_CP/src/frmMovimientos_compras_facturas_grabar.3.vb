@@ -267,10 +267,10 @@ Partial Public Class frmMovimientos_compras_facturas_grabar
         If oLI_TABLA_PERSONAS.EXISTE(CType(CShort(txtTipo_documento.SelectedValue), mLI_TIPOS.LI_TiposDocumentoENUM), txtNumero_documento.Text) Then
             TIPO_CONDICION_IIBB = oLI_TABLA_PERSONAS.TIPO_CONDICION_IIBB(CType(CShort(txtTipo_documento.SelectedValue), mLI_TIPOS.LI_TiposDocumentoENUM), txtNumero_documento.Text)
         Else
-            If CByte(txtTipo_condicion_iva.SelectedValue) = mLI_TIPOS.LI_TiposCondicionIVAENUM.INSCRIPTO Or CByte(txtTipo_condicion_iva.SelectedValue) = mLI_TIPOS.LI_TiposCondicionIVAENUM.INSCRIPTO_A Then
-                TIPO_CONDICION_IIBB = mLI_TIPOS.LI_TiposCondicionIIBBENUM.CONVENIO_MULTILATERAL
+            If CByte(txtTipo_condicion_iva.SelectedValue) = mLI_TIPOS.LI_TiposCondicionIVAENUM.ResponsableInscripto Or CByte(txtTipo_condicion_iva.SelectedValue) = mLI_TIPOS.LI_TiposCondicionIVAENUM.ResponsableNoInscripto Then
+                TIPO_CONDICION_IIBB = mLI_TIPOS.LI_TiposCondicionIIBBENUM.Inscripto
             Else
-                TIPO_CONDICION_IIBB = mLI_TIPOS.LI_TiposCondicionIIBBENUM.NO_INSCRIPTO
+                TIPO_CONDICION_IIBB = mLI_TIPOS.LI_TiposCondicionIIBBENUM.Otro
             End If
         End If
 
@@ -290,7 +290,7 @@ Partial Public Class frmMovimientos_compras_facturas_grabar
         End If
 
         Dim SIGNO_COMPROBANTE As mLI_TIPOS.LI_TiposSignoENUM
-        SIGNO_COMPROBANTE = oLI_TIPOS_COMPROBANTE.SELECT_SIGNO(CShort(txtDescripcion_tipo_comprobante.SelectedValue))
+        SIGNO_COMPROBANTE = CType(oLI_TIPOS_COMPROBANTE.SELECT_SIGNO(CShort(txtDescripcion_tipo_comprobante.SelectedValue)), mLI_TIPOS.LI_TiposSignoENUM)
 
         ' The grid rows are copied into a separate dataset for INSERT/UPDATE. Items are renumbered
         ' RENGLON 1, 2, 3… in grid order. Tax rows are brought over with ImportRow, which keeps
@@ -348,7 +348,7 @@ Partial Public Class frmMovimientos_compras_facturas_grabar
                                                         DECIMAL_IMPORTE_PERCEPCION_IIBB, DECIMAL_IMPORTE_PERCEPCION_MUNICIPAL, _
                                                         DECIMAL_IMPORTE_PAGO_A_CUENTA_IVA, DECIMAL_IMPORTE_OTROS_TRIBUTOS, _
                                                         Decimal.Parse(txtImporte_total.Text), txtDescripcion.Text, SHORT_CODIGO_REGIMEN_PERCEPCION_IVA, CUIT_CORREDOR, DENOMINACION_CORREDOR, IMPORTE_IVA_COMISION, _
-                                                        mLI_TIPOS.LI_TiposCargaENUM.MANUAL, chkAnulado.Checked, dsLI_COMPRAS_FACTURAS_copia, 0)
+                                                        mLI_TIPOS.LI_TiposCargaENUM.ManualUsuario, chkAnulado.Checked, dsLI_COMPRAS_FACTURAS_copia, 0)
             Else
                 oLI_COMPRAS_FACTURAS.UPDATE(txSQLSERVER, PARAMETRO_REGISTRO, CShort(dtFECHA_CONTABLE.Year), CShort(dtFECHA_CONTABLE.Month), dtFecha, dtFECHA_CONTABLE, CShort(txtDescripcion_tipo_comprobante.SelectedValue), _
                                         oLI_TIPOS_COMPROBANTE.SELECT_SIGNO(CShort(txtDescripcion_tipo_comprobante.SelectedValue)), _

@@ -96,7 +96,7 @@ Partial Public Class frmMovimientos_compras_facturas_grabar
                     r.IMPORTE_EXENTO = 0
                     r.IMPORTE_NO_GRAVADO = 0
                     r.TIPO_PORCENTAJE_IVA = LI_TiposPorcentajeIVAENUM.NO_GRAVADO
-                    r.TIPO_CREDITO_FISCAL_IVA = mLI_TIPOS.LI_TiposCreditoFiscalIVAENUM.DESTINO_ADMINISTRACION
+                    r.TIPO_CREDITO_FISCAL_IVA = mLI_TIPOS.LI_TiposCreditoFiscalIVAENUM.OtrosConcetos
                     r.PORCENTAJE_IVA = 0
                     r.DESCRIPCION_TIPO_PORCENTAJE_IVA = oLI_TIPOS_PORCENTAJE_IVA.SELECT_DESCRIPCION(LI_TiposPorcentajeIVAENUM.NO_GRAVADO)
                     r.IMPORTE_IVA = 0
@@ -210,7 +210,7 @@ Partial Public Class frmMovimientos_compras_facturas_grabar
                     rNUEVO_ITEM_COMPROBANTE_CARGA_MASIVA.TIPO_PORCENTAJE_IVA = mLI_TIPOS.LI_TiposPorcentajeIVAENUM.NO_GRAVADO
                     rNUEVO_ITEM_COMPROBANTE_CARGA_MASIVA.PORCENTAJE_IVA = 0
                     rNUEVO_ITEM_COMPROBANTE_CARGA_MASIVA.DESCRIPCION_TIPO_PORCENTAJE_IVA = oLI_TIPOS_PORCENTAJE_IVA.SELECT_DESCRIPCION(mLI_TIPOS.LI_TiposPorcentajeIVAENUM.NO_GRAVADO)
-                    rNUEVO_ITEM_COMPROBANTE_CARGA_MASIVA.TIPO_CREDITO_FISCAL_IVA = mLI_TIPOS.LI_TiposCreditoFiscalIVAENUM.DESTINO_ADMINISTRACION
+                    rNUEVO_ITEM_COMPROBANTE_CARGA_MASIVA.TIPO_CREDITO_FISCAL_IVA = mLI_TIPOS.LI_TiposCreditoFiscalIVAENUM.OtrosConcetos
                     rNUEVO_ITEM_COMPROBANTE_CARGA_MASIVA.IMPORTE_GRAVADO = Decimal.Parse(.txtImporte.Text)
                     rNUEVO_ITEM_COMPROBANTE_CARGA_MASIVA.IMPORTE_EXENTO = 0
                     rNUEVO_ITEM_COMPROBANTE_CARGA_MASIVA.IMPORTE_NO_GRAVADO = 0
@@ -343,9 +343,9 @@ Partial Public Class frmMovimientos_compras_facturas_grabar
         ' the boxes and the total.
         For Each i As DataSetLI_Movimientos_compras_facturas.COMPRAS_FACTURAS_IMPUESTOSRow In dsLI_Movimientos_compras_facturas.COMPRAS_FACTURAS_IMPUESTOS
             Select Case i.TIPO
-                Case mLI_TIPOS.LI_TiposImpuestosENUM.NACIONAL
+                Case mLI_TIPOS.LI_TiposImpuestosENUM.PERCEPCION_IIBB
                     percepcion_nacional_iibb += i.IMPORTE
-                Case mLI_TIPOS.LI_TiposImpuestosENUM.MUNICIPAL
+                Case mLI_TIPOS.LI_TiposImpuestosENUM.PERCEPCION_MUNICIPAL
                     percepcion_municipal += i.IMPORTE
             End Select
         Next
@@ -440,7 +440,7 @@ Partial Public Class frmMovimientos_compras_facturas_grabar
         If Not txtTipo_documento.SelectedValue Is Nothing Then
             txtNumero_documento.Text = txtNumero_documento.Text.Trim
 
-            If CShort(txtTipo_documento.SelectedValue) <> LI_TiposDocumentoENUM.SIN_DEFINIR AndAlso oLI_TABLA_PERSONAS.EXISTE(CShort(txtTipo_documento.SelectedValue), txtNumero_documento.Text) Then
+            If CShort(txtTipo_documento.SelectedValue) <> LI_TiposDocumentoENUM.SIN_IDENTIFICAR AndAlso oLI_TABLA_PERSONAS.EXISTE(CShort(txtTipo_documento.SelectedValue), txtNumero_documento.Text) Then
                 MostrarContribuyente()
             End If
 
@@ -453,7 +453,7 @@ Partial Public Class frmMovimientos_compras_facturas_grabar
     ''' </summary>
     Private Sub txtTipo_documento_SelectedIndexChanged(sender As Object, e As EventArgs) Handles txtTipo_documento.SelectedIndexChanged
         If TypeOf (txtTipo_documento.SelectedValue) Is Short Then
-            If CShort(txtTipo_documento.SelectedValue) <> LI_TiposDocumentoENUM.SIN_DEFINIR Then
+            If CShort(txtTipo_documento.SelectedValue) <> LI_TiposDocumentoENUM.SIN_IDENTIFICAR Then
                 txtNumero_documento.Enabled = True
             Else
                 txtNumero_documento.Enabled = False
@@ -462,7 +462,7 @@ Partial Public Class frmMovimientos_compras_facturas_grabar
             If Not txtTipo_documento.SelectedValue Is Nothing Then
                 txtNumero_documento.Text = txtNumero_documento.Text.Trim
 
-                If CShort(txtTipo_documento.SelectedValue) <> LI_TiposDocumentoENUM.SIN_DEFINIR AndAlso oLI_TABLA_PERSONAS.EXISTE(CShort(txtTipo_documento.SelectedValue), txtNumero_documento.Text) Then
+                If CShort(txtTipo_documento.SelectedValue) <> LI_TiposDocumentoENUM.SIN_IDENTIFICAR AndAlso oLI_TABLA_PERSONAS.EXISTE(CShort(txtTipo_documento.SelectedValue), txtNumero_documento.Text) Then
                     MostrarContribuyente()
                 End If
             End If
@@ -540,7 +540,7 @@ Partial Public Class frmMovimientos_compras_facturas_grabar
             Exit Sub
         End If
 
-        If oLI_TIPOS_COMPROBANTE.SELECT_TIPO(iAFIP) = LI_TiposComprobanteVentaENUM.SIN_DEFINIR Then
+        If oLI_TIPOS_COMPROBANTE.SELECT_TIPO(iAFIP) = LI_TiposComprobanteVentaENUM.Otro Then
             txtDescripcion_tipo_comprobante.SelectedIndex = -1
             Exit Sub
         End If

@@ -81,7 +81,7 @@ Partial Public Class frmMovimientos_compras_facturas_grabar
                     txtNombre.Text = .datosGenerales.apellido & ", " & .datosGenerales.nombre
                     ' The document type is forced to enum value 1 because the number comes from
                     ' idPersona.
-                    txtTipo_documento.SelectedValue = mLI_TIPOS.LI_TiposDocumentoENUM.EnumLI_TiposDocumentoENUM_1
+                    txtTipo_documento.SelectedValue = mLI_TIPOS.LI_TiposDocumentoENUM.CUIT
                     txtNumero_documento.Text = .datosGenerales.idPersona.ToString.Trim
 
                     ' 99 means no condition was found. If it survives both loops, the combo keeps
@@ -172,9 +172,9 @@ Partial Public Class frmMovimientos_compras_facturas_grabar
             renglon += 1 : renITEMS.RENGLON = renglon
             renITEMS.CODIGO = frmLI_Movimientos_compras_facturas_asistente_combustibles.txtCodigo.Text
             renITEMS.DESCRIPCION = frmLI_Movimientos_compras_facturas_asistente_combustibles.txtDescripcion.Text
-            renITEMS.TIPO_PORCENTAJE_IVA = mLI_TIPOS.LI_TiposPorcentajeIVAENUM.EnumLI_TiposPorcentajeIVAENUM_1
-            renITEMS.DESCRIPCION_TIPO_PORCENTAJE_IVA = oLI_TIPOS_PORCENTAJE_IVA.SELECT_DESCRIPCION(mLI_TIPOS.LI_TiposPorcentajeIVAENUM.EnumLI_TiposPorcentajeIVAENUM_1)
-            renITEMS.PORCENTAJE_IVA = oLI_TIPOS_PORCENTAJE_IVA.SELECT_PORCENTAJE(mLI_TIPOS.LI_TiposPorcentajeIVAENUM.EnumLI_TiposPorcentajeIVAENUM_1)
+            renITEMS.TIPO_PORCENTAJE_IVA = mLI_TIPOS.LI_TiposPorcentajeIVAENUM.P2100
+            renITEMS.DESCRIPCION_TIPO_PORCENTAJE_IVA = oLI_TIPOS_PORCENTAJE_IVA.SELECT_DESCRIPCION(mLI_TIPOS.LI_TiposPorcentajeIVAENUM.P2100)
+            renITEMS.PORCENTAJE_IVA = oLI_TIPOS_PORCENTAJE_IVA.SELECT_PORCENTAJE(mLI_TIPOS.LI_TiposPorcentajeIVAENUM.P2100)
             renITEMS.TIPO_CREDITO_FISCAL_IVA = 1
             ' Only the stored taxable amount is rounded (702.48). The VAT below uses the unrounded
             ' base.
@@ -202,8 +202,8 @@ Partial Public Class frmMovimientos_compras_facturas_grabar
             renCFI = dsLI_Movimientos_compras_facturas.COMPRAS_FACTURAS_IMPUESTOS.NewCOMPRAS_FACTURAS_IMPUESTOSRow
             ' Computed before the Add, so the first row gets 1.
             renCFI.RENGLON = dsLI_Movimientos_compras_facturas.COMPRAS_FACTURAS_IMPUESTOS.Count + 1
-            renCFI.TIPO = mLI_TIPOS.LI_TiposImpuestosENUM.EnumLI_TiposImpuestosENUM_1
-            renCFI.DESCRIPCION = oLI_TIPOS_IMPUESTOS.SELECT_DESCRIPCION(mLI_TIPOS.LI_TiposImpuestosENUM.EnumLI_TiposImpuestosENUM_1)
+            renCFI.TIPO = mLI_TIPOS.LI_TiposImpuestosENUM.PERCEPCION_IIBB
+            renCFI.DESCRIPCION = oLI_TIPOS_IMPUESTOS.SELECT_DESCRIPCION(mLI_TIPOS.LI_TiposImpuestosENUM.PERCEPCION_IIBB)
             ' Throws if the selected value does not convert to Int16. It was checked for Nothing
             ' above.
             renCFI.TIPO_JURISDICCION_IIBB = CType(txtCodigo_jurisdiccion.SelectedValue, Int16)

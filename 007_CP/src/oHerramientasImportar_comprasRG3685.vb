@@ -437,7 +437,7 @@ Public Class oHerramientasImportar_comprasRG3685
         ' The branch depends on the VAT condition of the active period, not on the periodo_anio
         ' and periodo_mes passed in. Registered taxpayers get one item per VAT rate; everyone else
         ' gets the whole total as a single item with no VAT.
-        If oLI_PERIODOS.SELECT_TIPO_CONDICION_IVA(LI_ANIO_ACTIVADO, LI_MES_ACTIVADO) = LI_TiposCondicionIVAENUM.respinscripto Then
+        If oLI_PERIODOS.SELECT_TIPO_CONDICION_IVA(LI_ANIO_ACTIVADO, LI_MES_ACTIVADO) = LI_TiposCondicionIVAENUM.ResponsableInscripto Then
 
             Using cnx As New SqlConnection(CADENA_CONEXION_SQLSERVER)
                 cnx.Open()
@@ -510,7 +510,7 @@ Public Class oHerramientasImportar_comprasRG3685
 
                         ' A final consumer is stored with an empty document number and a fixed
                         ' name.
-                        If iTIPO_DOCUMENTO <> LI_TiposDocumentoENUM.final Then
+                        If iTIPO_DOCUMENTO <> LI_TiposDocumentoENUM.SIN_IDENTIFICAR Then
                             iNUMERO_DOCUMENTO = CLng(drowREGINFO_CV_COMPRAS_CBTE.NUMERO_DOCUMENTO).ToString
                         Else
                             iNUMERO_DOCUMENTO = ""
@@ -519,16 +519,16 @@ Public Class oHerramientasImportar_comprasRG3685
 
 
                         'CONDICION.
-                        If iTIPO_DOCUMENTO <> LI_TiposDocumentoENUM.final Then
+                        If iTIPO_DOCUMENTO <> LI_TiposDocumentoENUM.SIN_IDENTIFICAR Then
                             ' Both the final-consumer and cuit_cdi types get condition cdi. Only
                             ' other document types are looked up in the persons table.
-                            If iTIPO_DOCUMENTO <> LI_TiposDocumentoENUM.cuit_cdi Then
+                            If iTIPO_DOCUMENTO <> LI_TiposDocumentoENUM.CDI Then
                                 iCONDICION_IVA = oLI_TABLA_PERSONAS.TIPO_CONDICION_IVA(iTIPO_DOCUMENTO, iNUMERO_DOCUMENTO)
                             Else
-                                iCONDICION_IVA = LI_TiposCondicionIVAENUM.cdi
+                                iCONDICION_IVA = LI_TiposCondicionIVAENUM.ConsumidorFinal
                             End If
                         Else
-                            iCONDICION_IVA = LI_TiposCondicionIVAENUM.cdi
+                            iCONDICION_IVA = LI_TiposCondicionIVAENUM.ConsumidorFinal
                         End If
 
 
@@ -687,7 +687,7 @@ Public Class oHerramientasImportar_comprasRG3685
                                                     LI_TiposCondicionVentaENUM.contado, dTOTAL_NETO_GRA, dIMPORTE_EXENTO, dIMPORTE_NO_GRAVADO, dTOTAL_IVA, dTOTAL_IVA, _
                                                     dIMPUESTOS_INTERNOS, dPERCEPCION_IVA, dPERCEPCION_NACIONAL, dPERCEPCION_IIBB, _
                                                     dPERCEPCION_MUNICIPALES, 0, dOTROS_TRIBUTOS, dIMPORTE_TOTAL, "", 0, _
-                                                    sCUIT_EMISOR_CORREDOR, sDENOMINACION_EMISOR_CORREDOR, dIMPORTE_IVA_COMISION, LI_TiposCargaENUM.regimen3685, _
+                                                    sCUIT_EMISOR_CORREDOR, sDENOMINACION_EMISOR_CORREDOR, dIMPORTE_IVA_COMISION, LI_TiposCargaENUM.ImportadoRegimenInformatio, _
                                                     False, dsCOMPRAS_FACTURAS, 0)
 
                         ' GRABADOS counts inserts before the commit. After a rollback it still
@@ -779,7 +779,7 @@ Public Class oHerramientasImportar_comprasRG3685
                             dESTADO_FECHA_PAGO = DateSerial(LI_ANIO_ACTIVADO, LI_MES_ACTIVADO, 1)
                         End If
 
-                        If iTIPO_DOCUMENTO <> LI_TiposDocumentoENUM.final Then
+                        If iTIPO_DOCUMENTO <> LI_TiposDocumentoENUM.SIN_IDENTIFICAR Then
                             iNUMERO_DOCUMENTO = CLng(drowREGINFO_CV_COMPRAS_CBTE.NUMERO_DOCUMENTO).ToString
                         Else
                             iNUMERO_DOCUMENTO = ""
@@ -788,14 +788,14 @@ Public Class oHerramientasImportar_comprasRG3685
 
 
                         'CONDICION.
-                        If iTIPO_DOCUMENTO <> LI_TiposDocumentoENUM.final Then
-                            If iTIPO_DOCUMENTO <> LI_TiposDocumentoENUM.cuit_cdi Then
+                        If iTIPO_DOCUMENTO <> LI_TiposDocumentoENUM.SIN_IDENTIFICAR Then
+                            If iTIPO_DOCUMENTO <> LI_TiposDocumentoENUM.CDI Then
                                 iCONDICION_IVA = oLI_TABLA_PERSONAS.TIPO_CONDICION_IVA(iTIPO_DOCUMENTO, iNUMERO_DOCUMENTO)
                             Else
-                                iCONDICION_IVA = LI_TiposCondicionIVAENUM.cdi
+                                iCONDICION_IVA = LI_TiposCondicionIVAENUM.ConsumidorFinal
                             End If
                         Else
-                            iCONDICION_IVA = LI_TiposCondicionIVAENUM.cdi
+                            iCONDICION_IVA = LI_TiposCondicionIVAENUM.ConsumidorFinal
                         End If
 
                         ' The point of sale must exist in the table loaded by Leer, otherwise the
@@ -913,7 +913,7 @@ Public Class oHerramientasImportar_comprasRG3685
                                                     LI_TiposCondicionVentaENUM.contado, dTOTAL_BASE_IMPONIBLE, dIMPORTE_EXENTO, dIMPORTE_NO_GRAVADO, dIMPORTE_IVA, dIMPORTE_IVA, _
                                                     dIMPUESTOS_INTERNOS, dPERCEPCION_IVA, dPERCEPCION_NACIONAL, dPERCEPCION_IIBB, _
                                                     dPERCEPCION_MUNICIPALES, 0, dOTROS_TRIBUTOS, dIMPORTE_TOTAL, "", 0, _
-                                                    sCUIT_EMISOR_CORREDOR, sDENOMINACION_EMISOR_CORREDOR, dIMPORTE_IVA_COMISION, LI_TiposCargaENUM.regimen3685, _
+                                                    sCUIT_EMISOR_CORREDOR, sDENOMINACION_EMISOR_CORREDOR, dIMPORTE_IVA_COMISION, LI_TiposCargaENUM.ImportadoRegimenInformatio, _
                                                     False, dsCOMPRAS_FACTURAS, 0)
 
                         GRABADOS = GRABADOS + 1

@@ -220,7 +220,7 @@ Public Class oListadosDDJJRG3685
               Case mLI_TIPOS.LI_TiposPorcentajeIVAENUM.No_Gravado
                 row.CODIGO_OPERACION = "N"
                 Exit For
-              Case mLI_TIPOS.LI_TiposPorcentajeIVAENUM.Tasa_GENERAL
+              Case mLI_TIPOS.LI_TiposPorcentajeIVAENUM.P2100
                 row.CODIGO_OPERACION = "A"
                 Exit For
             End Select
@@ -438,11 +438,11 @@ Public Class oListadosDDJJRG3685
               Case mLI_TIPOS.LI_TiposPorcentajeIVAENUM.No_Gravado
                 row.CODIGO_OPERACION = "N"
                 Exit For
-              Case mLI_TIPOS.LI_TiposPorcentajeIVAENUM.Tasa_GENERAL
+              Case mLI_TIPOS.LI_TiposPorcentajeIVAENUM.P2100
                 row.CODIGO_OPERACION = "A"
                 Exit For
               ' In purchases No_Categorizado counts as general rate, unlike the sales side.
-              Case mLI_TIPOS.LI_TiposPorcentajeIVAENUM.No_Categorizado
+              Case mLI_TIPOS.LI_TiposPorcentajeIVAENUM.Nulo
                 row.CODIGO_OPERACION = "A"
                 Exit For
             End Select
@@ -520,8 +520,8 @@ Public Class oListadosDDJJRG3685
           row.NUMERO_COMPROBANTE = rREGINFO_CV_COMPRAS_CBTE.NUMERO
           ' Purchase rate rows always report the seller document as CUIT, whatever TIPO_DOCUMENTO
           ' the voucher has.
-          row.TIPO_DOCUMENTO_CP = mLI_TIPOS.LI_TiposDocVendedor.CUIT
-          row.CODIGO_DOCUMENTO_AFIP = oLI_TIPOS_DOCUMENTO.SELECT_TIPO_AFIP(mLI_TIPOS.LI_TiposDocVendedor.CUIT)
+          row.TIPO_DOCUMENTO_CP = mLI_TIPOS.LI_TiposDocumentoENUM.CUIT
+          row.CODIGO_DOCUMENTO_AFIP = oLI_TIPOS_DOCUMENTO.SELECT_TIPO_AFIP(mLI_TIPOS.LI_TiposDocumentoENUM.CUIT)
           row.NUMERO_DOCUMENTO_VENDEDOR = rREGINFO_CV_COMPRAS_CBTE.NUMERO_DOCUMENTO
           row.IMPORTE_NETO_GRAVADO = CDec(dr("SUMA_IMPORTE_GRAVADO")) * rREGINFO_CV_COMPRAS_CBTE.SIGNO
           If Not dr("CODIGO_ALICUOTA_IVA") Is DBNull.Value Then
