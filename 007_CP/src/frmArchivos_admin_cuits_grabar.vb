@@ -346,12 +346,12 @@ Public Class frmArchivos_admin_cuits_grabar
                 '-------------------------------------------------------------------------------------------------------------------------------------
                 '                                           SE CREA UN REGISTRO BASICO DE ACTIVIDAD
                 '-------------------------------------------------------------------------------------------------------------------------------------
-                oLI_TABLA_ACTIVIDADES.INSERT(TR, "ACTIVIDAD UNICA", mLI_TIPOS.LI_TiposRegimenIIBBENUM.Comercio, 0, 0, "")
+                oLI_TABLA_ACTIVIDADES.INSERT(TR, "ACTIVIDAD UNICA", mLI_TIPOS.LI_TiposRegimenIIBBENUM.Local, 0, 0, "")
 
                 '-------------------------------------------------------------------------------------------------------------------------------------
                 '                                           SE CREA UN REGISTRO BASICO DE CONCEPTO
                 '-------------------------------------------------------------------------------------------------------------------------------------
-                oLI_TABLA_CONCEPTOS.INSERT(TR, "10", "CONCEPTO UNICO", mLI_TIPOS.LI_TiposPorcentajeIVAENUM._21, Integer.MinValue, mLI_TIPOS.LI_TiposDebitoFiscalIVAENUM.NO_GRABADO, mLI_TIPOS.LI_TiposCreditoFiscalIVAENUM.RECUPERABLE, "", "")
+                oLI_TABLA_CONCEPTOS.INSERT(TR, "10", "CONCEPTO UNICO", mLI_TIPOS.LI_TiposPorcentajeIVAENUM.P2100, Integer.MinValue, mLI_TIPOS.LI_TiposDebitoFiscalIVAENUM.VentaCosasMuebles, mLI_TIPOS.LI_TiposCreditoFiscalIVAENUM.CompraBienesExeptoBienesUso, "", "")
 
                 '-------------------------------------------------------------------------------------------------------------------------------------
                 '                                           SE CREA UN EL AREA INICIAL
@@ -397,7 +397,7 @@ Public Class frmArchivos_admin_cuits_grabar
     Private Sub cmdDemo_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
         txtNombre.Text = "DEMO"
         txtCuit.Text = CONST_DEMO_CUIT
-        txtCondicion_iva.SelectedValue = mLI_TIPOS.LI_TiposCondicionIVAENUM.Responsable_Inscripto
+        txtCondicion_iva.SelectedValue = mLI_TIPOS.LI_TiposCondicionIVAENUM.ResponsableInscripto
         txtNumero_ingresos_brutos.Text = txtCuit.Text
         txtFecha_inicio_actividad.Text = "01/01/2014"
         txtActividad.Text = "ESTUDIO CONTABLE"

@@ -8,4 +8,16 @@ Module mHELP
         System.Diagnostics.Process.Start(HELP_URL & "/" & paginaHTML)
     End Sub
 
+    ''' <summary>
+    ''' Opens a help PDF that ships in the program's folder with the desktop's PDF viewer.
+    ''' </summary>
+    Public Sub AuyudasPDF(ByVal archivoPDF As String)
+        Dim archivo As String = IO.Path.Combine(Application.StartupPath, archivoPDF)
+        If Not IO.File.Exists(archivo) Then
+            Melrilia_Logger.Module1.MostrarError("No se encontró el archivo de ayuda " & archivo & ".", "AYUDA", "", Nothing)
+            Exit Sub
+        End If
+        System.Diagnostics.Process.Start(archivo)
+    End Sub
+
 End Module

@@ -42,7 +42,7 @@ Module mVERSION0012
         End Using
         ' The enum's numeric value is concatenated into the SQL, and every existing account gets
         ' MONTO_DEBITO_CREDITO.
-        strExecute = "UPDATE CG_TABLA_CUENTAS SET TIPO_VALOR = " & CG_TIPOS_VALOR.ENUM.MONTO_DEBITO_CREDITO
+        strExecute = "UPDATE CG_TABLA_CUENTAS SET TIPO_VALOR = " & mCG_TIPOS.CG_TiposValorCuentaENUM.Monetario
         Using cmd As New SqlClient.SqlCommand(strExecute, trs.Connection, trs)
             cmd.ExecuteNonQuery()
         End Using

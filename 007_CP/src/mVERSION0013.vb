@@ -17,7 +17,7 @@ Module mVERSION0013
 
         ' Every entry that exists now is marked ASIENTOS_CARGA; later rows must set
         ' TIPO_AUTOMATICO themselves.
-        strExecute = "UPDATE CG_ASIENTOS SET TIPO_AUTOMATICO = " & CG_TIPOS_ASIENTO_AUTOMATICO.ENUM.ASIENTOS_CARGA
+        strExecute = "UPDATE CG_ASIENTOS SET TIPO_AUTOMATICO = " & mCG_TIPOS.CG_TiposAsientoAutomaticoENUM.Manual
         Using cmd As New SqlClient.SqlCommand(strExecute, trs.Connection, trs)
             cmd.ExecuteNonQuery()
         End Using

@@ -36,7 +36,7 @@ Public Class oVERSION67
             End Using
             ' Existing sales invoices are marked as manual loads. CByte turns the enum into its
             ' numeric value for the SQL text.
-            Using cmd As New SqlClient.SqlCommand("UPDATE LI_VENTAS_FACTURAS SET TIPO_CARGA = " & CByte(enumLI_TIPOS_CARGA.MANUAL), trs.Connection, trs)
+            Using cmd As New SqlClient.SqlCommand("UPDATE LI_VENTAS_FACTURAS SET TIPO_CARGA = " & CByte(mLI_TIPOS.LI_TiposCargaENUM.ManualUsuario), trs.Connection, trs)
                 cmd.ExecuteNonQuery()
             End Using
             oCP_TABLAS.UPDATE(trs, "LI_VENTAS_FACTURAS", numero_version, fecha_version)
@@ -49,7 +49,7 @@ Public Class oVERSION67
                 cmd.ExecuteNonQuery()
             End Using
             ' Gives existing purchase invoices the same manual-load default.
-            Using cmd As New SqlClient.SqlCommand("UPDATE LI_COMPRAS_FACTURAS SET TIPO_CARGA = " & CByte(enumLI_TIPOS_CARGA.MANUAL), trs.Connection, trs)
+            Using cmd As New SqlClient.SqlCommand("UPDATE LI_COMPRAS_FACTURAS SET TIPO_CARGA = " & CByte(mLI_TIPOS.LI_TiposCargaENUM.ManualUsuario), trs.Connection, trs)
                 cmd.ExecuteNonQuery()
             End Using
             oCP_TABLAS.UPDATE(trs, "LI_COMPRAS_FACTURAS", numero_version, fecha_version)

@@ -36,7 +36,7 @@ Public Class oVERSION74
                 ' version is still stamped.
                 For f As Integer = 0 To dt.Rows.Count - 1
                     REGISTRO_CUIT = CInt(dt.Rows(f)("REGISTRO"))
-                    oLI_TABLA_IMPUTACIONES_CONTABLES.INSERT(trs, "COMPRAS", enumLI_TIPOS_IMPUTACION_CONTABLE.OTROS_DEBE, Nothing)
+                    oLI_TABLA_IMPUTACIONES_CONTABLES.INSERT(trs, "COMPRAS", mLI_TIPOS.LI_TiposImputacionContableComprasENUM.OtrosTributos, Nothing)
                 Next
             End Using
 

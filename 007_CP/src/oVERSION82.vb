@@ -21,10 +21,10 @@ Public Class oVERSION82
          ' The A variants pass True in the first flag and the B variants pass True in the second.
          ' The codes 180, 182, 183 and 185 fall in the range named in comentarios. The version
          ' gate keeps a rerun from inserting duplicates.
-         Dim tipo_comp_113 As GalteMex.oLI_TIPOS_COMPROBANTE_INFO = GalteMex.oLI_TIPOS_COMPROBANTE.INSERT(trs, 113S, "CUENTA DE VENTA Y LIQUIDO PRODUCTO A - SECTOR PECUARIO", True, False, False, False, "CUENTA DE VENTA Y LIQUIDO PRODUCTO A - SECTOR PECUARIO", "A", "FA A", True, 1, 180, False, True, True, True, True)
-         Dim tipo_comp_114 As GalteMex.oLI_TIPOS_COMPROBANTE_INFO = GalteMex.oLI_TIPOS_COMPROBANTE.INSERT(trs, 114S, "CUENTA DE VENTA Y LIQUIDO PRODUCTO B - SECTOR PECUARIO", False, True, False, False, "CUENTA DE VENTA Y LIQUIDO PRODUCTO B - SECTOR PECUARIO", "B", "FA B", True, 1, 182, False, True, True, True, False)
-         Dim tipo_comp_115 As GalteMex.oLI_TIPOS_COMPROBANTE_INFO = GalteMex.oLI_TIPOS_COMPROBANTE.INSERT(trs, 115S, "LIQUIDACION DE COMPRA A - SECTOR PECUARIO", True, False, False, False, "LIQUIDACION DE COMPRA A - SECTOR PECUARIO", "A", "FA A", True, 1, 183, False, True, True, True, True)
-         Dim tipo_comp_116 As GalteMex.oLI_TIPOS_COMPROBANTE_INFO = GalteMex.oLI_TIPOS_COMPROBANTE.INSERT(trs, 116S, "LIQUIDACION DE COMPRA B - SECTOR PECUARIO", False, True, False, False, "LIQUIDACION DE COMPRA B - SECTOR PECUARIO", "B", "FA B", True, 1, 185, False, True, True, True, False)
+         GalteMex.oLI_TIPOS_COMPROBANTE.INSERT(trs, 113S, "CUENTA DE VENTA Y LIQUIDO PRODUCTO A - SECTOR PECUARIO", True, False, False, False, "CUENTA DE VENTA Y LIQUIDO PRODUCTO A - SECTOR PECUARIO", "A", "FA A", True, 1, 180, False, True, True, True, True)
+         GalteMex.oLI_TIPOS_COMPROBANTE.INSERT(trs, 114S, "CUENTA DE VENTA Y LIQUIDO PRODUCTO B - SECTOR PECUARIO", False, True, False, False, "CUENTA DE VENTA Y LIQUIDO PRODUCTO B - SECTOR PECUARIO", "B", "FA B", True, 1, 182, False, True, True, True, False)
+         GalteMex.oLI_TIPOS_COMPROBANTE.INSERT(trs, 115S, "LIQUIDACION DE COMPRA A - SECTOR PECUARIO", True, False, False, False, "LIQUIDACION DE COMPRA A - SECTOR PECUARIO", "A", "FA A", True, 1, 183, False, True, True, True, True)
+         GalteMex.oLI_TIPOS_COMPROBANTE.INSERT(trs, 116S, "LIQUIDACION DE COMPRA B - SECTOR PECUARIO", False, True, False, False, "LIQUIDACION DE COMPRA B - SECTOR PECUARIO", "B", "FA B", True, 1, 185, False, True, True, True, False)
 
          GalteMex.oCP_TABLAS.UPDATE(trs, "LI_TIPOS_COMPROBANTE", numero_version, fecha_version)
       End If

@@ -22,7 +22,7 @@ Public Class oVERSION86
       ' so catalogue reloads in other steps do not gate it.
       If GalteMex.oCP_TABLAS.SELECT_VERSION(trs, "TIPOS_COMPROBANTE") < numero_version Then
          ' Step 87 repeats this call with only the last argument changed to True.
-         Dim tipo_comp_91 As GalteMex.oLI_TIPOS_COMPROBANTE_INFO = GalteMex.oLI_TIPOS_COMPROBANTE.UPDATE(trs, 91S, "OTROS COMP QUE NO CUMPLEN CON LA R G 1415 Y SUS MODIF", True, True, True, True, "FA", "", "OT", True, 1, 99, False, False, False, False, False)
+         GalteMex.oLI_TIPOS_COMPROBANTE.UPDATE(trs, 91S, "OTROS COMP QUE NO CUMPLEN CON LA R G 1415 Y SUS MODIF", True, True, True, True, "FA", "", "OT", True, 1, 99, False, False, False, False, False)
 
          ' UPDATE VERSION
          GalteMex.oCP_TABLAS.UPDATE(trs, "TIPOS_COMPROBANTE", numero_version, fecha_version)

@@ -18,7 +18,7 @@ Public Class oVERSION87
       If GalteMex.oCP_TABLAS.SELECT_VERSION(trs, "TIPOS_COMPROBANTE") < numero_version Then
          ' This is identical to step 86's call except for the last argument, now True. It is
          ' tracked under "TIPOS_COMPROBANTE", so a database already at 86 still runs it.
-         Dim tipo_comp_91 As GalteMex.oLI_TIPOS_COMPROBANTE_INFO = GalteMex.oLI_TIPOS_COMPROBANTE.UPDATE(trs, 91S, "OTROS COMP QUE NO CUMPLEN CON LA R G 1415 Y SUS MODIF", True, True, True, True, "FA", "", "OT", True, 1, 99, False, False, False, False, True)
+         GalteMex.oLI_TIPOS_COMPROBANTE.UPDATE(trs, 91S, "OTROS COMP QUE NO CUMPLEN CON LA R G 1415 Y SUS MODIF", True, True, True, True, "FA", "", "OT", True, 1, 99, False, False, False, False, True)
 
          ' UPDATE VERSION
          GalteMex.oCP_TABLAS.UPDATE(trs, "TIPOS_COMPROBANTE", numero_version, fecha_version)
