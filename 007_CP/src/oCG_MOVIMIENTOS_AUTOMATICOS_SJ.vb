@@ -154,6 +154,118 @@ Public Class oCG_MOVIMIENTOS_AUTOMATICOS_SJ
                     DA.SelectCommand.Parameters.AddWithValue("@REGISTRO_CUIT", REGISTRO_CUIT)
                     DA.SelectCommand.Parameters.AddWithValue("@ANIO", ANIO)
                     DA.SelectCommand.Parameters.AddWithValue("@MES", MES)
+                    DA.SelectCommand.Parameters.AddWithValue("@TIPO", mSJ_TIPOS.SJ_TiposConceptoENUM.Descuento)
+                    Dim DT As New DataTable
+                    DA.Fill(DT)
+                    For IND As Integer = 0 To DT.Rows.Count - 1
+                        Dim dr As DataRow
+                        dr = DT.Rows(IND)
+                        Dim CODIGO_CUENTA As String
+                        CODIGO_CUENTA = dr.Item("CODIGO_CUENTA").ToString
+                        If Not oCG_TABLA_CUENTAS.EXISTE(CODIGO_CUENTA) Then
+                            LAST_ERROR = "Código de cuenta " & CODIGO_CUENTA & " asignado para " & dr.Item("CODIGO_CONCEPTO").ToString & " - " & dr.Item("DESCRIPCION_CONCEPTO").ToString & " inexistente."
+                            Return False
+                        End If
+                        Dim REGISTRO_CUENTA As Int32
+                        REGISTRO_CUENTA = oCG_TABLA_CUENTAS.SELECT_REGISTRO(CODIGO_CUENTA)
+                        drIMPUTACION = dsASIENTOS.IMPUTACIONES.FindByNUMEROREGISTRO_CUENTA(NUMERO_ASIENTO, REGISTRO_CUENTA)
+                        If drIMPUTACION Is Nothing Then
+                            PROXIMO_RENGLON = PROXIMO_RENGLON + 1
+                            drIMPUTACION = dsASIENTOS.IMPUTACIONES.NewIMPUTACIONESRow
+                            drIMPUTACION.NUMERO = NUMERO_ASIENTO
+                            drIMPUTACION.RENGLON = PROXIMO_RENGLON
+                            drIMPUTACION.REGISTRO_CUENTA = REGISTRO_CUENTA
+                            drIMPUTACION.CODIGO = CODIGO_CUENTA
+                            drIMPUTACION.DESCRIPCION = oCG_TABLA_CUENTAS.SELECT_DESCRIPCION(REGISTRO_CUENTA)
+                            drIMPUTACION.IMPORTE_DEBE = 0
+                            drIMPUTACION.IMPORTE_HABER = 0
+                            dsASIENTOS.IMPUTACIONES.Rows.Add(drIMPUTACION)
+
+                        End If
+                        ' Discount concepts use the opposite sign rule. A positive amount
+                        ' goes to HABER, and a negative one goes to DEBE as its absolute value.
+                        ' Lines whose accounts were already used above are reused, so both sign
+                        ' rules can land on the same line.
+                        If CType(dr.Item("TOTAL_MONTO"), Decimal) > 0 Then
+                            drIMPUTACION.IMPORTE_HABER = drIMPUTACION.IMPORTE_HABER + CType(dr.Item("TOTAL_MONTO"), Decimal)
+                        Else
+                            drIMPUTACION.IMPORTE_DEBE = drIMPUTACION.IMPORTE_DEBE + CType(dr.Item("TOTAL_MONTO"), Decimal) * -1
+                        End If
+                    Next
+                End Using
+
+
+                ' The passes for SAC, NoRemunerativo, Redondeo and AsignacionFamiliar
+                ' post like the remunerative one, with
+                ' positive to DEBE and negative to HABER. Only @TIPO differs.
+                SQL_QUERY = "SELECT SJ_TABLA_CONCEPTOS.CODIGO AS CODIGO_CONCEPTO, " &
+              "SJ_TABLA_CONCEPTOS.DESCRIPCION AS DESCRIPCION_CONCEPTO, " &
+              "SJ_TABLA_IMPUTACIONES_CONTABLES_CONCEPTOS.CODIGO_CUENTA, " &
+              "SUM(SJ_LIQUIDACIONES_RECIBOS_CONCEPTOS.MONTO) AS TOTAL_MONTO FROM SJ_LIQUIDACIONES_RECIBOS_CONCEPTOS " &
+              "LEFT JOIN SJ_TABLA_IMPUTACIONES_CONTABLES_CONCEPTOS ON SJ_TABLA_IMPUTACIONES_CONTABLES_CONCEPTOS.REGISTRO_CUIT = @REGISTRO_CUIT AND SJ_TABLA_IMPUTACIONES_CONTABLES_CONCEPTOS.CODIGO_CONCEPTO = SJ_LIQUIDACIONES_RECIBOS_CONCEPTOS.CODIGO " &
+              "INNER JOIN SJ_TABLA_CONCEPTOS ON  SJ_TABLA_CONCEPTOS.CODIGO = SJ_TABLA_IMPUTACIONES_CONTABLES_CONCEPTOS.CODIGO_CONCEPTO " &
+              "WHERE SJ_LIQUIDACIONES_RECIBOS_CONCEPTOS.REGISTRO_CUIT = @REGISTRO_CUIT AND " &
+              "SJ_LIQUIDACIONES_RECIBOS_CONCEPTOS.ANIO = @ANIO AND " &
+              "SJ_LIQUIDACIONES_RECIBOS_CONCEPTOS.MES = @MES AND " &
+              "SJ_LIQUIDACIONES_RECIBOS_CONCEPTOS.TIPO = @TIPO " &
+              "GROUP BY SJ_TABLA_CONCEPTOS.CODIGO, SJ_TABLA_CONCEPTOS.DESCRIPCION, SJ_TABLA_IMPUTACIONES_CONTABLES_CONCEPTOS.CODIGO_CUENTA " &
+              "ORDER BY SJ_TABLA_CONCEPTOS.CODIGO"
+                Using DA As New SqlDataAdapter(SQL_QUERY, CADENA_CONEXION_SQLSERVER)
+                    DA.SelectCommand.Parameters.AddWithValue("@REGISTRO_CUIT", REGISTRO_CUIT)
+                    DA.SelectCommand.Parameters.AddWithValue("@ANIO", ANIO)
+                    DA.SelectCommand.Parameters.AddWithValue("@MES", MES)
+                    DA.SelectCommand.Parameters.AddWithValue("@TIPO", mSJ_TIPOS.SJ_TiposConceptoENUM.SAC)
+                    Dim DT As New DataTable
+                    DA.Fill(DT)
+                    For IND As Integer = 0 To DT.Rows.Count - 1
+                        Dim dr As DataRow
+                        dr = DT.Rows(IND)
+                        Dim CODIGO_CUENTA As String
+                        CODIGO_CUENTA = dr.Item("CODIGO_CUENTA").ToString
+                        If Not oCG_TABLA_CUENTAS.EXISTE(CODIGO_CUENTA) Then
+                            LAST_ERROR = "Código de cuenta " & CODIGO_CUENTA & " asignado para " & dr.Item("CODIGO_CONCEPTO").ToString & " - " & dr.Item("DESCRIPCION_CONCEPTO").ToString & " inexistente."
+                            Return False
+                        End If
+                        Dim REGISTRO_CUENTA As Int32
+                        REGISTRO_CUENTA = oCG_TABLA_CUENTAS.SELECT_REGISTRO(CODIGO_CUENTA)
+                        drIMPUTACION = dsASIENTOS.IMPUTACIONES.FindByNUMEROREGISTRO_CUENTA(NUMERO_ASIENTO, REGISTRO_CUENTA)
+                        If drIMPUTACION Is Nothing Then
+                            PROXIMO_RENGLON = PROXIMO_RENGLON + 1
+                            drIMPUTACION = dsASIENTOS.IMPUTACIONES.NewIMPUTACIONESRow
+                            drIMPUTACION.NUMERO = NUMERO_ASIENTO
+                            drIMPUTACION.RENGLON = PROXIMO_RENGLON
+                            drIMPUTACION.REGISTRO_CUENTA = REGISTRO_CUENTA
+                            drIMPUTACION.CODIGO = CODIGO_CUENTA
+                            drIMPUTACION.DESCRIPCION = oCG_TABLA_CUENTAS.SELECT_DESCRIPCION(REGISTRO_CUENTA)
+                            drIMPUTACION.IMPORTE_DEBE = 0
+                            drIMPUTACION.IMPORTE_HABER = 0
+                            dsASIENTOS.IMPUTACIONES.Rows.Add(drIMPUTACION)
+
+                        End If
+                        If CType(dr.Item("TOTAL_MONTO"), Decimal) > 0 Then
+                            drIMPUTACION.IMPORTE_DEBE = drIMPUTACION.IMPORTE_DEBE + CType(dr.Item("TOTAL_MONTO"), Decimal)
+                        Else
+                            drIMPUTACION.IMPORTE_HABER = drIMPUTACION.IMPORTE_HABER + CType(dr.Item("TOTAL_MONTO"), Decimal) * -1
+                        End If
+                    Next
+                End Using
+
+                SQL_QUERY = "SELECT SJ_TABLA_CONCEPTOS.CODIGO AS CODIGO_CONCEPTO, " &
+               "SJ_TABLA_CONCEPTOS.DESCRIPCION AS DESCRIPCION_CONCEPTO, " &
+               "SJ_TABLA_IMPUTACIONES_CONTABLES_CONCEPTOS.CODIGO_CUENTA, " &
+               "SUM(SJ_LIQUIDACIONES_RECIBOS_CONCEPTOS.MONTO) AS TOTAL_MONTO FROM SJ_LIQUIDACIONES_RECIBOS_CONCEPTOS " &
+               "LEFT JOIN SJ_TABLA_IMPUTACIONES_CONTABLES_CONCEPTOS ON SJ_TABLA_IMPUTACIONES_CONTABLES_CONCEPTOS.REGISTRO_CUIT = @REGISTRO_CUIT AND SJ_TABLA_IMPUTACIONES_CONTABLES_CONCEPTOS.CODIGO_CONCEPTO = SJ_LIQUIDACIONES_RECIBOS_CONCEPTOS.CODIGO " &
+               "INNER JOIN SJ_TABLA_CONCEPTOS ON  SJ_TABLA_CONCEPTOS.CODIGO = SJ_TABLA_IMPUTACIONES_CONTABLES_CONCEPTOS.CODIGO_CONCEPTO " &
+               "WHERE SJ_LIQUIDACIONES_RECIBOS_CONCEPTOS.REGISTRO_CUIT = @REGISTRO_CUIT AND " &
+               "SJ_LIQUIDACIONES_RECIBOS_CONCEPTOS.ANIO = @ANIO AND " &
+               "SJ_LIQUIDACIONES_RECIBOS_CONCEPTOS.MES = @MES AND " &
+               "SJ_LIQUIDACIONES_RECIBOS_CONCEPTOS.TIPO = @TIPO " &
+               "GROUP BY SJ_TABLA_CONCEPTOS.CODIGO, SJ_TABLA_CONCEPTOS.DESCRIPCION, SJ_TABLA_IMPUTACIONES_CONTABLES_CONCEPTOS.CODIGO_CUENTA " &
+               "ORDER BY SJ_TABLA_CONCEPTOS.CODIGO"
+                Using DA As New SqlDataAdapter(SQL_QUERY, CADENA_CONEXION_SQLSERVER)
+                    DA.SelectCommand.Parameters.AddWithValue("@REGISTRO_CUIT", REGISTRO_CUIT)
+                    DA.SelectCommand.Parameters.AddWithValue("@ANIO", ANIO)
+                    DA.SelectCommand.Parameters.AddWithValue("@MES", MES)
                     DA.SelectCommand.Parameters.AddWithValue("@TIPO", mSJ_TIPOS.SJ_TiposConceptoENUM.NoRemunerativo)
                     Dim DT As New DataTable
                     DA.Fill(DT)
@@ -182,39 +294,32 @@ Public Class oCG_MOVIMIENTOS_AUTOMATICOS_SJ
                             dsASIENTOS.IMPUTACIONES.Rows.Add(drIMPUTACION)
 
                         End If
-                        ' Non-remunerative concepts use the opposite sign rule. A positive amount
-                        ' goes to HABER, and a negative one goes to DEBE as its absolute value.
-                        ' Lines whose accounts were already used above are reused, so both sign
-                        ' rules can land on the same line.
                         If CType(dr.Item("TOTAL_MONTO"), Decimal) > 0 Then
-                            drIMPUTACION.IMPORTE_HABER = drIMPUTACION.IMPORTE_HABER + CType(dr.Item("TOTAL_MONTO"), Decimal)
+                            drIMPUTACION.IMPORTE_DEBE = drIMPUTACION.IMPORTE_DEBE + CType(dr.Item("TOTAL_MONTO"), Decimal)
                         Else
-                            drIMPUTACION.IMPORTE_DEBE = drIMPUTACION.IMPORTE_DEBE + CType(dr.Item("TOTAL_MONTO"), Decimal) * -1
+                            drIMPUTACION.IMPORTE_HABER = drIMPUTACION.IMPORTE_HABER + CType(dr.Item("TOTAL_MONTO"), Decimal) * -1
                         End If
                     Next
                 End Using
 
 
-                ' The passes for SJ_TC_DESCUENTO_COMPENSATORIO, SJ_TC_APORTES,
-                ' SJ_TC_CUOTA_SINDICAL and SJ_TC_FONDOS post like the remunerative one, with
-                ' positive to DEBE and negative to HABER. Only @TIPO differs.
                 SQL_QUERY = "SELECT SJ_TABLA_CONCEPTOS.CODIGO AS CODIGO_CONCEPTO, " &
-              "SJ_TABLA_CONCEPTOS.DESCRIPCION AS DESCRIPCION_CONCEPTO, " &
-              "SJ_TABLA_IMPUTACIONES_CONTABLES_CONCEPTOS.CODIGO_CUENTA, " &
-              "SUM(SJ_LIQUIDACIONES_RECIBOS_CONCEPTOS.MONTO) AS TOTAL_MONTO FROM SJ_LIQUIDACIONES_RECIBOS_CONCEPTOS " &
-              "LEFT JOIN SJ_TABLA_IMPUTACIONES_CONTABLES_CONCEPTOS ON SJ_TABLA_IMPUTACIONES_CONTABLES_CONCEPTOS.REGISTRO_CUIT = @REGISTRO_CUIT AND SJ_TABLA_IMPUTACIONES_CONTABLES_CONCEPTOS.CODIGO_CONCEPTO = SJ_LIQUIDACIONES_RECIBOS_CONCEPTOS.CODIGO " &
-              "INNER JOIN SJ_TABLA_CONCEPTOS ON  SJ_TABLA_CONCEPTOS.CODIGO = SJ_TABLA_IMPUTACIONES_CONTABLES_CONCEPTOS.CODIGO_CONCEPTO " &
-              "WHERE SJ_LIQUIDACIONES_RECIBOS_CONCEPTOS.REGISTRO_CUIT = @REGISTRO_CUIT AND " &
-              "SJ_LIQUIDACIONES_RECIBOS_CONCEPTOS.ANIO = @ANIO AND " &
-              "SJ_LIQUIDACIONES_RECIBOS_CONCEPTOS.MES = @MES AND " &
-              "SJ_LIQUIDACIONES_RECIBOS_CONCEPTOS.TIPO = @TIPO " &
-              "GROUP BY SJ_TABLA_CONCEPTOS.CODIGO, SJ_TABLA_CONCEPTOS.DESCRIPCION, SJ_TABLA_IMPUTACIONES_CONTABLES_CONCEPTOS.CODIGO_CUENTA " &
-              "ORDER BY SJ_TABLA_CONCEPTOS.CODIGO"
+               "SJ_TABLA_CONCEPTOS.DESCRIPCION AS DESCRIPCION_CONCEPTO, " &
+               "SJ_TABLA_IMPUTACIONES_CONTABLES_CONCEPTOS.CODIGO_CUENTA, " &
+               "SUM(SJ_LIQUIDACIONES_RECIBOS_CONCEPTOS.MONTO) AS TOTAL_MONTO FROM SJ_LIQUIDACIONES_RECIBOS_CONCEPTOS " &
+               "LEFT JOIN SJ_TABLA_IMPUTACIONES_CONTABLES_CONCEPTOS ON SJ_TABLA_IMPUTACIONES_CONTABLES_CONCEPTOS.REGISTRO_CUIT = @REGISTRO_CUIT AND SJ_TABLA_IMPUTACIONES_CONTABLES_CONCEPTOS.CODIGO_CONCEPTO = SJ_LIQUIDACIONES_RECIBOS_CONCEPTOS.CODIGO " &
+               "INNER JOIN SJ_TABLA_CONCEPTOS ON  SJ_TABLA_CONCEPTOS.CODIGO = SJ_TABLA_IMPUTACIONES_CONTABLES_CONCEPTOS.CODIGO_CONCEPTO " &
+               "WHERE SJ_LIQUIDACIONES_RECIBOS_CONCEPTOS.REGISTRO_CUIT = @REGISTRO_CUIT AND " &
+               "SJ_LIQUIDACIONES_RECIBOS_CONCEPTOS.ANIO = @ANIO AND " &
+               "SJ_LIQUIDACIONES_RECIBOS_CONCEPTOS.MES = @MES AND " &
+               "SJ_LIQUIDACIONES_RECIBOS_CONCEPTOS.TIPO = @TIPO " &
+               "GROUP BY SJ_TABLA_CONCEPTOS.CODIGO, SJ_TABLA_CONCEPTOS.DESCRIPCION, SJ_TABLA_IMPUTACIONES_CONTABLES_CONCEPTOS.CODIGO_CUENTA " &
+               "ORDER BY SJ_TABLA_CONCEPTOS.CODIGO"
                 Using DA As New SqlDataAdapter(SQL_QUERY, CADENA_CONEXION_SQLSERVER)
                     DA.SelectCommand.Parameters.AddWithValue("@REGISTRO_CUIT", REGISTRO_CUIT)
                     DA.SelectCommand.Parameters.AddWithValue("@ANIO", ANIO)
                     DA.SelectCommand.Parameters.AddWithValue("@MES", MES)
-                    DA.SelectCommand.Parameters.AddWithValue("@TIPO", mSJ_TIPOS.SJ_TiposConceptoENUM.SJ_TC_DESCUENTO_COMPENSATORIO)
+                    DA.SelectCommand.Parameters.AddWithValue("@TIPO", mSJ_TIPOS.SJ_TiposConceptoENUM.Redondeo)
                     Dim DT As New DataTable
                     DA.Fill(DT)
                     For IND As Integer = 0 To DT.Rows.Count - 1
@@ -266,112 +371,7 @@ Public Class oCG_MOVIMIENTOS_AUTOMATICOS_SJ
                     DA.SelectCommand.Parameters.AddWithValue("@REGISTRO_CUIT", REGISTRO_CUIT)
                     DA.SelectCommand.Parameters.AddWithValue("@ANIO", ANIO)
                     DA.SelectCommand.Parameters.AddWithValue("@MES", MES)
-                    DA.SelectCommand.Parameters.AddWithValue("@TIPO", mSJ_TIPOS.SJ_TiposConceptoENUM.SJ_TC_APORTES)
-                    Dim DT As New DataTable
-                    DA.Fill(DT)
-                    For IND As Integer = 0 To DT.Rows.Count - 1
-                        Dim dr As DataRow
-                        dr = DT.Rows(IND)
-                        Dim CODIGO_CUENTA As String
-                        CODIGO_CUENTA = dr.Item("CODIGO_CUENTA").ToString
-                        If Not oCG_TABLA_CUENTAS.EXISTE(CODIGO_CUENTA) Then
-                            LAST_ERROR = "Código de cuenta " & CODIGO_CUENTA & " asignado para " & dr.Item("CODIGO_CONCEPTO").ToString & " - " & dr.Item("DESCRIPCION_CONCEPTO").ToString & " inexistente."
-                            Return False
-                        End If
-                        Dim REGISTRO_CUENTA As Int32
-                        REGISTRO_CUENTA = oCG_TABLA_CUENTAS.SELECT_REGISTRO(CODIGO_CUENTA)
-                        drIMPUTACION = dsASIENTOS.IMPUTACIONES.FindByNUMEROREGISTRO_CUENTA(NUMERO_ASIENTO, REGISTRO_CUENTA)
-                        If drIMPUTACION Is Nothing Then
-                            PROXIMO_RENGLON = PROXIMO_RENGLON + 1
-                            drIMPUTACION = dsASIENTOS.IMPUTACIONES.NewIMPUTACIONESRow
-                            drIMPUTACION.NUMERO = NUMERO_ASIENTO
-                            drIMPUTACION.RENGLON = PROXIMO_RENGLON
-                            drIMPUTACION.REGISTRO_CUENTA = REGISTRO_CUENTA
-                            drIMPUTACION.CODIGO = CODIGO_CUENTA
-                            drIMPUTACION.DESCRIPCION = oCG_TABLA_CUENTAS.SELECT_DESCRIPCION(REGISTRO_CUENTA)
-                            drIMPUTACION.IMPORTE_DEBE = 0
-                            drIMPUTACION.IMPORTE_HABER = 0
-                            dsASIENTOS.IMPUTACIONES.Rows.Add(drIMPUTACION)
-
-                        End If
-                        If CType(dr.Item("TOTAL_MONTO"), Decimal) > 0 Then
-                            drIMPUTACION.IMPORTE_DEBE = drIMPUTACION.IMPORTE_DEBE + CType(dr.Item("TOTAL_MONTO"), Decimal)
-                        Else
-                            drIMPUTACION.IMPORTE_HABER = drIMPUTACION.IMPORTE_HABER + CType(dr.Item("TOTAL_MONTO"), Decimal) * -1
-                        End If
-                    Next
-                End Using
-
-
-                SQL_QUERY = "SELECT SJ_TABLA_CONCEPTOS.CODIGO AS CODIGO_CONCEPTO, " &
-               "SJ_TABLA_CONCEPTOS.DESCRIPCION AS DESCRIPCION_CONCEPTO, " &
-               "SJ_TABLA_IMPUTACIONES_CONTABLES_CONCEPTOS.CODIGO_CUENTA, " &
-               "SUM(SJ_LIQUIDACIONES_RECIBOS_CONCEPTOS.MONTO) AS TOTAL_MONTO FROM SJ_LIQUIDACIONES_RECIBOS_CONCEPTOS " &
-               "LEFT JOIN SJ_TABLA_IMPUTACIONES_CONTABLES_CONCEPTOS ON SJ_TABLA_IMPUTACIONES_CONTABLES_CONCEPTOS.REGISTRO_CUIT = @REGISTRO_CUIT AND SJ_TABLA_IMPUTACIONES_CONTABLES_CONCEPTOS.CODIGO_CONCEPTO = SJ_LIQUIDACIONES_RECIBOS_CONCEPTOS.CODIGO " &
-               "INNER JOIN SJ_TABLA_CONCEPTOS ON  SJ_TABLA_CONCEPTOS.CODIGO = SJ_TABLA_IMPUTACIONES_CONTABLES_CONCEPTOS.CODIGO_CONCEPTO " &
-               "WHERE SJ_LIQUIDACIONES_RECIBOS_CONCEPTOS.REGISTRO_CUIT = @REGISTRO_CUIT AND " &
-               "SJ_LIQUIDACIONES_RECIBOS_CONCEPTOS.ANIO = @ANIO AND " &
-               "SJ_LIQUIDACIONES_RECIBOS_CONCEPTOS.MES = @MES AND " &
-               "SJ_LIQUIDACIONES_RECIBOS_CONCEPTOS.TIPO = @TIPO " &
-               "GROUP BY SJ_TABLA_CONCEPTOS.CODIGO, SJ_TABLA_CONCEPTOS.DESCRIPCION, SJ_TABLA_IMPUTACIONES_CONTABLES_CONCEPTOS.CODIGO_CUENTA " &
-               "ORDER BY SJ_TABLA_CONCEPTOS.CODIGO"
-                Using DA As New SqlDataAdapter(SQL_QUERY, CADENA_CONEXION_SQLSERVER)
-                    DA.SelectCommand.Parameters.AddWithValue("@REGISTRO_CUIT", REGISTRO_CUIT)
-                    DA.SelectCommand.Parameters.AddWithValue("@ANIO", ANIO)
-                    DA.SelectCommand.Parameters.AddWithValue("@MES", MES)
-                    DA.SelectCommand.Parameters.AddWithValue("@TIPO", mSJ_TIPOS.SJ_TiposConceptoENUM.SJ_TC_CUOTA_SINDICAL)
-                    Dim DT As New DataTable
-                    DA.Fill(DT)
-                    For IND As Integer = 0 To DT.Rows.Count - 1
-                        Dim dr As DataRow
-                        dr = DT.Rows(IND)
-                        Dim CODIGO_CUENTA As String
-                        CODIGO_CUENTA = dr.Item("CODIGO_CUENTA").ToString
-                        If Not oCG_TABLA_CUENTAS.EXISTE(CODIGO_CUENTA) Then
-                            LAST_ERROR = "Código de cuenta " & CODIGO_CUENTA & " asignado para " & dr.Item("CODIGO_CONCEPTO").ToString & " - " & dr.Item("DESCRIPCION_CONCEPTO").ToString & " inexistente."
-                            Return False
-                        End If
-                        Dim REGISTRO_CUENTA As Int32
-                        REGISTRO_CUENTA = oCG_TABLA_CUENTAS.SELECT_REGISTRO(CODIGO_CUENTA)
-                        drIMPUTACION = dsASIENTOS.IMPUTACIONES.FindByNUMEROREGISTRO_CUENTA(NUMERO_ASIENTO, REGISTRO_CUENTA)
-                        If drIMPUTACION Is Nothing Then
-                            PROXIMO_RENGLON = PROXIMO_RENGLON + 1
-                            drIMPUTACION = dsASIENTOS.IMPUTACIONES.NewIMPUTACIONESRow
-                            drIMPUTACION.NUMERO = NUMERO_ASIENTO
-                            drIMPUTACION.RENGLON = PROXIMO_RENGLON
-                            drIMPUTACION.REGISTRO_CUENTA = REGISTRO_CUENTA
-                            drIMPUTACION.CODIGO = CODIGO_CUENTA
-                            drIMPUTACION.DESCRIPCION = oCG_TABLA_CUENTAS.SELECT_DESCRIPCION(REGISTRO_CUENTA)
-                            drIMPUTACION.IMPORTE_DEBE = 0
-                            drIMPUTACION.IMPORTE_HABER = 0
-                            dsASIENTOS.IMPUTACIONES.Rows.Add(drIMPUTACION)
-
-                        End If
-                        If CType(dr.Item("TOTAL_MONTO"), Decimal) > 0 Then
-                            drIMPUTACION.IMPORTE_DEBE = drIMPUTACION.IMPORTE_DEBE + CType(dr.Item("TOTAL_MONTO"), Decimal)
-                        Else
-                            drIMPUTACION.IMPORTE_HABER = drIMPUTACION.IMPORTE_HABER + CType(dr.Item("TOTAL_MONTO"), Decimal) * -1
-                        End If
-                    Next
-                End Using
-
-                SQL_QUERY = "SELECT SJ_TABLA_CONCEPTOS.CODIGO AS CODIGO_CONCEPTO, " &
-               "SJ_TABLA_CONCEPTOS.DESCRIPCION AS DESCRIPCION_CONCEPTO, " &
-               "SJ_TABLA_IMPUTACIONES_CONTABLES_CONCEPTOS.CODIGO_CUENTA, " &
-               "SUM(SJ_LIQUIDACIONES_RECIBOS_CONCEPTOS.MONTO) AS TOTAL_MONTO FROM SJ_LIQUIDACIONES_RECIBOS_CONCEPTOS " &
-               "LEFT JOIN SJ_TABLA_IMPUTACIONES_CONTABLES_CONCEPTOS ON SJ_TABLA_IMPUTACIONES_CONTABLES_CONCEPTOS.REGISTRO_CUIT = @REGISTRO_CUIT AND SJ_TABLA_IMPUTACIONES_CONTABLES_CONCEPTOS.CODIGO_CONCEPTO = SJ_LIQUIDACIONES_RECIBOS_CONCEPTOS.CODIGO " &
-               "INNER JOIN SJ_TABLA_CONCEPTOS ON  SJ_TABLA_CONCEPTOS.CODIGO = SJ_TABLA_IMPUTACIONES_CONTABLES_CONCEPTOS.CODIGO_CONCEPTO " &
-               "WHERE SJ_LIQUIDACIONES_RECIBOS_CONCEPTOS.REGISTRO_CUIT = @REGISTRO_CUIT AND " &
-               "SJ_LIQUIDACIONES_RECIBOS_CONCEPTOS.ANIO = @ANIO AND " &
-               "SJ_LIQUIDACIONES_RECIBOS_CONCEPTOS.MES = @MES AND " &
-               "SJ_LIQUIDACIONES_RECIBOS_CONCEPTOS.TIPO = @TIPO " &
-               "GROUP BY SJ_TABLA_CONCEPTOS.CODIGO, SJ_TABLA_CONCEPTOS.DESCRIPCION, SJ_TABLA_IMPUTACIONES_CONTABLES_CONCEPTOS.CODIGO_CUENTA " &
-               "ORDER BY SJ_TABLA_CONCEPTOS.CODIGO"
-                Using DA As New SqlDataAdapter(SQL_QUERY, CADENA_CONEXION_SQLSERVER)
-                    DA.SelectCommand.Parameters.AddWithValue("@REGISTRO_CUIT", REGISTRO_CUIT)
-                    DA.SelectCommand.Parameters.AddWithValue("@ANIO", ANIO)
-                    DA.SelectCommand.Parameters.AddWithValue("@MES", MES)
-                    DA.SelectCommand.Parameters.AddWithValue("@TIPO", mSJ_TIPOS.SJ_TiposConceptoENUM.SJ_TC_FONDOS)
+                    DA.SelectCommand.Parameters.AddWithValue("@TIPO", mSJ_TIPOS.SJ_TiposConceptoENUM.AsignacionFamiliar)
                     Dim DT As New DataTable
                     DA.Fill(DT)
                     For IND As Integer = 0 To DT.Rows.Count - 1
@@ -423,7 +423,7 @@ Public Class oCG_MOVIMIENTOS_AUTOMATICOS_SJ
                     DA.SelectCommand.Parameters.AddWithValue("@REGISTRO_CUIT", REGISTRO_CUIT)
                     DA.SelectCommand.Parameters.AddWithValue("@ANIO", ANIO)
                     DA.SelectCommand.Parameters.AddWithValue("@MES", MES)
-                    DA.SelectCommand.Parameters.AddWithValue("@TIPO", mSJ_TIPOS.SJ_TiposConceptoENUM.SJ_TC_DEDUCIBILIDAD_CCGG_ACRECENTAR)
+                    DA.SelectCommand.Parameters.AddWithValue("@TIPO", mSJ_TIPOS.SJ_TiposConceptoENUM.Retencion)
                     Dim DT As New DataTable
                     DA.Fill(DT)
                     For IND As Integer = 0 To DT.Rows.Count - 1
@@ -451,7 +451,7 @@ Public Class oCG_MOVIMIENTOS_AUTOMATICOS_SJ
                             dsASIENTOS.IMPUTACIONES.Rows.Add(drIMPUTACION)
 
                         End If
-                        ' This pass uses the same sign rule as the non-remunerative concepts:
+                        ' This pass uses the same sign rule as the discount concepts:
                         ' positive to HABER, negative to DEBE.
                         If CType(dr.Item("TOTAL_MONTO"), Decimal) > 0 Then
                             drIMPUTACION.IMPORTE_HABER = drIMPUTACION.IMPORTE_HABER + CType(dr.Item("TOTAL_MONTO"), Decimal)
