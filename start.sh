@@ -54,7 +54,7 @@ if [ ! -f "$DATOS/CONFIGURACION.XML" ]; then
 EOF
 fi
 
-export MONO_IOMAP=all PATH="$ROOT/stubs/vbnc:$PATH"
+export MONO_IOMAP=all LANG=es_AR.UTF-8 PATH="$ROOT/stubs/vbnc:$PATH"
 cd "$BIN"
 if [ -n "${DISPLAY:-}" ]; then
   exec mono CP.exe "$@"
