@@ -38,17 +38,48 @@ Public Module mPrograma
                           f.ShowDialog()
                       End Using
                   End Sub,
-                  Sub(f)
-                      Escribir(f, "txtFolder", carpeta)
-                      Escribir(f, "txtNombreServidor", SERVIDOR)
-                      Escribir(f, "txtNombreInstancia", INSTANCIA)
-                      Escribir(f, "txtNombre_base_datos", nombre)
-                      Escribir(f, "txtLogin_name", LOGIN_SQL)
-                      Escribir(f, "txtPassword", PASSWORD_SQL)
-                      Pulsar(f, "cmdIniciar")
-                  End Sub)
+                  Sub(f) LlenarBaseDatosCrear(f, carpeta, nombre))
         Return nombre
     End Function
+
+    ''' <summary>
+    ''' The step that fills frmBase_datos_crear with the stand-in's server and starts the creation.
+    ''' </summary>
+    Public Sub LlenarBaseDatosCrear(f As Form, carpeta As String, nombre As String)
+        Escribir(f, "txtFolder", carpeta)
+        Escribir(f, "txtNombreServidor", SERVIDOR)
+        Escribir(f, "txtNombreInstancia", INSTANCIA)
+        Escribir(f, "txtNombre_base_datos", nombre)
+        Escribir(f, "txtLogin_name", LOGIN_SQL)
+        Escribir(f, "txtPassword", PASSWORD_SQL)
+        Pulsar(f, "cmdIniciar")
+    End Sub
+
+    ''' <summary>
+    ''' Clicks the named menu or toolbar item of the form, as a user would.
+    ''' </summary>
+    Public Sub PulsarMenu(f As Form, nombre As String)
+        Dim pendientes As New Stack(Of Control)({f})
+        While pendientes.Count > 0
+            Dim c As Control = pendientes.Pop()
+            If TypeOf c Is ToolStrip Then
+                Dim items As New Stack(Of ToolStripItem)(CType(c, ToolStrip).Items.Cast(Of ToolStripItem))
+                While items.Count > 0
+                    Dim i As ToolStripItem = items.Pop()
+                    If i.Name = nombre Then i.PerformClick() : Return
+                    If TypeOf i Is ToolStripDropDownItem Then
+                        For Each h As ToolStripItem In CType(i, ToolStripDropDownItem).DropDownItems
+                            items.Push(h)
+                        Next
+                    End If
+                End While
+            End If
+            For Each h As Control In c.Controls
+                pendientes.Push(h)
+            Next
+        End While
+        Throw New Exception("No se encontró " & nombre)
+    End Sub
 
     ''' <summary>
     ''' Sub Main's steps after the licence gate, on a fresh data folder and database: local
