@@ -91,6 +91,7 @@ Public Class oPARAMETROS
             "SMTP_ENABLE_SSL BIT, " &
             "LI_CALCULO_IVA_VENTAS_AUTOMATICO BIT, " &
             "LI_CALCULO_IVA_COMPRAS_AUTOMATICO BIT, " &
+            "MAIL_DESTINO NVARCHAR(355), " &
             "PATH_BACKUP NVARCHAR(1024))"
 
         Using cmd As New SqlCommand(query, trs.Connection, trs)

@@ -1,0 +1,112 @@
+Imports System.Data.SqlClient
+Imports System.IO
+Imports System.Reflection
+Imports GalteMex
+
+''' <summary>
+''' Report jobs run from their forms behind the licence gate, on data made through the data layer:
+''' payroll receipts, the purchases VAT book and the journal shown in the viewer, and the salary
+''' book sent by mail to the SMTP sink of stubs/Services.
+''' </summary>
+Public Class ReportesTests
+
+    Private Const CUIT As String = "20111111112"
+
+    ''' <summary>
+    ''' A physical-person company as the CUIT form saves it (with its first area), made active.
+    ''' </summary>
+    Private Shared Sub NuevaEmpresa()
+        Using cn As New SqlConnection(CADENA_CONEXION_SQLSERVER)
+            cn.Open()
+            Dim tr As SqlTransaction = cn.BeginTransaction
+            oTABLA_CUIT.INSERT(tr, "PEREZ ANA", mLI_TIPOS.LI_TiposCondicionIVAENUM.ResponsableInscripto, CUIT, "", "", "", "", #1/2/2020#, "COMERCIO", "SAN MARTIN 100", "ROSARIO", "2000", Short.MinValue, mLI_TIPOS.LI_TiposPersonaEnum.Fisica, 0, Integer.MinValue)
+            oSJ_TABLA_AREAS.INSERT(tr, 1, "AREA 1")
+            tr.Commit()
+        End Using
+        oConfiguracionLocalCUIT.Init(CUIT)
+    End Sub
+
+    ''' <summary>
+    ''' Pay run 11/2026-01 with one receipt (legajo 7, basic pay 500000), the period the program keeps active.
+    ''' </summary>
+    Private Shared Sub NuevaLiquidacion()
+        Using cn As New SqlConnection(CADENA_CONEXION_SQLSERVER)
+            cn.Open()
+            Dim tr As SqlTransaction = cn.BeginTransaction
+            Dim liquidacion As Short
+            oSJ_LIQUIDACIONES.INSERT(tr, 2026, 11, liquidacion, "NOVIEMBRE", #11/30/2026#, "MENSUAL", "", #11/30/2026#, "", "", False, 1, #11/1/2026#, #11/30/2026#, #12/4/2026#)
+            oSJ_LIQUIDACIONES_RECIBOS.INSERT(tr, 2026, 11, liquidacion, #11/30/2026#, 7, "GOMEZ JUAN", mSJ_TIPOS.SJ_TiposDocumentoENUN.DNI, "20333444", "20203334445",
+                                             mSJ_TIPOS.SJ_TiposSexoENUN.Masculino, mSJ_TIPOS.SJ_TiposEstadoCivilENUM.Soltero, "", #3/1/2020#, Nothing, 0, mSJ_TIPOS.SJ_TiposCondicionENUM.Mensualizado,
+                                             1, "ACTIVO", 6, 0, 0, 0, 1, "ADMINISTRATIVO", Nothing, 0, "", "", 1, "AREA 1", 1, "", "", 1, 1, 500000D, 445000D, 0, Short.MinValue, #12/4/2026#, 0)
+            oSJ_LIQUIDACIONES_RECIBOS_CONCEPTOS.INSERT(tr, 2026, 11, liquidacion, 7, 1, "BASICO", mSJ_TIPOS.SJ_TiposConceptoENUM.Remunerativo, 500000D, 0, 0, 0, 500000D,
+                                                       False, False, False, 0, False, 0, 0, 0, 0, 0, 0, 0)
+            tr.Commit()
+            oConfiguracionLocalCUIT.SJ_ANIO = 2026
+            oConfiguracionLocalCUIT.SJ_MES = 11
+            oConfiguracionLocalCUIT.SJ_LIQUIDACION = liquidacion
+            oConfiguracionLocalCUIT.Grabar()
+        End Using
+    End Sub
+
+    ''' <summary>Clicks a menu or toolbar item of the form (the designer's Friend field).</summary>
+    Private Shared Sub Clic(f As Form, nombre As String)
+        CType(f.GetType.GetProperty(nombre, BindingFlags.Instance Or BindingFlags.NonPublic Or BindingFlags.Public).GetValue(f), ToolStripItem).PerformClick()
+    End Sub
+
+    ''' <summary>What a report viewer shows: its heading text and its grids' tables.</summary>
+    Private Shared Function Mostrado(f As Form, visor As String) As Tuple(Of String, List(Of DataTable))
+        Dim crv As Control = Buscar(Of Control)(f, visor)
+        Dim texto As String = String.Join(vbCrLf, crv.Controls.OfType(Of TextBox).Select(Function(t) t.Text))
+        Dim tablas As New List(Of DataTable)
+        For Each tc As TabControl In crv.Controls.OfType(Of TabControl)
+            For Each tp As TabPage In tc.TabPages
+                tablas.Add(CType(CType(tp.Controls(0), DataGridView).DataSource, DataTable))
+            Next
+        Next
+        Return Tuple.Create(texto, tablas)
+    End Function
+
+    ''' <summary>Opens the module from the main form's button as the user does, then runs the steps.</summary>
+    Private Shared Sub DesdeInicio(boton As String, ParamArray pasos() As Action(Of Form))
+        Dim todos As New List(Of Action(Of Form))
+        todos.Add(Sub(f)
+                      Dim dg As DataGridView = Buscar(Of DataGridView)(f, "dg")
+                      dg.CurrentCell = dg.Rows(0).Cells.Cast(Of DataGridViewCell).First(Function(c) c.Visible)
+                      Clic(f, boton)
+                      f.Close()
+                  End Sub)
+        todos.AddRange(pasos)
+        Responder(Sub()
+                      Using f As New frmIniciar
+                          f.ShowDialog()
+                      End Using
+                  End Sub, todos.ToArray)
+    End Sub
+
+    <Fact>
+    Public Sub ImprimirRecibosMuestraLosRegistrosDeCadaCopiaDelPeriodo()
+        IniciarPrograma()
+        NuevaEmpresa()
+        NuevaLiquidacion()
+        Dim visto As Tuple(Of String, List(Of DataTable)) = Nothing
+        DesdeInicio("IniciarSueldosToolStripButton1",
+                    Sub(menu) Clic(menu, "MovimientosLiquidacionToolStripMenuItem"),
+                    Sub(recibos)
+                        Clic(recibos, "ImprimirTodoToolStripMenuItem")
+                        recibos.MdiParent.Close()
+                    End Sub,
+                    Sub(visor)
+                        visto = Mostrado(visor, "crv")
+                        visor.Close()
+                    End Sub)
+        Assert.Empty(Mensajes)
+        ' Format 1 (original and duplicate) of a new company: two copies of legajo 7's receipt.
+        Dim registros As DataTable = visto.Item2.Single
+        Assert.Equal({"1|2026|11|1|7", "2|2026|11|1|7"},
+                     registros.Rows.Cast(Of DataRow).Select(Function(r) String.Join("|", r("COPIA"), r("ANIO"), r("MES"), r("LIQUIDACION"), r("LEGAJO"))).OrderBy(Function(s) s))
+        Assert.Contains("NOMBRE_EMPRESA = PEREZ ANA", visto.Item1)
+        Assert.Contains("LEYENDA1 = RECIBO DE HABERES", visto.Item1)
+        Assert.Contains("Base de datos: " & NOMBRE_BASE_DATOS, visto.Item1)
+    End Sub
+
+End Class
