@@ -109,4 +109,37 @@ Public Class ReportesTests
         Assert.Contains("Base de datos: " & NOMBRE_BASE_DATOS, visto.Item1)
     End Sub
 
+    ''' <summary>
+    ''' The SMTP sink writes each mail to .run/correo under the repository root its Services.xml
+    ''' is read from (.ci/services.sh starts it from this checkout).
+    ''' </summary>
+    Private Shared Function CarpetaCorreo() As String
+        Return Path.GetFullPath(Path.Combine(Path.GetDirectoryName(GetType(ReportesTests).Assembly.Location), "..", "..", "..", "..", ".run", "correo"))
+    End Function
+
+    <Fact>
+    Public Sub LibroSueldosEnviadoPorMailLlegaConElPDFYGuardaElDestino()
+        IniciarPrograma()
+        NuevaEmpresa()
+        NuevaLiquidacion()
+        oPARAMETROS.UPDATE_SMTP("ESTUDIO", "estudio@cp.test", "", "", "127.0.0.1", 2525, False)
+        Dim destino As String = "cliente" & Guid.NewGuid().ToString("N").Substring(0, 8) & "@cp.test"
+        DesdeInicio("IniciarSueldosToolStripButton1",
+                    Sub(menu) Clic(menu, "ListadosMovimientosLibroSueldosToolStripMenuItem6"),
+                    Sub(libro)
+                        Clic(libro, "EnviarEnFormatoPDFToolStripMenuItem")
+                        ' Mono leaves the owner of a dialog closed with Hide disabled.
+                        libro.MdiParent.Enabled = True
+                        libro.MdiParent.Close()
+                    End Sub,
+                    Sub(mail)
+                        Escribir(mail, "txtDestinos", destino)
+                        Pulsar(mail, "cmdEnviar")
+                    End Sub)
+        Assert.Equal({"Los archivos han sido enviados."}, Mensajes)
+        Assert.Equal(destino, oTABLA_CUIT.MAIL_DESTINO)
+        Dim correo As String = Directory.GetFiles(CarpetaCorreo(), "*.eml").Select(Function(a) File.ReadAllText(a)).Single(Function(t) t.Contains(destino))
+        Assert.Contains("content-disposition: attachment; filename=LIBRO_DE_SUELDOS_2026-11.pdf", correo, StringComparison.OrdinalIgnoreCase)
+    End Sub
+
 End Class

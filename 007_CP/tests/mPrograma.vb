@@ -21,6 +21,8 @@ Public Module mPrograma
         Dim carpeta As String = Path.Combine(Path.GetTempPath(), "CP_PRUEBA_" & Guid.NewGuid().ToString("N").Substring(0, 12))
         Directory.CreateDirectory(carpeta)
         oConfiguracionPATHs.PATH_ACTUAL = carpeta
+        ' Sub Main's documents folder (where exports are written), here the test's own folder.
+        PATH_MIS_DOCUMENTOS = carpeta
         oLogger.PathLog = carpeta
         Melrilia_Logger.Module1.NOMBRE_ARCHVIVO_DIALOGOS_CP_LOG = carpeta + "\CP.LOG"
         oConfiguracionLocal.Init()
