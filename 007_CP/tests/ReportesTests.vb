@@ -1,6 +1,5 @@
 Imports System.Data.SqlClient
 Imports System.IO
-Imports System.Reflection
 Imports GalteMex
 
 ''' <summary>
@@ -48,11 +47,6 @@ Public Class ReportesTests
         End Using
     End Sub
 
-    ''' <summary>Clicks a menu or toolbar item of the form (the designer's Friend field).</summary>
-    Private Shared Sub Clic(f As Form, nombre As String)
-        CType(f.GetType.GetProperty(nombre, BindingFlags.Instance Or BindingFlags.NonPublic Or BindingFlags.Public).GetValue(f), ToolStripItem).PerformClick()
-    End Sub
-
     ''' <summary>What a report viewer shows: its heading text and its grids' tables.</summary>
     Private Shared Function Mostrado(f As Form, visor As String) As Tuple(Of String, List(Of DataTable))
         Dim crv As Control = Buscar(Of Control)(f, visor)
@@ -72,7 +66,7 @@ Public Class ReportesTests
         todos.Add(Sub(f)
                       Dim dg As DataGridView = Buscar(Of DataGridView)(f, "dg")
                       dg.CurrentCell = dg.Rows(0).Cells.Cast(Of DataGridViewCell).First(Function(c) c.Visible)
-                      Clic(f, boton)
+                      PulsarMenu(f, boton)
                       f.Close()
                   End Sub)
         todos.AddRange(pasos)
@@ -90,9 +84,9 @@ Public Class ReportesTests
         NuevaLiquidacion()
         Dim visto As Tuple(Of String, List(Of DataTable)) = Nothing
         DesdeInicio("IniciarSueldosToolStripButton1",
-                    Sub(menu) Clic(menu, "MovimientosLiquidacionToolStripMenuItem"),
+                    Sub(menu) PulsarMenu(menu, "MovimientosLiquidacionToolStripMenuItem"),
                     Sub(recibos)
-                        Clic(recibos, "ImprimirTodoToolStripMenuItem")
+                        PulsarMenu(recibos, "ImprimirTodoToolStripMenuItem")
                         recibos.MdiParent.Close()
                     End Sub,
                     Sub(visor)
@@ -125,9 +119,9 @@ Public Class ReportesTests
         oPARAMETROS.UPDATE_SMTP("ESTUDIO", "estudio@cp.test", "", "", "127.0.0.1", 2525, False)
         Dim destino As String = "cliente" & Guid.NewGuid().ToString("N").Substring(0, 8) & "@cp.test"
         DesdeInicio("IniciarSueldosToolStripButton1",
-                    Sub(menu) Clic(menu, "ListadosMovimientosLibroSueldosToolStripMenuItem6"),
+                    Sub(menu) PulsarMenu(menu, "ListadosMovimientosLibroSueldosToolStripMenuItem6"),
                     Sub(libro)
-                        Clic(libro, "EnviarEnFormatoPDFToolStripMenuItem")
+                        PulsarMenu(libro, "EnviarEnFormatoPDFToolStripMenuItem")
                         ' Mono leaves the owner of a dialog closed with Hide disabled.
                         libro.MdiParent.Enabled = True
                         libro.MdiParent.Close()

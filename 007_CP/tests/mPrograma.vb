@@ -2,6 +2,9 @@ Imports System.IO
 Imports GalteMex
 Imports Melrilia_Logger
 
+' The tests share the program's process-wide globals (connection, REGISTRO_CUIT, active periods): one at a time.
+<Assembly: CollectionBehavior(DisableTestParallelization:=True)>
+
 ''' <summary>
 ''' Test helper: the program as Sub Main leaves it after CONTROL_LICENCIA, on a fresh machine state.
 ''' A new data folder with its local configuration pointing at the SQL Server stand-in, a fresh
