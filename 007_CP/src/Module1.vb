@@ -473,6 +473,8 @@ Module Module1
 
         End Try
         'Dispose to clear the object
+        ' Mono's MailMessage.Dispose leaves the attachments' files open; a later export to the same file would fail.
+        msg.Attachments.Dispose()
         msg.Dispose()
         oSmtpClient.Dispose()
         oSmtpClient = Nothing

@@ -189,25 +189,38 @@ Public Class ReportesTests
     End Function
 
     <Fact>
-    Public Sub LibroSueldosEnviadoPorMailLlegaConElPDFYGuardaElDestino()
+    Public Sub LibroSueldosEnviadoPorMailLlegaConElPDFYGuardaSoloElDestinoEntregado()
         IniciarPrograma()
         NuevaEmpresa()
         NuevaLiquidacion()
-        oPARAMETROS.UPDATE_SMTP("ESTUDIO", "estudio@cp.test", "", "", "127.0.0.1", 2525, False)
         Dim destino As String = "cliente" & Guid.NewGuid().ToString("N").Substring(0, 8) & "@cp.test"
+        Dim prellenado As String = Nothing
         DesdeInicio("IniciarSueldosToolStripButton1",
                     Sub(menu) PulsarMenu(menu, "ListadosMovimientosLibroSueldosToolStripMenuItem6"),
                     Sub(libro)
+                        ' First with no mail server at the address set, then with the SMTP sink.
+                        oPARAMETROS.UPDATE_SMTP("ESTUDIO", "estudio@cp.test", "", "", "127.0.0.1", 1, False)
                         PulsarMenu(libro, "EnviarEnFormatoPDFToolStripMenuItem")
+                        oPARAMETROS.UPDATE_SMTP("ESTUDIO", "estudio@cp.test", "", "", "127.0.0.1", 2525, False)
                         ' Mono leaves the owner of a dialog closed with Hide disabled.
+                        libro.MdiParent.Enabled = True
+                        PulsarMenu(libro, "EnviarEnFormatoPDFToolStripMenuItem")
                         libro.MdiParent.Enabled = True
                         libro.MdiParent.Close()
                     End Sub,
                     Sub(mail)
+                        Escribir(mail, "txtDestinos", "fallido@cp.test")
+                        Pulsar(mail, "cmdEnviar")
+                    End Sub,
+                    Sub(mail)
+                        prellenado = Buscar(Of TextBox)(mail, "txtDestinos").Text
                         Escribir(mail, "txtDestinos", destino)
                         Pulsar(mail, "cmdEnviar")
                     End Sub)
-        Assert.Equal({"Los archivos han sido enviados."}, Mensajes)
+        Assert.Equal(2, Mensajes.Count)
+        Assert.StartsWith("No se pudo entregar el e-mail.", Mensajes(0))
+        Assert.Equal("Los archivos han sido enviados.", Mensajes(1))
+        Assert.Equal("", prellenado)
         Assert.Equal(destino, oTABLA_CUIT.MAIL_DESTINO)
         Dim correo As String = Directory.GetFiles(CarpetaCorreo(), "*.eml").Select(Function(a) File.ReadAllText(a)).Single(Function(t) t.Contains(destino))
         Assert.Contains("content-disposition: attachment; filename=LIBRO_DE_SUELDOS_2026-11.pdf", correo, StringComparison.OrdinalIgnoreCase)
