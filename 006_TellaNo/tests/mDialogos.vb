@@ -28,9 +28,9 @@ Public Module mDialogos
                             Dim texto As FieldInfo = f.GetType.GetField("msgbox_text", BindingFlags.Instance Or BindingFlags.NonPublic)
                             If texto IsNot Nothing Then
                                 Mensajes.Add(CStr(texto.GetValue(f)))
-                                Dim botones() As Button = f.GetType.GetField("buttons", BindingFlags.Instance Or BindingFlags.NonPublic).GetValue(f)
-                                Dim si As Button = botones.FirstOrDefault(Function(b) b IsNot Nothing AndAlso b.DialogResult = DialogResult.Yes)
-                                f.DialogResult = If(si IsNot Nothing, DialogResult.Yes, DialogResult.OK)
+                                Dim botones As MessageBoxButtons = f.GetType.GetField("msgbox_buttons", BindingFlags.Instance Or BindingFlags.NonPublic).GetValue(f)
+                                Dim si As Boolean = botones = MessageBoxButtons.YesNo OrElse botones = MessageBoxButtons.YesNoCancel
+                                f.DialogResult = If(si, DialogResult.Yes, DialogResult.OK)
                             Else
                                 Formularios.Add(f.Name)
                                 Dim paso As Action(Of Form) = If(pendientes.Count > 0, pendientes.Dequeue(), Sub(x) x.Close())
