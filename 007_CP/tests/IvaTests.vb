@@ -86,4 +86,89 @@ Public Class IvaTests
         Assert.Contains("El período ha sido establecido.", Mensajes)
     End Sub
 
+    ''' <summary>
+    ''' The ComboBox entry whose value is valor, as a user picks it.
+    ''' </summary>
+    Public Shared Sub Elegir(f As Form, nombre As String, valor As Integer)
+        Dim c As ComboBox = Buscar(Of ComboBox)(f, nombre)
+        For i As Integer = 0 To c.Items.Count - 1
+            c.SelectedIndex = i
+            If CInt(c.SelectedValue) = valor Then Exit Sub
+        Next
+        Throw New Exception(nombre & ": no entry " & valor)
+    End Sub
+
+    ''' <summary>
+    ''' A purchase invoice A of 11/2026 with one 21% item, saved as cmdGrabar of
+    ''' frmMovimientos_compras_facturas_grabar saves it once the licence check has passed.
+    ''' </summary>
+    Public Shared Function Compra(numero As Integer, gravado As Decimal) As Integer
+        Dim ds As New DataSetLI_COMPRAS_FACTURAS
+        Dim iva As Decimal = Math.Round(gravado * 0.21D, 2)
+        Dim r = ds.COMPRAS_FACTURAS_ITEMS.NewCOMPRAS_FACTURAS_ITEMSRow
+        r.RENGLON = 1 : r.CODIGO = "10" : r.DESCRIPCION = "CONCEPTO UNICO"
+        r.TIPO_PORCENTAJE_IVA = mLI_TIPOS.LI_TiposPorcentajeIVAENUM.P2100 : r.PORCENTAJE_IVA = 21
+        r.IMPORTE_GRAVADO = gravado : r.IMPORTE_EXENTO = 0 : r.IMPORTE_NO_GRAVADO = 0
+        r.IMPORTE_IVA = iva : r.IMPORTE_IVA_COMPUTABLE = iva : r.IMPORTE_TOTAL = gravado + iva
+        r.TIPO_CREDITO_FISCAL_IVA = mLI_TIPOS.LI_TiposCreditoFiscalIVAENUM.CompraBienesExeptoBienesUso
+        ds.COMPRAS_FACTURAS_ITEMS.AddCOMPRAS_FACTURAS_ITEMSRow(r)
+        Using cn As New SqlConnection(CADENA_CONEXION_SQLSERVER)
+            cn.Open()
+            Dim tr As SqlTransaction = cn.BeginTransaction
+            Compra = oLI_COMPRAS_FACTURAS.INSERT(tr, 2026, 11, #11/10/2026#, #11/10/2026#, 5, 1, "A", 1, numero, mLI_TIPOS.LI_TiposCondicionIVAENUM.ResponsableInscripto,
+                                                 mLI_TIPOS.LI_TiposDocumentoENUM.CUIT, "20123456786", "GOMEZ, JUAN CARLOS", 901, "", mLI_TIPOS.LI_TiposCondicionVentaENUM.Contado,
+                                                 gravado, 0, 0, iva, iva, 0, 0, 0, 0, 0, 0, 0, gravado + iva, "", Short.MinValue, "", "", 0, mLI_TIPOS.LI_TiposCargaENUM.ManualUsuario, False, ds, 0)
+            tr.Commit()
+        End Using
+    End Function
+
+    <Fact>
+    Public Sub FacturasDeCompra()
+        IniciarPrograma()
+        AltaCuit()
+        NuevoPeriodo("11/2026")
+        Compra(101, 1000D)
+        Compra(102, 500D)
+        Dim total As String = Nothing, leido As String = Nothing
+        Dim mensajesGrabar As New List(Of String)
+        EnMenuLI("MovimientosFacturasCompraToolStripMenuItem",
+                 Sub(f)
+                     total = f.Controls.OfType(Of StatusStrip).SelectMany(Function(s) s.Items.Cast(Of ToolStripItem)).First(Function(i) i.Name = "TotalToolStripStatusLabel2").Text
+                     Item(f, "NuevoToolStripButton1").PerformClick()
+                     f.Enabled = True
+                     Dim dg As DataGridView = Buscar(Of DataGridView)(f, "dg")
+                     dg.CurrentCell = dg.Rows(0).Cells.Cast(Of DataGridViewCell).First(Function(c) c.Visible)
+                     Item(f, "ModificarToolStripButton1").PerformClick()
+                 End Sub,
+                 Sub(g)
+                     ' A new invoice: without the supplier's name it is refused; complete, it stops at the licence check.
+                     Buscar(Of Control)(g, "txtFecha").Text = "15/11/2026"
+                     Buscar(Of Control)(g, "txtFecha_contable").Text = "15/11/2026"
+                     Escribir(g, "txtNumero1", "00001")
+                     Escribir(g, "txtNumero2", "00000103")
+                     Elegir(g, "txtDescripcion_tipo_comprobante", 5)
+                     Elegir(g, "txtTipo_documento", mLI_TIPOS.LI_TiposDocumentoENUM.CUIT)
+                     Escribir(g, "txtNumero_documento", "20123456786")
+                     Elegir(g, "txtTipo_condicion_iva", mLI_TIPOS.LI_TiposCondicionIVAENUM.ResponsableInscripto)
+                     Buscar(Of ComboBox)(g, "txtCodigo_jurisdiccion").SelectedIndex = 0
+                     Buscar(Of ComboBox)(g, "txtCondicion_venta").SelectedIndex = 0
+                     Pulsar(g, "cmdGrabar")
+                     mensajesGrabar.AddRange(Mensajes)
+                     Escribir(g, "txtNombre", "GOMEZ, JUAN CARLOS")
+                     Pulsar(g, "cmdGrabar")
+                     g.Enabled = True
+                     Pulsar(g, "cmdCancelar")
+                 End Sub,
+                 Sub(h) h.Close(),
+                 Sub(g)
+                     leido = Buscar(Of Control)(g, "txtImporte_total").Text
+                     g.Close()
+                 End Sub)
+        Assert.Equal("Indique el nombre o razón social.", mensajesGrabar.Single)
+        Assert.Contains("No podrá continuar hasta configurar la llave.", Mensajes)
+        Assert.Equal(2L, oLI_COMPRAS_FACTURAS.SELECT_COUNT)
+        Assert.Equal("1.815,00", total)
+        Assert.Equal("1.210,00", leido)
+    End Sub
+
 End Class
