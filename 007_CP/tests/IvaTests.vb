@@ -1,0 +1,174 @@
+Imports System.Data.SqlClient
+Imports System.Reflection
+Imports GalteMex
+
+''' <summary>
+''' The VAT and gross-income module (frmLI_Menu), opened from frmIniciar as a user opens it.
+''' </summary>
+Public Class IvaTests
+
+    ''' <summary>
+    ''' A company as frmArchivos_admin_cuits_grabar adds one: the row and its default activity, concept,
+    ''' area and partition; it becomes the active company.
+    ''' </summary>
+    Public Shared Sub AltaCuit()
+        Using cn As New SqlConnection(CADENA_CONEXION_SQLSERVER)
+            cn.Open()
+            Dim tr As SqlTransaction = cn.BeginTransaction
+            REGISTRO_CUIT = oTABLA_CUIT.INSERT(tr, "EMPRESA PRUEBA SA", mLI_TIPOS.LI_TiposCondicionIVAENUM.ResponsableInscripto, "30712345671", "", "", "", "", #1/1/2020#, "COMERCIO", "CALLE 1", "CORDOBA", "5000", 4, mLI_TIPOS.LI_TiposPersonaEnum.Juridica, 0, Integer.MinValue)
+            oLI_TABLA_ACTIVIDADES.INSERT(tr, "ACTIVIDAD UNICA", mLI_TIPOS.LI_TiposRegimenIIBBENUM.Local, 0, 0, "")
+            oLI_TABLA_CONCEPTOS.INSERT(tr, "10", "CONCEPTO UNICO", mLI_TIPOS.LI_TiposPorcentajeIVAENUM.P2100, Integer.MinValue, mLI_TIPOS.LI_TiposDebitoFiscalIVAENUM.VentaCosasMuebles, mLI_TIPOS.LI_TiposCreditoFiscalIVAENUM.CompraBienesExeptoBienesUso, "", "")
+            oSJ_TABLA_AREAS.INSERT(tr, 1, "AREA 1")
+            oSJ_TABLA_AREAS_PARTICIONES.INSERT(tr, 1, 1, "PARTICION 1")
+            tr.Commit()
+        End Using
+    End Sub
+
+    ''' <summary>
+    ''' The named menu item or tool-strip button of a form.
+    ''' </summary>
+    Public Shared Function Item(f As Form, nombre As String) As ToolStripItem
+        Return CType(f.GetType.GetProperty(nombre, BindingFlags.Instance Or BindingFlags.Public Or BindingFlags.NonPublic).GetValue(f), ToolStripItem)
+    End Function
+
+    ''' <summary>
+    ''' frmIniciar's "Liquidación de IVA && IIBB" button opens frmLI_Menu for the company; the menu item
+    ''' opens its form, which the first step gets; the other steps answer the dialogs it opens. The menu
+    ''' and frmIniciar close after the first step.
+    ''' </summary>
+    Public Shared Sub EnMenuLI(menu As String, formulario As Action(Of Form), ParamArray dialogos() As Action(Of Form))
+        Dim pasos As New List(Of Action(Of Form)) From {
+            Sub(f)
+                Item(f, "IniciarLIToolStripButton1").PerformClick()
+                f.Close()
+            End Sub,
+            Sub(f) Item(f, menu).PerformClick(),
+            Sub(f)
+                Dim menuLI As Form = f.MdiParent
+                Try
+                    formulario(f)
+                Finally
+                    f.Close()
+                    ' Mono leaves a form disabled after a modal dialog it opened hides.
+                    menuLI.Enabled = True
+                    menuLI.Close()
+                End Try
+            End Sub}
+        pasos.AddRange(dialogos)
+        Responder(Sub()
+                      Using f As New frmIniciar
+                          f.ShowDialog()
+                      End Using
+                  End Sub, pasos.ToArray)
+    End Sub
+
+    ''' <summary>
+    ''' Movimientos > Períodos > Nuevo: the period is saved and, answered Yes, activated.
+    ''' </summary>
+    Public Shared Sub NuevoPeriodo(periodo As String)
+        EnMenuLI("MovimientosPeriodosToolStripMenuItem",
+                 Sub(f) Item(f, "NuevoToolStripButton1").PerformClick(),
+                 Sub(g)
+                     Buscar(Of Control)(g, "txtPeriodo").Text = periodo
+                     Buscar(Of ComboBox)(g, "txtCondicion_iva").SelectedValue = CByte(mLI_TIPOS.LI_TiposCondicionIVAENUM.ResponsableInscripto)
+                     Pulsar(g, "cmdGrabar")
+                 End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub PeriodoNuevoQuedaActivo()
+        IniciarPrograma()
+        AltaCuit()
+        NuevoPeriodo("11/2026")
+        Assert.True(oLI_PERIODOS.EXISTE(2026, 11))
+        Assert.Equal(2026, LI_ANIO_ACTIVADO)
+        Assert.Equal(11, LI_MES_ACTIVADO)
+        Assert.Contains("El período ha sido establecido.", Mensajes)
+    End Sub
+
+    ''' <summary>
+    ''' The ComboBox entry whose value is valor, as a user picks it.
+    ''' </summary>
+    Public Shared Sub Elegir(f As Form, nombre As String, valor As Integer)
+        Dim c As ComboBox = Buscar(Of ComboBox)(f, nombre)
+        For i As Integer = 0 To c.Items.Count - 1
+            c.SelectedIndex = i
+            If CInt(c.SelectedValue) = valor Then Exit Sub
+        Next
+        Throw New Exception(nombre & ": no entry " & valor)
+    End Sub
+
+    ''' <summary>
+    ''' A purchase invoice A of 11/2026 with one 21% item, saved as cmdGrabar of
+    ''' frmMovimientos_compras_facturas_grabar saves it once the licence check has passed.
+    ''' </summary>
+    Public Shared Function Compra(numero As Integer, gravado As Decimal) As Integer
+        Dim ds As New DataSetLI_COMPRAS_FACTURAS
+        Dim iva As Decimal = Math.Round(gravado * 0.21D, 2)
+        Dim r = ds.COMPRAS_FACTURAS_ITEMS.NewCOMPRAS_FACTURAS_ITEMSRow
+        r.RENGLON = 1 : r.CODIGO = "10" : r.DESCRIPCION = "CONCEPTO UNICO"
+        r.TIPO_PORCENTAJE_IVA = mLI_TIPOS.LI_TiposPorcentajeIVAENUM.P2100 : r.PORCENTAJE_IVA = 21
+        r.IMPORTE_GRAVADO = gravado : r.IMPORTE_EXENTO = 0 : r.IMPORTE_NO_GRAVADO = 0
+        r.IMPORTE_IVA = iva : r.IMPORTE_IVA_COMPUTABLE = iva : r.IMPORTE_TOTAL = gravado + iva
+        r.TIPO_CREDITO_FISCAL_IVA = mLI_TIPOS.LI_TiposCreditoFiscalIVAENUM.CompraBienesExeptoBienesUso
+        ds.COMPRAS_FACTURAS_ITEMS.AddCOMPRAS_FACTURAS_ITEMSRow(r)
+        Using cn As New SqlConnection(CADENA_CONEXION_SQLSERVER)
+            cn.Open()
+            Dim tr As SqlTransaction = cn.BeginTransaction
+            Compra = oLI_COMPRAS_FACTURAS.INSERT(tr, 2026, 11, #11/10/2026#, #11/10/2026#, 5, 1, "A", 1, numero, mLI_TIPOS.LI_TiposCondicionIVAENUM.ResponsableInscripto,
+                                                 mLI_TIPOS.LI_TiposDocumentoENUM.CUIT, "20123456786", "GOMEZ, JUAN CARLOS", 901, "", mLI_TIPOS.LI_TiposCondicionVentaENUM.Contado,
+                                                 gravado, 0, 0, iva, iva, 0, 0, 0, 0, 0, 0, 0, gravado + iva, "", Short.MinValue, "", "", 0, mLI_TIPOS.LI_TiposCargaENUM.ManualUsuario, False, ds, 0)
+            tr.Commit()
+        End Using
+    End Function
+
+    <Fact>
+    Public Sub FacturasDeCompra()
+        IniciarPrograma()
+        AltaCuit()
+        NuevoPeriodo("11/2026")
+        Compra(101, 1000D)
+        Compra(102, 500D)
+        Dim total As String = Nothing, leido As String = Nothing
+        Dim mensajesGrabar As New List(Of String)
+        EnMenuLI("MovimientosFacturasCompraToolStripMenuItem",
+                 Sub(f)
+                     total = f.Controls.OfType(Of StatusStrip).SelectMany(Function(s) s.Items.Cast(Of ToolStripItem)).First(Function(i) i.Name = "TotalToolStripStatusLabel2").Text
+                     Item(f, "NuevoToolStripButton1").PerformClick()
+                     f.Enabled = True
+                     Dim dg As DataGridView = Buscar(Of DataGridView)(f, "dg")
+                     dg.CurrentCell = dg.Rows(0).Cells.Cast(Of DataGridViewCell).First(Function(c) c.Visible)
+                     Item(f, "ModificarToolStripButton1").PerformClick()
+                 End Sub,
+                 Sub(g)
+                     ' A new invoice: without the supplier's name it is refused; complete, it stops at the licence check.
+                     Buscar(Of Control)(g, "txtFecha").Text = "15/11/2026"
+                     Buscar(Of Control)(g, "txtFecha_contable").Text = "15/11/2026"
+                     Escribir(g, "txtNumero1", "00001")
+                     Escribir(g, "txtNumero2", "00000103")
+                     Elegir(g, "txtDescripcion_tipo_comprobante", 5)
+                     Elegir(g, "txtTipo_documento", mLI_TIPOS.LI_TiposDocumentoENUM.CUIT)
+                     Escribir(g, "txtNumero_documento", "20123456786")
+                     Elegir(g, "txtTipo_condicion_iva", mLI_TIPOS.LI_TiposCondicionIVAENUM.ResponsableInscripto)
+                     Buscar(Of ComboBox)(g, "txtCodigo_jurisdiccion").SelectedIndex = 0
+                     Buscar(Of ComboBox)(g, "txtCondicion_venta").SelectedIndex = 0
+                     Pulsar(g, "cmdGrabar")
+                     mensajesGrabar.AddRange(Mensajes)
+                     Escribir(g, "txtNombre", "GOMEZ, JUAN CARLOS")
+                     Pulsar(g, "cmdGrabar")
+                     g.Enabled = True
+                     Pulsar(g, "cmdCancelar")
+                 End Sub,
+                 Sub(h) h.Close(),
+                 Sub(g)
+                     leido = Buscar(Of Control)(g, "txtImporte_total").Text
+                     g.Close()
+                 End Sub)
+        Assert.Equal("Indique el nombre o razón social.", mensajesGrabar.Single)
+        Assert.Contains("No podrá continuar hasta configurar la llave.", Mensajes)
+        Assert.Equal(2L, oLI_COMPRAS_FACTURAS.SELECT_COUNT)
+        Assert.Equal("1.815,00", total)
+        Assert.Equal("1.210,00", leido)
+    End Sub
+
+End Class
