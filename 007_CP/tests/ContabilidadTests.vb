@@ -1,0 +1,142 @@
+Imports System.Data.SqlClient
+Imports System.Reflection
+Imports GalteMex
+
+''' <summary>
+''' General ledger jobs as a user runs them: frmIniciar's "Contabilidad General", the fiscal year
+''' list, then frmCG_Menu and its menu items. The licence check inside the fiscal-year and
+''' manual-entry dialogs stays in force, so the data behind them is made through GalteMex.
+''' </summary>
+Public Class ContabilidadTests
+
+    Private Const REFUSADA As String = "No podrá continuar hasta configurar la llave."
+
+    ''' <summary>Sub Main's state after the gate, with one client company and fiscal year 2026.</summary>
+    Private Shared Sub IniciarEmpresa()
+        IniciarPrograma()
+        ' Another test's CONTROL_LICENCIA may have left its key type; a fresh start has none.
+        oDatosLicencia.TIPO_CONTOL_LICENCIA = ""
+        Transaccion(Sub(tr)
+                        REGISTRO_CUIT = oTABLA_CUIT.INSERT(tr, "EMPRESA CG SA", mLI_TIPOS.LI_TiposCondicionIVAENUM.ResponsableInscripto, "30712345678", "", "", "", "", #1/2/2020#, "COMERCIO", "SAN MARTIN 100", "ROSARIO", "2000", Short.MinValue, mLI_TIPOS.LI_TiposPersonaEnum.Juridica, 0)
+                        oCG_EJERCICIOS.INSERT(tr, 2026, #1/1/2026#, #12/31/2026#, "")
+                    End Sub)
+    End Sub
+
+    Private Shared Sub Transaccion(accion As Action(Of SqlTransaction))
+        Using cn As New SqlConnection(CADENA_CONEXION_SQLSERVER)
+            cn.Open()
+            Dim tr As SqlTransaction = cn.BeginTransaction
+            accion(tr)
+            tr.Commit()
+        End Using
+    End Sub
+
+    ''' <summary>Accounts as frmCG_Archivos_cuentas saves them: code, description, type, parent.</summary>
+    Private Shared Sub Cuentas(ParamArray cuentas()() As String)
+        For Each c In cuentas
+            Transaccion(Sub(tr) oCG_TABLA_CUENTAS.INSERT(tr, c(0), c(1), CByte(c(2)), If(c(3) = "", Integer.MinValue, oCG_TABLA_CUENTAS.REGISTRO(c(3))), c(3) <> "", If(c(3) = "", 0, 1), False, Integer.MinValue))
+        Next
+    End Sub
+
+    ''' <summary>A control or menu item of a form, by its designer name.</summary>
+    Private Shared Function Campo(Of T)(f As Form, nombre As String) As T
+        Return CType(f.GetType.GetProperty(nombre, BindingFlags.Instance Or BindingFlags.Public Or BindingFlags.NonPublic).GetValue(f), T)
+    End Function
+
+    Private Shared Sub Clic(f As Form, nombre As String)
+        Dim o As Object = Campo(Of Object)(f, nombre)
+        f.Enabled = True
+        If TypeOf o Is ToolStripItem Then CType(o, ToolStripItem).PerformClick() Else CType(o, Button).PerformClick()
+    End Sub
+
+    ''' <summary>
+    ''' frmIniciar as Sub Main runs it: the company is picked and "Contabilidad General" opens the
+    ''' fiscal years; enEjercicios acts there, then activating 2026 opens frmCG_Menu. The steps
+    ''' answer the forms that open in order (Menu clicks a menu item); the last closes the menu.
+    ''' </summary>
+    Private Shared Sub Contabilidad(enEjercicios As Action(Of Form), ParamArray pasos() As Action(Of Form))
+        Dim todos As New List(Of Action(Of Form)) From {
+            Sub(f)
+                Dim dg As DataGridView = Campo(Of DataGridView)(f, "dg")
+                dg.CurrentCell = dg.Rows(0).Cells.Cast(Of DataGridViewCell).First(Function(c) c.Visible)
+                Clic(f, "IniciarContabilidadToolStripButton2")
+                f.Close()
+            End Sub,
+            Sub(f)
+                enEjercicios(f)
+                Campo(Of ListView)(f, "lv").Items("2026").Selected = True
+                Clic(f, "IniciarToolStripButton1")
+                f.Close()
+            End Sub}
+        todos.AddRange(pasos)
+        Dim traza As New Threading.Thread(Sub()
+                                              Do
+                                                  Threading.Thread.Sleep(3000)
+                                                  Console.WriteLine("TRAZA forms=" & String.Join(",", Application.OpenForms.Cast(Of Form).Select(Function(x) x.Name & ":" & x.Visible)) & " f=" & String.Join(",", Formularios) & " m=" & String.Join("|", Mensajes))
+                                              Loop
+                                          End Sub) With {.IsBackground = True}
+        traza.Start()
+        Responder(Sub() Application.Run(New frmIniciar), todos.ToArray)
+    End Sub
+
+    ''' <summary>Closes an MDI child and then its menu, as Salir on each does.</summary>
+    Private Shared Sub Salir(f As Form)
+        Dim menu As Form = f.MdiParent
+        f.Close()
+        Clic(menu, "SalirToolStripButton1")
+    End Sub
+
+    Private Shared Function Menu(opcion As String) As Action(Of Form)
+        Return Sub(f) Clic(f, opcion)
+    End Function
+
+    Private Shared Function Escalar(sql As String) As Object
+        Using cn As New SqlConnection(CADENA_CONEXION_SQLSERVER)
+            cn.Open()
+            Using cm As New SqlCommand(sql, cn)
+                cm.Parameters.AddWithValue("@REGISTRO_CUIT", REGISTRO_CUIT)
+                Return cm.ExecuteScalar
+            End Using
+        End Using
+    End Function
+
+    <Fact>
+    Public Sub EjercicioSeDetieneEnLaLicenciaYPlanDeCuentasSeGraba()
+        IniciarEmpresa()
+        Dim grabar As frmCG_Movimientos_ejercicios_grabar = Nothing
+        Dim cuenta As Func(Of String, String, String, Boolean, Action(Of Form)) =
+            Function(codigo, descripcion, superior, imputable) Sub(f)
+                                                                    Escribir(f, "txtCodigo", codigo)
+                                                                    Escribir(f, "txtDescripcion", descripcion)
+                                                                    Escribir(f, "txtCodigo_cuenta_superior", superior)
+                                                                    Campo(Of ComboBox)(f, "txtTipo").SelectedValue = CByte(mCG_TIPOS.CG_TiposCuentaENUM.Activo)
+                                                                    Campo(Of CheckBox)(f, "chkImputable").Checked = imputable
+                                                                    If imputable Then Campo(Of ComboBox)(f, "txtTipo_valor").SelectedValue = CByte(mCG_TIPOS.CG_TiposValorCuentaENUM.Monetario)
+                                                                    Clic(f, "cmdGrabar")
+                                                                End Sub
+        Contabilidad(Sub(f) Clic(f, "NuevoToolStripButton1"),
+                     Sub(f)
+                         grabar = CType(f, frmCG_Movimientos_ejercicios_grabar)
+                         Escribir(f, "txtEjercicio", "2027")
+                         Campo(Of Control)(f, "txtFecha_desde").Text = "01/01/2027"
+                         Campo(Of Control)(f, "txtFecha_hasta").Text = "31/12/2027"
+                         Clic(f, "cmdGrabar")
+                         Clic(f, "cmdCancelar")
+                     End Sub,
+                     Sub(f) f.Close(),
+                     Menu("ArchivosCuentasToolStripMenuItem"),
+                     Sub(f)
+                         Clic(f, "NuevoToolStripButton")
+                         Clic(f, "NuevoToolStripButton")
+                         Salir(f)
+                     End Sub,
+                     cuenta("1", "ACTIVO", "", False),
+                     cuenta("11", "CAJA", "1", True))
+        Assert.True(grabar.CANCELADO)
+        Assert.Contains(REFUSADA, Mensajes)
+        Assert.Equal(1, CInt(Escalar("SELECT COUNT(*) FROM CG_EJERCICIOS WHERE REGISTRO_CUIT = @REGISTRO_CUIT")))
+        Assert.Equal(oCG_TABLA_CUENTAS.REGISTRO("1"), oCG_TABLA_CUENTAS.SELECT_REGISTRO_CUENTA_SUPERIOR(oCG_TABLA_CUENTAS.REGISTRO("11")))
+        Assert.True(oCG_TABLA_CUENTAS.SELECT_IMPUTABLE(oCG_TABLA_CUENTAS.REGISTRO("11")))
+    End Sub
+
+End Class
