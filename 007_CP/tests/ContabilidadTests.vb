@@ -33,6 +33,7 @@ Public Class ContabilidadTests
 
     ''' <summary>Accounts as frmCG_Archivos_cuentas saves them: code, description, type, parent.</summary>
     Private Shared Sub Cuentas(ParamArray cuentas()() As String)
+        CG_EJERCICIO = 2026
         For Each c In cuentas
             Transaccion(Sub(tr) oCG_TABLA_CUENTAS.INSERT(tr, c(0), c(1), CByte(c(2)), If(c(3) = "", Integer.MinValue, oCG_TABLA_CUENTAS.REGISTRO(c(3))), c(3) <> "", If(c(3) = "", 0, 1), False, Integer.MinValue))
         Next
@@ -69,14 +70,10 @@ Public Class ContabilidadTests
                 f.Close()
             End Sub}
         todos.AddRange(pasos)
-        Dim traza As New Threading.Thread(Sub()
-                                              Do
-                                                  Threading.Thread.Sleep(3000)
-                                                  Console.WriteLine("TRAZA forms=" & String.Join(",", Application.OpenForms.Cast(Of Form).Select(Function(x) x.Name & ":" & x.Visible)) & " f=" & String.Join(",", Formularios) & " m=" & String.Join("|", Mensajes))
-                                              Loop
-                                          End Sub) With {.IsBackground = True}
-        traza.Start()
+        ' A step that fails leaves its forms open: after a minute they are closed, so the test ends.
+        Dim vigia As New Threading.Timer(Sub() Application.OpenForms.Cast(Of Form).ToList.ForEach(Sub(x) x.BeginInvoke(Sub() x.Close())), Nothing, 60000, 1000)
         Responder(Sub() Application.Run(New frmIniciar), todos.ToArray)
+        vigia.Dispose()
     End Sub
 
     ''' <summary>Closes an MDI child and then its menu, as Salir on each does.</summary>
@@ -137,6 +134,45 @@ Public Class ContabilidadTests
         Assert.Equal(1, CInt(Escalar("SELECT COUNT(*) FROM CG_EJERCICIOS WHERE REGISTRO_CUIT = @REGISTRO_CUIT")))
         Assert.Equal(oCG_TABLA_CUENTAS.REGISTRO("1"), oCG_TABLA_CUENTAS.SELECT_REGISTRO_CUENTA_SUPERIOR(oCG_TABLA_CUENTAS.REGISTRO("11")))
         Assert.True(oCG_TABLA_CUENTAS.SELECT_IMPUTABLE(oCG_TABLA_CUENTAS.REGISTRO("11")))
+    End Sub
+
+    <Fact>
+    Public Sub AsientoManualQueNoBalanceaSeRechazaYElQueBalanceaLlegaALaLicencia()
+        IniciarEmpresa()
+        Cuentas({"1", "ACTIVO", "1", ""}, {"11", "CAJA", "1", "1"}, {"4", "INGRESOS", "3", ""}, {"41", "VENTAS", "3", "4"})
+        Dim grabar As frmCG_Movimientos_asientos_grabar = Nothing
+        Dim renglon As Func(Of String, String, Action(Of Form)) =
+            Function(codigo, importe) Sub(f)
+                                          Escribir(f, "txtCodigo_cuenta", codigo)
+                                          Escribir(f, "txtImporte", importe)
+                                          Clic(f, "cmdAceptar")
+                                      End Sub
+        Dim avisos As New List(Of String)
+        Contabilidad(Sub(f)
+                     End Sub,
+                     Menu("MovimientosAsientosToolStripMenuItem"),
+                     Sub(f)
+                         Clic(f, "NuevoToolStripButton")
+                         Salir(f)
+                     End Sub,
+                     Sub(f)
+                         grabar = CType(f, frmCG_Movimientos_asientos_grabar)
+                         Escribir(f, "txtDescripcion", "VENTA CONTADO")
+                         Clic(f, "DebeToolStripButton1")
+                         Clic(f, "HaberToolStripButton1")
+                         Clic(f, "cmdGrabar")
+                         avisos.AddRange(Mensajes)
+                         Clic(f, "HaberToolStripButton1")
+                         Clic(f, "cmdGrabar")
+                         Clic(f, "cmdCancelar")
+                     End Sub,
+                     renglon("11", "100"), renglon("41", "90"), renglon("41", "10"),
+                     Sub(f) f.Close())
+        Assert.Equal({"No balancea."}, avisos)
+        Assert.Contains(REFUSADA, Mensajes)
+        Assert.Equal("100,00", Campo(Of Control)(grabar, "txtTotal_haber").Text)
+        Assert.True(grabar.CANCELADO)
+        Assert.Equal(0L, oCG_ASIENTOS.SELECT_COUNT())
     End Sub
 
 End Class
