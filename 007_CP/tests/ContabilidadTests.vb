@@ -175,4 +175,46 @@ Public Class ContabilidadTests
         Assert.Equal(0L, oCG_ASIENTOS.SELECT_COUNT())
     End Sub
 
+    ''' <summary>An entry as the manual-entry form saves it: lines of account code, debit, credit.</summary>
+    Private Shared Sub Asiento(numero As Integer, fecha As Date, descripcion As String, ParamArray renglones()() As Object)
+        Dim ds As New DataSetCG_ASIENTOS
+        For Each r In renglones
+            Dim fila = ds.CG_ASIENTOS_IMPUTACIONES.NewCG_ASIENTOS_IMPUTACIONESRow
+            fila.RENGLON = ds.CG_ASIENTOS_IMPUTACIONES.Count + 1
+            fila.REGISTRO_CUENTA = oCG_TABLA_CUENTAS.REGISTRO(r(0))
+            fila.IMPORTE_DEBE = r(1) : fila.IMPORTE_HABER = r(2) : fila.DESCRIPCION = ""
+            ds.CG_ASIENTOS_IMPUTACIONES.AddCG_ASIENTOS_IMPUTACIONESRow(fila)
+        Next
+        Transaccion(Sub(tr) oCG_ASIENTOS.INSERT(tr, numero, fecha, descripcion, mCG_TIPOS.CG_TiposAsientoAutomaticoENUM.Manual, fecha, ds))
+    End Sub
+
+    <Fact>
+    Public Sub BalanceDeSumasYSaldosMuestraElSaldoDeCadaCuenta()
+        IniciarEmpresa()
+        Cuentas({"1", "ACTIVO", "1", ""}, {"11", "CAJA", "1", "1"}, {"12", "DEUDORES", "1", "1"}, {"4", "INGRESOS", "3", ""}, {"41", "VENTAS", "3", "4"})
+        Asiento(1, #3/31/2026#, "VENTA", {"12", 500D, 0D}, {"41", 0D, 500D})
+        Asiento(2, #4/30/2026#, "COBRO", {"11", 200D, 0D}, {"12", 0D, 200D})
+        Dim saldos As New Dictionary(Of String, String)
+        Contabilidad(Sub(f)
+                     End Sub,
+                     Menu("ListadosMovimientosBalanceToolStripMenuItem"),
+                     Sub(f)
+                         Clic(f, "CalculoToolStripButton1")
+                         Clic(f, "PantallaToolStripButton")
+                         Salir(f)
+                     End Sub,
+                     Sub(f)
+                         For Each r As DataGridViewRow In Campo(Of DataGridView)(f, "dg1").Rows
+                             saldos(CStr(r.Cells(0).Value)) = String.Join("/", r.Cells.Cast(Of DataGridViewCell).Skip(2).Take(4).Select(Function(c) CDec(c.Value).ToString("0")))
+                         Next
+                         f.Close()
+                     End Sub)
+        Assert.Equal("700/200/500/0", saldos("1"))
+        Assert.Equal("200/0/200/0", saldos("11"))
+        Assert.Equal("500/200/300/0", saldos("12"))
+        Assert.Equal("0/500/0/500", saldos("4"))
+        Assert.Equal("0/500/0/500", saldos("41"))
+        Assert.Equal("700/700/500/500", saldos(""))
+    End Sub
+
 End Class
