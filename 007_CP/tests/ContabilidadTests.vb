@@ -217,4 +217,42 @@ Public Class ContabilidadTests
         Assert.Equal("700/700/500/500", saldos(""))
     End Sub
 
+    <Fact>
+    Public Sub AsientoAutomaticoDeVentasDaLosTotalesDeSusFacturas()
+        IniciarEmpresa()
+        Cuentas({"1", "ACTIVO", "1", ""}, {"12", "DEUDORES", "1", "1"}, {"2", "PASIVO", "2", ""}, {"21", "IVA DEBITO FISCAL", "2", "2"}, {"4", "INGRESOS", "3", ""}, {"41", "VENTAS", "3", "4"})
+        ' The VAT book's data as its forms save it: a sales concept with its account, the
+        ' customers and VAT accounts of the sales imputations, and two invoices of 06/2026.
+        Transaccion(Sub(tr)
+                        oLI_TABLA_CONCEPTOS.INSERT(tr, "10", "VENTA", mLI_TIPOS.LI_TiposPorcentajeIVAENUM.P2100, Integer.MinValue, mLI_TIPOS.LI_TiposDebitoFiscalIVAENUM.VentaCosasMuebles, mLI_TIPOS.LI_TiposCreditoFiscalIVAENUM.CompraBienesExeptoBienesUso, "", "41")
+                        oLI_TABLA_IMPUTACIONES_CONTABLES.UPDATE(tr, "VENTAS", 1, "12")
+                        oLI_TABLA_IMPUTACIONES_CONTABLES.UPDATE(tr, "VENTAS", 3, "21")
+                        For n As Integer = 1 To 2
+                            Dim ds As New DataSetLI_VENTAS_FACTURAS
+                            Dim item = ds.VENTAS_FACTURAS_ITEMS.NewVENTAS_FACTURAS_ITEMSRow
+                            item.RENGLON = 1 : item.CODIGO = "10" : item.DESCRIPCION = "VENTA" : item.TIPO_PORCENTAJE_IVA = mLI_TIPOS.LI_TiposPorcentajeIVAENUM.P2100 : item.PORCENTAJE_IVA = 21
+                            item.IMPORTE_GRAVADO = 100 * n : item.IMPORTE_EXENTO = 0 : item.IMPORTE_NO_GRAVADO = 0 : item.IMPORTE_IVA = 21 * n : item.IMPORTE_TOTAL = 121 * n
+                            item.REGISTRO_ACTIVIDAD = 0 : item.TIPO_DEBITO_FISCAL_IVA = mLI_TIPOS.LI_TiposDebitoFiscalIVAENUM.VentaCosasMuebles : item.TIPO_TRATAMIENTO_FISCAL_CM = 0
+                            ds.VENTAS_FACTURAS_ITEMS.AddVENTAS_FACTURAS_ITEMSRow(item)
+                            oLI_VENTAS_FACTURAS.INSERT(tr, 2026, 6, New Date(2026, 6, 10 + n), mLI_TIPOS.LI_TiposCondicionIVAENUM.ResponsableInscripto, 1, "A", 1, 2, n, n, mLI_TIPOS.LI_TiposCondicionIVAENUM.ResponsableInscripto, mLI_TIPOS.LI_TiposCondicionIIBBENUM.Inscripto, 80, "30500010912", "CLIENTE SA", Short.MinValue, mLI_TIPOS.LI_TiposCondicionVentaENUM.Contado, 0, Nothing, Nothing, Nothing, 0, 0, 100 * n, 0, 0, 21 * n, 0, 0, 0, 0, 0, 0, 0, 121 * n, "", mLI_TIPOS.LI_TiposCargaENUM.ManualUsuario, False, ds)
+                        Next
+                    End Sub)
+        Contabilidad(Sub(f)
+                     End Sub,
+                     Menu("AsientosAutomaticosComprasVentasToolStripMenuItem"),
+                     Sub(f)
+                         Clic(f, "ImportarIVAToolStripButton")
+                         Salir(f)
+                     End Sub,
+                     Sub(f)
+                         Campo(Of Control)(f, "txtPeriodo").Text = "06/2026"
+                         Clic(f, "CalculosToolStripButton1")
+                         Clic(f, "GrabarToolStripButton")
+                     End Sub)
+        Assert.Contains("Los asientos han sido generados.", Mensajes)
+        Assert.True(oCG_AUTOMATICOS_LI.EXISTE(mCG_TIPOS.CG_TiposAsientoAutomaticoENUM.Ventas, 2026, 6))
+        Assert.Equal(363D, CDec(Escalar("SELECT SUM(IMPORTE_DEBE) FROM CG_ASIENTOS_IMPUTACIONES WHERE REGISTRO_CUIT = @REGISTRO_CUIT")))
+        Assert.Equal(363D, CDec(Escalar("SELECT SUM(IMPORTE_HABER) FROM CG_ASIENTOS_IMPUTACIONES WHERE REGISTRO_CUIT = @REGISTRO_CUIT")))
+    End Sub
+
 End Class
