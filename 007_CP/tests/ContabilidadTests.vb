@@ -255,4 +255,53 @@ Public Class ContabilidadTests
         Assert.Equal(363D, CDec(Escalar("SELECT SUM(IMPORTE_HABER) FROM CG_ASIENTOS_IMPUTACIONES WHERE REGISTRO_CUIT = @REGISTRO_CUIT")))
     End Sub
 
+    ''' <summary>The open-file dialog: the file name is typed and Open pressed.</summary>
+    Private Shared Function Abrir(archivo As String) As Action(Of Form)
+        Return Sub(f)
+                   Dim todos = f.Controls.Cast(Of Control).SelectMany(Function(c) {c}.Concat(c.Controls.Cast(Of Control))).ToList
+                   todos.OfType(Of ComboBox).First(Function(c) c.DropDownStyle <> ComboBoxStyle.DropDownList).Text = archivo
+                   todos.OfType(Of Button).First(Function(b) b.Text.Replace("&", "") = "Open" OrElse b.Text.Replace("&", "") = "Abrir").PerformClick()
+               End Sub
+    End Function
+
+    <Fact>
+    Public Sub AsientosImportadosDesdeXMLSeGrabanYLosErroneosNo()
+        IniciarEmpresa()
+        Cuentas({"1", "ACTIVO", "1", ""}, {"11", "CAJA", "1", "1"}, {"12", "DEUDORES", "1", "1"}, {"4", "INGRESOS", "3", ""}, {"41", "VENTAS", "3", "4"})
+        Dim imputacion = Function(n As Integer, r As Integer, cuenta As String, debe As Integer, haber As Integer) "<IMPUTACIONES><NUMERO>" & n & "</NUMERO><RENGLON>" & r & "</RENGLON><CODIGO_CUENTA>" & cuenta & "</CODIGO_CUENTA><IMPORTE_DEBE>" & debe & "</IMPORTE_DEBE><IMPORTE_HABER>" & haber & "</IMPORTE_HABER><DESCRIPCION /></IMPUTACIONES>"
+        Dim asiento = Function(n As Integer, fecha As String, descripcion As String) "<ASIENTOS><NUMERO>" & n & "</NUMERO><FECHA>" & fecha & "</FECHA><DESCRIPCION>" & descripcion & "</DESCRIPCION></ASIENTOS>"
+        Dim malo As String = IO.Path.Combine(oConfiguracionPATHs.PATH_ACTUAL, "MALO.XML")
+        Dim bueno As String = IO.Path.Combine(oConfiguracionPATHs.PATH_ACTUAL, "ASIENTOS.XML")
+        IO.File.WriteAllText(malo, "<NewDataSet>" & asiento(1, "2026-03-31", "MAL") & imputacion(1, 1, "99", 5, 0) & "</NewDataSet>")
+        IO.File.WriteAllText(bueno, "<NewDataSet>" & asiento(1, "2026-03-31", "VENTA MARZO") & imputacion(1, 1, "12", 500, 0) & imputacion(1, 2, "41", 0, 500) &
+                             asiento(2, "2026-04-30", "COBRO") & imputacion(2, 1, "11", 200, 0) & imputacion(2, 2, "12", 0, 200) & "</NewDataSet>")
+        Dim errores As String = ""
+        Dim grabarConErrores As Boolean = True
+        Contabilidad(Sub(f)
+                     End Sub,
+                     Sub(f)
+                         Clic(f, "ImportacionAsientosXMLToolStripMenuItem1")
+                         Clic(f, "ImportacionAsientosXMLToolStripMenuItem1")
+                         Clic(f, "SalirToolStripButton1")
+                     End Sub,
+                     Sub(f)
+                         Clic(f, "ImportarToolStripButton1")
+                         errores = Campo(Of Control)(f, "txtLog").Text
+                         grabarConErrores = Campo(Of ToolStripItem)(f, "GrabarToolStripButton1").Enabled
+                         f.Close()
+                     End Sub,
+                     Abrir(malo),
+                     Sub(f)
+                         Clic(f, "ImportarToolStripButton1")
+                         Clic(f, "GrabarToolStripButton1")
+                     End Sub,
+                     Abrir(bueno))
+        Assert.Contains("cuenta 99 inexistente", errores)
+        Assert.Contains("no balancea", errores)
+        Assert.False(grabarConErrores)
+        Assert.Contains("Los registros ha sido grabados.", Mensajes)
+        Assert.Equal(2, oCG_ASIENTOS.SELECT_COUNT())
+        Assert.Equal(700D, CDec(Escalar("SELECT SUM(IMPORTE_HABER) FROM CG_ASIENTOS_IMPUTACIONES WHERE REGISTRO_CUIT = @REGISTRO_CUIT")))
+    End Sub
+
 End Class
