@@ -1,5 +1,6 @@
 Imports System.Data.SqlClient
 Imports System.IO
+Imports System.Reflection
 Imports GalteMex
 
 ''' <summary>
@@ -87,13 +88,20 @@ Public Class ReportesTests
                     Sub(menu) PulsarMenu(menu, "MovimientosLiquidacionToolStripMenuItem"),
                     Sub(recibos)
                         PulsarMenu(recibos, "ImprimirTodoToolStripMenuItem")
+                        PulsarMenu(recibos, "GenerarRecibosEnPDFParaFirmaDigitalToolStripMenuItem")
                         recibos.MdiParent.Close()
                     End Sub,
                     Sub(visor)
                         visto = Mostrado(visor, "crv")
                         visor.Close()
+                    End Sub,
+                    Sub(carpeta)
+                        ' Mono's folder dialog form keeps its FolderBrowserDialog as "owner": the folder chosen is the data folder.
+                        Dim dialogo As Object = GetType(CommonDialog).Assembly.GetType("System.Windows.Forms.CommonDialog+DialogForm").GetField("owner", BindingFlags.Instance Or BindingFlags.NonPublic).GetValue(carpeta)
+                        CType(dialogo, FolderBrowserDialog).SelectedPath = oConfiguracionPATHs.PATH_ACTUAL
+                        carpeta.DialogResult = DialogResult.OK
                     End Sub)
-        Assert.Empty(Mensajes)
+        Assert.Equal({"Se va a generar 1 recibos PDF."}, Mensajes)
         ' Format 1 (original and duplicate) of a new company: two copies of legajo 7's receipt.
         Dim registros As DataTable = visto.Item2.Single
         Assert.Equal({"1|2026|11|1|7", "2|2026|11|1|7"},
@@ -101,6 +109,10 @@ Public Class ReportesTests
         Assert.Contains("NOMBRE_EMPRESA = PEREZ ANA", visto.Item1)
         Assert.Contains("LEYENDA1 = RECIBO DE HABERES", visto.Item1)
         Assert.Contains("Base de datos: " & NOMBRE_BASE_DATOS, visto.Item1)
+        ' One PDF a receipt, holding that receipt alone.
+        Dim pdf As String = File.ReadAllText(Path.Combine(oConfiguracionPATHs.PATH_ACTUAL, "RECIBO_PERIODO_2026-11-01-7.PDF"))
+        Assert.Contains("1 | 2026 | 11 | 1 | 7 | 2", pdf)
+        Assert.Contains("NOMBRE_EMPRESA = PEREZ ANA", pdf)
     End Sub
 
     <Fact>
