@@ -91,6 +91,8 @@ Public Module mPrograma
     ''' configuration, connection, login as SUPERVISOR and the database version update.
     ''' </summary>
     Public Sub IniciarPrograma()
+        ' A licence check refused by an earlier test leaves its key type; the program past the gate has none.
+        oDatosLicencia.TIPO_CONTOL_LICENCIA = ""
         Dim carpeta As String = NuevaCarpetaDatos()
         Dim nombre As String = CrearBaseDatosConElFormulario(carpeta)
         oConfiguracionLocal.SERVIDOR_SQLSERVER = SERVIDOR
