@@ -210,6 +210,8 @@ Public Class ReportesTests
         DesdeInicio("IniciarSueldosToolStripButton1",
                     Sub(menu) PulsarMenu(menu, "ListadosMovimientosLibroSueldosToolStripMenuItem6"),
                     Sub(libro)
+                        ' Grouped by area: the areas listed (those of the run's receipts) go to the report.
+                        Buscar(Of TabControl)(libro, "tc").SelectedIndex = 1
                         ' First with no mail server at the address set, then with the SMTP sink.
                         oPARAMETROS.UPDATE_SMTP("ESTUDIO", "estudio@cp.test", "", "", "127.0.0.1", 1, False)
                         PulsarMenu(libro, "EnviarEnFormatoPDFToolStripMenuItem")
@@ -236,6 +238,9 @@ Public Class ReportesTests
         Assert.Equal(destino, oTABLA_CUIT.MAIL_DESTINO)
         Dim correo As String = Directory.GetFiles(CarpetaCorreo(), "*.eml").Select(Function(a) File.ReadAllText(a)).Single(Function(t) t.Contains(destino))
         Assert.Contains("content-disposition: attachment; filename=LIBRO_DE_SUELDOS_2026-11.pdf", correo, StringComparison.OrdinalIgnoreCase)
+        Dim pdf As String = File.ReadAllText(Path.Combine(PATH_MIS_DOCUMENTOS, "LIBRO_DE_SUELDOS_2026-11.pdf"))
+        Assert.Contains("crLibro_sueldos_liquidacion_agrupado_area", pdf)
+        Assert.Contains("AREAS \(1 filas\)", pdf)
     End Sub
 
 End Class
