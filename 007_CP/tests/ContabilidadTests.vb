@@ -304,4 +304,30 @@ Public Class ContabilidadTests
         Assert.Equal(700D, CDec(Escalar("SELECT SUM(IMPORTE_HABER) FROM CG_ASIENTOS_IMPUTACIONES WHERE REGISTRO_CUIT = @REGISTRO_CUIT")))
     End Sub
 
+    <Fact>
+    Public Sub AsientoDeSueldosBalanceaConElNetoDeLosRecibos()
+        IniciarEmpresa()
+        Cuentas({"2", "PASIVO", "2", ""}, {"21", "CARGAS SOCIALES A PAGAR", "2", "2"}, {"22", "SUELDOS A PAGAR", "2", "2"},
+                {"5", "EGRESOS", "4", ""}, {"51", "SUELDOS", "4", "5"}, {"52", "NO REMUNERATIVOS", "4", "5"})
+        ' The payroll data as the payroll module saves it: concepts with their accounts, the net
+        ' account and one settlement of 06/2026 with one receipt.
+        Transaccion(Sub(tr)
+                        Dim liquidacion As Short
+                        oSJ_LIQUIDACIONES.INSERT(tr, 2026, 6, liquidacion, "MENSUAL", #6/30/2026#, "", "", #6/30/2026#, "", "", False, 1, #6/1/2026#, #6/30/2026#, #7/4/2026#)
+                        oSJ_TABLA_IMPUTACIONES_CONTABLES_FIJAS.UPDATE(tr, mSJ_TIPOS.SJ_TiposImputacionContableFijosENUM.Neto, "22")
+                        For Each c In {({100, mSJ_TIPOS.SJ_TiposConceptoENUM.Remunerativo, "51", 1000}), ({200, mSJ_TIPOS.SJ_TiposConceptoENUM.Descuento, "21", 110}), ({300, mSJ_TIPOS.SJ_TiposConceptoENUM.NoRemunerativo, "52", 50})}
+                            oSJ_TABLA_CONCEPTOS.INSERT(tr, c(0), "CONCEPTO " & c(0), "", "", "", "", "", "", "", "", "", c(1), False, False, 0, "", "", False, False, False, "", 0, 0, False, False, False, False, False, False, False, False, False, False, False, False, False, 0, False, False, New Collection, New Collection)
+                            oSJ_TABLA_IMPUTACIONES_CONTABLES_CONCEPTOS.INSERT(tr, c(0), c(2))
+                            oSJ_LIQUIDACIONES_RECIBOS_CONCEPTOS.INSERT(tr, 2026, 6, liquidacion, 1, c(0), "CONCEPTO " & c(0), c(1), c(3), 0, 0, 0, c(3), False, False, False, 0, False, 0, 0, 0, 0, 0, 0, 0)
+                        Next
+                    End Sub)
+        oCG_MOVIMIENTOS_AUTOMATICOS_SJ.Inicializa(2026, 6)
+        Assert.True(oCG_MOVIMIENTOS_AUTOMATICOS_SJ.CalculoAsientoSueldos(), oCG_MOVIMIENTOS_AUTOMATICOS_SJ.LAST_ERROR)
+        Dim lineas = oCG_MOVIMIENTOS_AUTOMATICOS_SJ.dsASIENTOS.IMPUTACIONES.ToDictionary(Function(r) r.CODIGO, Function(r) r.IMPORTE_DEBE.ToString("0") & "/" & r.IMPORTE_HABER.ToString("0"))
+        Assert.Equal("1000/0", lineas("51"))
+        Assert.Equal("0/110", lineas("21"))
+        Assert.Equal("50/0", lineas("52"))
+        Assert.Equal("0/940", lineas("22"))
+    End Sub
+
 End Class
