@@ -72,8 +72,13 @@ Public Class ContabilidadTests
         todos.AddRange(pasos)
         ' A step that fails leaves its forms open: after a minute they are closed, so the test ends.
         Dim vigia As New Threading.Timer(Sub() Application.OpenForms.Cast(Of Form).ToList.ForEach(Sub(x) x.BeginInvoke(Sub() x.Close())), Nothing, 60000, 1000)
-        Responder(Sub() Application.Run(New frmIniciar), todos.ToArray)
-        vigia.Dispose()
+        Try
+            Responder(Sub() Application.Run(New frmIniciar), todos.ToArray)
+        Finally
+            vigia.Dispose()
+            ' CONTROL_LICENCIA records the key type it tried; later tests start with none again.
+            oDatosLicencia.TIPO_CONTOL_LICENCIA = ""
+        End Try
     End Sub
 
     ''' <summary>Closes an MDI child and then its menu, as Salir on each does.</summary>
