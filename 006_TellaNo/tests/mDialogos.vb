@@ -57,6 +57,10 @@ Public Module mDialogos
         hilo.SetApartmentState(ApartmentState.STA)
         hilo.Start()
         hilo.Join()
+        ' The forms just closed are finalized now, while no UI thread runs: libgdiplus frees fonts
+        ' through fontconfig, which aborts the process when that overlaps font use on another thread.
+        GC.Collect()
+        GC.WaitForPendingFinalizers()
         If fallo IsNot Nothing Then Throw New Exception(fallo.Message, fallo)
     End Sub
 

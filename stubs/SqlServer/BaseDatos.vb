@@ -7,7 +7,8 @@ Module BaseDatos
 
   Function Cadena(base As String) As String
     ' No command timeout here: the client's own CommandTimeout (an attention) decides, as with SQL Server.
-    Dim b As New NpgsqlConnectionStringBuilder(Valor("Postgres")) With {.Database = base, .CommandTimeout = 0}
+    ' Idle pooled connections close after ten seconds: every test database has its own pool, and PostgreSQL allows only so many.
+    Dim b As New NpgsqlConnectionStringBuilder(Valor("Postgres")) With {.Database = base, .CommandTimeout = 0, .ConnectionIdleLifetime = 10, .ConnectionPruningInterval = 2}
     Return b.ConnectionString
   End Function
 
