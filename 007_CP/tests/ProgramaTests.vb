@@ -100,6 +100,143 @@ Public Class ProgramaTests
         Assert.False(CBool(dt.Rows(0)("ACTIVO")))
     End Sub
 
+    <Fact>
+    Public Sub LaLicenciaNoPasaSinLlaveNiConElServicioQueRechaza()
+        NuevaCarpetaDatos()
+        oConfiguracionLocal.wsLLAVES = "http://127.0.0.1:8480/wsLLAVES/TABLA_LLAVES.asmx"
+        Dim tipo As String = oDatosLicencia.TIPO_CONTOL_LICENCIA
+        Dim pasa As Boolean = True
+        Try
+            ' Key mode: the key is not found, and Cancel on the error dialog ends the check.
+            oConfiguracionLocal.HARDKEY_CONEXION = "LOCAL"
+            Responder(Sub() pasa = oControlLicencia.CONTROL_LICENCIA(Date.Today), Sub(f) Pulsar(f, "cmdCancelar"))
+            Assert.False(pasa)
+            Assert.Equal(1, Formularios.Count)
+            ' Subscriber mode: the licence service refuses the renewals and the wizard's remote one.
+            oConfiguracionLocal.NUMERO_ABONADO = "000123"
+            Responder(Sub() pasa = oControlLicencia.CONTROL_LICENCIA(Date.Today),
+                      Sub(f)
+                          Pulsar(f, "cmdRemoto")
+                          f.Enabled = True
+                          Pulsar(f, "cmdCancelar")
+                      End Sub,
+                      Sub(f)
+                          Pulsar(f, "cmdHabilitar")
+                          Pulsar(f, "cmdCancelar")
+                      End Sub)
+            Assert.False(pasa)
+            Assert.Equal(2, Formularios.Count)
+            Assert.Equal("", oConfiguracionLocal.LICENCIA_FINGERPRINT)
+        Finally
+            oDatosLicencia.TIPO_CONTOL_LICENCIA = tipo
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub EstablecerUbicacionApuntaAOtraBaseExistente()
+        IniciarPrograma()
+        Dim primera As String = NOMBRE_BASE_DATOS
+        CrearBaseDatosConElFormulario(oConfiguracionPATHs.PATH_ACTUAL)
+        Assert.NotEqual(primera, oConfiguracionLocal.NOMBRE_BASE_DATOS)
+        Dim cancelado As Boolean = True
+        Responder(Sub()
+                      Using f As New frmBase_datos
+                          f.ShowDialog()
+                          cancelado = f.cancelado
+                      End Using
+                  End Sub,
+                  Sub(f) Pulsar(f, "cmdBuscarBaseDatos"),
+                  Sub(f)
+                      ' A database that is not there is refused and nothing is saved.
+                      Escribir(f, "txtNombre_base_datos", "CP_NO_EXISTE")
+                      Escribir(f, "txtPassword_sqlserver", PASSWORD_SQL)
+                      Pulsar(f, "cmdAplicar")
+                      Assert.NotEqual("CP_NO_EXISTE", oConfiguracionLocal.NOMBRE_BASE_DATOS)
+                      Escribir(f, "txtNombre_base_datos", primera)
+                      Pulsar(f, "cmdAplicar")
+                  End Sub)
+        Assert.False(cancelado)
+        Assert.StartsWith("Fallo al intentar conexión", Mensajes(0))
+        oConfiguracionLocal.Init()
+        Assert.Equal(primera, oConfiguracionLocal.NOMBRE_BASE_DATOS)
+    End Sub
+
+    <Fact>
+    Public Sub BackupDeLaBaseDeDatos()
+        IniciarPrograma()
+        Dim carpeta As String = ""
+        EnFormularioPrincipal(Sub(f) PulsarMenu(f, "BackupDeBaseDeDatosToolStripMenuItem"),
+                              Sub(f)
+                                  carpeta = Buscar(Of TextBox)(f, "txtCarpeta").Text
+                                  Pulsar(f, "cmdIniciar")
+                              End Sub)
+        Assert.Equal(oConfiguracionPATHs.PATH_ACTUAL, carpeta)
+        Assert.Equal({"El respaldo fue grabado."}, Mensajes)
+    End Sub
+
+    <Fact>
+    Public Sub HerramientasDeBaseDeDatos()
+        IniciarPrograma()
+        EnFormularioPrincipal(Sub(f)
+                                  PulsarMenu(f, "HerramientasAlterIndexAllRebuildToolStripMenuItem")
+                                  PulsarMenu(f, "HerramientasAlerTableIndexAllReorganizeToolStripMenuItem")
+                                  PulsarMenu(f, "HerramientasSETCOMPATIBILITYLEVEL100ToolStripMenuItem")
+                                  PulsarMenu(f, "EstablecerRelacionesToolStripMenuItem")
+                              End Sub)
+        Assert.Equal(3, Mensajes.Where(Function(m) m = "El proceso ha concluído.").Count)
+        Assert.Equal("Proceso concluido.", Mensajes.Last)
+    End Sub
+
+    <Fact>
+    Public Sub ParametrosDelEstudio()
+        IniciarPrograma()
+        Dim log As String = Path.Combine(oConfiguracionPATHs.PATH_ACTUAL, "CP.LOG")
+        EnFormularioPrincipal(Sub(f) PulsarMenu(f, "ParametrosToolStripMenuItem1"),
+                              Sub(f)
+                                  ' A wrong CUIT is refused through MostrarError, which logs it.
+                                  Escribir(f, "txtCuit", "20123456780")
+                                  Pulsar(f, "cmdGrabar")
+                                  Assert.Contains("El CUIT no es válido.", File.ReadAllText(log))
+                                  Escribir(f, "txtCuit", "20123456786")
+                                  Escribir(f, "txtSmtp_host", "127.0.0.1")
+                                  Escribir(f, "txtSmtp_puerto", "2525")
+                                  Escribir(f, "txtPath_backup", "/tmp")
+                                  Pulsar(f, "cmdGrabar")
+                              End Sub)
+        Assert.Equal("20123456786", oPARAMETROS.SELECT_CUIT())
+        Assert.Equal(2525, oPARAMETROS.SELECT_SMTP_PUERTO())
+        Assert.Equal("/tmp", oPARAMETROS.SELECT_PATH_BACKUP())
+    End Sub
+
+    <Fact>
+    Public Sub InformacionDeLicenciaSinLlaveYControlDeVersion()
+        IniciarPrograma()
+        oConfiguracionLocal.wsVERSION = WS_VERSION
+        Dim tipo As String = oDatosLicencia.TIPO_CONTOL_LICENCIA
+        Dim datos As New Dictionary(Of String, String)
+        Try
+            ' As the gate leaves it in key mode; the key stand-in has no key.
+            oDatosLicencia.TIPO_CONTOL_LICENCIA = "HARDKEY"
+            EnFormularioPrincipal(Sub(f)
+                                      PulsarMenu(f, "LicenciaToolStripMenuItem")
+                                      PulsarMenu(f, "ControlDeVersiónToolStripMenuItem")
+                                  End Sub,
+                                  Sub(f)
+                                      For Each n In {"txtVersion_reciente", "txtEstado_conexion_hardkey", "txtSerial", "txtFecha_vence_licencia_uso"}
+                                          datos(n) = Buscar(Of Control)(f, n).Text
+                                      Next
+                                      f.Close()
+                                  End Sub)
+        Finally
+            oDatosLicencia.TIPO_CONTOL_LICENCIA = tipo
+        End Try
+        Assert.Equal("1.0.1045.0", datos("txtVersion_reciente"))
+        Assert.NotEqual("Ok", datos("txtEstado_conexion_hardkey"))
+        Assert.Equal("", datos("txtSerial"))
+        Assert.Equal("", datos("txtFecha_vence_licencia_uso"))
+        Assert.Equal({"Última versión publicada 1.0.1045.0"}, Mensajes)
+    End Sub
+
     ''' <summary>
     ''' Fills frmArchivos_admin_cuits_grabar with the first entry of each list and saves.
     ''' </summary>
@@ -124,6 +261,7 @@ Public Class ProgramaTests
     Private Sub EnFormularioPrincipal(accion As Action(Of Form), ParamArray pasos() As Action(Of Form))
         Dim todos As New List(Of Action(Of Form)) From {Sub(f)
                                                             accion(f)
+                                                            f.Enabled = True
                                                             f.Close()
                                                         End Sub}
         todos.AddRange(pasos)
