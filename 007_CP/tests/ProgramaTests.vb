@@ -7,6 +7,7 @@ Imports GalteMex
 Public Class ProgramaTests
 
     Const WS_VERSION As String = "http://127.0.0.1:8480/wsVERSION/VERSIONES.asmx"
+    Const WS_LLAVES As String = "http://127.0.0.1:8480/wsLLAVES/TABLA_LLAVES.asmx"
 
     <Fact>
     Public Sub MaquinaNuevaCreaLaBaseIngresaYListaLasEmpresas()
@@ -103,7 +104,7 @@ Public Class ProgramaTests
     <Fact>
     Public Sub LaLicenciaNoPasaSinLlaveNiConElServicioQueRechaza()
         NuevaCarpetaDatos()
-        oConfiguracionLocal.wsLLAVES = "http://127.0.0.1:8480/wsLLAVES/TABLA_LLAVES.asmx"
+        oConfiguracionLocal.wsLLAVES = WS_LLAVES
         Dim tipo As String = oDatosLicencia.TIPO_CONTOL_LICENCIA
         Dim pasa As Boolean = True
         Try
@@ -212,6 +213,7 @@ Public Class ProgramaTests
     Public Sub InformacionDeLicenciaSinLlaveYControlDeVersion()
         IniciarPrograma()
         oConfiguracionLocal.wsVERSION = WS_VERSION
+        oConfiguracionLocal.wsLLAVES = WS_LLAVES
         Dim tipo As String = oDatosLicencia.TIPO_CONTOL_LICENCIA
         Dim datos As New Dictionary(Of String, String)
         Try
@@ -220,12 +222,31 @@ Public Class ProgramaTests
             EnFormularioPrincipal(Sub(f)
                                       PulsarMenu(f, "LicenciaToolStripMenuItem")
                                       PulsarMenu(f, "ControlDeVersiónToolStripMenuItem")
+                                      ' Extending the licence: the remote renewal is refused and a made-up code too.
+                                      PulsarMenu(f, "ExtenderLicenciaToolStripMenuItem1")
                                   End Sub,
                                   Sub(f)
                                       For Each n In {"txtVersion_reciente", "txtEstado_conexion_hardkey", "txtSerial", "txtFecha_vence_licencia_uso"}
                                           datos(n) = Buscar(Of Control)(f, n).Text
                                       Next
                                       f.Close()
+                                  End Sub,
+                                  Sub(f)
+                                      Pulsar(f, "cmdRemoto")
+                                      f.Enabled = True
+                                      Pulsar(f, "cmdManual")
+                                      f.Enabled = True
+                                      Pulsar(f, "cmdCancelar")
+                                  End Sub,
+                                  Sub(f)
+                                      Pulsar(f, "cmdHabilitar")
+                                      Pulsar(f, "cmdCancelar")
+                                  End Sub,
+                                  Sub(f)
+                                      Buscar(Of MaskedTextBox)(f, "txtFecha").Text = "31/12/2027"
+                                      Escribir(f, "txtCodigo", "123456")
+                                      Pulsar(f, "cmdHabilitar")
+                                      Pulsar(f, "cmdCancelar")
                                   End Sub)
         Finally
             oDatosLicencia.TIPO_CONTOL_LICENCIA = tipo
@@ -234,7 +255,10 @@ Public Class ProgramaTests
         Assert.NotEqual("Ok", datos("txtEstado_conexion_hardkey"))
         Assert.Equal("", datos("txtSerial"))
         Assert.Equal("", datos("txtFecha_vence_licencia_uso"))
-        Assert.Equal({"Última versión publicada 1.0.1045.0"}, Mensajes)
+        Assert.Equal("Última versión publicada 1.0.1045.0", Mensajes(0))
+        Assert.StartsWith("Error al leer la fecha del Web Service.", Mensajes(1))
+        Assert.StartsWith("No se pudo habilitar la licencia de uso.", Mensajes(2))
+        Assert.Equal(5, Formularios.Count)
     End Sub
 
     ''' <summary>
