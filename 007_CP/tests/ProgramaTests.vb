@@ -58,7 +58,7 @@ Public Class ProgramaTests
     End Sub
 
     <Fact>
-    Public Sub TablaDeCuitsAltaModificacionYDesactivacion()
+    Public Sub TablaDeCuitsAltaModificacionDesactivacionYActivacion()
         IniciarPrograma()
         Dim log As String = Path.Combine(oConfiguracionPATHs.PATH_ACTUAL, "CP.LOG")
         Responder(Sub()
@@ -75,6 +75,9 @@ Public Class ProgramaTests
                       f.Enabled = True
                       dg.CurrentCell = dg.Rows(0).Cells("dgcNombre")
                       PulsarMenu(f, "DesactivarToolStripButton4")
+                      Assert.Equal(0, dg.Rows.Count)
+                      PulsarMenu(f, "ActivarToolStripButton5")
+                      f.Enabled = True
                       Pulsar(f, "cmdSalir")
                   End Sub,
                   Sub(f)
@@ -88,6 +91,13 @@ Public Class ProgramaTests
                       Assert.Equal("ESTUDIO SUR", Buscar(Of TextBox)(f, "txtNombre").Text)
                       Escribir(f, "txtNombre", "ESTUDIO SUR SRL")
                       Pulsar(f, "cmdAceptar")
+                  End Sub,
+                  Sub(f)
+                      ' Activar lists the deactivated company alone and brings it back.
+                      Dim dg As DataGridView = Buscar(Of DataGridView)(f, "dg")
+                      Assert.Equal(1, dg.Rows.Count)
+                      dg.CurrentCell = dg.Rows(0).Cells("Column2")
+                      Pulsar(f, "cmdSeleccionar")
                   End Sub)
         Dim dt As New DataTable
         Using da As New SqlClient.SqlDataAdapter("SELECT * FROM TABLA_CUITS", CADENA_CONEXION_SQLSERVER)
@@ -97,8 +107,8 @@ Public Class ProgramaTests
         Assert.Equal("ESTUDIO SUR SRL", dt.Rows(0)("NOMBRE"))
         Assert.Equal("30712345671", dt.Rows(0)("CUIT"))
         Assert.Equal(New Date(2019, 8, 15), dt.Rows(0)("FECHA_INICIO_ACTIVIDAD"))
-        Assert.Contains("La empresa ha sido desactivada.", Mensajes)
-        Assert.False(CBool(dt.Rows(0)("ACTIVO")))
+        Assert.Equal({"La empresa ha sido desactivada.", "El registro ha sido activado."}, Mensajes.Skip(Mensajes.Count - 2))
+        Assert.True(CBool(dt.Rows(0)("ACTIVO")))
     End Sub
 
     <Fact>
