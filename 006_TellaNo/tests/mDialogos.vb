@@ -53,6 +53,10 @@ Public Module mDialogos
                     fallo = ex
                 End Try
                 reloj.Stop()
+                ' Mono leaves closed dialogs (message boxes too) undisposed, and finalizing one later fails.
+                For Each f As Form In atendidos
+                    f.Dispose()
+                Next
             End Sub)
         hilo.SetApartmentState(ApartmentState.STA)
         hilo.Start()

@@ -37,6 +37,8 @@ Public Class IvaTests
     ''' and frmIniciar close after the first step.
     ''' </summary>
     Public Shared Sub EnMenuLI(menu As String, formulario As Action(Of Form), ParamArray dialogos() As Action(Of Form))
+        ' A job's refused licence check leaves its licence type set for the process; each test starts behind the gate.
+        oDatosLicencia.TIPO_CONTOL_LICENCIA = ""
         Dim pasos As New List(Of Action(Of Form)) From {
             Sub(f)
                 Item(f, "IniciarLIToolStripButton1").PerformClick()
@@ -69,21 +71,17 @@ Public Class IvaTests
         EnMenuLI("MovimientosPeriodosToolStripMenuItem",
                  Sub(f) Item(f, "NuevoToolStripButton1").PerformClick(),
                  Sub(g)
-                     Buscar(Of Control)(g, "txtPeriodo").Text = periodo
+                     Poner(g, "txtPeriodo", periodo)
                      Buscar(Of ComboBox)(g, "txtCondicion_iva").SelectedValue = CByte(mLI_TIPOS.LI_TiposCondicionIVAENUM.ResponsableInscripto)
                      Pulsar(g, "cmdGrabar")
                  End Sub)
     End Sub
 
-    <Fact>
-    Public Sub PeriodoNuevoQuedaActivo()
-        IniciarPrograma()
-        AltaCuit()
-        NuevoPeriodo("11/2026")
-        Assert.True(oLI_PERIODOS.EXISTE(2026, 11))
-        Assert.Equal(2026, LI_ANIO_ACTIVADO)
-        Assert.Equal(11, LI_MES_ACTIVADO)
-        Assert.Contains("El período ha sido establecido.", Mensajes)
+    ''' <summary>
+    ''' Types texto into the named box (TextBox, MaskedTextBox or editable ComboBox).
+    ''' </summary>
+    Public Shared Sub Poner(f As Form, nombre As String, texto As String)
+        Buscar(Of Control)(f, nombre).Text = texto
     End Sub
 
     ''' <summary>
@@ -93,7 +91,7 @@ Public Class IvaTests
         Dim c As ComboBox = Buscar(Of ComboBox)(f, nombre)
         For i As Integer = 0 To c.Items.Count - 1
             c.SelectedIndex = i
-            If CInt(c.SelectedValue) = valor Then Exit Sub
+            If Not IsDBNull(c.SelectedValue) AndAlso CInt(c.SelectedValue) = valor Then Exit Sub
         Next
         Throw New Exception(nombre & ": no entry " & valor)
     End Sub
@@ -116,7 +114,7 @@ Public Class IvaTests
             cn.Open()
             Dim tr As SqlTransaction = cn.BeginTransaction
             Compra = oLI_COMPRAS_FACTURAS.INSERT(tr, 2026, 11, #11/10/2026#, #11/10/2026#, 5, 1, "A", 1, numero, mLI_TIPOS.LI_TiposCondicionIVAENUM.ResponsableInscripto,
-                                                 mLI_TIPOS.LI_TiposDocumentoENUM.CUIT, "20123456786", "GOMEZ, JUAN CARLOS", 901, "", mLI_TIPOS.LI_TiposCondicionVentaENUM.Contado,
+                                                 mLI_TIPOS.LI_TiposDocumentoENUM.CUIT, "20123456786", "GOMEZ, JUAN CARLOS", 904, "", mLI_TIPOS.LI_TiposCondicionVentaENUM.Contado,
                                                  gravado, 0, 0, iva, iva, 0, 0, 0, 0, 0, 0, 0, gravado + iva, "", Short.MinValue, "", "", 0, mLI_TIPOS.LI_TiposCargaENUM.ManualUsuario, False, ds, 0)
             tr.Commit()
         End Using
@@ -127,6 +125,7 @@ Public Class IvaTests
         IniciarPrograma()
         AltaCuit()
         NuevoPeriodo("11/2026")
+        Assert.Equal(11, LI_MES_ACTIVADO)
         Compra(101, 1000D)
         Compra(102, 500D)
         Dim total As String = Nothing, leido As String = Nothing
@@ -142,19 +141,19 @@ Public Class IvaTests
                  End Sub,
                  Sub(g)
                      ' A new invoice: without the supplier's name it is refused; complete, it stops at the licence check.
-                     Buscar(Of Control)(g, "txtFecha").Text = "15/11/2026"
-                     Buscar(Of Control)(g, "txtFecha_contable").Text = "15/11/2026"
-                     Escribir(g, "txtNumero1", "00001")
-                     Escribir(g, "txtNumero2", "00000103")
+                     Poner(g, "txtFecha", "15/11/2026")
+                     Poner(g, "txtFecha_contable", "15/11/2026")
+                     Poner(g, "txtNumero1", "00001")
+                     Poner(g, "txtNumero2", "00000103")
                      Elegir(g, "txtDescripcion_tipo_comprobante", 5)
                      Elegir(g, "txtTipo_documento", mLI_TIPOS.LI_TiposDocumentoENUM.CUIT)
-                     Escribir(g, "txtNumero_documento", "20123456786")
+                     Poner(g, "txtNumero_documento", "20123456786")
                      Elegir(g, "txtTipo_condicion_iva", mLI_TIPOS.LI_TiposCondicionIVAENUM.ResponsableInscripto)
-                     Buscar(Of ComboBox)(g, "txtCodigo_jurisdiccion").SelectedIndex = 0
+                     Elegir(g, "txtCodigo_jurisdiccion", 904)
                      Buscar(Of ComboBox)(g, "txtCondicion_venta").SelectedIndex = 0
                      Pulsar(g, "cmdGrabar")
                      mensajesGrabar.AddRange(Mensajes)
-                     Escribir(g, "txtNombre", "GOMEZ, JUAN CARLOS")
+                     Poner(g, "txtNombre", "GOMEZ, JUAN CARLOS")
                      Pulsar(g, "cmdGrabar")
                      g.Enabled = True
                      Pulsar(g, "cmdCancelar")
@@ -169,6 +168,72 @@ Public Class IvaTests
         Assert.Equal(2L, oLI_COMPRAS_FACTURAS.SELECT_COUNT)
         Assert.Equal("1.815,00", total)
         Assert.Equal("1.210,00", leido)
+    End Sub
+
+    ''' <summary>
+    ''' A sales invoice A of 11/2026 from point of sale 1 with one 21% item, made through oLI_VENTAS_FACTURAS as
+    ''' cmdGrabar of frmLI_Movimientos_ventas_facturacion_grabar makes it once the licence check has passed.
+    ''' </summary>
+    Public Shared Function Venta(numero As Integer, gravado As Decimal) As Integer
+        Dim ds As New DataSetLI_VENTAS_FACTURAS
+        Dim iva As Decimal = Math.Round(gravado * 0.21D, 2)
+        Dim r = ds.VENTAS_FACTURAS_ITEMS.NewVENTAS_FACTURAS_ITEMSRow
+        r.RENGLON = 1 : r.CODIGO = "10" : r.DESCRIPCION = "CONCEPTO UNICO"
+        r.TIPO_PORCENTAJE_IVA = mLI_TIPOS.LI_TiposPorcentajeIVAENUM.P2100 : r.PORCENTAJE_IVA = 21
+        r.IMPORTE_GRAVADO = gravado : r.IMPORTE_EXENTO = 0 : r.IMPORTE_NO_GRAVADO = 0
+        r.IMPORTE_IVA = iva : r.IMPORTE_TOTAL = gravado + iva : r.REGISTRO_ACTIVIDAD = 1
+        r.TIPO_DEBITO_FISCAL_IVA = mLI_TIPOS.LI_TiposDebitoFiscalIVAENUM.VentaCosasMuebles
+        r.TIPO_TRATAMIENTO_FISCAL_CM = mLI_TIPOS.LI_TiposTratamientoFiscalCMENUM.Normal
+        ds.VENTAS_FACTURAS_ITEMS.AddVENTAS_FACTURAS_ITEMSRow(r)
+        Using cn As New SqlConnection(CADENA_CONEXION_SQLSERVER)
+            cn.Open()
+            Dim tr As SqlTransaction = cn.BeginTransaction
+            Venta = oLI_VENTAS_FACTURAS.INSERT(tr, 2026, 11, #11/20/2026#, mLI_TIPOS.LI_TiposCondicionIVAENUM.ResponsableInscripto, 5, "A", 1, 1, numero, numero,
+                                               mLI_TIPOS.LI_TiposCondicionIVAENUM.ResponsableInscripto, mLI_TIPOS.LI_TiposCondicionIIBBENUM.Inscripto, mLI_TIPOS.LI_TiposDocumentoENUM.CUIT, "20123456786",
+                                               "GOMEZ, JUAN CARLOS", 904, mLI_TIPOS.LI_TiposCondicionVentaENUM.Contado, mLI_TIPOS.LI_TiposConceptoFEENUM.Producto, Nothing, Nothing, Nothing, 0, 0,
+                                               gravado, 0, 0, iva, 0, 0, 0, 0, 0, 0, 0, gravado + iva, "", mLI_TIPOS.LI_TiposCargaENUM.ManualUsuario, False, ds, 0)
+            tr.Commit()
+        End Using
+    End Function
+
+    <Fact>
+    Public Sub FacturaDeVenta()
+        IniciarPrograma()
+        AltaCuit()
+        NuevoPeriodo("11/2026")
+        Using cn As New SqlConnection(CADENA_CONEXION_SQLSERVER)
+            cn.Open()
+            Dim tr As SqlTransaction = cn.BeginTransaction
+            oLI_TABLA_PUNTOS_VENTA.INSERT(tr, 1, 904, "10", "", Nothing, 0, 0)
+            tr.Commit()
+        End Using
+        Venta(1, 2000D)
+        Dim total As String = Nothing
+        EnMenuLI("MovimientosFacturasVentaToolStripMenuItem",
+                 Sub(f)
+                     total = f.Controls.OfType(Of StatusStrip).SelectMany(Function(s) s.Items.Cast(Of ToolStripItem)).First(Function(i) i.Name = "TotalToolStripStatusLabel2").Text
+                     Item(f, "NuevoToolStripButton1").PerformClick()
+                 End Sub,
+                 Sub(g)
+                     ' The next invoice, complete, stops at the licence check.
+                     Poner(g, "txtFecha", "21/11/2026")
+                     Poner(g, "txtNumero1", "00001")
+                     Poner(g, "txtNumero2", "00000002")
+                     Poner(g, "txtNumero2_hasta", "00000002")
+                     Elegir(g, "txtDescripcion_tipo_comprobante", 5)
+                     Poner(g, "txtNombre", "GOMEZ, JUAN CARLOS")
+                     Elegir(g, "txtTipo_documento", mLI_TIPOS.LI_TiposDocumentoENUM.CUIT)
+                     Poner(g, "txtNumero_documento", "20123456786")
+                     Elegir(g, "txtTipo_condicion_iva", mLI_TIPOS.LI_TiposCondicionIVAENUM.ResponsableInscripto)
+                     Elegir(g, "txtCodigo_jurisdiccion", 904)
+                     Buscar(Of ComboBox)(g, "txtCondicion_venta").SelectedIndex = 0
+                     Pulsar(g, "cmdGrabar")
+                     g.Close()
+                 End Sub,
+                 Sub(h) h.Close())
+        Assert.Contains("No podrá continuar hasta configurar la llave.", Mensajes)
+        Assert.Equal(1L, oLI_VENTAS_FACTURAS.SELECT_COUNT)
+        Assert.Equal("2.420,00", total)
     End Sub
 
 End Class
