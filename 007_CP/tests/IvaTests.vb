@@ -236,4 +236,35 @@ Public Class IvaTests
         Assert.Equal("2.420,00", total)
     End Sub
 
+    <Fact>
+    Public Sub LibroIVAComprasEnElVisorConResumen()
+        IniciarPrograma()
+        AltaCuit()
+        NuevoPeriodo("11/2026")
+        Compra(101, 1000D)
+        Compra(102, 500D)
+        Dim filas As DataTable = Nothing
+        EnMenuLI("ListadosLibroIVAComprasToolStripMenuItem",
+                 Sub(f)
+                     Item(f, "ImpresoraToolStripButton").PerformClick()
+                     Dim visor As Form = Application.OpenForms.OfType(Of frmReportesViewerConResumen).Single
+                     Dim crv As Control = CType(visor.GetType.GetProperty("crv1", BindingFlags.Instance Or BindingFlags.Public Or BindingFlags.NonPublic).GetValue(visor), Control)
+                     filas = CType(Todos(crv).OfType(Of DataGridView).First.DataSource, DataTable)
+                     visor.Close()
+                 End Sub,
+                 Sub(d) d.Close())
+        Assert.Equal(2, filas.Rows.Count)
+        Assert.Equal(1815D, filas.AsEnumerable.Sum(Function(r) CDec(r("MONTO_TOTAL"))))
+        Assert.Equal(315D, filas.AsEnumerable.Sum(Function(r) CDec(r("MONTO_IVA_COMPUTABLE"))))
+    End Sub
+
+    Private Shared Iterator Function Todos(c As Control) As IEnumerable(Of Control)
+        For Each h As Control In c.Controls
+            Yield h
+            For Each n As Control In Todos(h)
+                Yield n
+            Next
+        Next
+    End Function
+
 End Class
