@@ -267,4 +267,39 @@ Public Class IvaTests
         Next
     End Function
 
+    <Fact>
+    Public Sub F2002ArchivoDeRetencionesSufridas()
+        IniciarPrograma()
+        AltaCuit()
+        NuevoPeriodo("11/2026")
+        Using cn As New SqlConnection(CADENA_CONEXION_SQLSERVER)
+            cn.Open()
+            Dim tr As SqlTransaction = cn.BeginTransaction
+            oLI_RETENCIONES_SUFRIDAS_IVA.INSERT(tr, 2026, 11, #11/5/2026#, "30500010912", 499, "123", 150.5D)
+            oLI_RETENCIONES_SUFRIDAS_IVA.INSERT(tr, 2026, 11, #11/6/2026#, "30500010912", 499, "124", 20D)
+            tr.Commit()
+        End Using
+        Dim archivo As String = IO.Path.Combine(IO.Path.GetTempPath(), "F2002_" & Guid.NewGuid().ToString("N") & ".txt")
+        EnMenuLI("ListadosDDJJIVAF2002ToolStripMenuItem",
+                 Sub(f)
+                     Poner(f, "txtPeriodo", "11/2026")
+                     Dim tv As TreeView = Buscar(Of TreeView)(f, "tv")
+                     Dim nodo As TreeNode = tv.Nodes.Find("NodoRetencionesSufridas", True).Single
+                     f.GetType.GetMethod("tv_NodeMouseDoubleClick", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(f, {tv, New TreeNodeMouseClickEventArgs(nodo, MouseButtons.Left, 2, 0, 0)})
+                 End Sub,
+                 Sub(r)
+                     Item(r, "ExportarToolStripButton1").PerformClick()
+                     r.Close()
+                 End Sub,
+                 Sub(d)
+                     Dim nombre As Control = Todos(d).OfType(Of ComboBox).First(Function(c) c.Text.EndsWith(".txt"))
+                     nombre.Text = archivo
+                     Todos(d).OfType(Of Button).First(Function(b) b.Text.Replace("&", "") = "Save" OrElse b.Text.Replace("&", "") = "Guardar").PerformClick()
+                 End Sub)
+        Dim lineas() As String = IO.File.ReadAllLines(archivo)
+        Assert.Equal({"4993050001091205/11/20260000000000000123          150.50",
+                      "4993050001091206/11/20260000000000000124           20.00"}, lineas)
+        IO.File.Delete(archivo)
+    End Sub
+
 End Class
