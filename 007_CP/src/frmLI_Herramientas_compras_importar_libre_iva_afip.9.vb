@@ -322,6 +322,8 @@ Está seguro?", "HERRAMIENTAS > VENTAS > Importar mis comprobantes de venta", Me
             Me.Cursor = Cursors.WaitCursor
             ' TipoArchivo tells the Person-saving step which converter to run again on each row.
             TipoArchivo = "MIS COMPROBANTES"
+            ' The CUIT row is reloaded so that the import uses the preferences just set.
+            drowTABLA_CUITS = oTABLA_CUIT.SELECT_ALL(REGISTRO_CUIT)
             Dim zTempFolder As String = Nothing
             Try
                 Dim rutaCsv = ObtenerCsvDesdeEntrada(zRuta, zTempFolder)

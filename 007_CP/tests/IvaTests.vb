@@ -116,6 +116,9 @@ Public Class IvaTests
             Compra = oLI_COMPRAS_FACTURAS.INSERT(tr, 2026, 11, #11/10/2026#, #11/10/2026#, 5, 1, "A", 1, numero, mLI_TIPOS.LI_TiposCondicionIVAENUM.ResponsableInscripto,
                                                  mLI_TIPOS.LI_TiposDocumentoENUM.CUIT, "20123456786", "GOMEZ, JUAN CARLOS", 904, "", mLI_TIPOS.LI_TiposCondicionVentaENUM.Contado,
                                                  gravado, 0, 0, iva, iva, 0, 0, 0, 0, 0, 0, 0, gravado + iva, "", Short.MinValue, "", "", 0, mLI_TIPOS.LI_TiposCargaENUM.ManualUsuario, False, ds, 0)
+            If Not oLI_TABLA_PERSONAS.EXISTE(mLI_TIPOS.LI_TiposDocumentoENUM.CUIT, "20123456786") Then
+                oLI_TABLA_PERSONAS.INSERT(tr, "GOMEZ, JUAN CARLOS", mLI_TIPOS.LI_TiposCondicionIVAENUM.ResponsableInscripto, mLI_TIPOS.LI_TiposCondicionIIBBENUM.Inscripto, mLI_TIPOS.LI_TiposDocumentoENUM.CUIT, "20123456786", "", "", "", "", "", "", "", 904, "")
+            End If
             tr.Commit()
         End Using
     End Function
@@ -300,6 +303,47 @@ Public Class IvaTests
         Assert.Equal({"4993050001091205/11/20260000000000000123          150.50",
                       "4993050001091206/11/20260000000000000124           20.00"}, lineas)
         IO.File.Delete(archivo)
+    End Sub
+
+    <Fact>
+    Public Sub ImportarMisComprobantesDeAFIP()
+        IniciarPrograma()
+        AltaCuit()
+        NuevoPeriodo("11/2026")
+        Compra(101, 1000D)
+        Dim csv As String = IO.Path.Combine(IO.Path.GetTempPath(), "MisComprobantes_" & Guid.NewGuid().ToString("N") & ".csv")
+        IO.File.WriteAllLines(csv, {
+            "Fecha;Tipo;Punto de Venta;Número Desde;Número Hasta;Cód. Autorización;Tipo Doc. Emisor;Nro. Doc. Emisor;Denominación Emisor;;;Tipo Cambio;Moneda;Neto 0%;IVA 0%;Neto 2,5%;IVA 2,5%;Neto 5%;IVA 5%;Neto 10,5%;IVA 10,5%;Neto 21%;IVA 21%;Neto 27%;Imp. Neto Gravado;Imp. Neto No Gravado;Imp. Op. Exentas;Otros Tributos;IVA;Imp. Total",
+            "12/11/2026;1;2;55;55;76000000000001;80;20123456786;GOMEZ, JUAN CARLOS;;;1;$;;;;;;;;;2000,00;420,00;;2000,00;;;0;420,00;2420,00"})
+        EnMenuLI("HerramientasComprasImportarToolStripMenuItem",
+                 Sub(f)
+                     Item(f, "ImportarMisComprobantesToolStripButton1").PerformClick()
+                     f.Enabled = True
+                     Item(f, "GrabarToolStripButton1").PerformClick()
+                 End Sub,
+                 Sub(d)
+                     Todos(d).OfType(Of ComboBox).First(Function(c) c.Name = "" AndAlso c.Visible AndAlso c.DropDownStyle <> ComboBoxStyle.DropDownList).Text = csv
+                     Todos(d).OfType(Of Button).First(Function(b) b.Text.Replace("&", "") = "Open" OrElse b.Text.Replace("&", "") = "Abrir").PerformClick()
+                 End Sub,
+                 Sub(p)
+                     Poner(p, "txtCodigo_concepto", "10")
+                     Pulsar(p, "cmdAceptar")
+                 End Sub)
+        IO.File.Delete(csv)
+        Assert.Contains("Proceso concluido.", Mensajes)
+        Using cn As New SqlConnection(CADENA_CONEXION_SQLSERVER)
+            cn.Open()
+            Using cm As New SqlCommand("SELECT F.IMPORTE_TOTAL, F.IMPORTE_IVA, I.CODIGO FROM LI_COMPRAS_FACTURAS F JOIN LI_COMPRAS_FACTURAS_ITEMS I ON I.REGISTRO_CUIT = F.REGISTRO_CUIT AND I.REGISTRO = F.REGISTRO WHERE F.REGISTRO_CUIT = @REGISTRO_CUIT AND F.NUMERO1 = 2 AND F.NUMERO2 = 55", cn)
+                cm.Parameters.AddWithValue("@REGISTRO_CUIT", REGISTRO_CUIT)
+                Using dr As SqlDataReader = cm.ExecuteReader
+                    ' The concept set in the import's parameters applies to this import.
+                    Assert.True(dr.Read)
+                    Assert.Equal(2420D, dr.GetDecimal(0))
+                    Assert.Equal(420D, dr.GetDecimal(1))
+                    Assert.Equal("10", dr.GetString(2))
+                End Using
+            End Using
+        End Using
     End Sub
 
 End Class
