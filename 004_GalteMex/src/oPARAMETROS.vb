@@ -962,9 +962,9 @@ Public Class oPARAMETROS
                         ' The password is read over its own connection. This connection still has
                         ' its reader open, and SqlClient allows no second command on it without
                         ' MARS. PersistKeySet keeps the private key in the key store after the
-                        ' object is disposed. A wrong password makes Import throw
+                        ' object is disposed. A wrong password makes the load throw
                         ' CryptographicException.
-                        certificado.Import(data, SELECT_PASSWORD_CERTIFICADO_X509(), X509KeyStorageFlags.PersistKeySet)
+                        certificado = New X509Certificate2(data, SELECT_PASSWORD_CERTIFICADO_X509(), X509KeyStorageFlags.PersistKeySet)
                     Else
                         certificado = Nothing
                     End If

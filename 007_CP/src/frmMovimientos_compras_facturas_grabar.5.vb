@@ -81,7 +81,7 @@ Partial Public Class frmMovimientos_compras_facturas_grabar
                     txtNombre.Text = .datosGenerales.apellido & ", " & .datosGenerales.nombre
                     ' The document type is forced to enum value 1 because the number comes from
                     ' idPersona.
-                    txtTipo_documento.SelectedValue = mLI_TIPOS.LI_TiposDocumentoENUM.CUIT
+                    txtTipo_documento.SelectedValue = CShort(mLI_TIPOS.LI_TiposDocumentoENUM.CUIT)
                     txtNumero_documento.Text = .datosGenerales.idPersona.ToString.Trim
 
                     ' 99 means no condition was found. If it survives both loops, the combo keeps
@@ -118,7 +118,7 @@ Partial Public Class frmMovimientos_compras_facturas_grabar
                     End If
 
                     If TiposCondicionIVA <> 99 Then
-                        txtTipo_condicion_iva.SelectedValue = TiposCondicionIVA
+                        txtTipo_condicion_iva.SelectedValue = CByte(TiposCondicionIVA)
                     End If
 
                 End With

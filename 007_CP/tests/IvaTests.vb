@@ -261,7 +261,7 @@ Public Class IvaTests
         Assert.Equal(315D, filas.AsEnumerable.Sum(Function(r) CDec(r("MONTO_IVA_COMPUTABLE"))))
     End Sub
 
-    Private Shared Iterator Function Todos(c As Control) As IEnumerable(Of Control)
+    Public Shared Iterator Function Todos(c As Control) As IEnumerable(Of Control)
         For Each h As Control In c.Controls
             Yield h
             For Each n As Control In Todos(h)
