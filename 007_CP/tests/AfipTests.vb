@@ -48,9 +48,9 @@ Public Class AfipTests
         IniciarConServicios()
         Dim nombre As String = Nothing, condicion As Object = Nothing, documento As Object = Nothing
         IvaTests.EnMenuLI("MovimientosFacturasCompraToolStripMenuItem",
-                          Sub(f) IvaTests.Item(f, "NuevoToolStripButton1").PerformClick(),
+                          Sub(f) PulsarMenu(f, "NuevoToolStripButton1"),
                           Sub(g)
-                              IvaTests.Item(g, "WSConstanciaInscripcionToolStripButton1").PerformClick()
+                              PulsarMenu(g, "WSConstanciaInscripcionToolStripButton1")
                               nombre = Buscar(Of Control)(g, "txtNombre").Text
                               condicion = Buscar(Of ComboBox)(g, "txtTipo_condicion_iva").SelectedValue
                               documento = Buscar(Of ComboBox)(g, "txtTipo_documento").SelectedValue
@@ -72,7 +72,7 @@ Public Class AfipTests
         Dim respuesta As String = Nothing
         IvaTests.EnMenuLI("HerramientasConsultasWebServiceToolStripMenuItem",
                           Sub(f)
-                              IvaTests.Item(f, "FECompUltimoAutorizadoToolStripButton").PerformClick()
+                              PulsarMenu(f, "FECompUltimoAutorizadoToolStripButton")
                               respuesta = Buscar(Of Control)(f, "txtRespuesta").Text
                           End Sub,
                           Sub(d)

@@ -25,13 +25,6 @@ Public Class IvaTests
     End Sub
 
     ''' <summary>
-    ''' The named menu item or tool-strip button of a form.
-    ''' </summary>
-    Public Shared Function Item(f As Form, nombre As String) As ToolStripItem
-        Return CType(f.GetType.GetProperty(nombre, BindingFlags.Instance Or BindingFlags.Public Or BindingFlags.NonPublic).GetValue(f), ToolStripItem)
-    End Function
-
-    ''' <summary>
     ''' frmIniciar's "Liquidación de IVA && IIBB" button opens frmLI_Menu for the company; the menu item
     ''' opens its form, which the first step gets; the other steps answer the dialogs it opens. The menu
     ''' and frmIniciar close after the first step.
@@ -41,10 +34,10 @@ Public Class IvaTests
         oDatosLicencia.TIPO_CONTOL_LICENCIA = ""
         Dim pasos As New List(Of Action(Of Form)) From {
             Sub(f)
-                Item(f, "IniciarLIToolStripButton1").PerformClick()
+                PulsarMenu(f, "IniciarLIToolStripButton1")
                 f.Close()
             End Sub,
-            Sub(f) Item(f, menu).PerformClick(),
+            Sub(f) PulsarMenu(f, menu),
             Sub(f)
                 Dim menuLI As Form = f.MdiParent
                 Try
@@ -69,7 +62,7 @@ Public Class IvaTests
     ''' </summary>
     Public Shared Sub NuevoPeriodo(periodo As String)
         EnMenuLI("MovimientosPeriodosToolStripMenuItem",
-                 Sub(f) Item(f, "NuevoToolStripButton1").PerformClick(),
+                 Sub(f) PulsarMenu(f, "NuevoToolStripButton1"),
                  Sub(g)
                      Poner(g, "txtPeriodo", periodo)
                      Buscar(Of ComboBox)(g, "txtCondicion_iva").SelectedValue = CByte(mLI_TIPOS.LI_TiposCondicionIVAENUM.ResponsableInscripto)
@@ -136,11 +129,11 @@ Public Class IvaTests
         EnMenuLI("MovimientosFacturasCompraToolStripMenuItem",
                  Sub(f)
                      total = f.Controls.OfType(Of StatusStrip).SelectMany(Function(s) s.Items.Cast(Of ToolStripItem)).First(Function(i) i.Name = "TotalToolStripStatusLabel2").Text
-                     Item(f, "NuevoToolStripButton1").PerformClick()
+                     PulsarMenu(f, "NuevoToolStripButton1")
                      f.Enabled = True
                      Dim dg As DataGridView = Buscar(Of DataGridView)(f, "dg")
                      dg.CurrentCell = dg.Rows(0).Cells.Cast(Of DataGridViewCell).First(Function(c) c.Visible)
-                     Item(f, "ModificarToolStripButton1").PerformClick()
+                     PulsarMenu(f, "ModificarToolStripButton1")
                  End Sub,
                  Sub(g)
                      ' A new invoice: without the supplier's name it is refused; complete, it stops at the licence check.
@@ -215,7 +208,7 @@ Public Class IvaTests
         EnMenuLI("MovimientosFacturasVentaToolStripMenuItem",
                  Sub(f)
                      total = f.Controls.OfType(Of StatusStrip).SelectMany(Function(s) s.Items.Cast(Of ToolStripItem)).First(Function(i) i.Name = "TotalToolStripStatusLabel2").Text
-                     Item(f, "NuevoToolStripButton1").PerformClick()
+                     PulsarMenu(f, "NuevoToolStripButton1")
                  End Sub,
                  Sub(g)
                      ' The next invoice, complete, stops at the licence check.
@@ -249,7 +242,7 @@ Public Class IvaTests
         Dim filas As DataTable = Nothing
         EnMenuLI("ListadosLibroIVAComprasToolStripMenuItem",
                  Sub(f)
-                     Item(f, "ImpresoraToolStripButton").PerformClick()
+                     PulsarMenu(f, "ImpresoraToolStripButton")
                      Dim visor As Form = Application.OpenForms.OfType(Of frmReportesViewerConResumen).Single
                      Dim crv As Control = CType(visor.GetType.GetProperty("crv1", BindingFlags.Instance Or BindingFlags.Public Or BindingFlags.NonPublic).GetValue(visor), Control)
                      filas = CType(Todos(crv).OfType(Of DataGridView).First.DataSource, DataTable)
@@ -291,7 +284,7 @@ Public Class IvaTests
                      f.GetType.GetMethod("tv_NodeMouseDoubleClick", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(f, {tv, New TreeNodeMouseClickEventArgs(nodo, MouseButtons.Left, 2, 0, 0)})
                  End Sub,
                  Sub(r)
-                     Item(r, "ExportarToolStripButton1").PerformClick()
+                     PulsarMenu(r, "ExportarToolStripButton1")
                      r.Close()
                  End Sub,
                  Sub(d)
@@ -317,9 +310,9 @@ Public Class IvaTests
             "12/11/2026;1;2;55;55;76000000000001;80;20123456786;GOMEZ, JUAN CARLOS;;;1;$;;;;;;;;;2000,00;420,00;;2000,00;;;0;420,00;2420,00"})
         EnMenuLI("HerramientasComprasImportarToolStripMenuItem",
                  Sub(f)
-                     Item(f, "ImportarMisComprobantesToolStripButton1").PerformClick()
+                     PulsarMenu(f, "ImportarMisComprobantesToolStripButton1")
                      f.Enabled = True
-                     Item(f, "GrabarToolStripButton1").PerformClick()
+                     PulsarMenu(f, "GrabarToolStripButton1")
                  End Sub,
                  Sub(d)
                      Todos(d).OfType(Of ComboBox).First(Function(c) c.Name = "" AndAlso c.Visible AndAlso c.DropDownStyle <> ComboBoxStyle.DropDownList).Text = csv
