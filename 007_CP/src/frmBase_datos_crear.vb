@@ -287,6 +287,7 @@ Public Class frmBase_datos_crear
                 oLI_VENTAS_FACTURAS.CREATE(oTran)
                 oLI_VENTAS_FACTURAS_ITEMS.CREATE(oTran)
                 oLI_VENTAS_FACTURAS_IMPUESTOS.CREATE(oTran)
+                oLI_VENTAS_FACTURAS_COMPROBANTES_ASOCIADOS.CREATE(oTran)
                 'LIBRO DE IVA RECIBIDOS
                 oLI_COMPRAS_FACTURAS.CREATE(oTran)
                 oLI_COMPRAS_FACTURAS_ITEMS.CREATE(oTran)

@@ -204,11 +204,15 @@ Public Class IvaTests
             tr.Commit()
         End Using
         Venta(1, 2000D)
-        Dim total As String = Nothing
+        Dim total As String = Nothing, leido As String = Nothing
         EnMenuLI("MovimientosFacturasVentaToolStripMenuItem",
                  Sub(f)
                      total = f.Controls.OfType(Of StatusStrip).SelectMany(Function(s) s.Items.Cast(Of ToolStripItem)).First(Function(i) i.Name = "TotalToolStripStatusLabel2").Text
                      PulsarMenu(f, "NuevoToolStripButton1")
+                     f.Enabled = True
+                     Dim dg As DataGridView = Buscar(Of DataGridView)(f, "dg")
+                     dg.CurrentCell = dg.Rows(0).Cells.Cast(Of DataGridViewCell).First(Function(c) c.Visible)
+                     PulsarMenu(f, "ModificarToolStripButton1")
                  End Sub,
                  Sub(g)
                      ' The next invoice, complete, stops at the licence check.
@@ -226,10 +230,15 @@ Public Class IvaTests
                      Pulsar(g, "cmdGrabar")
                      g.Close()
                  End Sub,
-                 Sub(h) h.Close())
+                 Sub(h) h.Close(),
+                 Sub(g)
+                     leido = Buscar(Of Control)(g, "txtImporte_iva").Text & " " & Buscar(Of Control)(g, "txtImporte_total").Text
+                     g.Close()
+                 End Sub)
         Assert.Contains("No podrá continuar hasta configurar la llave.", Mensajes)
         Assert.Equal(1L, oLI_VENTAS_FACTURAS.SELECT_COUNT)
         Assert.Equal("2.420,00", total)
+        Assert.Equal("420,00 2.420,00", leido)
     End Sub
 
     <Fact>
