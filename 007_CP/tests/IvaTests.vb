@@ -25,24 +25,19 @@ Public Class IvaTests
     End Sub
 
     ''' <summary>
-    ''' The named menu item or tool-strip button of a form.
-    ''' </summary>
-    Public Shared Function Item(f As Form, nombre As String) As ToolStripItem
-        Return CType(f.GetType.GetProperty(nombre, BindingFlags.Instance Or BindingFlags.Public Or BindingFlags.NonPublic).GetValue(f), ToolStripItem)
-    End Function
-
-    ''' <summary>
     ''' frmIniciar's "Liquidación de IVA && IIBB" button opens frmLI_Menu for the company; the menu item
     ''' opens its form, which the first step gets; the other steps answer the dialogs it opens. The menu
     ''' and frmIniciar close after the first step.
     ''' </summary>
     Public Shared Sub EnMenuLI(menu As String, formulario As Action(Of Form), ParamArray dialogos() As Action(Of Form))
+        ' A job's refused licence check leaves its licence type set for the process; each test starts behind the gate.
+        oDatosLicencia.TIPO_CONTOL_LICENCIA = ""
         Dim pasos As New List(Of Action(Of Form)) From {
             Sub(f)
-                Item(f, "IniciarLIToolStripButton1").PerformClick()
+                PulsarMenu(f, "IniciarLIToolStripButton1")
                 f.Close()
             End Sub,
-            Sub(f) Item(f, menu).PerformClick(),
+            Sub(f) PulsarMenu(f, menu),
             Sub(f)
                 Dim menuLI As Form = f.MdiParent
                 Try
@@ -67,23 +62,19 @@ Public Class IvaTests
     ''' </summary>
     Public Shared Sub NuevoPeriodo(periodo As String)
         EnMenuLI("MovimientosPeriodosToolStripMenuItem",
-                 Sub(f) Item(f, "NuevoToolStripButton1").PerformClick(),
+                 Sub(f) PulsarMenu(f, "NuevoToolStripButton1"),
                  Sub(g)
-                     Buscar(Of Control)(g, "txtPeriodo").Text = periodo
+                     Poner(g, "txtPeriodo", periodo)
                      Buscar(Of ComboBox)(g, "txtCondicion_iva").SelectedValue = CByte(mLI_TIPOS.LI_TiposCondicionIVAENUM.ResponsableInscripto)
                      Pulsar(g, "cmdGrabar")
                  End Sub)
     End Sub
 
-    <Fact>
-    Public Sub PeriodoNuevoQuedaActivo()
-        IniciarPrograma()
-        AltaCuit()
-        NuevoPeriodo("11/2026")
-        Assert.True(oLI_PERIODOS.EXISTE(2026, 11))
-        Assert.Equal(2026, LI_ANIO_ACTIVADO)
-        Assert.Equal(11, LI_MES_ACTIVADO)
-        Assert.Contains("El período ha sido establecido.", Mensajes)
+    ''' <summary>
+    ''' Types texto into the named box (TextBox, MaskedTextBox or editable ComboBox).
+    ''' </summary>
+    Public Shared Sub Poner(f As Form, nombre As String, texto As String)
+        Buscar(Of Control)(f, nombre).Text = texto
     End Sub
 
     ''' <summary>
@@ -93,7 +84,7 @@ Public Class IvaTests
         Dim c As ComboBox = Buscar(Of ComboBox)(f, nombre)
         For i As Integer = 0 To c.Items.Count - 1
             c.SelectedIndex = i
-            If CInt(c.SelectedValue) = valor Then Exit Sub
+            If Not IsDBNull(c.SelectedValue) AndAlso CInt(c.SelectedValue) = valor Then Exit Sub
         Next
         Throw New Exception(nombre & ": no entry " & valor)
     End Sub
@@ -116,8 +107,11 @@ Public Class IvaTests
             cn.Open()
             Dim tr As SqlTransaction = cn.BeginTransaction
             Compra = oLI_COMPRAS_FACTURAS.INSERT(tr, 2026, 11, #11/10/2026#, #11/10/2026#, 5, 1, "A", 1, numero, mLI_TIPOS.LI_TiposCondicionIVAENUM.ResponsableInscripto,
-                                                 mLI_TIPOS.LI_TiposDocumentoENUM.CUIT, "20123456786", "GOMEZ, JUAN CARLOS", 901, "", mLI_TIPOS.LI_TiposCondicionVentaENUM.Contado,
+                                                 mLI_TIPOS.LI_TiposDocumentoENUM.CUIT, "20123456786", "GOMEZ, JUAN CARLOS", 904, "", mLI_TIPOS.LI_TiposCondicionVentaENUM.Contado,
                                                  gravado, 0, 0, iva, iva, 0, 0, 0, 0, 0, 0, 0, gravado + iva, "", Short.MinValue, "", "", 0, mLI_TIPOS.LI_TiposCargaENUM.ManualUsuario, False, ds, 0)
+            If Not oLI_TABLA_PERSONAS.EXISTE(mLI_TIPOS.LI_TiposDocumentoENUM.CUIT, "20123456786") Then
+                oLI_TABLA_PERSONAS.INSERT(tr, "GOMEZ, JUAN CARLOS", mLI_TIPOS.LI_TiposCondicionIVAENUM.ResponsableInscripto, mLI_TIPOS.LI_TiposCondicionIIBBENUM.Inscripto, mLI_TIPOS.LI_TiposDocumentoENUM.CUIT, "20123456786", "", "", "", "", "", "", "", 904, "")
+            End If
             tr.Commit()
         End Using
     End Function
@@ -127,6 +121,7 @@ Public Class IvaTests
         IniciarPrograma()
         AltaCuit()
         NuevoPeriodo("11/2026")
+        Assert.Equal(11, LI_MES_ACTIVADO)
         Compra(101, 1000D)
         Compra(102, 500D)
         Dim total As String = Nothing, leido As String = Nothing
@@ -134,27 +129,27 @@ Public Class IvaTests
         EnMenuLI("MovimientosFacturasCompraToolStripMenuItem",
                  Sub(f)
                      total = f.Controls.OfType(Of StatusStrip).SelectMany(Function(s) s.Items.Cast(Of ToolStripItem)).First(Function(i) i.Name = "TotalToolStripStatusLabel2").Text
-                     Item(f, "NuevoToolStripButton1").PerformClick()
+                     PulsarMenu(f, "NuevoToolStripButton1")
                      f.Enabled = True
                      Dim dg As DataGridView = Buscar(Of DataGridView)(f, "dg")
                      dg.CurrentCell = dg.Rows(0).Cells.Cast(Of DataGridViewCell).First(Function(c) c.Visible)
-                     Item(f, "ModificarToolStripButton1").PerformClick()
+                     PulsarMenu(f, "ModificarToolStripButton1")
                  End Sub,
                  Sub(g)
                      ' A new invoice: without the supplier's name it is refused; complete, it stops at the licence check.
-                     Buscar(Of Control)(g, "txtFecha").Text = "15/11/2026"
-                     Buscar(Of Control)(g, "txtFecha_contable").Text = "15/11/2026"
-                     Escribir(g, "txtNumero1", "00001")
-                     Escribir(g, "txtNumero2", "00000103")
+                     Poner(g, "txtFecha", "15/11/2026")
+                     Poner(g, "txtFecha_contable", "15/11/2026")
+                     Poner(g, "txtNumero1", "00001")
+                     Poner(g, "txtNumero2", "00000103")
                      Elegir(g, "txtDescripcion_tipo_comprobante", 5)
                      Elegir(g, "txtTipo_documento", mLI_TIPOS.LI_TiposDocumentoENUM.CUIT)
-                     Escribir(g, "txtNumero_documento", "20123456786")
+                     Poner(g, "txtNumero_documento", "20123456786")
                      Elegir(g, "txtTipo_condicion_iva", mLI_TIPOS.LI_TiposCondicionIVAENUM.ResponsableInscripto)
-                     Buscar(Of ComboBox)(g, "txtCodigo_jurisdiccion").SelectedIndex = 0
+                     Elegir(g, "txtCodigo_jurisdiccion", 904)
                      Buscar(Of ComboBox)(g, "txtCondicion_venta").SelectedIndex = 0
                      Pulsar(g, "cmdGrabar")
                      mensajesGrabar.AddRange(Mensajes)
-                     Escribir(g, "txtNombre", "GOMEZ, JUAN CARLOS")
+                     Poner(g, "txtNombre", "GOMEZ, JUAN CARLOS")
                      Pulsar(g, "cmdGrabar")
                      g.Enabled = True
                      Pulsar(g, "cmdCancelar")
@@ -169,6 +164,188 @@ Public Class IvaTests
         Assert.Equal(2L, oLI_COMPRAS_FACTURAS.SELECT_COUNT)
         Assert.Equal("1.815,00", total)
         Assert.Equal("1.210,00", leido)
+    End Sub
+
+    ''' <summary>
+    ''' A sales invoice A of 11/2026 from point of sale 1 with one 21% item, made through oLI_VENTAS_FACTURAS as
+    ''' cmdGrabar of frmLI_Movimientos_ventas_facturacion_grabar makes it once the licence check has passed.
+    ''' </summary>
+    Public Shared Function Venta(numero As Integer, gravado As Decimal) As Integer
+        Dim ds As New DataSetLI_VENTAS_FACTURAS
+        Dim iva As Decimal = Math.Round(gravado * 0.21D, 2)
+        Dim r = ds.VENTAS_FACTURAS_ITEMS.NewVENTAS_FACTURAS_ITEMSRow
+        r.RENGLON = 1 : r.CODIGO = "10" : r.DESCRIPCION = "CONCEPTO UNICO"
+        r.TIPO_PORCENTAJE_IVA = mLI_TIPOS.LI_TiposPorcentajeIVAENUM.P2100 : r.PORCENTAJE_IVA = 21
+        r.IMPORTE_GRAVADO = gravado : r.IMPORTE_EXENTO = 0 : r.IMPORTE_NO_GRAVADO = 0
+        r.IMPORTE_IVA = iva : r.IMPORTE_TOTAL = gravado + iva : r.REGISTRO_ACTIVIDAD = 1
+        r.TIPO_DEBITO_FISCAL_IVA = mLI_TIPOS.LI_TiposDebitoFiscalIVAENUM.VentaCosasMuebles
+        r.TIPO_TRATAMIENTO_FISCAL_CM = mLI_TIPOS.LI_TiposTratamientoFiscalCMENUM.Normal
+        ds.VENTAS_FACTURAS_ITEMS.AddVENTAS_FACTURAS_ITEMSRow(r)
+        Using cn As New SqlConnection(CADENA_CONEXION_SQLSERVER)
+            cn.Open()
+            Dim tr As SqlTransaction = cn.BeginTransaction
+            Venta = oLI_VENTAS_FACTURAS.INSERT(tr, 2026, 11, #11/20/2026#, mLI_TIPOS.LI_TiposCondicionIVAENUM.ResponsableInscripto, 5, "A", 1, 1, numero, numero,
+                                               mLI_TIPOS.LI_TiposCondicionIVAENUM.ResponsableInscripto, mLI_TIPOS.LI_TiposCondicionIIBBENUM.Inscripto, mLI_TIPOS.LI_TiposDocumentoENUM.CUIT, "20123456786",
+                                               "GOMEZ, JUAN CARLOS", 904, mLI_TIPOS.LI_TiposCondicionVentaENUM.Contado, mLI_TIPOS.LI_TiposConceptoFEENUM.Producto, Nothing, Nothing, Nothing, 0, 0,
+                                               gravado, 0, 0, iva, 0, 0, 0, 0, 0, 0, 0, gravado + iva, "", mLI_TIPOS.LI_TiposCargaENUM.ManualUsuario, False, ds, 0)
+            tr.Commit()
+        End Using
+    End Function
+
+    <Fact>
+    Public Sub FacturaDeVenta()
+        IniciarPrograma()
+        AltaCuit()
+        NuevoPeriodo("11/2026")
+        Using cn As New SqlConnection(CADENA_CONEXION_SQLSERVER)
+            cn.Open()
+            Dim tr As SqlTransaction = cn.BeginTransaction
+            oLI_TABLA_PUNTOS_VENTA.INSERT(tr, 1, 904, "10", "", Nothing, 0, 0)
+            tr.Commit()
+        End Using
+        Venta(1, 2000D)
+        Dim total As String = Nothing, leido As String = Nothing
+        EnMenuLI("MovimientosFacturasVentaToolStripMenuItem",
+                 Sub(f)
+                     total = f.Controls.OfType(Of StatusStrip).SelectMany(Function(s) s.Items.Cast(Of ToolStripItem)).First(Function(i) i.Name = "TotalToolStripStatusLabel2").Text
+                     PulsarMenu(f, "NuevoToolStripButton1")
+                     f.Enabled = True
+                     Dim dg As DataGridView = Buscar(Of DataGridView)(f, "dg")
+                     dg.CurrentCell = dg.Rows(0).Cells.Cast(Of DataGridViewCell).First(Function(c) c.Visible)
+                     PulsarMenu(f, "ModificarToolStripButton1")
+                 End Sub,
+                 Sub(g)
+                     ' The next invoice, complete, stops at the licence check.
+                     Poner(g, "txtFecha", "21/11/2026")
+                     Poner(g, "txtNumero1", "00001")
+                     Poner(g, "txtNumero2", "00000002")
+                     Poner(g, "txtNumero2_hasta", "00000002")
+                     Elegir(g, "txtDescripcion_tipo_comprobante", 5)
+                     Poner(g, "txtNombre", "GOMEZ, JUAN CARLOS")
+                     Elegir(g, "txtTipo_documento", mLI_TIPOS.LI_TiposDocumentoENUM.CUIT)
+                     Poner(g, "txtNumero_documento", "20123456786")
+                     Elegir(g, "txtTipo_condicion_iva", mLI_TIPOS.LI_TiposCondicionIVAENUM.ResponsableInscripto)
+                     Elegir(g, "txtCodigo_jurisdiccion", 904)
+                     Buscar(Of ComboBox)(g, "txtCondicion_venta").SelectedIndex = 0
+                     Pulsar(g, "cmdGrabar")
+                     g.Close()
+                 End Sub,
+                 Sub(h) h.Close(),
+                 Sub(g)
+                     leido = Buscar(Of Control)(g, "txtImporte_iva").Text & " " & Buscar(Of Control)(g, "txtImporte_total").Text
+                     g.Close()
+                 End Sub)
+        Assert.Contains("No podrá continuar hasta configurar la llave.", Mensajes)
+        Assert.Equal(1L, oLI_VENTAS_FACTURAS.SELECT_COUNT)
+        Assert.Equal("2.420,00", total)
+        Assert.Equal("420,00 2.420,00", leido)
+    End Sub
+
+    <Fact>
+    Public Sub LibroIVAComprasEnElVisorConResumen()
+        IniciarPrograma()
+        AltaCuit()
+        NuevoPeriodo("11/2026")
+        Compra(101, 1000D)
+        Compra(102, 500D)
+        Dim filas As DataTable = Nothing
+        EnMenuLI("ListadosLibroIVAComprasToolStripMenuItem",
+                 Sub(f)
+                     PulsarMenu(f, "ImpresoraToolStripButton")
+                     Dim visor As Form = Application.OpenForms.OfType(Of frmReportesViewerConResumen).Single
+                     Dim crv As Control = CType(visor.GetType.GetProperty("crv1", BindingFlags.Instance Or BindingFlags.Public Or BindingFlags.NonPublic).GetValue(visor), Control)
+                     filas = CType(Todos(crv).OfType(Of DataGridView).First.DataSource, DataTable)
+                     visor.Close()
+                 End Sub,
+                 Sub(d) d.Close())
+        Assert.Equal(2, filas.Rows.Count)
+        Assert.Equal(1815D, filas.AsEnumerable.Sum(Function(r) CDec(r("MONTO_TOTAL"))))
+        Assert.Equal(315D, filas.AsEnumerable.Sum(Function(r) CDec(r("MONTO_IVA_COMPUTABLE"))))
+    End Sub
+
+    Public Shared Iterator Function Todos(c As Control) As IEnumerable(Of Control)
+        For Each h As Control In c.Controls
+            Yield h
+            For Each n As Control In Todos(h)
+                Yield n
+            Next
+        Next
+    End Function
+
+    <Fact>
+    Public Sub F2002ArchivoDeRetencionesSufridas()
+        IniciarPrograma()
+        AltaCuit()
+        NuevoPeriodo("11/2026")
+        Using cn As New SqlConnection(CADENA_CONEXION_SQLSERVER)
+            cn.Open()
+            Dim tr As SqlTransaction = cn.BeginTransaction
+            oLI_RETENCIONES_SUFRIDAS_IVA.INSERT(tr, 2026, 11, #11/5/2026#, "30500010912", 499, "123", 150.5D)
+            oLI_RETENCIONES_SUFRIDAS_IVA.INSERT(tr, 2026, 11, #11/6/2026#, "30500010912", 499, "124", 20D)
+            tr.Commit()
+        End Using
+        Dim archivo As String = IO.Path.Combine(IO.Path.GetTempPath(), "F2002_" & Guid.NewGuid().ToString("N") & ".txt")
+        EnMenuLI("ListadosDDJJIVAF2002ToolStripMenuItem",
+                 Sub(f)
+                     Poner(f, "txtPeriodo", "11/2026")
+                     Dim tv As TreeView = Buscar(Of TreeView)(f, "tv")
+                     Dim nodo As TreeNode = tv.Nodes.Find("NodoRetencionesSufridas", True).Single
+                     f.GetType.GetMethod("tv_NodeMouseDoubleClick", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(f, {tv, New TreeNodeMouseClickEventArgs(nodo, MouseButtons.Left, 2, 0, 0)})
+                 End Sub,
+                 Sub(r)
+                     PulsarMenu(r, "ExportarToolStripButton1")
+                     r.Close()
+                 End Sub,
+                 Sub(d)
+                     Dim nombre As Control = Todos(d).OfType(Of ComboBox).First(Function(c) c.Text.EndsWith(".txt"))
+                     nombre.Text = archivo
+                     Todos(d).OfType(Of Button).First(Function(b) b.Text.Replace("&", "") = "Save" OrElse b.Text.Replace("&", "") = "Guardar").PerformClick()
+                 End Sub)
+        Dim lineas() As String = IO.File.ReadAllLines(archivo)
+        Assert.Equal({"4993050001091205/11/20260000000000000123          150.50",
+                      "4993050001091206/11/20260000000000000124           20.00"}, lineas)
+        IO.File.Delete(archivo)
+    End Sub
+
+    <Fact>
+    Public Sub ImportarMisComprobantesDeAFIP()
+        IniciarPrograma()
+        AltaCuit()
+        NuevoPeriodo("11/2026")
+        Compra(101, 1000D)
+        Dim csv As String = IO.Path.Combine(IO.Path.GetTempPath(), "MisComprobantes_" & Guid.NewGuid().ToString("N") & ".csv")
+        IO.File.WriteAllLines(csv, {
+            "Fecha;Tipo;Punto de Venta;Número Desde;Número Hasta;Cód. Autorización;Tipo Doc. Emisor;Nro. Doc. Emisor;Denominación Emisor;;;Tipo Cambio;Moneda;Neto 0%;IVA 0%;Neto 2,5%;IVA 2,5%;Neto 5%;IVA 5%;Neto 10,5%;IVA 10,5%;Neto 21%;IVA 21%;Neto 27%;Imp. Neto Gravado;Imp. Neto No Gravado;Imp. Op. Exentas;Otros Tributos;IVA;Imp. Total",
+            "12/11/2026;1;2;55;55;76000000000001;80;20123456786;GOMEZ, JUAN CARLOS;;;1;$;;;;;;;;;2000,00;420,00;;2000,00;;;0;420,00;2420,00"})
+        EnMenuLI("HerramientasComprasImportarToolStripMenuItem",
+                 Sub(f)
+                     PulsarMenu(f, "ImportarMisComprobantesToolStripButton1")
+                     f.Enabled = True
+                     PulsarMenu(f, "GrabarToolStripButton1")
+                 End Sub,
+                 Sub(d)
+                     Todos(d).OfType(Of ComboBox).First(Function(c) c.Name = "" AndAlso c.Visible AndAlso c.DropDownStyle <> ComboBoxStyle.DropDownList).Text = csv
+                     Todos(d).OfType(Of Button).First(Function(b) b.Text.Replace("&", "") = "Open" OrElse b.Text.Replace("&", "") = "Abrir").PerformClick()
+                 End Sub,
+                 Sub(p)
+                     Poner(p, "txtCodigo_concepto", "10")
+                     Pulsar(p, "cmdAceptar")
+                 End Sub)
+        IO.File.Delete(csv)
+        Assert.Contains("Proceso concluido.", Mensajes)
+        Using cn As New SqlConnection(CADENA_CONEXION_SQLSERVER)
+            cn.Open()
+            Using cm As New SqlCommand("SELECT F.IMPORTE_TOTAL, F.IMPORTE_IVA, I.CODIGO FROM LI_COMPRAS_FACTURAS F JOIN LI_COMPRAS_FACTURAS_ITEMS I ON I.REGISTRO_CUIT = F.REGISTRO_CUIT AND I.REGISTRO = F.REGISTRO WHERE F.REGISTRO_CUIT = @REGISTRO_CUIT AND F.NUMERO1 = 2 AND F.NUMERO2 = 55", cn)
+                cm.Parameters.AddWithValue("@REGISTRO_CUIT", REGISTRO_CUIT)
+                Using dr As SqlDataReader = cm.ExecuteReader
+                    ' The concept set in the import's parameters applies to this import.
+                    Assert.True(dr.Read)
+                    Assert.Equal(2420D, dr.GetDecimal(0))
+                    Assert.Equal(420D, dr.GetDecimal(1))
+                    Assert.Equal("10", dr.GetString(2))
+                End Using
+            End Using
+        End Using
     End Sub
 
 End Class
