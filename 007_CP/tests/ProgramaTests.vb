@@ -58,7 +58,7 @@ Public Class ProgramaTests
     End Sub
 
     <Fact>
-    Public Sub TablaDeCuitsAltaModificacionDesactivacionYActivacion()
+    Public Sub TablaDeCuitsAltaModificacionDesactivacionActivacionYBorrado()
         IniciarPrograma()
         Dim log As String = Path.Combine(oConfiguracionPATHs.PATH_ACTUAL, "CP.LOG")
         Responder(Sub()
@@ -78,6 +78,16 @@ Public Class ProgramaTests
                       Assert.Equal(0, dg.Rows.Count)
                       PulsarMenu(f, "ActivarToolStripButton5")
                       f.Enabled = True
+                      Dim dt As DataTable = Filas("SELECT * FROM TABLA_CUITS")
+                      Assert.Equal(1, dt.Rows.Count)
+                      Assert.Equal("ESTUDIO SUR SRL", dt.Rows(0)("NOMBRE"))
+                      Assert.Equal("30712345671", dt.Rows(0)("CUIT"))
+                      Assert.Equal(New Date(2019, 8, 15), dt.Rows(0)("FECHA_INICIO_ACTIVIDAD"))
+                      Assert.True(CBool(dt.Rows(0)("ACTIVO")))
+                      Assert.Equal(1, Filas("SELECT * FROM SJ_TABLA_AREAS").Rows.Count)
+                      ' Borrar takes the company and the rows made with it.
+                      dg.CurrentCell = dg.Rows(0).Cells("dgcNombre")
+                      PulsarMenu(f, "BorrarToolStripButton3")
                       Pulsar(f, "cmdSalir")
                   End Sub,
                   Sub(f)
@@ -99,17 +109,18 @@ Public Class ProgramaTests
                       dg.CurrentCell = dg.Rows(0).Cells("Column2")
                       Pulsar(f, "cmdSeleccionar")
                   End Sub)
-        Dim dt As New DataTable
-        Using da As New SqlClient.SqlDataAdapter("SELECT * FROM TABLA_CUITS", CADENA_CONEXION_SQLSERVER)
-            da.Fill(dt)
-        End Using
-        Assert.Equal(1, dt.Rows.Count)
-        Assert.Equal("ESTUDIO SUR SRL", dt.Rows(0)("NOMBRE"))
-        Assert.Equal("30712345671", dt.Rows(0)("CUIT"))
-        Assert.Equal(New Date(2019, 8, 15), dt.Rows(0)("FECHA_INICIO_ACTIVIDAD"))
-        Assert.Equal({"La empresa ha sido desactivada.", "El registro ha sido activado."}, Mensajes.Skip(Mensajes.Count - 2))
-        Assert.True(CBool(dt.Rows(0)("ACTIVO")))
+        Assert.Contains("La empresa ha sido desactivada.", Mensajes)
+        Assert.Contains("El registro ha sido activado.", Mensajes)
+        Assert.Equal(0, Filas("SELECT * FROM TABLA_CUITS").Rows.Count)
+        Assert.Equal(0, Filas("SELECT * FROM SJ_TABLA_AREAS").Rows.Count)
     End Sub
+
+    Private Function Filas(sql As String) As DataTable
+        Filas = New DataTable
+        Using da As New SqlClient.SqlDataAdapter(sql, CADENA_CONEXION_SQLSERVER)
+            da.Fill(Filas)
+        End Using
+    End Function
 
     <Fact>
     Public Sub LaLicenciaNoPasaSinLlaveNiConElServicioQueRechaza()
