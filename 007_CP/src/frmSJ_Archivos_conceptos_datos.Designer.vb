@@ -147,7 +147,7 @@ Partial Class frmSJ_Archivos_conceptos_datos
         Me.Proceso.BackColor = System.Drawing.Color.Transparent
         Me.Proceso.BorderStyle = System.Windows.Forms.Border3DStyle.Raised
         Me.Proceso.DisplayStyle = System.Windows.Forms.ToolStripItemDisplayStyle.Text
-        Me.Proceso.Name = "Proceso"
+        Me.Proceso.Name = "proceso"
         Me.Proceso.Size = New System.Drawing.Size(68, 17)
         Me.Proceso.Text = "ESC -> Salir"
         '

@@ -20,6 +20,17 @@ Public Class SueldosTests
         End Using
     End Sub
 
+    ''' <summary>
+    ''' The formula compiler and the function manual look beside the executable (Application.StartupPath),
+    ''' which under the test runner is the runner's folder: the libraries the program ships with are put there.
+    ''' </summary>
+    Friend Shared Sub JuntoAlEjecutable()
+        Dim bin As String = IO.Path.GetDirectoryName(GetType(SueldosTests).Assembly.Location)
+        For Each dll In {"Melrilia CP Datos.dll", "Melrilia SJ Codigo estatico para liquidacion.dll", "Melrilia SJ Codigo estatico para reporte.dll"}
+            IO.File.Copy(IO.Path.Combine(bin, dll), IO.Path.Combine(Application.StartupPath, dll), True)
+        Next
+    End Sub
+
     ''' <summary>What IniciarSueldosToolStripButton1_Click does once the key and module checks pass.</summary>
     Friend Shared Sub AbrirSueldos(ParamArray pasos() As Action(Of Form))
         oConfiguracionLocalCUIT.Init(oTABLA_CUIT.SELECT_CUIT(REGISTRO_CUIT))
@@ -43,7 +54,6 @@ Public Class SueldosTests
 
     Friend Shared Sub Elegir(f As Form, nombre As String)
         f.Enabled = True
-        Console.Error.WriteLine("DBG Elegir " & f.Name & " " & nombre)
         Dim item As ToolStripItem = Todos(f).OfType(Of ToolStrip).SelectMany(Function(t) Items(t.Items)).First(Function(i) i.Name = nombre)
         item.PerformClick()
     End Sub
@@ -75,7 +85,6 @@ Public Class SueldosTests
     ''' <summary>Clicks the dialog's save button; a dialog that refused stays open, and is closed so the job goes on.</summary>
     Friend Shared Sub Grabar(d As Form, Optional boton As String = "cmdGrabar")
         Pulsar(d, boton)
-        Console.Error.WriteLine("DBG " & d.Name & ": " & String.Join("|", Mensajes))
         If d.Visible Then d.Close()
     End Sub
 
@@ -86,12 +95,82 @@ Public Class SueldosTests
         If item Is Nothing Then menu.DialogResult = DialogResult.Cancel Else Elegir(menu, item)
     End Sub
 
+    ''' <summary>Picks the first entry of every combo the test left empty, as a user taking the defaults.</summary>
+    Friend Shared Sub Completar(d As Form)
+        For Each c As ComboBox In Todos(d).OfType(Of ComboBox)()
+            If c.SelectedIndex < 0 AndAlso c.Items.Count > 0 Then c.SelectedIndex = 0
+        Next
+    End Sub
+
+    ''' <summary>Runs one of the form's own handlers (LostFocus and the like).</summary>
+    Friend Shared Sub Invocar(f As Form, metodo As String)
+        f.GetType.GetMethod(metodo, Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Public).Invoke(f, {f, EventArgs.Empty})
+    End Sub
+
+    Private Shared Function Montos(legajo As Long) As Decimal()
+        Return Consultar("SELECT MONTO FROM SJ_LIQUIDACIONES_RECIBOS_CONCEPTOS WHERE REGISTRO_CUIT = @C AND LEGAJO = @L ORDER BY CODIGO", legajo).Select(Function(r) CDec(r(0))).ToArray
+    End Function
+
+    Friend Shared Function Consultar(sql As String, Optional legajo As Long = 0) As DataRow()
+        Using da As New SqlDataAdapter(sql, CADENA_CONEXION_SQLSERVER)
+            da.SelectCommand.Parameters.AddWithValue("@C", REGISTRO_CUIT)
+            da.SelectCommand.Parameters.AddWithValue("@L", legajo)
+            Dim dt As New DataTable
+            da.Fill(dt)
+            Return dt.Select()
+        End Using
+    End Function
+
+    Private Shared Sub Concepto(d As Form, codigo As String, descripcion As String, monto As String)
+        Completar(d)
+        Escribir(d, "txtCodigo", codigo)
+        Escribir(d, "txtFormula_monto", monto)
+        Escribir(d, "txtFormula_importe", "0")
+        Buscar(Of MaskedTextBox)(d, "txtVigencia_desde").Text = "01/2000"
+        Buscar(Of MaskedTextBox)(d, "txtVigencia_hasta").Text = "12/2099"
+        Dim convenios As CheckedListBox = Buscar(Of CheckedListBox)(d, "lbxConvenios")
+        convenios.SetItemChecked(0, True)
+        Buscar(Of CheckedListBox)(d, "txtTipos_liquidacion").SetItemChecked(0, True)
+        Pulsar(d, "cmdGrabar")
+        ' An empty description is refused with the form's message, and the dialog stays open.
+        Assert.True(d.Visible)
+        Escribir(d, "txtDescripcion", descripcion)
+        Grabar(d)
+    End Sub
+
+    Private Shared Sub Legajo(d As Form, legajo As String, nombre As String, dni As String)
+        Completar(d)
+        Escribir(d, "txtLegajo", legajo)
+        Escribir(d, "txtNombre", nombre)
+        Escribir(d, "txtNumero_documento", dni)
+        Buscar(Of MaskedTextBox)(d, "txtNacimiento").Text = "15/08/1990"
+        Buscar(Of MaskedTextBox)(d, "txtIngreso").Text = "01/03/2020"
+        Escribir(d, "txtAntiguedad_reconocida", "0")
+        Escribir(d, "txtCodigo_categoria", "1")
+        Buscar(Of MaskedTextBox)(d, "txtFecha_categoria").Text = "01/03/2020"
+        Escribir(d, "txtSICOSS_Codigo_os", "126205")
+        Buscar(Of ComboBox)(d, "txtSICOSS_Forma_pago").SelectedIndex = 1
+        Escribir(d, "txtSICOSS_porc_td", "0")
+        Escribir(d, "txtSICOSS_porc_aporte_adicional_ss", "0")
+        Completar(d)
+        Grabar(d)
+    End Sub
+
+    Private Shared Sub LiquidacionGlobal(recibos As Form)
+        Elegir(recibos, "LiquidacionGlobalToolStripDropDownButton1")
+    End Sub
+
     <Fact>
     Public Sub LiquidacionGlobalDeLegajosHechosConLosFormularios()
         IniciarPrograma()
+        JuntoAlEjecutable()
         NuevaEmpresa()
+        Dim menu As Form = Nothing
         AbrirSueldos(
-            Sub(menu) Elegir(menu, "AreasToolStripMenuItem"),
+            Sub(m)
+                menu = m
+                Elegir(menu, "AreasToolStripMenuItem")
+            End Sub,
             Sub(areas)
                 Elegir(areas, "NuevoAreaToolStripButton")
                 Siguiente(areas, "ConveniosToolStripMenuItem1")
@@ -113,7 +192,7 @@ Public Class SueldosTests
             End Sub,
             Sub(categorias)
                 Elegir(categorias, "NuevoToolStripButton")
-                Siguiente(categorias, Nothing)
+                Siguiente(categorias, "TiposLiquidacionToolStripMenuItem6")
             End Sub,
             Sub(d)
                 Escribir(d, "txtCodigo", "1")
@@ -121,9 +200,104 @@ Public Class SueldosTests
                 Escribir(d, "txtBasico", "500000")
                 Elegir(d, "txtCodigo_convenio", 130)
                 Grabar(d)
+            End Sub,
+            Sub(tipos)
+                Elegir(tipos, "NuevoToolStripButton")
+                Siguiente(tipos, "ConceptosToolStripMenuItem")
+            End Sub,
+            Sub(d)
+                Completar(d)
+                Escribir(d, "txtDescripcion", "MENSUAL")
+                Grabar(d)
+            End Sub,
+            Sub(conceptos)
+                Elegir(conceptos, "NuevoToolStripButton")
+                Elegir(conceptos, "NuevoToolStripButton")
+                Siguiente(conceptos, "PersonalLegajosToolStripMenuItem")
+            End Sub,
+            Sub(d) Concepto(d, "1", "SUELDO BASICO", "BASICO()"),
+            Sub(d) Concepto(d, "2", "ADICIONAL FIJO", "Importe()"),
+            Sub(legajos)
+                Elegir(legajos, "NuevoToolStripButton")
+                Elegir(legajos, "NuevoToolStripButton")
+                Elegir(legajos, "FamiliaresToolStripMenuItem")
+                Siguiente(legajos, "ConceptosFijosPorConceptoToolStripMenuItem")
+            End Sub,
+            Sub(d) Legajo(d, "1", "PEREZ JUAN", "20123456"),
+            Sub(d) Legajo(d, "2", "GOMEZ ANA", "27654321"),
+            Sub(familiares)
+                Elegir(familiares, "NuevoToolStripButton")
+                familiares.Enabled = True
+                familiares.Close()
+            End Sub,
+            Sub(d)
+                Completar(d)
+                Escribir(d, "txtNombre", "PEREZ MARIA")
+                Escribir(d, "txtNumero_documento", "50111222")
+                Buscar(Of MaskedTextBox)(d, "txtNacimiento").Text = "10/05/2015"
+                Escribir(d, "txtAnio_lectivo", "2026")
+                Grabar(d)
+            End Sub,
+            Sub(fijos)
+                Escribir(fijos, "txtCodigo", "2")
+                Invocar(fijos, "txtCodigo_LostFocus")
+                Buscar(Of TabControl)(fijos, "tb").SelectedIndex = 1
+                Elegir(fijos, "NuevoToolStripButton")
+                Siguiente(fijos, "MovimientosPeriodosToolStripMenuItem")
+            End Sub,
+            Sub(d)
+                Escribir(d, "txtLegajo", "1")
+                Invocar(d, "txtLegajo_LostFocus")
+                Escribir(d, "txtImporte", "20000")
+                Grabar(d)
+            End Sub,
+            Sub(periodos)
+                Elegir(periodos, "NuevoToolStripButton1")
+                periodos.Enabled = True
+                periodos.Close()
+                NuevoPeriodo()
+                Elegir(menu, "MovimientosLiquidacionToolStripMenuItem")
+            End Sub,
+            Sub(d)
+                Completar(d)
+                Buscar(Of MaskedTextBox)(d, "txtPeriodo").Text = "11/2026"
+                Escribir(d, "txtDescripcion", "NOVIEMBRE")
+                Buscar(Of MaskedTextBox)(d, "txtFecha_liquidacion").Text = "30/11/2026"
+                Buscar(Of MaskedTextBox)(d, "txtFecha_pago").Text = "04/12/2026"
+                Buscar(Of MaskedTextBox)(d, "txtFecha_retencion").Text = "04/12/2026"
+                Grabar(d)
+            End Sub,
+            Sub(llave) llave.Close(),
+            Sub(recibos) LiquidacionGlobal(recibos),
+            Sub(d)
+                Pulsar(d, "cmdLiquidar")
+                d.Close()
+                Siguiente(menu.ActiveMdiChild, Nothing)
             End Sub)
-        Assert.Equal(New String() {"El registro ha sido grabado.", "El registro ha sido grabado.", "El registro ha sido grabado."}, Mensajes.ToArray)
-        Assert.Equal("ADMINISTRACION", oSJ_TABLA_AREAS.SELECT_DESCRIPCION(2))
+        ' Each concept was first refused for its empty description; the period dialog stopped at the licence check.
+        Assert.Equal(2, Mensajes.Where(Function(m) m = "Falta la descripción.").Count)
+        Assert.Contains("No podrá continuar hasta configurar la llave.", Mensajes)
+        Assert.Contains("frmConfiguracionHARDKey", Formularios)
+        ' Básico of the category, and the fixed item's amount for legajo 1 only.
+        Assert.Equal({500000D, 20000D}, Montos(1))
+        Assert.Equal({500000D}, Montos(2))
+    End Sub
+
+    ''' <summary>What frmSJ_Movimientos_periodos does with the dialog's values once it is saved, and Activar.</summary>
+    Private Shared Sub NuevoPeriodo()
+        Using cn As New SqlConnection(CADENA_CONEXION_SQLSERVER)
+            cn.Open()
+            Dim tr As SqlTransaction = cn.BeginTransaction
+            oSJ_LIQUIDACIONES.INSERT(tr, 2026, 11, 1, "NOVIEMBRE", #11/30/2026#, "MENSUAL", "TODOS", #12/4/2026#, "", "", False, 0, #11/1/2026#, #11/30/2026#, #12/4/2026#)
+            tr.Commit()
+        End Using
+        SJ_ANIO_ACTIVADO = 2026
+        SJ_MES_ACTIVADO = 11
+        SJ_LIQUIDACION_ACTIVADO = 1
+        oConfiguracionLocalCUIT.SJ_ANIO = 2026
+        oConfiguracionLocalCUIT.SJ_MES = 11
+        oConfiguracionLocalCUIT.SJ_LIQUIDACION = 1
+        oConfiguracionLocalCUIT.Grabar()
     End Sub
 
 End Class
