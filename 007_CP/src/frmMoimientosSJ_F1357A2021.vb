@@ -66,7 +66,7 @@ Public Class frmMoimientosSJ_F1357A2021
     ''' year shown.
     ''' </summary>
     Private Sub txtEjercicio_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtAnio.LostFocus
-        MostrarGrabados()
+        If IsNumeric(txtAnio.Text) Then MostrarGrabados()
     End Sub
 
     Private Sub SalirToolStripButton1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SalirToolStripButton1.Click
