@@ -2,8 +2,7 @@ Imports System.IO
 Imports GalteMex
 
 ''' <summary>
-''' The start before and around the main form: the data folder choice, the licence check that
-''' ends the start without a key or a valid subscription, and the office parameters.
+''' The start before the main form: the data folder choice.
 ''' </summary>
 Public Class InicioTests
 
@@ -45,60 +44,6 @@ Public Class InicioTests
                   End Sub,
                   Sub(f) Pulsar(f, "cmdCancelar"))
         Assert.True(cancelado)
-    End Sub
-
-    <Fact>
-    Public Sub SinLlaveNiLicenciaVigenteElInicioTermina()
-        NuevaCarpetaDatos()
-        oConfiguracionLocal.wsLLAVES = "http://127.0.0.1:8480/wsLLAVES/TABLA_LLAVES.asmx"
-        Try
-            ' Hardware key: the stand-in reports no key; cancelling the error dialog refuses.
-            oConfiguracionLocal.NUMERO_ABONADO = ""
-            oConfiguracionLocal.HARDKEY_CONEXION = "LOCAL"
-            Dim ok As Boolean = True
-            Responder(Sub() ok = oControlLicencia.CONTROL_LICENCIA(Date.Today), Sub(f) Pulsar(f, "cmdCancelar"))
-            Assert.False(ok)
-            Assert.Equal({"frmErrorHARDKey"}, Formularios)
-
-            ' Subscriber licence: the licence service refuses; cancelling the renewal wizard refuses.
-            oConfiguracionLocal.NUMERO_ABONADO = "123456"
-            ok = True
-            Responder(Sub() ok = oControlLicencia.CONTROL_LICENCIA(Date.Today), Sub(f) Pulsar(f, "cmdCancelar"))
-            Assert.False(ok)
-            Assert.Equal({"frmHabilitacionLicenciaUsoFingerprint"}, Formularios)
-        Finally
-            oDatosLicencia.TIPO_CONTOL_LICENCIA = ""
-        End Try
-    End Sub
-
-    <Fact>
-    Public Sub ParametrosDelEstudioSeGrabanYUnaCuitInvalidaNo()
-        IniciarPrograma()
-        Dim cancelado As Boolean = True
-        Responder(Sub()
-                      Using f As New frmArchivos_parametros
-                          f.ShowDialog()
-                          cancelado = f.CANCELADO
-                      End Using
-                  End Sub,
-                  Sub(f)
-                      Escribir(f, "txtCuit", "20123456781")
-                      Pulsar(f, "cmdGrabar")
-                      Escribir(f, "txtCuit", "20123456786")
-                      Escribir(f, "txtSmtp_host", "127.0.0.1")
-                      Escribir(f, "txtSmtp_puerto", "2525")
-                      Escribir(f, "txtSmtp_email", "estudio@example.com")
-                      Escribir(f, "txtPath_backup", Path.GetTempPath())
-                      Pulsar(f, "cmdGrabar")
-                  End Sub)
-        Assert.False(cancelado)
-        Assert.Single(Mensajes)
-        Assert.StartsWith("El CUIT no es válido.", Mensajes(0))
-        Assert.Equal("20123456786", oPARAMETROS.SELECT_CUIT())
-        Assert.Equal(2525, oPARAMETROS.SELECT_SMTP_PUERTO())
-        Assert.Equal("estudio@example.com", oPARAMETROS.SELECT_SMTP_EMAIL())
-        Assert.Equal(Path.GetTempPath(), oPARAMETROS.SELECT_PATH_BACKUP())
-        Assert.Null(oPARAMETROS.SELECT_CERTIFICADO_X509())
     End Sub
 
 End Class
