@@ -88,8 +88,7 @@ Public Class oCG_TABLA_PARAMETROS
     End Function
 
     ''' <summary>
-    ''' ISNULL turns a NULL code into an empty string. When the row is missing, ExecuteScalar
-    ''' returns Nothing and ToString throws.
+    ''' ISNULL turns a NULL code into an empty string, and a missing row reads as one too.
     ''' </summary>
     Shared Function SELECT_CODIGO_RECPAM() As String
 
@@ -97,14 +96,13 @@ Public Class oCG_TABLA_PARAMETROS
             oCONEXION.Open()
             Using oCMD As New System.Data.SqlClient.SqlCommand("SELECT ISNULL(CODIGO_RECPAM, '') FROM CG_TABLA_PARAMETROS WHERE REGISTRO_CUIT = @REGISTRO_CUIT", oCONEXION)
                 oCMD.Parameters.AddWithValue("@REGISTRO_CUIT", REGISTRO_CUIT)
-                Return oCMD.ExecuteScalar.ToString()
+                Return If(oCMD.ExecuteScalar, "").ToString()
             End Using
         End Using
     End Function
 
     ''' <summary>
-    ''' A NULL code reads as an empty string through DBNull.ToString. Read is not checked, so a
-    ''' missing row makes mDR(0) throw.
+    ''' A NULL code reads as an empty string through DBNull.ToString, and a missing row as one too.
     ''' </summary>
     Shared Function SELECT_CODIGO_RESULTADO() As String
 
@@ -114,7 +112,7 @@ Public Class oCG_TABLA_PARAMETROS
                 oCMD.Parameters.AddWithValue("@REGISTRO_CUIT", REGISTRO_CUIT)
                 Dim mDR As System.Data.SqlClient.SqlDataReader = oCMD.ExecuteReader
                 mDR.Read()
-                Dim mRes As String = mDR(0).ToString()
+                Dim mRes As String = If(mDR.HasRows, mDR(0).ToString(), "")
                 mDR.Close()
                 Return mRes
             End Using

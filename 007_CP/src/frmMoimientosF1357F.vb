@@ -38,7 +38,7 @@ Public Class frmMoimientosF1357F
     ''' are lost.
     ''' </summary>
     Private Sub txtPeriodo_LostFocus(sender As Object, e As EventArgs) Handles txtPeriodo.LostFocus
-        MostrarGrabados()
+        If PeriodoOk(txtPeriodo.Text) Then MostrarGrabados()
     End Sub
 
     ''' <summary>

@@ -50,7 +50,7 @@ Public Class frmSJ_Buscar_legajos1
 
                 Dim BS As New BindingSource
                 BS.DataSource = DATATABLE
-                BS.Sort = "codigo"
+                BS.Sort = "CODIGO"
 
                 txtSituacion.DataSource = BS
                 txtSituacion.DisplayMember = "DESCRIPCION"

@@ -64,7 +64,7 @@ Public Class frmSJ_Buscar_recibo
             dt.Rows.Add(r)
             Dim bs As New BindingSource
             bs.DataSource = dt
-            bs.Sort = "codigo"
+            bs.Sort = "CODIGO"
             txtSituacion.DataSource = bs
             txtSituacion.DisplayMember = "DESCRIPCION"
             txtSituacion.ValueMember = "CODIGO"
