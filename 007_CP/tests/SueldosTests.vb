@@ -26,6 +26,7 @@ Public Class SueldosTests
     ''' </summary>
     Friend Shared Sub JuntoAlEjecutable()
         Dim bin As String = IO.Path.GetDirectoryName(GetType(SueldosTests).Assembly.Location)
+        If IO.Path.GetFullPath(bin) = IO.Path.GetFullPath(Application.StartupPath) Then Return
         For Each dll In {"Melrilia CP Datos.dll", "Melrilia SJ Codigo estatico para liquidacion.dll", "Melrilia SJ Codigo estatico para reporte.dll"}
             IO.File.Copy(IO.Path.Combine(bin, dll), IO.Path.Combine(Application.StartupPath, dll), True)
         Next
