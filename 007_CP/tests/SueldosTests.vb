@@ -21,14 +21,23 @@ Public Class SueldosTests
     End Sub
 
     ''' <summary>
-    ''' The formula compiler and the function manual look beside the executable (Application.StartupPath),
-    ''' which under the test runner is the runner's folder: the libraries the program ships with are put there.
+    ''' The formula compiler looks for the libraries beside the executable (Application.StartupPath), which
+    ''' under the test runner is the runner's folder: the job runs with copies put there, removed afterwards.
     ''' </summary>
-    Friend Shared Sub JuntoAlEjecutable()
+    Friend Shared Sub JuntoAlEjecutable(trabajo As Action)
         Dim bin As String = IO.Path.GetDirectoryName(GetType(SueldosTests).Assembly.Location)
-        For Each dll In {"Melrilia CP Datos.dll", "Melrilia SJ Codigo estatico para liquidacion.dll", "Melrilia SJ Codigo estatico para reporte.dll"}
-            IO.File.Copy(IO.Path.Combine(bin, dll), IO.Path.Combine(Application.StartupPath, dll), True)
-        Next
+        Dim copias As New List(Of String)
+        Try
+            For Each dll In {"Melrilia CP Datos.dll", "Melrilia SJ Codigo estatico para liquidacion.dll"}
+                Dim destino As String = IO.Path.Combine(Application.StartupPath, dll)
+                If IO.File.Exists(destino) Then Continue For
+                IO.File.Copy(IO.Path.Combine(bin, dll), destino)
+                copias.Add(destino)
+            Next
+            trabajo()
+        Finally
+            copias.ForEach(AddressOf IO.File.Delete)
+        End Try
     End Sub
 
     ''' <summary>What IniciarSueldosToolStripButton1_Click does once the key and module checks pass.</summary>
@@ -121,8 +130,12 @@ Public Class SueldosTests
         End Using
     End Function
 
-    Private Shared Sub Concepto(d As Form, codigo As String, descripcion As String, monto As String)
+    Private Shared Sub Concepto(d As Form, codigo As String, descripcion As String, monto As String, sicoss As mSJ_TIPOS.SJ_TiposConceptoSicossENUM)
         Completar(d)
+        Elegir(d, "txtTipo_sicoss", CShort(sicoss))
+        For Each remuneracion In {"1", "2", "3", "4", "5", "6", "7", "8", "9"}
+            Buscar(Of CheckBox)(d, "chkSICOSS_Tiporem" & remuneracion).Checked = True
+        Next
         Escribir(d, "txtCodigo", codigo)
         Escribir(d, "txtFormula_monto", monto)
         Escribir(d, "txtFormula_importe", "0")
@@ -138,11 +151,12 @@ Public Class SueldosTests
         Grabar(d)
     End Sub
 
-    Private Shared Sub Legajo(d As Form, legajo As String, nombre As String, dni As String)
+    Private Shared Sub Legajo(d As Form, legajo As String, nombre As String, dni As String, cuil As String)
         Completar(d)
         Escribir(d, "txtLegajo", legajo)
         Escribir(d, "txtNombre", nombre)
         Escribir(d, "txtNumero_documento", dni)
+        Buscar(Of MaskedTextBox)(d, "txtCuil").Text = cuil
         Buscar(Of MaskedTextBox)(d, "txtNacimiento").Text = "15/08/1990"
         Buscar(Of MaskedTextBox)(d, "txtIngreso").Text = "01/03/2020"
         Escribir(d, "txtAntiguedad_reconocida", "0")
@@ -151,6 +165,9 @@ Public Class SueldosTests
         Escribir(d, "txtSICOSS_Codigo_os", "126205")
         Buscar(Of ComboBox)(d, "txtSICOSS_Forma_pago").SelectedIndex = 1
         Escribir(d, "txtSICOSS_porc_td", "0")
+        For Each codigo In {"Codigo_zona", "Codigo_situacion", "Codigo_condicion", "Codigo_actividad", "Codigo_siniestrado", "codigo_contratacion"}
+            Escribir(d, "txtSICOSS_" & codigo, "1")
+        Next
         Escribir(d, "txtSICOSS_porc_aporte_adicional_ss", "0")
         Completar(d)
         Grabar(d)
@@ -163,10 +180,11 @@ Public Class SueldosTests
     <Fact>
     Public Sub LiquidacionGlobalDeLegajosHechosConLosFormularios()
         IniciarPrograma()
-        JuntoAlEjecutable()
         NuevaEmpresa()
         Dim menu As Form = Nothing
-        AbrirSueldos(
+        Dim primera()() As Decimal = Nothing
+        BorrarArchivos()
+        JuntoAlEjecutable(Sub() AbrirSueldos(
             Sub(m)
                 menu = m
                 Elegir(menu, "AreasToolStripMenuItem")
@@ -215,16 +233,16 @@ Public Class SueldosTests
                 Elegir(conceptos, "NuevoToolStripButton")
                 Siguiente(conceptos, "PersonalLegajosToolStripMenuItem")
             End Sub,
-            Sub(d) Concepto(d, "1", "SUELDO BASICO", "BASICO()"),
-            Sub(d) Concepto(d, "2", "ADICIONAL FIJO", "Importe()"),
+            Sub(d) Concepto(d, "1", "SUELDO BASICO", "BASICO()", mSJ_TIPOS.SJ_TiposConceptoSicossENUM.Sueldos),
+            Sub(d) Concepto(d, "2", "ADICIONAL FIJO", "Importe()", mSJ_TIPOS.SJ_TiposConceptoSicossENUM.Adicionales),
             Sub(legajos)
                 Elegir(legajos, "NuevoToolStripButton")
                 Elegir(legajos, "NuevoToolStripButton")
                 Elegir(legajos, "FamiliaresToolStripMenuItem")
                 Siguiente(legajos, "ConceptosFijosPorConceptoToolStripMenuItem")
             End Sub,
-            Sub(d) Legajo(d, "1", "PEREZ JUAN", "20123456"),
-            Sub(d) Legajo(d, "2", "GOMEZ ANA", "27654321"),
+            Sub(d) Legajo(d, "1", "PEREZ JUAN", "20123456", "20-20123456-6"),
+            Sub(d) Legajo(d, "2", "GOMEZ ANA", "27654321", "27-27654321-6"),
             Sub(familiares)
                 Elegir(familiares, "NuevoToolStripButton")
                 familiares.Enabled = True
@@ -268,19 +286,100 @@ Public Class SueldosTests
                 Grabar(d)
             End Sub,
             Sub(llave) llave.Close(),
-            Sub(recibos) LiquidacionGlobal(recibos),
+            Sub(recibos)
+                LiquidacionGlobal(recibos)
+                primera = {Montos(1), Montos(2)}
+                Siguiente(recibos, "ConceptosVariablesdeLiquidacionToolStripMenuItem")
+            End Sub,
+            Sub(d) Liquidar(d),
+            Sub(variables)
+                Escribir(variables, "txtCodigo", "2")
+                Invocar(variables, "txtCodigo_LostFocus")
+                Buscar(Of TabControl)(variables, "tc").SelectedIndex = 1
+                Elegir(variables, "NuevoToolStripButton")
+                Siguiente(variables, "MovimientosLiquidacionToolStripMenuItem")
+            End Sub,
             Sub(d)
-                Pulsar(d, "cmdLiquidar")
-                d.Close()
-                Siguiente(menu.ActiveMdiChild, Nothing)
-            End Sub)
+                Escribir(d, "txtLegajo", "1")
+                Invocar(d, "txtLegajo_LostFocus")
+                Escribir(d, "txtImporte", "35000")
+                Grabar(d)
+            End Sub,
+            Sub(recibos)
+                ' Legajo 1's receipt is deleted and calculated again.
+                Dim dg As DataGridView = Buscar(Of DataGridView)(recibos, "dg")
+                dg.CurrentCell = dg.Rows.Cast(Of DataGridViewRow).First(Function(r) CLng(r.Cells("dgcLegajo").Value) = 1).Cells("dgcLegajo")
+                Elegir(recibos, "BorrarToolStripButton")
+                LiquidacionGlobal(recibos)
+                Siguiente(recibos, "ListadosF931v42ToolStripMenuItem2")
+            End Sub,
+            Sub(d) Liquidar(d),
+            Sub(f931)
+                Elegir(f931, "GenerarToolStripButton1")
+                Siguiente(f931, "ListadosRegimenLibroSueldosDigitalV41ToolStripMenuItem2")
+            End Sub,
+            Sub(guardar) Aceptar(guardar),
+            Sub(libro)
+                Elegir(libro, "GenerarToolStripButton1")
+                Elegir(libro, "GrabarToolStripButton1")
+                Siguiente(libro, Nothing)
+            End Sub,
+            Sub(grupo)
+                Buscar(Of ListView)(grupo, "lv").Items(0).Selected = True
+                Pulsar(grupo, "cmdAceptar")
+            End Sub,
+            Sub(tipo)
+                Buscar(Of RadioButton)(tipo, "opSJ").Checked = True
+                Pulsar(tipo, "cmdAceptar")
+            End Sub,
+            Sub(guardar) Aceptar(guardar)))
         ' Each concept was first refused for its empty description; the period dialog stopped at the licence check.
         Assert.Equal(2, Mensajes.Where(Function(m) m = "Falta la descripción.").Count)
         Assert.Contains("No podrá continuar hasta configurar la llave.", Mensajes)
         Assert.Contains("frmConfiguracionHARDKey", Formularios)
         ' Básico of the category, and the fixed item's amount for legajo 1 only.
-        Assert.Equal({500000D, 20000D}, Montos(1))
+        Assert.Equal({500000D, 20000D}, primera(0))
+        Assert.Equal({500000D}, primera(1))
+        ' The period's variable amount takes the fixed item's place in the next calculation.
+        Assert.Equal({500000D, 35000D}, Montos(1))
         Assert.Equal({500000D}, Montos(2))
+        Dim sicoss() As String = IO.File.ReadAllLines(Archivo("SICOSS_2026_11"))
+        Dim lsd() As String = IO.File.ReadAllLines(Archivo("LIBRO_SUELDOS_DIGITAL_2026_11_01"))
+        ' SICOSS: one line per employee (CUIL, name), with the receipt's sueldo and adicionales.
+        Assert.Equal(2, sicoss.Length)
+        Assert.StartsWith("20201234566PEREZ JUAN", sicoss(0))
+        Assert.Contains("   500000,00", sicoss(0))
+        Assert.Contains("    35000,00", sicoss(0))
+        Assert.StartsWith("27276543216GOMEZ ANA", sicoss(1))
+        Assert.Contains("   500000,00", sicoss(1))
+        ' Digital salary book: a record 02 and 04 per employee, a record 03 per receipt concept.
+        Assert.Equal(2, lsd.Count(Function(l) l.StartsWith("02")))
+        Assert.Equal(2, lsd.Count(Function(l) l.StartsWith("04")))
+        Assert.Equal({"03202012345661         00000D000000050000000C", "03202012345662         00000D000000003500000C", "03272765432161         00000D000000050000000C"},
+                     lsd.Where(Function(l) l.StartsWith("03")).Select(Function(l) l.TrimEnd()))
+    End Sub
+
+    Private Shared Sub Liquidar(d As Form)
+        Pulsar(d, "cmdLiquidar")
+        d.Close()
+    End Sub
+
+    ''' <summary>Accepts a file dialog with the name the program proposed.</summary>
+    Private Shared Sub Aceptar(dialogo As Form)
+        CType(dialogo.AcceptButton, Button).PerformClick()
+    End Sub
+
+    ''' <summary>The file a job saved in the user's documents under the name it proposed.</summary>
+    Private Shared Function Archivo(nombre As String) As String
+        Return IO.Directory.GetFiles(Environment.GetFolderPath(Environment.SpecialFolder.MyDocuments), nombre & "*").Single
+    End Function
+
+    Private Shared Sub BorrarArchivos()
+        For Each nombre In {"SICOSS_2026_11", "LIBRO_SUELDOS_DIGITAL_2026_11_01"}
+            For Each f In IO.Directory.GetFiles(Environment.GetFolderPath(Environment.SpecialFolder.MyDocuments), nombre & "*")
+                IO.File.Delete(f)
+            Next
+        Next
     End Sub
 
     ''' <summary>What frmSJ_Movimientos_periodos does with the dialog's values once it is saved, and Activar.</summary>
