@@ -261,6 +261,7 @@ Public Class SueldosTests
                 Invocar(fijos, "txtCodigo_LostFocus")
                 Buscar(Of TabControl)(fijos, "tb").SelectedIndex = 1
                 Elegir(fijos, "NuevoToolStripButton")
+                ExportarEImportar(fijos)
                 Siguiente(fijos, "MovimientosPeriodosToolStripMenuItem")
             End Sub,
             Sub(d)
@@ -269,6 +270,9 @@ Public Class SueldosTests
                 Escribir(d, "txtImporte", "20000")
                 Grabar(d)
             End Sub,
+            Sub(guardar) Aceptar(guardar),
+            Sub(abrir) Aceptar(abrir),
+            Sub(d) Grabar(d),
             Sub(periodos)
                 Elegir(periodos, "NuevoToolStripButton1")
                 periodos.Enabled = True
@@ -337,12 +341,12 @@ Public Class SueldosTests
         Assert.Equal(2, Mensajes.Where(Function(m) m = "Falta la descripción.").Count)
         Assert.Contains("No podrá continuar hasta configurar la llave.", Mensajes)
         Assert.Contains("frmConfiguracionHARDKey", Formularios)
-        ' Básico of the category, and the fixed item's amount for legajo 1 only.
+        ' Básico of the category, and each legajo's fixed item (legajo 2's came from the sheet).
         Assert.Equal({500000D, 20000D}, primera(0))
-        Assert.Equal({500000D}, primera(1))
+        Assert.Equal({500000D, 45000D}, primera(1))
         ' The period's variable amount takes the fixed item's place in the next calculation.
         Assert.Equal({500000D, 35000D}, Montos(1))
-        Assert.Equal({500000D}, Montos(2))
+        Assert.Equal({500000D, 45000D}, Montos(2))
         Dim sicoss() As String = IO.File.ReadAllLines(Archivo("SICOSS_2026_11"))
         Dim lsd() As String = IO.File.ReadAllLines(Archivo("LIBRO_SUELDOS_DIGITAL_2026_11_01"))
         ' SICOSS: one line per employee (CUIL, name), with the receipt's sueldo and adicionales.
@@ -352,11 +356,47 @@ Public Class SueldosTests
         Assert.Contains("    35000,00", sicoss(0))
         Assert.StartsWith("27276543216GOMEZ ANA", sicoss(1))
         Assert.Contains("   500000,00", sicoss(1))
+        Assert.Contains("    45000,00", sicoss(1))
         ' Digital salary book: a record 02 and 04 per employee, a record 03 per receipt concept.
         Assert.Equal(2, lsd.Count(Function(l) l.StartsWith("02")))
         Assert.Equal(2, lsd.Count(Function(l) l.StartsWith("04")))
-        Assert.Equal({"03202012345661         00000D000000050000000C", "03202012345662         00000D000000003500000C", "03272765432161         00000D000000050000000C"},
+        Assert.Equal({"03202012345661         00000D000000050000000C", "03202012345662         00000D000000003500000C", "03272765432161         00000D000000050000000C", "03272765432162         00000D000000004500000C"},
                      lsd.Where(Function(l) l.StartsWith("03")).Select(Function(l) l.TrimEnd()))
+    End Sub
+
+    ''' <summary>
+    ''' Personal > Conceptos fijos por concepto > Microsoft Excel: the sheet holds the grid's headers and
+    ''' values; the same sheet, cut down to its table and given legajo 2's amount, goes back in through
+    ''' the form's import.
+    ''' </summary>
+    Private Shared Sub ExportarEImportar(fijos As Form)
+        Try
+            Elegir(fijos, "ExportarExcelToolStripButton2")
+        Catch ex As ComponentModel.Win32Exception
+            ' The job ends opening the saved book (Process.Start), which needs a desktop opener.
+        End Try
+        Dim libro As String = Archivo("IMPORTE 2 - ADICIONAL FIJO")
+        Dim dg As DataGridView = Buscar(Of DataGridView)(fijos, "dgImporte")
+        Using xl As New ClosedXML.Excel.XLWorkbook(libro)
+            Dim hoja = xl.Worksheet(1)
+            Dim columnas = dg.Columns.Cast(Of DataGridViewColumn).Where(Function(c) c.Visible).ToList
+            For Each c In columnas
+                Assert.Equal(c.HeaderText, hoja.Cell(9, c.Index + 1).GetString)
+            Next
+            Dim legajo As Integer = columnas.First(Function(c) c.HeaderText = "LEGAJO").Index + 1
+            Dim importe As Integer = columnas.First(Function(c) c.DataPropertyName.ToUpper = "IMPORTE").Index + 1
+            Assert.Equal(1.0, hoja.Cell(10, legajo).GetDouble)
+            Assert.Equal(20000.0, hoja.Cell(10, importe).GetDouble)
+            Assert.True(hoja.Cell(11, 1).IsEmpty)
+            hoja.Row(11).Delete()
+            hoja.Rows(1, 8).Delete()
+            hoja.Cell(2, legajo).Value = 2
+            hoja.Cell(2, importe).Value = 45000
+            xl.Save()
+        End Using
+        CType(fijos.GetType.GetProperty("OpenDlg", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Public).GetValue(fijos), FileDialog).FileName = libro
+        Elegir(fijos, "ImportarExcelToolStripButton1")
+        Assert.Equal(45000D, Consultar("SELECT IMPORTE FROM SJ_TABLA_LEGAJOS_CONCEPTOS_FIJOS_IMPORTE WHERE REGISTRO_CUIT = @C AND LEGAJO = @L AND CODIGO = 2", 2).Single()(0))
     End Sub
 
     Private Shared Sub Liquidar(d As Form)
@@ -375,7 +415,7 @@ Public Class SueldosTests
     End Function
 
     Private Shared Sub BorrarArchivos()
-        For Each nombre In {"SICOSS_2026_11", "LIBRO_SUELDOS_DIGITAL_2026_11_01"}
+        For Each nombre In {"SICOSS_2026_11", "LIBRO_SUELDOS_DIGITAL_2026_11_01", "IMPORTE 2 - ADICIONAL FIJO"}
             For Each f In IO.Directory.GetFiles(Environment.GetFolderPath(Environment.SpecialFolder.MyDocuments), nombre & "*")
                 IO.File.Delete(f)
             Next
