@@ -21,22 +21,27 @@ Public Class SueldosTests
     End Sub
 
     ''' <summary>
-    ''' The formula compiler looks for the libraries beside the executable (Application.StartupPath), which
-    ''' under the test runner is the runner's folder: the job runs with copies put there, removed afterwards.
+    ''' The formula compiler and the function manual look for the libraries and TABLAS beside the executable (Application.StartupPath), which
+    ''' under the test runner is the runner's folder: the jobs run with copies put there, removed afterwards.
     ''' </summary>
     Friend Shared Sub JuntoAlEjecutable(trabajo As Action)
         Dim bin As String = IO.Path.GetDirectoryName(GetType(SueldosTests).Assembly.Location)
         Dim copias As New List(Of String)
+        Dim carpeta As String = Nothing
         Try
-            For Each dll In {"Melrilia CP Datos.dll", "Melrilia SJ Codigo estatico para liquidacion.dll"}
+            If Not IO.Directory.Exists(IO.Path.Combine(Application.StartupPath, "TABLAS")) Then
+                IO.Directory.CreateDirectory(IO.Path.Combine(Application.StartupPath, "TABLAS"))
+                carpeta = IO.Path.Combine(Application.StartupPath, "TABLAS")
+            End If
+            For Each dll In {"Melrilia CP Datos.dll", "Melrilia SJ Codigo estatico para liquidacion.dll", "TABLAS/MANUAL_FUNCIONES.txt"}
                 Dim destino As String = IO.Path.Combine(Application.StartupPath, dll)
-                If IO.File.Exists(destino) Then Continue For
-                IO.File.Copy(IO.Path.Combine(bin, dll), destino)
-                copias.Add(destino)
+                If Not IO.File.Exists(destino) Then copias.Add(destino)
+                IO.File.Copy(IO.Path.Combine(bin, dll), destino, True)
             Next
             trabajo()
         Finally
             copias.ForEach(AddressOf IO.File.Delete)
+            If carpeta IsNot Nothing Then IO.Directory.Delete(carpeta)
         End Try
     End Sub
 
@@ -420,6 +425,41 @@ Public Class SueldosTests
                 IO.File.Delete(f)
             Next
         Next
+    End Sub
+
+    ''' <summary>
+    ''' From a concept's amount formula, the function search (frmSJ_Buscar_funcion over the TABLAS function
+    ''' manual) lists a category's functions and writes the chosen one into the formula.
+    ''' </summary>
+    <Fact>
+    Public Sub BuscarFuncionDesdeLaFormulaDeUnConcepto()
+        IniciarPrograma()
+        NuevaEmpresa()
+        Dim funciones As New List(Of String)
+        Dim formula As String = Nothing
+        JuntoAlEjecutable(Sub() AbrirSueldos(
+            Sub(menu) Elegir(menu, "ConceptosToolStripMenuItem"),
+            Sub(conceptos)
+                Elegir(conceptos, "NuevoToolStripButton")
+                Siguiente(conceptos, Nothing)
+            End Sub,
+            Sub(d)
+                Pulsar(d, "cmdBuscarFuncionImporte")
+                formula = Buscar(Of TextBox)(d, "txtFormula_importe").Text
+                d.Enabled = True
+                Pulsar(d, "cmdCancelar")
+            End Sub,
+            Sub(dialogo)
+                Dim tv As TreeView = Buscar(Of TreeView)(dialogo, "tv")
+                tv.SelectedNode = tv.Nodes(0).Nodes("Conceptos")
+                Dim lv As ListView = Buscar(Of ListView)(dialogo, "lv")
+                funciones.AddRange(lv.Items.Cast(Of ListViewItem).Select(Function(i) i.SubItems(1).Text))
+                lv.Items(0).Selected = True
+                Pulsar(dialogo, "cmdSeleccionar")
+            End Sub))
+        Assert.Contains("CON(codigo)", funciones)
+        Assert.Contains("IMP(codigo)", funciones)
+        Assert.Contains(funciones(0), formula)
     End Sub
 
     ''' <summary>What frmSJ_Movimientos_periodos does with the dialog's values once it is saved, and Activar.</summary>
