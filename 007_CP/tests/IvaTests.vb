@@ -55,6 +55,9 @@ Public Class IvaTests
                           f.ShowDialog()
                       End Using
                   End Sub, pasos.ToArray)
+        ' Mono's finalizer of a dialog left undisposed fails once its owner's resources are gone: finalize them now.
+        GC.Collect()
+        GC.WaitForPendingFinalizers()
     End Sub
 
     ''' <summary>
@@ -316,7 +319,8 @@ Public Class IvaTests
         Dim csv As String = IO.Path.Combine(IO.Path.GetTempPath(), "MisComprobantes_" & Guid.NewGuid().ToString("N") & ".csv")
         IO.File.WriteAllLines(csv, {
             "Fecha;Tipo;Punto de Venta;Número Desde;Número Hasta;Cód. Autorización;Tipo Doc. Emisor;Nro. Doc. Emisor;Denominación Emisor;;;Tipo Cambio;Moneda;Neto 0%;IVA 0%;Neto 2,5%;IVA 2,5%;Neto 5%;IVA 5%;Neto 10,5%;IVA 10,5%;Neto 21%;IVA 21%;Neto 27%;Imp. Neto Gravado;Imp. Neto No Gravado;Imp. Op. Exentas;Otros Tributos;IVA;Imp. Total",
-            "12/11/2026;1;2;55;55;76000000000001;80;20123456786;GOMEZ, JUAN CARLOS;;;1;$;;;;;;;;;2000,00;420,00;;2000,00;;;0;420,00;2420,00"})
+            "12/11/2026;1;2;55;55;76000000000001;80;20123456786;GOMEZ, JUAN CARLOS;;;1;$;;;;;;;;;2000,00;420,00;;2000,00;;;0;420,00;2420,00",
+            "13/11/2026;1;3;7;7;76000000000002;80;27222222223;PROVEEDOR SIN ALTA;;;1;$;;;;;;;;;100,00;21,00;;100,00;;;0;21,00;121,00"})
         EnMenuLI("HerramientasComprasImportarToolStripMenuItem",
                  Sub(f)
                      PulsarMenu(f, "ImportarMisComprobantesToolStripButton1")
@@ -333,6 +337,9 @@ Public Class IvaTests
                  End Sub)
         IO.File.Delete(csv)
         Assert.Contains("Proceso concluido.", Mensajes)
+        ' The supplier missing from Personas is refused and not saved.
+        Assert.Contains(Mensajes, Function(m) m.StartsWith("Se han hallado errores durante el proceso."))
+        Assert.Equal(2L, oLI_COMPRAS_FACTURAS.SELECT_COUNT)
         Using cn As New SqlConnection(CADENA_CONEXION_SQLSERVER)
             cn.Open()
             Using cm As New SqlCommand("SELECT F.IMPORTE_TOTAL, F.IMPORTE_IVA, I.CODIGO FROM LI_COMPRAS_FACTURAS F JOIN LI_COMPRAS_FACTURAS_ITEMS I ON I.REGISTRO_CUIT = F.REGISTRO_CUIT AND I.REGISTRO = F.REGISTRO WHERE F.REGISTRO_CUIT = @REGISTRO_CUIT AND F.NUMERO1 = 2 AND F.NUMERO2 = 55", cn)
