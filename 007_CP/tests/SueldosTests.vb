@@ -36,8 +36,9 @@ Public Class SueldosTests
             End If
             For Each dll In {"Melrilia CP Datos.dll", "Melrilia SJ Codigo estatico para liquidacion.dll", "TABLAS/MANUAL_FUNCIONES.txt"}
                 Dim destino As String = IO.Path.Combine(Application.StartupPath, dll)
-                If Not IO.File.Exists(destino) Then copias.Add(destino)
-                IO.File.Copy(IO.Path.Combine(bin, dll), destino, True)
+                If IO.File.Exists(destino) Then Continue For
+                IO.File.Copy(IO.Path.Combine(bin, dll), destino)
+                copias.Add(destino)
             Next
             trabajo()
         Finally
