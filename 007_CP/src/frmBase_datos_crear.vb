@@ -318,6 +318,11 @@ Public Class frmBase_datos_crear
                 '============================ PROGRAMA ===============================================
                 oVERSION.CREATE(oTran)
                 oTICKETS.CREATE(oTran)
+                ' Tables the version updates add, which a new database (stamped at the current version) never runs.
+                oSJ_TABLA_RG_5008.CREATE(oTran)
+                oTABLA_RG_5008.CREATE(oTran)
+                oTABLA_RG_5076.CREATE(oTran)
+                oTABLA_USUARIOS.CREATE(oTran)
 
                 '============================ INICIALIZACION =========================================
                 '**** Inicializa Multiempresa ****
