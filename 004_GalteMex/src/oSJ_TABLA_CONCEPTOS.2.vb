@@ -128,6 +128,7 @@ Public Class oSJ_GANANCIAS_DEDUCCIONES
             "MINIMO MONEY, " & _
             "CONYUGE MONEY, " & _
             "HIJO MONEY, " & _
+            "HIJO_INCAPACITADO MONEY, " & _
             "FAMILIAR MONEY, " & _
             "ESPECIAL MONEY, " & _
             "F_ALTA DATETIME, " & _

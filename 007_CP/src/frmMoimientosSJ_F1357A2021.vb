@@ -35,7 +35,7 @@ Public Class frmMoimientosSJ_F1357A2021
         lvGrabados.Items.Clear()
         Using cn As New SqlClient.SqlConnection(GalteMex.Module1.CADENA_CONEXION_SQLSERVER)
             cn.Open()
-            Using cm As New SqlClient.SqlCommand("SELECT * FROM F1357 WHERE REGISTRO_CUIT = @REGISTRO_CUIT AND ANIO = @ANIO AND TIPO = 1 ORDER BY NOMBRE", cn)
+            Using cm As New SqlClient.SqlCommand("SELECT * FROM SJ_F1357 WHERE REGISTRO_CUIT = @REGISTRO_CUIT AND ANIO = @ANIO AND TIPO = 1 ORDER BY NOMBRE", cn)
                 cm.Parameters.AddWithValue("@REGISTRO_CUIT", GalteMex.Module1.REGISTRO_CUIT)
                 cm.Parameters.AddWithValue("@ANIO", Short.Parse(txtAnio.Text))
                 Dim dr As SqlClient.SqlDataReader = cm.ExecuteReader

@@ -2,7 +2,7 @@ Public Class frmMovimientosF572DeduccionesGeneralesEditar
 
     Public PARAMETRO_ANIO As Short
     Public PARAMETRO_LEGAJO As Long
-    Public concepto As Integer
+    Public concepto As String
     ' Stays True unless Grabar passes every check, so closing with Cancelar or ESC reports a cancel.
     Public cancelado As Boolean = True
 

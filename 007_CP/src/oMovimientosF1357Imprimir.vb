@@ -22,7 +22,7 @@ Public Class oMovimientosF1357Imprimir
             ' Each employee is fetched with its own adapter, and the adapter is disposed by Using.
             ' Fill opens and closes the connection itself, so no connection stays open between
             ' iterations.
-            Using da As New SqlClient.SqlDataAdapter("SELECT * FROM F1357 WHERE REGISTRO_CUIT = @REGISTRO_CUIT AND ANIO = @ANIO AND MES = @MES AND LEGAJO = @LEGAJO", CADENA_CONEXION_SQLSERVER)
+            Using da As New SqlClient.SqlDataAdapter("SELECT * FROM SJ_F1357 WHERE REGISTRO_CUIT = @REGISTRO_CUIT AND ANIO = @ANIO AND MES = @MES AND LEGAJO = @LEGAJO", CADENA_CONEXION_SQLSERVER)
                 ' The filter uses the same REGISTRO_CUIT that later fills the employer name and
                 ' CUIT parameters, so the header and the lines refer to the same employer.
                 da.SelectCommand.Parameters.AddWithValue("@REGISTRO_CUIT", REGISTRO_CUIT)
