@@ -175,7 +175,9 @@ Public Class oSJ_F1357
             ByVal impuesto_determinado As Decimal, _
             ByVal impuesto_retenido As Decimal, _
             ByVal impuesto_pagos_cuenta As Decimal, _
-            ByVal impuesto_saldo As Decimal)
+            ByVal impuesto_saldo As Decimal, _
+            ByVal remuneracion_sac_1racuota_exento As Decimal, ByVal remuneracion_sac_2dacuota_exento As Decimal, ByVal remuneracion_bonos_productividad As Decimal, ByVal remuneracion_fallo_caja As Decimal, ByVal remuneracion_exento_l27549 As Decimal, _
+            ByVal remuneracion_bonos_productividad_exento As Decimal, ByVal remuneracion_fallo_caja_exento As Decimal, ByVal deduccion_especial_uno_ley20628 As Decimal, ByVal deduccion_especial_dos_ley20628 As Decimal)
 
 
         Dim sSQL As String
@@ -259,7 +261,8 @@ Public Class oSJ_F1357
             "IMPUESTO_DETERMINADO, " + _
             "IMPUESTO_RETENIDO, " + _
             "IMPUESTO_PAGOS_CUENTA, " + _
-            "IMPUESTO_SALDO) VALUES (" + _
+            "IMPUESTO_SALDO, " + _
+            "REMUNERACION_SAC_1RACUOTA_EXENTO, REMUNERACION_SAC_2DACUOTA_EXENTO, REMUNERACION_BONOS_PRODUCTIVIDAD, REMUNERACION_FALLO_CAJA, REMUNERACION_EXENTO_L27549, REMUNERACION_BONOS_PRODUCTIVIDAD_EXENTO, REMUNERACION_FALLO_CAJA_EXENTO, DEDUCCION_ESPECIAL_UNO_LEY20628, DEDUCCION_ESPECIAL_DOS_LEY20628) VALUES (" + _
             "@REGISTRO_CUIT, " + _
             "@ANIO, " + _
             "@MES, " + _
@@ -334,7 +337,8 @@ Public Class oSJ_F1357
             "@IMPUESTO_DETERMINADO, " + _
             "@IMPUESTO_RETENIDO, " + _
             "@IMPUESTO_PAGOS_CUENTA, " + _
-            "@IMPUESTO_SALDO)"
+            "@IMPUESTO_SALDO, " + _
+            "@REMUNERACION_SAC_1RACUOTA_EXENTO, @REMUNERACION_SAC_2DACUOTA_EXENTO, @REMUNERACION_BONOS_PRODUCTIVIDAD, @REMUNERACION_FALLO_CAJA, @REMUNERACION_EXENTO_L27549, @REMUNERACION_BONOS_PRODUCTIVIDAD_EXENTO, @REMUNERACION_FALLO_CAJA_EXENTO, @DEDUCCION_ESPECIAL_UNO_LEY20628, @DEDUCCION_ESPECIAL_DOS_LEY20628)"
         ' AddWithValue takes each SQL type from the .NET type of the value. Decimal amounts are
         ' sent as decimal and converted to MONEY by the server, and a value beyond the MONEY range
         ' makes the insert fail.
@@ -424,6 +428,15 @@ Public Class oSJ_F1357
             oCommand.Parameters.AddWithValue("@IMPUESTO_RETENIDO", impuesto_retenido)
             oCommand.Parameters.AddWithValue("@IMPUESTO_PAGOS_CUENTA", impuesto_pagos_cuenta)
             oCommand.Parameters.AddWithValue("@IMPUESTO_SALDO", impuesto_saldo)
+            oCommand.Parameters.AddWithValue("@REMUNERACION_SAC_1RACUOTA_EXENTO", remuneracion_sac_1racuota_exento)
+            oCommand.Parameters.AddWithValue("@REMUNERACION_SAC_2DACUOTA_EXENTO", remuneracion_sac_2dacuota_exento)
+            oCommand.Parameters.AddWithValue("@REMUNERACION_BONOS_PRODUCTIVIDAD", remuneracion_bonos_productividad)
+            oCommand.Parameters.AddWithValue("@REMUNERACION_FALLO_CAJA", remuneracion_fallo_caja)
+            oCommand.Parameters.AddWithValue("@REMUNERACION_EXENTO_L27549", remuneracion_exento_l27549)
+            oCommand.Parameters.AddWithValue("@REMUNERACION_BONOS_PRODUCTIVIDAD_EXENTO", remuneracion_bonos_productividad_exento)
+            oCommand.Parameters.AddWithValue("@REMUNERACION_FALLO_CAJA_EXENTO", remuneracion_fallo_caja_exento)
+            oCommand.Parameters.AddWithValue("@DEDUCCION_ESPECIAL_UNO_LEY20628", deduccion_especial_uno_ley20628)
+            oCommand.Parameters.AddWithValue("@DEDUCCION_ESPECIAL_DOS_LEY20628", deduccion_especial_dos_ley20628)
             ' A duplicate key raises a SqlException here, and whether to roll back the transaction
             ' is left to the caller.
             oCommand.ExecuteNonQuery()

@@ -1026,7 +1026,7 @@ Public Class ClassGanancias2021
             ' Takes PORCENTAJE from the bracket whose HASTA is at least 999999999 and keeps it as
             ' porcentaje_maximo_retenible. Read's result is not checked, so with no such row for
             ' the period, reading the column throws InvalidOperationException.
-            Using _cmd As New SqlClient.SqlCommand("SELECT PORCENTAJE FROM GANANCIAS_ESCALA90 WHERE PERIODO = @PERIODO AND HASTA >= @HASTA", _cnn)
+            Using _cmd As New SqlClient.SqlCommand("SELECT PORCENTAJE FROM SJ_GANANCIAS_ESCALA90 WHERE PERIODO = @PERIODO AND HASTA >= @HASTA", _cnn)
                 _cmd.Parameters.AddWithValue("@PERIODO", Format(anio, "0000") & "/" & Format(mes, "00"))
                 _cmd.Parameters.AddWithValue("@HASTA", 999999999)
                 Dim _reader As SqlClient.SqlDataReader = _cmd.ExecuteReader
@@ -1044,7 +1044,7 @@ Public Class ClassGanancias2021
                 ' A bracket matches an amount when EXCEDENTE < amount <= HASTA. Tax from a bracket
                 ' is MONTO + (amount - EXCEDENTE) × PORCENTAJE / 100. With EXCEDENTE 100000, MONTO
                 ' 5000 and PORCENTAJE 15, an amount of 150000 gives 5000 + 7500 = 12500.
-                Dim _select As String = "SELECT MONTO, PORCENTAJE, EXCEDENTE FROM GANANCIAS_ESCALA90 WHERE PERIODO = @PERIODO AND HASTA >= @IMPORTE AND EXCEDENTE < @IMPORTE"
+                Dim _select As String = "SELECT MONTO, PORCENTAJE, EXCEDENTE FROM SJ_GANANCIAS_ESCALA90 WHERE PERIODO = @PERIODO AND HASTA >= @IMPORTE AND EXCEDENTE < @IMPORTE"
                 Using _cmd As New SqlClient.SqlCommand(_select, _cnn)
                     _cmd.Parameters.AddWithValue("@PERIODO", Format(anio, "0000") & "/" & Format(mes, "00"))
                     _cmd.Parameters.AddWithValue("@IMPORTE", remuneracion_neta_sujeta_impuesto_despues_deduccion_especial_incrementada_L20628)
@@ -1060,7 +1060,7 @@ Public Class ClassGanancias2021
         If remuneracion_neta_sujeta_impuesto_despues_deduccion_especial_incrementada_L20628 > 0 Then
             Using _cnn As New SqlClient.SqlConnection(CADENA_CONEXION_SQLSERVER)
                 _cnn.Open()
-                Dim _select As String = "SELECT MONTO, PORCENTAJE, EXCEDENTE FROM GANANCIAS_ESCALA90 WHERE PERIODO = @PERIODO AND HASTA >= @IMPORTE AND EXCEDENTE < @IMPORTE"
+                Dim _select As String = "SELECT MONTO, PORCENTAJE, EXCEDENTE FROM SJ_GANANCIAS_ESCALA90 WHERE PERIODO = @PERIODO AND HASTA >= @IMPORTE AND EXCEDENTE < @IMPORTE"
                 Using _cmd As New SqlClient.SqlCommand(_select, _cnn)
                     _cmd.Parameters.AddWithValue("@PERIODO", Format(anio, "0000") & "/" & Format(mes, "00"))
                     ' This lookup uses the amount less horas_extras_dias_habiles_acumuladas, so

@@ -292,7 +292,7 @@ Partial Public Class frmListados_archivos_personal
                         ' per line. For example, LEGAJO 57 becomes "57" plus 10 spaces. Longer
                         ' values are truncated, and null fields become all spaces. Only the exact
                         ' text "MASCULINO" gives "1"; any other value, including empty, gives "2".
-                        fs.WriteLine(Strings.Left(Fila("LEGAJO").ToString & Space(12), 12) & Strings.Left(Fila("NOMBRE").ToString + Space(50), 50) & Strings.Left(Fila("NUMERO_DOCUMENTO").ToString + Space(11), 11) & IIf(Fila("SEXO").ToString = "MASCULINO", "1", "2").ToString & Strings.Left(Fila("CODIGO_AREA").ToString + Space(10), 10))
+                        fs.WriteLine(Strings.Left(Fila("LEGAJO").ToString & Space(12), 12) & Strings.Left(Fila("NOMBRE").ToString + Space(50), 50) & Strings.Left(Fila("NUMERO_DOCUMENTO").ToString + Space(11), 11) & IIf(Fila("DESCRIPCION_TIPO_SEXO").ToString = "MASCULINO", "1", "2").ToString & Strings.Left(Fila("CODIGO_AREA").ToString + Space(10), 10))
                     Next
                     fs.Close()
                     MessageBox.Show("Proceso concluído.", "ATENCION", MessageBoxButtons.OK)

@@ -53,7 +53,7 @@ Public Class frmMoimientosF1357F
 
             oXACT_CONNECTION.Open()
 
-            Using SQL As New SqlClient.SqlCommand("SELECT * FROM F1357 WHERE REGISTRO_CUIT = @REGISTRO_CUIT AND ANIO = @ANIO AND MES = @MES ORDER BY NOMBRE", oXACT_CONNECTION)
+            Using SQL As New SqlClient.SqlCommand("SELECT * FROM SJ_F1357 WHERE REGISTRO_CUIT = @REGISTRO_CUIT AND ANIO = @ANIO AND MES = @MES ORDER BY NOMBRE", oXACT_CONNECTION)
                 SQL.Parameters.AddWithValue("@REGISTRO_CUIT", REGISTRO_CUIT)
                 SQL.Parameters.AddWithValue("@ANIO", GetAnioPeriodo(txtPeriodo.Text))
                 SQL.Parameters.AddWithValue("@MES", GetMesPeriodo(txtPeriodo.Text))
@@ -422,7 +422,9 @@ Public Class frmMoimientosF1357F
                         oClassGanancias2021.RESULTADO_IMPUESTO_DETERMINADO,
                         oClassGanancias2021.RESULTADO_IMPUESTO_RETENIDO,
                         oClassGanancias2021.RESULTADO_IMPUESTO_PAGOS_CUENTA,
-                        oClassGanancias2021.RESULTADO_IMPUESTO_SALDO
+                        oClassGanancias2021.RESULTADO_IMPUESTO_SALDO,
+                        oClassGanancias2021.RESULTADO_REMUNERACION_SAC_1RACUOTA_EXENTO, oClassGanancias2021.RESULTADO_REMUNERACION_SAC_2DACUOTA_EXENTO, oClassGanancias2021.RESULTADO_REMUNERACION_BONOS_PRODUCTIVIDAD, oClassGanancias2021.RESULTADO_REMUNERACION_FALLO_CAJA, oClassGanancias2021.RESULTADO_REMUNERACION_EXENTO_L27549,
+                        oClassGanancias2021.RESULTADO_REMUNERACION_BONOS_PRODUCTIVIDAD_EXENTO, oClassGanancias2021.RESULTADO_REMUNERACION_FALLO_CAJA_EXENTO, oClassGanancias2021.RESULTADO_DEDUCCION_ESPECIAL_UNO_LEY20628, oClassGanancias2021.RESULTADO_DEDUCCION_ESPECIAL_DOS_LEY20628
                         )
             oXACT_TRANSACTION.Commit()
         End Using

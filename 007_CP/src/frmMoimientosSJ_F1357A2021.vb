@@ -132,13 +132,13 @@ Public Class frmMoimientosSJ_F1357A2021
                         ' A missing exit date, or one on or after 31 December, becomes
                         ' Date.MaxValue. That way only exits before the end of the year are
                         ' rejected below.
-                        If IsDBNull(dr("egreso")) Then
+                        If IsDBNull(dr("FECHA_EGRESO")) Then
                             Egreso = Date.MaxValue
                         Else
-                            If CDate(dr("egreso")) >= DateSerial(txtAnio.Text, 12, 31) Then
+                            If CDate(dr("FECHA_EGRESO")) >= DateSerial(txtAnio.Text, 12, 31) Then
                                 Egreso = Date.MaxValue
                             Else
-                                Egreso = dr("egreso")
+                                Egreso = dr("FECHA_EGRESO")
                             End If
                         End If
 
@@ -170,16 +170,16 @@ Public Class frmMoimientosSJ_F1357A2021
 
                             Dim fecha_egreso_ As Date
 
-                            If IsDBNull(dr("egreso")) Then
+                            If IsDBNull(dr("FECHA_EGRESO")) Then
                                 fecha_egreso_ = Date.MaxValue
                             Else
                                 ' Exit dates on or after 12 December become Date.MaxValue.
                                 ' Together with the check further down, only legajos that left
                                 ' before 12 December of the year are left out.
-                                If CDate(dr("egreso")) >= DateSerial(txtAnio.Text, 12, 12) Then
+                                If CDate(dr("FECHA_EGRESO")) >= DateSerial(txtAnio.Text, 12, 12) Then
                                     fecha_egreso_ = Date.MaxValue
                                 Else
-                                    fecha_egreso_ = dr("egreso")
+                                    fecha_egreso_ = dr("FECHA_EGRESO")
                                 End If
                             End If
                             ' Counts receipt concepts of TIPO_GANANCIAS 90 in the fiscal year, or
@@ -225,13 +225,13 @@ Public Class frmMoimientosSJ_F1357A2021
                             Dim legajo_ As Long = dr("LEGAJO")
 
                             Dim fecha_egreso_ As Date
-                            If IsDBNull(dr("egreso")) Then
+                            If IsDBNull(dr("FECHA_EGRESO")) Then
                                 fecha_egreso_ = Date.MaxValue
                             Else
-                                If CDate(dr("egreso")) >= DateSerial(txtAnio.Text, 12, 12) Then
+                                If CDate(dr("FECHA_EGRESO")) >= DateSerial(txtAnio.Text, 12, 12) Then
                                     fecha_egreso_ = Date.MaxValue
                                 Else
-                                    fecha_egreso_ = dr("egreso")
+                                    fecha_egreso_ = dr("FECHA_EGRESO")
                                 End If
                             End If
 
@@ -551,7 +551,9 @@ Public Class frmMoimientosSJ_F1357A2021
                              CLASE_GANANCIAS.RESULTADO_IMPUESTO_DETERMINADO,
                              CLASE_GANANCIAS.RESULTADO_IMPUESTO_RETENIDO,
                              CLASE_GANANCIAS.RESULTADO_IMPUESTO_PAGOS_CUENTA,
-                             CLASE_GANANCIAS.RESULTADO_IMPUESTO_SALDO)
+                             CLASE_GANANCIAS.RESULTADO_IMPUESTO_SALDO,
+                             CLASE_GANANCIAS.RESULTADO_REMUNERACION_SAC_1RACUOTA_EXENTO, CLASE_GANANCIAS.RESULTADO_REMUNERACION_SAC_2DACUOTA_EXENTO, CLASE_GANANCIAS.RESULTADO_REMUNERACION_BONOS_PRODUCTIVIDAD, CLASE_GANANCIAS.RESULTADO_REMUNERACION_FALLO_CAJA, CLASE_GANANCIAS.RESULTADO_REMUNERACION_EXENTO_L27549,
+                             CLASE_GANANCIAS.RESULTADO_REMUNERACION_BONOS_PRODUCTIVIDAD_EXENTO, CLASE_GANANCIAS.RESULTADO_REMUNERACION_FALLO_CAJA_EXENTO, CLASE_GANANCIAS.RESULTADO_DEDUCCION_ESPECIAL_UNO_LEY20628, CLASE_GANANCIAS.RESULTADO_DEDUCCION_ESPECIAL_DOS_LEY20628)
             ' If INSERT throws, Commit is never reached. Disposing the connection then rolls the
             ' open transaction back, so no partial row is kept.
             TRANSACCION.Commit()

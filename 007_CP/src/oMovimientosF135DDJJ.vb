@@ -68,7 +68,7 @@ Public Class oMovimientosF135DDJJ
 
         Dim dt As New DataTable
         Using da As New SqlClient.SqlDataAdapter(
-            "SELECT * FROM F1357 WHERE REGISTRO_CUIT = @REGISTRO_CUIT AND ANIO = @ANIO AND MES = @MES AND TIPO = @TIPO" _
+            "SELECT * FROM SJ_F1357 WHERE REGISTRO_CUIT = @REGISTRO_CUIT AND ANIO = @ANIO AND MES = @MES AND TIPO = @TIPO" _
             , GalteMex.CADENA_CONEXION_SQLSERVER)
             da.SelectCommand.Parameters.AddWithValue("@REGISTRO_CUIT", GalteMex.REGISTRO_CUIT)
             da.SelectCommand.Parameters.AddWithValue("@ANIO", PARAMETRO_ANIO)
@@ -104,7 +104,7 @@ Public Class oMovimientosF135DDJJ
 
         Dim dt As New DataTable
         Using da As New SqlClient.SqlDataAdapter(
-            "SELECT * FROM F1357 WHERE REGISTRO_CUIT = @REGISTRO_CUIT AND ANIO = @ANIO AND MES = @MES AND TIPO = @TIPO" _
+            "SELECT * FROM SJ_F1357 WHERE REGISTRO_CUIT = @REGISTRO_CUIT AND ANIO = @ANIO AND MES = @MES AND TIPO = @TIPO" _
             , GalteMex.CADENA_CONEXION_SQLSERVER)
             da.SelectCommand.Parameters.AddWithValue("@REGISTRO_CUIT", GalteMex.REGISTRO_CUIT)
             da.SelectCommand.Parameters.AddWithValue("@ANIO", PARAMETRO_ANIO)
@@ -152,7 +152,7 @@ Public Class oMovimientosF135DDJJ
 
         Dim dt As New DataTable
         Using da As New SqlClient.SqlDataAdapter(
-            "SELECT * FROM F1357 WHERE REGISTRO_CUIT = @REGISTRO_CUIT AND ANIO = @ANIO AND MES = @MES AND TIPO = @TIPO" _
+            "SELECT * FROM SJ_F1357 WHERE REGISTRO_CUIT = @REGISTRO_CUIT AND ANIO = @ANIO AND MES = @MES AND TIPO = @TIPO" _
             , GalteMex.CADENA_CONEXION_SQLSERVER)
             da.SelectCommand.Parameters.AddWithValue("@REGISTRO_CUIT", GalteMex.REGISTRO_CUIT)
             da.SelectCommand.Parameters.AddWithValue("@ANIO", PARAMETRO_ANIO)
@@ -203,7 +203,7 @@ Public Class oMovimientosF135DDJJ
 
         Dim dt As New DataTable
         Using da As New SqlClient.SqlDataAdapter(
-            "SELECT * FROM F1357 WHERE REGISTRO_CUIT = @REGISTRO_CUIT AND ANIO = @ANIO AND MES = @MES AND TIPO = @TIPO" _
+            "SELECT * FROM SJ_F1357 WHERE REGISTRO_CUIT = @REGISTRO_CUIT AND ANIO = @ANIO AND MES = @MES AND TIPO = @TIPO" _
             , GalteMex.CADENA_CONEXION_SQLSERVER)
             da.SelectCommand.Parameters.AddWithValue("@REGISTRO_CUIT", GalteMex.REGISTRO_CUIT)
             da.SelectCommand.Parameters.AddWithValue("@ANIO", PARAMETRO_ANIO)
@@ -239,7 +239,7 @@ Public Class oMovimientosF135DDJJ
 
         Dim dt As New DataTable
         Using da As New SqlClient.SqlDataAdapter(
-            "SELECT * FROM F1357 WHERE REGISTRO_CUIT = @REGISTRO_CUIT AND ANIO = @ANIO AND MES = @MES AND TIPO = @TIPO" _
+            "SELECT * FROM SJ_F1357 WHERE REGISTRO_CUIT = @REGISTRO_CUIT AND ANIO = @ANIO AND MES = @MES AND TIPO = @TIPO" _
             , GalteMex.CADENA_CONEXION_SQLSERVER)
             da.SelectCommand.Parameters.AddWithValue("@REGISTRO_CUIT", GalteMex.REGISTRO_CUIT)
             da.SelectCommand.Parameters.AddWithValue("@ANIO", PARAMETRO_ANIO)
