@@ -287,7 +287,7 @@ Partial Class frmMoimientosF1357F
         'txtPeriodo
         '
         Me.txtPeriodo.Location = New System.Drawing.Point(95, 75)
-        Me.txtPeriodo.Mask = "0000/00"
+        Me.txtPeriodo.Mask = "00/0000"
         Me.txtPeriodo.Name = "txtPeriodo"
         Me.txtPeriodo.Size = New System.Drawing.Size(70, 20)
         Me.txtPeriodo.TabIndex = 13

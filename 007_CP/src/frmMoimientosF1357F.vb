@@ -324,7 +324,7 @@ Public Class frmMoimientosF1357F
     ''' </summary>
     Public Sub Calcular(ByVal legajo As Long, ByVal anio As Short, ByVal mes As Short, ByVal tipo As mSJ_TIPOS.TiposLiquidacionGananciasENUM)
         Dim DataRow_LEGAJO As DataRow
-        Using oDataAdapter_LEGAJO As New SqlClient.SqlDataAdapter("SELECT * FROM LEGAJOS WHERE REGISTRO_CUIT = @REGISTRO_CUIT AND LEGAJO = @LEGAJO", CADENA_CONEXION_SQLSERVER)
+        Using oDataAdapter_LEGAJO As New SqlClient.SqlDataAdapter("SELECT * FROM SJ_TABLA_LEGAJOS WHERE REGISTRO_CUIT = @REGISTRO_CUIT AND LEGAJO = @LEGAJO", CADENA_CONEXION_SQLSERVER)
             oDataAdapter_LEGAJO.SelectCommand.Parameters.AddWithValue("@REGISTRO_CUIT", REGISTRO_CUIT)
             oDataAdapter_LEGAJO.SelectCommand.Parameters.AddWithValue("@LEGAJO", legajo)
             Dim DataTable_LEGAJOS As New DataTable
