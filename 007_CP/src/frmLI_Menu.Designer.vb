@@ -59,6 +59,7 @@ Partial Class frmLI_Menu
         Me.ListadosResultadosBrutosToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.ToolStripSeparator9 = New System.Windows.Forms.ToolStripSeparator()
         Me.ListadosDDJJIVAF2002ToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
+        Me.ListadosDDJJCITIToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.ListadosRetencionesPracticadasIVAToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.ListadosDDJJIngresosBrutosToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.ListadosDDJJAgentesIngresosBrutosToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
@@ -219,7 +220,7 @@ Partial Class frmLI_Menu
         '
         'ListadosToolStripMenuItem
         '
-        Me.ListadosToolStripMenuItem.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.ListadosLibroIVAComprasToolStripMenuItem, Me.ListadosLibroIVAVentasToolStripMenuItem, Me.ToolStripSeparator7, Me.ListadosFacturasCompraToolStripMenuItem, Me.ListadosFacturasCompraPorConceptoToolStripMenuItem, Me.ListadosFacturasVentaToolStripMenuItem, Me.ListadosFacturasVentaPorConceptoToolStripMenuItem, Me.ToolStripSeparator8, Me.ListadosPersonasToolStripMenuItem, Me.ListadosConceptosVentaToolStripMenuItem, Me.ListadosResultadosBrutosToolStripMenuItem, Me.ToolStripSeparator9, Me.ListadosDDJJIVAF2002ToolStripMenuItem, Me.ListadosRetencionesPracticadasIVAToolStripMenuItem, Me.ListadosDDJJIngresosBrutosToolStripMenuItem, Me.ListadosDDJJAgentesIngresosBrutosToolStripMenuItem, Me.ListadosDDJJSIFEREToolStripMenuItem, Me.ToolStripSeparator10, Me.ListadosNumeracionHojasComprasToolStripMenuItem, Me.ListadosNumeracionHojasVentasToolStripMenuItem, Me.ListadosNumeracionHojasLisasToolStripMenuItem})
+        Me.ListadosToolStripMenuItem.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.ListadosLibroIVAComprasToolStripMenuItem, Me.ListadosLibroIVAVentasToolStripMenuItem, Me.ToolStripSeparator7, Me.ListadosFacturasCompraToolStripMenuItem, Me.ListadosFacturasCompraPorConceptoToolStripMenuItem, Me.ListadosFacturasVentaToolStripMenuItem, Me.ListadosFacturasVentaPorConceptoToolStripMenuItem, Me.ToolStripSeparator8, Me.ListadosPersonasToolStripMenuItem, Me.ListadosConceptosVentaToolStripMenuItem, Me.ListadosResultadosBrutosToolStripMenuItem, Me.ToolStripSeparator9, Me.ListadosDDJJIVAF2002ToolStripMenuItem, Me.ListadosDDJJCITIToolStripMenuItem, Me.ListadosRetencionesPracticadasIVAToolStripMenuItem, Me.ListadosDDJJIngresosBrutosToolStripMenuItem, Me.ListadosDDJJAgentesIngresosBrutosToolStripMenuItem, Me.ListadosDDJJSIFEREToolStripMenuItem, Me.ToolStripSeparator10, Me.ListadosNumeracionHojasComprasToolStripMenuItem, Me.ListadosNumeracionHojasVentasToolStripMenuItem, Me.ListadosNumeracionHojasLisasToolStripMenuItem})
         Me.ListadosToolStripMenuItem.Name = "ListadosToolStripMenuItem"
         Me.ListadosToolStripMenuItem.Text = "&Listados"
         '
@@ -284,6 +285,11 @@ Partial Class frmLI_Menu
         '
         Me.ListadosDDJJIVAF2002ToolStripMenuItem.Name = "ListadosDDJJIVAF2002ToolStripMenuItem"
         Me.ListadosDDJJIVAF2002ToolStripMenuItem.Text = "DDJJ - IVA F2002"
+        '
+        'ListadosDDJJCITIToolStripMenuItem
+        '
+        Me.ListadosDDJJCITIToolStripMenuItem.Name = "ListadosDDJJCITIToolStripMenuItem"
+        Me.ListadosDDJJCITIToolStripMenuItem.Text = "DDJJ - CITI compras y ventas (RG 3685)"
         '
         'ListadosRetencionesPracticadasIVAToolStripMenuItem
         '
@@ -482,6 +488,7 @@ Partial Class frmLI_Menu
     Friend WithEvents ListadosResultadosBrutosToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents ToolStripSeparator9 As System.Windows.Forms.ToolStripSeparator
     Friend WithEvents ListadosDDJJIVAF2002ToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ListadosDDJJCITIToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents ListadosRetencionesPracticadasIVAToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents ListadosDDJJIngresosBrutosToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents ListadosDDJJAgentesIngresosBrutosToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem

@@ -366,6 +366,20 @@ Public Class frmLI_Menu
         End With
     End Sub
 
+    Private Sub ListadosDDJJCITIToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles ListadosDDJJCITIToolStripMenuItem.Click
+        ' The form writes the sales and the purchase files: both catalogue keys are checked.
+        If oSeguridad.INGRESO(USUARIO, "LIQUIDACION IVA", "LISTADOS", "DDJJ - CITI VENTAS") = False OrElse
+           oSeguridad.INGRESO(USUARIO, "LIQUIDACION IVA", "LISTADOS", "DDJJ - CITI COMPRAS") = False Then
+            Exit Sub
+        End If
+
+        With frmListados_DDJJ_RG3685_regimen_informativo_compras_y_ventas
+            .MdiParent = Me
+            .Show()
+            .Focus()
+        End With
+    End Sub
+
     Private Sub ListadosRetencionesPracticadasIVAToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles ListadosRetencionesPracticadasIVAToolStripMenuItem.Click
         With frmListados_retenciones_practicadas_iva
             .MdiParent = Me

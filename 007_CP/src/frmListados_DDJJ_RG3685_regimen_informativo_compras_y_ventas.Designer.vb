@@ -28,16 +28,22 @@ Partial Class frmListados_DDJJ_RG3685_regimen_informativo_compras_y_ventas
         Me.cmdCarpeta = New System.Windows.Forms.Button()
         Me.StatusStrip1 = New System.Windows.Forms.StatusStrip()
         Me.ProcesoToolStripStatusLabel3 = New System.Windows.Forms.ToolStripStatusLabel()
+        Me.PBToolStripProgressBar = New System.Windows.Forms.ToolStripProgressBar()
         Me.SuspendLayout()
         '
         'StatusStrip1
         '
-        Me.StatusStrip1.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.ProcesoToolStripStatusLabel3})
+        Me.StatusStrip1.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.ProcesoToolStripStatusLabel3, Me.PBToolStripProgressBar})
         Me.StatusStrip1.Name = "StatusStrip1"
         '
         'ProcesoToolStripStatusLabel3
         '
         Me.ProcesoToolStripStatusLabel3.Name = "ProcesoToolStripStatusLabel3"
+        '
+        'PBToolStripProgressBar
+        '
+        Me.PBToolStripProgressBar.Name = "PBToolStripProgressBar"
+        Me.PBToolStripProgressBar.Size = New System.Drawing.Size(150, 16)
         '
         'Label1
         '
@@ -132,5 +138,6 @@ Partial Class frmListados_DDJJ_RG3685_regimen_informativo_compras_y_ventas
     Friend WithEvents cmdCarpeta As System.Windows.Forms.Button
     Friend WithEvents StatusStrip1 As System.Windows.Forms.StatusStrip
     Friend WithEvents ProcesoToolStripStatusLabel3 As System.Windows.Forms.ToolStripStatusLabel
+    Friend WithEvents PBToolStripProgressBar As System.Windows.Forms.ToolStripProgressBar
 
 End Class

@@ -1,6 +1,7 @@
 ''' <summary>
 ''' Writes the four RG 3685 information-regime files (sales and purchase vouchers and VAT rates) of a
-''' period into a folder through oListadosDDJJRG3685, which reports each step in ProcesoToolStripStatusLabel3.
+''' period into a folder through oListadosDDJJRG3685, which reports each step in ProcesoToolStripStatusLabel3
+''' and the records done in PBToolStripProgressBar.
 ''' </summary>
 Public Class frmListados_DDJJ_RG3685_regimen_informativo_compras_y_ventas
 
@@ -28,6 +29,7 @@ Public Class frmListados_DDJJ_RG3685_regimen_informativo_compras_y_ventas
             Exit Sub
         End If
         Me.Cursor = Cursors.WaitCursor
+        oListadosDDJJRG3685.PB = PBToolStripProgressBar
         oListadosDDJJRG3685.GRABAR_ARCHIVOS_TXT(txtPeriodo.Text, txtCarpeta.Text)
         Me.Cursor = Cursors.Default
         MessageBox.Show("Proceso concluído.", "ATENCION", MessageBoxButtons.OK, MessageBoxIcon.Information)

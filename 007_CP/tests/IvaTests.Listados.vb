@@ -1,0 +1,41 @@
+Imports System.IO
+Imports GalteMex
+
+''' <summary>
+''' The VAT module's listings and returns (frmLI_Menu ▸ Listados) as a user runs them, each on two items.
+''' </summary>
+Partial Public Class IvaTests
+
+    <Fact>
+    Public Sub CitiRG3685EscribeLosCuatroArchivosDelPeriodoActivo()
+        IniciarPrograma()
+        AltaCuit()
+        NuevoPeriodo("11/2026")
+        Compra(101, 1000D)
+        Compra(102, 500D)
+        Venta(1, 2000D)
+        Venta(2, 300D)
+        Dim carpeta As String = oConfiguracionPATHs.PATH_ACTUAL
+        EnMenuLI("ListadosDDJJCITIToolStripMenuItem",
+                 Sub(f)
+                     Poner(f, "txtCarpeta", carpeta)
+                     Pulsar(f, "cmdGenerar")
+                 End Sub)
+        Assert.Equal({"Proceso concluído."}, Mensajes)
+        Dim leer = Function(nombre As String) File.ReadAllLines(Path.Combine(carpeta, nombre))
+        ' Vouchers: date, type 001, point of sale, number, ..., name and total; one 21% rate each.
+        Dim ventas() As String = leer("REGINFO_CV_VENTAS_CBT.TXT")
+        Assert.Equal(2, ventas.Length)
+        Assert.StartsWith("2026112000100001" & "00000000000000000002", ventas(1))
+        Assert.Contains("GOMEZ, JUAN CARLOS            000000000036300", ventas(1))
+        Assert.Equal({"00100001000000000000000000010000000002000000005000000000042000",
+                      "00100001000000000000000000020000000000300000005000000000006300"}, leer("REGINFO_CV_VENTAS_ALICUOTAS.TXT"))
+        Dim compras() As String = leer("REGINFO_CV_COMPRAS_CBT.TXT")
+        Assert.Equal(2, compras.Length)
+        Assert.StartsWith("2026111000100001" & "00000000000000000101", compras(0))
+        Assert.Contains("GOMEZ, JUAN CARLOS            000000000121000", compras(0))
+        Assert.Equal({"001000010000000000000000010180000000000201234567860000000001000000005000000000021000",
+                      "001000010000000000000000010280000000000201234567860000000000500000005000000000010500"}, leer("REGINFO_CV_COMPRAS_ALICUOTAS.TXT"))
+    End Sub
+
+End Class
