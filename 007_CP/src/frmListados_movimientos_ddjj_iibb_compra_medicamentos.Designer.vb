@@ -299,6 +299,7 @@ Partial Class frmListados_movimientos_ddjj_iibb_compra_medicamentos
         '
         'dgcPuntoVenta
         '
+        Me.dgcPuntoVenta.DataPropertyName = "NUMERO1"
         Me.dgcPuntoVenta.HeaderText = "PUNTO VENTA"
         Me.dgcPuntoVenta.Name = "dgcPuntoVenta"
         Me.dgcPuntoVenta.ReadOnly = True

@@ -17,7 +17,6 @@ Public Class frmListados_movimientos_ddjj_iibb_compra_medicamentos
         ' Off so that only the designer columns show, not every column the query returns.
         dg.AutoGenerateColumns = False
         bsRegistros.DataSource = dtRegistros
-        dg.DataSource = bsRegistros
     End Sub
 
     Private Sub frmListados_movimientos_ddjj_iibb_percepciones_sufridas_Load(sender As Object, e As EventArgs) Handles MyBase.Load
@@ -38,6 +37,7 @@ Public Class frmListados_movimientos_ddjj_iibb_compra_medicamentos
                 da.SelectCommand.Parameters.AddWithValue("@ANIO", PARAMETRO_ANIO)
                 da.SelectCommand.Parameters.AddWithValue("@MES", PARAMETRO_MES)
                 da.Fill(dtRegistros)
+                dg.DataSource = bsRegistros
 
                 'CALCULO TOTALES
                 Dim importe_total As Decimal = 0

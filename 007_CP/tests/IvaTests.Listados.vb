@@ -1,4 +1,5 @@
 Imports System.IO
+Imports System.Reflection
 Imports GalteMex
 
 ''' <summary>
@@ -36,6 +37,42 @@ Partial Public Class IvaTests
         Assert.Contains("GOMEZ, JUAN CARLOS            000000000121000", compras(0))
         Assert.Equal({"001000010000000000000000010180000000000201234567860000000001000000005000000000021000",
                       "001000010000000000000000010280000000000201234567860000000000500000005000000000010500"}, leer("REGINFO_CV_COMPRAS_ALICUOTAS.TXT"))
+    End Sub
+
+    <Fact>
+    Public Sub AgentesIIBBCompraDeMedicamentosMuestraYExportaLasFacturas()
+        IniciarPrograma()
+        AltaCuit()
+        NuevoPeriodo("11/2026")
+        Compra(101, 1000D)
+        Compra(102, 500D)
+        Dim filas As New List(Of String)
+        EnMenuLI("ListadosDDJJAgentesIngresosBrutosToolStripMenuItem",
+                 Sub(f)
+                     Dim tv As TreeView = Buscar(Of TreeView)(f, "tv")
+                     Dim nodo As TreeNode = tv.Nodes.Find("NodoInformacionCompraMedicamentos", True).Single
+                     f.GetType.GetMethod("tv_NodeMouseDoubleClick", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(f, {tv, New TreeNodeMouseClickEventArgs(nodo, MouseButtons.Left, 2, 0, 0)})
+                 End Sub,
+                 Sub(m)
+                     For Each r As DataGridViewRow In Buscar(Of DataGridView)(m, "dg").Rows
+                         filas.Add(String.Join("|", r.Cells.Cast(Of DataGridViewCell).Skip(1).Select(Function(c) c.FormattedValue)))
+                     Next
+                     PulsarMenu(m, "ExportarComprasToolStripButton1")
+                     m.Close()
+                 End Sub,
+                 Sub(d) ElegirCarpeta(d, oConfiguracionPATHs.PATH_ACTUAL))
+        Assert.Equal({"20123456786|GOMEZ, JUAN CARLOS|1|00000101|FACTURA A|10/11/2026|1.210,00|1.000,00",
+                      "20123456786|GOMEZ, JUAN CARLOS|1|00000102|FACTURA A|10/11/2026|605,00|500,00"}, filas)
+        Assert.Equal({"20-12345678-6@GOMEZ JUAN CARLOS@000100000101@FA_A@10/11/2026@1210.00@1000.00",
+                      "20-12345678-6@GOMEZ JUAN CARLOS@000100000102@FA_A@10/11/2026@605.00@500.00"},
+                     File.ReadAllLines(Path.Combine(oConfiguracionPATHs.PATH_ACTUAL, "REGIMEN_INFORMACION_COMPRA_MEDICAMENTOS_2026_11.txt")))
+    End Sub
+
+    ''' <summary>Mono's folder dialog form keeps its FolderBrowserDialog as "owner": the folder chosen is carpeta.</summary>
+    Public Shared Sub ElegirCarpeta(dialogo As Form, carpeta As String)
+        Dim d As Object = GetType(CommonDialog).Assembly.GetType("System.Windows.Forms.CommonDialog+DialogForm").GetField("owner", BindingFlags.Instance Or BindingFlags.NonPublic).GetValue(dialogo)
+        CType(d, FolderBrowserDialog).SelectedPath = carpeta
+        dialogo.DialogResult = DialogResult.OK
     End Sub
 
 End Class
