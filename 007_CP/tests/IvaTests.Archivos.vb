@@ -1,0 +1,84 @@
+Imports System.Data.SqlClient
+Imports GalteMex
+
+''' <summary>
+''' The VAT module's master files and withholdings (frmLI_Menu ▸ Archivos, Movimientos) as a user runs them, each on two items.
+''' </summary>
+Partial Public Class IvaTests
+
+    ''' <summary>The grid's rows as the user sees them: the first visible cells' text joined by "|".</summary>
+    Public Shared Function Grilla(f As Form, columnas As Integer, Optional nombre As String = "dg") As List(Of String)
+        Return Buscar(Of DataGridView)(f, nombre).Rows.Cast(Of DataGridViewRow).Where(Function(r) Not r.IsNewRow).
+            Select(Function(r) String.Join("|", r.Cells.Cast(Of DataGridViewCell).Where(Function(c) c.Visible).OrderBy(Function(c) c.OwningColumn.DisplayIndex).Take(columnas).Select(Function(c) c.FormattedValue))).ToList
+    End Function
+
+    ''' <summary>The text of the form's named status-bar label.</summary>
+    Public Shared Function Etiqueta(f As Form, nombre As String) As String
+        Return f.Controls.OfType(Of StatusStrip).SelectMany(Function(s) s.Items.Cast(Of ToolStripItem)).First(Function(i) i.Name = nombre).Text
+    End Function
+
+    Private Shared Sub Transaccion(accion As Action(Of SqlTransaction))
+        Using cn As New SqlConnection(CADENA_CONEXION_SQLSERVER)
+            cn.Open()
+            Dim tr As SqlTransaction = cn.BeginTransaction
+            accion(tr)
+            tr.Commit()
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub RetencionesSufridasDeIVASeGrabanYSeListanEnElPeriodo()
+        IniciarPrograma()
+        AltaCuit()
+        NuevoPeriodo("11/2026")
+        Transaccion(Sub(tr) oLI_RETENCIONES_SUFRIDAS_IVA.INSERT(tr, 2026, 11, #11/5/2026#, "30500010912", 499, "123", 150.5D))
+        Dim filas As List(Of String) = Nothing, total As String = Nothing
+        EnMenuLI("MovimientosRetencionesSufridasIVAToolStripMenuItem",
+                 Sub(f)
+                     PulsarMenu(f, "NuevoToolStripButton1")
+                     filas = Grilla(f, 6)
+                     total = Etiqueta(f, "TotalToolStripStatusLabel2")
+                 End Sub,
+                 Sub(g)
+                     Poner(g, "txtFecha", "06/11/2026")
+                     Poner(g, "txtNumero_documento", "20123456786")
+                     Poner(g, "txtCodigo_regimen", "499")
+                     Poner(g, "txtNumero_certificado", "124")
+                     Poner(g, "txtImporte", "20,00")
+                     Pulsar(g, "cmdGrabar")
+                 End Sub)
+        Assert.Equal({"El registro ha sido grabado."}, Mensajes)
+        Assert.Equal({"11/2026|5/11/2026|30500010912|00000499|123|150,50", "11/2026|6/11/2026|20123456786|00000499|124|20,00"}, filas)
+        Assert.Equal("TOTAL: $ 170,50", total)
+    End Sub
+
+    <Fact>
+    Public Sub RetencionesPracticadasDeIIBBSeGrabanYSeListanEnElPeriodo()
+        IniciarPrograma()
+        AltaCuit()
+        NuevoPeriodo("11/2026")
+        Transaccion(Sub(tr) oLI_RETENCIONES_PRACTICADAS_IIBB.INSERT(tr, 2026, 11, #11/5/2026#, "GOMEZ, JUAN CARLOS", "20123456786", "CALLE 2", "1", 1000D, 3D))
+        Dim filas As List(Of String) = Nothing, total As String = Nothing
+        EnMenuLI("MovimientosRetencionesPracticadasIIBBToolStripMenuItem",
+                 Sub(f)
+                     PulsarMenu(f, "NuevoToolStripButton1")
+                     filas = Grilla(f, 9)
+                     total = Etiqueta(f, "TotalToolStripStatusLabel2")
+                 End Sub,
+                 Sub(g)
+                     Poner(g, "txtFecha", "06/11/2026")
+                     Poner(g, "txtNumero_documento", "30500010912")
+                     Poner(g, "txtNombre", "PROVEEDOR SA")
+                     Poner(g, "txtDomicilio", "CALLE 3")
+                     Poner(g, "txtNumero_constancia", "2")
+                     Poner(g, "txtImporte_neto", "500,00")
+                     Poner(g, "txtPorcentaje", "2,50")
+                     Pulsar(g, "cmdAceptar")
+                 End Sub)
+        Assert.Equal({"El registro ha sido grabado."}, Mensajes)
+        Assert.Equal({"11/2026|5/11/2026|GOMEZ, JUAN CARLOS|20123456786|CALLE 2|1|1000,0000|3,00|30,00",
+                      "11/2026|6/11/2026|PROVEEDOR SA|30500010912|CALLE 3|2|500,0000|2,50|12,50"}, filas)
+        Assert.Equal("TOTAL: $ 42,50", total)
+    End Sub
+
+End Class
