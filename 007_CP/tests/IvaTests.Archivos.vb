@@ -81,4 +81,65 @@ Partial Public Class IvaTests
         Assert.Equal("TOTAL: $ 42,50", total)
     End Sub
 
+    <Fact>
+    Public Sub PersonasSeAgreganYSeListan()
+        IniciarPrograma()
+        AltaCuit()
+        Transaccion(Sub(tr) oLI_TABLA_PERSONAS.INSERT(tr, "GOMEZ, JUAN CARLOS", mLI_TIPOS.LI_TiposCondicionIVAENUM.ResponsableInscripto, mLI_TIPOS.LI_TiposCondicionIIBBENUM.Inscripto, mLI_TIPOS.LI_TiposDocumentoENUM.CUIT, "20123456786", "", "", "", "", "", "", "", 904, ""))
+        Dim filas As List(Of String) = Nothing, registros As String = Nothing
+        EnMenuLI("ArchivosContribuyentesToolStripMenuItem",
+                 Sub(f)
+                     PulsarMenu(f, "NuevoToolStripButton")
+                     filas = Grilla(f, 7)
+                     registros = Etiqueta(f, "RegistrosToolStripStatusLabel")
+                 End Sub,
+                 Sub(g)
+                     Poner(g, "txtNombre", "ALFA SA")
+                     Elegir(g, "txtCondicion_iva", mLI_TIPOS.LI_TiposCondicionIVAENUM.ResponsableInscripto)
+                     Elegir(g, "txtTipo_documento", mLI_TIPOS.LI_TiposDocumentoENUM.CUIT)
+                     Poner(g, "txtNumero_documento", "30500010912")
+                     Elegir(g, "txtTipo_condicion_iibb", mLI_TIPOS.LI_TiposCondicionIIBBENUM.Inscripto)
+                     Elegir(g, "txtCodigo_provincia", 904)
+                     Poner(g, "txtCalle", "SAN MARTIN")
+                     Pulsar(g, "cmdGrabar")
+                 End Sub)
+        Assert.Equal({"El registro ha sido grabado."}, Mensajes)
+        Assert.Equal({"2|ALFA SA|CUIT|30500010912|RESPONSABLE INSCRIPTO||SAN MARTIN", "1|GOMEZ, JUAN CARLOS|CUIT|20123456786|RESPONSABLE INSCRIPTO||"}, filas)
+        Assert.Equal("REGISTROS: 2", registros)
+    End Sub
+
+    <Fact>
+    Public Sub ConceptosYJurisdiccionesSeAgreganYSeListan()
+        IniciarPrograma()
+        AltaCuit()
+        Dim filas As List(Of String) = Nothing
+        EnMenuLI("ArchivosConceptosToolStripMenuItem",
+                 Sub(f)
+                     PulsarMenu(f, "NuevoToolStripButton")
+                     filas = Grilla(f, 3)
+                 End Sub,
+                 Sub(g)
+                     Poner(g, "txtCodigo", "20")
+                     Poner(g, "txtDescripcion", "SERVICIOS")
+                     Elegir(g, "txtTipo_porcentaje_iva", mLI_TIPOS.LI_TiposPorcentajeIVAENUM.P1050)
+                     Elegir(g, "txtRegistro_actividad", 1)
+                     Pulsar(g, "cmdGrabar")
+                 End Sub)
+        Dim jurisdicciones As List(Of String) = Nothing
+        Transaccion(Sub(tr) oLI_TABLA_JURISDICCIONES_CM.INSERT(tr, 901, mLI_TIPOS.LI_TiposJurisdiccionCMENUM.CoeficienteUnificado))
+        EnMenuLI("ArchivosJurisdiccionesToolStripMenuItem",
+                 Sub(f)
+                     PulsarMenu(f, "NuevoToolStripButton")
+                     jurisdicciones = Grilla(f, 3)
+                 End Sub,
+                 Sub(g)
+                     Poner(g, "txtCodigo", "904")
+                     Elegir(g, "txtTipo", mLI_TIPOS.LI_TiposJurisdiccionCMENUM.Otros)
+                     Pulsar(g, "cmdGrabar")
+                 End Sub)
+        Assert.Equal({"El registro ha sido grabado."}, Mensajes)
+        Assert.Equal({"10|CONCEPTO UNICO|21%", "20|SERVICIOS|10.5%"}, filas)
+        Assert.Equal({"901|CAPITAL FEDERAL|COEFICIENTE UNIFICADO", "904|CÓRDOBA|INICIO ACTIVIDAD U OTROS"}, jurisdicciones)
+    End Sub
+
 End Class
