@@ -142,4 +142,32 @@ Partial Public Class IvaTests
         Assert.Equal({"901|CAPITAL FEDERAL|COEFICIENTE UNIFICADO", "904|CÓRDOBA|INICIO ACTIVIDAD U OTROS"}, jurisdicciones)
     End Sub
 
+    <Fact>
+    Public Sub ParametrosPuntosDeVentaSeAgreganYSeListan()
+        IniciarPrograma()
+        AltaCuit()
+        Transaccion(Sub(tr) oLI_TABLA_PUNTOS_VENTA.INSERT(tr, 1, 904, "10", "", Nothing, 0, 0))
+        Dim filas As List(Of String) = Nothing
+        EnMenuLI("ArchivosParametrosToolStripMenuItem",
+                 Sub(f)
+                     AbrirNodo(f, "NodoPuntosVenta")
+                 End Sub,
+                 Sub(p)
+                     Pulsar(p, "cmdNuevo")
+                     filas = Grilla(p, 9)
+                     ' Mono leaves a form disabled after a modal dialog it opened hides.
+                     p.Enabled = True
+                     p.Close()
+                 End Sub,
+                 Sub(g)
+                     Poner(g, "txtNumero", "2")
+                     Elegir(g, "txtCodigo_jurisdiccion", 901)
+                     Poner(g, "txtPorcentaje_percepcion_iibb", "3,00")
+                     Poner(g, "txtPorcentaje_percepcion_iva_2100", "1,50")
+                     Pulsar(g, "cmdGrabar")
+                 End Sub)
+        ' Company, number, jurisdiction, sale concept, CAI, its expiry, ..., IIBB and VAT perception percentages.
+        Assert.Equal({"1|1|904|10||||0|0", "1|2|901|||||3|1,5"}, filas)
+    End Sub
+
 End Class

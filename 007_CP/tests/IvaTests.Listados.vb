@@ -48,11 +48,7 @@ Partial Public Class IvaTests
         Compra(102, 500D)
         Dim filas As New List(Of String)
         EnMenuLI("ListadosDDJJAgentesIngresosBrutosToolStripMenuItem",
-                 Sub(f)
-                     Dim tv As TreeView = Buscar(Of TreeView)(f, "tv")
-                     Dim nodo As TreeNode = tv.Nodes.Find("NodoInformacionCompraMedicamentos", True).Single
-                     f.GetType.GetMethod("tv_NodeMouseDoubleClick", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(f, {tv, New TreeNodeMouseClickEventArgs(nodo, MouseButtons.Left, 2, 0, 0)})
-                 End Sub,
+                 Sub(f) AbrirNodo(f, "NodoInformacionCompraMedicamentos"),
                  Sub(m)
                      For Each r As DataGridViewRow In Buscar(Of DataGridView)(m, "dg").Rows
                          filas.Add(String.Join("|", r.Cells.Cast(Of DataGridViewCell).Skip(1).Select(Function(c) c.FormattedValue)))
@@ -66,6 +62,12 @@ Partial Public Class IvaTests
         Assert.Equal({"20-12345678-6@GOMEZ JUAN CARLOS@000100000101@FA_A@10/11/2026@1210.00@1000.00",
                       "20-12345678-6@GOMEZ JUAN CARLOS@000100000102@FA_A@10/11/2026@605.00@500.00"},
                      File.ReadAllLines(Path.Combine(oConfiguracionPATHs.PATH_ACTUAL, "REGIMEN_INFORMACION_COMPRA_MEDICAMENTOS_2026_11.txt")))
+    End Sub
+
+    ''' <summary>A double click on the named node of the form's tree "tv", as a user opens a listing.</summary>
+    Public Shared Sub AbrirNodo(f As Form, nodo As String)
+        Dim tv As TreeView = Buscar(Of TreeView)(f, "tv")
+        f.GetType.GetMethod("tv_NodeMouseDoubleClick", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(f, {tv, New TreeNodeMouseClickEventArgs(tv.Nodes.Find(nodo, True).Single, MouseButtons.Left, 2, 0, 0)})
     End Sub
 
     ''' <summary>Mono's folder dialog form keeps its FolderBrowserDialog as "owner": the folder chosen is carpeta.</summary>
