@@ -170,4 +170,21 @@ Partial Public Class IvaTests
         Assert.Equal({"1|1|904|10||||0|0", "1|2|901|||||3|1,5"}, filas)
     End Sub
 
+    <Fact>
+    Public Sub ImputacionesContablesDeVentasSeGrabanYVuelven()
+        IniciarPrograma()
+        AltaCuit()
+        EnMenuLI("ArchivosImputacionesContablesToolStripMenuItem",
+                 Sub(f)
+                     Dim dg As DataGridView = Buscar(Of DataGridView)(f, "dgVentas")
+                     dg.Rows(0).Cells("dgcCodigo_cuenta_ventas").Value = "4101"
+                     dg.Rows(1).Cells("dgcCodigo_cuenta_ventas").Value = "2105"
+                     PulsarMenu(f, "GrabarVentasToolStripButton1")
+                 End Sub)
+        Assert.Equal({"Los cambios han sido grabados."}, Mensajes)
+        Dim filas As List(Of String) = Nothing
+        EnMenuLI("ArchivosImputacionesContablesToolStripMenuItem", Sub(f) filas = Grilla(f, 2, "dgVentas"))
+        Assert.Equal({"CLIENTES|4101", "VENTAS|2105", "DEBITO FISCAL IVA|"}, filas.Take(3))
+    End Sub
+
 End Class
