@@ -64,6 +64,44 @@ Partial Public Class IvaTests
                      File.ReadAllLines(Path.Combine(oConfiguracionPATHs.PATH_ACTUAL, "REGIMEN_INFORMACION_COMPRA_MEDICAMENTOS_2026_11.txt")))
     End Sub
 
+    <Fact>
+    Public Sub ListadoDeFacturasDeCompraEnPantalla()
+        IniciarPrograma()
+        AltaCuit()
+        NuevoPeriodo("11/2026")
+        Compra(101, 1000D)
+        Compra(102, 500D)
+        Dim filas As List(Of String) = Nothing, total As String = Nothing
+        EnMenuLI("ListadosFacturasCompraToolStripMenuItem",
+                 Sub(f) PulsarMenu(f, "PantallaToolStripButton"),
+                 Sub(p)
+                     filas = Grilla(p, 6)
+                     total = Buscar(Of Control)(p, "txtImporte_total").Text
+                     p.Close()
+                 End Sub)
+        Assert.Equal({"10/11/2026|FACTURA A|10/11/2026|00001|00000101|GOMEZ, JUAN CARLOS", "10/11/2026|FACTURA A|10/11/2026|00001|00000102|GOMEZ, JUAN CARLOS"}, filas)
+        Assert.Equal("1.815,00", total)
+    End Sub
+
+    <Fact>
+    Public Sub ListadoDeFacturasDeVentaEnPantalla()
+        IniciarPrograma()
+        AltaCuit()
+        NuevoPeriodo("11/2026")
+        Venta(1, 2000D)
+        Venta(2, 300D)
+        Dim filas As List(Of String) = Nothing, total As String = Nothing
+        EnMenuLI("ListadosFacturasVentaToolStripMenuItem",
+                 Sub(f) PulsarMenu(f, "PantallaToolStripButton"),
+                 Sub(p)
+                     filas = Grilla(p, 6)
+                     total = Buscar(Of Control)(p, "txtImporte_total").Text
+                     p.Close()
+                 End Sub)
+        Assert.Equal({"False|20/11/2026|FA A|A|00001|00000001", "False|20/11/2026|FA A|A|00001|00000002"}, filas)
+        Assert.Equal("2.783,00", total)
+    End Sub
+
     ''' <summary>A double click on the named node of the form's tree "tv", as a user opens a listing.</summary>
     Public Shared Sub AbrirNodo(f As Form, nodo As String)
         Dim tv As TreeView = Buscar(Of TreeView)(f, "tv")
