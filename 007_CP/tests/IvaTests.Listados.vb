@@ -1,3 +1,4 @@
+Imports System.Data.SqlClient
 Imports System.IO
 Imports System.Reflection
 Imports GalteMex
@@ -100,6 +101,43 @@ Partial Public Class IvaTests
                  End Sub)
         Assert.Equal({"False|20/11/2026|FA A|A|00001|00000001", "False|20/11/2026|FA A|A|00001|00000002"}, filas)
         Assert.Equal("2.783,00", total)
+    End Sub
+
+    <Fact>
+    Public Sub ListadoDePersonasMuestraLosClientesConVentas()
+        IniciarPrograma()
+        AltaCuit()
+        NuevoPeriodo("11/2026")
+        ' The purchase adds GOMEZ to the people.
+        Compra(101, 1000D)
+        Venta(1, 2000D)
+        Dim venta2 As Integer = Venta(2, 300D)
+        Using cn As New SqlConnection(CADENA_CONEXION_SQLSERVER)
+            cn.Open()
+            Dim tr As SqlTransaction = cn.BeginTransaction
+            oLI_TABLA_PERSONAS.INSERT(tr, "ALFA SA", mLI_TIPOS.LI_TiposCondicionIVAENUM.ResponsableInscripto, mLI_TIPOS.LI_TiposCondicionIIBBENUM.Inscripto, mLI_TIPOS.LI_TiposDocumentoENUM.CUIT, "30500010912", "", "", "", "", "", "", "", 901, "")
+            oLI_TABLA_PERSONAS.INSERT(tr, "BETA SRL", mLI_TIPOS.LI_TiposCondicionIVAENUM.ResponsableInscripto, mLI_TIPOS.LI_TiposCondicionIIBBENUM.Inscripto, mLI_TIPOS.LI_TiposDocumentoENUM.CUIT, "30712345671", "", "", "", "", "", "", "", 901, "")
+            ' The second sale goes to ALFA SA; BETA SRL buys nothing.
+            Using cm As New SqlCommand("UPDATE LI_VENTAS_FACTURAS SET NUMERO_DOCUMENTO = @NUMERO_DOCUMENTO, NOMBRE = @NOMBRE WHERE REGISTRO_CUIT = @REGISTRO_CUIT AND REGISTRO = @REGISTRO", cn, tr)
+                cm.Parameters.AddWithValue("@NUMERO_DOCUMENTO", "30500010912")
+                cm.Parameters.AddWithValue("@NOMBRE", "ALFA SA")
+                cm.Parameters.AddWithValue("@REGISTRO_CUIT", REGISTRO_CUIT)
+                cm.Parameters.AddWithValue("@REGISTRO", venta2)
+                cm.ExecuteNonQuery()
+            End Using
+            tr.Commit()
+        End Using
+        Dim filas As List(Of String) = Nothing, registros As String = Nothing
+        EnMenuLI("ListadosPersonasToolStripMenuItem",
+                 Sub(f) PulsarMenu(f, "PantallaToolStripButton"),
+                 Sub(p)
+                     filas = Grilla(p, 3)
+                     registros = Etiqueta(p, "RegistrosToolStripStatusLabel")
+                     p.Close()
+                 End Sub)
+        ' The listing is of customers: people with sales of this company; BETA SRL, with none, is left out.
+        Assert.Equal({"GOMEZ, JUAN CARLOS|CUIT|20123456786", "ALFA SA|CUIT|30500010912"}, filas)
+        Assert.Equal("REGISTROS: 2", registros)
     End Sub
 
     ''' <summary>A double click on the named node of the form's tree "tv", as a user opens a listing.</summary>
