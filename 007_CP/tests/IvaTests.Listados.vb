@@ -140,6 +140,40 @@ Partial Public Class IvaTests
         Assert.Equal("REGISTROS: 2", registros)
     End Sub
 
+    <Fact>
+    Public Sub RetencionesPracticadasDeIVASeExportanATxt()
+        IniciarPrograma()
+        AltaCuit()
+        NuevoPeriodo("11/2026")
+        Using cn As New SqlConnection(CADENA_CONEXION_SQLSERVER)
+            cn.Open()
+            Dim tr As SqlTransaction = cn.BeginTransaction
+            oLI_RETENCIONES_PRACTICADAS_IVA.INSERT(tr, 2026, 11, 1, #11/3/2026#, "00010000101", 12100D, 767, 1, 10000D, #11/4/2026#, 1, 0, 600D, 0, #10/1/2026#, 80, "20123456786", "")
+            oLI_RETENCIONES_PRACTICADAS_IVA.INSERT(tr, 2026, 11, 1, #11/8/2026#, "00010000102", 6050D, 767, 1, 5000D, #11/9/2026#, 1, 0, 300D, 0, #10/1/2026#, 80, "30500010912", "")
+            tr.Commit()
+        End Using
+        Dim archivo As String = Path.Combine(oConfiguracionPATHs.PATH_ACTUAL, "RETENCIONES.TXT")
+        Dim filas As List(Of String) = Nothing, total As String = Nothing
+        EnMenuLI("ListadosRetencionesPracticadasIVAToolStripMenuItem",
+                 Sub(f)
+                     Poner(f, "txtFecha_desde", "01/11/2026")
+                     Poner(f, "txtFecha_hasta", "30/11/2026")
+                     PulsarMenu(f, "ExportraToolStripButton2")
+                     filas = Grilla(f, 6)
+                     total = Buscar(Of Control)(f, "txtTotal").Text
+                 End Sub,
+                 Sub(d)
+                     Todos(d).OfType(Of ComboBox).First(Function(c) c.Text.StartsWith("RETENCIONES_IVA_PAGADAS_20261101-20261130")).Text = archivo
+                     Todos(d).OfType(Of Button).First(Function(b) b.Text.Replace("&", "") = "Save" OrElse b.Text.Replace("&", "") = "Guardar").PerformClick()
+                 End Sub)
+        Assert.Equal({"Proceso concluído."}, Mensajes)
+        Assert.Equal({"11/2026|4/11/2026|01|3/11/2026|00010000101|12.100,00", "11/2026|9/11/2026|01|8/11/2026|00010000102|6.050,00"}, filas)
+        Assert.Equal("900,00", total)
+        ' Voucher type, date, number, amount, tax 767, regime, operation, base, withholding date, condition, suspended, amount, exclusion, bulletin date, document.
+        Assert.Equal({"0103/11/20260000000010000101        12100.007677671      10000.0004/11/2026010        600.00  0.0001/10/20268020123456786" & Space(23),
+                      "0108/11/20260000000010000102         6050.007677671       5000.0009/11/2026010        300.00  0.0001/10/20268030500010912" & Space(23)}, File.ReadAllLines(archivo))
+    End Sub
+
     ''' <summary>A double click on the named node of the form's tree "tv", as a user opens a listing.</summary>
     Public Shared Sub AbrirNodo(f As Form, nodo As String)
         Dim tv As TreeView = Buscar(Of TreeView)(f, "tv")
