@@ -174,6 +174,29 @@ Partial Public Class IvaTests
                       "0108/11/20260000000010000102         6050.007677671       5000.0009/11/2026010        300.00  0.0001/10/20268030500010912" & Space(23)}, File.ReadAllLines(archivo))
     End Sub
 
+    <Fact>
+    Public Sub NumeracionDeHojasDeComprasEnElVisor()
+        IniciarPrograma()
+        AltaCuit()
+        Dim hojas As DataTable = Nothing, texto As String = Nothing
+        EnMenuLI("ListadosNumeracionHojasComprasToolStripMenuItem",
+                 Sub(f)
+                     Poner(f, "txtNumero_pagina_desde", "5")
+                     Poner(f, "txtNumero_pagina_hasta", "6")
+                     PulsarMenu(f, "ImpresoraToolStripButton")
+                     ' The viewer opens modeless: it is read before the menu closes.
+                     Dim v As Form = Application.OpenForms.OfType(Of frmReportesViewer).Single
+                     Dim crv As Control = Buscar(Of Control)(v, "crv")
+                     hojas = CType(Todos(crv).OfType(Of DataGridView).First.DataSource, DataTable)
+                     texto = String.Join(vbLf, Todos(crv).OfType(Of TextBox).Select(Function(t) t.Text))
+                     v.Close()
+                 End Sub)
+        ' One row a sheet, headed with the company.
+        Assert.Equal({5, 6}, hojas.AsEnumerable.Select(Function(r) CInt(r("PAGINA"))))
+        Assert.Contains("NOMBRE_EMPRESA = EMPRESA PRUEBA SA", texto)
+        Assert.Contains("CUIT = 30712345671", texto)
+    End Sub
+
     ''' <summary>A double click on the named node of the form's tree "tv", as a user opens a listing.</summary>
     Public Shared Sub AbrirNodo(f As Form, nodo As String)
         Dim tv As TreeView = Buscar(Of TreeView)(f, "tv")
