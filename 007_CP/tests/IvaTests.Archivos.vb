@@ -149,9 +149,7 @@ Partial Public Class IvaTests
         Transaccion(Sub(tr) oLI_TABLA_PUNTOS_VENTA.INSERT(tr, 1, 904, "10", "", Nothing, 0, 0))
         Dim filas As List(Of String) = Nothing
         EnMenuLI("ArchivosParametrosToolStripMenuItem",
-                 Sub(f)
-                     AbrirNodo(f, "NodoPuntosVenta")
-                 End Sub,
+                 Sub(f) AbrirNodo(f, "NodoPuntosVenta"),
                  Sub(p)
                      Pulsar(p, "cmdNuevo")
                      filas = Grilla(p, 9)

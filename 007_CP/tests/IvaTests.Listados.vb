@@ -47,23 +47,34 @@ Partial Public Class IvaTests
         NuevoPeriodo("11/2026")
         Compra(101, 1000D)
         Compra(102, 500D)
-        Dim filas As New List(Of String)
+        Dim filas As List(Of String) = Nothing
         EnMenuLI("ListadosDDJJAgentesIngresosBrutosToolStripMenuItem",
                  Sub(f) AbrirNodo(f, "NodoInformacionCompraMedicamentos"),
                  Sub(m)
-                     For Each r As DataGridViewRow In Buscar(Of DataGridView)(m, "dg").Rows
-                         filas.Add(String.Join("|", r.Cells.Cast(Of DataGridViewCell).Skip(1).Select(Function(c) c.FormattedValue)))
-                     Next
+                     filas = Grilla(m, 9)
                      PulsarMenu(m, "ExportarComprasToolStripButton1")
                      m.Close()
                  End Sub,
                  Sub(d) ElegirCarpeta(d, oConfiguracionPATHs.PATH_ACTUAL))
-        Assert.Equal({"20123456786|GOMEZ, JUAN CARLOS|1|00000101|FACTURA A|10/11/2026|1.210,00|1.000,00",
-                      "20123456786|GOMEZ, JUAN CARLOS|1|00000102|FACTURA A|10/11/2026|605,00|500,00"}, filas)
+        ' RENGLON is numbered by the export, after the grid is read.
+        Assert.Equal({"|20123456786|GOMEZ, JUAN CARLOS|1|00000101|FACTURA A|10/11/2026|1.210,00|1.000,00",
+                      "|20123456786|GOMEZ, JUAN CARLOS|1|00000102|FACTURA A|10/11/2026|605,00|500,00"}, filas)
         Assert.Equal({"20-12345678-6@GOMEZ JUAN CARLOS@000100000101@FA_A@10/11/2026@1210.00@1000.00",
                       "20-12345678-6@GOMEZ JUAN CARLOS@000100000102@FA_A@10/11/2026@605.00@500.00"},
                      File.ReadAllLines(Path.Combine(oConfiguracionPATHs.PATH_ACTUAL, "REGIMEN_INFORMACION_COMPRA_MEDICAMENTOS_2026_11.txt")))
     End Sub
+
+    ''' <summary>A listing's screen view (Pantalla) of the active period: its first six columns and the total.</summary>
+    Private Shared Function EnPantalla(menu As String) As Tuple(Of List(Of String), String)
+        Dim visto As Tuple(Of List(Of String), String) = Nothing
+        EnMenuLI(menu,
+                 Sub(f) PulsarMenu(f, "PantallaToolStripButton"),
+                 Sub(p)
+                     visto = Tuple.Create(Grilla(p, 6), Buscar(Of Control)(p, "txtImporte_total").Text)
+                     p.Close()
+                 End Sub)
+        Return visto
+    End Function
 
     <Fact>
     Public Sub ListadoDeFacturasDeCompraEnPantalla()
@@ -72,16 +83,9 @@ Partial Public Class IvaTests
         NuevoPeriodo("11/2026")
         Compra(101, 1000D)
         Compra(102, 500D)
-        Dim filas As List(Of String) = Nothing, total As String = Nothing
-        EnMenuLI("ListadosFacturasCompraToolStripMenuItem",
-                 Sub(f) PulsarMenu(f, "PantallaToolStripButton"),
-                 Sub(p)
-                     filas = Grilla(p, 6)
-                     total = Buscar(Of Control)(p, "txtImporte_total").Text
-                     p.Close()
-                 End Sub)
-        Assert.Equal({"10/11/2026|FACTURA A|10/11/2026|00001|00000101|GOMEZ, JUAN CARLOS", "10/11/2026|FACTURA A|10/11/2026|00001|00000102|GOMEZ, JUAN CARLOS"}, filas)
-        Assert.Equal("1.815,00", total)
+        Dim visto = EnPantalla("ListadosFacturasCompraToolStripMenuItem")
+        Assert.Equal({"10/11/2026|FACTURA A|10/11/2026|00001|00000101|GOMEZ, JUAN CARLOS", "10/11/2026|FACTURA A|10/11/2026|00001|00000102|GOMEZ, JUAN CARLOS"}, visto.Item1)
+        Assert.Equal("1.815,00", visto.Item2)
     End Sub
 
     <Fact>
@@ -91,16 +95,9 @@ Partial Public Class IvaTests
         NuevoPeriodo("11/2026")
         Venta(1, 2000D)
         Venta(2, 300D)
-        Dim filas As List(Of String) = Nothing, total As String = Nothing
-        EnMenuLI("ListadosFacturasVentaToolStripMenuItem",
-                 Sub(f) PulsarMenu(f, "PantallaToolStripButton"),
-                 Sub(p)
-                     filas = Grilla(p, 6)
-                     total = Buscar(Of Control)(p, "txtImporte_total").Text
-                     p.Close()
-                 End Sub)
-        Assert.Equal({"False|20/11/2026|FA A|A|00001|00000001", "False|20/11/2026|FA A|A|00001|00000002"}, filas)
-        Assert.Equal("2.783,00", total)
+        Dim visto = EnPantalla("ListadosFacturasVentaToolStripMenuItem")
+        Assert.Equal({"False|20/11/2026|FA A|A|00001|00000001", "False|20/11/2026|FA A|A|00001|00000002"}, visto.Item1)
+        Assert.Equal("2.783,00", visto.Item2)
     End Sub
 
     <Fact>
@@ -112,21 +109,18 @@ Partial Public Class IvaTests
         Compra(101, 1000D)
         Venta(1, 2000D)
         Dim venta2 As Integer = Venta(2, 300D)
-        Using cn As New SqlConnection(CADENA_CONEXION_SQLSERVER)
-            cn.Open()
-            Dim tr As SqlTransaction = cn.BeginTransaction
-            oLI_TABLA_PERSONAS.INSERT(tr, "ALFA SA", mLI_TIPOS.LI_TiposCondicionIVAENUM.ResponsableInscripto, mLI_TIPOS.LI_TiposCondicionIIBBENUM.Inscripto, mLI_TIPOS.LI_TiposDocumentoENUM.CUIT, "30500010912", "", "", "", "", "", "", "", 901, "")
-            oLI_TABLA_PERSONAS.INSERT(tr, "BETA SRL", mLI_TIPOS.LI_TiposCondicionIVAENUM.ResponsableInscripto, mLI_TIPOS.LI_TiposCondicionIIBBENUM.Inscripto, mLI_TIPOS.LI_TiposDocumentoENUM.CUIT, "30712345671", "", "", "", "", "", "", "", 901, "")
-            ' The second sale goes to ALFA SA; BETA SRL buys nothing.
-            Using cm As New SqlCommand("UPDATE LI_VENTAS_FACTURAS SET NUMERO_DOCUMENTO = @NUMERO_DOCUMENTO, NOMBRE = @NOMBRE WHERE REGISTRO_CUIT = @REGISTRO_CUIT AND REGISTRO = @REGISTRO", cn, tr)
-                cm.Parameters.AddWithValue("@NUMERO_DOCUMENTO", "30500010912")
-                cm.Parameters.AddWithValue("@NOMBRE", "ALFA SA")
-                cm.Parameters.AddWithValue("@REGISTRO_CUIT", REGISTRO_CUIT)
-                cm.Parameters.AddWithValue("@REGISTRO", venta2)
-                cm.ExecuteNonQuery()
-            End Using
-            tr.Commit()
-        End Using
+        Transaccion(Sub(tr)
+                        oLI_TABLA_PERSONAS.INSERT(tr, "ALFA SA", mLI_TIPOS.LI_TiposCondicionIVAENUM.ResponsableInscripto, mLI_TIPOS.LI_TiposCondicionIIBBENUM.Inscripto, mLI_TIPOS.LI_TiposDocumentoENUM.CUIT, "30500010912", "", "", "", "", "", "", "", 901, "")
+                        oLI_TABLA_PERSONAS.INSERT(tr, "BETA SRL", mLI_TIPOS.LI_TiposCondicionIVAENUM.ResponsableInscripto, mLI_TIPOS.LI_TiposCondicionIIBBENUM.Inscripto, mLI_TIPOS.LI_TiposDocumentoENUM.CUIT, "30712345671", "", "", "", "", "", "", "", 901, "")
+                        ' The second sale goes to ALFA SA; BETA SRL buys nothing.
+                        Using cm As New SqlCommand("UPDATE LI_VENTAS_FACTURAS SET NUMERO_DOCUMENTO = @NUMERO_DOCUMENTO, NOMBRE = @NOMBRE WHERE REGISTRO_CUIT = @REGISTRO_CUIT AND REGISTRO = @REGISTRO", tr.Connection, tr)
+                            cm.Parameters.AddWithValue("@NUMERO_DOCUMENTO", "30500010912")
+                            cm.Parameters.AddWithValue("@NOMBRE", "ALFA SA")
+                            cm.Parameters.AddWithValue("@REGISTRO_CUIT", REGISTRO_CUIT)
+                            cm.Parameters.AddWithValue("@REGISTRO", venta2)
+                            cm.ExecuteNonQuery()
+                        End Using
+                    End Sub)
         Dim filas As List(Of String) = Nothing, registros As String = Nothing
         EnMenuLI("ListadosPersonasToolStripMenuItem",
                  Sub(f) PulsarMenu(f, "PantallaToolStripButton"),
@@ -145,13 +139,10 @@ Partial Public Class IvaTests
         IniciarPrograma()
         AltaCuit()
         NuevoPeriodo("11/2026")
-        Using cn As New SqlConnection(CADENA_CONEXION_SQLSERVER)
-            cn.Open()
-            Dim tr As SqlTransaction = cn.BeginTransaction
-            oLI_RETENCIONES_PRACTICADAS_IVA.INSERT(tr, 2026, 11, 1, #11/3/2026#, "00010000101", 12100D, 767, 1, 10000D, #11/4/2026#, 1, 0, 600D, 0, #10/1/2026#, 80, "20123456786", "")
-            oLI_RETENCIONES_PRACTICADAS_IVA.INSERT(tr, 2026, 11, 1, #11/8/2026#, "00010000102", 6050D, 767, 1, 5000D, #11/9/2026#, 1, 0, 300D, 0, #10/1/2026#, 80, "30500010912", "")
-            tr.Commit()
-        End Using
+        Transaccion(Sub(tr)
+                        oLI_RETENCIONES_PRACTICADAS_IVA.INSERT(tr, 2026, 11, 1, #11/3/2026#, "00010000101", 12100D, 767, 1, 10000D, #11/4/2026#, 1, 0, 600D, 0, #10/1/2026#, 80, "20123456786", "")
+                        oLI_RETENCIONES_PRACTICADAS_IVA.INSERT(tr, 2026, 11, 1, #11/8/2026#, "00010000102", 6050D, 767, 1, 5000D, #11/9/2026#, 1, 0, 300D, 0, #10/1/2026#, 80, "30500010912", "")
+                    End Sub)
         Dim archivo As String = Path.Combine(oConfiguracionPATHs.PATH_ACTUAL, "RETENCIONES.TXT")
         Dim filas As List(Of String) = Nothing, total As String = Nothing
         EnMenuLI("ListadosRetencionesPracticadasIVAToolStripMenuItem",
