@@ -133,7 +133,10 @@ Module Module1
             oConfiguracionLocal.Grabar()
             MostrarInformacion("Instaló una nueva versión." + vbCrLf + vbCrLf + _
                                "A continuación se abrirá el navegador para que ud. pueda leer las novedades.", Nothing)
-            System.Diagnostics.Process.Start("www.vendor.example/archivos/cp/VERSION1044.htm")
+            Try
+                System.Diagnostics.Process.Start("www.vendor.example/archivos/cp/VERSION1044.htm")
+            Catch ex As Exception
+            End Try
         End If
 
 
