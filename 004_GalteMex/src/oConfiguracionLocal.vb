@@ -29,8 +29,8 @@ Public Class oConfiguracionLocal
                         "<HARDKEY_REINTENTOSRED></HARDKEY_REINTENTOSRED>" & _
                         "<HARDKEY_TIMEOUT></HARDKEY_TIMEOUT>" & _
                         "<HARDKEY_WATCHDOGS></HARDKEY_WATCHDOGS>" & _
-                        "<wsLLAVES></wsLLAVES>" & _
-                        "<wsVERSION></wsVERSION>" & _
+                        "<wsLLAVES>http://www.vendor.example/wsLLAVES/TABLA_LLAVES.asmx</wsLLAVES>" & _
+                        "<wsVERSION>http://www.vendor.example/wsVERSION/VERSIONES.asmx</wsVERSION>" & _
                         "<INFORMAR_ACTUALIZACION_DISPONIBLE>False</INFORMAR_ACTUALIZACION_DISPONIBLE>" & _
                         "<VERSION_ACTUALIZACION_INFORMADA></VERSION_ACTUALIZACION_INFORMADA>" & _
                         "<NOVEDADES_VERSION></NOVEDADES_VERSION>" & _
