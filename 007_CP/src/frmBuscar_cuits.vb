@@ -13,12 +13,11 @@ Public Class frmBuscar_cuits
         Me.Text = Application.ProductName & " - " & Application.ProductVersion
     End Sub
 
-    Private Sub CargarDataGridView(ByVal activo As Byte)
+    Private Sub CargarDataGridView()
         Using sqlCN As New SqlClient.SqlConnection(CADENA_CONEXION_SQLSERVER)
             sqlCN.Open()
-            Dim sSQL As String = oTABLA_CUIT.SQL & " WHERE ACTIVO = @ACTIVO"
+            Dim sSQL As String = oTABLA_CUIT.SQL & " WHERE ACTIVO = 1"
             Using sqlDA = New SqlClient.SqlDataAdapter(sSQL, sqlCN)
-                sqlDA.SelectCommand.Parameters.AddWithValue("@ACTIVO", activo)
                 ' Clearing first keeps a reload from appending duplicate rows.
                 dtTABLA_CUITS.Rows.Clear()
                 sqlDA.Fill(dtTABLA_CUITS)
@@ -53,17 +52,10 @@ Public Class frmBuscar_cuits
     End Sub
 
     Public Sub New()
-        Me.New(1)
-    End Sub
-
-    ''' <summary>
-    ''' With activo = 0 the list holds the deactivated CUITs (frmArchivos_admin_cuits3_inactivas).
-    ''' </summary>
-    Protected Sub New(ByVal activo As Byte)
         ' Llamada necesaria para el diseñador.
         InitializeComponent()
 
-        CargarDataGridView(activo)
+        CargarDataGridView()
         ' The key column exists only after Fill has built the schema, so this must follow
         ' CargarDataGridView.
         dtTABLA_CUITS.PrimaryKey = New DataColumn() {dtTABLA_CUITS.Columns("registro")}
@@ -95,19 +87,6 @@ Public Class frmBuscar_cuits
         REGISTRO = CInt(dg.CurrentRow.Cells("dgcRegistro").Value)
         CANCELADO = False
         Me.Hide()
-    End Sub
-
-End Class
-
-''' <summary>
-''' Lists the deactivated CUITs so that Archivos > Tabla de CUITs > Activar can bring one back;
-''' cancelado and registro are the search dialog's CANCELADO and REGISTRO.
-''' </summary>
-Public Class frmArchivos_admin_cuits3_inactivas
-    Inherits frmBuscar_cuits
-
-    Public Sub New()
-        MyBase.New(0)
     End Sub
 
 End Class

@@ -1,5 +1,5 @@
 Imports GalteMex
-Imports GalteMex.oTABLA_CUIT
+Imports GalteMex.ADODB_CP
 
 Imports CrystalDecisions
 Imports CrystalDecisions.ReportSource

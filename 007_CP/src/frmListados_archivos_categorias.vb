@@ -1,6 +1,5 @@
 Imports Microsoft.Office.Interop
 Imports GalteMex
-Imports GalteMex.oTABLA_CUIT
 Imports TellaNo
 
 ''' <summary>
