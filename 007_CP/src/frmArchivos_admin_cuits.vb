@@ -203,10 +203,9 @@ Public Class frmArchivos_admin_cuits
         Cursor = Cursors.WaitCursor
 
         Try
-            ' The count is fixed when the loop starts. Each pass takes SelectedRows(0) and then
-            ' removes it, so the next selected row moves to index 0.
-            For index As Integer = 0 To dg.SelectedRows.Count - 1
-                Dim vRegistro As Integer = Convert.ToInt32(dg.SelectedRows(0).Cells("dgcRegistro").Value)
+            ' The selected records are read before any row goes: removing the current row makes the
+            ' grid select the one that takes its place.
+            For Each vRegistro As Integer In (From fila As DataGridViewRow In dg.SelectedRows Select Convert.ToInt32(fila.Cells("dgcRegistro").Value)).ToList()
 
                 Using oConn As New Data.SqlClient.SqlConnection(CADENA_CONEXION_SQLSERVER)
                     ' Each CUIT is deleted in its own transaction. If one fails, the loop stops,
@@ -220,15 +219,15 @@ Public Class frmArchivos_admin_cuits
                     oTrn.Commit()
                 End Using
 
-                ' Removing the grid row marks the bound DataRow as deleted. AcceptChanges below
-                ' drops it from dtCUITS.
-                dg.Rows.Remove(dg.SelectedRows(0))
+                ' Removed from the bound table, as Desactivar does, so the grid drops the row.
+                dtCUITS.Rows.Remove(dtCUITS.Rows.Find(vRegistro))
             Next
+            ' None stays selected once all are gone. (DataTable.AcceptChanges would select the current
+            ' row again, and nothing is left for it to drop.)
+            dg.ClearSelection()
         Catch ex As Exception
             MostrarExepcion("Error al borrar registros.", "ARCHIVOS > CUITS > Borrar", ex, "")
         End Try
-
-        dtCUITS.AcceptChanges()
 
         ' Reset after the Try, so an error still restores the cursor.
         Cursor = Cursors.Default

@@ -85,9 +85,12 @@ Public Class ProgramaTests
                       Assert.Equal(New Date(2019, 8, 15), dt.Rows(0)("FECHA_INICIO_ACTIVIDAD"))
                       Assert.True(CBool(dt.Rows(0)("ACTIVO")))
                       Assert.Equal(1, Filas("SELECT * FROM SJ_TABLA_AREAS").Rows.Count)
-                      ' Borrar takes the company and the rows made with it.
-                      dg.CurrentCell = dg.Rows(0).Cells("dgcNombre")
+                      ' Borrar takes the company and the rows made with it, and its grid row; the other stays.
+                      PulsarMenu(f, "NuevoToolStripButton1")
+                      f.Enabled = True
+                      dg.CurrentCell = dg.Rows(1).Cells("dgcNombre")
                       PulsarMenu(f, "BorrarToolStripButton3")
+                      Assert.Equal("ESTUDIO NORTE", dg.Rows.Cast(Of DataGridViewRow).Single.Cells("dgcNombre").Value)
                       Pulsar(f, "cmdSalir")
                   End Sub,
                   Sub(f)
@@ -106,13 +109,15 @@ Public Class ProgramaTests
                       ' Activar lists the deactivated company alone and brings it back.
                       Dim dg As DataGridView = Buscar(Of DataGridView)(f, "dg")
                       Assert.Equal(1, dg.Rows.Count)
-                      dg.CurrentCell = dg.Rows(0).Cells("Column2")
+                      dg.CurrentCell = dg.Rows(0).Cells("dgcCuit")
                       Pulsar(f, "cmdSeleccionar")
-                  End Sub)
+                  End Sub,
+                  Sub(f) LlenarCuit(f, "ESTUDIO NORTE", "20123456786", "01/03/2020"))
         Assert.Contains("La empresa ha sido desactivada.", Mensajes)
         Assert.Contains("El registro ha sido activado.", Mensajes)
-        Assert.Equal(0, Filas("SELECT * FROM TABLA_CUITS").Rows.Count)
-        Assert.Equal(0, Filas("SELECT * FROM SJ_TABLA_AREAS").Rows.Count)
+        Assert.Equal("La CUIT y todo su contenido ha sido eliminada.", Mensajes.Last)
+        Assert.Equal("20123456786", Filas("SELECT * FROM TABLA_CUITS").Rows.Cast(Of DataRow).Single()("CUIT"))
+        Assert.Equal(1, Filas("SELECT * FROM SJ_TABLA_AREAS").Rows.Count)
     End Sub
 
     Private Function Filas(sql As String) As DataTable
@@ -233,6 +238,9 @@ Public Class ProgramaTests
     <Fact>
     Public Sub InformacionDeLicenciaSinLlaveYControlDeVersion()
         IniciarPrograma()
+        ' A new configuration names the services where the program's settings do; start.sh, as this test, points them here.
+        Assert.Equal(New wsVERSION.VERSIONES().Url, oConfiguracionLocal.wsVERSION)
+        Assert.Equal(New wsLLAVES.TABLA_LLAVES().Url, oConfiguracionLocal.wsLLAVES)
         oConfiguracionLocal.wsVERSION = WS_VERSION
         oConfiguracionLocal.wsLLAVES = WS_LLAVES
         Dim tipo As String = oDatosLicencia.TIPO_CONTOL_LICENCIA
