@@ -299,7 +299,7 @@ Partial Public Class frmSJ_Archivos_conceptos_datos
     ''' <summary>
     ''' F12 saves only while Panel1 is visible.
     ''' </summary>
-    Private Sub frmArchivosConceptos_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+    Private Sub frmArchivosConceptos_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
 
         If Panel1.Visible Then
 

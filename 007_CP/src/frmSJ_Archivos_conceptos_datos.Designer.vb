@@ -1347,6 +1347,7 @@ Partial Class frmSJ_Archivos_conceptos_datos
         Me.Controls.Add(Me.TabControl1)
         Me.Controls.Add(Me.ProcesoStatusStrip)
         Me.FormBorderStyle = System.Windows.Forms.FormBorderStyle.FixedDialog
+        Me.KeyPreview = True
         Me.Name = "frmSJ_Archivos_conceptos_datos"
         Me.StartPosition = System.Windows.Forms.FormStartPosition.CenterParent
         Me.Text = "Conceptos"
