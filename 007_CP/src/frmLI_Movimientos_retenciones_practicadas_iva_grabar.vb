@@ -44,9 +44,9 @@ Public Class frmLI_Movimientos_retenciones_practicadas_iva_grabar
 
     End Sub
 
-    Private Sub frmLI_Movimientos_retenciones_practicadas_iva_grabar_KeyDown(sender As Object, e As KeyEventArgs)
+    Private Sub frmLI_Movimientos_retenciones_practicadas_iva_grabar_KeyDown(sender As Object, e As KeyEventArgs) Handles Me.KeyDown
         If e.KeyCode = Keys.Enter Then
-            e.Handled = True
+            e.SuppressKeyPress = True
             SendKeys.Send("{TAB}")
         End If
     End Sub
