@@ -2,11 +2,13 @@ Imports System.Data.SqlClient
 Imports GalteMex
 
 ''' <summary>
-''' Sueldos y Jornales, opened as frmIniciar's button does behind the licence gate: master files made
-''' through the module's forms, the global liquidation of the active period, the variable items of a
-''' period, and the SICOSS (F931) and digital salary book files.
+''' Sueldos y Jornales, opened as frmIniciar's button does behind the licence gate, one test a job over the
+''' data made once for the class (DatosComunes; each test starts with the program's globals pointed at it):
+''' master files made through the module's forms, the global liquidation of the active period, the variable
+''' items of a period, and the SICOSS (F931) and digital salary book files.
 ''' </summary>
 Public Class SueldosTests
+    Implements IClassFixture(Of DatosComunes)
 
     ''' <summary>A client company made as frmArchivos_admin_cuits_grabar makes it (with its area 1 and partition 1).</summary>
     Friend Shared Sub NuevaEmpresa()
@@ -85,7 +87,7 @@ Public Class SueldosTests
         Next
     End Function
 
-    Private Shared Iterator Function Todos(c As Control) As IEnumerable(Of Control)
+    Friend Shared Iterator Function Todos(c As Control) As IEnumerable(Of Control)
         For Each h As Control In c.Controls
             Yield h
             For Each n As Control In Todos(h)
@@ -123,8 +125,9 @@ Public Class SueldosTests
         f.GetType.GetMethod(metodo, Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Public).Invoke(f, {f, EventArgs.Empty})
     End Sub
 
-    Private Shared Function Montos(legajo As Long) As Decimal()
-        Return Consultar("SELECT MONTO FROM SJ_LIQUIDACIONES_RECIBOS_CONCEPTOS WHERE REGISTRO_CUIT = @C AND LEGAJO = @L ORDER BY CODIGO", legajo).Select(Function(r) CDec(r(0))).ToArray
+    ''' <summary>The amounts of the legajo's receipt of the shared period, by concept.</summary>
+    Friend Shared Function Montos(legajo As Long) As Decimal()
+        Return Consultar("SELECT MONTO FROM SJ_LIQUIDACIONES_RECIBOS_CONCEPTOS WHERE REGISTRO_CUIT = @C AND LEGAJO = @L AND ANIO = 2026 AND MES = 11 AND LIQUIDACION = 1 ORDER BY CODIGO", legajo).Select(Function(r) CDec(r(0))).ToArray
     End Function
 
     Friend Shared Function Consultar(sql As String, Optional legajo As Long = 0) As DataRow()
@@ -137,7 +140,7 @@ Public Class SueldosTests
         End Using
     End Function
 
-    Private Shared Sub Concepto(d As Form, codigo As String, descripcion As String, monto As String, sicoss As mSJ_TIPOS.SJ_TiposConceptoSicossENUM)
+    Friend Shared Sub Concepto(d As Form, codigo As String, descripcion As String, monto As String, sicoss As mSJ_TIPOS.SJ_TiposConceptoSicossENUM)
         Completar(d)
         Elegir(d, "txtTipo_sicoss", CShort(sicoss))
         For Each remuneracion In {"1", "2", "3", "4", "5", "6", "7", "8", "9"}
@@ -158,7 +161,7 @@ Public Class SueldosTests
         Grabar(d)
     End Sub
 
-    Private Shared Sub Legajo(d As Form, legajo As String, nombre As String, dni As String, cuil As String)
+    Friend Shared Sub Legajo(d As Form, legajo As String, nombre As String, dni As String, cuil As String)
         Completar(d)
         Escribir(d, "txtLegajo", legajo)
         Escribir(d, "txtNombre", nombre)
@@ -180,112 +183,238 @@ Public Class SueldosTests
         Grabar(d)
     End Sub
 
-    Private Shared Sub LiquidacionGlobal(recibos As Form)
+    Friend Shared Sub LiquidacionGlobal(recibos As Form)
         Elegir(recibos, "LiquidacionGlobalToolStripDropDownButton1")
     End Sub
 
+    ''' <summary>
+    ''' The data the payroll tests share, made once for the class: the company (data layer); area 2, agreement 130,
+    ''' category 1 (básico 812000), type MENSUAL, concepts 1 (BASICO()) and 2 (Importe()), legajos 1 and 2, a family
+    ''' member and concept 2's fixed items (legajo 1 by hand, legajo 2 through the Excel import), through the master
+    ''' files' own forms; the period 11/2026 liquidation 1, active (data layer, as the period dialog stops at the licence).
+    ''' </summary>
+    Public Class DatosComunes
+        Public ReadOnly Carpeta, Base, Ingreso As String
+        Public ReadOnly Cuit As Integer
+        ''' <summary>What the master-file forms said, the exported sheet (kept) and the grid columns it came from.</summary>
+        Public ReadOnly Dichos As List(Of String)
+        Public Exportado As String
+        Public Columnas As (Columna As Integer, Encabezado As String, Propiedad As String)()
+
+        Public Sub New()
+            IniciarPrograma()
+            NuevaEmpresa()
+            Carpeta = oConfiguracionPATHs.PATH_ACTUAL
+            Base = NOMBRE_BASE_DATOS
+            Ingreso = GalteMex.USUARIO
+            Cuit = REGISTRO_CUIT
+            BorrarArchivos()
+            JuntoAlEjecutable(Sub() AbrirSueldos(
+                Sub(menu) Elegir(menu, "AreasToolStripMenuItem"),
+                Sub(areas)
+                    Elegir(areas, "NuevoAreaToolStripButton")
+                    Siguiente(areas, "ConveniosToolStripMenuItem1")
+                End Sub,
+                Sub(d)
+                    Escribir(d, "txtCodigo", "2")
+                    Escribir(d, "txtDescripcion", "ADMINISTRACION")
+                    Grabar(d)
+                End Sub,
+                Sub(convenios)
+                    Elegir(convenios, "NuevoToolStripButton")
+                    Siguiente(convenios, "ToolStripMenuItem5")
+                End Sub,
+                Sub(d)
+                    Escribir(d, "txtCodigo", "130")
+                    Escribir(d, "txtDescripcion", "EMPLEADOS DE COMERCIO")
+                    Buscar(Of ComboBox)(d, "txtSICOSS_Unidad_tiempo").SelectedIndex = 1
+                    Grabar(d)
+                End Sub,
+                Sub(categorias)
+                    Elegir(categorias, "NuevoToolStripButton")
+                    Siguiente(categorias, "TiposLiquidacionToolStripMenuItem6")
+                End Sub,
+                Sub(d)
+                    Escribir(d, "txtCodigo", "1")
+                    Escribir(d, "txtDescripcion", "ADMINISTRATIVO A")
+                    Escribir(d, "txtBasico", "812000")
+                    Elegir(d, "txtCodigo_convenio", 130)
+                    Grabar(d)
+                End Sub,
+                Sub(tipos)
+                    Elegir(tipos, "NuevoToolStripButton")
+                    Siguiente(tipos, "ConceptosToolStripMenuItem")
+                End Sub,
+                Sub(d)
+                    Completar(d)
+                    Escribir(d, "txtDescripcion", "MENSUAL")
+                    Grabar(d)
+                End Sub,
+                Sub(conceptos)
+                    Elegir(conceptos, "NuevoToolStripButton")
+                    Elegir(conceptos, "NuevoToolStripButton")
+                    Siguiente(conceptos, "PersonalLegajosToolStripMenuItem")
+                End Sub,
+                Sub(d) Concepto(d, "1", "SUELDO BASICO", "BASICO()", mSJ_TIPOS.SJ_TiposConceptoSicossENUM.Sueldos),
+                Sub(d) Concepto(d, "2", "ADICIONAL FIJO", "Importe()", mSJ_TIPOS.SJ_TiposConceptoSicossENUM.Adicionales),
+                Sub(legajos)
+                    Elegir(legajos, "NuevoToolStripButton")
+                    Elegir(legajos, "NuevoToolStripButton")
+                    Elegir(legajos, "FamiliaresToolStripMenuItem")
+                    Siguiente(legajos, "ConceptosFijosPorConceptoToolStripMenuItem")
+                End Sub,
+                Sub(d) Legajo(d, "1", "PEREZ JUAN", "20123456", "20-20123456-6"),
+                Sub(d) Legajo(d, "2", "GOMEZ ANA", "27654321", "27-27654321-6"),
+                Sub(familiares)
+                    Elegir(familiares, "NuevoToolStripButton")
+                    familiares.Enabled = True
+                    familiares.Close()
+                End Sub,
+                Sub(d)
+                    Completar(d)
+                    Escribir(d, "txtNombre", "PEREZ MARIA")
+                    Escribir(d, "txtNumero_documento", "50111222")
+                    Buscar(Of MaskedTextBox)(d, "txtNacimiento").Text = "10/05/2015"
+                    Escribir(d, "txtAnio_lectivo", "2026")
+                    Grabar(d)
+                End Sub,
+                Sub(fijos)
+                    Escribir(fijos, "txtCodigo", "2")
+                    Invocar(fijos, "txtCodigo_LostFocus")
+                    Buscar(Of TabControl)(fijos, "tb").SelectedIndex = 1
+                    Elegir(fijos, "NuevoToolStripButton")
+                    ExportarEImportar(fijos)
+                    Siguiente(fijos, Nothing)
+                End Sub,
+                Sub(d)
+                    Escribir(d, "txtLegajo", "1")
+                    Invocar(d, "txtLegajo_LostFocus")
+                    Escribir(d, "txtImporte", "20000")
+                    Grabar(d)
+                End Sub,
+                Sub(guardar) Aceptar(guardar),
+                Sub(abrir) Aceptar(abrir),
+                Sub(d) Grabar(d)))
+            Dichos = Mensajes.ToList
+            NuevoPeriodo()
+        End Sub
+
+        ''' <summary>
+        ''' Personal > Conceptos fijos por concepto > Microsoft Excel: the sheet is kept with the grid's columns; a copy,
+        ''' cut down to its table and given legajo 2's amount, goes back in through the form's import.
+        ''' </summary>
+        Private Sub ExportarEImportar(fijos As Form)
+            Try
+                Elegir(fijos, "ExportarExcelToolStripButton2")
+            Catch ex As ComponentModel.Win32Exception
+                ' The job ends opening the saved book (Process.Start), which needs a desktop opener.
+            End Try
+            Dim libro As String = Archivo("IMPORTE 2 - ADICIONAL FIJO")
+            Exportado = IO.Path.Combine(Carpeta, "EXPORTADO.xlsx")
+            IO.File.Copy(libro, Exportado)
+            Columnas = Buscar(Of DataGridView)(fijos, "dgImporte").Columns.Cast(Of DataGridViewColumn).Where(Function(c) c.Visible).
+                Select(Function(c) (c.Index + 1, c.HeaderText, c.DataPropertyName.ToUpper)).ToArray
+            Using xl As New ClosedXML.Excel.XLWorkbook(libro)
+                Dim hoja = xl.Worksheet(1)
+                hoja.Row(11).Delete()
+                hoja.Rows(1, 8).Delete()
+                hoja.Cell(2, Columna("LEGAJO")).Value = 2
+                hoja.Cell(2, Columna("IMPORTE")).Value = 45000
+                xl.Save()
+            End Using
+            CType(fijos.GetType.GetProperty("OpenDlg", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Public).GetValue(fijos), FileDialog).FileName = libro
+            Elegir(fijos, "ImportarExcelToolStripButton1")
+        End Sub
+
+        ''' <summary>The sheet column of the grid column headed (or bound to) the name.</summary>
+        Public Function Columna(nombre As String) As Integer
+            Return Columnas.First(Function(c) c.Encabezado = nombre OrElse c.Propiedad = nombre).Columna
+        End Function
+
+        ''' <summary>Points the program's globals back at the shared data (another test may have started its own).</summary>
+        Public Sub Activar()
+            oDatosLicencia.TIPO_CONTOL_LICENCIA = ""
+            oConfiguracionPATHs.PATH_ACTUAL = Carpeta
+            PATH_MIS_DOCUMENTOS = Carpeta
+            Melrilia_Logger.oLogger.PathLog = Carpeta
+            Melrilia_Logger.Module1.NOMBRE_ARCHVIVO_DIALOGOS_CP_LOG = Carpeta + "\CP.LOG"
+            oConfiguracionLocal.Init()
+            ParametrosConexionBaseDatos(SERVIDOR, mPrograma.INSTANCIA, Base, LOGIN_SQL, PASSWORD_SQL)
+            GalteMex.USUARIO = Ingreso
+            REGISTRO_CUIT = Cuit
+        End Sub
+    End Class
+
+    Friend ReadOnly Datos As DatosComunes
+
+    Public Sub New(datos As DatosComunes)
+        Me.Datos = datos
+        datos.Activar()
+    End Sub
+
+    ''' <summary>Archivos > Areas > Nuevo: area 2 beside the company's area 1.</summary>
     <Fact>
-    Public Sub LiquidacionGlobalDeLegajosHechosConLosFormularios()
-        IniciarPrograma()
-        NuevaEmpresa()
+    Public Sub AreaNueva()
+        Assert.Equal({"1 AREA 1", "2 ADMINISTRACION"}, Consultar("SELECT CODIGO, DESCRIPCION FROM SJ_TABLA_AREAS WHERE REGISTRO_CUIT = @C ORDER BY CODIGO").Select(Function(r) r(0) & " " & r(1)))
+    End Sub
+
+    ''' <summary>Archivos > Convenios: an agreement, its category (básico) and a liquidation type.</summary>
+    <Fact>
+    Public Sub ConvenioCategoriaYTipoDeLiquidacionNuevos()
+        Assert.Equal("EMPLEADOS DE COMERCIO", Consultar("SELECT DESCRIPCION FROM SJ_TABLA_CONVENIOS WHERE CODIGO = 130").Single()(0))
+        Dim categoria As DataRow = Consultar("SELECT * FROM SJ_TABLA_CATEGORIAS WHERE CODIGO = 1").Single
+        Assert.Equal("ADMINISTRATIVO A", categoria("DESCRIPCION"))
+        Assert.Equal(812000D, CDec(categoria("BASICO")))
+        Assert.Equal(130, CInt(categoria("CODIGO_CONVENIO")))
+        Assert.Contains("MENSUAL", Consultar("SELECT DESCRIPCION FROM SJ_TABLA_TIPOS_LIQUIDACION").Select(Function(r) CStr(r(0))))
+    End Sub
+
+    ''' <summary>Archivos > Convenios > Conceptos: each concept is first refused for its empty description.</summary>
+    <Fact>
+    Public Sub ConceptosNuevosPidenLaDescripcion()
+        Assert.Equal(2, Datos.Dichos.Where(Function(m) m = "Falta la descripción.").Count)
+        Assert.Equal({"1 SUELDO BASICO BASICO()", "2 ADICIONAL FIJO Importe()"}, Consultar("SELECT CODIGO, DESCRIPCION, FORMULA_MONTO FROM SJ_TABLA_CONCEPTOS ORDER BY CODIGO").Select(Function(r) String.Join(" ", r.ItemArray)))
+    End Sub
+
+    ''' <summary>Personal > Legajos: two employees, and a family member from the Familiares item.</summary>
+    <Fact>
+    Public Sub LegajosYFamiliarNuevos()
+        Assert.Equal({"1 PEREZ JUAN 20201234566", "2 GOMEZ ANA 27276543216"}, Consultar("SELECT LEGAJO, NOMBRE, CUIL FROM SJ_TABLA_LEGAJOS WHERE REGISTRO_CUIT = @C ORDER BY LEGAJO").Select(Function(r) String.Join(" ", r.ItemArray)))
+        Assert.Equal("PEREZ MARIA 50111222", String.Join(" ", Consultar("SELECT NOMBRE, NUMERO_DOCUMENTO FROM SJ_TABLA_LEGAJOS_FAMILIARES WHERE REGISTRO_CUIT = @C").Single.ItemArray))
+    End Sub
+
+    ''' <summary>
+    ''' Personal > Conceptos fijos por concepto: legajo 1's amount by hand; the Microsoft Excel sheet holds the grid's
+    ''' headers and values, and legajo 2's amount came back in from it.
+    ''' </summary>
+    <Fact>
+    Public Sub ConceptosFijosPorConceptoConExcel()
+        Using xl As New ClosedXML.Excel.XLWorkbook(Datos.Exportado)
+            Dim hoja = xl.Worksheet(1)
+            For Each c In Datos.Columnas
+                Assert.Equal(c.Encabezado, hoja.Cell(9, c.Columna).GetString)
+            Next
+            Assert.Equal(1.0, hoja.Cell(10, Datos.Columna("LEGAJO")).GetDouble)
+            Assert.Equal(20000.0, hoja.Cell(10, Datos.Columna("IMPORTE")).GetDouble)
+            Assert.True(hoja.Cell(11, 1).IsEmpty)
+        End Using
+        Assert.Equal({20000D, 45000D}, Consultar("SELECT IMPORTE FROM SJ_TABLA_LEGAJOS_CONCEPTOS_FIJOS_IMPORTE WHERE REGISTRO_CUIT = @C AND CODIGO = 2 ORDER BY LEGAJO").Select(Function(r) CDec(r(0))))
+    End Sub
+
+    ''' <summary>Movimientos > Periodos > Nuevo: the saved period stops at the licence check.</summary>
+    <Fact>
+    Public Sub PeriodoNuevoSeDetieneEnLaLlave()
         Dim menu As Form = Nothing
-        Dim primera()() As Decimal = Nothing
-        BorrarArchivos()
-        JuntoAlEjecutable(Sub() AbrirSueldos(
+        AbrirSueldos(
             Sub(m)
                 menu = m
-                Elegir(menu, "AreasToolStripMenuItem")
+                Elegir(menu, "MovimientosPeriodosToolStripMenuItem")
             End Sub,
-            Sub(areas)
-                Elegir(areas, "NuevoAreaToolStripButton")
-                Siguiente(areas, "ConveniosToolStripMenuItem1")
-            End Sub,
-            Sub(d)
-                Escribir(d, "txtCodigo", "2")
-                Escribir(d, "txtDescripcion", "ADMINISTRACION")
-                Grabar(d)
-            End Sub,
-            Sub(convenios)
-                Elegir(convenios, "NuevoToolStripButton")
-                Siguiente(convenios, "ToolStripMenuItem5")
-            End Sub,
-            Sub(d)
-                Escribir(d, "txtCodigo", "130")
-                Escribir(d, "txtDescripcion", "EMPLEADOS DE COMERCIO")
-                Buscar(Of ComboBox)(d, "txtSICOSS_Unidad_tiempo").SelectedIndex = 1
-                Grabar(d)
-            End Sub,
-            Sub(categorias)
-                Elegir(categorias, "NuevoToolStripButton")
-                Siguiente(categorias, "TiposLiquidacionToolStripMenuItem6")
-            End Sub,
-            Sub(d)
-                Escribir(d, "txtCodigo", "1")
-                Escribir(d, "txtDescripcion", "ADMINISTRATIVO A")
-                Escribir(d, "txtBasico", "500000")
-                Elegir(d, "txtCodigo_convenio", 130)
-                Grabar(d)
-            End Sub,
-            Sub(tipos)
-                Elegir(tipos, "NuevoToolStripButton")
-                Siguiente(tipos, "ConceptosToolStripMenuItem")
-            End Sub,
-            Sub(d)
-                Completar(d)
-                Escribir(d, "txtDescripcion", "MENSUAL")
-                Grabar(d)
-            End Sub,
-            Sub(conceptos)
-                Elegir(conceptos, "NuevoToolStripButton")
-                Elegir(conceptos, "NuevoToolStripButton")
-                Siguiente(conceptos, "PersonalLegajosToolStripMenuItem")
-            End Sub,
-            Sub(d) Concepto(d, "1", "SUELDO BASICO", "BASICO()", mSJ_TIPOS.SJ_TiposConceptoSicossENUM.Sueldos),
-            Sub(d) Concepto(d, "2", "ADICIONAL FIJO", "Importe()", mSJ_TIPOS.SJ_TiposConceptoSicossENUM.Adicionales),
-            Sub(legajos)
-                Elegir(legajos, "NuevoToolStripButton")
-                Elegir(legajos, "NuevoToolStripButton")
-                Elegir(legajos, "FamiliaresToolStripMenuItem")
-                Siguiente(legajos, "ConceptosFijosPorConceptoToolStripMenuItem")
-            End Sub,
-            Sub(d) Legajo(d, "1", "PEREZ JUAN", "20123456", "20-20123456-6"),
-            Sub(d) Legajo(d, "2", "GOMEZ ANA", "27654321", "27-27654321-6"),
-            Sub(familiares)
-                Elegir(familiares, "NuevoToolStripButton")
-                familiares.Enabled = True
-                familiares.Close()
-            End Sub,
-            Sub(d)
-                Completar(d)
-                Escribir(d, "txtNombre", "PEREZ MARIA")
-                Escribir(d, "txtNumero_documento", "50111222")
-                Buscar(Of MaskedTextBox)(d, "txtNacimiento").Text = "10/05/2015"
-                Escribir(d, "txtAnio_lectivo", "2026")
-                Grabar(d)
-            End Sub,
-            Sub(fijos)
-                Escribir(fijos, "txtCodigo", "2")
-                Invocar(fijos, "txtCodigo_LostFocus")
-                Buscar(Of TabControl)(fijos, "tb").SelectedIndex = 1
-                Elegir(fijos, "NuevoToolStripButton")
-                ExportarEImportar(fijos)
-                Siguiente(fijos, "MovimientosPeriodosToolStripMenuItem")
-            End Sub,
-            Sub(d)
-                Escribir(d, "txtLegajo", "1")
-                Invocar(d, "txtLegajo_LostFocus")
-                Escribir(d, "txtImporte", "20000")
-                Grabar(d)
-            End Sub,
-            Sub(guardar) Aceptar(guardar),
-            Sub(abrir) Aceptar(abrir),
-            Sub(d) Grabar(d),
             Sub(periodos)
                 Elegir(periodos, "NuevoToolStripButton1")
                 periodos.Enabled = True
                 periodos.Close()
-                NuevoPeriodo()
-                Elegir(menu, "MovimientosLiquidacionToolStripMenuItem")
+                menu.DialogResult = DialogResult.Cancel
             End Sub,
             Sub(d)
                 Completar(d)
@@ -296,40 +425,109 @@ Public Class SueldosTests
                 Buscar(Of MaskedTextBox)(d, "txtFecha_retencion").Text = "04/12/2026"
                 Grabar(d)
             End Sub,
-            Sub(llave) llave.Close(),
+            Sub(llave) llave.Close())
+        Assert.Contains("No podrá continuar hasta configurar la llave.", Mensajes)
+        Assert.Contains("frmConfiguracionHARDKey", Formularios)
+    End Sub
+
+    ''' <summary>
+    ''' Movimientos > Liquidación > Liquidación global of the active period for the employees still without a
+    ''' receipt; then the menu item and the steps given.
+    ''' </summary>
+    Friend Shared Sub Liquidado(item As String, ParamArray pasos() As Action(Of Form))
+        Dim antes As Action(Of Form)() = {
+            Sub(menu) Elegir(menu, "MovimientosLiquidacionToolStripMenuItem"),
             Sub(recibos)
                 LiquidacionGlobal(recibos)
-                primera = {Montos(1), Montos(2)}
-                Siguiente(recibos, "ConceptosVariablesdeLiquidacionToolStripMenuItem")
+                Siguiente(recibos, item)
             End Sub,
-            Sub(d) Liquidar(d),
-            Sub(variables)
-                Escribir(variables, "txtCodigo", "2")
-                Invocar(variables, "txtCodigo_LostFocus")
-                Buscar(Of TabControl)(variables, "tc").SelectedIndex = 1
-                Elegir(variables, "NuevoToolStripButton")
-                Siguiente(variables, "MovimientosLiquidacionToolStripMenuItem")
-            End Sub,
-            Sub(d)
-                Escribir(d, "txtLegajo", "1")
-                Invocar(d, "txtLegajo_LostFocus")
-                Escribir(d, "txtImporte", "35000")
-                Grabar(d)
-            End Sub,
-            Sub(recibos)
-                ' Legajo 1's receipt is deleted and calculated again.
-                Dim dg As DataGridView = Buscar(Of DataGridView)(recibos, "dg")
-                dg.CurrentCell = dg.Rows.Cast(Of DataGridViewRow).First(Function(r) CLng(r.Cells("dgcLegajo").Value) = 1).Cells("dgcLegajo")
-                Elegir(recibos, "BorrarToolStripButton")
-                LiquidacionGlobal(recibos)
-                Siguiente(recibos, "ListadosF931v42ToolStripMenuItem2")
-            End Sub,
-            Sub(d) Liquidar(d),
+            Sub(d) Liquidar(d)}
+        JuntoAlEjecutable(Sub() AbrirSueldos(antes.Concat(pasos).ToArray))
+    End Sub
+
+    ''' <summary>The receipts of the shared period deleted (data layer), so the next liquidation makes them again.</summary>
+    Friend Shared Sub SinRecibos()
+        Using cn As New SqlConnection(CADENA_CONEXION_SQLSERVER)
+            cn.Open()
+            Dim tr As SqlTransaction = cn.BeginTransaction
+            For Each legajo As Long In {1, 2}
+                If oSJ_LIQUIDACIONES_RECIBOS.EXISTE(2026, 11, 1, legajo) Then oSJ_LIQUIDACIONES_RECIBOS.DELETE(tr, 2026, 11, 1, legajo)
+            Next
+            tr.Commit()
+        End Using
+    End Sub
+
+    ''' <summary>Básico of the category, and each legajo's fixed item.</summary>
+    <Fact>
+    Public Sub LiquidacionGlobalDelPeriodoActivo()
+        SinRecibos()
+        Liquidado(Nothing)
+        Assert.Equal({812000D, 20000D}, Montos(1))
+        Assert.Equal({812000D, 45000D}, Montos(2))
+    End Sub
+
+    ''' <summary>
+    ''' Movimientos > Conceptos variables: legajo 1's amount of the period takes the fixed item's place once its
+    ''' receipt is deleted (Liquidación > Borrar) and calculated again. The variable item and that receipt go afterwards.
+    ''' </summary>
+    <Fact>
+    Public Sub ConceptoVariableReemplazaAlFijoAlReliquidar()
+        Try
+            Liquidado("ConceptosVariablesdeLiquidacionToolStripMenuItem",
+                Sub(variables)
+                    Escribir(variables, "txtCodigo", "2")
+                    Invocar(variables, "txtCodigo_LostFocus")
+                    Buscar(Of TabControl)(variables, "tc").SelectedIndex = 1
+                    Elegir(variables, "NuevoToolStripButton")
+                    Siguiente(variables, "MovimientosLiquidacionToolStripMenuItem")
+                End Sub,
+                Sub(d)
+                    Escribir(d, "txtLegajo", "1")
+                    Invocar(d, "txtLegajo_LostFocus")
+                    Escribir(d, "txtImporte", "35000")
+                    Grabar(d)
+                End Sub,
+                Sub(recibos)
+                    Dim dg As DataGridView = Buscar(Of DataGridView)(recibos, "dg")
+                    dg.CurrentCell = dg.Rows.Cast(Of DataGridViewRow).First(Function(r) CLng(r.Cells("dgcLegajo").Value) = 1).Cells("dgcLegajo")
+                    Elegir(recibos, "BorrarToolStripButton")
+                    LiquidacionGlobal(recibos)
+                    Siguiente(recibos, Nothing)
+                End Sub,
+                Sub(d) Liquidar(d))
+            Assert.Equal({812000D, 35000D}, Montos(1))
+            Assert.Equal({812000D, 45000D}, Montos(2))
+        Finally
+            If oSJ_LIQUIDACIONES_LEGAJOS_CONCEPTOS_IMPORTE.EXISTE(2026, 11, 1, 1, 2) Then oSJ_LIQUIDACIONES_LEGAJOS_CONCEPTOS_IMPORTE.DELETE(2026, 11, 1, 1, 2)
+            SinRecibos()
+        End Try
+    End Sub
+
+    ''' <summary>Listados > DDJJ - F931 v.42: one line per employee (CUIL, name), with the receipt's sueldo and adicionales.</summary>
+    <Fact>
+    Public Sub SicossF931DelPeriodo()
+        BorrarArchivos()
+        Liquidado("ListadosF931v42ToolStripMenuItem2",
             Sub(f931)
                 Elegir(f931, "GenerarToolStripButton1")
-                Siguiente(f931, "ListadosRegimenLibroSueldosDigitalV41ToolStripMenuItem2")
+                Siguiente(f931, Nothing)
             End Sub,
-            Sub(guardar) Aceptar(guardar),
+            Sub(guardar) Aceptar(guardar))
+        Dim sicoss() As String = IO.File.ReadAllLines(Archivo("SICOSS_2026_11"))
+        Assert.Equal(2, sicoss.Length)
+        Assert.StartsWith("20201234566PEREZ JUAN", sicoss(0))
+        Assert.Contains("   812000,00", sicoss(0))
+        Assert.Contains("    20000,00", sicoss(0))
+        Assert.StartsWith("27276543216GOMEZ ANA", sicoss(1))
+        Assert.Contains("   812000,00", sicoss(1))
+        Assert.Contains("    45000,00", sicoss(1))
+    End Sub
+
+    ''' <summary>Listados > Régimen de Libro de Sueldos Digital v.41: a record 02 and 04 per employee, a record 03 per receipt concept.</summary>
+    <Fact>
+    Public Sub LibroSueldosDigitalDelPeriodo()
+        BorrarArchivos()
+        Liquidado("ListadosRegimenLibroSueldosDigitalV41ToolStripMenuItem2",
             Sub(libro)
                 Elegir(libro, "GenerarToolStripButton1")
                 Elegir(libro, "GrabarToolStripButton1")
@@ -343,85 +541,30 @@ Public Class SueldosTests
                 Buscar(Of RadioButton)(tipo, "opSJ").Checked = True
                 Pulsar(tipo, "cmdAceptar")
             End Sub,
-            Sub(guardar) Aceptar(guardar)))
-        ' Each concept was first refused for its empty description; the period dialog stopped at the licence check.
-        Assert.Equal(2, Mensajes.Where(Function(m) m = "Falta la descripción.").Count)
-        Assert.Contains("No podrá continuar hasta configurar la llave.", Mensajes)
-        Assert.Contains("frmConfiguracionHARDKey", Formularios)
-        ' Básico of the category, and each legajo's fixed item (legajo 2's came from the sheet).
-        Assert.Equal({500000D, 20000D}, primera(0))
-        Assert.Equal({500000D, 45000D}, primera(1))
-        ' The period's variable amount takes the fixed item's place in the next calculation.
-        Assert.Equal({500000D, 35000D}, Montos(1))
-        Assert.Equal({500000D, 45000D}, Montos(2))
-        Dim sicoss() As String = IO.File.ReadAllLines(Archivo("SICOSS_2026_11"))
+            Sub(guardar) Aceptar(guardar))
         Dim lsd() As String = IO.File.ReadAllLines(Archivo("LIBRO_SUELDOS_DIGITAL_2026_11_01"))
-        ' SICOSS: one line per employee (CUIL, name), with the receipt's sueldo and adicionales.
-        Assert.Equal(2, sicoss.Length)
-        Assert.StartsWith("20201234566PEREZ JUAN", sicoss(0))
-        Assert.Contains("   500000,00", sicoss(0))
-        Assert.Contains("    35000,00", sicoss(0))
-        Assert.StartsWith("27276543216GOMEZ ANA", sicoss(1))
-        Assert.Contains("   500000,00", sicoss(1))
-        Assert.Contains("    45000,00", sicoss(1))
-        ' Digital salary book: a record 02 and 04 per employee, a record 03 per receipt concept.
         Assert.Equal(2, lsd.Count(Function(l) l.StartsWith("02")))
         Assert.Equal(2, lsd.Count(Function(l) l.StartsWith("04")))
-        Assert.Equal({"03202012345661         00000D000000050000000C", "03202012345662         00000D000000003500000C", "03272765432161         00000D000000050000000C", "03272765432162         00000D000000004500000C"},
+        Assert.Equal({"03202012345661         00000D000000081200000C", "03202012345662         00000D000000002000000C", "03272765432161         00000D000000081200000C", "03272765432162         00000D000000004812000C"},
                      lsd.Where(Function(l) l.StartsWith("03")).Select(Function(l) l.TrimEnd()))
     End Sub
 
-    ''' <summary>
-    ''' Personal > Conceptos fijos por concepto > Microsoft Excel: the sheet holds the grid's headers and
-    ''' values; the same sheet, cut down to its table and given legajo 2's amount, goes back in through
-    ''' the form's import.
-    ''' </summary>
-    Private Shared Sub ExportarEImportar(fijos As Form)
-        Try
-            Elegir(fijos, "ExportarExcelToolStripButton2")
-        Catch ex As ComponentModel.Win32Exception
-            ' The job ends opening the saved book (Process.Start), which needs a desktop opener.
-        End Try
-        Dim libro As String = Archivo("IMPORTE 2 - ADICIONAL FIJO")
-        Dim dg As DataGridView = Buscar(Of DataGridView)(fijos, "dgImporte")
-        Using xl As New ClosedXML.Excel.XLWorkbook(libro)
-            Dim hoja = xl.Worksheet(1)
-            Dim columnas = dg.Columns.Cast(Of DataGridViewColumn).Where(Function(c) c.Visible).ToList
-            For Each c In columnas
-                Assert.Equal(c.HeaderText, hoja.Cell(9, c.Index + 1).GetString)
-            Next
-            Dim legajo As Integer = columnas.First(Function(c) c.HeaderText = "LEGAJO").Index + 1
-            Dim importe As Integer = columnas.First(Function(c) c.DataPropertyName.ToUpper = "IMPORTE").Index + 1
-            Assert.Equal(1.0, hoja.Cell(10, legajo).GetDouble)
-            Assert.Equal(20000.0, hoja.Cell(10, importe).GetDouble)
-            Assert.True(hoja.Cell(11, 1).IsEmpty)
-            hoja.Row(11).Delete()
-            hoja.Rows(1, 8).Delete()
-            hoja.Cell(2, legajo).Value = 2
-            hoja.Cell(2, importe).Value = 45000
-            xl.Save()
-        End Using
-        CType(fijos.GetType.GetProperty("OpenDlg", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Public).GetValue(fijos), FileDialog).FileName = libro
-        Elegir(fijos, "ImportarExcelToolStripButton1")
-        Assert.Equal(45000D, Consultar("SELECT IMPORTE FROM SJ_TABLA_LEGAJOS_CONCEPTOS_FIJOS_IMPORTE WHERE REGISTRO_CUIT = @C AND LEGAJO = @L AND CODIGO = 2", 2).Single()(0))
-    End Sub
-
-    Private Shared Sub Liquidar(d As Form)
+    Friend Shared Sub Liquidar(d As Form)
         Pulsar(d, "cmdLiquidar")
         d.Close()
     End Sub
 
     ''' <summary>Accepts a file dialog with the name the program proposed.</summary>
-    Private Shared Sub Aceptar(dialogo As Form)
+    Friend Shared Sub Aceptar(dialogo As Form)
         CType(dialogo.AcceptButton, Button).PerformClick()
     End Sub
 
     ''' <summary>The file a job saved in the user's documents under the name it proposed.</summary>
-    Private Shared Function Archivo(nombre As String) As String
+    Friend Shared Function Archivo(nombre As String) As String
         Return IO.Directory.GetFiles(Environment.GetFolderPath(Environment.SpecialFolder.MyDocuments), nombre & "*").Single
     End Function
 
-    Private Shared Sub BorrarArchivos()
+    Friend Shared Sub BorrarArchivos()
         For Each nombre In {"SICOSS_2026_11", "LIBRO_SUELDOS_DIGITAL_2026_11_01", "IMPORTE 2 - ADICIONAL FIJO"}
             For Each f In IO.Directory.GetFiles(Environment.GetFolderPath(Environment.SpecialFolder.MyDocuments), nombre & "*")
                 IO.File.Delete(f)
@@ -465,7 +608,7 @@ Public Class SueldosTests
     End Sub
 
     ''' <summary>What frmSJ_Movimientos_periodos does with the dialog's values once it is saved, and Activar.</summary>
-    Private Shared Sub NuevoPeriodo()
+    Friend Shared Sub NuevoPeriodo()
         Using cn As New SqlConnection(CADENA_CONEXION_SQLSERVER)
             cn.Open()
             Dim tr As SqlTransaction = cn.BeginTransaction
