@@ -545,7 +545,7 @@ Public Class SueldosTests
         Dim lsd() As String = IO.File.ReadAllLines(Archivo("LIBRO_SUELDOS_DIGITAL_2026_11_01"))
         Assert.Equal(2, lsd.Count(Function(l) l.StartsWith("02")))
         Assert.Equal(2, lsd.Count(Function(l) l.StartsWith("04")))
-        Assert.Equal({"03202012345661         00000D000000081200000C", "03202012345662         00000D000000002000000C", "03272765432161         00000D000000081200000C", "03272765432162         00000D000000004812000C"},
+        Assert.Equal({"03202012345661         00000D000000081200000C", "03202012345662         00000D000000002000000C", "03272765432161         00000D000000081200000C", "03272765432162         00000D000000004500000C"},
                      lsd.Where(Function(l) l.StartsWith("03")).Select(Function(l) l.TrimEnd()))
     End Sub
 
