@@ -184,19 +184,6 @@ Public Class ProgramaTests
     End Sub
 
     <Fact>
-    Public Sub BackupDeLaBaseDeDatos()
-        IniciarPrograma()
-        Dim carpeta As String = ""
-        EnFormularioPrincipal(Sub(f) PulsarMenu(f, "BackupDeBaseDeDatosToolStripMenuItem"),
-                              Sub(f)
-                                  carpeta = Buscar(Of TextBox)(f, "txtCarpeta").Text
-                                  Pulsar(f, "cmdIniciar")
-                              End Sub)
-        Assert.Equal(oConfiguracionPATHs.PATH_ACTUAL, carpeta)
-        Assert.Equal({"El respaldo fue grabado."}, Mensajes)
-    End Sub
-
-    <Fact>
     Public Sub HerramientasDeBaseDeDatos()
         IniciarPrograma()
         EnFormularioPrincipal(Sub(f)

@@ -42,4 +42,23 @@ Module BaseDatos
     End Using
   End Sub
 
+  ' BACKUP DATABASE: the database dumped by pg_dump (custom format) to the file, on this machine as
+  ' SQL Server writes on its own; a backslash path is read as MONO_IOMAP reads it.
+  Sub Respaldar(nombre As String, archivo As String)
+    Dim base = NombreReal(nombre)
+    If base Is Nothing Then Throw New ErrorTds(911, "Database '" & nombre & "' does not exist. Make sure that the name is entered correctly.")
+    Dim ruta = archivo.Replace("\"c, "/"c)
+    If Not IO.Directory.Exists(IO.Path.GetDirectoryName(IO.Path.GetFullPath(ruta))) Then
+      Throw New ErrorTds(3201, "Cannot open backup device '" & archivo & "'. Operating system error 3(The system cannot find the path specified.).")
+    End If
+    Dim b As New NpgsqlConnectionStringBuilder(Valor("Postgres"))
+    Dim p As New Diagnostics.ProcessStartInfo("pg_dump", {"-h", b.Host, "-p", b.Port.ToString(), "-U", b.Username, "-Fc", "-f", ruta, base}) With {.RedirectStandardError = True}
+    p.Environment("PGPASSWORD") = b.Password
+    Using proceso = Diagnostics.Process.Start(p)
+      Dim salida = proceso.StandardError.ReadToEnd()
+      proceso.WaitForExit()
+      If proceso.ExitCode <> 0 Then Throw New ErrorTds(3013, "BACKUP DATABASE is terminating abnormally. " & salida.Trim())
+    End Using
+  End Sub
+
 End Module

@@ -520,6 +520,16 @@ Class Conexion
           Next
           w.Done(token, masBit, 0, 0)
           Return True
+        Case AccionEspecial.Respaldar
+          BaseDatos.Respaldar(s.Nombre, s.Argumentos(0))
+          w.Done(token, masBit, 0, 0)
+          Return True
+        Case AccionEspecial.Reindexar
+          Using c As New NpgsqlCommand("DO $$DECLARE r record; BEGIN FOR r IN SELECT oid::regclass AS t FROM pg_class WHERE relkind = 'r' AND relnamespace = 'public'::regnamespace LOOP EXECUTE 'REINDEX TABLE ' || r.t; END LOOP; END$$", pg, trs)
+            c.ExecuteNonQuery()
+          End Using
+          w.Done(token, masBit, 0, 0)
+          Return True
       End Select
       Dim sql = s.Sql
       If s.Accion = AccionEspecial.Renombrar Then

@@ -132,7 +132,7 @@ Class Resultado
           Dim d = Decimal.Round(CDec(v), c.Escala, MidpointRounding.AwayFromZero)
           Dim bits = Decimal.GetBits(d)
           Dim e = (bits(3) >> 16) And &HFF
-          Dim mag = (New BigInteger(CUInt(bits(2))) << 64) Or (New BigInteger(CUInt(bits(1))) << 32) Or New BigInteger(CUInt(bits(0)))
+          Dim mag = (New BigInteger(bits(2) And &HFFFFFFFFL) << 64) Or (New BigInteger(bits(1) And &HFFFFFFFFL) << 32) Or New BigInteger(bits(0) And &HFFFFFFFFL)
           If c.Escala > e Then mag *= BigInteger.Pow(10, c.Escala - e)
           Dim b = mag.ToByteArray()
           Dim dieciseis(15) As Byte

@@ -18,6 +18,8 @@ Public Enum AccionEspecial
   CrearBase
   DeshabilitarClaves
   Renombrar
+  Respaldar
+  Reindexar
 End Enum
 
 Public Class Sentencia
@@ -332,6 +334,15 @@ Public Module Traductor
     ' Administration and maintenance batches.
     If primera = "DECLARE" Then
       s.Accion = If(t.Exists(Function(x) x.Es("NOCHECK")), AccionEspecial.DeshabilitarClaves, AccionEspecial.Nada)
+      ' A cursor over the tables that runs ALTER INDEX on each: PostgreSQL's counterpart is REINDEX.
+      If t.Exists(Function(x) x.Tipo = TT.Cadena AndAlso x.Texto.TrimStart().StartsWith("ALTER INDEX", StringComparison.OrdinalIgnoreCase)) Then s.Accion = AccionEspecial.Reindexar
+      Return s
+    End If
+    ' BACKUP DATABASE x TO DISK = 'file' [WITH ...]
+    If primera = "BACKUP" AndAlso segunda = "DATABASE" AndAlso t.Count > 6 AndAlso t(3).Es("TO") AndAlso t(6).Tipo = TT.Cadena Then
+      s.Accion = AccionEspecial.Respaldar
+      s.Nombre = t(2).Texto
+      s.Argumentos = New List(Of String) From {t(6).Texto}
       Return s
     End If
     If primera = "CREATE" AndAlso segunda = "DATABASE" Then
@@ -405,6 +416,8 @@ Public Module Traductor
       End If
       k2 += 1
     End While
+
+    AgruparExpresiones(t)
 
     Dim j2 = 0
     While j2 < t.Count
@@ -490,6 +503,111 @@ Public Module Traductor
     s.Sql = Renderizar(t, s)
     Return s
   End Function
+
+  ' Index of the first of the words at the level of desde, or of the end of that level (its ")", a UNION, the end).
+  Function Clausula(t As List(Of Token), desde As Integer, ParamArray palabras() As String) As Integer
+    Dim p = 0
+    For j = desde To t.Count - 1
+      If t(j).EsSimbolo("(") Then p += 1
+      If t(j).EsSimbolo(")") Then p -= 1
+      If p < 0 OrElse (p = 0 AndAlso (t(j).Es("UNION") OrElse t(j).Es("EXCEPT") OrElse t(j).Es("INTERSECT") OrElse palabras.Any(Function(w) t(j).Es(w)))) Then Return j
+    Next
+    Return t.Count
+  End Function
+
+  Function Iguales(t As List(Of Token), k As Integer, e As List(Of Token)) As Boolean
+    If k + e.Count > t.Count Then Return False
+    For i = 0 To e.Count - 1
+      Dim a = t(k + i), b = e(i)
+      If a.Mayus <> b.Mayus OrElse (a.Tipo <> b.Tipo AndAlso Not (EsIdentificador(a) AndAlso EsIdentificador(b))) Then Return False
+    Next
+    Return True
+  End Function
+
+  ' Whether index k is inside a parenthesized SELECT that starts after index desde.
+  Function EnSubconsulta(t As List(Of Token), desde As Integer, k As Integer) As Boolean
+    Dim p = 0
+    For j = k - 1 To desde Step -1
+      If t(j).EsSimbolo(")") Then p += 1
+      If t(j).EsSimbolo("(") Then
+        If p = 0 AndAlso t(j + 1).Es("SELECT") Then Return True
+        p = Math.Max(p - 1, 0)
+      End If
+    Next
+    Return False
+  End Function
+
+  ' SQL Server matches a GROUP BY expression wherever the query repeats it; PostgreSQL does not when it holds a
+  ' parameter (each use is its own $n) or when a subquery uses it from the outer query. Such an expression is
+  ' computed once in a LATERAL item added to the FROM, and the select list, GROUP BY, HAVING and ORDER BY read it there.
+  Sub AgruparExpresiones(t As List(Of Token))
+    Dim hechos As New HashSet(Of Token)
+    Dim numero = 0
+    Do
+      Dim g = t.FindIndex(Function(x) x.Es("GROUP") AndAlso Not hechos.Contains(x))
+      If g < 0 Then Return
+      hechos.Add(t(g))
+      Dim sel = -1, p = 0
+      For j = g - 1 To 0 Step -1
+        If t(j).EsSimbolo(")") Then p += 1
+        If t(j).EsSimbolo("(") Then p -= 1
+        If p < 0 Then Exit For
+        If p = 0 AndAlso t(j).Es("SELECT") Then sel = j : Exit For
+      Next
+      If sel < 0 OrElse g + 2 >= t.Count OrElse Not t(g + 1).Es("BY") Then Continue Do
+      Dim desde = Clausula(t, sel + 1, "FROM")
+      If desde >= g Then Continue Do
+      Dim finDesde = Clausula(t, desde + 1, "WHERE", "GROUP")
+      Dim finGrupo = Clausula(t, g + 2, "HAVING", "ORDER")
+      Dim finNivel = Clausula(t, g + 2)
+      ' The GROUP BY items that are expressions, longest first.
+      Dim items As New List(Of List(Of Token))
+      Dim inicio = g + 2
+      p = 0
+      For j = g + 2 To finGrupo
+        If j < finGrupo AndAlso t(j).EsSimbolo("(") Then p += 1
+        If j < finGrupo AndAlso t(j).EsSimbolo(")") Then p -= 1
+        If j = finGrupo OrElse (p = 0 AndAlso t(j).EsSimbolo(",")) Then
+          Dim e = t.GetRange(inicio, j - inicio)
+          Dim simple = e.Count = 1 OrElse (e.Count = 3 AndAlso e(1).EsSimbolo("."))
+          Dim enSub = False
+          For k = sel + 1 To finNivel - 1
+            If (k < desde OrElse k >= finGrupo) AndAlso Iguales(t, k, e) AndAlso EnSubconsulta(t, sel + 1, k) Then enSub = True
+          Next
+          If Not simple AndAlso (enSub OrElse e.Exists(Function(x) x.Tipo = TT.Parametro)) Then items.Add(e)
+          inicio = j + 1
+        End If
+      Next
+      If items.Count = 0 Then Continue Do
+      items.Sort(Function(a, b) b.Count.CompareTo(a.Count))
+      numero += 1
+      Dim nombre = Comillas("_g" & numero)
+      ' Replaced from the end, so that the indexes before stay valid; the LATERAL goes in between.
+      Dim tramos = {(g + 2, finNivel), (sel + 1, desde)}
+      For n = 0 To 1
+        For k = tramos(n).Item2 - 1 To tramos(n).Item1 Step -1
+          For i = 0 To items.Count - 1
+            If Iguales(t, k, items(i)) Then
+              t.RemoveRange(k, items(i).Count)
+              t.InsertRange(k, {New Token(TT.Nombre, "") With {.Salida = nombre}, New Token(TT.Simbolo, "."), New Token(TT.Nombre, "") With {.Salida = Comillas("_c" & i)}})
+              Exit For
+            End If
+          Next
+        Next
+        If n = 1 Then Exit For
+        Dim lateral As New List(Of Token) From {New Token(TT.Simbolo, ","), Palabra("LATERAL"), New Token(TT.Simbolo, "("), Palabra("SELECT")}
+        Dim columnas As New List(Of String)
+        For i = 0 To items.Count - 1
+          If i > 0 Then lateral.Add(New Token(TT.Simbolo, ","))
+          lateral.AddRange(items(i))
+          columnas.Add(Comillas("_c" & i))
+        Next
+        lateral.Add(New Token(TT.Simbolo, ")"))
+        lateral.Add(Palabra("AS " & nombre & "(" & String.Join(", ", columnas) & ")"))
+        t.InsertRange(finDesde, lateral)
+      Next
+    Loop
+  End Sub
 
   Sub TraducirDdl(t As List(Of Token), s As Sentencia)
     Dim primera = t(0).Mayus
