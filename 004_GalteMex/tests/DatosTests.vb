@@ -1,6 +1,9 @@
 Imports System.Data.SqlClient
 Imports GalteMex
 
+' The tests share GalteMex's connection globals, so they run one at a time.
+<Assembly: CollectionBehavior(DisableTestParallelization:=True)>
+
 ''' <summary>
 ''' A fresh database made by the program's creation code, shared by the tests of this class.
 ''' </summary>
@@ -70,16 +73,19 @@ Public Class DatosTests
     <Fact>
     Public Sub LegajoSeGrabaYSeLee()
         AltaEmpresa("30722222228", "EMPLEADORA SRL")
+        Dim foto As Byte() = {137, 80, 78, 71, 0, 255, 1}
         Using cn As New SqlConnection(CADENA_CONEXION_SQLSERVER)
             cn.Open()
             Dim tr As SqlTransaction = cn.BeginTransaction
             oSJ_TABLA_LEGAJOS.INSERT(tr, 7, "PEREZ JUAN", mSJ_TIPOS.SJ_TiposDocumentoENUN.DNI, "30123456", #5/10/1985#, mSJ_TIPOS.SJ_TiposSexoENUN.Masculino, "ARGENTINA", mSJ_TIPOS.SJ_TiposEstadoCivilENUM.Soltero, "", "CORRIENTES 200", "ROSARIO", "2000", Short.MinValue, "20301234565",
                                      #3/1/2020#, Date.MinValue, mSJ_TIPOS.SJ_TiposCondicionENUM.Mensualizado, 0D, Short.MinValue, Nothing, "", Integer.MinValue, Nothing, "", 1, 1, "VENDEDOR", "", 0, 0, 0, Short.MinValue, "", "", "",
-                                     1, 1, 0, 49, 8, "ROSARIO", "", True, False, False, 0D, 0D, 1, 3, False, "", 1, 0, 0, "", "", "", "", False, "", 0, False, 0, Nothing)
+                                     1, 1, 0, 49, 8, "ROSARIO", "", True, False, False, 0D, 0D, 1, 3, False, "", 1, 0, 0, "", "", "", "", False, "", 0, False, 0, foto)
             tr.Commit()
         End Using
 
         Assert.True(oSJ_TABLA_LEGAJOS.EXISTE(7))
+        ' The photo the legajo form reads back from the row.
+        Assert.Equal(foto, CType(Leer("SELECT FOTO FROM SJ_TABLA_LEGAJOS WHERE REGISTRO_CUIT = @REGISTRO_CUIT AND LEGAJO = @REGISTRO", 7).Rows(0)("FOTO"), Byte()))
         Assert.Equal("PEREZ JUAN", oSJ_TABLA_LEGAJOS.SELECT_NOMBRE(7))
         Assert.Equal("20301234565", oSJ_TABLA_LEGAJOS.SELECT_CUIL(7))
         Assert.Equal(#3/1/2020#, oSJ_TABLA_LEGAJOS.SELECT_INGRESO(7))
