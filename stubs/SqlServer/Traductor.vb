@@ -452,6 +452,15 @@ Public Module Traductor
         t.Insert(fin + 1, Palabra(tipoPg))
         t.RemoveRange(j2 + 2, coma - j2 - 1)
         x.Salida = "CAST"
+      ElseIf x.Es("CAST") AndAlso j2 + 1 < t.Count AndAlso t(j2 + 1).EsSimbolo("(") Then
+        ' CAST(expr AS type): the T-SQL type by its PostgreSQL name.
+        For j = Cierre(t, j2 + 1) - 1 To j2 + 2 Step -1
+          If t(j).Es("AS") AndAlso j + 1 < t.Count AndAlso t(j + 1).Tipo = TT.Palabra AndAlso Tipos.Contains(t(j + 1).Texto) Then
+            MapearTipo(t, j + 1)
+            t(j + 1).Salida = t(j + 1).Salida.Replace(" COLLATE ci", "")
+            Exit For
+          End If
+        Next
       ElseIf x.Es("COUNT") AndAlso j2 + 1 < t.Count AndAlso t(j2 + 1).EsSimbolo("(") Then
         ' COUNT is int in SQL Server, bigint in PostgreSQL.
         Dim fin = Cierre(t, j2 + 1)
