@@ -36,7 +36,7 @@ Partial Public Class DataSetCG_Movimientos_automaticos_iva_grabar
             Me.Columns.Add("NUMERO", GetType(Integer))
             Me.Columns.Add("FECHA", GetType(Date))
             Me.Columns.Add("DESCRIPCION", GetType(String))
-            Me.Columns.Add("VALIDO", GetType(Boolean))
+            Me.Columns.Add("VALIDO", GetType(Boolean)).DefaultValue = False
             Me.Columns.Add("REGISTRO_ASIENTO", GetType(Integer))
         End Sub
 
