@@ -107,7 +107,7 @@ Public Class frmCG_Movimientos_asientos_automaticos_apertura
         dtREGISTROS.Clear()
 
         ' Crear dataset
-        Using dbAdapter As New SqlClient.SqlDataAdapter(oCG_ASIENTOS.SQL(Integer.MinValue) & " WHERE EJERCICIO = @EJERCICIO AND TIPO_AUTOMATICO = @TIPO_AUTOMATICO", CADENA_CONEXION_SQLSERVER)
+        Using dbAdapter As New SqlClient.SqlDataAdapter(oCG_ASIENTOS.SQL(Integer.MinValue) & " WHERE REGISTRO_CUIT = @REGISTRO_CUIT AND EJERCICIO = @EJERCICIO AND TIPO_AUTOMATICO = @TIPO_AUTOMATICO", CADENA_CONEXION_SQLSERVER)
             dbAdapter.SelectCommand.Parameters.AddWithValue("@REGISTRO_CUIT", REGISTRO_CUIT)
             dbAdapter.SelectCommand.Parameters.AddWithValue("@EJERCICIO", CG_EJERCICIO)
             dbAdapter.SelectCommand.Parameters.AddWithValue("@TIPO_AUTOMATICO", mCG_TIPOS.CG_TiposAsientoAutomaticoENUM.Apertura)

@@ -70,4 +70,58 @@ Partial Public Class ContabilidadTests
         Assert.Equal({"COBRO ABRIL"}, filtrados)
     End Sub
 
+    <Fact>
+    Public Sub CierreDelEjercicioYAperturaDelSiguiente()
+        IniciarEmpresa()
+        Cuentas({"11", "CAJA", "1", ""}, {"31", "RESULTADOS", "5", ""}, {"41", "VENTAS", "3", ""}, {"51", "GASTOS", "4", ""})
+        Asiento(1, #3/31/2026#, "VENTA", {"11", 500D, 0D}, {"41", 0D, 500D})
+        Asiento(2, #4/30/2026#, "GASTO", {"51", 200D, 0D}, {"11", 0D, 200D})
+        ' The result account in the parameters; 2027 with its accounts; another company's opening entry of 2027.
+        Dim propia As Integer = REGISTRO_CUIT
+        CG_EJERCICIO = 2027
+        Transaccion(Sub(tr)
+                        oCG_TABLA_PARAMETROS.INSERT(tr)
+                        oCG_TABLA_PARAMETROS.UPDATE_CODIGO_RESULTADO(tr, "31")
+                        oCG_EJERCICIOS.INSERT(tr, 2027, #1/1/2027#, #12/31/2027#, "")
+                        oCG_TABLA_CUENTAS.INSERT(tr, "11", "CAJA", mCG_TIPOS.CG_TiposCuentaENUM.Activo, Integer.MinValue, False, 0, False, Integer.MinValue)
+                        oCG_TABLA_CUENTAS.INSERT(tr, "31", "RESULTADOS", mCG_TIPOS.CG_TiposCuentaENUM.PatrimonioNeto, Integer.MinValue, False, 0, False, Integer.MinValue)
+                        REGISTRO_CUIT = oTABLA_CUIT.INSERT(tr, "ZETA SA", mLI_TIPOS.LI_TiposCondicionIVAENUM.ResponsableInscripto, "30711111113", "", "", "", "", #1/2/2020#, "COMERCIO", "MITRE 1", "ROSARIO", "2000", Short.MinValue, mLI_TIPOS.LI_TiposPersonaEnum.Juridica, 0)
+                        oCG_ASIENTOS.INSERT(tr, 1, #1/1/2027#, "APERTURA DE ZETA", mCG_TIPOS.CG_TiposAsientoAutomaticoENUM.Apertura, #1/1/2027#, New DataSetCG_ASIENTOS)
+                        REGISTRO_CUIT = propia
+                    End Sub)
+        Dim totales, cierres, aperturas As New List(Of String)
+        Dim grabar As Action(Of Form) = Sub(f)
+                                            totales.Add(Campo(Of Control)(f, "txtTotal_debe").Text & "/" & Campo(Of Control)(f, "txtTotal_haber").Text)
+                                            Clic(f, "cmdGrabar")
+                                        End Sub
+        ' 2026 is closed, then 2027 opened; the helper then starts 2026 again and its menu is closed.
+        Contabilidad(Sub(f)
+                         Dim lv As ListView = Campo(Of ListView)(f, "lv")
+                         lv.Items("2026").Selected = True
+                         Clic(f, "IniciarToolStripButton1")
+                         lv.SelectedItems.Clear()
+                         lv.Items("2027").Selected = True
+                         Clic(f, "IniciarToolStripButton1")
+                     End Sub,
+                     Menu("MovimientosAsientosCierreToolStripMenuItem"),
+                     Sub(f)
+                         Clic(f, "RefundicionToolStripButton")
+                         Clic(f, "SaldosToolStripButton1")
+                         cierres = Columna(Campo(Of DataGridView)(f, "dg"), "DESCRIPCION")
+                         Salir(f)
+                     End Sub,
+                     grabar, grabar,
+                     Menu("AsientoDeAperturaToolStripMenuItem"),
+                     Sub(f)
+                         Clic(f, "AperturaToolStripButton")
+                         aperturas = Columna(Campo(Of DataGridView)(f, "dg"), "DESCRIPCION")
+                         Salir(f)
+                     End Sub,
+                     grabar)
+        Assert.Equal({"500,00/500,00", "300,00/300,00", "300,00/300,00"}, totales)
+        Assert.Equal({"ASIENTO DE REFUNDICION", "ASIENTO DE CIERRE"}, cierres)
+        Assert.Equal({"ASIENTO DE APERTURA"}, aperturas)
+        Assert.Equal(300D, CDec(Escalar("SELECT SUM(IMPORTE_DEBE) FROM CG_ASIENTOS_IMPUTACIONES WHERE REGISTRO_CUIT = @REGISTRO_CUIT AND EJERCICIO = 2027")))
+    End Sub
+
 End Class
