@@ -124,4 +124,27 @@ Partial Public Class ContabilidadTests
         Assert.Equal(300D, CDec(Escalar("SELECT SUM(IMPORTE_DEBE) FROM CG_ASIENTOS_IMPUTACIONES WHERE REGISTRO_CUIT = @REGISTRO_CUIT AND EJERCICIO = 2027")))
     End Sub
 
+    <Fact>
+    Public Sub RenumerarOrdenaLosAsientosPorFecha()
+        IniciarEmpresa()
+        Cuentas({"11", "CAJA", "1", ""}, {"12", "DEUDORES", "1", ""})
+        Asiento(7, #4/30/2026#, "COBRO", {"11", 200D, 0D}, {"12", 0D, 200D})
+        Asiento(9, #3/31/2026#, "VENTA", {"12", 500D, 0D}, {"11", 0D, 500D})
+        Dim numeros, descripciones As New List(Of String)
+        Contabilidad(Sub(f)
+                     End Sub,
+                     Sub(f)
+                         Clic(f, "RenumerarAsienosToolStripMenuItem")
+                         Clic(f, "MovimientosAsientosToolStripMenuItem")
+                     End Sub,
+                     Sub(f)
+                         numeros = Columna(Campo(Of DataGridView)(f, "dg"), "NUMERO")
+                         descripciones = Columna(Campo(Of DataGridView)(f, "dg"), "DESCRIPCION")
+                         Salir(f)
+                     End Sub)
+        Assert.Equal({"Proceso concluido."}, Mensajes)
+        Assert.Equal({"1", "2"}, numeros)
+        Assert.Equal({"VENTA", "COBRO"}, descripciones)
+    End Sub
+
 End Class
