@@ -188,12 +188,6 @@ Partial Public Class IvaTests
         Assert.Contains("CUIT = 30712345671", texto)
     End Sub
 
-    ''' <summary>A double click on the named node of the form's tree "tv", as a user opens a listing.</summary>
-    Public Shared Sub AbrirNodo(f As Form, nodo As String)
-        Dim tv As TreeView = Buscar(Of TreeView)(f, "tv")
-        f.GetType.GetMethod("tv_NodeMouseDoubleClick", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(f, {tv, New TreeNodeMouseClickEventArgs(tv.Nodes.Find(nodo, True).Single, MouseButtons.Left, 2, 0, 0)})
-    End Sub
-
     ''' <summary>Mono's folder dialog form keeps its FolderBrowserDialog as "owner": the folder chosen is carpeta.</summary>
     Public Shared Sub ElegirCarpeta(dialogo As Form, carpeta As String)
         Dim d As Object = GetType(CommonDialog).Assembly.GetType("System.Windows.Forms.CommonDialog+DialogForm").GetField("owner", BindingFlags.Instance Or BindingFlags.NonPublic).GetValue(dialogo)
