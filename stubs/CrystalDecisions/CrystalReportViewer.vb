@@ -1,6 +1,7 @@
 ' Stand-in for CrystalDecisions.Windows.Forms.CrystalReportViewer (Crystal Reports runtime): shows
 ' the report it is given as text (title, parameters, selection formula, database) above one grid
-' for each data-source table of the report and of its subreports.
+' for each data-source table of the report and of its subreports (those handed to it and those
+' read from its definition).
 Imports System.Windows.Forms
 Imports CrystalDecisions.CrystalReports.Engine
 
@@ -51,6 +52,7 @@ Namespace CrystalDecisions.Windows.Forms
                 txtEncabezado.Text = If(mReportSource Is Nothing, "", mReportSource.ToString())
                 Return
             End If
+            Definicion.Leer(rpt)
             txtEncabezado.Text = String.Join(vbCrLf, rpt.Encabezado())
             AgregarTablas(rpt, "")
         End Sub

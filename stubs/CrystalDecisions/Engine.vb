@@ -1,7 +1,8 @@
 ' Stand-in for CrystalDecisions.CrystalReports.Engine (Crystal Reports runtime). Crystal Reports
 ' is a renderer and is not rebuilt: a report keeps what the program gives it (data source tables,
-' parameter values, selection formula, connection, print and export options); the viewer shows
-' that content and Export writes it to the file asked for. No .rpt layout is read.
+' parameter values, selection formula, connection, print and export options); a report with a
+' connection also reads the tables of its definition that it was not handed (Definicion.vb); the
+' viewer shows that content and Export writes it to the file asked for. No .rpt layout is read.
 Imports System.Globalization
 Imports CrystalDecisions.Shared
 
@@ -18,7 +19,13 @@ Namespace CrystalDecisions.CrystalReports.Engine
         Public ReadOnly Property DataDefinition As New DataDefinition
         Public ReadOnly Property DataSourceConnections As New DataSourceConnections
         Public ReadOnly Property Database As New Database
-        Public ReadOnly Property Subreports As New Subreports
+        Public ReadOnly Property Subreports As Subreports
+        ''' <summary>The main report of a subreport.</summary>
+        Friend Padre As ReportDocument
+
+        Public Sub New()
+            Subreports = New Subreports(Me)
+        End Sub
         Public ReadOnly Property ExportOptions As New ExportOptions
         Public ReadOnly Property PrintOptions As New PrintOptions
 
@@ -79,6 +86,7 @@ Namespace CrystalDecisions.CrystalReports.Engine
 
         ''' <summary>The whole report as text lines: heading, each table, each subreport.</summary>
         Friend Function Contenido() As List(Of String)
+            Definicion.Leer(Me)
             Dim lineas As List(Of String) = Encabezado()
             For Each t As Table In Database.Tables.Lista
                 lineas.Add("")
@@ -142,8 +150,11 @@ Namespace CrystalDecisions.CrystalReports.Engine
                 Return Lista(index)
             End Get
         End Property
+        Friend Function Buscar(ByVal nombre As String) As ParameterFieldDefinition
+            Return Lista.Find(Function(x) String.Equals(x.Name, nombre, StringComparison.OrdinalIgnoreCase))
+        End Function
         Friend Sub Fijar(ByVal nombre As String, ByVal valor As Object)
-            Dim p As ParameterFieldDefinition = Lista.Find(Function(x) String.Equals(x.Name, nombre, StringComparison.OrdinalIgnoreCase))
+            Dim p As ParameterFieldDefinition = Buscar(nombre)
             If p Is Nothing Then
                 p = New ParameterFieldDefinition(nombre)
                 Lista.Add(p)
@@ -177,6 +188,7 @@ Namespace CrystalDecisions.CrystalReports.Engine
         Friend ServerName As String = ""
         Friend DatabaseName As String = ""
         Friend UserID As String = ""
+        Friend Password As String = ""
         Friend IntegratedSecurity As Boolean
         Public Sub SetConnection(ByVal server As String, ByVal database As String, ByVal useIntegratedSecurity As Boolean) Implements IConnectionInfo.SetConnection
             ServerName = server
@@ -185,6 +197,7 @@ Namespace CrystalDecisions.CrystalReports.Engine
         End Sub
         Public Sub SetLogon(ByVal user As String, ByVal password As String) Implements IConnectionInfo.SetLogon
             UserID = user
+            Me.Password = password
         End Sub
     End Class
 
@@ -209,11 +222,14 @@ Namespace CrystalDecisions.CrystalReports.Engine
 
     Public Class Table
         Friend Datos As New DataTable
+        ''' <summary>Handed by the program (else read from the report's definition).</summary>
+        Friend Entregada As Boolean
         Friend Sub New(ByVal nombre As String)
             Name = nombre
         End Sub
         Public ReadOnly Property Name As String
         Public Sub SetDataSource(ByVal val As Object)
+            Entregada = True
             If TypeOf val Is DataTable Then
                 Datos = CType(val, DataTable)
             ElseIf TypeOf val Is DataSet AndAlso CType(val, DataSet).Tables.Count > 0 Then
@@ -227,11 +243,15 @@ Namespace CrystalDecisions.CrystalReports.Engine
     ''' <summary>A subreport comes to be when the program names it.</summary>
     Public Class Subreports
         Friend ReadOnly Lista As New List(Of ReportDocument)
+        Private ReadOnly Informe As ReportDocument
+        Friend Sub New(ByVal informe As ReportDocument)
+            Me.Informe = informe
+        End Sub
         Default Public ReadOnly Property Item(ByVal name As String) As ReportDocument
             Get
                 Dim s As ReportDocument = Lista.Find(Function(x) String.Equals(x.ResourceName, name, StringComparison.OrdinalIgnoreCase))
                 If s Is Nothing Then
-                    s = New ReportDocument With {.ResourceName = name}
+                    s = New ReportDocument With {.ResourceName = name, .Padre = Informe}
                     Lista.Add(s)
                 End If
                 Return s
