@@ -13,6 +13,22 @@ Partial Public Class ReportesTests
         Return tabla.Rows.Cast(Of DataRow).Select(Function(r) String.Join("|", columnas.Select(Function(c) Convert.ToString(r(c))))).ToArray
     End Function
 
+    ''' <summary>A second receipt in the active pay run: legajo 8 in area 2, basic pay 300000.</summary>
+    Private Shared Sub SegundoRecibo()
+        Using cn As New SqlConnection(CADENA_CONEXION_SQLSERVER)
+            cn.Open()
+            Dim tr As SqlTransaction = cn.BeginTransaction
+            Dim liquidacion As Short = oConfiguracionLocalCUIT.SJ_LIQUIDACION
+            oSJ_TABLA_AREAS.INSERT(tr, 2, "AREA 2")
+            oSJ_LIQUIDACIONES_RECIBOS.INSERT(tr, 2026, 11, liquidacion, #11/30/2026#, 8, "LOPEZ MARIA", mSJ_TIPOS.SJ_TiposDocumentoENUN.DNI, "27444555", "27274445556",
+                                             mSJ_TIPOS.SJ_TiposSexoENUN.Femenino, mSJ_TIPOS.SJ_TiposEstadoCivilENUM.Soltero, "", #3/1/2021#, Nothing, 0, mSJ_TIPOS.SJ_TiposCondicionENUM.Mensualizado,
+                                             1, "ACTIVO", 5, 0, 0, 0, 1, "ADMINISTRATIVO", Nothing, 0, "", "", 2, "AREA 2", 1, "", "", 1, 2, 300000D, 267000D, 0, Short.MinValue, #12/4/2026#, 0)
+            oSJ_LIQUIDACIONES_RECIBOS_CONCEPTOS.INSERT(tr, 2026, 11, liquidacion, 8, 1, "BASICO", mSJ_TIPOS.SJ_TiposConceptoENUM.Remunerativo, 300000D, 0, 0, 0, 300000D,
+                                                       False, False, False, 0, False, 0, 0, 0, 0, 0, 0, 0)
+            tr.Commit()
+        End Using
+    End Sub
+
     <Fact>
     Public Sub ListadoDeAreasMuestraLasAreasDeLaEmpresa()
         IniciarPrograma()
@@ -36,6 +52,34 @@ Partial Public Class ReportesTests
                     End Sub)
         Assert.Equal({"1|AREA 1", "2|ADMINISTRACION"}, Filas(visto.Item2.Single, "CODIGO", "DESCRIPCION"))
         Assert.Contains("NOMBRE_EMPRESA = PEREZ ANA", visto.Item1)
+    End Sub
+
+    <Fact>
+    Public Sub PadronPorAreaMuestraLosRecibosDeLasAreasElegidas()
+        IniciarPrograma()
+        NuevaEmpresa()
+        NuevaLiquidacion()
+        SegundoRecibo()
+        Dim padron As Form = Nothing
+        Dim todos, area1 As DataTable
+        DesdeInicio("IniciarSueldosToolStripButton1",
+                    Sub(menu) PulsarMenu(menu, "ListadosMovimientosPadronLiquidacionToolStripMenuItem6"),
+                    Sub(f)
+                        padron = f
+                        PulsarMenu(padron, "ImpresoraToolStripButton")
+                    End Sub,
+                    Sub(visor)
+                        todos = Mostrado(visor, "crv").Item2.Single
+                        ' Grouped by area with area 2 unchecked.
+                        Buscar(Of TabControl)(padron, "tc").SelectedIndex = 1
+                        Buscar(Of ListView)(padron, "lvAreas").Items(1).Checked = False
+                        PulsarMenu(padron, "ImpresoraToolStripButton")
+                        area1 = Mostrado(visor, "crv").Item2.Single
+                        visor.Close()
+                        padron.MdiParent.Close()
+                    End Sub)
+        Assert.Equal({"7|GOMEZ JUAN|500000,0000", "8|LOPEZ MARIA|300000,0000"}, Filas(todos, "LEGAJO", "NOMBRE", "BASICO"))
+        Assert.Equal({"1|7|GOMEZ JUAN"}, Filas(area1, "CODIGO_AREA", "LEGAJO", "NOMBRE"))
     End Sub
 
 End Class
