@@ -254,11 +254,6 @@ Public Class frmLI_ListadosMovimientosComprasLibroIVA
         crTotales.SetParameterValue("ANIO", GalteMex.Module1.GetAnioPeriodo(Me.txtPeriodo.Text))
         crTotales.SetParameterValue("IMPRIMIR_MEMBRETE", Imprimir_membrete)
 
-        ' Both reports hold the period's purchases as Pantalla lists them.
-        PantallaToolStripButton_Click(sender, e)
-        cr.SetDataSource(CType(Me.dg.DataSource, DataTable))
-        crTotales.SetDataSource(CType(Me.dg.DataSource, DataTable))
-
         ' The viewer is shown modeless, so this screen stays usable while both reports are open.
         Dim VENTANA As New frmReportesViewerConResumen
         VENTANA.crv1.ReportSource = cr

@@ -22,7 +22,7 @@ Public Class ContabilidadTests
                     End Sub)
     End Sub
 
-    Private Shared Sub Transaccion(accion As Action(Of SqlTransaction))
+    Friend Shared Sub Transaccion(accion As Action(Of SqlTransaction))
         Using cn As New SqlConnection(CADENA_CONEXION_SQLSERVER)
             cn.Open()
             Dim tr As SqlTransaction = cn.BeginTransaction
@@ -32,7 +32,7 @@ Public Class ContabilidadTests
     End Sub
 
     ''' <summary>Accounts as frmCG_Archivos_cuentas saves them: code, description, type, parent.</summary>
-    Private Shared Sub Cuentas(ParamArray cuentas()() As String)
+    Friend Shared Sub Cuentas(ParamArray cuentas()() As String)
         CG_EJERCICIO = 2026
         For Each c In cuentas
             Transaccion(Sub(tr) oCG_TABLA_CUENTAS.INSERT(tr, c(0), c(1), CByte(c(2)), If(c(3) = "", Integer.MinValue, oCG_TABLA_CUENTAS.REGISTRO(c(3))), c(3) <> "", If(c(3) = "", 0, 1), False, Integer.MinValue))
@@ -181,7 +181,7 @@ Public Class ContabilidadTests
     End Sub
 
     ''' <summary>An entry as the manual-entry form saves it: lines of account code, debit, credit.</summary>
-    Private Shared Sub Asiento(numero As Integer, fecha As Date, descripcion As String, ParamArray renglones()() As Object)
+    Friend Shared Sub Asiento(numero As Integer, fecha As Date, descripcion As String, ParamArray renglones()() As Object)
         Dim ds As New DataSetCG_ASIENTOS
         For Each r In renglones
             Dim fila = ds.CG_ASIENTOS_IMPUTACIONES.NewCG_ASIENTOS_IMPUTACIONESRow

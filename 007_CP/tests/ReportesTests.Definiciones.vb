@@ -82,4 +82,64 @@ Partial Public Class ReportesTests
         Assert.Equal({"1|7|GOMEZ JUAN"}, Filas(area1, "CODIGO_AREA", "LEGAJO", "NOMBRE"))
     End Sub
 
+    <Fact>
+    Public Sub DiarioMuestraLosAsientosDelEjercicioActivado()
+        IniciarPrograma()
+        NuevaEmpresa()
+        ContabilidadTests.Transaccion(Sub(tr) oCG_EJERCICIOS.INSERT(tr, 2026, #1/1/2026#, #12/31/2026#, ""))
+        ContabilidadTests.Cuentas({"11", "CAJA", "1", ""}, {"41", "VENTAS", "3", ""})
+        ContabilidadTests.Asiento(1, #3/31/2026#, "VENTA", {"11", 500D, 0D}, {"41", 0D, 500D})
+        ContabilidadTests.Asiento(2, #4/30/2026#, "OTRA VENTA", {"11", 200D, 0D}, {"41", 0D, 200D})
+        Dim visto As Tuple(Of String, List(Of DataTable)) = Nothing
+        DesdeInicio("IniciarContabilidadToolStripButton2",
+                    Sub(ejercicios)
+                        Buscar(Of ListView)(ejercicios, "lv").Items(0).Selected = True
+                        PulsarMenu(ejercicios, "IniciarToolStripButton1")
+                        ejercicios.Close()
+                    End Sub,
+                    Sub(menu) PulsarMenu(menu, "ListadosMovimientosDiarioToolStripMenuItem1"),
+                    Sub(diario)
+                        PulsarMenu(diario, "ImprimirToolStripButton1")
+                        diario.MdiParent.Close()
+                    End Sub,
+                    Sub(visor)
+                        visto = Mostrado(visor, "crv")
+                        visor.Close()
+                    End Sub)
+        Assert.Empty(Mensajes)
+        Assert.Contains("FECHA_DESDE = " & #1/1/2026#.ToString(), visto.Item1)
+        Assert.Contains("FECHA_HASTA = " & #12/31/2026#.ToString(), visto.Item1)
+        Assert.Equal({"1|VENTA|11|500,0000|0,0000", "1|VENTA|41|0,0000|500,0000", "2|OTRA VENTA|11|200,0000|0,0000", "2|OTRA VENTA|41|0,0000|200,0000"},
+                     Filas(visto.Item2.Single, "NUMERO", "DESCRIPCION", "CODIGO_CUENTA", "IMPORTE_DEBE", "IMPORTE_HABER"))
+    End Sub
+
+    <Fact>
+    Public Sub LibroIvaVentasEnviadoPorMailLlevaLasFacturasDelPeriodo()
+        IniciarPrograma()
+        IvaTests.AltaCuit()
+        IvaTests.NuevoPeriodo("11/2026")
+        IvaTests.Venta(1, 2000D)
+        IvaTests.Venta(2, 500D)
+        oPARAMETROS.UPDATE_SMTP("ESTUDIO", "estudio@cp.test", "", "", "127.0.0.1", 2525, False)
+        Dim destino As String = "iva" & Guid.NewGuid().ToString("N").Substring(0, 8) & "@cp.test"
+        IvaTests.EnMenuLI("ListadosLibroIVAVentasToolStripMenuItem",
+                          Sub(libro) PulsarMenu(libro, "EnviarEnFormatoPDFToolStripMenuItem"),
+                          Sub(opciones) Pulsar(opciones, "cmdAceptar"),
+                          Sub(mail)
+                              Escribir(mail, "txtDestinos", destino)
+                              Pulsar(mail, "cmdEnviar")
+                          End Sub)
+        Assert.Equal({"Los archivos han sido enviados."}, Mensajes)
+        Dim correo As String = Directory.GetFiles(CarpetaCorreo(), "*.eml").Select(Function(a) File.ReadAllText(a)).Single(Function(t) t.Contains(destino))
+        Assert.Contains("filename=LIBRO_IVA_DETALLADO_2026-11.pdf", correo, StringComparison.OrdinalIgnoreCase)
+        Dim detallado As String = File.ReadAllText(Path.Combine(PATH_MIS_DOCUMENTOS, "LIBRO_IVA_DETALLADO_2026-11.pdf"))
+        Assert.Contains("LI_VENTAS_FACTURAS \(2 filas\)", detallado)
+        Assert.Contains("| 1 | 1 | GOMEZ, JUAN CARLOS | 20123456786 | RI | 2000,0000 |", detallado)
+        Assert.Contains("| 1 | 2 | GOMEZ, JUAN CARLOS | 20123456786 | RI | 500,0000 |", detallado)
+        Dim resumido As String = File.ReadAllText(Path.Combine(PATH_MIS_DOCUMENTOS, "LIBRO_IVA_RESUMIDO_2026-11.pdf"))
+        ' The summary by VAT condition, and its RESUMEN subreport by rate.
+        Assert.Contains("RESPONSABLE INSCRIPTO | 2500,0000 | 0,0000 | 0,0000 | 525,0000 | 3025,0000", resumido)
+        Assert.Contains("21 | 2500,0000 | 525,0000 | 3025,0000", resumido)
+    End Sub
+
 End Class

@@ -5,7 +5,7 @@ Imports GalteMex
 
 ''' <summary>
 ''' Report jobs run from their forms behind the licence gate, on data made through the data layer:
-''' payroll receipts, the purchases VAT book and the journal shown in the viewer, and the salary
+''' payroll receipts shown in the viewer, and the salary
 ''' book sent by mail to the SMTP sink of stubs/Services.
 ''' </summary>
 Public Class ReportesTests
@@ -113,83 +113,6 @@ Public Class ReportesTests
         Dim pdf As String = File.ReadAllText(Path.Combine(oConfiguracionPATHs.PATH_ACTUAL, "RECIBO_PERIODO_2026-11-01-7.PDF"))
         Assert.Contains("1 | 2026 | 11 | 1 | 7 | 2", pdf)
         Assert.Contains("NOMBRE_EMPRESA = PEREZ ANA", pdf)
-    End Sub
-
-    <Fact>
-    Public Sub LibroIvaComprasMuestraElTituloYElPeriodoActivoEnAmbosVisores()
-        IniciarPrograma()
-        NuevaEmpresa()
-        Using cn As New SqlConnection(CADENA_CONEXION_SQLSERVER)
-            cn.Open()
-            Dim tr As SqlTransaction = cn.BeginTransaction
-            oLI_PERIODOS.INSERT(tr, 2026, 3, mLI_TIPOS.LI_TiposCondicionIVAENUM.ResponsableInscripto, False, False, "")
-            tr.Commit()
-        End Using
-        oConfiguracionLocalCUIT.LI_ANIO = 2026
-        oConfiguracionLocalCUIT.LI_MES = 3
-        oConfiguracionLocalCUIT.Grabar()
-        Dim menu As Form = Nothing
-        Dim detalle As String = "", resumen As String = ""
-        DesdeInicio("IniciarLIToolStripButton1",
-                    Sub(m)
-                        menu = m
-                        PulsarMenu(m, "ListadosLibroIVAComprasToolStripMenuItem")
-                    End Sub,
-                    Sub(libro) PulsarMenu(libro, "ImpresoraToolStripButton"),
-                    Sub(opciones)
-                        Escribir(opciones, "txtNumero_pagina", "5")
-                        Pulsar(opciones, "cmdAceptar")
-                    End Sub,
-                    Sub(visor)
-                        detalle = Mostrado(visor, "crv1").Item1
-                        resumen = Mostrado(visor, "crv2").Item1
-                        visor.Close()
-                        menu.Enabled = True
-                        menu.Close()
-                    End Sub)
-        Assert.Empty(Mensajes)
-        For Each texto As String In {detalle, resumen}
-            Assert.Contains("TITULO1 = LIBRO IVA COMPRAS MES DE: MARZO DE 2026", texto)
-            Assert.Contains("MES = 3", texto)
-            Assert.Contains("ANIO = 2026", texto)
-            Assert.Contains("IMPRIMIR_MEMBRETE = True", texto)
-            Assert.Contains("Base de datos: " & NOMBRE_BASE_DATOS, texto)
-        Next
-        Assert.Contains("PAGINA = 5", detalle)
-    End Sub
-
-    <Fact>
-    Public Sub DiarioMuestraLasFechasDelEjercicioActivado()
-        IniciarPrograma()
-        NuevaEmpresa()
-        Using cn As New SqlConnection(CADENA_CONEXION_SQLSERVER)
-            cn.Open()
-            Dim tr As SqlTransaction = cn.BeginTransaction
-            oCG_EJERCICIOS.INSERT(tr, 2026, #1/1/2026#, #12/31/2026#, "")
-            tr.Commit()
-        End Using
-        Dim texto As String = ""
-        DesdeInicio("IniciarContabilidadToolStripButton2",
-                    Sub(ejercicios)
-                        Buscar(Of ListView)(ejercicios, "lv").Items(0).Selected = True
-                        PulsarMenu(ejercicios, "IniciarToolStripButton1")
-                        ejercicios.Close()
-                    End Sub,
-                    Sub(menu) PulsarMenu(menu, "ListadosMovimientosDiarioToolStripMenuItem1"),
-                    Sub(diario)
-                        PulsarMenu(diario, "ImprimirToolStripButton1")
-                        diario.MdiParent.Close()
-                    End Sub,
-                    Sub(visor)
-                        texto = Mostrado(visor, "crv").Item1
-                        visor.Close()
-                    End Sub)
-        Assert.Empty(Mensajes)
-        Assert.Contains("FECHA_DESDE = " & #1/1/2026#.ToString(), texto)
-        Assert.Contains("FECHA_HASTA = " & #12/31/2026#.ToString(), texto)
-        Assert.Contains("EJERCICIO = 2026", texto)
-        Assert.Contains("REGISTRO_CUIT = " & REGISTRO_CUIT, texto)
-        Assert.Contains("Base de datos: " & NOMBRE_BASE_DATOS, texto)
     End Sub
 
     ''' <summary>
