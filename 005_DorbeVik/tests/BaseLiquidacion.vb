@@ -27,7 +27,7 @@ Public Class BaseLiquidacion
             Concepto(trs, 2, "PRESENTISMO", mSJ_TIPOS.SJ_TiposConceptoENUM.Remunerativo, PRESENTISMO)
             Concepto(trs, 3, "JUBILACION", mSJ_TIPOS.SJ_TiposConceptoENUM.Descuento, "TOTRE() * 11 / 100")
             Concepto(trs, 4, "NETO", mSJ_TIPOS.SJ_TiposConceptoENUM.Neto, "NETO()")
-            Ejecutar(trs, "INSERT INTO SJ_TABLA_FUNCIONES_LIQUIDACION (NOMBRE, FORMULA) VALUES (@N, @F)", "@N", "PORCENTAJE_PRESENTISMO", "@F", "10")
+            Ejecutar(trs, "INSERT INTO SJ_TABLA_FORMULAS (NOMBRE, FORMULA) VALUES (@N, @F)", "@N", "PORCENTAJE_PRESENTISMO", "@F", "10")
             trs.Commit()
         End Using
     End Sub

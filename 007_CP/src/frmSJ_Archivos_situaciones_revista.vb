@@ -158,7 +158,7 @@ Public Class frmSJ_Archivos_situaciones_revista
 
                         ' This runs only when no legajo uses the code and the user answered Yes.
                         ' The default button is No.
-                        oSJ_TABLA_CONVENIOS.DELETE(dg1.CurrentRow.Cells("dgcCodigo").Value)
+                        oSJ_TABLA_GLOBAL_SITUACIONES_REVISTA.DELETE(Nothing, dg1.CurrentRow.Cells("dgcCodigo").Value)
 
                         ' The row is removed locally, with no reload from the database.
                         dg1.Rows.Remove(dg1.CurrentRow)

@@ -158,7 +158,7 @@ Public Class oCompiladorLiquidacion
 
         Using connection As New SqlClient.SqlConnection(CADENA_CONEXION_SQLSERVER)
             connection.Open()
-            Using command As New SqlClient.SqlCommand("SELECT * FROM SJ_TABLA_FUNCIONES_LIQUIDACION", connection)
+            Using command As New SqlClient.SqlCommand(oSJ_TABLA_FORMULAS.SQL, connection)
                 Dim reader As SqlClient.SqlDataReader = command.ExecuteReader
                 While reader.Read
                     GenerarFuncionDinamica(reader.Item("nombre").ToString, reader.Item("formula").ToString)
