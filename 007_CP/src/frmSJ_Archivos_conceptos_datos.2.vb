@@ -158,7 +158,7 @@ Partial Public Class frmSJ_Archivos_conceptos_datos
                     txtCodigo.Text = tmpRs("codigo").ToString
                     txtDescripcion.Text = tmpRs("descripcion").ToString
                     txtObservacion.Text = tmpRs("OBSERVACIONES").ToString
-                    txtTipo.SelectedValue = tmpRs("tipo")
+                    txtTipo.SelectedValue = CShort(tmpRs("tipo"))
                     ' The column's text "True" or "False" converts to Boolean, while a NULL gives
                     ' an empty string that fails the conversion. The same holds for the other
                     ' check boxes filled this way below.

@@ -98,7 +98,7 @@ Partial Public Class frmSJ_Personal_legajos_grabar
                         txtTipo_sexo.SelectedValue = READER.Item("tipo_sexo")
                         txtNacionalidad.Text = READER.Item("nacionalidad").ToString
 
-                        txtTipo_estado_civil.SelectedValue = READER.Item("tipo_estado_civil").ToString
+                        txtTipo_estado_civil.SelectedValue = READER.Item("tipo_estado_civil")
 
                         txtTitulo.Text = READER.Item("titulo").ToString
 
@@ -124,7 +124,7 @@ Partial Public Class frmSJ_Personal_legajos_grabar
                             txtEgreso.Text = "__/__/____"
                         End If
 
-                        txtTipo_condicion.SelectedValue = READER.Item("TIPO_CONDICION")
+                        txtTipo_condicion.SelectedValue = CShort(READER.Item("TIPO_CONDICION"))
                         txtAntiguedad_reconocida.Text = READER.Item("ANTIGUEDAD_RECONOCIDA").ToString
 
                         txtCodigo_situacion.SelectedValue = READER.Item("CODIGO_SITUACION")

@@ -675,6 +675,7 @@ Partial Public Class frmSJ_Personal_legajos_grabar
             ' This uses the form's default instance. After Dispose, the next access creates a
             ' fresh one, so the prefilled values below are always set on a new dialog.
             frmDDJJReingreso = frmSJ_Personal_legajos_historial_situacion_sicoss_grabar
+            frmDDJJReingreso.LEGAJO = PARAMETRO_LEGAJO
             frmDDJJReingreso.txtFecha.Text = txtIngreso.Text
             frmDDJJReingreso.txtCodigo.Text = "1"
             frmDDJJReingreso.txtDetalle.Text = "ACTIVO"

@@ -6,7 +6,7 @@ Public Class frmSJ_Personal_legajos_historial_situacion_sicoss_grabar
     ' Stays True unless Grabar passes every check, so closing with Cancelar or ESC reports a cancel.
     Public CANCELADO As Boolean = True
 
-    Private Sub txtCodigo_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtCodigo.LostFocus
+    Private Sub txtCodigo_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtCodigo.LostFocus, txtCodigo.TextChanged
         txtDescripcion.Text = ""
         If IsNumeric(txtCodigo.Text) AndAlso Val(txtCodigo.Text) <= Short.MaxValue Then
             If oSJ_TABLA_GLOBAL_SITUACIONES_REVISTA.EXISTE(Short.Parse(txtCodigo.Text)) Then
