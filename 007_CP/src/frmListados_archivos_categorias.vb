@@ -151,7 +151,7 @@ Public Class frmListados_archivos_categorias
         dtDatos = New DataTable
         Using oConn As New SqlClient.SqlConnection(CADENA_CONEXION_SQLSERVER)
             oConn.Open()
-            Using oAd As New SqlClient.SqlDataAdapter("SELECT *, CONVENIOS.DESCRIPCION AS DESCRIPCION_CONVENIO FROM CATEGORIAS INNER JOIN CONVENIOS ON CONVENIOS.CODIGO = CATEGORIAS.CODIGO_CONVENIO ORDER BY CATEGORIAS.CODIGO", oConn)
+            Using oAd As New SqlClient.SqlDataAdapter("SELECT *, SJ_TABLA_CONVENIOS.DESCRIPCION AS DESCRIPCION_CONVENIO FROM SJ_TABLA_CATEGORIAS INNER JOIN SJ_TABLA_CONVENIOS ON SJ_TABLA_CONVENIOS.CODIGO = SJ_TABLA_CATEGORIAS.CODIGO_CONVENIO ORDER BY SJ_TABLA_CATEGORIAS.CODIGO", oConn)
                 oAd.Fill(dtDatos)
             End Using
         End Using
@@ -276,7 +276,7 @@ Public Class frmListados_archivos_categorias
             dtDatos = New DataTable
             Using oConn As New SqlClient.SqlConnection(CADENA_CONEXION_SQLSERVER)
                 oConn.Open()
-                Using oAd As New SqlClient.SqlDataAdapter("SELECT *, CONVENIOS.DESCRIPCION AS DESCRIPCION_CONVENIO FROM CATEGORIAS INNER JOIN CONVENIOS ON CONVENIOS.CODIGO = CATEGORIAS.CODIGO_CONVENIO WHERE CATEGORIAS.CODIGO_CONVENIO = @CODIGO_CONVENIO ORDER BY CATEGORIAS.CODIGO", oConn)
+                Using oAd As New SqlClient.SqlDataAdapter("SELECT *, SJ_TABLA_CONVENIOS.DESCRIPCION AS DESCRIPCION_CONVENIO FROM SJ_TABLA_CATEGORIAS INNER JOIN SJ_TABLA_CONVENIOS ON SJ_TABLA_CONVENIOS.CODIGO = SJ_TABLA_CATEGORIAS.CODIGO_CONVENIO WHERE SJ_TABLA_CATEGORIAS.CODIGO_CONVENIO = @CODIGO_CONVENIO ORDER BY SJ_TABLA_CATEGORIAS.CODIGO", oConn)
                     ' The code is taken as text from the list's CODIGO column, so one query runs
                     ' per ticked agreement.
                     oAd.SelectCommand.Parameters.AddWithValue("@CODIGO_CONVENIO", oItem.SubItems(1).Text)

@@ -92,11 +92,10 @@ Public Class frmSJ_Listados_744
         Using CONEXION As New SqlConnection(CADENA_CONEXION_SQLSERVER)
             CONEXION.Open()
             ' Returns one row per LIQUIDACION and LEGAJO with MONTO summed over TIPO_GANANCIAS 90
-            ' to 99. Year and month are taken as the first four and last two characters of the
-            ' period text.
+            ' to 99. Year and month are read from the period text (mm/yyyy).
             Using RECIBOS_GANANCIAS As New SqlCommand("SELECT LIQUIDACION, LEGAJO, SUM(MONTO) AS SUMA_MONTO FROM SJ_LIQUIDACIONES_RECIBOS_CONCEPTOS WHERE REGISTRO_CUIT = @REGISTRO_CUIT" _
-                                                    & " AND ANIO = " & Microsoft.VisualBasic.Left(txtPeriodo.Text, 4) _
-                                                    & " AND MES = " & Microsoft.VisualBasic.Right(txtPeriodo.Text, 2) _
+                                                    & " AND ANIO = " & GetAnioPeriodo(txtPeriodo.Text) _
+                                                    & " AND MES = " & GetMesPeriodo(txtPeriodo.Text) _
                                                     & " AND (TIPO_GANANCIAS >= 90 AND TIPO_GANANCIAS <= 99) GROUP BY LIQUIDACION, LEGAJO", CONEXION)
                 RECIBOS_GANANCIAS.Parameters.AddWithValue("@REGISTRO_CUIT", REGISTRO_CUIT)
                 ' The outer reader stays open while the nested commands below run on the same
@@ -110,7 +109,7 @@ Public Class frmSJ_Listados_744
                     ' becomes Fix(-0.9) = 0. Rows that pass keep the untruncated sum.
                     If Fix(CDec(READER_GANANCIAS("suma_monto")) * 100) / 100 = 0 Then Continue Do
 
-                    Using LIQUIDACIONES_RECIBOS As New SqlCommand("SELECT * FROM LIQUIDACIONES_RECIBOS WHERE REGISTRO_CUIT = @REGISTRO_CUIT" _
+                    Using LIQUIDACIONES_RECIBOS As New SqlCommand("SELECT * FROM SJ_LIQUIDACIONES_RECIBOS WHERE REGISTRO_CUIT = @REGISTRO_CUIT" _
                                                                   & " AND ANIO = @ANIO" _
                                                                   & " AND MES = @MES" _
                                                                   & " AND LIQUIDACION = @LIQUIDACION" _
@@ -139,7 +138,7 @@ Public Class frmSJ_Listados_744
 
                         Dim fecha As Date
 
-                        Using LEGAJOS As New SqlCommand("SELECT * FROM LEGAJOS WHERE REGISTRO_CUIT = @REGISTRO_CUIT" _
+                        Using LEGAJOS As New SqlCommand("SELECT * FROM SJ_TABLA_LEGAJOS WHERE REGISTRO_CUIT = @REGISTRO_CUIT" _
                                                       & " AND LEGAJO = @LEGAJO", CONEXION)
                             LEGAJOS.Parameters.AddWithValue("@REGISTRO_CUIT", REGISTRO_CUIT)
                             LEGAJOS.Parameters.AddWithValue("@LEGAJO", READER_LIQUIDACIONES_RECIBOS("legajo"))
@@ -149,7 +148,8 @@ Public Class frmSJ_Listados_744
                             grid_legajo = CLng(READER_LEGAJOS("legajo"))
                             grid_nombre = READER_LEGAJOS("nombre").ToString
 
-                            tipo_cuil = READER_LEGAJOS("tipo_cuil").ToString
+                            ' SJ_TABLA_LEGAJOS keeps no TIPO_CUIL: the legajo's number is its CUIL.
+                            tipo_cuil = "CUIL"
                             ' Padded or cut to exactly 20 characters to fill the fixed-width
                             ' document field.
                             cuil = Microsoft.VisualBasic.Left(READER_LEGAJOS("cuil").ToString & Space(20), 20)
@@ -160,7 +160,7 @@ Public Class frmSJ_Listados_744
                         ' Day 0 of the following month is the last day of the period month. For
                         ' month 12, DateSerial(year, 13, 0) rolls over to the last day of December
                         ' of the same year.
-                        fecha = DateSerial(CInt(Mid(txtPeriodo.Text, 1, 4)), CInt(Microsoft.VisualBasic.Right(txtPeriodo.Text, 2)) + 1, 0)
+                        fecha = DateSerial(GetAnioPeriodo(txtPeriodo.Text), GetMesPeriodo(txtPeriodo.Text) + 1, 0)
 
                         'ANALIZAR SI GRABO O NO EL LEGAJO
 
@@ -298,9 +298,8 @@ Public Class frmSJ_Listados_744
 
         SaveFileDialog1.InitialDirectory = System.Environment.GetFolderPath(Environment.SpecialFolder.Personal)
         SaveFileDialog1.DefaultExt = "TXT"
-        ' The file name uses characters 1 to 4 of the period text and everything from character 6
-        ' onward.
-        SaveFileDialog1.FileName = "SICORE_" & Mid(txtPeriodo.Text, 1, 4) & Mid(txtPeriodo.Text, 6)
+        ' The file name is SICORE_yyyymm, from the period text (mm/yyyy).
+        SaveFileDialog1.FileName = "SICORE_" & Mid(txtPeriodo.Text, 4) & Mid(txtPeriodo.Text, 1, 2)
         If Me.SaveFileDialog1.ShowDialog() <> Windows.Forms.DialogResult.Cancel Then
             If Me.SaveFileDialog1.FileName <> "" Then
                 ' SI EL ARCHIVO EXISTE LO BORRA Y LO VUELVE A CREAR

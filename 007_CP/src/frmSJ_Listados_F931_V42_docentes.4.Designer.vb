@@ -3,11 +3,15 @@ Partial Class frmSJ_Listados_F931_V42_docentes
     ' The designer piece of this form holds only the field declarations; this builds them.
 
     Private components As System.ComponentModel.IContainer
+    Friend WithEvents ToolStrip1 As System.Windows.Forms.ToolStrip
+    Friend WithEvents ToolStripSeparator1 As System.Windows.Forms.ToolStripSeparator
 
     <System.Diagnostics.DebuggerStepThrough()> _
     Private Sub InitializeComponent()
         Me.components = New System.ComponentModel.Container
+        Me.ToolStrip1 = New System.Windows.Forms.ToolStrip
         Me.GenerarToolStripButton1 = New System.Windows.Forms.ToolStripButton
+        Me.ToolStripSeparator1 = New System.Windows.Forms.ToolStripSeparator
         Me.CancelarToolStripButton1 = New System.Windows.Forms.ToolStripButton
         Me.SalirToolStripButton1 = New System.Windows.Forms.ToolStripButton
         Me.SaveDlg = New System.Windows.Forms.SaveFileDialog
@@ -91,6 +95,15 @@ Partial Class frmSJ_Listados_F931_V42_docentes
         Me.ComoToolStripButton1 = New System.Windows.Forms.ToolStripButton
         Me.ToolStripSeparator4 = New System.Windows.Forms.ToolStripSeparator
         Me.SuspendLayout()
+        Me.ToolStrip1.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.GenerarToolStripButton1, Me.ToolStripSeparator1, Me.CancelarToolStripButton1, Me.SalirToolStripButton1, Me.ComoToolStripButton1, Me.ToolStripSeparator4})
+        Me.GenerarToolStripButton1.Name = "GenerarToolStripButton1"
+        Me.GenerarToolStripButton1.Text = "Generar"
+        Me.CancelarToolStripButton1.Name = "CancelarToolStripButton1"
+        Me.CancelarToolStripButton1.Text = "Cancelar"
+        Me.SalirToolStripButton1.Name = "SalirToolStripButton1"
+        Me.SalirToolStripButton1.Text = "Salir"
+        Me.ComoToolStripButton1.Name = "ComoToolStripButton1"
+        Me.ComoToolStripButton1.Text = "Como"
         Me.StatusStrip1.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.ToolStripStatusLabel1, Me.ToolStripStatusLabel2, Me.ToolStripProgressBar, Me.WarningToolStripStatusLabel3})
         Me.TabControl1.Dock = System.Windows.Forms.DockStyle.Fill
         Me.TabControl1.Controls.Add(Me.TabPageExportado)
@@ -181,6 +194,7 @@ Partial Class frmSJ_Listados_F931_V42_docentes
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
         Me.ClientSize = New System.Drawing.Size(900, 560)
         Me.Controls.Add(Me.TabControl1)
+        Me.Controls.Add(Me.ToolStrip1)
         Me.Controls.Add(Me.StatusStrip1)
         Me.KeyPreview = True
         Me.Name = "frmSJ_Listados_F931_V42_docentes"
