@@ -2,7 +2,10 @@
 ' (Microsoft.VisualBasic.PowerPacks.Printing.Compatibility.VB6), which is not to be had. A printer
 ' is a device: this one keeps the text and lines placed on each page, in the VB6 way (CurrentX,
 ' CurrentY, a user scale set through ScaleWidth/ScaleHeight/ScaleLeft/ScaleTop), and EndDoc sends
-' the pages to the installed printer of that name through System.Drawing.Printing.
+' the pages to the installed printer of that name through System.Drawing.Printing. Besides the
+' installed printers there is one with no name (the one the print dialog names when none is
+' installed): it writes each page as an A4 image, IMPRESORA_<date>_<page>.png, in the user's
+' documents folder.
 
 Imports System.Drawing.Printing
 
@@ -11,7 +14,7 @@ Namespace Microsoft.VisualBasic.PowerPacks.Printing.Compatibility.VB6
     Public Module PrinterGlobals
 
         ''' <summary>
-        ''' One Printer for each printer installed on the machine.
+        ''' One Printer for each printer installed on the machine, and the printer to files.
         ''' </summary>
         Public ReadOnly Property Printers As List(Of Printer)
             Get
@@ -19,6 +22,7 @@ Namespace Microsoft.VisualBasic.PowerPacks.Printing.Compatibility.VB6
                 For Each nombre As String In PrinterSettings.InstalledPrinters
                     lista.Add(New Printer(nombre))
                 Next
+                lista.Add(New Printer(""))
                 Return lista
             End Get
         End Property
@@ -53,8 +57,12 @@ Namespace Microsoft.VisualBasic.PowerPacks.Printing.Compatibility.VB6
         Private ReadOnly paginas As New List(Of List(Of Action(Of Graphics)))
         Private paginaActual As New List(Of Action(Of Graphics))
 
+        ' Not an installed printer: the pages go to image files.
+        Private ReadOnly aArchivo As Boolean
+
         Public Sub New(ByVal nombre As String)
             DeviceName = nombre
+            aArchivo = Not PrinterSettings.InstalledPrinters.Cast(Of String).Contains(nombre)
         End Sub
 
         ''' <summary>
@@ -62,7 +70,7 @@ Namespace Microsoft.VisualBasic.PowerPacks.Printing.Compatibility.VB6
         ''' </summary>
         Private Function TamanoPagina() As SizeF
             Dim ajustes As New PrinterSettings With {.PrinterName = DeviceName}
-            Dim papel As PaperSize = ajustes.DefaultPageSettings.PaperSize
+            Dim papel As PaperSize = If(aArchivo, New PaperSize("A4", 827, 1169), ajustes.DefaultPageSettings.PaperSize)
             ' Paper sizes come in hundredths of an inch.
             Dim ancho As Single = papel.Width * 72.0! / 100
             Dim alto As Single = papel.Height * 72.0! / 100
@@ -178,6 +186,24 @@ Namespace Microsoft.VisualBasic.PowerPacks.Printing.Compatibility.VB6
             paginas.Add(paginaActual)
             Dim pendientes As New Queue(Of List(Of Action(Of Graphics)))(paginas)
             KillDoc()
+            If aArchivo Then
+                Dim nombre As String = IO.Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.MyDocuments), "IMPRESORA_" & Date.Now.ToString("yyyyMMdd_HHmmss") & "_")
+                For n As Integer = 1 To pendientes.Count
+                    ' 100 dots an inch.
+                    Using imagen As New Bitmap(CInt(TamanoPagina.Width * 100 / 72), CInt(TamanoPagina.Height * 100 / 72))
+                        imagen.SetResolution(100, 100)
+                        Using g As Graphics = Graphics.FromImage(imagen)
+                            g.Clear(Color.White)
+                            g.PageUnit = GraphicsUnit.Point
+                            For Each dibujo As Action(Of Graphics) In pendientes.Dequeue()
+                                dibujo(g)
+                            Next
+                        End Using
+                        imagen.Save(nombre & n & ".png", Imaging.ImageFormat.Png)
+                    End Using
+                Next
+                Return
+            End If
             Using documento As New PrintDocument
                 documento.PrinterSettings.PrinterName = DeviceName
                 documento.DefaultPageSettings.Landscape = (Orientation = 2)
