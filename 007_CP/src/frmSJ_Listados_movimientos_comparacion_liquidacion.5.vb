@@ -299,7 +299,9 @@ Partial Public Class frmSJ_Listados_movimientos_comparacion_liquidacion
         dgPadronModificaciones1.Sort(dgPadronModificaciones1.Columns.Item(2), System.ComponentModel.ListSortDirection.Ascending)
 
         dgPadronModificaciones2.AutoGenerateColumns = False
-        dgPadronModificaciones2.DataSource = dsCompara
+        ' An empty parent has no current row to relate (Mono throws "list position"): the grid stays
+        ' unbound then. The same holds for the other related grids below.
+        dgPadronModificaciones2.DataSource = If(dsCompara.MODIFICACIONES_PADRON1.Rows.Count > 0, dsCompara, Nothing)
         ' The relation path makes this grid show only the changed fields of the employee selected
         ' in dgPadronModificaciones1.
         dgPadronModificaciones2.DataMember = "MODIFICACIONES_PADRON1.MODIFICACIONES_PADRON1_MODIFICACIONES_PADRON2"
@@ -311,7 +313,7 @@ Partial Public Class frmSJ_Listados_movimientos_comparacion_liquidacion
         dgConceptos_altas1.Sort(dgConceptos_altas1.Columns.Item(0), System.ComponentModel.ListSortDirection.Ascending)
 
         dgConceptos_altas2.AutoGenerateColumns = False
-        dgConceptos_altas2.DataSource = dsCompara
+        dgConceptos_altas2.DataSource = If(dsCompara.ALTAS_CONCEPTOS1.Rows.Count > 0, dsCompara, Nothing)
         ' Follows the row selected in dgConceptos_altas1 through the ALTAS_CONCEPTOS1 relation.
         dgConceptos_altas2.DataMember = "ALTAS_CONCEPTOS1.ALTAS_CONCEPTOS1_ALTAS_CONCEPTOS2"
         dgConceptos_altas2.Sort(dgConceptos_altas2.Columns.Item(1), System.ComponentModel.ListSortDirection.Ascending)
@@ -323,7 +325,7 @@ Partial Public Class frmSJ_Listados_movimientos_comparacion_liquidacion
         dgConceptos_bajas1.Sort(dgConceptos_bajas1.Columns.Item(0), System.ComponentModel.ListSortDirection.Ascending)
 
         dgConceptos_bajas2.AutoGenerateColumns = False
-        dgConceptos_bajas2.DataSource = dsCompara
+        dgConceptos_bajas2.DataSource = If(dsCompara.BAJAS_CONCEPTOS1.Rows.Count > 0, dsCompara, Nothing)
         ' Follows the row selected in dgConceptos_bajas1 through the BAJAS_CONCEPTOS1 relation.
         dgConceptos_bajas2.DataMember = "BAJAS_CONCEPTOS1.BAJAS_CONCEPTOS1_BAJAS_CONCEPTOS2"
         dgConceptos_bajas2.Sort(dgConceptos_bajas2.Columns.Item(0), System.ComponentModel.ListSortDirection.Ascending)
