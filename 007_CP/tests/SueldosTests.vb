@@ -36,7 +36,7 @@ Public Class SueldosTests
                 IO.Directory.CreateDirectory(IO.Path.Combine(Application.StartupPath, "TABLAS"))
                 carpeta = IO.Path.Combine(Application.StartupPath, "TABLAS")
             End If
-            For Each dll In {"Melrilia CP Datos.dll", "Melrilia SJ Codigo estatico para liquidacion.dll", "TABLAS/MANUAL_FUNCIONES.txt"}
+            For Each dll In {"Melrilia CP Datos.dll", "Melrilia SJ Codigo estatico para liquidacion.dll", "Melrilia SJ Codigo estatico para reporte.dll", "TABLAS/MANUAL_FUNCIONES.txt"}
                 Dim destino As String = IO.Path.Combine(Application.StartupPath, dll)
                 If IO.File.Exists(destino) Then Continue For
                 IO.File.Copy(IO.Path.Combine(bin, dll), destino)

@@ -1,0 +1,253 @@
+Imports System.Data.SqlClient
+Imports GalteMex
+
+''' <summary>
+''' Payroll listings over the class's shared data and its liquidation of 11/2026: the F931 file for teachers,
+''' the SICORE file, categories to Microsoft Excel, the comparison of two liquidations, a template export to
+''' Microsoft Excel and a user report printed. Each test leaves the shared data as it found it.
+''' </summary>
+Partial Public Class SueldosTests
+
+    ''' <summary>The period 2026/mes liquidation 1 made the active one (made first, as NuevoPeriodo does, when new).</summary>
+    Private Shared Sub PeriodoActivo(mes As Short, Optional nuevo As Boolean = False)
+        If nuevo Then ContabilidadTests.Transaccion(Sub(tr) oSJ_LIQUIDACIONES.INSERT(tr, 2026, mes, 1, "OCTUBRE", #10/31/2026#, "MENSUAL", "TODOS", #11/4/2026#, "", "", False, 0, #10/1/2026#, #10/31/2026#, #11/4/2026#))
+        SJ_ANIO_ACTIVADO = 2026
+        SJ_MES_ACTIVADO = mes
+        SJ_LIQUIDACION_ACTIVADO = 1
+        oConfiguracionLocalCUIT.SJ_ANIO = 2026
+        oConfiguracionLocalCUIT.SJ_MES = mes
+        oConfiguracionLocalCUIT.SJ_LIQUIDACION = 1
+        oConfiguracionLocalCUIT.Grabar()
+    End Sub
+
+    ''' <summary>The named column of each row a grid shows (its bound rows).</summary>
+    Private Shared Function Columna(f As Form, grilla As String, nombre As String) As String()
+        Return Buscar(Of DataGridView)(f, grilla).Rows.Cast(Of DataGridViewRow).Select(Function(r) CType(r.DataBoundItem, DataRowView)(nombre).ToString).ToArray
+    End Function
+
+    ''' <summary>The files of the user's documents whose name starts so, deleted.</summary>
+    Private Shared Sub Borrar(nombre As String)
+        For Each f In IO.Directory.GetFiles(Environment.GetFolderPath(Environment.SpecialFolder.MyDocuments), nombre & "*")
+            IO.File.Delete(f)
+        Next
+    End Sub
+
+    ''' <summary>Listados > DDJJ - F931 v.42 - Docentes: Generar writes one line per employee (CUIL, name).</summary>
+    <Fact>
+    Public Sub SicossF931DocentesDelPeriodo()
+        BorrarArchivos()
+        Liquidado("ListadosF931Docenesv42ToolStripMenuItem2",
+            Sub(f931)
+                Elegir(f931, "GenerarToolStripButton1")
+                Siguiente(f931, Nothing)
+            End Sub,
+            Sub(guardar) Aceptar(guardar))
+        Dim sicoss() As String = IO.File.ReadAllLines(Archivo("SICOSS_2026_11"))
+        Assert.Equal(2, sicoss.Length)
+        Assert.StartsWith("20201234566PEREZ JUAN", sicoss(0))
+        Assert.StartsWith("27276543216GOMEZ ANA", sicoss(1))
+    End Sub
+
+    ''' <summary>
+    ''' Listados > DDJJ - SICORE: with concept 2 an income-tax withholding (type 90), the active period's
+    ''' withholdings are processed and exported to SICORE_202611, one record per employee (CUIL, amount).
+    ''' </summary>
+    <Fact>
+    Public Sub SicoreDelPeriodo()
+        Borrar("SICORE_202611")
+        Try
+            SinRecibos()
+            GananciasDelConcepto2(90)
+            Liquidado("ListadosMovimientosSICOREToolStripMenuItem",
+                Sub(sicore)
+                    Elegir(sicore, "ProcesarToolStripButton")
+                    Elegir(sicore, "ExportarToolStripButton")
+                    Siguiente(sicore, Nothing)
+                End Sub,
+                Sub(guardar) Aceptar(guardar))
+            Dim registros() As String = IO.File.ReadAllLines(Archivo("SICORE_202611"))
+            Assert.Equal(2, registros.Length)
+            Assert.StartsWith("0730/11/2026", registros(0))
+            Assert.Contains("20201234566", registros(0))
+            Assert.Contains("20000.00", registros(0))
+            Assert.Contains("27276543216", registros(1))
+            Assert.Contains("45000.00", registros(1))
+        Finally
+            GananciasDelConcepto2(0)
+            SinRecibos()
+        End Try
+    End Sub
+
+    ''' <summary>Concept 2's income-tax type, set as the concept form saves it.</summary>
+    Private Shared Sub GananciasDelConcepto2(tipo As Byte)
+        ContabilidadTests.Transaccion(
+            Sub(tr)
+                Using cmd As New SqlCommand("UPDATE SJ_TABLA_CONCEPTOS SET TIPO_GANANCIAS = @T WHERE CODIGO = 2", tr.Connection, tr)
+                    cmd.Parameters.AddWithValue("@T", tipo)
+                    cmd.ExecuteNonQuery()
+                End Using
+            End Sub)
+    End Sub
+
+    ''' <summary>
+    ''' Listados > Archivos > Categorías > Microsoft Excel, not grouped and grouped by agreement: the category
+    ''' under the headers, with its agreement.
+    ''' </summary>
+    <Fact>
+    Public Sub CategoriasAMicrosoftExcel()
+        Borrar("CATEGORIAS")
+        Dim exportar As Action(Of Form, Integer, String) =
+            Sub(categorias, pestania, item)
+                Buscar(Of TabControl)(categorias, "tc").SelectedIndex = pestania
+                Try
+                    Elegir(categorias, "ExportarExcelToolStripButton")
+                Catch ex As ComponentModel.Win32Exception
+                    ' The job ends opening the saved book (Process.Start), which needs a desktop opener.
+                End Try
+                Siguiente(categorias, item)
+            End Sub
+        ' The form is opened again for the grouped export: a file dialog shown twice is one form to the test's helper.
+        AbrirSueldos(
+            Sub(menu) Elegir(menu, "CategoríasToolStripMenuItem1"),
+            Sub(categorias) exportar(categorias, 0, "CategoríasToolStripMenuItem1"),
+            Sub(guardar) Aceptar(guardar),
+            Sub(categorias) exportar(categorias, 1, Nothing),
+            Sub(guardar) Aceptar(guardar))
+        ' Mono's save dialog puts the form's filter pattern (XLSX) after the proposed name; the book takes .xlsx as Excel gives it.
+        Using xl As New ClosedXML.Excel.XLWorkbook(Archivo("CATEGORIASXLSX"))
+            Dim fila = xl.Worksheet(1).Row(8).Cells(True).Select(Function(c) c.GetString)
+            Assert.Contains("ADMINISTRATIVO A", fila)
+            Assert.Contains("EMPLEADOS DE COMERCIO", fila)
+        End Using
+        Using xl As New ClosedXML.Excel.XLWorkbook(Archivo("CATEGORIAS AGRUPADO POR CONVENIO"))
+            Assert.Contains("ADMINISTRATIVO A", xl.Worksheet("EMPLEADOS DE COMERCIO").Row(9).Cells(True).Select(Function(c) c.GetString))
+        End Using
+    End Sub
+
+    ''' <summary>
+    ''' Listados > Comparación de períodos: the active liquidation (11/2026, legajos 1 and 2) against 10/2026, where
+    ''' only legajo 1 was liquidated, with 35000 as its concept 2: legajo 2 is an alta, legajo 1 a change (neto and
+    ''' concept 2).
+    ''' </summary>
+    <Fact>
+    Public Sub ComparacionDeDosLiquidaciones()
+        Dim altas, bajas, cambios, campos, conceptos As String()
+        Try
+            SinRecibos()
+            PeriodoActivo(10, nuevo:=True)
+            ContabilidadTests.Transaccion(Sub(tr) oSJ_LIQUIDACIONES_LEGAJOS_CONCEPTOS_IMPORTE.INSERT(tr, 2026, 10, 1, 1, 2, "ADICIONAL FIJO", 35000, ""))
+            Liquidado(Nothing)
+            ContabilidadTests.Transaccion(Sub(tr) oSJ_LIQUIDACIONES_RECIBOS.DELETE(tr, 2026, 10, 1, 2))
+            PeriodoActivo(11)
+            Liquidado("ComparaciónDePeríodosToolStripMenuItem",
+                Sub(comparacion)
+                    Buscar(Of MaskedTextBox)(comparacion, "txtPeriodo").Text = "10/2026-01"
+                    Elegir(comparacion, "CompararToolStripButton")
+                    altas = Columna(comparacion, "dgPadronAltas", "LEGAJO")
+                    bajas = Columna(comparacion, "dgPadronBajas", "LEGAJO")
+                    cambios = Columna(comparacion, "dgPadronModificaciones1", "LEGAJO")
+                    campos = Columna(comparacion, "dgPadronModificaciones2", "CAMPO")
+                    conceptos = Columna(comparacion, "dgConceptos_modificaciones1", "CODIGO")
+                    Siguiente(comparacion, Nothing)
+                End Sub)
+            Assert.Contains("Comparación concluída.", Mensajes)
+            Assert.Equal({"2"}, altas)
+            Assert.Empty(bajas)
+            Assert.Equal({"1"}, cambios)
+            Assert.Contains("NETO", campos)
+            Assert.Equal({"2"}, conceptos)
+        Finally
+            If oSJ_LIQUIDACIONES_RECIBOS.EXISTE(2026, 10, 1, 1) Then ContabilidadTests.Transaccion(Sub(tr) oSJ_LIQUIDACIONES_RECIBOS.DELETE(tr, 2026, 10, 1, 1))
+            If oSJ_LIQUIDACIONES_LEGAJOS_CONCEPTOS_IMPORTE.EXISTE(2026, 10, 1, 1, 2) Then oSJ_LIQUIDACIONES_LEGAJOS_CONCEPTOS_IMPORTE.DELETE(2026, 10, 1, 1, 2)
+            oSJ_LIQUIDACIONES.DELETE(2026, 10, 1)
+            PeriodoActivo(11)
+            SinRecibos()
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' Listados > Exportar a Microsoft Excel: a template with the fields LEGAJO and NOMBRE is saved, and exported
+    ''' for the active liquidation, one row per employee. Mono leaves the MDI parent disabled after each dialog
+    ''' (Me.Hide): it is enabled again before the next click.
+    ''' </summary>
+    <Fact>
+    Public Sub PlantillaExportadaAMicrosoftExcel()
+        Borrar("LEGAJOS-202611-01")
+        Try
+            Liquidado("ListadosMovimientosExportarExcelToolStripMenuItem6",
+                Sub(plantilla)
+                    For Each item In {"AgregarCamposToolStripMenuItem", "GrabarToolStripMenuItem", "ExportarToolStripMenuItem"}
+                        plantilla.MdiParent.Enabled = True
+                        Try
+                            Elegir(plantilla, item)
+                        Catch ex As ComponentModel.Win32Exception
+                            ' The export ends opening the saved book (Process.Start), which needs a desktop opener.
+                        End Try
+                    Next
+                    Siguiente(plantilla, Nothing)
+                End Sub,
+                Sub(campos)
+                    Elegir(campos, "DatosLegajosToolStripButton")
+                    Dim lv As ListView = Buscar(Of ListView)(campos, "lv")
+                    lv.Items("LEGAJO").Checked = True
+                    lv.Items("NOMBRE").Checked = True
+                    Pulsar(campos, "cmdAceptar")
+                End Sub,
+                Sub(nombre)
+                    Escribir(nombre, "txtNombre", "LEGAJOS")
+                    Pulsar(nombre, "cmdAceptar")
+                End Sub,
+                Sub(periodo) Pulsar(periodo, "cmdAceptar"),
+                Sub(guardar) Aceptar(guardar))
+            Assert.True(oSJ_TABLA_GLOBAL_PLANTILLAS_XLSX.EXISTE("LEGAJOS"))
+            Using xl As New ClosedXML.Excel.XLWorkbook(Archivo("LEGAJOS-202611-01"))
+                Dim hoja = xl.Worksheet(1)
+                Assert.Equal({"LEGAJO NOMBRE", "1 PEREZ JUAN", "2 GOMEZ ANA"}, {7, 8, 9}.Select(Function(f) hoja.Cell(f, 1).GetString & " " & hoja.Cell(f, 2).GetString))
+            End Using
+        Finally
+            oSJ_TABLA_GLOBAL_PLANTILLAS_XLSX.DELETE("LEGAJOS")
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' Listados > Reportes del usuario: a report with one column (CON(1)) designed and saved, then printed on the
+    ''' printer the print dialog gives on a machine with none: its page is an image in the user's documents.
+    ''' </summary>
+    <Fact>
+    Public Sub ReporteDelUsuarioImpreso()
+        Borrar("IMPRESORA_")
+        Try
+            Liquidado("DiseñarReportesDelUsuarioToolStripMenuItem",
+                Sub(diseno)
+                    Elegir(diseno, "NuevaColumnaToolStripButton")
+                    Elegir(diseno, "GrabarRegistroToolStripButton")
+                    Siguiente(diseno, "ImprimirReportesDelUsuarioToolStripMenuItem")
+                End Sub,
+                Sub(columna)
+                    Escribir(columna, "txtLongitud", "12")
+                    Escribir(columna, "txtTitulo1", "BASICO")
+                    Escribir(columna, "txtFormula", "CON(1)")
+                    Pulsar(columna, "cmdAceptar")
+                End Sub,
+                Sub(nombre)
+                    Escribir(nombre, "txtNombre", "BASICOS")
+                    Pulsar(nombre, "cmdAceptar")
+                End Sub,
+                Sub(imprimir)
+                    Buscar(Of ListView)(imprimir, "lv").Items(0).Selected = True
+                    Elegir(imprimir, "ImprimirToolStripButton")
+                    Siguiente(imprimir, Nothing)
+                End Sub,
+                Sub(impresora) Aceptar(impresora))
+            Dim pagina As String = IO.Directory.GetFiles(Environment.GetFolderPath(Environment.SpecialFolder.MyDocuments), "IMPRESORA_*.png").Single
+            Using imagen As New Drawing.Bitmap(pagina)
+                Assert.Equal(New Drawing.Size(827, 1169), imagen.Size)
+                Assert.Contains(Enumerable.Range(0, 400), Function(y) Enumerable.Range(0, imagen.Width).Any(Function(x) imagen.GetPixel(x, y).R < 128))
+            End Using
+        Finally
+            oSJ_TABLA_PLANTILLAS_REPORTE.DELETE("BASICOS")
+            Borrar("IMPRESORA_")
+        End Try
+    End Sub
+
+End Class
