@@ -104,7 +104,7 @@ Public Class frmSJ_Archivos_ganancias_deducciones_topes
                     row("descripcion_mes") = Format(row("mes"), "00") & " - " & oTIPOS_MES.SELECT_DESCRIPCION(CByte(row("mes")))
                     row("cuotas_medicas") = oSJ_GANANCIAS_TOPES_DEDUCCIONES.SELECT_CUOTAS_MEDICAS(periodo)
                     row("donaciones") = oSJ_GANANCIAS_TOPES_DEDUCCIONES.SELECT_DONACIONES(periodo)
-                    row("seguro_vida") = oSJ_GANANCIAS_TOPES_DEDUCCIONES.SELECT_DONACIONES(periodo)
+                    row("seguro_vida") = oSJ_GANANCIAS_TOPES_DEDUCCIONES.SELECT_SEGURO_VIDA(periodo)
                     row("gastos_sepelio") = oSJ_GANANCIAS_TOPES_DEDUCCIONES.SELECT_SEPELIO(periodo)
                     row("intereses_hipotecarios") = oSJ_GANANCIAS_TOPES_DEDUCCIONES.SELECT_HIPOTECARIOS(periodo)
                     row("personal_domestico") = oSJ_GANANCIAS_TOPES_DEDUCCIONES.SELECT_DOMESTICO(periodo)

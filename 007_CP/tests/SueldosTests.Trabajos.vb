@@ -1,0 +1,336 @@
+Imports GalteMex
+
+''' <summary>
+''' Payroll jobs run from frmSJ_Menu over the shared data (DatosComunes): income-tax tables, imputations, parameters,
+''' days worked, payment lists and the listings (staff, master files, receipts, totals, monthly, by range, by
+''' employee, union returns, page numbering), each read back from its screen, its .xlsx or its file.
+''' </summary>
+Partial Public Class SueldosTests
+
+    ''' <summary>
+    ''' Opens the menu item of frmSJ_Menu and runs the action on the form it opens, which then closes with the menu;
+    ''' the steps answer, in order, the forms the action opens.
+    ''' </summary>
+    Friend Shared Sub EnMenu(item As String, accion As Action(Of Form), ParamArray pasos() As Action(Of Form))
+        Dim menu As Form = Nothing
+        Dim antes As Action(Of Form)() = {
+            Sub(m)
+                menu = m
+                Elegir(m, item)
+            End Sub,
+            Sub(f)
+                accion(f)
+                f.Enabled = True
+                f.Close()
+                menu.DialogResult = DialogResult.Cancel
+            End Sub}
+        JuntoAlEjecutable(Sub() AbrirSueldos(antes.Concat(pasos).ToArray))
+    End Sub
+
+    ''' <summary>Clicks the button of a job that ends opening the file it saved (Process.Start: no desktop opener here).</summary>
+    Friend Shared Sub Exportar(f As Form, boton As String)
+        Try
+            Elegir(f, boton)
+        Catch ex As ComponentModel.Win32Exception
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' A save dialog accepted with the name the program proposed, given the extension where the program's filter
+    ''' names none ("|XLSX": Mono's dialog then adds none, and the book is refused), as a user types it.
+    ''' </summary>
+    Friend Shared Sub Guardar(d As Form)
+        Dim nombre As ComboBox = NombreDelDialogo(d)
+        If IO.Path.GetExtension(nombre.Text) = "" Then nombre.Text &= ".XLSX"
+        Aceptar(d)
+    End Sub
+
+    ''' <summary>A file dialog accepted with the file typed in.</summary>
+    Friend Shared Function Abrir(archivo As String) As Action(Of Form)
+        Return Sub(d)
+                   NombreDelDialogo(d).Text = archivo
+                   Aceptar(d)
+               End Sub
+    End Function
+
+    Private Shared Function NombreDelDialogo(d As Form) As ComboBox
+        Dim dialogo As Object = GetType(CommonDialog).Assembly.GetType("System.Windows.Forms.CommonDialog+DialogForm").GetField("owner", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).GetValue(d)
+        Return CType(GetType(FileDialog).GetField("fileNameComboBox", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).GetValue(dialogo), ComboBox)
+    End Function
+
+    ''' <summary>The rows of the first sheet of the book a job saved under the name, cells joined by "|"; the book goes.</summary>
+    Friend Shared Function Libro(nombre As String) As String()
+        Dim ruta As String = Archivo(nombre)
+        Try
+            Using xl As New ClosedXML.Excel.XLWorkbook(ruta)
+                Return xl.Worksheet(1).RowsUsed.Select(Function(r) String.Join("|", r.CellsUsed.Select(Function(c) c.Value.ToString))).ToArray
+            End Using
+        Finally
+            IO.File.Delete(ruta)
+        End Try
+    End Function
+
+    ''' <summary>The rows of a grid as shown, the visible cells joined by "|".</summary>
+    Friend Shared Function Grilla(f As Form, nombre As String) As String()
+        Return Grilla(Buscar(Of DataGridView)(f, nombre))
+    End Function
+
+    Friend Shared Function Grilla(dg As DataGridView) As String()
+        Return dg.Rows.Cast(Of DataGridViewRow).
+            Select(Function(r) String.Join("|", r.Cells.Cast(Of DataGridViewCell).Where(Function(c) c.Visible).Select(Function(c) c.FormattedValue))).ToArray
+    End Function
+
+    ''' <summary>Makes the grid row current and clicks the button, as a user picking a row to edit (the form re-enabled around the dialog: Mono).</summary>
+    Friend Shared Sub EnFila(f As Form, grilla As String, fila As Integer, boton As String)
+        f.Enabled = True
+        If f.MdiParent IsNot Nothing Then f.MdiParent.Enabled = True
+        Dim dg As DataGridView = Buscar(Of DataGridView)(f, grilla)
+        dg.CurrentCell = dg.Rows(fila).Cells.Cast(Of DataGridViewCell).First(Function(c) c.Visible)
+        If TypeOf f.Controls.Find(boton, True).FirstOrDefault Is Button Then Pulsar(f, boton) Else Elegir(f, boton)
+        f.Enabled = True
+        If f.MdiParent IsNot Nothing Then f.MdiParent.Enabled = True
+    End Sub
+
+    ''' <summary>Archivos > Ganancias > Tramos de imposición: a year initialised, two brackets of January edited, copied to the next year.</summary>
+    <Fact>
+    Public Sub TramosDeImposicion()
+        Dim tramos() As String = Nothing
+        EnMenu("ArchivosGananciasTramosDeImposiciónToolStripMenuItem",
+               Sub(f)
+                   Escribir(f, "txtEjercicio", "2040")
+                   Pulsar(f, "cmdInicializarEjercicio")
+                   Invocar(f, "txtEjercicio_LostFocus")
+                   EnFila(f, "dg", 0, "cmdModificarTramo")
+                   EnFila(f, "dg", 1, "cmdModificarTramo")
+                   Escribir(f, "txtEjercicio", "2041")
+                   Pulsar(f, "cmdImportarAnterior")
+                   Invocar(f, "txtEjercicio_LostFocus")
+                   tramos = Grilla(f, "dg")
+               End Sub,
+               Sub(d) Tramo(d, "100000", "0", "5", "0"),
+               Sub(d) Tramo(d, "200000", "5000", "9", "100000"))
+        Assert.Contains("Proceso concluído.", Mensajes)
+        Assert.Equal({"1|100.000,00|0,00|5,00|0,00|", "2|200.000,00|5.000,00|9,00|100.000,00|", "3|0,00|0,00|0,00|0,00|"}, tramos.Take(3))
+        Assert.Equal(7, tramos.Length)
+    End Sub
+
+    Private Shared Sub Tramo(d As Form, hasta As String, monto As String, porcentaje As String, excedente As String)
+        Escribir(d, "txtHasta", hasta)
+        Escribir(d, "txtMonto", monto)
+        Escribir(d, "txtPorcentaje", porcentaje)
+        Escribir(d, "txtExcedente", excedente)
+        Pulsar(d, "cmdGrabar")
+    End Sub
+
+    ''' <summary>
+    ''' Archivos > Ganancias > Deducciones generales topes (two months of a year edited, copied to the next year) and
+    ''' Deducciones anuales topes (two years).
+    ''' </summary>
+    <Fact>
+    Public Sub TopesDeDeducciones()
+        Dim mensuales() As String = Nothing, anuales() As String = Nothing
+        EnMenu("ArchivosGananciasDeduccionesPersonalesTopesToolStripMenuItem",
+               Sub(f)
+                   Escribir(f, "txtEjercicio", "2040")
+                   Invocar(f, "txtEjercicio_LostFocus")
+                   EnFila(f, "dg", 0, "cmdModificarRenglon")
+                   EnFila(f, "dg", 1, "cmdModificarRenglon")
+                   Escribir(f, "txtEjercicio", "2041")
+                   Pulsar(f, "cmdCopiarEjercicioAnterior")
+                   mensuales = Grilla(f, "dg")
+               End Sub,
+               Sub(d) Topes(d, "1000", "2000", "3000", "4000", "5000", "6000"),
+               Sub(d) Topes(d, "1100", "2100", "3100", "4100", "5100", "6100"))
+        EnMenu("ArchivosGananciasDeduccionesAnualesTopesToolStripMenuItem",
+               Sub(f)
+                   Elegir(f, "NuevoToolStripButton1")
+                   Elegir(f, "NuevoToolStripButton1")
+                   anuales = Grilla(f, "dg")
+               End Sub,
+               Sub(d) TopeAnual(d, "2040", "70000"),
+               Sub(d) TopeAnual(d, "2041", "80000"))
+        Assert.Equal({"01 - Enero|1.000,00|2.000,00|3.000,00|4.000,00|5.000,00|6.000,00", "02 - Febrero|1.100,00|2.100,00|3.100,00|4.100,00|5.100,00|6.100,00", "03 - Marzo||||||"}, mensuales.Take(3))
+        Assert.Equal({"2041|80.000,00", "2040|70.000,00"}, anuales.Select(Function(a) String.Join("|", a.Split("|"c).Take(2))))
+    End Sub
+
+    Private Shared Sub Topes(d As Form, ParamArray importes() As String)
+        For Each campo In {"Cuotas_medicas", "Donaciones", "Seguro_vida", "Gastos_sepelio", "Intereses_hipotecarios", "Personal_domestico"}.Zip(importes, Function(c, i) (c, i))
+            Escribir(d, "txt" & campo.c, campo.i)
+        Next
+        Pulsar(d, "cmdGrabar")
+    End Sub
+
+    Private Shared Sub TopeAnual(d As Form, ejercicio As String, importe As String)
+        Escribir(d, "txtEjercicio", ejercicio)
+        Escribir(d, "txtGastos_medicos", importe)
+        Pulsar(d, "cmdGrabar")
+    End Sub
+
+    ''' <summary>Herramientas > Ganancias > Importar TABLA_RG_5076_2022_11.xlsx: the sheet HOJA1's two rows replace the table's 2022 rows.</summary>
+    <Fact>
+    Public Sub ImportarTablaRG5076()
+        Dim libro As String = IO.Path.Combine(Datos.Carpeta, "TABLA_RG_5076_2022_11.xlsx")
+        Using xl As New ClosedXML.Excel.XLWorkbook
+            Dim hoja = xl.AddWorksheet("HOJA1")
+            hoja.Cell(1, 1).Value = "SUELDO"
+            hoja.Cell(1, 2).Value = "DE"
+            hoja.Cell(2, 1).Value = 700000
+            hoja.Cell(2, 2).Value = 150000.5
+            hoja.Cell(3, 1).Value = 812000
+            hoja.Cell(3, 2).Value = 90000
+            xl.SaveAs(libro)
+        End Using
+        AbrirSueldos(Sub(menu)
+                         Elegir(menu, "HerramientasGananciasImportarTABLA_RG_5076_2022_11ToolStripMenuItem6")
+                         menu.DialogResult = DialogResult.Cancel
+                     End Sub,
+                     Abrir(libro))
+        Assert.Equal({"Proceso concluído."}, Mensajes)
+        Assert.Equal({"700000,0000|150000,5000", "812000,0000|90000,0000"}, Consultar("SELECT SUELDO_BRUTO, DEDUCCION_ESPECIAL FROM SJ_TABLA_RG_5076_2022_11 WHERE ANIO = 2022 ORDER BY SUELDO_BRUTO").Select(Function(r) String.Join("|", r.ItemArray)))
+    End Sub
+
+    ''' <summary>Archivos > Imputaciones contables: an account for each concept and the two fixed accounts.</summary>
+    <Fact>
+    Public Sub ImputacionesContables()
+        Dim pantalla() As String = Nothing
+        EnMenu("ArchivosImputacionesContablesToolStripMenuItem6",
+               Sub(f)
+                   Dim dg As DataGridView = Buscar(Of DataGridView)(f, "dgVentas")
+                   dg.Rows(0).Cells("dgcCodigo_cuenta_ventas").Value = "5101"
+                   dg.Rows(1).Cells("dgcCodigo_cuenta_ventas").Value = "5102"
+                   Escribir(f, "txtCodigo_cuenta_neto", "2101")
+                   Escribir(f, "txtCodigo_cuenta_contribuciones", "2102")
+                   Elegir(f, "GrabarVentasToolStripButton1")
+               End Sub)
+        Assert.Equal({"Los cambios han sido grabados."}, Mensajes)
+        Assert.Equal({"1|5101", "2|5102"}, Consultar("SELECT CODIGO_CONCEPTO, CODIGO_CUENTA FROM SJ_TABLA_IMPUTACIONES_CONTABLES_CONCEPTOS WHERE REGISTRO_CUIT = @C ORDER BY CODIGO_CONCEPTO").Select(Function(r) String.Join("|", r.ItemArray)))
+        Assert.Equal({"1|2101", "2|2102"}, Consultar("SELECT TIPO, CODIGO FROM SJ_TABLA_IMPUTACIONES_CONTABLES_FIJAS WHERE REGISTRO_CUIT = @C ORDER BY TIPO").Select(Function(r) String.Join("|", r.ItemArray)))
+    End Sub
+
+    ''' <summary>Archivos > Parámetros: the ART values and the receipt captions (the captions put back afterwards).</summary>
+    <Fact>
+    Public Sub ParametrosDelModulo()
+        Dim leyendas As String() = {oTABLA_CUIT.SELECT_SJ_LEYENDA_RECIBO1(REGISTRO_CUIT), oTABLA_CUIT.SELECT_SJ_LEYENDA_RECIBO2(REGISTRO_CUIT)}
+        Try
+            EnMenu("ArchivosParametrosToolStripMenuItem",
+                   Sub(f)
+                       Nodo(f, "NodoART")
+                       Nodo(f, "NodoLeyendasRebio")
+                   End Sub,
+                   Sub(d)
+                       Escribir(d, "txtFFE", "1,5")
+                       Escribir(d, "txtFijo", "300")
+                       Escribir(d, "txtPorcentaje", "2,75")
+                       Pulsar(d, "cmdGrabar")
+                   End Sub,
+                   Sub(d)
+                       Escribir(d, "txtLeyenda1", "RECIBO DE SUELDO")
+                       Escribir(d, "txtLeyenda2", "ART. 140 LCT")
+                       Pulsar(d, "cmdGrabar")
+                   End Sub)
+            Assert.Equal({1.5D, 300D, 2.75D}, {oTABLA_CUIT.SELECT_ART_FFE(REGISTRO_CUIT), oTABLA_CUIT.SELECT_ART_FIJO(REGISTRO_CUIT), oTABLA_CUIT.SELECT_ART_PORCENTAJE(REGISTRO_CUIT)})
+            Assert.Equal({"RECIBO DE SUELDO", "ART. 140 LCT"}, {oTABLA_CUIT.SELECT_SJ_LEYENDA_RECIBO1(REGISTRO_CUIT), oTABLA_CUIT.SELECT_SJ_LEYENDA_RECIBO2(REGISTRO_CUIT)})
+        Finally
+            oTABLA_CUIT.UPDATE_SJ_LEYENDAS_RECIBO1(REGISTRO_CUIT, leyendas(0))
+            oTABLA_CUIT.UPDATE_SJ_LEYENDAS_RECIBO2(REGISTRO_CUIT, leyendas(1))
+        End Try
+    End Sub
+
+    ''' <summary>Double-clicks the tree node of the parameters form.</summary>
+    Private Shared Sub Nodo(f As Form, nombre As String)
+        Dim tv As TreeView = Buscar(Of TreeView)(f, "tv")
+        Dim args As New TreeNodeMouseClickEventArgs(tv.Nodes.Find(nombre, True)(0), MouseButtons.Left, 2, 0, 0)
+        GetType(TreeView).GetMethod("OnNodeMouseDoubleClick", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(tv, {args})
+    End Sub
+
+    ''' <summary>Movimientos > Días del mes trabajados: the days of both employees in the active month.</summary>
+    <Fact>
+    Public Sub DiasTrabajados()
+        Dim dias() As String = Nothing
+        EnMenu("DiasDelMesTrabajadosToolStripMenuItem2",
+               Sub(f)
+                   Elegir(f, "NuevoToolStripButton")
+                   Elegir(f, "NuevoToolStripButton")
+                   dias = Grilla(f, "dg")
+               End Sub,
+               Sub(d) Trabajados(d, "1", "22"),
+               Sub(d) Trabajados(d, "2", "18"))
+        Assert.Equal({"2|GOMEZ ANA|18,00|", "1|PEREZ JUAN|22,00|"}, dias)
+        Assert.Equal({"1|22", "2|18"}, Consultar("SELECT LEGAJO, CANTIDAD FROM SJ_TABLA_LEGAJOS_DIAS_TRABAJADOS WHERE REGISTRO_CUIT = @C AND ANIO = 2026 AND MES = 11 ORDER BY LEGAJO").Select(Function(r) r(0) & "|" & CInt(r(1))))
+    End Sub
+
+    Private Shared Sub Trabajados(d As Form, legajo As String, cantidad As String)
+        Escribir(d, "txtLegajo", legajo)
+        Invocar(d, "txtLegajo_LostFocus")
+        Escribir(d, "txtCantidad", cantidad)
+        Pulsar(d, "cmdGrabar")
+    End Sub
+
+    ''' <summary>Listados > Personal > Personal and Familiares: the employees and the family member on screen and in the .xlsx.</summary>
+    <Fact>
+    Public Sub ListadosDePersonalYFamiliares()
+        Dim pantalla As New List(Of String)
+        EnMenu("ListadosPersonalPadronToolStripMenuItem",
+               Sub(f)
+                   Elegir(f, "PantallaToolStripButton")
+                   Exportar(f, "ExcelToolStripButton")
+               End Sub,
+               Sub(p)
+                   pantalla.AddRange(Grilla(p, "dg"))
+                   p.Close()
+               End Sub,
+               AddressOf Guardar)
+        Dim padron() As String = Libro("PADRON")
+        EnMenu("FamiliaresToolStripMenuItem",
+               Sub(f)
+                   Elegir(f, "PantallaToolStripButton")
+                   Exportar(f, "ExcelToolStripButton")
+               End Sub,
+               Sub(p)
+                   pantalla.AddRange(Grilla(p, "dg"))
+                   p.Close()
+               End Sub,
+               AddressOf Aceptar)
+        Dim familiares() As String = Libro("FAMILIARES")
+        Assert.Equal({"2|GOMEZ ANA|15/8/1990|27276543216|1/3/2020||CASADO||1|ADMINISTRATIVO A||TEMPORARIO|AREA 1|EMPLEADOS DE COMERCIO",
+                      "1|PEREZ JUAN|15/8/1990|20201234566|1/3/2020||CASADO||1|ADMINISTRATIVO A||TEMPORARIO|AREA 1|EMPLEADOS DE COMERCIO",
+                      "PEREZ MARIA|50111222|10/5/2015|||NO PRESENTA|2026|2|GOMEZ ANA"}, pantalla)
+        Assert.Equal({"PADRON", "LEGAJO|NOMBRE|CUIL|SITUACION|CATEGORIA|AREA|INGRESO|EGRESO",
+                      "2|GOMEZ ANA|27276543216|TEMPORARIO|ADMINISTRATIVO A|AREA 1|1/3/2020 12:00:00 a. m.",
+                      "1|PEREZ JUAN|20201234566|TEMPORARIO|ADMINISTRATIVO A|AREA 1|1/3/2020 12:00:00 a. m."}, padron.Skip(2))
+        Assert.StartsWith("1|2|PEREZ MARIA|1|50111222|10/5/2015", familiares.Last)
+        Assert.EndsWith("|NO PRESENTA|2|GOMEZ ANA", familiares.Last)
+    End Sub
+
+    ''' <summary>Listados > Archivos: areas, agreements and concepts on screen and in their .xlsx.</summary>
+    <Fact>
+    Public Sub ListadosDeArchivos()
+        Dim pantalla As New List(Of String)
+        For Each item In {"ListadosAreasToolStripMenuItem1", "ConveniuosToolStripMenuItem"}
+            EnMenu(item,
+                   Sub(f)
+                       pantalla.AddRange(Grilla(f, "dg"))
+                       Exportar(f, "ExportarExcelToolStripButton")
+                   End Sub,
+                   AddressOf Aceptar)
+        Next
+        Dim areas() As String = Libro("AREAS"), convenios() As String = Libro("CONVENIOS")
+        EnMenu("ListadosArchivosConceptosToolStripMenuItem",
+               Sub(f)
+                   Elegir(f, "PantallaToolStripButton")
+                   Exportar(f, "ExportarExcelToolStripButton")
+               End Sub,
+               Sub(p)
+                   pantalla.AddRange(Grilla(p, "dg"))
+                   p.Close()
+               End Sub,
+               AddressOf Guardar)
+        Dim conceptos() As String = Libro("CONCEPTOS")
+        Assert.Equal({"1|AREA 1", "2|ADMINISTRACION", "130|EMPLEADOS DE COMERCIO", "1|SUELDO BASICO|REMUNERATIVO||", "2|ADICIONAL FIJO|REMUNERATIVO||"}, pantalla)
+        Assert.Equal({"AREAS", "CODIGO|DESCRIPCION", "1|AREA 1", "2|ADMINISTRACION"}, areas.Skip(2))
+        Assert.Equal({"CONVENIOS", "CODIGO|DESCRIPCION", "130|EMPLEADOS DE COMERCIO"}, convenios.Skip(2))
+        Assert.StartsWith("1|SUELDO BASICO|BASICO()|", conceptos(4))
+        Assert.StartsWith("2|ADICIONAL FIJO|Importe()|", conceptos(5))
+    End Sub
+
+End Class
