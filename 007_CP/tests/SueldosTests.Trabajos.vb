@@ -80,6 +80,16 @@ Partial Public Class SueldosTests
             Select(Function(r) String.Join("|", r.Cells.Cast(Of DataGridViewCell).Where(Function(c) c.Visible).Select(Function(c) c.FormattedValue))).ToArray
     End Function
 
+    ''' <summary>A step that keeps what a screen listing shows (its first group picked in its list: its grids' rows) and closes it.</summary>
+    Friend Shared Function Leer(destino As List(Of String)) As Action(Of Form)
+        Return Sub(p)
+                   Dim lv As ListView = Todos(p).OfType(Of ListView).FirstOrDefault
+                   If lv IsNot Nothing AndAlso lv.Items.Count > 0 Then lv.Items(0).Selected = True
+                   destino.AddRange(Todos(p).OfType(Of DataGridView).SelectMany(Function(g) Grilla(g)))
+                   p.Close()
+               End Sub
+    End Function
+
     ''' <summary>Makes the grid row current and clicks the button, as a user picking a row to edit (the form re-enabled around the dialog: Mono).</summary>
     Friend Shared Sub EnFila(f As Form, grilla As String, fila As Integer, boton As String)
         f.Enabled = True
@@ -264,6 +274,36 @@ Partial Public Class SueldosTests
         Invocar(d, "txtLegajo_LostFocus")
         Escribir(d, "txtCantidad", cantidad)
         Pulsar(d, "cmdGrabar")
+    End Sub
+
+    ''' <summary>Ticks every entry of the listing, then shows it on screen and saves its .xlsx.</summary>
+    Friend Shared Sub Listar(f As Form)
+        If Todos(f).OfType(Of ToolStrip).SelectMany(Function(s) s.Items.Cast(Of ToolStripItem)).Any(Function(i) i.Name = "SeleccionarTodoToolStripButton") Then Elegir(f, "SeleccionarTodoToolStripButton")
+        Elegir(f, "PantallaToolStripButton")
+        Exportar(f, "ExcelToolStripButton")
+    End Sub
+
+    ''' <summary>The fields of a "|"-joined row, by position, joined again.</summary>
+    Friend Shared Function Campos(fila As String, ParamArray posiciones() As Integer) As String
+        Dim celdas() As String = fila.Split("|"c)
+        Return String.Join("|", posiciones.Select(Function(p) celdas(p)))
+    End Function
+
+    ''' <summary>Listados > Totales generales, Padrón de liquidación and Liquidación de haberes of the active liquidation, on screen and in their .xlsx.</summary>
+    <Fact>
+    Public Sub TotalesYPadronDeLaLiquidacion()
+        Liquidado(Nothing)
+        Dim totales As New List(Of String), padron As New List(Of String), haberes As New List(Of String)
+        EnMenu("ListadosTotalesGeneralesToolStripMenuItem6", AddressOf Listar, Leer(totales), AddressOf Guardar)
+        EnMenu("ListadosMovimientosPadronLiquidacionToolStripMenuItem6", AddressOf Listar, Leer(padron), AddressOf Guardar)
+        EnMenu("LisadosLiquidacionPlanillaLiquidacionHaberesToolStripMenuItem6", AddressOf Listar, Leer(haberes), AddressOf Guardar)
+        Assert.Equal({"1|SUELDO BASICO| |1.624.000,00||||||", "2|ADICIONAL FIJO| |65.000,00||||||"}, totales.Take(2))
+        Assert.Equal({"2|GOMEZ ANA|27276543216|ADMINISTRATIVO A|TEMPORARIO|AREA 1|1/3/2020||", "1|PEREZ JUAN|20201234566|ADMINISTRATIVO A|TEMPORARIO|AREA 1|1/3/2020||"}, padron)
+        Assert.Equal({"2|GOMEZ ANA|27276543216|857.000,00|0,00|0,00|0,00|0,00|857.000,00", "1|PEREZ JUAN|20201234566|832.000,00|0,00|0,00|0,00|0,00|832.000,00"}, haberes)
+        Assert.Equal({"10000001|1|SUELDO BASICO|0|1624000|0|0|0|0|0|0", "10000002|2|ADICIONAL FIJO|0|65000|0|0|0|0|0|0"}, Libro("TOTALES GENERALES AGRUPADO POR PLANILLA 2026-11-1").Skip(8))
+        For Each nombre In {"NOMINA DE LIQUIDACION ALFABETICO PERIODO 2026-11-01", "PERIODO - PADRON DE LIQUIDACION PERIODO 2026-11-01"}
+            Assert.Equal({"2|GOMEZ ANA|812000|857000", "1|PEREZ JUAN|812000|832000"}, Libro(nombre).Skip(6).Select(Function(r) Campos(r, 4, 5, 31, 32)))
+        Next
     End Sub
 
     ''' <summary>Listados > Personal > Personal and Familiares: the employees and the family member on screen and in the .xlsx.</summary>
