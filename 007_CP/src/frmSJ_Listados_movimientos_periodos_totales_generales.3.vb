@@ -263,11 +263,11 @@ Partial Public Class frmSJ_Listados_movimientos_periodos_totales_generales
         pestaña_seleccionada = tc.TabPages(tc.SelectedIndex).Text
         ' Unlike the screen button, this handler does not check for ticked items itself.
         Select Case pestaña_seleccionada
-            Case "Agrupado por Area"
+            Case "Agrupado por área"
                 Exportar_por_area()
-            Case "Agrupado por Categoria"
+            Case "Agrupado por categoría"
                 Exportar_por_categoria()
-            Case "Agrupado por Situación de Revista"
+            Case "Agrupado por situación de revista"
                 Exportar_por_situacion()
         End Select
     End Sub

@@ -42,13 +42,13 @@ Partial Public Class frmSJ_Listados_movimientos_periodos_totales_generales
         Texto = Texto & "TOTALES GENERALES AGRUPADO POR AREA "
         ' The suggested file name carries the period range as YYYY-MM for both ends.
         Texto = Texto & "DESDE " & _
-                Format(GetAnioPeriodo(GetPeriodoYYYYMM(txtPeriodo_desde.Text)), "0000") & "-" & _
-                Format(GetMesPeriodo(GetPeriodoYYYYMM(txtPeriodo_desde.Text)), "00")
+                Format(GetAnioPeriodo(txtPeriodo_desde.Text), "0000") & "-" & _
+                Format(GetMesPeriodo(txtPeriodo_desde.Text), "00")
 
         Texto = Texto & " - " & _
                 "HASTA " & _
-                    Format(GetAnioPeriodo(GetPeriodoYYYYMM(txtPeriodo_hasta.Text)), "0000") & "-" & _
-                    Format(GetMesPeriodo(GetPeriodoYYYYMM(txtPeriodo_hasta.Text)), "00")
+                    Format(GetAnioPeriodo(txtPeriodo_hasta.Text), "0000") & "-" & _
+                    Format(GetMesPeriodo(txtPeriodo_hasta.Text), "00")
 
 
         SaveDlg.Filter = "Archivo de Microsoft Excel (*.XLSX)|XLSX"

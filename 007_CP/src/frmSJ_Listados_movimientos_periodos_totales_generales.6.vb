@@ -35,7 +35,7 @@ Partial Public Class frmSJ_Listados_movimientos_periodos_totales_generales
         Dim DUMP_EXCEL As Boolean = True
         Dim archivo As String = ""
         ' The default file name shows the range as YYYY-MM taken from both period boxes.
-        archivo = "TOTALES GENERALES AGRUPADO POR CATEGORIA " & "DESDE " & Format(GetAnioPeriodo(GetPeriodoYYYYMM(txtPeriodo_desde.Text)), "0000") & "-" & Format(GetMesPeriodo(GetPeriodoYYYYMM(txtPeriodo_desde.Text)), "00") & " - " & "HASTA " & Format(GetAnioPeriodo(GetPeriodoYYYYMM(txtPeriodo_hasta.Text)), "0000") & "-" & Format(GetMesPeriodo(GetPeriodoYYYYMM(txtPeriodo_hasta.Text)), "00")
+        archivo = "TOTALES GENERALES AGRUPADO POR CATEGORIA " & "DESDE " & Format(GetAnioPeriodo(txtPeriodo_desde.Text), "0000") & "-" & Format(GetMesPeriodo(txtPeriodo_desde.Text), "00") & " - " & "HASTA " & Format(GetAnioPeriodo(txtPeriodo_hasta.Text), "0000") & "-" & Format(GetMesPeriodo(txtPeriodo_hasta.Text), "00")
 
         SaveDlg.Filter = "Archivo de Microsoft Excel (*.XLSX)|XLSX"
         SaveDlg.DefaultExt = "XLSX"
@@ -81,8 +81,8 @@ Partial Public Class frmSJ_Listados_movimientos_periodos_totales_generales
                 hoja.Cells(6, 1) = "AGRUPADO POR CATEGORIA"
                 hoja.Range(hoja.Cells(6, 1), hoja.Cells(6, 1)).Font.Underline = Microsoft.Office.Interop.Excel.XlUnderlineStyle.xlUnderlineStyleSingle
 
-                hoja.Cells(7, 1) = "PERIODO DESDE: " & Format(GetAnioPeriodo(GetPeriodoYYYYMM(txtPeriodo_desde.Text)), "0000") & "-" & Format(GetMesPeriodo(GetPeriodoYYYYMM(txtPeriodo_desde.Text)), "00") & " - " & _
-                    "HASTA: " & Format(GetAnioPeriodo(GetPeriodoYYYYMM(txtPeriodo_hasta.Text)), "0000") & "-" & Format(GetMesPeriodo(GetPeriodoYYYYMM(txtPeriodo_hasta.Text)), "00")
+                hoja.Cells(7, 1) = "PERIODO DESDE: " & Format(GetAnioPeriodo(txtPeriodo_desde.Text), "0000") & "-" & Format(GetMesPeriodo(txtPeriodo_desde.Text), "00") & " - " & _
+                    "HASTA: " & Format(GetAnioPeriodo(txtPeriodo_hasta.Text), "0000") & "-" & Format(GetMesPeriodo(txtPeriodo_hasta.Text), "00")
                 hoja.Range(hoja.Cells(7, 1), hoja.Cells(7, 1)).Font.Underline = Microsoft.Office.Interop.Excel.XlUnderlineStyle.xlUnderlineStyleSingle
 
                 ' SubItems(1) holds the category code, and CShort throws unless it is numeric text

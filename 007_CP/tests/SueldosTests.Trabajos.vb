@@ -19,10 +19,13 @@ Partial Public Class SueldosTests
                 Elegir(m, item)
             End Sub,
             Sub(f)
-                accion(f)
-                f.Enabled = True
-                f.Close()
-                menu.DialogResult = DialogResult.Cancel
+                Try
+                    accion(f)
+                Finally
+                    f.Enabled = True
+                    f.Close()
+                    menu.DialogResult = DialogResult.Cancel
+                End Try
             End Sub}
         JuntoAlEjecutable(Sub() AbrirSueldos(antes.Concat(pasos).ToArray))
     End Sub
@@ -278,9 +281,10 @@ Partial Public Class SueldosTests
 
     ''' <summary>Ticks every entry of the listing, then shows it on screen and saves its .xlsx.</summary>
     Friend Shared Sub Listar(f As Form)
-        If Todos(f).OfType(Of ToolStrip).SelectMany(Function(s) s.Items.Cast(Of ToolStripItem)).Any(Function(i) i.Name = "SeleccionarTodoToolStripButton") Then Elegir(f, "SeleccionarTodoToolStripButton")
+        Dim botones = Todos(f).OfType(Of ToolStrip).SelectMany(Function(s) s.Items.Cast(Of ToolStripItem)).Select(Function(i) i.Name).ToList
+        If botones.Contains("SeleccionarTodoToolStripButton") Then Elegir(f, "SeleccionarTodoToolStripButton")
         Elegir(f, "PantallaToolStripButton")
-        Exportar(f, "ExcelToolStripButton")
+        If botones.Contains("ExcelToolStripButton") Then Exportar(f, "ExcelToolStripButton")
     End Sub
 
     ''' <summary>The fields of a "|"-joined row, by position, joined again.</summary>
@@ -304,6 +308,89 @@ Partial Public Class SueldosTests
         For Each nombre In {"NOMINA DE LIQUIDACION ALFABETICO PERIODO 2026-11-01", "PERIODO - PADRON DE LIQUIDACION PERIODO 2026-11-01"}
             Assert.Equal({"2|GOMEZ ANA|812000|857000", "1|PEREZ JUAN|812000|832000"}, Libro(nombre).Skip(6).Select(Function(r) Campos(r, 4, 5, 31, 32)))
         Next
+    End Sub
+
+    ''' <summary>Listados > Listados por mes: by concept (concept 1), salary book and general totals of the active month, on screen and in their .xlsx.</summary>
+    <Fact>
+    Public Sub ListadosPorMes()
+        Liquidado(Nothing)
+        Dim concepto As New List(Of String), sueldos As New List(Of String), totales As New List(Of String)
+        EnMenu("ListadosMovimientosMensualesConceptosToolStripMenuItem",
+               Sub(f)
+                   Escribir(f, "txtCodigo", "1")
+                   Invocar(f, "txtCodigo_LostFocus")
+                   Listar(f)
+               End Sub, Leer(concepto), AddressOf Guardar)
+        EnMenu("ListadosMovimientosMensualesLibroSueldosToolStripMenuItem", AddressOf Listar, Leer(sueldos))
+        EnMenu("ListadosMovimientosMensualTotalesGeneralesToolStripMenuItem8", AddressOf Listar, Leer(totales), AddressOf Guardar)
+        Assert.Equal({"2|GOMEZ ANA|27276543216|ADMINISTRATIVO A|1|0,00|0,00|0,00|0,00|812.000,00", "1|PEREZ JUAN|20201234566|ADMINISTRATIVO A|1|0,00|0,00|0,00|0,00|812.000,00"}, concepto)
+        Assert.Equal({"1|SUELDO BASICO| |812.000,00|||||", "2|ADICIONAL FIJO| |45.000,00|||||", "2|GOMEZ ANA|27276543216|1/3/2020||TEMPORARIO|ADMINISTRATIVO A|AREA 1|1|NOVIEMBRE|857.000,00|",
+                      "1|PEREZ JUAN|20201234566|1/3/2020||TEMPORARIO|ADMINISTRATIVO A|AREA 1|1|NOVIEMBRE|832.000,00|"}, sueldos)
+        Assert.Equal({"1|SUELDO BASICO| |1.624.000,00||||||", "2|ADICIONAL FIJO| |65.000,00||||||"}, totales.Take(2))
+        Assert.Equal({"2|GOMEZ ANA|27276543216|ADMINISTRATIVO A|0|0|0|0|812000", "1|PEREZ JUAN|20201234566|ADMINISTRATIVO A|0|0|0|0|812000"}, Libro("LISTADO POR CONCEPTO 1 NO AGRUPADO PERIODO 2026-11").Skip(6))
+        Assert.Equal({"1|SUELDO BASICO|0|1624000|0|0|0|0|0|0", "2|ADICIONAL FIJO|0|65000|0|0|0|0|0|0"}, Libro("TOTALES GENERALES AGRUPADO POR PLANILLA 2026-11.XLSX").Skip(8))
+    End Sub
+
+    ''' <summary>Listados > Listados por períodos (11/2026 to 11/2026): by concept, salary book and general totals by area, on screen and in their .xlsx.</summary>
+    <Fact>
+    Public Sub ListadosPorPeriodos()
+        Liquidado(Nothing)
+        Dim concepto As New List(Of String), sueldos As New List(Of String), totales As New List(Of String)
+        EnMenu("ListadoPorConceptoMensualToolStripMenuItem",
+               Sub(f)
+                   Escribir(f, "txtCodigo", "1")
+                   Invocar(f, "txtCodigo_LostFocus")
+                   Listar(f)
+               End Sub, Leer(concepto), AddressOf Guardar)
+        EnMenu("LibroDeSueldosMensualToolStripMenuItem", AddressOf Listar, Leer(sueldos))
+        EnMenu("MensualesTotalesGeneralesToolStripMenuItem", AddressOf Listar, Leer(totales), AddressOf Guardar)
+        Assert.Equal({"2|GOMEZ ANA|27276543216|0,00|0,00|812.000,00", "1|PEREZ JUAN|20201234566|0,00|0,00|812.000,00"}, concepto)
+        Assert.Equal({"1|SUELDO BASICO| ||812.000,00||||", "2|ADICIONAL FIJO| ||45.000,00||||", "2|GOMEZ ANA|27276543216|1/3/2020|", "1|PEREZ JUAN|20201234566|1/3/2020|"}, sueldos)
+        Assert.Equal({"1|SUELDO BASICO| |1.624.000,00|||||", "2|ADICIONAL FIJO| |65.000,00|||||"}, totales.Take(2))
+        Assert.Equal({"2|GOMEZ ANA|27276543216|0|0|812000", "1|PEREZ JUAN|20201234566|0|0|812000"}, Libro("LISTADO POR CONCEPTO ALFABETICO PERIODO DESDE 2026-11 - HASTA 2026-11").Skip(6))
+        ' The .xlsx of the totals by area (its tab's caption and its name's period were mended).
+        Assert.Equal({"10000001|1|SUELDO BASICO|0|1624000|0|0|0|0|0|0", "10000002|2|ADICIONAL FIJO|0|65000|0|0|0|0|0|0"}, Libro("TOTALES GENERALES AGRUPADO POR AREA DESDE 2026-11 - HASTA 2026-11").Skip(7))
+    End Sub
+
+    ''' <summary>Listados > Listados por legajo (legajo 1, 11/2026 to 11/2026): liquidations, concept 2 and the accumulated liquidation.</summary>
+    <Fact>
+    Public Sub ListadosPorLegajo()
+        Liquidado(Nothing)
+        Dim recibos As New List(Of String), concepto As New List(Of String), acumulada() As String = Nothing
+        Dim legajo As Action(Of Form, String, String) =
+            Sub(f, desde, hasta)
+                Escribir(f, "txtLegajo", "1")
+                Invocar(f, "txtLegajo_LostFocus")
+                Buscar(Of MaskedTextBox)(f, desde).Text = "11/2026"
+                Buscar(Of MaskedTextBox)(f, hasta).Text = "11/2026"
+            End Sub
+        EnMenu("ListadosMovimientosLiquidacionesLegajoToolStripMenuItem",
+               Sub(f)
+                   legajo(f, "txtPeriodo_desde", "txtPeriodo_hasta")
+                   Elegir(f, "PantallaToolStripButton")
+                   Exportar(f, "ExportarExcelToolStripButton")
+               End Sub, Leer(recibos), AddressOf Guardar)
+        EnMenu("ListadosMovimientosLegajosListadoConceptosToolStripMenuItem",
+               Sub(f)
+                   legajo(f, "txtDesde", "txtHasta")
+                   Escribir(f, "txtCodigo", "2")
+                   Invocar(f, "txtCodigo_LostFocus")
+                   Elegir(f, "PantallaToolStripButton")
+                   Exportar(f, "ExportarExcelToolStripButton")
+               End Sub, Leer(concepto), AddressOf Guardar)
+        EnMenu("RecibosSumarizadosPorLegajoToolStripMenuItem",
+               Sub(f)
+                   Escribir(f, "txtLegajo", "1")
+                   Invocar(f, "txtLegajo1_LostFocus")
+                   Elegir(f, "MostrarToolStripButton")
+                   acumulada = Todos(f).OfType(Of DataGridView).SelectMany(Function(g) Grilla(g)).ToArray
+               End Sub)
+        Assert.Equal({"1|SUELDO BASICO|||812.000,00||||||||0,00|0,00|0,00|0,00|", "2|ADICIONAL FIJO|||20.000,00||||||||20.000,00|0,00|0,00|0,00|",
+                      "11/2026|1|NOVIEMBRE|1/3/2020||TEMPORARIO|ADMINISTRATIVO A|AREA 1|832.000,00|832.000,00|832.000,00|0,00|0,00|0,00|0,00|0,00|0,00"}, recibos)
+        Assert.Equal({"2026/11|1|NOVIEMBRE|TEMPORARIO|ADMINISTRATIVO A|20.000,00|0,00|0,00|0,00|20.000,00"}, concepto)
+        Assert.Equal({"1|SUELDO BASICO||812.000,00||||||||", "2|ADICIONAL FIJO||20.000,00||||||||"}, acumulada)
+        Assert.Equal("11/2026|1|NOVIEMBRE|1/3/2020 12:00:00 a. m.|TEMPORARIO|1|ADMINISTRATIVO A|1|AREA 1|832000|832000|832000|0|0|0|0|0|0", Libro("SJ_LIQUIDACIONES - LEGAJO 1 - PEREZ JUAN").Last)
+        Assert.Equal("1|NOVIEMBRE|1|ADMINISTRATIVO A|TEMPORARIO|20000|0|0|0|20000", Libro("LISTADO POR CONCEPTO LEGAJO 1 CODIGO 2 - DESDE 2026-11 - HASTA 2026-11").Last)
     End Sub
 
     ''' <summary>Listados > Personal > Personal and Familiares: the employees and the family member on screen and in the .xlsx.</summary>
