@@ -73,6 +73,16 @@ Partial Public Class SueldosTests
         End Try
     End Function
 
+    ''' <summary>The lines of the text file a job saved under the name; the file goes.</summary>
+    Friend Shared Function Texto(nombre As String) As String()
+        Dim ruta As String = Archivo(nombre)
+        Try
+            Return IO.File.ReadAllLines(ruta)
+        Finally
+            IO.File.Delete(ruta)
+        End Try
+    End Function
+
     ''' <summary>The rows of a grid as shown, the visible cells joined by "|".</summary>
     Friend Shared Function Grilla(f As Form, nombre As String) As String()
         Return Grilla(Buscar(Of DataGridView)(f, nombre))
@@ -391,6 +401,96 @@ Partial Public Class SueldosTests
         Assert.Equal({"1|SUELDO BASICO||812.000,00||||||||", "2|ADICIONAL FIJO||20.000,00||||||||"}, acumulada)
         Assert.Equal("11/2026|1|NOVIEMBRE|1/3/2020 12:00:00 a. m.|TEMPORARIO|1|ADMINISTRATIVO A|1|AREA 1|832000|832000|832000|0|0|0|0|0|0", Libro("SJ_LIQUIDACIONES - LEGAJO 1 - PEREZ JUAN").Last)
         Assert.Equal("1|NOVIEMBRE|1|ADMINISTRATIVO A|TEMPORARIO|20000|0|0|0|20000", Libro("LISTADO POR CONCEPTO LEGAJO 1 CODIGO 2 - DESDE 2026-11 - HASTA 2026-11").Last)
+    End Sub
+
+    ''' <summary>A step that keeps what a report viewer shows (its text lines, then its tables' rows) and closes it.</summary>
+    Friend Shared Function Visor(destino As List(Of String)) As Action(Of Form)
+        Return Sub(v)
+                   destino.AddRange(Todos(v).OfType(Of TextBox).SelectMany(Function(c) c.Lines))
+                   destino.AddRange(Todos(v).OfType(Of DataGridView).SelectMany(Function(g) Grilla(g)))
+                   v.Close()
+               End Sub
+    End Function
+
+    ''' <summary>Listados > Recibos: the active liquidation's receipts listed, and all of them printed again.</summary>
+    <Fact>
+    Public Sub ReimpresionDeRecibos()
+        Liquidado(Nothing)
+        Dim recibos() As String = Nothing, impreso As New List(Of String)
+        EnMenu("ListadosMovimientosRecibosToolStripMenuItem6",
+               Sub(f)
+                   recibos = Grilla(f, "dg")
+                   Elegir(f, "ImprimirTodoToolStripButton")
+               End Sub, Visor(impreso))
+        Assert.Equal({"11/2026|1|2|GOMEZ ANA|27276543216|ADMINISTRATIVO A|TEMPORARIO|AREA 1|1/3/2020||1|857.000,00|0,00|0,00|0,00|0,00|0,00|0,00|857.000,00|30/11/2026",
+                      "11/2026|1|1|PEREZ JUAN|20201234566|ADMINISTRATIVO A|TEMPORARIO|AREA 1|1/3/2020||2|832.000,00|0,00|0,00|0,00|0,00|0,00|0,00|832.000,00|30/11/2026"}, recibos)
+        ' Two copies of each receipt (the company's receipt format), with the company's captions.
+        Assert.Equal({"1|2026|11|1|1|1", "1|2026|11|1|1|2", "1|2026|11|1|2|1", "1|2026|11|1|2|2"}, impreso.Where(Function(l) l.StartsWith("1|2026")))
+        Assert.Contains("NOMBRE_EMPRESA = EMPRESA SJ", impreso)
+        Assert.Contains("LEYENDA1 = RECIBO DE HABERES", impreso)
+    End Sub
+
+    ''' <summary>Listados > Numeración de hojas: pages 5 to 6 with the company's heading.</summary>
+    <Fact>
+    Public Sub NumeracionDeHojas()
+        Dim hojas As New List(Of String)
+        EnMenu("ListadosNumeracionToolStripMenuItem",
+               Sub(f)
+                   Escribir(f, "txtNumero_pagina_desde", "5")
+                   Escribir(f, "txtNumero_pagina_hasta", "6")
+                   Elegir(f, "ImpresoraToolStripButton")
+                   ' The viewer opens without waiting (Show).
+                   Visor(hojas)(Application.OpenForms.Cast(Of Form).Single(Function(v) v.Name = "frmReportesViewer"))
+               End Sub)
+        Assert.Equal({"crSJ_Listados_numeracion_hojas.rpt", "NOMBRE_EMPRESA = EMPRESA SJ", "DOMICILIO = ", "CUIT = 30111111118", "ACTIVIDAD = ", "5", "6"}, hojas)
+    End Sub
+
+    ''' <summary>Runs a statement on the shared database (@C: the company), for data the program's forms keep elsewhere.</summary>
+    Friend Shared Sub Ejecutar(sql As String)
+        Using cn As New SqlClient.SqlConnection(CADENA_CONEXION_SQLSERVER), cmd As New SqlClient.SqlCommand(sql, cn)
+            cmd.Parameters.AddWithValue("@C", REGISTRO_CUIT)
+            cn.Open()
+            cmd.ExecuteNonQuery()
+        End Using
+    End Sub
+
+    ''' <summary>
+    ''' Listados > DDJJ - UOCRA, FACECYS and CECE of the active month, for both employees made affiliates (the union
+    ''' data of the employees' file, through the data layer; taken away afterwards).
+    ''' </summary>
+    <Fact>
+    Public Sub DeclaracionesSindicales()
+        Liquidado(Nothing)
+        Try
+            Ejecutar("UPDATE SJ_TABLA_LEGAJOS SET UOCRA = 1, UOCRA_AFILIADO = 'S', UOCRA_CONVENIO = 76, UOCRA_CATEGORIA = 2, UOCRA_ADMIN_PUBLICA = 0, CP = '2000' WHERE REGISTRO_CUIT = @C")
+            Using cn As New SqlClient.SqlConnection(CADENA_CONEXION_SQLSERVER)
+                cn.Open()
+                Dim tr As SqlClient.SqlTransaction = cn.BeginTransaction
+                For Each numero As Integer In {1, 2}
+                    oSJ_TABLA_LEGAJOS_FAECYS.INSERT(tr, numero, 3, False, False, True, 7)
+                    oSJ_TABLA_LEGAJOS_CECE.INSERT(tr, numero, 8, 4, True, False, True, False)
+                Next
+                tr.Commit()
+            End Using
+            Dim uocra() As String = Nothing
+            EnMenu("ListadosMovimientosDDJJ_UOCRAToolStripMenuItem2",
+                   Sub(f)
+                       Elegir(f, "CalculosToolStripButton2")
+                       uocra = Grilla(f, "dg")
+                       Elegir(f, "ExportarToolStripButton1")
+                   End Sub, AddressOf Aceptar)
+            EnMenu("ListadosMovimientosDDJJFaecysToolStripMenuItem2", Sub(f) Exportar(f, "GenerarToolStripButton1"), AddressOf Guardar)
+            EnMenu("ListadosDDJJ_CECEToolStripMenuItem2", Sub(f) Elegir(f, "GenerarToolStripButton1"), AddressOf Aceptar)
+            Assert.Equal({"1|2|GOMEZ ANA|S|857.000,00|0,00|01/03/2020||2000|76|2", "2|1|PEREZ JUAN|S|832.000,00|0,00|01/03/2020||2000|76|2"}, uocra)
+            Assert.Equal({"27276543216S" & "000000000085700000" & "000000000000000000" & "01032020" & "2000" & "76" & "02" & "N",
+                          "20201234566S" & "000000000083200000" & "000000000000000000" & "01032020" & "2000" & "76" & "02" & "N"}, Texto("UOCRA_202611"))
+            Assert.Equal({"7|20201234566|PEREZ |JUAN|1/3/2020 12:00:00 a. m.|3|832000|NO|NO|SI", "7|27276543216|GOMEZ |ANA|1/3/2020 12:00:00 a. m.|3|857000|NO|NO|SI"}, Libro("FAECYS_2026_11").Skip(1))
+            Assert.Equal({"PEREZ;JUAN;20201234566;0;832000.00;0.00;8;4;S;N;S;N;", "GOMEZ;ANA;27276543216;0;857000.00;0.00;8;4;S;N;S;N;"}, Texto("CECE_2026_11"))
+        Finally
+            Ejecutar("UPDATE SJ_TABLA_LEGAJOS SET UOCRA = 0 WHERE REGISTRO_CUIT = @C")
+            Ejecutar("DELETE FROM SJ_TABLA_LEGAJOS_FAECYS WHERE REGISTRO_CUIT = @C")
+            Ejecutar("DELETE FROM SJ_TABLA_LEGAJOS_CECE WHERE REGISTRO_CUIT = @C")
+        End Try
     End Sub
 
     ''' <summary>Listados > Personal > Personal and Familiares: the employees and the family member on screen and in the .xlsx.</summary>
