@@ -493,6 +493,53 @@ Partial Public Class SueldosTests
         End Try
     End Sub
 
+    ''' <summary>
+    ''' Movimientos > Lista de pago (Nueva Banca): a cash list of the active liquidation with both employees' net pay,
+    ''' and its .xlsx. The lists go afterwards (a paid receipt can't be deleted).
+    ''' </summary>
+    <Fact>
+    Public Sub ListaDePagoEnEfectivo()
+        Liquidado(Nothing)
+        Dim detalle() As String = Nothing, listas() As String = Nothing
+        Try
+            EnMenu("MovimientosListasPagoTooNuevaBancalStripMenuItem",
+                   Sub(f)
+                       Elegir(f, "NuevoToolStripButton1")
+                       Elegir(f, "NuevoToolStripButton2")
+                       ' The dialog is hidden, not disposed, and shown again: its second opening is answered from the form's queue.
+                       Dim dialogo As Form = Instancia("frmMovimientos_listas_pago_agregar_legajo")
+                       f.BeginInvoke(Sub() AlaLista(dialogo, "2"))
+                       Elegir(f, "NuevoToolStripButton2")
+                       detalle = Grilla(f, "dg")
+                       f.Enabled = True
+                       Exportar(f, "ExcelToolStripButton1")
+                       listas = Buscar(Of ListView)(f, "lv").Items.Cast(Of ListViewItem).Select(Function(i) String.Join("|", i.SubItems.Cast(Of ListViewItem.ListViewSubItem).Select(Function(s) s.Text))).ToArray
+                   End Sub,
+                   Sub(d)
+                       Escribir(d, "txtNumero_convenio", "4321")
+                       Escribir(d, "txtDetalle", "SUELDOS NOVIEMBRE")
+                       Buscar(Of ComboBox)(d, "txtForma_pago").SelectedIndex = 1
+                       Buscar(Of MaskedTextBox)(d, "txtFecha_pago").Text = "04/12/2026"
+                       Pulsar(d, "cmdAcetar")
+                   End Sub,
+                   Sub(d) AlaLista(d, "1"),
+                   AddressOf Guardar)
+            Assert.Equal({"0|2|GOMEZ ANA|27654321|27276543216||857.000,00|AGREGADO INDIVIDUALMENTE", "0|1|PEREZ JUAN|20123456|20201234566||832.000,00|AGREGADO INDIVIDUALMENTE"}, detalle)
+            Assert.Equal({"|1||SUELDOS NOVIEMBRE|1 - EFECTIVO|04/12/2026||2|1.689.000,00|4321|"}, listas)
+            Assert.Equal({"LISTA : 2026-11-01-1 - SUELDOS NOVIEMBRE", "RENGLON|LEGAJO|NOMBRE|Nº DOCUMENTO|CUIL|CUENTA|IMPORTE|GRUPO",
+                          "0|2|GOMEZ ANA|27654321|27276543216|857000|AGREGADO INDIVIDUALMENTE", "0|1|PEREZ JUAN|20123456|20201234566|832000|AGREGADO INDIVIDUALMENTE"}, Libro("LISTA DE ACREDITACION MACRUSUELDO PERIODO 2026-11-01-1").Skip(3))
+        Finally
+            Ejecutar("DELETE FROM SJ_LIQUIDACIONES_LISTAS_PAGO_DETALLE WHERE REGISTRO_CUIT = @C")
+            Ejecutar("DELETE FROM SJ_LIQUIDACIONES_LISTAS_PAGO WHERE REGISTRO_CUIT = @C")
+        End Try
+    End Sub
+
+    Private Shared Sub AlaLista(d As Form, legajo As String)
+        Escribir(d, "txtLegajo1", legajo)
+        Invocar(d, "txtLegajo1_LostFocus")
+        Pulsar(d, "cmdGrabar")
+    End Sub
+
     ''' <summary>Listados > Personal > Personal and Familiares: the employees and the family member on screen and in the .xlsx.</summary>
     <Fact>
     Public Sub ListadosDePersonalYFamiliares()
