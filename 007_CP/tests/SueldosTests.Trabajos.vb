@@ -445,10 +445,13 @@ Partial Public Class SueldosTests
         Assert.Equal({"crSJ_Listados_numeracion_hojas.rpt", "NOMBRE_EMPRESA = EMPRESA SJ", "DOMICILIO = ", "CUIT = 30111111118", "ACTIVIDAD = ", "5", "6"}, hojas)
     End Sub
 
-    ''' <summary>Runs a statement on the shared database (@C: the company), for data the program's forms keep elsewhere.</summary>
-    Friend Shared Sub Ejecutar(sql As String)
+    ''' <summary>Runs a statement on the shared database (@C: the company; @P0, @P1...: the values given), for data the program's forms keep elsewhere.</summary>
+    Friend Shared Sub Ejecutar(sql As String, ParamArray valores() As Object)
         Using cn As New SqlClient.SqlConnection(CADENA_CONEXION_SQLSERVER), cmd As New SqlClient.SqlCommand(sql, cn)
             cmd.Parameters.AddWithValue("@C", REGISTRO_CUIT)
+            For i As Integer = 0 To valores.Length - 1
+                cmd.Parameters.AddWithValue("@P" & i, valores(i))
+            Next
             cn.Open()
             cmd.ExecuteNonQuery()
         End Using
@@ -462,7 +465,7 @@ Partial Public Class SueldosTests
     Public Sub DeclaracionesSindicales()
         Liquidado(Nothing)
         Try
-            Ejecutar("UPDATE SJ_TABLA_LEGAJOS SET UOCRA = 1, UOCRA_AFILIADO = 'S', UOCRA_CONVENIO = 76, UOCRA_CATEGORIA = 2, UOCRA_ADMIN_PUBLICA = 0, CP = '2000' WHERE REGISTRO_CUIT = @C")
+            Ejecutar("UPDATE SJ_TABLA_LEGAJOS SET UOCRA = @P0, UOCRA_AFILIADO = @P1, UOCRA_CONVENIO = @P2, UOCRA_CATEGORIA = @P3, UOCRA_ADMIN_PUBLICA = @P4, CP = @P5 WHERE REGISTRO_CUIT = @C", True, "S", 76, 2, False, "2000")
             Using cn As New SqlClient.SqlConnection(CADENA_CONEXION_SQLSERVER)
                 cn.Open()
                 Dim tr As SqlClient.SqlTransaction = cn.BeginTransaction
@@ -487,7 +490,7 @@ Partial Public Class SueldosTests
             Assert.Equal({"7|20201234566|PEREZ |JUAN|1/3/2020 12:00:00 a. m.|3|832000|NO|NO|SI", "7|27276543216|GOMEZ |ANA|1/3/2020 12:00:00 a. m.|3|857000|NO|NO|SI"}, Libro("FAECYS_2026_11").Skip(1))
             Assert.Equal({"PEREZ;JUAN;20201234566;0;832000.00;0.00;8;4;S;N;S;N;", "GOMEZ;ANA;27276543216;0;857000.00;0.00;8;4;S;N;S;N;"}, Texto("CECE_2026_11"))
         Finally
-            Ejecutar("UPDATE SJ_TABLA_LEGAJOS SET UOCRA = 0 WHERE REGISTRO_CUIT = @C")
+            Ejecutar("UPDATE SJ_TABLA_LEGAJOS SET UOCRA = @P0 WHERE REGISTRO_CUIT = @C", False)
             Ejecutar("DELETE FROM SJ_TABLA_LEGAJOS_FAECYS WHERE REGISTRO_CUIT = @C")
             Ejecutar("DELETE FROM SJ_TABLA_LEGAJOS_CECE WHERE REGISTRO_CUIT = @C")
         End Try
