@@ -40,7 +40,7 @@ Partial Public Class SueldosTests
 
     ''' <summary>
     ''' A save dialog accepted with the name the program proposed, given the extension where the program's filter
-    ''' names none ("|XLSX": Mono's dialog then adds none, and the book is refused), as a user types it.
+    ''' names none ("|XLSX": Mono's dialog then appends "XLSX" with no dot, and the book is refused), as a user types it.
     ''' </summary>
     Friend Shared Sub Guardar(d As Form)
         Dim nombre As ComboBox = NombreDelDialogo(d)
