@@ -1,4 +1,3 @@
-Imports System.Data.SqlClient
 Imports GalteMex
 
 ''' <summary>
@@ -7,7 +6,7 @@ Imports GalteMex
 ''' </summary>
 Partial Public Class SueldosTests
 
-    ''' <summary>The grid row of the code (column dgc...), made the current one.</summary>
+    ''' <summary>The grid row (dg) whose column holds the code, made the current one.</summary>
     Friend Shared Sub Fila(f As Form, columna As String, codigo As Long)
         Dim dg As DataGridView = Buscar(Of DataGridView)(f, "dg")
         dg.CurrentCell = dg.Rows.Cast(Of DataGridViewRow).First(Function(r) CLng(r.Cells(columna).Value) = codigo).Cells(columna)
@@ -16,17 +15,15 @@ Partial Public Class SueldosTests
     ''' <summary>Archivos > Situaciones de revista: a new situation, and Borrar deletes it.</summary>
     <Fact>
     Public Sub SituacionDeRevistaNuevaYBorrada()
-        AbrirSueldos(
-            Sub(menu) Elegir(menu, "ArchivosSituacionesRevistaToolStripMenuItem7"),
-            Sub(situaciones)
-                Elegir(situaciones, "NuevoToolStripButton")
-                Elegir(situaciones, "BorrarToolStripButton")
-                Siguiente(situaciones, Nothing)
-            End Sub,
-            Sub(d)
-                Escribir(d, "txtDescripcion", "LICENCIA DE PRUEBA")
-                Grabar(d)
-            End Sub)
+        EnMenu("ArchivosSituacionesRevistaToolStripMenuItem7",
+               Sub(situaciones)
+                   Elegir(situaciones, "NuevoToolStripButton")
+                   Elegir(situaciones, "BorrarToolStripButton")
+               End Sub,
+               Sub(d)
+                   Escribir(d, "txtDescripcion", "LICENCIA DE PRUEBA")
+                   Grabar(d)
+               End Sub)
         Assert.Contains("El registro se ha borrado.", Mensajes)
         Assert.Empty(Consultar("SELECT CODIGO FROM SJ_TABLA_SITUACIONES_REVISTA WHERE DESCRIPCION = 'LICENCIA DE PRUEBA'"))
     End Sub
@@ -73,18 +70,16 @@ Partial Public Class SueldosTests
     <Fact>
     Public Sub ConceptoCopiado()
         Try
-            JuntoAlEjecutable(Sub() AbrirSueldos(
-                Sub(menu) Elegir(menu, "ConceptosToolStripMenuItem"),
-                Sub(conceptos)
-                    Fila(conceptos, "dgcCodigo", 1)
-                    Elegir(conceptos, "CopiarToolStripButton1")
-                    Siguiente(conceptos, Nothing)
-                End Sub,
-                Sub(d)
-                    Escribir(d, "txtCodigo", "3")
-                    Escribir(d, "txtDescripcion", "SUELDO BASICO COPIA")
-                    Grabar(d)
-                End Sub))
+            EnMenu("ConceptosToolStripMenuItem",
+                   Sub(conceptos)
+                       Fila(conceptos, "dgcCodigo", 1)
+                       Elegir(conceptos, "CopiarToolStripButton1")
+                   End Sub,
+                   Sub(d)
+                       Escribir(d, "txtCodigo", "3")
+                       Escribir(d, "txtDescripcion", "SUELDO BASICO COPIA")
+                       Grabar(d)
+                   End Sub)
             Assert.Equal({"1 1 BASICO() 130", "3 1 BASICO() 130"}, Consultar("SELECT C.CODIGO, C.TIPO, C.FORMULA_MONTO, V.CODIGO_CONVENIO FROM SJ_TABLA_CONCEPTOS C INNER JOIN SJ_TABLA_CONCEPTOS_CONVENIOS V ON V.CODIGO = C.CODIGO WHERE C.CODIGO <> 2 ORDER BY C.CODIGO").Select(Function(r) String.Join(" ", r.ItemArray)))
         Finally
             ContabilidadTests.Transaccion(Sub(tr) oSJ_TABLA_CONCEPTOS.DELETE(tr, 3))
@@ -98,44 +93,33 @@ Partial Public Class SueldosTests
     <Fact>
     Public Sub LegajoDadoDeBajaReingresa()
         Try
-            AbrirSueldos(
-                Sub(menu) Elegir(menu, "PersonalLegajosToolStripMenuItem"),
-                Sub(legajos)
-                    For Each item In {"ModificarToolStripButton", "BajaToolStripMenuItem", "ReingresoToolStripMenuItem"}
-                        Fila(legajos, "dgcLegajo", 2)
-                        Elegir(legajos, item)
-                    Next
-                    Siguiente(legajos, Nothing)
-                End Sub,
-                Sub(d)
-                    Buscar(Of MaskedTextBox)(d, "txtEgreso").Text = "31/10/2026"
-                    Grabar(d)
-                End Sub,
-                Sub(d)
-                    Buscar(Of MaskedTextBox)(d, "txtEgreso").Text = ""
-                    Grabar(d)
-                End Sub,
-                Sub(situacion)
-                    Buscar(Of Control)(situacion, "txtFecha").Text = "01/12/2026"
-                    Grabar(situacion)
-                End Sub)
+            EnMenu("PersonalLegajosToolStripMenuItem",
+                   Sub(legajos)
+                       For Each item In {"ModificarToolStripButton", "BajaToolStripMenuItem", "ReingresoToolStripMenuItem"}
+                           Fila(legajos, "dgcLegajo", 2)
+                           Elegir(legajos, item)
+                       Next
+                   End Sub,
+                   Sub(d)
+                       Buscar(Of MaskedTextBox)(d, "txtEgreso").Text = "31/10/2026"
+                       Grabar(d)
+                   End Sub,
+                   Sub(d)
+                       Buscar(Of MaskedTextBox)(d, "txtEgreso").Text = ""
+                       Grabar(d)
+                   End Sub,
+                   Sub(situacion)
+                       Buscar(Of Control)(situacion, "txtFecha").Text = "01/12/2026"
+                       Grabar(situacion)
+                   End Sub)
             Assert.Contains("El reigsro ha sido dado de baja.", Mensajes)
             Dim legajo As DataRow = Consultar("SELECT ACTIVO, FECHA_EGRESO FROM SJ_TABLA_LEGAJOS WHERE REGISTRO_CUIT = @C AND LEGAJO = 2").Single
             Assert.True(CBool(legajo("ACTIVO")))
             Assert.True(IsDBNull(legajo("FECHA_EGRESO")))
             Assert.Equal({"01/03/2020 1", "01/12/2026 1"}, Consultar("SELECT FECHA, CODIGO FROM SJ_TABLA_LEGAJOS_HISTORIAL_SITUACION_SICOSS WHERE REGISTRO_CUIT = @C AND LEGAJO = 2 ORDER BY FECHA").Select(Function(r) CDate(r(0)).ToString("dd/MM/yyyy") & " " & r(1)))
         Finally
-            ContabilidadTests.Transaccion(
-                Sub(tr)
-                    For Each orden In {"DELETE FROM SJ_TABLA_LEGAJOS_HISTORIAL_SITUACION_SICOSS WHERE REGISTRO_CUIT = @C AND LEGAJO = 2 AND FECHA > @F",
-                                     "UPDATE SJ_TABLA_LEGAJOS SET FECHA_EGRESO = NULL, ACTIVO = 1 WHERE REGISTRO_CUIT = @C AND LEGAJO = 2 AND FECHA_INGRESO = @F"}
-                        Using cmd As New SqlCommand(orden, tr.Connection, tr)
-                            cmd.Parameters.AddWithValue("@C", REGISTRO_CUIT)
-                            cmd.Parameters.AddWithValue("@F", #3/1/2020#)
-                            cmd.ExecuteNonQuery()
-                        End Using
-                    Next
-                End Sub)
+            Ejecutar("DELETE FROM SJ_TABLA_LEGAJOS_HISTORIAL_SITUACION_SICOSS WHERE REGISTRO_CUIT = @C AND LEGAJO = 2 AND FECHA > @P0", #3/1/2020#)
+            Ejecutar("UPDATE SJ_TABLA_LEGAJOS SET FECHA_EGRESO = NULL, ACTIVO = 1 WHERE REGISTRO_CUIT = @C AND LEGAJO = 2")
         End Try
     End Sub
 

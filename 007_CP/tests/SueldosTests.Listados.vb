@@ -1,4 +1,3 @@
-Imports System.Data.SqlClient
 Imports GalteMex
 
 ''' <summary>
@@ -8,9 +7,8 @@ Imports GalteMex
 ''' </summary>
 Partial Public Class SueldosTests
 
-    ''' <summary>The period 2026/mes liquidation 1 made the active one (made first, as NuevoPeriodo does, when new).</summary>
-    Private Shared Sub PeriodoActivo(mes As Short, Optional nuevo As Boolean = False)
-        If nuevo Then ContabilidadTests.Transaccion(Sub(tr) oSJ_LIQUIDACIONES.INSERT(tr, 2026, mes, 1, "OCTUBRE", #10/31/2026#, "MENSUAL", "TODOS", #11/4/2026#, "", "", False, 0, #10/1/2026#, #10/31/2026#, #11/4/2026#))
+    ''' <summary>The period 2026/mes liquidation 1 made the active one, as NuevoPeriodo does.</summary>
+    Private Shared Sub PeriodoActivo(mes As Short)
         SJ_ANIO_ACTIVADO = 2026
         SJ_MES_ACTIVADO = mes
         SJ_LIQUIDACION_ACTIVADO = 1
@@ -18,18 +16,6 @@ Partial Public Class SueldosTests
         oConfiguracionLocalCUIT.SJ_MES = mes
         oConfiguracionLocalCUIT.SJ_LIQUIDACION = 1
         oConfiguracionLocalCUIT.Grabar()
-    End Sub
-
-    ''' <summary>The named column of each row a grid shows (its bound rows).</summary>
-    Private Shared Function Columna(f As Form, grilla As String, nombre As String) As String()
-        Return Buscar(Of DataGridView)(f, grilla).Rows.Cast(Of DataGridViewRow).Select(Function(r) CType(r.DataBoundItem, DataRowView)(nombre).ToString).ToArray
-    End Function
-
-    ''' <summary>The files of the user's documents whose name starts so, deleted.</summary>
-    Private Shared Sub Borrar(nombre As String)
-        For Each f In IO.Directory.GetFiles(Environment.GetFolderPath(Environment.SpecialFolder.MyDocuments), nombre & "*")
-            IO.File.Delete(f)
-        Next
     End Sub
 
     ''' <summary>Listados > DDJJ - F931 v.42 - Docentes: Generar writes one line per employee (CUIL, name).</summary>
@@ -42,7 +28,7 @@ Partial Public Class SueldosTests
                 Siguiente(f931, Nothing)
             End Sub,
             Sub(guardar) Aceptar(guardar))
-        Dim sicoss() As String = IO.File.ReadAllLines(Archivo("SICOSS_2026_11"))
+        Dim sicoss() As String = Texto("SICOSS_2026_11")
         Assert.Equal(2, sicoss.Length)
         Assert.StartsWith("20201234566PEREZ JUAN", sicoss(0))
         Assert.StartsWith("27276543216GOMEZ ANA", sicoss(1))
@@ -54,10 +40,9 @@ Partial Public Class SueldosTests
     ''' </summary>
     <Fact>
     Public Sub SicoreDelPeriodo()
-        Borrar("SICORE_202611")
         Try
             SinRecibos()
-            GananciasDelConcepto2(90)
+            Ejecutar("UPDATE SJ_TABLA_CONCEPTOS SET TIPO_GANANCIAS = 90 WHERE CODIGO = 2")
             Liquidado("ListadosMovimientosSICOREToolStripMenuItem",
                 Sub(sicore)
                     Elegir(sicore, "ProcesarToolStripButton")
@@ -65,7 +50,7 @@ Partial Public Class SueldosTests
                     Siguiente(sicore, Nothing)
                 End Sub,
                 Sub(guardar) Aceptar(guardar))
-            Dim registros() As String = IO.File.ReadAllLines(Archivo("SICORE_202611"))
+            Dim registros() As String = Texto("SICORE_202611")
             Assert.Equal(2, registros.Length)
             Assert.StartsWith("0730/11/2026", registros(0))
             Assert.Contains("20201234566", registros(0))
@@ -73,20 +58,9 @@ Partial Public Class SueldosTests
             Assert.Contains("27276543216", registros(1))
             Assert.Contains("45000.00", registros(1))
         Finally
-            GananciasDelConcepto2(0)
+            Ejecutar("UPDATE SJ_TABLA_CONCEPTOS SET TIPO_GANANCIAS = 0 WHERE CODIGO = 2")
             SinRecibos()
         End Try
-    End Sub
-
-    ''' <summary>Concept 2's income-tax type, set as the concept form saves it.</summary>
-    Private Shared Sub GananciasDelConcepto2(tipo As Byte)
-        ContabilidadTests.Transaccion(
-            Sub(tr)
-                Using cmd As New SqlCommand("UPDATE SJ_TABLA_CONCEPTOS SET TIPO_GANANCIAS = @T WHERE CODIGO = 2", tr.Connection, tr)
-                    cmd.Parameters.AddWithValue("@T", tipo)
-                    cmd.ExecuteNonQuery()
-                End Using
-            End Sub)
     End Sub
 
     ''' <summary>
@@ -95,33 +69,18 @@ Partial Public Class SueldosTests
     ''' </summary>
     <Fact>
     Public Sub CategoriasAMicrosoftExcel()
-        Borrar("CATEGORIAS")
-        Dim exportar As Action(Of Form, Integer, String) =
-            Sub(categorias, pestania, item)
-                Buscar(Of TabControl)(categorias, "tc").SelectedIndex = pestania
-                Try
-                    Elegir(categorias, "ExportarExcelToolStripButton")
-                Catch ex As ComponentModel.Win32Exception
-                    ' The job ends opening the saved book (Process.Start), which needs a desktop opener.
-                End Try
-                Siguiente(categorias, item)
-            End Sub
-        ' The form is opened again for the grouped export: a file dialog shown twice is one form to the test's helper.
-        AbrirSueldos(
-            Sub(menu) Elegir(menu, "CategoríasToolStripMenuItem1"),
-            Sub(categorias) exportar(categorias, 0, "CategoríasToolStripMenuItem1"),
-            Sub(guardar) Aceptar(guardar),
-            Sub(categorias) exportar(categorias, 1, Nothing),
-            Sub(guardar) Aceptar(guardar))
-        ' Mono's save dialog puts the form's filter pattern (XLSX) after the proposed name; the book takes .xlsx as Excel gives it.
-        Using xl As New ClosedXML.Excel.XLWorkbook(Archivo("CATEGORIASXLSX"))
-            Dim fila = xl.Worksheet(1).Row(8).Cells(True).Select(Function(c) c.GetString)
-            Assert.Contains("ADMINISTRATIVO A", fila)
-            Assert.Contains("EMPLEADOS DE COMERCIO", fila)
-        End Using
-        Using xl As New ClosedXML.Excel.XLWorkbook(Archivo("CATEGORIAS AGRUPADO POR CONVENIO"))
-            Assert.Contains("ADMINISTRATIVO A", xl.Worksheet("EMPLEADOS DE COMERCIO").Row(9).Cells(True).Select(Function(c) c.GetString))
-        End Using
+        For Each pestania In {0, 1}
+            EnMenu("CategoríasToolStripMenuItem1",
+                   Sub(categorias)
+                       Buscar(Of TabControl)(categorias, "tc").SelectedIndex = pestania
+                       Exportar(categorias, "ExportarExcelToolStripButton")
+                   End Sub,
+                   AddressOf Guardar)
+        Next
+        Assert.Contains(Libro("CATEGORIAS."), Function(fila) fila.Contains("ADMINISTRATIVO A") AndAlso fila.Contains("EMPLEADOS DE COMERCIO"))
+        Dim agrupado() As String = Libro("CATEGORIAS AGRUPADO POR CONVENIO")
+        Assert.Contains("CATEGORIA: 130 - EMPLEADOS DE COMERCIO", agrupado)
+        Assert.Contains(agrupado, Function(fila) fila.Contains("ADMINISTRATIVO A"))
     End Sub
 
     ''' <summary>
@@ -134,7 +93,8 @@ Partial Public Class SueldosTests
         Dim altas, bajas, cambios, campos, conceptos As String()
         Try
             SinRecibos()
-            PeriodoActivo(10, nuevo:=True)
+            ContabilidadTests.Transaccion(Sub(tr) oSJ_LIQUIDACIONES.INSERT(tr, 2026, 10, 1, "OCTUBRE", #10/31/2026#, "MENSUAL", "TODOS", #11/4/2026#, "", "", False, 0, #10/1/2026#, #10/31/2026#, #11/4/2026#))
+            PeriodoActivo(10)
             ContabilidadTests.Transaccion(Sub(tr) oSJ_LIQUIDACIONES_LEGAJOS_CONCEPTOS_IMPORTE.INSERT(tr, 2026, 10, 1, 1, 2, "ADICIONAL FIJO", 35000, ""))
             Liquidado(Nothing)
             ContabilidadTests.Transaccion(Sub(tr) oSJ_LIQUIDACIONES_RECIBOS.DELETE(tr, 2026, 10, 1, 2))
@@ -143,19 +103,19 @@ Partial Public Class SueldosTests
                 Sub(comparacion)
                     Buscar(Of MaskedTextBox)(comparacion, "txtPeriodo").Text = "10/2026-01"
                     Elegir(comparacion, "CompararToolStripButton")
-                    altas = Columna(comparacion, "dgPadronAltas", "LEGAJO")
-                    bajas = Columna(comparacion, "dgPadronBajas", "LEGAJO")
-                    cambios = Columna(comparacion, "dgPadronModificaciones1", "LEGAJO")
-                    campos = Columna(comparacion, "dgPadronModificaciones2", "CAMPO")
-                    conceptos = Columna(comparacion, "dgConceptos_modificaciones1", "CODIGO")
+                    altas = Grilla(comparacion, "dgPadronAltas")
+                    bajas = Grilla(comparacion, "dgPadronBajas")
+                    cambios = Grilla(comparacion, "dgPadronModificaciones1")
+                    campos = Grilla(comparacion, "dgPadronModificaciones2")
+                    conceptos = Grilla(comparacion, "dgConceptos_modificaciones1")
                     Siguiente(comparacion, Nothing)
                 End Sub)
             Assert.Contains("Comparación concluída.", Mensajes)
-            Assert.Equal({"2"}, altas)
+            Assert.StartsWith("2|GOMEZ ANA|", altas.Single)
             Assert.Empty(bajas)
-            Assert.Equal({"1"}, cambios)
-            Assert.Contains("NETO", campos)
-            Assert.Equal({"2"}, conceptos)
+            Assert.StartsWith("1|PEREZ JUAN|", cambios.Single)
+            Assert.Contains(campos, Function(c) c.StartsWith("NETO|"))
+            Assert.StartsWith("2|ADICIONAL FIJO", conceptos.Single)
         Finally
             If oSJ_LIQUIDACIONES_RECIBOS.EXISTE(2026, 10, 1, 1) Then ContabilidadTests.Transaccion(Sub(tr) oSJ_LIQUIDACIONES_RECIBOS.DELETE(tr, 2026, 10, 1, 1))
             If oSJ_LIQUIDACIONES_LEGAJOS_CONCEPTOS_IMPORTE.EXISTE(2026, 10, 1, 1, 2) Then oSJ_LIQUIDACIONES_LEGAJOS_CONCEPTOS_IMPORTE.DELETE(2026, 10, 1, 1, 2)
@@ -172,17 +132,12 @@ Partial Public Class SueldosTests
     ''' </summary>
     <Fact>
     Public Sub PlantillaExportadaAMicrosoftExcel()
-        Borrar("LEGAJOS-202611-01")
         Try
             Liquidado("ListadosMovimientosExportarExcelToolStripMenuItem6",
                 Sub(plantilla)
                     For Each item In {"AgregarCamposToolStripMenuItem", "GrabarToolStripMenuItem", "ExportarToolStripMenuItem"}
                         plantilla.MdiParent.Enabled = True
-                        Try
-                            Elegir(plantilla, item)
-                        Catch ex As ComponentModel.Win32Exception
-                            ' The export ends opening the saved book (Process.Start), which needs a desktop opener.
-                        End Try
+                        Exportar(plantilla, item)
                     Next
                     Siguiente(plantilla, Nothing)
                 End Sub,
@@ -200,10 +155,7 @@ Partial Public Class SueldosTests
                 Sub(periodo) Pulsar(periodo, "cmdAceptar"),
                 Sub(guardar) Aceptar(guardar))
             Assert.True(oSJ_TABLA_GLOBAL_PLANTILLAS_XLSX.EXISTE("LEGAJOS"))
-            Using xl As New ClosedXML.Excel.XLWorkbook(Archivo("LEGAJOS-202611-01"))
-                Dim hoja = xl.Worksheet(1)
-                Assert.Equal({"LEGAJO NOMBRE", "1 PEREZ JUAN", "2 GOMEZ ANA"}, {7, 8, 9}.Select(Function(f) hoja.Cell(f, 1).GetString & " " & hoja.Cell(f, 2).GetString))
-            End Using
+            Assert.Equal({"LEGAJO|NOMBRE", "1|PEREZ JUAN", "2|GOMEZ ANA"}, Libro("LEGAJOS-202611-01").SkipWhile(Function(f) f <> "LEGAJO|NOMBRE"))
         Finally
             oSJ_TABLA_GLOBAL_PLANTILLAS_XLSX.DELETE("LEGAJOS")
         End Try
@@ -215,7 +167,6 @@ Partial Public Class SueldosTests
     ''' </summary>
     <Fact>
     Public Sub ReporteDelUsuarioImpreso()
-        Borrar("IMPRESORA_")
         Try
             Liquidado("DiseñarReportesDelUsuarioToolStripMenuItem",
                 Sub(diseno)
@@ -239,14 +190,14 @@ Partial Public Class SueldosTests
                     Siguiente(imprimir, Nothing)
                 End Sub,
                 Sub(impresora) Aceptar(impresora))
-            Dim pagina As String = IO.Directory.GetFiles(Environment.GetFolderPath(Environment.SpecialFolder.MyDocuments), "IMPRESORA_*.png").Single
+            Dim pagina As String = Archivo("IMPRESORA_")
             Using imagen As New Drawing.Bitmap(pagina)
                 Assert.Equal(New Drawing.Size(827, 1169), imagen.Size)
                 Assert.Contains(Enumerable.Range(0, 400), Function(y) Enumerable.Range(0, imagen.Width).Any(Function(x) imagen.GetPixel(x, y).R < 128))
             End Using
+            IO.File.Delete(pagina)
         Finally
             oSJ_TABLA_PLANTILLAS_REPORTE.DELETE("BASICOS")
-            Borrar("IMPRESORA_")
         End Try
     End Sub
 

@@ -167,8 +167,7 @@ Namespace Microsoft.Office.Interop.Excel
                           Optional ByVal AccessMode As XlSaveAsAccessMode = XlSaveAsAccessMode.xlNoChange, Optional ByVal ConflictResolution As Object = Nothing,
                           Optional ByVal AddToMru As Object = Nothing, Optional ByVal TextCodepage As Object = Nothing, Optional ByVal TextVisualLayout As Object = Nothing,
                           Optional ByVal Local As Object = Nothing)
-            ' As Excel does, a name without extension takes the workbook format's (.xlsx).
-            Libro.SaveAs(If(IO.Path.GetExtension(CStr(Filename)) = "", CStr(Filename) & ".xlsx", CStr(Filename)))
+            Libro.SaveAs(CStr(Filename))
         End Sub
 
         ''' <summary>
