@@ -385,7 +385,7 @@ Public Class frmMovimientos_listas_pago
     ''' </summary>
     Private Sub cmdBuscarPeriodo_Click(sender As Object, e As EventArgs) Handles cmdBuscarPeriodo.Click
         If oSJ_Buscar_periodo.Buscar(True, True) <> "" Then
-            txtPeriodo.Text = oSJ_Buscar_periodo.ANIO.ToString & "/" & Format(oSJ_Buscar_periodo.MES, "00") & "-" & Format(oSJ_Buscar_periodo.LIQUIDACION, "00")
+            txtPeriodo.Text = Format(oSJ_Buscar_periodo.MES, "00") & "/" & oSJ_Buscar_periodo.ANIO.ToString & "-" & Format(oSJ_Buscar_periodo.LIQUIDACION, "00")
             txtPeriodo.Focus()
             SendKeys.Send("{TAB}")
         End If
