@@ -1,7 +1,7 @@
 Imports System.Data.SqlClient
 
 ''' <summary>
-''' Income-tax deduction amounts read from GANANCIAS_DEDUCCIONES, keyed by PERIODO, and from
+''' Income-tax deduction amounts read from SJ_GANANCIAS_DEDUCCIONES, keyed by PERIODO, and from
 ''' per-employee tables. Periods are "yyyy/MM" strings, e.g. "2023/07", and zero-padding the
 ''' month keeps text comparison in month order. Object values are assigned straight to Decimal,
 ''' which compiles only with Option Strict Off.
@@ -22,7 +22,7 @@ Public Module mSJ_FUNCIONES_GANANICAS
 
             CN.Open()
 
-            Using CMD As New SqlCommand("SELECT MINIMO FROM GANANCIAS_DEDUCCIONES WHERE PERIODO = @PERIODO", CN)
+            Using CMD As New SqlCommand("SELECT MINIMO FROM SJ_GANANCIAS_DEDUCCIONES WHERE PERIODO = @PERIODO", CN)
 
                 CMD.Parameters.AddWithValue("@PERIODO", periodo_fiscal)
 
@@ -59,7 +59,7 @@ Public Module mSJ_FUNCIONES_GANANICAS
 
             CN.Open()
 
-            Using CMD As New SqlCommand("SELECT ESPECIAL FROM GANANCIAS_DEDUCCIONES WHERE PERIODO = @PERIODO", CN)
+            Using CMD As New SqlCommand("SELECT ESPECIAL FROM SJ_GANANCIAS_DEDUCCIONES WHERE PERIODO = @PERIODO", CN)
 
                 CMD.Parameters.AddWithValue("@PERIODO", periodo_fiscal)
 
@@ -296,13 +296,13 @@ Public Module mSJ_FUNCIONES_GANANICAS
                                 ' CMD2 runs on CN while READER is still open. That works only
                                 ' if the connection string enables MultipleActiveResultSets;
                                 ' otherwise ExecuteReader throws InvalidOperationException.
-                                Using CMD2 As New SqlCommand("SELECT * FROM GANANCIAS_DEDUCCIONES WHERE PERIODO = @PERIODO", CN)
+                                Using CMD2 As New SqlCommand("SELECT * FROM SJ_GANANCIAS_DEDUCCIONES WHERE PERIODO = @PERIODO", CN)
 
                                     CMD2.Parameters.AddWithValue("@PERIODO", anio_fiscal & "/" & Format(mes_fecha_alta - 1, "00"))
 
                                     Dim READER2 As SqlDataReader = CMD2.ExecuteReader()
 
-                                    ' GANANCIAS_DEDUCCIONES needs a row for every month looked
+                                    ' SJ_GANANCIAS_DEDUCCIONES needs a row for every month looked
                                     ' up. If Read finds none, reading the column throws.
                                     READER2.Read()
 
@@ -330,7 +330,7 @@ Public Module mSJ_FUNCIONES_GANANICAS
 
                             End If
 
-                            Using CMD2 As New SqlCommand("SELECT * FROM GANANCIAS_DEDUCCIONES WHERE PERIODO = @PERIODO", CN)
+                            Using CMD2 As New SqlCommand("SELECT * FROM SJ_GANANCIAS_DEDUCCIONES WHERE PERIODO = @PERIODO", CN)
 
                                 CMD2.Parameters.AddWithValue("@PERIODO", anio_fiscal.ToString & "/" & Format(mes_fecha_baja, "00"))
 
@@ -355,7 +355,7 @@ Public Module mSJ_FUNCIONES_GANANICAS
 
                             If mes_fecha_alta > 1 Then
 
-                                Using CMD2 As New SqlCommand("SELECT * FROM GANANCIAS_DEDUCCIONES WHERE PERIODO = @PERIODO", CN)
+                                Using CMD2 As New SqlCommand("SELECT * FROM SJ_GANANCIAS_DEDUCCIONES WHERE PERIODO = @PERIODO", CN)
 
                                     CMD2.Parameters.AddWithValue("@PERIODO", anio_fiscal.ToString & "/" & Format(mes_fecha_alta - 1, "00"))
 
@@ -385,7 +385,7 @@ Public Module mSJ_FUNCIONES_GANANICAS
 
                             End If
 
-                            Using CMD2 As New SqlCommand("SELECT * FROM GANANCIAS_DEDUCCIONES WHERE PERIODO = @PERIODO", CN)
+                            Using CMD2 As New SqlCommand("SELECT * FROM SJ_GANANCIAS_DEDUCCIONES WHERE PERIODO = @PERIODO", CN)
 
                                 CMD2.Parameters.AddWithValue("@PERIODO", anio_fiscal.ToString & "/" & Format(mes_fecha_baja, "00"))
 
@@ -409,7 +409,7 @@ Public Module mSJ_FUNCIONES_GANANICAS
 
                             If mes_fecha_alta > 1 Then
 
-                                Using CMD2 As New SqlCommand("SELECT * FROM GANANCIAS_DEDUCCIONES WHERE PERIODO = @PERIODO", CN)
+                                Using CMD2 As New SqlCommand("SELECT * FROM SJ_GANANCIAS_DEDUCCIONES WHERE PERIODO = @PERIODO", CN)
 
                                     CMD2.Parameters.AddWithValue("@PERIODO", anio_fiscal.ToString & "/" & Format(mes_fecha_alta - 1, "00"))
 
@@ -439,7 +439,7 @@ Public Module mSJ_FUNCIONES_GANANICAS
 
                             End If
 
-                            Using CMD2 As New SqlCommand("SELECT * FROM GANANCIAS_DEDUCCIONES WHERE PERIODO = @PERIODO", CN)
+                            Using CMD2 As New SqlCommand("SELECT * FROM SJ_GANANCIAS_DEDUCCIONES WHERE PERIODO = @PERIODO", CN)
 
                                 CMD2.Parameters.AddWithValue("@PERIODO", anio_fiscal.ToString & "/" & Format(mes_fecha_baja, "00"))
 

@@ -187,15 +187,15 @@ Public Class frmMoimientosSJ_F1357A2021
                             ' concepts returns no row at all. ExecuteScalar then gives Nothing,
                             ' and CLng(Nothing) is 0, so the legajo is skipped.
                             Using cm1 As New SqlClient.SqlCommand("SELECT COUNT(*) " & _
-                                                  "FROM LIQUIDACIONES_RECIBOS_CONCEPTOS " & _
-                                                  "INNER JOIN LIQUIDACIONES_RECIBOS " & _
-                                                  "ON LIQUIDACIONES_RECIBOS.LEGAJO = LIQUIDACIONES_RECIBOS_CONCEPTOS.LEGAJO " & _
-                                                  "AND LIQUIDACIONES_RECIBOS.ANIO = LIQUIDACIONES_RECIBOS_CONCEPTOS.ANIO " & _
-                                                  "AND LIQUIDACIONES_RECIBOS.MES = LIQUIDACIONES_RECIBOS_CONCEPTOS.MES " & _
-                                                  "AND LIQUIDACIONES_RECIBOS.LIQUIDACION = LIQUIDACIONES_RECIBOS_CONCEPTOS.LIQUIDACION " & _
-                                                  "INNER JOIN CONCEPTOS " & _
-                                                  "ON CONCEPTOS.CODIGO = LIQUIDACIONES_RECIBOS_CONCEPTOS.CODIGO " & _
-                                                  "WHERE REGISTRO_CUIT = @REGISTRO_CUIT AND LIQUIDACIONES_RECIBOS.LEGAJO = @LEGAJO AND ((LIQUIDACIONES_RECIBOS.ANIO = @ANIO AND CONCEPTOS.TIPO_GANANCIAS = 90) OR (LIQUIDACIONES_RECIBOS.ANIO = @ANIO_SIGUIENTE AND CONCEPTOS.TIPO_GANANCIAS = 91)) GROUP BY LIQUIDACIONES_RECIBOS.LEGAJO", cn)
+                                                  "FROM SJ_LIQUIDACIONES_RECIBOS_CONCEPTOS " & _
+                                                  "INNER JOIN SJ_LIQUIDACIONES_RECIBOS " & _
+                                                  "ON SJ_LIQUIDACIONES_RECIBOS.LEGAJO = SJ_LIQUIDACIONES_RECIBOS_CONCEPTOS.LEGAJO " & _
+                                                  "AND SJ_LIQUIDACIONES_RECIBOS.ANIO = SJ_LIQUIDACIONES_RECIBOS_CONCEPTOS.ANIO " & _
+                                                  "AND SJ_LIQUIDACIONES_RECIBOS.MES = SJ_LIQUIDACIONES_RECIBOS_CONCEPTOS.MES " & _
+                                                  "AND SJ_LIQUIDACIONES_RECIBOS.LIQUIDACION = SJ_LIQUIDACIONES_RECIBOS_CONCEPTOS.LIQUIDACION " & _
+                                                  "INNER JOIN SJ_TABLA_CONCEPTOS " & _
+                                                  "ON SJ_TABLA_CONCEPTOS.CODIGO = SJ_LIQUIDACIONES_RECIBOS_CONCEPTOS.CODIGO " & _
+                                                  "WHERE SJ_LIQUIDACIONES_RECIBOS_CONCEPTOS.REGISTRO_CUIT = @REGISTRO_CUIT AND SJ_LIQUIDACIONES_RECIBOS.LEGAJO = @LEGAJO AND ((SJ_LIQUIDACIONES_RECIBOS.ANIO = @ANIO AND SJ_TABLA_CONCEPTOS.TIPO_GANANCIAS = 90) OR (SJ_LIQUIDACIONES_RECIBOS.ANIO = @ANIO_SIGUIENTE AND SJ_TABLA_CONCEPTOS.TIPO_GANANCIAS = 91)) GROUP BY SJ_LIQUIDACIONES_RECIBOS.LEGAJO", cn)
                                 cm1.Parameters.AddWithValue("@REGISTRO_CUIT", REGISTRO_CUIT)
                                 cm1.Parameters.AddWithValue("@LEGAJO", legajo_)
                                 cm1.Parameters.AddWithValue("@ANIO", ANIO)
