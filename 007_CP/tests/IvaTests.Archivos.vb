@@ -17,21 +17,12 @@ Partial Public Class IvaTests
         Return f.Controls.OfType(Of StatusStrip).SelectMany(Function(s) s.Items.Cast(Of ToolStripItem)).First(Function(i) i.Name = nombre).Text
     End Function
 
-    Private Shared Sub Transaccion(accion As Action(Of SqlTransaction))
-        Using cn As New SqlConnection(CADENA_CONEXION_SQLSERVER)
-            cn.Open()
-            Dim tr As SqlTransaction = cn.BeginTransaction
-            accion(tr)
-            tr.Commit()
-        End Using
-    End Sub
-
     <Fact>
     Public Sub RetencionesSufridasDeIVASeGrabanYSeListanEnElPeriodo()
         IniciarPrograma()
         AltaCuit()
         NuevoPeriodo("11/2026")
-        Transaccion(Sub(tr) oLI_RETENCIONES_SUFRIDAS_IVA.INSERT(tr, 2026, 11, #11/5/2026#, "30500010912", 499, "123", 150.5D))
+        ContabilidadTests.Transaccion(Sub(tr) oLI_RETENCIONES_SUFRIDAS_IVA.INSERT(tr, 2026, 11, #11/5/2026#, "30500010912", 499, "123", 150.5D))
         Dim filas As List(Of String) = Nothing, total As String = Nothing
         EnMenuLI("MovimientosRetencionesSufridasIVAToolStripMenuItem",
                  Sub(f)
@@ -57,7 +48,7 @@ Partial Public Class IvaTests
         IniciarPrograma()
         AltaCuit()
         NuevoPeriodo("11/2026")
-        Transaccion(Sub(tr) oLI_RETENCIONES_PRACTICADAS_IIBB.INSERT(tr, 2026, 11, #11/5/2026#, "GOMEZ, JUAN CARLOS", "20123456786", "CALLE 2", "1", 1000D, 3D))
+        ContabilidadTests.Transaccion(Sub(tr) oLI_RETENCIONES_PRACTICADAS_IIBB.INSERT(tr, 2026, 11, #11/5/2026#, "GOMEZ, JUAN CARLOS", "20123456786", "CALLE 2", "1", 1000D, 3D))
         Dim filas As List(Of String) = Nothing, total As String = Nothing
         EnMenuLI("MovimientosRetencionesPracticadasIIBBToolStripMenuItem",
                  Sub(f)
@@ -85,7 +76,7 @@ Partial Public Class IvaTests
     Public Sub PersonasSeAgreganYSeListan()
         IniciarPrograma()
         AltaCuit()
-        Transaccion(Sub(tr) oLI_TABLA_PERSONAS.INSERT(tr, "GOMEZ, JUAN CARLOS", mLI_TIPOS.LI_TiposCondicionIVAENUM.ResponsableInscripto, mLI_TIPOS.LI_TiposCondicionIIBBENUM.Inscripto, mLI_TIPOS.LI_TiposDocumentoENUM.CUIT, "20123456786", "", "", "", "", "", "", "", 904, ""))
+        ContabilidadTests.Transaccion(Sub(tr) oLI_TABLA_PERSONAS.INSERT(tr, "GOMEZ, JUAN CARLOS", mLI_TIPOS.LI_TiposCondicionIVAENUM.ResponsableInscripto, mLI_TIPOS.LI_TiposCondicionIIBBENUM.Inscripto, mLI_TIPOS.LI_TiposDocumentoENUM.CUIT, "20123456786", "", "", "", "", "", "", "", 904, ""))
         Dim filas As List(Of String) = Nothing, registros As String = Nothing
         EnMenuLI("ArchivosContribuyentesToolStripMenuItem",
                  Sub(f)
@@ -126,7 +117,7 @@ Partial Public Class IvaTests
                      Pulsar(g, "cmdGrabar")
                  End Sub)
         Dim jurisdicciones As List(Of String) = Nothing
-        Transaccion(Sub(tr) oLI_TABLA_JURISDICCIONES_CM.INSERT(tr, 901, mLI_TIPOS.LI_TiposJurisdiccionCMENUM.CoeficienteUnificado))
+        ContabilidadTests.Transaccion(Sub(tr) oLI_TABLA_JURISDICCIONES_CM.INSERT(tr, 901, mLI_TIPOS.LI_TiposJurisdiccionCMENUM.CoeficienteUnificado))
         EnMenuLI("ArchivosJurisdiccionesToolStripMenuItem",
                  Sub(f)
                      PulsarMenu(f, "NuevoToolStripButton")
@@ -146,7 +137,7 @@ Partial Public Class IvaTests
     Public Sub ParametrosPuntosDeVentaSeAgreganYSeListan()
         IniciarPrograma()
         AltaCuit()
-        Transaccion(Sub(tr) oLI_TABLA_PUNTOS_VENTA.INSERT(tr, 1, 904, "10", "", Nothing, 0, 0))
+        ContabilidadTests.Transaccion(Sub(tr) oLI_TABLA_PUNTOS_VENTA.INSERT(tr, 1, 904, "10", "", Nothing, 0, 0))
         Dim filas As List(Of String) = Nothing
         EnMenuLI("ArchivosParametrosToolStripMenuItem",
                  Sub(f) AbrirNodo(f, "NodoPuntosVenta"),

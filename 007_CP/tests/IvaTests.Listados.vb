@@ -109,7 +109,7 @@ Partial Public Class IvaTests
         Compra(101, 1000D)
         Venta(1, 2000D)
         Dim venta2 As Integer = Venta(2, 300D)
-        Transaccion(Sub(tr)
+        ContabilidadTests.Transaccion(Sub(tr)
                         oLI_TABLA_PERSONAS.INSERT(tr, "ALFA SA", mLI_TIPOS.LI_TiposCondicionIVAENUM.ResponsableInscripto, mLI_TIPOS.LI_TiposCondicionIIBBENUM.Inscripto, mLI_TIPOS.LI_TiposDocumentoENUM.CUIT, "30500010912", "", "", "", "", "", "", "", 901, "")
                         oLI_TABLA_PERSONAS.INSERT(tr, "BETA SRL", mLI_TIPOS.LI_TiposCondicionIVAENUM.ResponsableInscripto, mLI_TIPOS.LI_TiposCondicionIIBBENUM.Inscripto, mLI_TIPOS.LI_TiposDocumentoENUM.CUIT, "30712345671", "", "", "", "", "", "", "", 901, "")
                         ' The second sale goes to ALFA SA; BETA SRL buys nothing.
@@ -139,7 +139,7 @@ Partial Public Class IvaTests
         IniciarPrograma()
         AltaCuit()
         NuevoPeriodo("11/2026")
-        Transaccion(Sub(tr)
+        ContabilidadTests.Transaccion(Sub(tr)
                         oLI_RETENCIONES_PRACTICADAS_IVA.INSERT(tr, 2026, 11, 1, #11/3/2026#, "00010000101", 12100D, 767, 1, 10000D, #11/4/2026#, 1, 0, 600D, 0, #10/1/2026#, 80, "20123456786", "")
                         oLI_RETENCIONES_PRACTICADAS_IVA.INSERT(tr, 2026, 11, 1, #11/8/2026#, "00010000102", 6050D, 767, 1, 5000D, #11/9/2026#, 1, 0, 300D, 0, #10/1/2026#, 80, "30500010912", "")
                     End Sub)
