@@ -64,16 +64,35 @@ Partial Public Class IvaTests
                      File.ReadAllLines(Path.Combine(oConfiguracionPATHs.PATH_ACTUAL, "REGIMEN_INFORMACION_COMPRA_MEDICAMENTOS_2026_11.txt")))
     End Sub
 
-    ''' <summary>A listing's screen view (Pantalla) of the active period: its first six columns and the total.</summary>
-    Private Shared Function EnPantalla(menu As String) As Tuple(Of List(Of String), String)
+    ''' <summary>
+    ''' A listing of the active period on screen (Pantalla: its first six columns and the total), then
+    ''' printed (Impresora): the named table of the report, which its definition reads.
+    ''' </summary>
+    Private Shared Function EnPantalla(menu As String, tabla As String) As Tuple(Of List(Of String), String, DataTable)
         Dim visto As Tuple(Of List(Of String), String) = Nothing
+        Dim impreso As DataTable = Nothing
+        Dim leer = Sub(v As Form)
+                       impreso = Todos(v).OfType(Of DataGridView).Select(Function(g) CType(g.DataSource, DataTable)).Single(Function(t) t.TableName = tabla)
+                       v.Close()
+                   End Sub
         EnMenuLI(menu,
-                 Sub(f) PulsarMenu(f, "PantallaToolStripButton"),
+                 Sub(f)
+                     PulsarMenu(f, "PantallaToolStripButton")
+                     PulsarMenu(f, "ImpresoraToolStripButton")
+                     ' The purchases' viewer opens modeless and is read here; the sales' one is modal (the last step).
+                     Application.OpenForms.OfType(Of frmReportesViewer).Where(Function(v) v.Visible).ToList.ForEach(leer)
+                 End Sub,
                  Sub(p)
                      visto = Tuple.Create(Grilla(p, 6), Buscar(Of Control)(p, "txtImporte_total").Text)
                      p.Close()
-                 End Sub)
-        Return visto
+                 End Sub,
+                 leer)
+        Return Tuple.Create(visto.Item1, visto.Item2, impreso)
+    End Function
+
+    ''' <summary>The named columns of each row of a printed table, joined by "|"; dates as dd/MM/yyyy.</summary>
+    Private Shared Function Impresas(tabla As DataTable, ParamArray columnas() As String) As String()
+        Return tabla.Rows.Cast(Of DataRow).Select(Function(r) String.Join("|", columnas.Select(Function(c) If(TypeOf r(c) Is Date, CDate(r(c)).ToString("dd/MM/yyyy"), Convert.ToString(r(c)))))).ToArray
     End Function
 
     <Fact>
@@ -83,9 +102,12 @@ Partial Public Class IvaTests
         NuevoPeriodo("11/2026")
         Compra(101, 1000D)
         Compra(102, 500D)
-        Dim visto = EnPantalla("ListadosFacturasCompraToolStripMenuItem")
+        Dim visto = EnPantalla("ListadosFacturasCompraToolStripMenuItem", "LI_COMPRAS_FACTURAS")
         Assert.Equal({"10/11/2026|FACTURA A|10/11/2026|00001|00000101|GOMEZ, JUAN CARLOS", "10/11/2026|FACTURA A|10/11/2026|00001|00000102|GOMEZ, JUAN CARLOS"}, visto.Item1)
         Assert.Equal("1.815,00", visto.Item2)
+        ' The printed listing holds the same invoices, with their amounts.
+        Assert.Equal({"10/11/2026|FACTURA A|101|GOMEZ, JUAN CARLOS|1000,0000|210,0000|1210,0000", "10/11/2026|FACTURA A|102|GOMEZ, JUAN CARLOS|500,0000|105,0000|605,0000"},
+                     Impresas(visto.Item3, "FECHA_CONTABLE", "DESCRIPCION_TIPO_COMPROBANTE", "NUMERO2", "NOMBRE", "MONTO_GRAVADO", "MONTO_IVA", "MONTO_TOTAL"))
     End Sub
 
     <Fact>
@@ -95,9 +117,12 @@ Partial Public Class IvaTests
         NuevoPeriodo("11/2026")
         Venta(1, 2000D)
         Venta(2, 300D)
-        Dim visto = EnPantalla("ListadosFacturasVentaToolStripMenuItem")
+        Dim visto = EnPantalla("ListadosFacturasVentaToolStripMenuItem", "LI_VENTAS_FACTURAS")
         Assert.Equal({"False|20/11/2026|FA A|A|00001|00000001", "False|20/11/2026|FA A|A|00001|00000002"}, visto.Item1)
         Assert.Equal("2.783,00", visto.Item2)
+        ' The printed listing holds the same invoices, with their amounts.
+        Assert.Equal({"20/11/2026|FA A|1|GOMEZ, JUAN CARLOS|2000,0000|420,0000|2420,0000", "20/11/2026|FA A|2|GOMEZ, JUAN CARLOS|300,0000|63,0000|363,0000"},
+                     Impresas(visto.Item3, "FECHA", "DESCRIPCION_CORTA_TIPO_COMPROBANTE", "NUMERO2", "NOMBRE", "MONTO_GRAVADO", "MONTO_IVA", "MONTO_TOTAL"))
     End Sub
 
     <Fact>
