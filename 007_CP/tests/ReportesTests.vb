@@ -103,16 +103,20 @@ Public Class ReportesTests
                     End Sub)
         Assert.Equal({"Se va a generar 1 recibos PDF."}, Mensajes)
         ' Format 1 (original and duplicate) of a new company: two copies of legajo 7's receipt.
-        Dim registros As DataTable = visto.Item2.Single
+        Dim registros As DataTable = visto.Item2.Single(Function(t) t.TableName = "REGISTROS")
         Assert.Equal({"1|2026|11|1|7", "2|2026|11|1|7"},
                      registros.Rows.Cast(Of DataRow).Select(Function(r) String.Join("|", r("COPIA"), r("ANIO"), r("MES"), r("LIQUIDACION"), r("LEGAJO"))).OrderBy(Function(s) s))
         Assert.Contains("NOMBRE_EMPRESA = PEREZ ANA", visto.Item1)
         Assert.Contains("LEYENDA1 = RECIBO DE HABERES", visto.Item1)
         Assert.Contains("Base de datos: " & NOMBRE_BASE_DATOS, visto.Item1)
+        ' The receipt those rows name, read by the report's definition: the employee, the pay and its concepts.
+        Assert.Equal({"7|GOMEZ JUAN|20203334445|500000,0000|445000,0000"}, Filas(visto.Item2.Single(Function(t) t.TableName = "SJ_LIQUIDACIONES_RECIBOS"), "LEGAJO", "NOMBRE", "CUIL", "BASICO", "NETO"))
+        Assert.Equal({"7|1|BASICO|500000"}, Filas(visto.Item2.Single(Function(t) t.TableName = "SJ_LIQUIDACIONES_RECIBOS_CONCEPTOS"), "LEGAJO", "CODIGO", "DESCRIPCION", "MONTO"))
         ' One PDF a receipt, holding that receipt alone.
         Dim pdf As String = File.ReadAllText(Path.Combine(oConfiguracionPATHs.PATH_ACTUAL, "RECIBO_PERIODO_2026-11-01-7.PDF"))
         Assert.Contains("1 | 2026 | 11 | 1 | 7 | 2", pdf)
         Assert.Contains("NOMBRE_EMPRESA = PEREZ ANA", pdf)
+        Assert.Contains("7 | GOMEZ JUAN | 20203334445 |", pdf)
     End Sub
 
     ''' <summary>
