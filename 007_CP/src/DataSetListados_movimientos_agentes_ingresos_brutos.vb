@@ -39,7 +39,7 @@ Partial Public Class DataSetListados_movimientos_agentes_ingresos_brutos
             Me.Columns.Add("BASE_IMPONIBLE", GetType(Decimal))
             Me.Columns.Add("ALICUOTA", GetType(Decimal))
             Me.Columns.Add("IMPORTE", GetType(Decimal))
-            Me.Columns.Add("TIPO_ASOCIADO", GetType(Short))
+            Me.Columns.Add("TIPO_ASOCIADO", GetType(Object))
             Me.Columns.Add("DESCRIPCION_TIPO_COMPROBANTE_ASOCIADO", GetType(String))
             Me.Columns.Add("NUMERO1_ASOCIADO", GetType(Integer))
             Me.Columns.Add("NUMERO2_ASOCIADO", GetType(Integer))
@@ -231,29 +231,29 @@ Partial Public Class DataSetListados_movimientos_agentes_ingresos_brutos
             End Set
         End Property
 
-        Public Property NUMERO1_ASOCIADO() As Object
+        Public Property NUMERO1_ASOCIADO() As Integer
             Get
-                Return Me("NUMERO1_ASOCIADO")
+                Return CType(Me("NUMERO1_ASOCIADO"), Integer)
             End Get
-            Set(ByVal value As Object)
+            Set(ByVal value As Integer)
                 Me("NUMERO1_ASOCIADO") = value
             End Set
         End Property
 
-        Public Property NUMERO2_ASOCIADO() As Object
+        Public Property NUMERO2_ASOCIADO() As Integer
             Get
-                Return Me("NUMERO2_ASOCIADO")
+                Return CType(Me("NUMERO2_ASOCIADO"), Integer)
             End Get
-            Set(ByVal value As Object)
+            Set(ByVal value As Integer)
                 Me("NUMERO2_ASOCIADO") = value
             End Set
         End Property
 
-        Public Property FECHA_ASOCIADO() As Object
+        Public Property FECHA_ASOCIADO() As Date
             Get
-                Return Me("FECHA_ASOCIADO")
+                Return CType(Me("FECHA_ASOCIADO"), Date)
             End Get
-            Set(ByVal value As Object)
+            Set(ByVal value As Date)
                 Me("FECHA_ASOCIADO") = value
             End Set
         End Property

@@ -382,6 +382,8 @@ Public Class frmLI_Menu
 
     Private Sub ListadosRetencionesPracticadasIVAToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles ListadosRetencionesPracticadasIVAToolStripMenuItem.Click
         With frmListados_retenciones_practicadas_iva
+            .PARAMETRO_ANIO = LI_ANIO_ACTIVADO
+            .PARAMETRO_MES = LI_MES_ACTIVADO
             .MdiParent = Me
             .Show()
             .Focus()

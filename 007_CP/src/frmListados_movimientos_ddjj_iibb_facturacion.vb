@@ -18,7 +18,6 @@ Public Class frmListados_movimientos_ddjj_iibb_facturacion
         ' values, or the cells stay blank.
         dg2.AutoGenerateColumns = False
         bs2.DataSource = dt2
-        dg2.DataSource = bs2
     End Sub
 
     Private Sub frmListados_movimientos_ddjj_iibb_facturacion_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
@@ -129,6 +128,7 @@ Public Class frmListados_movimientos_ddjj_iibb_facturacion
                 cmd2.SelectCommand.Parameters.AddWithValue("@CODIGO_ACTIVIDAD", registro_actividad)
                 cmd2.SelectCommand.Parameters.AddWithValue("@TIPO_CONDICION_IIBB", tipo_condicion_iibb)
                 cmd2.Fill(dt2)
+                dg2.DataSource = bs2
 
                 RegistrosToolStripStatusLabel.Text = "REGISTROS: " & dt2.Rows.Count.ToString
                 ' Returning inside the Using blocks still disposes the adapter and the connection.

@@ -89,7 +89,6 @@ Public Class frmListados_movimientos_ddjj_iibb_percepciones_sufridas
         ' every column from SELECT *.
         dg.AutoGenerateColumns = False
         bsRegistros.DataSource = dtRegistros
-        dg.DataSource = bsRegistros
     End Sub
 
     Private Sub frmListados_movimientos_ddjj_iibb_percepciones_sufridas_Load(sender As System.Object, e As System.EventArgs) Handles MyBase.Load
@@ -117,6 +116,7 @@ Public Class frmListados_movimientos_ddjj_iibb_percepciones_sufridas
                 oAdapter.SelectCommand.Parameters.AddWithValue("@ANIO", CInt(PARAMETRO_ANIO))
                 oAdapter.SelectCommand.Parameters.AddWithValue("@MES", CInt(PARAMETRO_MES))
                 oAdapter.Fill(dtRegistros)
+                dg.DataSource = bsRegistros
 
                 Dim NETO As Decimal = 0
                 For Each oRow As DataRow In dtRegistros.Rows

@@ -41,12 +41,12 @@ Public Class frmListados_movimientos_ddjj_iibb_retenciones_sufridas
         ' Only the designer columns are shown, each bound through its DataPropertyName. Fields of
         ' the records table with no matching column stay hidden.
         Me.dg.AutoGenerateColumns = False
-        Me.dg.DataSource = bsDATAGRID
     End Sub
 
     Private Sub frmListados_movimientos_ingresos_brutos_Load(sender As System.Object, e As System.EventArgs) Handles MyBase.Load
         dtDATAGRID = oDDJJIIBB.DATATABLE_RETENCIONES_SUFRIDAS(PARAMETRO_ANIO, PARAMETRO_MES)
         bsDATAGRID.DataSource = dtDATAGRID
+        Me.dg.DataSource = bsDATAGRID
         Me.txtTotal.Text = Format(0, "###,###,##0.00")
         Me.RegistrosToolStripStatusLabel.Text = "REGISTROS:"
         Dim ldTOTAL As Decimal : ldTOTAL = 0

@@ -144,7 +144,7 @@ Partial Public Class IvaTests
                         oLI_RETENCIONES_PRACTICADAS_IVA.INSERT(tr, 2026, 11, 1, #11/8/2026#, "00010000102", 6050D, 767, 1, 5000D, #11/9/2026#, 1, 0, 300D, 0, #10/1/2026#, 80, "30500010912", "")
                     End Sub)
         Dim archivo As String = Path.Combine(oConfiguracionPATHs.PATH_ACTUAL, "RETENCIONES.TXT")
-        Dim filas As List(Of String) = Nothing, total As String = Nothing
+        Dim filas As List(Of String) = Nothing, total As String = Nothing, impreso As New List(Of String)
         EnMenuLI("ListadosRetencionesPracticadasIVAToolStripMenuItem",
                  Sub(f)
                      Poner(f, "txtFecha_desde", "01/11/2026")
@@ -152,17 +152,24 @@ Partial Public Class IvaTests
                      PulsarMenu(f, "ExportraToolStripButton2")
                      filas = Grilla(f, 6)
                      total = Buscar(Of Control)(f, "txtTotal").Text
+                     PulsarMenu(f, "ImpresoraToolStripButton")
                  End Sub,
                  Sub(d)
                      Todos(d).OfType(Of ComboBox).First(Function(c) c.Text.StartsWith("RETENCIONES_IVA_PAGADAS_20261101-20261130")).Text = archivo
                      Todos(d).OfType(Of Button).First(Function(b) b.Text.Replace("&", "") = "Save" OrElse b.Text.Replace("&", "") = "Guardar").PerformClick()
-                 End Sub)
+                 End Sub,
+                 SueldosTests.Visor(impreso))
         Assert.Equal({"Proceso concluído."}, Mensajes)
         Assert.Equal({"11/2026|4/11/2026|01|3/11/2026|00010000101|12.100,00", "11/2026|9/11/2026|01|8/11/2026|00010000102|6.050,00"}, filas)
         Assert.Equal("900,00", total)
         ' Voucher type, date, number, amount, tax 767, regime, operation, base, withholding date, condition, suspended, amount, exclusion, bulletin date, document.
         Assert.Equal({"0103/11/20260000000010000101        12100.007677671      10000.0004/11/2026010        600.00  0.0001/10/20268020123456786" & Space(23),
                       "0108/11/20260000000010000102         6050.007677671       5000.0009/11/2026010        300.00  0.0001/10/20268030500010912" & Space(23)}, File.ReadAllLines(archivo))
+        ' The printed report is of the active period: its two withholdings (date, voucher code, number and date, document, base, amount).
+        Assert.Contains("ANIO = 2026", impreso)
+        Assert.Contains("MES = 11", impreso)
+        Assert.Equal({"4/11/2026|1|00010000101|3/11/2026|20123456786||10000,0000|600,0000",
+                      "9/11/2026|1|00010000102|8/11/2026|30500010912||5000,0000|300,0000"}, impreso.Where(Function(l) l.Contains("|")))
     End Sub
 
     <Fact>
