@@ -39,7 +39,7 @@ Partial Public Class frmListados_movimientos_mensual_listado_conceptos
             listado_situaciones = Microsoft.VisualBasic.Left(listado_situaciones, listado_situaciones.Length - 2)
         End If
 
-        Dim report As New crListado_mensual_conceptos_liquidacion
+        Dim report As New crListado_mensual_conceptos_situacion_revista
         ' Server, database and credentials are set on the first connection before Refresh and
         ' VerifyDatabase. The report is then read and checked against the configured database
         ' rather than the one saved in the report file.

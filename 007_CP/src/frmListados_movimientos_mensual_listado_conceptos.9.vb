@@ -231,27 +231,27 @@ Partial Public Class frmListados_movimientos_mensual_listado_conceptos
         ' tab in the designer makes both Select Case blocks skip it silently. "No agrupado" has no
         ' list, so it needs no selection check.
         Select Case tc.TabPages(tc.SelectedIndex).Text
-            Case "Agrupado por Planilla"
+            Case "Agrupado por planilla"
                 If lvPlanillas.CheckedItems.Count = 0 Then
                     MessageBox.Show("Seleccione el contenido.", "ATENCION", MessageBoxButtons.OK, MessageBoxIcon.Error)
                     Exit Sub
                 End If
-            Case "Agrupado por Area"
+            Case "Agrupado por área"
                 If lvAreas.CheckedItems.Count = 0 Then
                     MessageBox.Show("Seleccione el contenido.", "ATENCION", MessageBoxButtons.OK, MessageBoxIcon.Error)
                     Exit Sub
                 End If
-            Case "Agrupado por Categoria"
+            Case "Agrupado por categoria"
                 If lvCategorias.CheckedItems.Count = 0 Then
                     MessageBox.Show("Seleccione el contenido.", "ATENCION", MessageBoxButtons.OK, MessageBoxIcon.Error)
                     Exit Sub
                 End If
-            Case "Agrupado por Situación de Revista"
+            Case "Agrupado por situación de revista"
                 If lvSituacion.CheckedItems.Count = 0 Then
                     MessageBox.Show("Seleccione el contenido.", "ATENCION", MessageBoxButtons.OK, MessageBoxIcon.Error)
                     Exit Sub
                 End If
-            Case "Agrupado por Liquidación"
+            Case "Agrupado por liquidación"
                 If lvLiquidacion.CheckedItems.Count = 0 Then
                     MessageBox.Show("Seleccione el contenido.", "ATENCION", MessageBoxButtons.OK, MessageBoxIcon.Error)
                     Exit Sub
@@ -286,17 +286,17 @@ Partial Public Class frmListados_movimientos_mensual_listado_conceptos
         ' Export and send share one Try, so a failed export shows its message and no mail is sent.
         Try
             Select Case tc.TabPages(tc.SelectedIndex).Text
-                Case "Agrupado por Planilla"
+                Case "Agrupado por planilla"
                     Exportar_excel_planilla(FILE_NAME)
                 Case "No agrupado"
                     Exportar_excel_no_agrupado(FILE_NAME)
-                Case "Agrupado por Area"
+                Case "Agrupado por área"
                     Exportar_excel_area(FILE_NAME)
-                Case "Agrupado por Categoria"
+                Case "Agrupado por categoria"
                     Exportar_excel_categoria(FILE_NAME)
-                Case "Agrupado por Situación de Revista"
+                Case "Agrupado por situación de revista"
                     Exportar_excel_situacion_revista(FILE_NAME)
-                Case "Agrupado por Liquidación"
+                Case "Agrupado por liquidación"
                     Exportar_excel_periodo(FILE_NAME)
 
             End Select
@@ -310,27 +310,27 @@ Partial Public Class frmListados_movimientos_mensual_listado_conceptos
     End Sub
     Private Sub MailPDF(ByVal destino As String, ByVal asunto As String, ByVal cuerpo As String)
         Select Case tc.TabPages(tc.SelectedIndex).Text
-            Case "Agrupado por Planilla"
+            Case "Agrupado por planilla"
                 If lvPlanillas.CheckedItems.Count = 0 Then
                     MessageBox.Show("Seleccione el contenido.", "ATENCION", MessageBoxButtons.OK, MessageBoxIcon.Error)
                     Exit Sub
                 End If
-            Case "Agrupado por Area"
+            Case "Agrupado por área"
                 If lvAreas.CheckedItems.Count = 0 Then
                     MessageBox.Show("Seleccione el contenido.", "ATENCION", MessageBoxButtons.OK, MessageBoxIcon.Error)
                     Exit Sub
                 End If
-            Case "Agrupado por Categoria"
+            Case "Agrupado por categoria"
                 If lvCategorias.CheckedItems.Count = 0 Then
                     MessageBox.Show("Seleccione el contenido.", "ATENCION", MessageBoxButtons.OK, MessageBoxIcon.Error)
                     Exit Sub
                 End If
-            Case "Agrupado por Situación de Revista"
+            Case "Agrupado por situación de revista"
                 If lvSituacion.CheckedItems.Count = 0 Then
                     MessageBox.Show("Seleccione el contenido.", "ATENCION", MessageBoxButtons.OK, MessageBoxIcon.Error)
                     Exit Sub
                 End If
-            Case "Agrupado por Liquidación"
+            Case "Agrupado por liquidación"
                 If lvLiquidacion.CheckedItems.Count = 0 Then
                     MessageBox.Show("Seleccione el contenido.", "ATENCION", MessageBoxButtons.OK, MessageBoxIcon.Error)
                     Exit Sub
@@ -359,18 +359,18 @@ Partial Public Class frmListados_movimientos_mensual_listado_conceptos
         Me.Cursor = Cursors.WaitCursor
         Try
             Select Case tc.TabPages(tc.SelectedIndex).Text
-                Case "Agrupado por Planilla"
+                Case "Agrupado por planilla"
                     Grabar_PDF_planilla(FILE_NAME)
                 Case "No agrupado"
-                    Exportar_excel_planilla(FILE_NAME)
-                Case "Agrupado por Area"
-                    Exportar_excel_area(FILE_NAME)
-                Case "Agrupado por Categoria"
-                    Exportar_excel_categoria(FILE_NAME)
-                Case "Agrupado por Situación de Revista"
-                    Exportar_excel_situacion_revista(FILE_NAME)
-                Case "Agrupado por Liquidación"
-                    Exportar_excel_periodo(FILE_NAME)
+                    Grabar_PDF_no_agrupado(FILE_NAME)
+                Case "Agrupado por área"
+                    Grabar_PDF_area(FILE_NAME)
+                Case "Agrupado por categoria"
+                    Grabar_PDF_Categoria(FILE_NAME)
+                Case "Agrupado por situación de revista"
+                    Grabar_PDF_Situacion(FILE_NAME)
+                Case "Agrupado por liquidación"
+                    Grabar_PDF_Liquidacion(FILE_NAME)
             End Select
             SEND_MAIL(oPARAMETROS.SELECT_SMTP_USUARIO, oPARAMETROS.SELECT_SMTP_PASSWORD, oPARAMETROS.SELECT_SMTP_HOST, oPARAMETROS.SELECT_SMTP_PUERTO, oPARAMETROS.SELECT_SMTP_ENABLE_SSL, destino, oPARAMETROS.SELECT_SMTP_EMAIL, oTABLA_CUIT.SELECT_NOMBRE(REGISTRO_CUIT), asunto, cuerpo, {FILE_NAME})
         Catch ex As Exception

@@ -11,21 +11,21 @@ Partial Public Class frmSJ_Listados_movimientos_liquidacion_totales_generales
         ' these strings falls through every Case and nothing is unchecked. A tab must be selected,
         ' because an index of -1 fails the lookup.
         Select Case tc.TabPages(tc.SelectedIndex).Text
-            Case "Agrupado por Planilla"
+            Case "Agrupado por planilla"
                 For Each item As ListViewItem In lvPlanillas.Items
                     ' Each uncheck raises the list's ItemCheck and ItemChecked events once per
                     ' item.
                     item.Checked = False
                 Next
-            Case "Agrupado por Area"
+            Case "Agrupado por area"
                 For Each item As ListViewItem In lvAreas.Items
                     item.Checked = False
                 Next
-            Case "Agrupado por Categoria"
+            Case "Agrupado por categoria"
                 For Each item As ListViewItem In lvCategorias.Items
                     item.Checked = False
                 Next
-            Case "Agrupado por Situación de Revista"
+            Case "Agrupado por situación de revista"
                 For Each item As ListViewItem In lvSituacion.Items
                     item.Checked = False
                 Next

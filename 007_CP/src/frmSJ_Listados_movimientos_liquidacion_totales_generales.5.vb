@@ -95,19 +95,19 @@ Partial Public Class frmSJ_Listados_movimientos_liquidacion_totales_generales
         ' The match is on the visible tab text. Renaming a tab leaves select-all doing nothing on
         ' it.
         Select Case pest
-            Case "Agrupado por Planilla"
+            Case "Agrupado por planilla"
                 For Each x As ListViewItem In Me.lvPlanillas.Items
                     x.Checked = True
                 Next
-            Case "Agrupado por Area"
+            Case "Agrupado por area"
                 For Each x As ListViewItem In Me.lvAreas.Items
                     x.Checked = True
                 Next
-            Case "Agrupado por Categoria"
+            Case "Agrupado por categoria"
                 For Each x As ListViewItem In Me.lvCategorias.Items
                     x.Checked = True
                 Next
-            Case "Agrupado por Situación de Revista"
+            Case "Agrupado por situación de revista"
                 For Each x As ListViewItem In Me.lvSituacion.Items
                     x.Checked = True
                 Next

@@ -3,7 +3,8 @@ Imports GalteMex
 ''' <summary>
 ''' Payroll listings over the class's shared data and its liquidation of 11/2026: the F931 file for teachers,
 ''' the SICORE file, categories to Microsoft Excel, the comparison of two liquidations, a template export to
-''' Microsoft Excel and a user report printed. Each test leaves the shared data as it found it.
+''' Microsoft Excel, a user report printed and the monthly concept listing sent by mail (its SMTP settings, pointed at
+''' the sink, stay). Each test leaves the shared data as it found it otherwise.
 ''' </summary>
 Partial Public Class SueldosTests
 
@@ -200,5 +201,60 @@ Partial Public Class SueldosTests
             oSJ_TABLA_PLANTILLAS_REPORTE.DELETE("BASICOS")
         End Try
     End Sub
+
+    ''' <summary>
+    ''' Listados > Listados por mes > Listado por concepto (concept 1) > Mail, with the SMTP sink set: not grouped and grouped by
+    ''' planilla as PDF (each tab's report), and grouped by planilla as XLSX (the planilla's sheet); each mail holds both
+    ''' employees' rows.
+    ''' </summary>
+    <Fact>
+    Public Sub ListadoPorConceptoEnviadoPorMail()
+        Liquidado(Nothing)
+        oPARAMETROS.UPDATE_SMTP("ESTUDIO", "estudio@cp.test", "", "", "127.0.0.1", 2525, False)
+        Dim destino As String = Guid.NewGuid().ToString("N").Substring(0, 8) & "@cp.test"
+        ' One form a mail: Mono's save dialog keeps its window, which the dialog responder answers once.
+        For Each envio In {(Pestania:=0, Formato:="PDF"), (Pestania:=1, Formato:="PDF"), (Pestania:=1, Formato:="XLSX")}
+            EnMenu("ListadosMovimientosMensualesConceptosToolStripMenuItem",
+                   Sub(f)
+                       Escribir(f, "txtCodigo", "1")
+                       Invocar(f, "txtCodigo_LostFocus")
+                       Buscar(Of TabControl)(f, "tc").SelectedIndex = envio.Pestania
+                       Elegir(f, "MailToolStripButton1")
+                   End Sub,
+                   Sub(mail)
+                       Buscar(Of RadioButton)(mail, "RadioButton" & envio.Formato).Checked = True
+                       Escribir(mail, "txtDestinos", envio.Pestania & envio.Formato & "." & destino)
+                       Escribir(mail, "txtSubject", "LISTADO")
+                       Escribir(mail, "txtBody", "ADJUNTO")
+                       Pulsar(mail, "cmdEnviar")
+                   End Sub,
+                   Sub(guardar)
+                       NombreDelDialogo(guardar).Text &= "." & envio.Formato
+                       Aceptar(guardar)
+                   End Sub)
+            IO.File.Delete(IO.Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.MyDocuments), "LISTADO POR CONCEPTO 1 " & If(envio.Pestania = 0, "NO AGRUPADO", "AGRUPADO POR PLANILLA") & " PERIODO 2026-11." & envio.Formato))
+            Assert.Equal({"Proceso concluido."}, Mensajes)
+        Next
+        For Each pestania In {"0", "1"}
+            Dim pdf As String = Text.Encoding.GetEncoding(28591).GetString(Adjunto(pestania & "PDF." & destino))
+            Assert.Contains(If(pestania = "0", "crListado_mensual_conceptos_no_agrupado", "crListado_mensual_conceptos_planilla"), pdf)
+            Assert.Contains("(1 | 1 | 1 | 1 | 1 | 2 | GOMEZ ANA | 1 | SUELDO BASICO | 0 | 812000)", pdf)
+            Assert.Contains("(1 | 1 | 1 | 1 | 1 | 1 | PEREZ JUAN | 1 | SUELDO BASICO | 0 | 812000)", pdf)
+        Next
+        Using xl As New ClosedXML.Excel.XLWorkbook(New IO.MemoryStream(Adjunto("1XLSX." & destino)))
+            Dim filas = xl.Worksheet(1).RowsUsed.Select(Function(r) String.Join("|", r.CellsUsed.Select(Function(c) c.Value.ToString))).ToArray
+            Assert.Contains("AGRUPADO POR PLANILLA", filas)
+            Assert.Equal({"2|GOMEZ ANA|27276543216|ADMINISTRATIVO A|0|0|0|0|812000", "1|PEREZ JUAN|20201234566|ADMINISTRATIVO A|0|0|0|0|812000"}, filas.Skip(7))
+        End Using
+    End Sub
+
+    ''' <summary>The attachment of the mail the SMTP sink (.run/correo of the checkout) received for the address, decoded.</summary>
+    Private Shared Function Adjunto(destino As String) As Byte()
+        Dim carpeta As String = IO.Path.Combine(IO.Path.GetDirectoryName(GetType(SueldosTests).Assembly.Location), "..", "..", "..", "..", ".run", "correo")
+        Dim correo As String = IO.Directory.GetFiles(carpeta, "*.eml").Select(Function(a) IO.File.ReadAllText(a)).Single(Function(t) t.Contains(destino))
+        Dim parte As String = correo.Substring(correo.IndexOf("Content-Disposition: attachment", StringComparison.OrdinalIgnoreCase))
+        parte = parte.Substring(parte.IndexOf(vbCrLf & vbCrLf) + 4)
+        Return Convert.FromBase64String(parte.Substring(0, parte.IndexOf("--")))
+    End Function
 
 End Class

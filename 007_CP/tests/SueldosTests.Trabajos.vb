@@ -303,12 +303,23 @@ Partial Public Class SueldosTests
         Return String.Join("|", posiciones.Select(Function(p) celdas(p)))
     End Function
 
-    ''' <summary>Listados > Totales generales, Padrón de liquidación and Liquidación de haberes of the active liquidation, on screen and in their .xlsx.</summary>
+    ''' <summary>Listados > Totales generales (each tab's Deseleccionar todo / Seleccionar todo), Padrón de liquidación and Liquidación de haberes of the active liquidation, on screen and in their .xlsx.</summary>
     <Fact>
     Public Sub TotalesYPadronDeLaLiquidacion()
         Liquidado(Nothing)
-        Dim totales As New List(Of String), padron As New List(Of String), haberes As New List(Of String)
-        EnMenu("ListadosTotalesGeneralesToolStripMenuItem6", AddressOf Listar, Leer(totales), AddressOf Guardar)
+        Dim totales As New List(Of String), padron As New List(Of String), haberes As New List(Of String), marcas As New List(Of String)
+        EnMenu("ListadosTotalesGeneralesToolStripMenuItem6",
+               Sub(f)
+                   ' Each tab's Deseleccionar todo, then Seleccionar todo: checked items after each, of all.
+                   For Each lv In {"lvPlanillas", "lvAreas", "lvCategorias", "lvSituacion"}.Select(Function(n) Buscar(Of ListView)(f, n))
+                       Elegir(f, "DeseleccionarTodoToolStripButton")
+                       Dim ninguno As Integer = lv.CheckedItems.Count
+                       Elegir(f, "SeleccionarTodoToolStripButton")
+                       marcas.Add(ninguno & "/" & lv.CheckedItems.Count & "/" & lv.Items.Count)
+                   Next
+                   Buscar(Of TabControl)(f, "tc").SelectedIndex = 0
+                   Listar(f)
+               End Sub, Leer(totales), AddressOf Guardar)
         EnMenu("ListadosMovimientosPadronLiquidacionToolStripMenuItem6", AddressOf Listar, Leer(padron), AddressOf Guardar)
         EnMenu("LisadosLiquidacionPlanillaLiquidacionHaberesToolStripMenuItem6", AddressOf Listar, Leer(haberes), AddressOf Guardar)
         Assert.Equal({"1|SUELDO BASICO| |1.624.000,00||||||", "2|ADICIONAL FIJO| |65.000,00||||||"}, totales.Take(2))
@@ -318,6 +329,8 @@ Partial Public Class SueldosTests
         For Each nombre In {"NOMINA DE LIQUIDACION ALFABETICO PERIODO 2026-11-01", "PERIODO - PADRON DE LIQUIDACION PERIODO 2026-11-01"}
             Assert.Equal({"2|GOMEZ ANA|812000|857000", "1|PEREZ JUAN|812000|832000"}, Libro(nombre).Skip(6).Select(Function(r) Campos(r, 4, 5, 31, 32)))
         Next
+        Assert.Equal(4, marcas.Count)
+        Assert.All(marcas, Sub(m) Assert.Matches("^0/([1-9][0-9]*)/\1$", m))
     End Sub
 
     ''' <summary>Listados > Listados por mes: by concept (concept 1), salary book and general totals of the active month, on screen and in their .xlsx.</summary>
