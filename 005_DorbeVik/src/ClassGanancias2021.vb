@@ -109,6 +109,8 @@ Public Class ClassGanancias2021
     Private remuneracion_neta_sujeta_impuesto_despues_deduccion_especial_incrementada_L20628 As Decimal
     Private porcentaje_escala90_con_horas_extras As Decimal
     Private porcentaje_escala90_sin_con_horas_extras As Decimal
+    Private monto_escala90 As Decimal
+    Private excedente_escala90 As Decimal
     Private impuesto_determinado As Decimal
     Private retencion_antes_del_tope_porcentaje_maximo As Decimal
     Private retencion_ganancias_del_mes As Decimal
@@ -1018,7 +1020,8 @@ Public Class ClassGanancias2021
 
     ''' <summary>
     ''' Reads from the scale for the period of mes: the rate kept as the retention cap, and the
-    ''' rates for the net amount with and without overtime.
+    ''' rates for the net amount with and without overtime, with the MONTO and EXCEDENTE that
+    ''' Calcular's tax takes.
     ''' </summary>
     Private Sub EstablecerTramoTablaDeEscala()
         Using _cnn As New SqlClient.SqlConnection(CADENA_CONEXION_SQLSERVER)
@@ -1035,8 +1038,6 @@ Public Class ClassGanancias2021
                 _reader.Close()
             End Using
         End Using
-        Dim monto As Decimal
-        Dim excedente As Decimal
         ' An amount of zero or less skips the lookup and leaves the rate at 0.
         If remuneracion_neta_sujeta_impuesto_despues_deduccion_especial_incrementada_L20628 > 0 Then
             Using _cnn As New SqlClient.SqlConnection(CADENA_CONEXION_SQLSERVER)
@@ -1068,14 +1069,14 @@ Public Class ClassGanancias2021
                     _cmd.Parameters.AddWithValue("@IMPORTE", remuneracion_neta_sujeta_impuesto_despues_deduccion_especial_incrementada_L20628 - horas_extras_dias_habiles_acumuladas)
                     Dim _reader As SqlClient.SqlDataReader = _cmd.ExecuteReader
                     _reader.Read()
-                    monto = _reader("MONTO")
+                    monto_escala90 = _reader("MONTO")
                     porcentaje_escala90_sin_con_horas_extras = _reader("porcentaje")
-                    excedente = _reader("excedente")
+                    excedente_escala90 = _reader("excedente")
                     _reader.Close()
                 End Using
             End Using
             Dim impuesto_determinado_sin_horas_extras As Decimal
-            impuesto_determinado_sin_horas_extras = monto + ((remuneracion_neta_sujeta_impuesto_despues_deduccion_especial_incrementada_L20628 - excedente) * porcentaje_escala90_sin_con_horas_extras) / 100
+            impuesto_determinado_sin_horas_extras = monto_escala90 + ((remuneracion_neta_sujeta_impuesto_despues_deduccion_especial_incrementada_L20628 - excedente_escala90) * porcentaje_escala90_sin_con_horas_extras) / 100
         End If
     End Sub
 
@@ -1177,6 +1178,7 @@ Public Class ClassGanancias2021
         LeerDeduccionesGenerales()
         LeerTopesMontoDeduccionesGenerales()
         LeerDeduccionesPersonales()
+        LeerRentecionesGanancias()
 
         ' ACUMULAMOS FINAL PARA EL CÁLCULO DE GANANCIAS
         Dim remuneracion_sujeta_anual As Decimal = 0
@@ -1544,14 +1546,13 @@ Public Class ClassGanancias2021
         ' TUNEANDO QUE EL IMPUESTO SE PROVISIONE TODOS LOS MESES DEL EJERCICIO ⬆ 
 
 
-        Dim RNSI As Decimal = remuneracion_sujeta_acumulada - deduccion_sac_acumulada - deducciones_generales_anual - deduccion_total_anual - deduccion_especial_incrementada_uno_ley_20628_acumulada - deduccion_especial_incrementada_dos_ley_20628_acumulada - deduccion_especial_incrementada_uno_ley_20628_del_mes - deduccion_especial_incrementada_dos_ley_20628_del_mes
+        Dim RNSI As Decimal = remuneracion_sujeta_acumulada - deduccion_sac_acumulada - deducciones_generales_anual - deduccion_total_anual
+        remuneracion_neta_sujeta_impuesto_despues_deduccion_especial_incrementada_L20628 = RNSI
 
         EstablecerTramoTablaDeEscala()
-        Dim monto As Decimal
-        Dim excedente As Decimal
         ' An RNSI of zero or less gives no tax.
         If RNSI > 0 Then
-            impuesto_determinado = monto + ((RNSI - excedente) * porcentaje_escala90_sin_con_horas_extras) / 100
+            impuesto_determinado = monto_escala90 + ((RNSI - excedente_escala90) * porcentaje_escala90_sin_con_horas_extras) / 100
         Else
             impuesto_determinado = 0
         End If
