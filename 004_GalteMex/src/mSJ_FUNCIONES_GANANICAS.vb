@@ -262,26 +262,25 @@ Public Module mSJ_FUNCIONES_GANANICAS
 
             CN.Open()
 
-            Using CMD As New SqlCommand("SELECT * FROM SJ_TABLA_LEGAJOS_F572_DEDUCCIONES_FAMILIA WHERE REGISTRO_CUIT = @REGISTRO_CUIT AND LEGAJO = @LEGAJO AND EJERCICIO = @EJERCICIO AND PERIODO <= @PERIODO", CN)
+            Using CMD As New SqlCommand("SELECT * FROM SJ_TABLA_LEGAJOS_F572_DEDUCCIONES_FAMILIA WHERE REGISTRO_CUIT = @REGISTRO_CUIT AND LEGAJO = @LEGAJO AND ANIO = @EJERCICIO AND ANIO * 100 + MES <= @PERIODO", CN)
 
                 CMD.Parameters.AddWithValue("@REGISTRO_CUIT", REGISTRO_CUIT)
                 CMD.Parameters.AddWithValue("@LEGAJO", legajo)
-                ' EJERCICIO is compared as text. Str(2023) gives " 2023" with a leading sign
-                ' space, and LTrim removes it.
-                CMD.Parameters.AddWithValue("@EJERCICIO", LTrim(Str(anio_fiscal)))
-                ' Rows whose PERIODO is later than the active month are left out, e.g.
-                ' anything after "2023/09" for 2023 and 9.
-                CMD.Parameters.AddWithValue("@PERIODO", Format(anio_activo, "0000") & "/" & Format(mes_activo, "00"))
+                CMD.Parameters.AddWithValue("@EJERCICIO", anio_fiscal)
+                ' Rows whose ANIO and MES are later than the active month are left out, e.g.
+                ' anything after 202309 for 2023 and 9.
+                CMD.Parameters.AddWithValue("@PERIODO", CInt(anio_activo) * 100 + mes_activo)
 
                 Dim READER As SqlDataReader = CMD.ExecuteReader
 
                 Do While READER.Read
 
-                    ' Hijo reads the hijo column and Conyuge the conyuge column. Every other
-                    ' relationship value falls to Case Else and reads familiar.
-                    Select Case CType(READER("TIPO_PARENTESCO"), TiposSJParentescoENUM)
+                    ' PARENTESCO is the text the F.572 family dialog saves. HIJO reads the hijo
+                    ' column and CONYUGE the conyuge column. Every other relationship value
+                    ' falls to Case Else and reads familiar.
+                    Select Case READER("PARENTESCO").ToString
 
-                        Case mSJ_TIPOS.TiposSJParentescoENUM.Hijo
+                        Case "HIJO"
 
                             ' Noviembre 2017: Ahora calculamos anual
                             Dim Monto_maximo_hijo_mes_anterior As Decimal = 0
@@ -346,7 +345,7 @@ Public Module mSJ_FUNCIONES_GANANICAS
 
                             FamiliaresHijos += Monto_maximo_hijo - Monto_maximo_hijo_mes_anterior
 
-                        Case mSJ_TIPOS.TiposSJParentescoENUM.Conyuge
+                        Case "CONYUGE"
 
                             ' Noviembre 2017: Ahora calculamos anual
                             Dim Monto_maximo_conyuge_mes_anterior As Decimal = 0

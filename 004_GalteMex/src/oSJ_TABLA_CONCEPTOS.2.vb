@@ -131,6 +131,7 @@ Public Class oSJ_GANANCIAS_DEDUCCIONES
             "HIJO_INCAPACITADO MONEY, " & _
             "FAMILIAR MONEY, " & _
             "ESPECIAL MONEY, " & _
+            "TABLA SMALLINT DEFAULT 1, " & _
             "F_ALTA DATETIME, " & _
             "F_MODI DATETIME, " & _
             "USUARIO NVARCHAR(30), " & _

@@ -33,6 +33,7 @@ Public Class oSJ_TABLA_LEGAJOS_F572_OTROS_EMPLEADORES
                              "RETENCION_GR1 MONEY, " & _
                              "RETENCION_GR2 MONEY, " & _
                              "RETENCION_GA MONEY, " & _
+                             "SAC MONEY DEFAULT 0, " & _
                              "COMENTARIOS NVARCHAR(50)" & _
                              ")"
 

@@ -398,7 +398,7 @@ Public Class ClassGanancias
         Using cn As New SqlClient.SqlConnection(CADENA_CONEXION_SQLSERVER)
             cn.Open()
             For mes_ciclo = 1 To mes
-                Dim sql88 As String = "SELECT SJ_LIQUIDACIONES_RECIBOS_CONCEPTOS.CODIGO, SJ_LIQUIDACIONES_RECIBOS_CONCEPTOS.MONTO, SJ_LIQUIDACIONES_RECIBOS_CONCEPTOS.TIPO, SJ_TABLA_CONCEPTOS.TIPO_GANANCIAS, SJ_TABLA_CONCEPTOS.PRORRATEAR_GANANCIAS FROM SJ_LIQUIDACIONES_RECIBOS_CONCEPTOS INNER JOIN SJ_TABLA_CONCEPTOS ON SJ_TABLA_CONCEPTOS.CODIGO = SJ_LIQUIDACIONES_RECIBOS_CONCEPTOS.CODIGO WHERE SJ_LIQUIDACIONES_RECIBOS_CONCEPTOS.REGISTRO_CUIT = @REGISTRO_CUIT AND SJ_LIQUIDACIONES_RECIBOS_CONCEPTOS.LEGAJO = @LEGAJO AND SJ_LIQUIDACIONES_RECIBOS_CONCEPTOS.ANIO = @ANIO AND SJ_LIQUIDACIONES_RECIBOS_CONCEPTOS.MES = @MES"
+                Dim sql88 As String = "SELECT SJ_LIQUIDACIONES_RECIBOS_CONCEPTOS.CODIGO, SJ_LIQUIDACIONES_RECIBOS_CONCEPTOS.MONTO, SJ_LIQUIDACIONES_RECIBOS_CONCEPTOS.TIPO, SJ_TABLA_CONCEPTOS.TIPO_GANANCIAS, SJ_TABLA_CONCEPTOS.PRORRATEAR_GANANCIAS, SJ_TABLA_CONCEPTOS.SAC FROM SJ_LIQUIDACIONES_RECIBOS_CONCEPTOS INNER JOIN SJ_TABLA_CONCEPTOS ON SJ_TABLA_CONCEPTOS.CODIGO = SJ_LIQUIDACIONES_RECIBOS_CONCEPTOS.CODIGO WHERE SJ_LIQUIDACIONES_RECIBOS_CONCEPTOS.REGISTRO_CUIT = @REGISTRO_CUIT AND SJ_LIQUIDACIONES_RECIBOS_CONCEPTOS.LEGAJO = @LEGAJO AND SJ_LIQUIDACIONES_RECIBOS_CONCEPTOS.ANIO = @ANIO AND SJ_LIQUIDACIONES_RECIBOS_CONCEPTOS.MES = @MES"
                 Using cm As New SqlCommand(sql88, cn)
                     cm.Parameters.AddWithValue("@REGISTRO_CUIT", REGISTRO_CUIT)
                     cm.Parameters.AddWithValue("@LEGAJO", legajo)
@@ -1016,10 +1016,7 @@ Public Class ClassGanancias
                 cm.Parameters.AddWithValue("@MES", mes)
                 retenciones_ganancias_del_ejercicio = cm.ExecuteScalar
             End Using
-            ' PERIODO is compared as text. With a four-digit year and a two-digit month, text
-            ' order matches calendar order: period 09 sorts before 10 of the same year, which an
-            ' unpadded 9 would not. EJERCICIO is the year without padding, built with Str and
-            ' LTrim to drop the leading space Str adds to positive numbers.
+            ' Other employers' withholdings of anio, months 1 to mes.
             Using cm As New SqlClient.SqlCommand("
          SELECT 
          ISNULL(SUM(RETENCION_GA), 0) AS SUMA_RETENCION_GA 
@@ -1027,12 +1024,12 @@ Public Class ClassGanancias
          WHERE 
          REGISTRO_CUIT = @REGISTRO_CUIT AND 
          LEGAJO = @LEGAJO AND 
-         EJERCICIO = @EJERCICIO AND 
-         PERIODO <= @PERIODO", cn)
+         ANIO = @ANIO AND 
+         MES <= @MES", cn)
                 cm.Parameters.AddWithValue("@REGISTRO_CUIT", REGISTRO_CUIT)
                 cm.Parameters.AddWithValue("@LEGAJO", legajo)
-                cm.Parameters.AddWithValue("@EJERCICIO", LTrim(Str(anio)))
-                cm.Parameters.AddWithValue("@PERIODO", Format(anio, "0000") & "/" & Format(mes, "00"))
+                cm.Parameters.AddWithValue("@ANIO", anio)
+                cm.Parameters.AddWithValue("@MES", mes)
                 retenciones_ganancias_del_ejercicio_empleadores = cm.ExecuteScalar
             End Using
             ' Sums concepts with TIPO_GANANCIAS 91 from receipts of anio + 1, all months. The

@@ -331,7 +331,7 @@ Public Class ClassGanancias2021
             ' One query per month, all on the same open connection.
             For x_mes = 1 To mes
                 Dim consulta_lee As String
-                consulta_lee = "SELECT SJ_LIQUIDACIONES_RECIBOS_CONCEPTOS.CODIGO, SJ_LIQUIDACIONES_RECIBOS_CONCEPTOS.MONTO, SJ_LIQUIDACIONES_RECIBOS_CONCEPTOS.TIPO, SJ_TABLA_CONCEPTOS.TIPO_GANANCIAS, SJ_TABLA_CONCEPTOS.PRORRATEAR_GANANCIAS FROM SJ_LIQUIDACIONES_RECIBOS_CONCEPTOS INNER JOIN SJ_TABLA_CONCEPTOS ON SJ_TABLA_CONCEPTOS.CODIGO = SJ_LIQUIDACIONES_RECIBOS_CONCEPTOS.CODIGO WHERE SJ_LIQUIDACIONES_RECIBOS_CONCEPTOS.REGISTRO_CUIT = @REGISTRO_CUIT AND SJ_LIQUIDACIONES_RECIBOS_CONCEPTOS.LEGAJO = @LEGAJO AND SJ_LIQUIDACIONES_RECIBOS_CONCEPTOS.ANIO = @ANIO AND SJ_LIQUIDACIONES_RECIBOS_CONCEPTOS.MES = @MES"
+                consulta_lee = "SELECT SJ_LIQUIDACIONES_RECIBOS_CONCEPTOS.CODIGO, SJ_LIQUIDACIONES_RECIBOS_CONCEPTOS.MONTO, SJ_LIQUIDACIONES_RECIBOS_CONCEPTOS.TIPO, SJ_TABLA_CONCEPTOS.TIPO_GANANCIAS, SJ_TABLA_CONCEPTOS.PRORRATEAR_GANANCIAS, SJ_TABLA_CONCEPTOS.SAC FROM SJ_LIQUIDACIONES_RECIBOS_CONCEPTOS INNER JOIN SJ_TABLA_CONCEPTOS ON SJ_TABLA_CONCEPTOS.CODIGO = SJ_LIQUIDACIONES_RECIBOS_CONCEPTOS.CODIGO WHERE SJ_LIQUIDACIONES_RECIBOS_CONCEPTOS.REGISTRO_CUIT = @REGISTRO_CUIT AND SJ_LIQUIDACIONES_RECIBOS_CONCEPTOS.LEGAJO = @LEGAJO AND SJ_LIQUIDACIONES_RECIBOS_CONCEPTOS.ANIO = @ANIO AND SJ_LIQUIDACIONES_RECIBOS_CONCEPTOS.MES = @MES"
                 Using _Sql_Command As New SqlClient.SqlCommand(consulta_lee, _Sql_Connection_Liquidaciones)
                     _Sql_Command.Parameters.AddWithValue("@REGISTRO_CUIT", REGISTRO_CUIT)
                     _Sql_Command.Parameters.AddWithValue("@LEGAJO", legajo)
@@ -927,7 +927,7 @@ Public Class ClassGanancias2021
             _Sql_Connection_Liquidaciones.Open()
             ' Sums this employer's rows with TIPO_GANANCIAS 90 for months 1 to mes of anio, mes
             ' included. ISNULL makes the result 0 when there are no rows.
-            Dim consulta_lee_conceptos As String = "SELECT ISNULL(SUM(MONTO), 0) AS SUMA_MONTO FROM SJ_LIQUIDACIONES_RECIBOS_CONCEPTOS INNER JOIN CONCEPTOS ON CONCEPTOS.CODIGO = SJ_LIQUIDACIONES_RECIBOS_CONCEPTOS.CODIGO WHERE REGISTRO_CUIT = @REGISTRO_CUIT AND LEGAJO = @LEGAJO AND CONCEPTOS.TIPO_GANANCIAS = 90 AND ANIO = @ANIO AND MES <= @MES"
+            Dim consulta_lee_conceptos As String = "SELECT ISNULL(SUM(MONTO), 0) AS SUMA_MONTO FROM SJ_LIQUIDACIONES_RECIBOS_CONCEPTOS INNER JOIN SJ_TABLA_CONCEPTOS ON SJ_TABLA_CONCEPTOS.CODIGO = SJ_LIQUIDACIONES_RECIBOS_CONCEPTOS.CODIGO WHERE REGISTRO_CUIT = @REGISTRO_CUIT AND LEGAJO = @LEGAJO AND SJ_TABLA_CONCEPTOS.TIPO_GANANCIAS = 90 AND ANIO = @ANIO AND MES <= @MES"
             Using _Sql_Command_Conceptos As New SqlClient.SqlCommand(consulta_lee_conceptos, _Sql_Connection_Liquidaciones)
                 _Sql_Command_Conceptos.Parameters.AddWithValue("@REGISTRO_CUIT", REGISTRO_CUIT)
                 _Sql_Command_Conceptos.Parameters.AddWithValue("@LEGAJO", legajo)
@@ -939,26 +939,25 @@ Public Class ClassGanancias2021
 
             Using _Sql_Command_Next As New SqlClient.SqlCommand("
          SELECT 
-         SUM(RETENCION_GA) AS SUMA_RETENCION_GA 
+         ISNULL(SUM(RETENCION_GA), 0) AS SUMA_RETENCION_GA 
          FROM SJ_TABLA_LEGAJOS_F572_OTROS_EMPLEADORES 
          WHERE 
          REGISTRO_CUIT = @REGISTRO_CUIT AND 
          LEGAJO = @LEGAJO AND 
-         EJERCICIO = @EJERCICIO AND 
-         PERIODO <= @PERIODO", _Sql_Connection_Liquidaciones)
+         ANIO = @ANIO AND 
+         MES <= @MES", _Sql_Connection_Liquidaciones)
                 _Sql_Command_Next.Parameters.AddWithValue("@REGISTRO_CUIT", REGISTRO_CUIT)
                 _Sql_Command_Next.Parameters.AddWithValue("@LEGAJO", legajo)
-                _Sql_Command_Next.Parameters.AddWithValue("@EJERCICIO", LTrim(Str(anio)))
-                ' PERIODO is compared as text. Zero-padded yyyy/mm sorts in date order, so 2021/09
-                ' comes before 2021/10. Without the "00" format, month 9 would sort after 10.
-                _Sql_Command_Next.Parameters.AddWithValue("@PERIODO", Format(anio, "0000") & "/" & Format(mes, "00"))
+                _Sql_Command_Next.Parameters.AddWithValue("@ANIO", anio)
+                ' Months 1 to mes of anio; ISNULL makes the sum 0 when no other employer was declared.
+                _Sql_Command_Next.Parameters.AddWithValue("@MES", mes)
                 retenciones_ganancias_del_ejercicio_empleadores = _Sql_Command_Next.ExecuteScalar
             End Using
 
 
             ' Reads rows of the following year, anio + 1, with TIPO_GANANCIAS 91, over the whole
             ' of that year.
-            Dim consulta_lee_conceptos_next_ejercicio As String = "SELECT ISNULL(SUM(MONTO), 0) AS SUMA_MONTO FROM LIQUIDACIONES_RECIBOS_CONCEPTOS INNER JOIN CONCEPTOS ON CONCEPTOS.CODIGO = LIQUIDACIONES_RECIBOS_CONCEPTOS.CODIGO WHERE LEGAJO = @LEGAJO AND CONCEPTOS.TIPO_GANANCIAS = " & 91 & " AND ANIO = @ANIO"
+            Dim consulta_lee_conceptos_next_ejercicio As String = "SELECT ISNULL(SUM(MONTO), 0) AS SUMA_MONTO FROM SJ_LIQUIDACIONES_RECIBOS_CONCEPTOS INNER JOIN SJ_TABLA_CONCEPTOS ON SJ_TABLA_CONCEPTOS.CODIGO = SJ_LIQUIDACIONES_RECIBOS_CONCEPTOS.CODIGO WHERE LEGAJO = @LEGAJO AND SJ_TABLA_CONCEPTOS.TIPO_GANANCIAS = " & 91 & " AND ANIO = @ANIO"
             Using _Sql_Command_Conceptos As New SqlClient.SqlCommand(consulta_lee_conceptos_next_ejercicio, _Sql_Connection_Liquidaciones)
                 _Sql_Command_Conceptos.Parameters.AddWithValue("@LEGAJO", legajo)
                 _Sql_Command_Conceptos.Parameters.AddWithValue("@ANIO", anio + 1)

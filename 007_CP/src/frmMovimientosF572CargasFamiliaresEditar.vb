@@ -80,7 +80,6 @@ Public Class frmMovimientosF572CargasFamiliaresEditar
         End If
 
         Dim EJERCICIO_MES As Short
-        ' The parsed month is what the duplicate check below receives; "03" becomes 3.
         If Short.TryParse(txtMes.Text, EJERCICIO_MES) = False Then
             MessageBox.Show("El período no puede ser anterior al Ejercicio declarado.", "ATENCION", MessageBoxButtons.OK, MessageBoxIcon.Error)
             txtMes.Focus()
@@ -136,7 +135,7 @@ Public Class frmMovimientosF572CargasFamiliaresEditar
         ' accepted without it. The IsDate checks above run first, so CDate gets text that parses
         ' as a date.
         If txtDNI.Enabled = True Then
-            If oSJ_TABLA_LEGAJOS_F572_DEDUCCIONES_FAMILIA.EXISTE_POR_FECHA(EJERCICIO_MES, PARAMETRO_LEGAJO, txtDNI.Text, CDate(txtFecha_alta.Text), CDate(txtFecha_baja.Text)) = True Then
+            If oSJ_TABLA_LEGAJOS_F572_DEDUCCIONES_FAMILIA.EXISTE_POR_FECHA(PARAMETRO_ANIO, PARAMETRO_LEGAJO, txtDNI.Text, CDate(txtFecha_alta.Text), CDate(txtFecha_baja.Text)) = True Then
                 MessageBox.Show("El registro está duplicado o el rango de alta y baja entra en conflicto con otro registro con el mismo DNI.", "ATENCION", MessageBoxButtons.OK, MessageBoxIcon.Error)
                 Exit Sub
             End If

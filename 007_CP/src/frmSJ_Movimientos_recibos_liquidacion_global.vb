@@ -401,6 +401,7 @@ Public Class frmSJ_Movimientos_recibos_liquidacion_global
             cn.Open()
             Dim oConceptoGanancias As ClassGanancias = Nothing
             If oTABLA_CUIT.SELECT_GANANCIAS_CALCULAR(REGISTRO_CUIT) Then
+                oConceptoGanancias = New ClassGanancias
                 ' The income-tax mode depends on the liquidation type and month: FINAL uses FINAL;
                 ' otherwise December uses PROYECCION and months 1 to 11 use MENSUAL. The
                 ' calculation runs before the transaction opens.
