@@ -109,6 +109,8 @@ Public Class ClassGanancias2021
     Private remuneracion_neta_sujeta_impuesto_despues_deduccion_especial_incrementada_L20628 As Decimal
     Private porcentaje_escala90_con_horas_extras As Decimal
     Private porcentaje_escala90_sin_con_horas_extras As Decimal
+    Private monto_escala90 As Decimal
+    Private excedente_escala90 As Decimal
     Private impuesto_determinado As Decimal
     Private retencion_antes_del_tope_porcentaje_maximo As Decimal
     Private retencion_ganancias_del_mes As Decimal
@@ -331,7 +333,7 @@ Public Class ClassGanancias2021
             ' One query per month, all on the same open connection.
             For x_mes = 1 To mes
                 Dim consulta_lee As String
-                consulta_lee = "SELECT SJ_LIQUIDACIONES_RECIBOS_CONCEPTOS.CODIGO, SJ_LIQUIDACIONES_RECIBOS_CONCEPTOS.MONTO, SJ_LIQUIDACIONES_RECIBOS_CONCEPTOS.TIPO, SJ_TABLA_CONCEPTOS.TIPO_GANANCIAS, SJ_TABLA_CONCEPTOS.PRORRATEAR_GANANCIAS FROM SJ_LIQUIDACIONES_RECIBOS_CONCEPTOS INNER JOIN SJ_TABLA_CONCEPTOS ON SJ_TABLA_CONCEPTOS.CODIGO = SJ_LIQUIDACIONES_RECIBOS_CONCEPTOS.CODIGO WHERE SJ_LIQUIDACIONES_RECIBOS_CONCEPTOS.REGISTRO_CUIT = @REGISTRO_CUIT AND SJ_LIQUIDACIONES_RECIBOS_CONCEPTOS.LEGAJO = @LEGAJO AND SJ_LIQUIDACIONES_RECIBOS_CONCEPTOS.ANIO = @ANIO AND SJ_LIQUIDACIONES_RECIBOS_CONCEPTOS.MES = @MES"
+                consulta_lee = "SELECT SJ_LIQUIDACIONES_RECIBOS_CONCEPTOS.CODIGO, SJ_LIQUIDACIONES_RECIBOS_CONCEPTOS.MONTO, SJ_LIQUIDACIONES_RECIBOS_CONCEPTOS.TIPO, SJ_TABLA_CONCEPTOS.TIPO_GANANCIAS, SJ_TABLA_CONCEPTOS.PRORRATEAR_GANANCIAS, SJ_TABLA_CONCEPTOS.SAC FROM SJ_LIQUIDACIONES_RECIBOS_CONCEPTOS INNER JOIN SJ_TABLA_CONCEPTOS ON SJ_TABLA_CONCEPTOS.CODIGO = SJ_LIQUIDACIONES_RECIBOS_CONCEPTOS.CODIGO WHERE SJ_LIQUIDACIONES_RECIBOS_CONCEPTOS.REGISTRO_CUIT = @REGISTRO_CUIT AND SJ_LIQUIDACIONES_RECIBOS_CONCEPTOS.LEGAJO = @LEGAJO AND SJ_LIQUIDACIONES_RECIBOS_CONCEPTOS.ANIO = @ANIO AND SJ_LIQUIDACIONES_RECIBOS_CONCEPTOS.MES = @MES"
                 Using _Sql_Command As New SqlClient.SqlCommand(consulta_lee, _Sql_Connection_Liquidaciones)
                     _Sql_Command.Parameters.AddWithValue("@REGISTRO_CUIT", REGISTRO_CUIT)
                     _Sql_Command.Parameters.AddWithValue("@LEGAJO", legajo)
@@ -927,7 +929,7 @@ Public Class ClassGanancias2021
             _Sql_Connection_Liquidaciones.Open()
             ' Sums this employer's rows with TIPO_GANANCIAS 90 for months 1 to mes of anio, mes
             ' included. ISNULL makes the result 0 when there are no rows.
-            Dim consulta_lee_conceptos As String = "SELECT ISNULL(SUM(MONTO), 0) AS SUMA_MONTO FROM SJ_LIQUIDACIONES_RECIBOS_CONCEPTOS INNER JOIN CONCEPTOS ON CONCEPTOS.CODIGO = SJ_LIQUIDACIONES_RECIBOS_CONCEPTOS.CODIGO WHERE REGISTRO_CUIT = @REGISTRO_CUIT AND LEGAJO = @LEGAJO AND CONCEPTOS.TIPO_GANANCIAS = 90 AND ANIO = @ANIO AND MES <= @MES"
+            Dim consulta_lee_conceptos As String = "SELECT ISNULL(SUM(MONTO), 0) AS SUMA_MONTO FROM SJ_LIQUIDACIONES_RECIBOS_CONCEPTOS INNER JOIN SJ_TABLA_CONCEPTOS ON SJ_TABLA_CONCEPTOS.CODIGO = SJ_LIQUIDACIONES_RECIBOS_CONCEPTOS.CODIGO WHERE REGISTRO_CUIT = @REGISTRO_CUIT AND LEGAJO = @LEGAJO AND SJ_TABLA_CONCEPTOS.TIPO_GANANCIAS = 90 AND ANIO = @ANIO AND MES <= @MES"
             Using _Sql_Command_Conceptos As New SqlClient.SqlCommand(consulta_lee_conceptos, _Sql_Connection_Liquidaciones)
                 _Sql_Command_Conceptos.Parameters.AddWithValue("@REGISTRO_CUIT", REGISTRO_CUIT)
                 _Sql_Command_Conceptos.Parameters.AddWithValue("@LEGAJO", legajo)
@@ -939,26 +941,25 @@ Public Class ClassGanancias2021
 
             Using _Sql_Command_Next As New SqlClient.SqlCommand("
          SELECT 
-         SUM(RETENCION_GA) AS SUMA_RETENCION_GA 
+         ISNULL(SUM(RETENCION_GA), 0) AS SUMA_RETENCION_GA 
          FROM SJ_TABLA_LEGAJOS_F572_OTROS_EMPLEADORES 
          WHERE 
          REGISTRO_CUIT = @REGISTRO_CUIT AND 
          LEGAJO = @LEGAJO AND 
-         EJERCICIO = @EJERCICIO AND 
-         PERIODO <= @PERIODO", _Sql_Connection_Liquidaciones)
+         ANIO = @ANIO AND 
+         MES <= @MES", _Sql_Connection_Liquidaciones)
                 _Sql_Command_Next.Parameters.AddWithValue("@REGISTRO_CUIT", REGISTRO_CUIT)
                 _Sql_Command_Next.Parameters.AddWithValue("@LEGAJO", legajo)
-                _Sql_Command_Next.Parameters.AddWithValue("@EJERCICIO", LTrim(Str(anio)))
-                ' PERIODO is compared as text. Zero-padded yyyy/mm sorts in date order, so 2021/09
-                ' comes before 2021/10. Without the "00" format, month 9 would sort after 10.
-                _Sql_Command_Next.Parameters.AddWithValue("@PERIODO", Format(anio, "0000") & "/" & Format(mes, "00"))
+                _Sql_Command_Next.Parameters.AddWithValue("@ANIO", anio)
+                ' Months 1 to mes of anio; ISNULL makes the sum 0 when no other employer was declared.
+                _Sql_Command_Next.Parameters.AddWithValue("@MES", mes)
                 retenciones_ganancias_del_ejercicio_empleadores = _Sql_Command_Next.ExecuteScalar
             End Using
 
 
             ' Reads rows of the following year, anio + 1, with TIPO_GANANCIAS 91, over the whole
             ' of that year.
-            Dim consulta_lee_conceptos_next_ejercicio As String = "SELECT ISNULL(SUM(MONTO), 0) AS SUMA_MONTO FROM LIQUIDACIONES_RECIBOS_CONCEPTOS INNER JOIN CONCEPTOS ON CONCEPTOS.CODIGO = LIQUIDACIONES_RECIBOS_CONCEPTOS.CODIGO WHERE LEGAJO = @LEGAJO AND CONCEPTOS.TIPO_GANANCIAS = " & 91 & " AND ANIO = @ANIO"
+            Dim consulta_lee_conceptos_next_ejercicio As String = "SELECT ISNULL(SUM(MONTO), 0) AS SUMA_MONTO FROM SJ_LIQUIDACIONES_RECIBOS_CONCEPTOS INNER JOIN SJ_TABLA_CONCEPTOS ON SJ_TABLA_CONCEPTOS.CODIGO = SJ_LIQUIDACIONES_RECIBOS_CONCEPTOS.CODIGO WHERE LEGAJO = @LEGAJO AND SJ_TABLA_CONCEPTOS.TIPO_GANANCIAS = " & 91 & " AND ANIO = @ANIO"
             Using _Sql_Command_Conceptos As New SqlClient.SqlCommand(consulta_lee_conceptos_next_ejercicio, _Sql_Connection_Liquidaciones)
                 _Sql_Command_Conceptos.Parameters.AddWithValue("@LEGAJO", legajo)
                 _Sql_Command_Conceptos.Parameters.AddWithValue("@ANIO", anio + 1)
@@ -1018,7 +1019,8 @@ Public Class ClassGanancias2021
 
     ''' <summary>
     ''' Reads from the scale for the period of mes: the rate kept as the retention cap, and the
-    ''' rates for the net amount with and without overtime.
+    ''' rates for the net amount with and without overtime, with the MONTO and EXCEDENTE that
+    ''' Calcular's tax takes.
     ''' </summary>
     Private Sub EstablecerTramoTablaDeEscala()
         Using _cnn As New SqlClient.SqlConnection(CADENA_CONEXION_SQLSERVER)
@@ -1035,8 +1037,6 @@ Public Class ClassGanancias2021
                 _reader.Close()
             End Using
         End Using
-        Dim monto As Decimal
-        Dim excedente As Decimal
         ' An amount of zero or less skips the lookup and leaves the rate at 0.
         If remuneracion_neta_sujeta_impuesto_despues_deduccion_especial_incrementada_L20628 > 0 Then
             Using _cnn As New SqlClient.SqlConnection(CADENA_CONEXION_SQLSERVER)
@@ -1068,14 +1068,14 @@ Public Class ClassGanancias2021
                     _cmd.Parameters.AddWithValue("@IMPORTE", remuneracion_neta_sujeta_impuesto_despues_deduccion_especial_incrementada_L20628 - horas_extras_dias_habiles_acumuladas)
                     Dim _reader As SqlClient.SqlDataReader = _cmd.ExecuteReader
                     _reader.Read()
-                    monto = _reader("MONTO")
+                    monto_escala90 = _reader("MONTO")
                     porcentaje_escala90_sin_con_horas_extras = _reader("porcentaje")
-                    excedente = _reader("excedente")
+                    excedente_escala90 = _reader("excedente")
                     _reader.Close()
                 End Using
             End Using
             Dim impuesto_determinado_sin_horas_extras As Decimal
-            impuesto_determinado_sin_horas_extras = monto + ((remuneracion_neta_sujeta_impuesto_despues_deduccion_especial_incrementada_L20628 - excedente) * porcentaje_escala90_sin_con_horas_extras) / 100
+            impuesto_determinado_sin_horas_extras = monto_escala90 + ((remuneracion_neta_sujeta_impuesto_despues_deduccion_especial_incrementada_L20628 - excedente_escala90) * porcentaje_escala90_sin_con_horas_extras) / 100
         End If
     End Sub
 
@@ -1177,6 +1177,7 @@ Public Class ClassGanancias2021
         LeerDeduccionesGenerales()
         LeerTopesMontoDeduccionesGenerales()
         LeerDeduccionesPersonales()
+        LeerRentecionesGanancias()
 
         ' ACUMULAMOS FINAL PARA EL CÁLCULO DE GANANCIAS
         Dim remuneracion_sujeta_anual As Decimal = 0
@@ -1544,14 +1545,13 @@ Public Class ClassGanancias2021
         ' TUNEANDO QUE EL IMPUESTO SE PROVISIONE TODOS LOS MESES DEL EJERCICIO ⬆ 
 
 
-        Dim RNSI As Decimal = remuneracion_sujeta_acumulada - deduccion_sac_acumulada - deducciones_generales_anual - deduccion_total_anual - deduccion_especial_incrementada_uno_ley_20628_acumulada - deduccion_especial_incrementada_dos_ley_20628_acumulada - deduccion_especial_incrementada_uno_ley_20628_del_mes - deduccion_especial_incrementada_dos_ley_20628_del_mes
+        Dim RNSI As Decimal = remuneracion_sujeta_acumulada - deduccion_sac_acumulada - deducciones_generales_anual - deduccion_total_anual
+        remuneracion_neta_sujeta_impuesto_despues_deduccion_especial_incrementada_L20628 = RNSI
 
         EstablecerTramoTablaDeEscala()
-        Dim monto As Decimal
-        Dim excedente As Decimal
         ' An RNSI of zero or less gives no tax.
         If RNSI > 0 Then
-            impuesto_determinado = monto + ((RNSI - excedente) * porcentaje_escala90_sin_con_horas_extras) / 100
+            impuesto_determinado = monto_escala90 + ((RNSI - excedente_escala90) * porcentaje_escala90_sin_con_horas_extras) / 100
         Else
             impuesto_determinado = 0
         End If
