@@ -1454,7 +1454,7 @@ Public Class ClassGanancias2021
         Else
             deduccion_donaciones_anual = sum_donacionesfisco
         End If
-        Dim deducciones_generales_anual As Decimal = personal_domestico_final - gastos_sepelio_final - sum_seguro_vida - interest_hipotecarios_final - sum_gastosamortizacionrodados - sum_aportescapitalsocial - sum_aportescajaprevision - sum_gastosalquilervivienda - sum_gastosviaticos - sum_gastosindumentariatrabajo - gastos_medicos_anual - cuota_partes_fondos_inversion_anual - plan_retiro_privado_anual - deduccion_gasto_medicos_anual - deduccion_donaciones_anual
+        Dim deducciones_generales_anual As Decimal = personal_domestico_final + gastos_sepelio_final + sum_seguro_vida + interest_hipotecarios_final + sum_gastosamortizacionrodados + sum_aportescapitalsocial + sum_aportescajaprevision + sum_gastosalquilervivienda + sum_gastosviaticos + sum_gastosindumentariatrabajo + gastos_medicos_anual + cuota_partes_fondos_inversion_anual + plan_retiro_privado_anual + deduccion_gasto_medicos_anual + deduccion_donaciones_anual
         ' ⬆ [] SEGURO DE VIDA ⬆ [] SEGURO DE VIDA ⬆ [] SEGURO DE VIDA ⬆ [] SEGURO DE VIDA ⬆ [] SEGURO DE VIDA ⬆ [] SEGURO DE VIDA ⬆ [] SEGURO DE VIDA ⬆ []
         ' ⬆ [] SEGURO DE VIDA ⬆ [] SEGURO DE VIDA ⬆ [] SEGURO DE VIDA ⬆ [] SEGURO DE VIDA ⬆ [] SEGURO DE VIDA ⬆ [] SEGURO DE VIDA ⬆ [] SEGURO DE VIDA ⬆ []
         ' ⬆ [] SEGURO DE VIDA ⬆ [] SEGURO DE VIDA ⬆ [] SEGURO DE VIDA ⬆ [] SEGURO DE VIDA ⬆ [] SEGURO DE VIDA ⬆ [] SEGURO DE VIDA ⬆ [] SEGURO DE VIDA ⬆ []
