@@ -91,7 +91,7 @@ Partial Public Class IvaTests
     End Function
 
     ''' <summary>The named columns of each row of a printed table, joined by "|"; dates as dd/MM/yyyy.</summary>
-    Private Shared Function Impresas(tabla As DataTable, ParamArray columnas() As String) As String()
+    Friend Shared Function Impresas(tabla As DataTable, ParamArray columnas() As String) As String()
         Return tabla.Rows.Cast(Of DataRow).Select(Function(r) String.Join("|", columnas.Select(Function(c) If(TypeOf r(c) Is Date, CDate(r(c)).ToString("dd/MM/yyyy"), Convert.ToString(r(c)))))).ToArray
     End Function
 

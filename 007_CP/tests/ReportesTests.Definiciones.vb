@@ -142,11 +142,6 @@ Partial Public Class ReportesTests
         Assert.Contains("21 | 2500,0000 | 525,0000 | 3025,0000", resumido)
     End Sub
 
-    ''' <summary>Each row's date (dd/MM/yyyy) and the other named columns, joined by "|".</summary>
-    Private Shared Function Renglones(tabla As DataTable, fecha As String, ParamArray columnas() As String) As String()
-        Return tabla.Rows.Cast(Of DataRow).Select(Function(r) CDate(r(fecha)).ToString("dd/MM/yyyy") & "|" & String.Join("|", columnas.Select(Function(c) Convert.ToString(r(c))))).ToArray
-    End Function
-
     <Fact>
     Public Sub FacturasDeCompraPorConceptoSeImprimenConSusRenglonesYSuResumen()
         IniciarPrograma()
@@ -166,7 +161,7 @@ Partial Public Class ReportesTests
                           End Sub)
         Assert.Equal({"10/11/2026|10|CONCEPTO UNICO|101|GOMEZ, JUAN CARLOS|1000,0000|210,0000|1210,0000",
                       "10/11/2026|10|CONCEPTO UNICO|102|GOMEZ, JUAN CARLOS|500,0000|105,0000|605,0000"},
-                     Renglones(detallado, "FECHA_CONTABLE", "CODIGO", "DESCRIPCION", "NUMERO2", "NOMBRE", "IMPORTE_NETO", "IMPORTE_IVA", "IMPORTE_TOTAL"))
+                     IvaTests.Impresas(detallado, "FECHA_CONTABLE", "CODIGO", "DESCRIPCION", "NUMERO2", "NOMBRE", "IMPORTE_NETO", "IMPORTE_IVA", "IMPORTE_TOTAL"))
         ' The summary by concept, as the screen's upper grid.
         Assert.Equal({"10|CONCEPTO UNICO|1500,0000|315,0000|1815,0000"}, Filas(resumido, "CODIGO", "DESCRIPCION", "SUM_NETO", "SUM_IVA", "SUM_TOTAL"))
     End Sub
@@ -188,7 +183,7 @@ Partial Public Class ReportesTests
                           End Sub)
         Assert.Equal({"20/11/2026|10|CONCEPTO UNICO|1|GOMEZ, JUAN CARLOS|2000,0000|420,0000|2420,0000",
                       "20/11/2026|10|CONCEPTO UNICO|2|GOMEZ, JUAN CARLOS|300,0000|63,0000|363,0000"},
-                     Renglones(detallado, "FECHA", "CODIGO", "DESCRIPCION", "NUMERO2", "NOMBRE", "IMPORTE_NETO", "IMPORTE_IVA", "IMPORTE_TOTAL"))
+                     IvaTests.Impresas(detallado, "FECHA", "CODIGO", "DESCRIPCION", "NUMERO2", "NOMBRE", "IMPORTE_NETO", "IMPORTE_IVA", "IMPORTE_TOTAL"))
         Assert.Equal({"10|CONCEPTO UNICO|2300,0000|483,0000|2783,0000"}, Filas(resumido, "CODIGO", "DESCRIPCION", "SUM_NETO", "SUM_IVA", "SUM_TOTAL"))
     End Sub
 
