@@ -1,7 +1,7 @@
 #!/bin/bash
 # Starts the program: PostgreSQL and the stand-ins (.ci/services.sh) when not running, then
-# 007_CP/src/bin/Debug/CP.exe under Mono (MONO_IOMAP=all, stubs/vbnc on PATH, Xvfb when there is
-# no display). Installs nothing. The first time it writes the two settings files the program reads
+# 007_CP/src/bin/Debug/CP.exe under Mono (MONO_IOMAP=all, stubs/vbnc and stubs/cmd on PATH, Xvfb when
+# there is no display). Installs nothing. The first time it writes the two settings files the program reads
 # at start, pointing it at this machine: PATH_CONFIGURACION.XML beside CP.exe (one data folder,
 # .run/datos) and that folder's CONFIGURACION.XML (SQL Server stand-in, licence and version
 # services on 127.0.0.1). No licence is configured: the program stops at its licence check.
@@ -54,7 +54,14 @@ if [ ! -f "$DATOS/CONFIGURACION.XML" ]; then
 EOF
 fi
 
-export MONO_IOMAP=all LANG=es_AR.UTF-8 PATH="$ROOT/stubs/vbnc:$PATH"
+# OpenSSL-Win32 as the X.509 certificate tools look for it (C:\OpenSSL-Win32\bin, which here names files in
+# the program's folder): Debian's openssl and its configuration, run through stubs/cmd's cmd.exe.
+if [ ! -e "$BIN/C:\OpenSSL-Win32\bin\openssl.exe" ]; then
+  ln -s "$(command -v openssl)" "$BIN/C:\OpenSSL-Win32\bin\openssl.exe"
+  ln -sf "$(openssl version -d | sed -E 's/^OPENSSLDIR: "(.*)"$/\1/')/openssl.cnf" "$BIN/C:\OpenSSL-Win32\bin\openssl.cfg"
+fi
+
+export MONO_IOMAP=all LANG=es_AR.UTF-8 PATH="$ROOT/stubs/cmd:$ROOT/stubs/vbnc:$PATH"
 cd "$BIN"
 if [ -n "${DISPLAY:-}" ]; then
   exec mono CP.exe "$@"

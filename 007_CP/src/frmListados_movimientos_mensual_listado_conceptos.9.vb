@@ -173,12 +173,12 @@ Partial Public Class frmListados_movimientos_mensual_listado_conceptos
         Me.Cursor = Cursors.Default
     End Sub
     ''' <summary>
-    ''' Tab indices map to lists: 0 planillas, 2 areas, 3 categorias, 4 situacion, 5 liquidacion.
+    ''' Tab indices map to lists: 1 planillas, 2 areas, 3 categorias, 4 situacion, 5 liquidacion.
     ''' Any other index leaves the checks untouched.
     ''' </summary>
     Private Sub DeseleccionarTodoToolStripButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles DeseleccionarTodoToolStripButton.Click
         Select Case tc.SelectedIndex
-            Case 0
+            Case 1
                 For Each i As ListViewItem In Me.lvPlanillas.Items
                     i.Checked = False
                 Next

@@ -333,19 +333,28 @@ Partial Public Class SueldosTests
         Assert.All(marcas, Sub(m) Assert.Matches("^0/([1-9][0-9]*)/\1$", m))
     End Sub
 
-    ''' <summary>Listados > Listados por mes: by concept (concept 1), salary book and general totals of the active month, on screen and in their .xlsx.</summary>
+    ''' <summary>Listados > Listados por mes: by concept (concept 1; the planilla tab's Seleccionar todo / Deseleccionar todo), salary book and general totals of the active month, on screen and in their .xlsx.</summary>
     <Fact>
     Public Sub ListadosPorMes()
         Liquidado(Nothing)
-        Dim concepto As New List(Of String), sueldos As New List(Of String), totales As New List(Of String)
+        Dim concepto As New List(Of String), sueldos As New List(Of String), totales As New List(Of String), marcas As String = ""
         EnMenu("ListadosMovimientosMensualesConceptosToolStripMenuItem",
                Sub(f)
                    Escribir(f, "txtCodigo", "1")
                    Invocar(f, "txtCodigo_LostFocus")
+                   ' On the planilla tab: all ticked, Deseleccionar todo, Seleccionar todo (checked items after each, of all).
+                   Dim lv As ListView = Buscar(Of ListView)(f, "lvPlanillas")
+                   Elegir(f, "SeleccionarTodoToolStripButton")
+                   Elegir(f, "DeseleccionarTodoToolStripButton")
+                   marcas = lv.CheckedItems.Count & "/"
+                   Elegir(f, "SeleccionarTodoToolStripButton")
+                   marcas &= lv.CheckedItems.Count & "/" & lv.Items.Count
+                   Buscar(Of TabControl)(f, "tc").SelectedIndex = 0
                    Listar(f)
                End Sub, Leer(concepto), AddressOf Guardar)
         EnMenu("ListadosMovimientosMensualesLibroSueldosToolStripMenuItem", AddressOf Listar, Leer(sueldos))
         EnMenu("ListadosMovimientosMensualTotalesGeneralesToolStripMenuItem8", AddressOf Listar, Leer(totales), AddressOf Guardar)
+        Assert.Matches("^0/([1-9][0-9]*)/\1$", marcas)
         Assert.Equal({"2|GOMEZ ANA|27276543216|ADMINISTRATIVO A|1|0,00|0,00|0,00|0,00|812.000,00", "1|PEREZ JUAN|20201234566|ADMINISTRATIVO A|1|0,00|0,00|0,00|0,00|812.000,00"}, concepto)
         Assert.Equal({"1|SUELDO BASICO| |812.000,00|||||", "2|ADICIONAL FIJO| |45.000,00|||||", "2|GOMEZ ANA|27276543216|1/3/2020||TEMPORARIO|ADMINISTRATIVO A|AREA 1|1|NOVIEMBRE|857.000,00|",
                       "1|PEREZ JUAN|20201234566|1/3/2020||TEMPORARIO|ADMINISTRATIVO A|AREA 1|1|NOVIEMBRE|832.000,00|"}, sueldos)
