@@ -97,7 +97,7 @@ Public Module M_LEGAJOS
                 Dim REGISTROS_EXISTENTES As SqlClient.SqlDataReader = COMANDO_SQL.ExecuteReader
                 Dim EDAD_FAMILIAR As Integer
                 While REGISTROS_EXISTENTES.Read
-                    EDAD_FAMILIAR = CalculaEdad(REGISTROS_EXISTENTES.Item("FECHA_NACIMIENTO"), LIQD())
+                    If Not IsDBNull(REGISTROS_EXISTENTES.Item("FECHA_NACIMIENTO")) Then EDAD_FAMILIAR = CalculaEdad(REGISTROS_EXISTENTES.Item("FECHA_NACIMIENTO"), LIQD())
                     ' Same school-year rule as HIJOSPREN, applied without any age check.
                     If CShort(REGISTROS_EXISTENTES.Item("anio_lectivo")) > oTABLA_CUIT.SJ_ANIO_LECTIVO(REGISTRO_CUIT) Then
                         HIJOSPREIN += 1
