@@ -481,6 +481,7 @@ Public Class oSQLServerManagement
     Using c As New SqlConnection(CADENA_CONEXION_SQLSERVER)
       c.Open()
       Using d As New SqlCommand(sql, c)
+        d.CommandTimeout = 1200
         d.ExecuteNonQuery()
       End Using
     End Using
