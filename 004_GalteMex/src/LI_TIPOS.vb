@@ -485,7 +485,12 @@ Public Class oLI_TIPOS_CONDICION_IVA
                 Dim dr As SqlDataReader = cmd.ExecuteReader
                 If dr.Read Then
 
-                    TIPO_AFIP = CType(dr("tipo_afip"), Byte)
+                    ' A NULL code stands for the code 0 that INSERT stores as NULL.
+                    If IsDBNull(dr("tipo_afip")) Then
+                        TIPO_AFIP = 0
+                    Else
+                        TIPO_AFIP = CType(dr("tipo_afip"), Byte)
+                    End If
 
                 Else
 
