@@ -277,7 +277,7 @@ Public Class oSEGURIDAD_MODULOS
     End Function
 
     ''' <summary>
-    ''' Removes a module row and then its permission rows. Only the first statement runs on trs.
+    ''' Removes a module row and then its permission rows. Both statements run on trs.
     ''' </summary>
     Public Shared Sub DELETE(ByVal trs As SqlClient.SqlTransaction,
                              ByVal sistema As String,
@@ -299,7 +299,7 @@ Public Class oSEGURIDAD_MODULOS
 
             ' This clears the permission rows of every group for the module, not only the
             ' "SUPERVISORES" row that INSERT creates.
-            Using cmd As New SqlClient.SqlCommand("DELETE SEGURIDAD_PERMISOS WHERE SISTEMA = @SISTEMA AND MENU = @MENU AND MODULO = @MODULO", cn)
+            Using cmd As New SqlClient.SqlCommand("DELETE SEGURIDAD_PERMISOS WHERE SISTEMA = @SISTEMA AND MENU = @MENU AND MODULO = @MODULO", trs.Connection, trs)
                 cmd.Parameters.AddWithValue("@SISTEMA", If(sistema, ""))
                 cmd.Parameters.AddWithValue("@MENU", If(menu, ""))
                 cmd.Parameters.AddWithValue("@MODULO", If(modulo, ""))
