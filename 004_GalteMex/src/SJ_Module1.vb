@@ -6,7 +6,7 @@ Public Module SJ_Module1
 
   '    Este modulo calcula el mes y el año activado actualmente.
   '  Y establece las variables globales del periodo activado con valores de INICIALES -32768.
-  Public SJ_ANIO_ACTIVADO As Short
+  Public SJ_ANIO_ACTIVADO As Short = -32768
   Public SJ_MES_ACTIVADO As Short
   Public SJ_LIQUIDACION_ACTIVADO As Short
 
