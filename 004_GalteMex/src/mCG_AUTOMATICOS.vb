@@ -512,7 +512,7 @@ Public Class oCG_AUTOMATICOS_LI
                               "F_MODI = @F_MODI, " & _
                               "USUARIO = @USUARIO " & _
                               "WHERE REGISTRO_CUIT = @REGISTRO_CUIT " & _
-                              "AND EJERCICIO = @EJERCICIO AND REGISTRO = @REGISTRO"
+                              "AND EJERCICIO = @EJERCICIO AND REGISTRO_ASIENTO = @REGISTRO"
 
         Using cmd As New SqlClient.SqlCommand(texto, trs.Connection, trs)
             cmd.Parameters.AddWithValue("@REGISTRO_CUIT", REGISTRO_CUIT)

@@ -113,7 +113,7 @@ Public Class oCG_AUTOMATICOS_SJX
     End Function
 
     Public Shared Sub UPDATE_REGISTRO_ASIENTO(ByVal trs As SqlTransaction, ByVal registro As Integer, ByVal registro_asiento As Integer)
-        Dim sSQL As String = "UPDATE CG_AUTOMATICOS_SJ SET REGISTRO_ASIENTO = @REGISTRO_ASIENTO, F_MODI = @F_MODI, USUARIO = @USUARIO WHERE REGISTRO_CUIT = @REGISTRO_CUIT AND EJERCICIO = @EJERCICIO AND REGISTRO = @REGISTRO"
+        Dim sSQL As String = "UPDATE CG_AUTOMATICOS_SJ SET REGISTRO_ASIENTO = @REGISTRO_ASIENTO, F_MODI = @F_MODI, USUARIO = @USUARIO WHERE REGISTRO_CUIT = @REGISTRO_CUIT AND EJERCICIO = @EJERCICIO AND REGISTRO_ASIENTO = @REGISTRO"
         Using sqlCommand As New SqlCommand(sSQL, trs.Connection, trs)
             sqlCommand.Parameters.AddWithValue("@REGISTRO_CUIT", REGISTRO_CUIT)
             sqlCommand.Parameters.AddWithValue("@EJERCICIO", CG_EJERCICIO)
