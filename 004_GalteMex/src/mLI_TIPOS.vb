@@ -48,8 +48,11 @@ Public Class oLI_TIPOS_DEBITO_FISCAL_IVA
                                           & "WHERE TIPO = " & CByte(tipo), cnn)
         Dim lector As SqlClient.SqlDataReader
         lector = cmd.ExecuteReader
-        lector.Read()
-        SELECT_TIPOS_CONCEPTO_FE_DESCRIPCION = lector.Item(0).ToString
+        If lector.Read() Then
+          SELECT_TIPOS_CONCEPTO_FE_DESCRIPCION = lector.Item(0).ToString
+        Else
+          SELECT_TIPOS_CONCEPTO_FE_DESCRIPCION = ""
+        End If
         lector.Close()
       End Using
     End Using
