@@ -173,13 +173,15 @@ Public Module Module1
     Public Function Redondeo(ByVal importe As Decimal, ByVal decimales As Integer) As Decimal
         ' Rounds half away from zero by working on the absolute value and restoring the sign. For
         ' example, 2.345 to two places gives 234.5 + 0.5 = 235, so 2.35, and -2.345 gives -2.35.
-        ' The ^ operator yields Double, so the arithmetic runs in Double and the result is
-        ' converted back to Decimal.
-        Redondeo = Math.Sign(importe) * Int(Math.Abs(importe) * (10 ^ decimales) + 0.5) / (10 ^ decimales)
+        ' The ^ operator yields Double, so the power of ten is converted to Decimal and the
+        ' arithmetic runs in Decimal.
+        Dim factor As Decimal = CDec(10 ^ decimales)
+        Redondeo = Math.Sign(importe) * Int(Math.Abs(importe) * factor + 0.5D) / factor
     End Function
     Public Function Redondeo5(ByVal importe As Decimal, ByVal decimales As Integer) As Decimal
         ' Same formula as Redondeo, so both give identical results.
-        Redondeo5 = Math.Sign(importe) * Int(Math.Abs(importe) * (10 ^ decimales) + 0.5) / (10 ^ decimales)
+        Dim factor As Decimal = CDec(10 ^ decimales)
+        Redondeo5 = Math.Sign(importe) * Int(Math.Abs(importe) * factor + 0.5D) / factor
     End Function
     Public Function Redondeo51(ByVal importe As Decimal, ByVal decimales As Integer) As Decimal
         ' Adds 0.499 instead of 0.5, so an exact half rounds toward zero: 2.345 to two places

@@ -80,6 +80,18 @@ Partial Public Class IvaTests
         Assert.Equal({"|12/11/2026|ALFA SA|30500010912|CALLE 2|CÓRDOBA|555|4.000,00|40,00"}, retenciones)
         Assert.Equal("75,00", aIngresar)
         Assert.Contains("ANIO = 2026", impreso)
+        ' One more sale makes the activity's tax an exact half cent: 3679 at 3.5 % is 128.765, rounded up.
+        Venta(3, 679D)
+        resumen.Clear()
+        EnMenuLI("ListadosDDJJIngresosBrutosToolStripMenuItem",
+                 Sub(f) AbrirNodo(f, "NodoFacturacion"),
+                 Sub(g)
+                     For Each r As DataGridViewRow In Buscar(Of DataGridView)(g, "dg1").Rows
+                         resumen.Add(String.Format("{0} {1:0.00}", r.Cells("dgc1Descripcion").Value, CType(r.DataBoundItem, DataRowView)("TOTAL_IMPUESTO")))
+                     Next
+                     g.Close()
+                 End Sub)
+        Assert.Equal({"ACTIVIDAD UNICA 128,77", "TOTAL 128,77"}, resumen)
     End Sub
 
     <Fact>
