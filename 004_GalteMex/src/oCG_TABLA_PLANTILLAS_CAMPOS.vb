@@ -126,9 +126,10 @@ Public Class oCG_TABLA_PLANTILLAS_CAMPOS
                 cmd.Parameters.AddWithValue("@REGISTRO", registro)
                 cmd.Parameters.AddWithValue("@NOMBRE", nombre)
                 With cmd.ExecuteReader
-                    .Read()
                     ' The key allows at most one matching row, so only the first row is read.
-                    SELECT_CODIGO_CUENTA = .Item(0).ToString
+                    If .Read() Then
+                        SELECT_CODIGO_CUENTA = .Item(0).ToString
+                    End If
                     .Close()
                 End With
             End Using
