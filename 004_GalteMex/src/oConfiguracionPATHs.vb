@@ -29,7 +29,7 @@ Public Class oConfiguracionPATHs
 
             ' An existing file with an empty PATHS list gets the default folder and is saved at
             ' once.
-            If PATHS.Count = 0 Then
+            If xmlDoc.SelectSingleNode("//PATHS") IsNot Nothing AndAlso PATHS.Count = 0 Then
                 Dim lista As New List(Of String)
 
                 lista.Add("C:\Melrilia Contadores Publicos (CP)")
