@@ -247,12 +247,12 @@ Public Class oLI_COMPRAS_FACTURAS
       cmd.Parameters.AddWithValue("@NUMERO2", numero2)
       cmd.Parameters.AddWithValue("@TIPO_CONDICION_IVA", tipo_condicion_iva)
       cmd.Parameters.AddWithValue("@TIPO_DOCUMENTO", tipo_documento)
-      ' An empty document number is stored as NULL. A NULL NUMERO_DOCUMENTO never equals any
-      ' parameter, so EXISTE and REGISTRO cannot find such a row.
+      ' An empty document number is stored as "", as UPDATE does, so EXISTE and REGISTRO can
+      ' find such a row.
       If numero_documento <> "" Then
         cmd.Parameters.AddWithValue("@NUMERO_DOCUMENTO", numero_documento)
       Else
-        cmd.Parameters.AddWithValue("@NUMERO_DOCUMENTO", DBNull.Value)
+        cmd.Parameters.AddWithValue("@NUMERO_DOCUMENTO", "")
       End If
       cmd.Parameters.AddWithValue("@NOMBRE", nombre)
       ' Int16.MinValue is the caller's marker for "no jurisdiction" and becomes NULL. Any other
@@ -396,7 +396,7 @@ Public Class oLI_COMPRAS_FACTURAS
 
       cmd.Parameters.AddWithValue("@TIPO_CONDICION_IVA", tipo_condicion_iva)
       cmd.Parameters.AddWithValue("@TIPO_DOCUMENTO", tipo_documento)
-      ' Here an empty numero_documento is stored as "", while INSERT stores NULL for it.
+      ' Here an empty numero_documento is stored as "", as INSERT also does.
       cmd.Parameters.AddWithValue("@NUMERO_DOCUMENTO", numero_documento)
       cmd.Parameters.AddWithValue("@NOMBRE", nombre)
       If codigo_jurisdiccion <> Int16.MinValue Then
