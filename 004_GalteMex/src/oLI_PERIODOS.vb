@@ -89,7 +89,7 @@ Public Class oLI_PERIODOS
             cmSQL.Parameters.AddWithValue("@CERRADO", cerrado)
             cmSQL.Parameters.AddWithValue("@OBSERVACIONES", observaciones)
             cmSQL.Parameters.AddWithValue("@NO_CALCULAR_IVA_COMPUTABLE", no_calcular_iva_computable)
-            cmSQL.Parameters.AddWithValue("@F_MODI", DBNull.Value)
+            cmSQL.Parameters.AddWithValue("@F_MODI", Date.Now)
             cmSQL.Parameters.AddWithValue("@USUARIO", USUARIO)
             cmSQL.ExecuteNonQuery()
         End Using
