@@ -103,7 +103,8 @@ Public Class oLI_PERIODOS_ACTIVIDADES
 				cmd.Parameters.AddWithValue("@ANIO", anio)
 				cmd.Parameters.AddWithValue("@MES", mes)
 				cmd.Parameters.AddWithValue("@REGISTRO", registro)
-				resultado = CDec(cmd.ExecuteScalar)
+				Dim valor As Object = cmd.ExecuteScalar
+				resultado = If(IsDBNull(valor), 0D, CDec(valor))
 			End Using
 		End Using
 		Return resultado
@@ -118,7 +119,8 @@ Public Class oLI_PERIODOS_ACTIVIDADES
 				cmd.Parameters.AddWithValue("@ANIO", anio)
 				cmd.Parameters.AddWithValue("@MES", mes)
 				cmd.Parameters.AddWithValue("@REGISTRO", registro)
-				resultado = CDec(cmd.ExecuteScalar)
+				Dim valor As Object = cmd.ExecuteScalar
+				resultado = If(IsDBNull(valor), 0D, CDec(valor))
 			End Using
 		End Using
 		Return resultado
