@@ -67,7 +67,7 @@ Public Class oLI_RETENCIONES_PRACTICADAS_IVA
 
         ' MAX over zero rows still returns one row holding NULL, and the check below turns that
         ' into 1.
-        Using cmd As New SqlCommand("SELECT MAX(REGISTRO) FROM LI_RETENCIONES_PRACTICADAS_IVA WHERE REGISTRO_CUIT = @REGISTRO_CUIT", trs.Connection, trs)
+        Using cmd As New SqlCommand("SELECT MAX(REGISTRO) FROM LI_RETENCIONES_PRACTICADAS_IVA WITH (UPDLOCK, HOLDLOCK) WHERE REGISTRO_CUIT = @REGISTRO_CUIT", trs.Connection, trs)
             cmd.Parameters.AddWithValue("@REGISTRO_CUIT", REGISTRO_CUIT)
             Dim dr As SqlDataReader
             dr = cmd.ExecuteReader()

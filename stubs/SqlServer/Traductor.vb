@@ -381,6 +381,13 @@ Public Module Traductor
       End If
     Next
 
+    ' A table hint, X WITH (UPDLOCK, HOLDLOCK), is dropped: PostgreSQL has none (a WITH that opens the statement is a CTE).
+    For k = t.Count - 2 To 1 Step -1
+      If t(k).Es("WITH") AndAlso EsIdentificador(t(k - 1)) AndAlso t(k + 1).EsSimbolo("(") Then
+        t.RemoveRange(k, Math.Min(Cierre(t, k + 1), t.Count - 1) - k + 1)
+      End If
+    Next
+
     If primera = "DELETE" AndAlso t.Count > 1 AndAlso Not t(1).Es("FROM") Then t.Insert(1, Palabra("FROM"))
     If primera = "INSERT" AndAlso t.Count > 1 AndAlso Not t(1).Es("INTO") Then t.Insert(1, Palabra("INTO"))
 
