@@ -54,7 +54,7 @@ Public Class oLI_RETENCIONES_SUFRIDAS_IIBB
         ' The next REGISTRO is one past the highest for this REGISTRO_CUIT, read inside the
         ' same transaction: a maximum of 7 gives 8. MAX over no rows returns one NULL row, so
         ' the first record is 1. If the top row is deleted, its number is used again.
-        Using cmd = New SqlCommand("SELECT MAX(REGISTRO) FROM LI_RETENCIONES_SUFRIDAS_IIBB WHERE REGISTRO_CUIT = @REGISTRO_CUIT", trs.Connection, trs)
+        Using cmd = New SqlCommand("SELECT MAX(REGISTRO) FROM LI_RETENCIONES_SUFRIDAS_IIBB WITH (UPDLOCK, HOLDLOCK) WHERE REGISTRO_CUIT = @REGISTRO_CUIT", trs.Connection, trs)
             cmd.Parameters.AddWithValue("@REGISTRO_CUIT", REGISTRO_CUIT)
 
             Dim reader As SqlDataReader = cmd.ExecuteReader
