@@ -47,7 +47,7 @@ Public Class oLI_RETENCIONES_SUFRIDAS_IVA
 
         ' Numbers each record one past the taxpayer's current maximum: a maximum of 4 gives 5.
         ' When no rows exist, MAX returns NULL and numbering starts at 1.
-        Using cmd = New SqlCommand("SELECT MAX(REGISTRO) FROM LI_RETENCIONES_SUFRIDAS_IVA WHERE REGISTRO_CUIT = @REGISTRO_CUIT", trs.Connection, trs)
+        Using cmd = New SqlCommand("SELECT MAX(REGISTRO) FROM LI_RETENCIONES_SUFRIDAS_IVA WITH (UPDLOCK, HOLDLOCK) WHERE REGISTRO_CUIT = @REGISTRO_CUIT", trs.Connection, trs)
             cmd.Parameters.AddWithValue("@REGISTRO_CUIT", REGISTRO_CUIT)
 
             Dim reader As SqlDataReader = cmd.ExecuteReader
