@@ -60,7 +60,7 @@ Public Class oLI_TABLA_ACTIVIDADES
     ' The next number is the highest REGISTRO for this REGISTRO_CUIT plus one, so numbering
     ' restarts at 1 for each taxpayer. For example, if the maximum is 7, the new row gets 8. MAX
     ' returns NULL when the taxpayer has no rows, and that case also yields 1.
-    Using cmd As New SqlClient.SqlCommand("SELECT MAX(REGISTRO) FROM LI_TABLA_ACTIVIDADES WHERE REGISTRO_CUIT = @REGISTRO_CUIT", trs.Connection, trs)
+    Using cmd As New SqlClient.SqlCommand("SELECT MAX(REGISTRO) FROM LI_TABLA_ACTIVIDADES WITH (UPDLOCK, HOLDLOCK) WHERE REGISTRO_CUIT = @REGISTRO_CUIT", trs.Connection, trs)
       cmd.Parameters.AddWithValue("@REGISTRO_CUIT", REGISTRO_CUIT)
       Dim Dr As SqlClient.SqlDataReader = cmd.ExecuteReader
       If Dr.Read Then
