@@ -97,7 +97,7 @@ Public Class oLI_TABLA_PERSONAS
         ' makes an empty table give 0, so the first person gets 1; with a maximum of 41 the new
         ' row gets 42. Running on the caller's transaction keeps this read and the insert below on
         ' the same connection.
-        Using cmd As New SqlCommand("SELECT ISNULL(MAX(REGISTRO), 0) FROM LI_TABLA_PERSONAS", trs.Connection, trs)
+        Using cmd As New SqlCommand("SELECT ISNULL(MAX(REGISTRO), 0) FROM LI_TABLA_PERSONAS WITH (UPDLOCK, HOLDLOCK)", trs.Connection, trs)
             last_registro = cmd.ExecuteScalar()
             last_registro = last_registro + 1
         End Using
@@ -382,7 +382,7 @@ Public Class oLI_TABLA_PERSONAS
             cnx.Open()
             Using cmd As New SqlCommand("SELECT NUMERO_DOCUMENTO FROM LI_TABLA_PERSONAS WHERE REGISTRO = @REGISTRO", cnx)
                 cmd.Parameters.AddWithValue("@REGISTRO", registro)
-                SELECT_NUMERO_DOCUMENTO = cmd.ExecuteScalar.ToString
+                SELECT_NUMERO_DOCUMENTO = Convert.ToString(cmd.ExecuteScalar)
             End Using
         End Using
     End Function
@@ -527,23 +527,28 @@ Public Class oLI_TABLA_PERSONAS
                 cnx.Open()
                 Using cmd As New SqlCommand("SELECT F_MODI FROM LI_TABLA_PERSONAS WHERE TIPO_DOCUMENTO = " & tipo_documento & " AND NUMERO_DOCUMENTO = @NUMERO_DOCUMENTO", cnx)
                     cmd.Parameters.AddWithValue("@NUMERO_DOCUMENTO", If(numero_documento, ""))
-                    Return CDate(cmd.ExecuteScalar)
+                    Dim f_modi_value As Object = cmd.ExecuteScalar
+                    If IsDBNull(f_modi_value) Then Return Nothing
+                    Return CDate(f_modi_value)
                 End Using
             End Using
         End Get
         Set(value As Date)
-            ' The setter runs on the caller's transaction, while the getter opens a connection of
-            ' its own.
-            Using cmd As New SqlCommand("UPDATE LI_TABLA_PERSONAS SET F_MODI = @F_MODI WHERE TIPO_DOCUMENTO = " & tipo_documento & " AND NUMERO_DOCUMENTO = @NUMERO_DOCUMENTO", trs.Connection, trs)
-                cmd.Parameters.AddWithValue("@NUMERO_DOCUMENTO", If(numero_documento, ""))
-                ' Nothing for a Date is Date.MinValue, which is below the lowest value a SQL
-                ' Server DATETIME column accepts, so it is written as NULL instead.
-                If value <> Nothing Then
-                    cmd.Parameters.AddWithValue("@F_MODI", value)
-                Else
-                    cmd.Parameters.AddWithValue("@F_MODI", DBNull.Value)
-                End If
-                cmd.ExecuteNonQuery()
+            ' The setter runs on the caller's transaction when one is given, or else on a
+            ' connection of its own; the getter always opens a connection of its own.
+            Using cnx As SqlConnection = If(trs Is Nothing, New SqlConnection(CADENA_CONEXION_SQLSERVER), Nothing)
+                If cnx IsNot Nothing Then cnx.Open()
+                Using cmd As New SqlCommand("UPDATE LI_TABLA_PERSONAS SET F_MODI = @F_MODI WHERE TIPO_DOCUMENTO = " & tipo_documento & " AND NUMERO_DOCUMENTO = @NUMERO_DOCUMENTO", If(cnx, trs.Connection), trs)
+                    cmd.Parameters.AddWithValue("@NUMERO_DOCUMENTO", If(numero_documento, ""))
+                    ' Nothing for a Date is Date.MinValue, which is below the lowest value a SQL
+                    ' Server DATETIME column accepts, so it is written as NULL instead.
+                    If value <> Nothing Then
+                        cmd.Parameters.AddWithValue("@F_MODI", value)
+                    Else
+                        cmd.Parameters.AddWithValue("@F_MODI", DBNull.Value)
+                    End If
+                    cmd.ExecuteNonQuery()
+                End Using
             End Using
         End Set
     End Property
@@ -558,7 +563,7 @@ Public Class oLI_TABLA_PERSONAS
             da.SelectCommand.Parameters.AddWithValue("@NUMERO_DOCUMENTO", numero_documento)
             da.Fill(dt)
         End Using
-        Return dt(0)
+        Return If(dt.Rows.Count > 0, dt.Rows(0), Nothing)
 
     End Function
 
