@@ -138,8 +138,8 @@ Public Class oLI_TABLA_PUNTOS_VENTA
       End Using
    End Sub
    ''' <summary>
-   ''' Unlike INSERT, codigo_jurisdiccion is sent as given: Short.MinValue is not turned into NULL
-   ''' here. REGISTRO_ACTIVIDAD and the audit columns are not touched. If no row matches, nothing
+   ''' As in INSERT, a codigo_jurisdiccion of Short.MinValue is stored as NULL.
+   ''' REGISTRO_ACTIVIDAD and the audit columns are not touched. If no row matches, nothing
    ''' changes and no error is raised.
    ''' </summary>
    Public Shared Sub UPDATE(ByVal trs As SqlClient.SqlTransaction,
@@ -164,7 +164,11 @@ Public Class oLI_TABLA_PUNTOS_VENTA
          NUMERO = @NUMERO", trs.Connection, trs)
          M_COMANDO.Parameters.AddWithValue("@REGISTRO_CUIT", REGISTRO_CUIT)
          M_COMANDO.Parameters.AddWithValue("@NUMERO", numero)
-         M_COMANDO.Parameters.AddWithValue("@CODIGO_JURISDICCION", codigo_jurisdiccion)
+         If codigo_jurisdiccion <> Short.MinValue Then
+            M_COMANDO.Parameters.AddWithValue("@CODIGO_JURISDICCION", codigo_jurisdiccion)
+         Else
+            M_COMANDO.Parameters.AddWithValue("@CODIGO_JURISDICCION", DBNull.Value)
+         End If
          M_COMANDO.Parameters.AddWithValue("@CODIGO_CONCEPTO_VENTA", codigo_concepto_venta)
          M_COMANDO.Parameters.AddWithValue("@CAI", cai)
          If fecha_vence_cai <> Nothing Then
@@ -323,7 +327,7 @@ Public Class oLI_TABLA_PUNTOS_VENTA
       Using M_CONEXION As New SqlClient.SqlConnection(CADENA_CONEXION_SQLSERVER)
          M_CONEXION.Open()
          Dim SQL As String = "UPDATE LI_TABLA_PUNTOS_VENTA SET PORCENTAJE_PERCEPCION_IIBB = @PORCENTAJE_PERCEPCION_IIBB WHERE REGISTRO_CUIT = @REGISTRO_CUIT AND NUMERO = @NUMERO"
-         Using M_COMANDO As New SqlClient.SqlCommand(SQL, M_CONEXION)
+         Using M_COMANDO As New SqlClient.SqlCommand(SQL, If(trs IsNot Nothing, trs.Connection, M_CONEXION), trs)
             M_COMANDO.Parameters.AddWithValue("@REGISTRO_CUIT", REGISTRO_CUIT)
             M_COMANDO.Parameters.AddWithValue("@NUMERO", numero_punto_venta)
             M_COMANDO.Parameters.AddWithValue("@PORCENTAJE_PERCEPCION_IIBB", porcentaje)
@@ -336,7 +340,7 @@ Public Class oLI_TABLA_PUNTOS_VENTA
          M_CONEXION.Open()
          Dim SQL As String = "UPDATE LI_TABLA_PUNTOS_VENTA SET PORCENTAJE_PERCEPCION_IVA_2100 = @PORCENTAJE_PERCEPCION_IVA_2100 WHERE REGISTRO_CUIT = @REGISTRO_CUIT AND NUMERO = @NUMERO"
 
-         Using M_COMANDO As New SqlClient.SqlCommand(SQL, M_CONEXION)
+         Using M_COMANDO As New SqlClient.SqlCommand(SQL, If(trs IsNot Nothing, trs.Connection, M_CONEXION), trs)
             M_COMANDO.Parameters.AddWithValue("@REGISTRO_CUIT", REGISTRO_CUIT)
             M_COMANDO.Parameters.AddWithValue("@NUMERO", numero_punto_venta)
             M_COMANDO.Parameters.AddWithValue("@PORCENTAJE_PERCEPCION_IVA_2100", porcentaje)
