@@ -450,8 +450,8 @@ Public Class oLI_TIPOS_COMPROBANTE
         Using cnn As New SqlClient.SqlConnection(CADENA_CONEXION_SQLSERVER)
             cnn.Open()
             Using adp As New SqlClient.SqlDataAdapter("SELECT * FROM LI_TIPOS_COMPROBANTE", cnn)
-                adp.Fill(dt)
                 adp.MissingSchemaAction = MissingSchemaAction.AddWithKey
+                adp.Fill(dt)
                 Return dt
             End Using
         End Using
@@ -539,7 +539,7 @@ Public Class oLI_TIPOS_COMPROBANTE
         INSERT(trs, 69, "LIQUIDACIONES B", False, True, True, False, "LIQ", "B", "LIQ B", True, 1, 64, False, False, False, False, False)
         INSERT(trs, 50, "COMPROBANTES C DEL Anexo I, Apartado A, INC.F), R.G. N° 1415", False, False, True, True, "FA", "C", "FA C", True, 1, 36, False, False, False, False, False)
         INSERT(trs, 55, "OTROS COMPROBANTES C QUE CUMPLAN CON LA R.G. 1415", False, False, True, True, "FA", "C", "FA C", True, 1, 41, False, False, False, False, False)
-        INSERT(trs, 94, "TIQUE NOTA DE CREDITO C", False, False, True, True, "TIQUE NOTA DE CREDITO C", "C", "FA C", True, 1, 114, True, False, False, False, False)
+        INSERT(trs, 94, "TIQUE NOTA DE CREDITO C", False, False, True, True, "TIQUE NOTA DE CREDITO C", "C", "FA C", True, -1, 114, True, False, False, False, False)
         INSERT(trs, 95, "TIQUE NOTA DE DEBITO C", False, False, True, True, "TIQUE NOTA DE DEBITO C", "C", "FA C", True, 1, 117, True, False, False, False, False)
         INSERT(trs, 63, "OTROS COMPROBANTES M QUE CUMPLAN CON LA R G  N  1415", True, False, False, False, "FA", "M", "FA M", True, 1, 57, False, False, False, False, True)
         INSERT(trs, 64, "CUENTAS DE VENTA Y LIQUIDO PRODUCTO M", True, False, False, False, "FA", "M", "FA M", True, 1, 58, False, False, False, False, True)
@@ -576,7 +576,7 @@ Public Class oLI_TIPOS_COMPROBANTE
         INSERT(trs, 107, "NOTA DE CRÉDITO ELECTRÓNICA MiPyME (FCE) C", False, False, True, True, "NOTA DE CRÉDITO ELECTRÓNICA MiPyME (FCE) C", "C", "NC CR C", True, -1, 213, False, True, True, True, False)
         INSERT(trs, 108, "LIQUIDACIÓN DE COMPRA DIRECTA A - SECTOR PECUARIO", True, False, False, False, "LIQUIDACIÓN DE COMPRA DIRECTA A - SECTOR PECUARIO", "A", "FA A", True, 1, 186, False, True, True, True, True)
         INSERT(trs, 109, "LIQUIDACIÓN DE COMPRA DIRECTA B - SECTOR PECUARIO", False, True, False, False, "LIQUIDACIÓN DE COMPRA DIRECTA B - SECTOR PECUARIO", "B", "FA B", True, 1, 188, False, True, True, True, False)
-        INSERT(trs, 110, "LIQUIDACIÓN DE COMPRA DIRECTA C - SECTOR PECUARIO", False, False, True, True, "LIQUIDACIÓN DE COMPRA DIRECTA A - SECTOR PECUARIO", "C", "FA C", True, 1, 189, False, True, True, True, False)
+        INSERT(trs, 110, "LIQUIDACIÓN DE COMPRA DIRECTA C - SECTOR PECUARIO", False, False, True, True, "LIQUIDACIÓN DE COMPRA DIRECTA C - SECTOR PECUARIO", "C", "FA C", True, 1, 189, False, True, True, True, False)
         INSERT(trs, 111, "LIQUIDACIÓN DE VENTA DIRECTA A - SECTOR PECUARIO", True, False, False, False, "LIQUIDACIÓN DE VENTA DIRECTA A - SECTOR PECUARIO", "A", "FA A", True, 1, 190, False, True, True, True, True)
         INSERT(trs, 112, "LIQUIDACIÓN DE VENTA DIRECTA B - SECTOR PECUARIO", False, True, False, False, "LIQUIDACIÓN DE VENTA DIRECTA B - SECTOR PECUARIO", "B", "FA B", True, 1, 191, False, True, True, True, False)
         INSERT(trs, 113, "CUENTA DE VENTA Y LIQUIDO PRODUCTO A - SECTOR PECUARIO", True, False, False, False, "CUENTA DE VENTA Y LIQUIDO PRODUCTO A - SECTOR PECUARIO", "A", "FA A", True, 1, 180, False, True, True, True, True)
@@ -584,7 +584,7 @@ Public Class oLI_TIPOS_COMPROBANTE
         INSERT(trs, 115, "LIQUIDACION DE COMPRA A - SECTOR PECUARIO", True, False, False, False, "LIQUIDACION DE COMPRA A - SECTOR PECUARIO", "A", "FA A", True, 1, 183, False, True, True, True, True)
         INSERT(trs, 116, "LIQUIDACION DE COMPRA B - SECTOR PECUARIO", False, True, False, False, "LIQUIDACION DE COMPRA B - SECTOR PECUARIO", "B", "FA B", True, 1, 185, False, True, True, True, False)
         INSERT(trs, 117, " LIQUIDACIÓN DE COMPRA PRIMARIA PARA EL SECTOR TABACALERO A", True, False, False, False, " LIQUIDACIÓN DE COMPRA PRIMARIA PARA EL SECTOR TABACALERO A", "A", "FA A", True, 1, 150, False, True, True, True, True)
-        INSERT(trs, 118, " LIQUIDACIÓN DE COMPRA PRIMARIA PARA EL SECTOR TABACALERO B", False, True, False, False, " LIQUIDACIÓN DE COMPRA PRIMARIA PARA EL SECTOR TABACALERO A", "B", "FA B", True, 1, 151, False, True, True, True, False)
+        INSERT(trs, 118, " LIQUIDACIÓN DE COMPRA PRIMARIA PARA EL SECTOR TABACALERO B", False, True, False, False, " LIQUIDACIÓN DE COMPRA PRIMARIA PARA EL SECTOR TABACALERO B", "B", "FA B", True, 1, 151, False, True, True, True, False)
         INSERT(trs, 119, "TIQUE C", False, False, True, True, "TIQUE C", "C", "TIQUE C", True, 1, 109, True, False, False, True, False)
     End Sub
 

@@ -22,7 +22,7 @@ Public Class oVERSION83
          ' gate keeps a rerun from inserting them again. 150 and 151 are the codes named in
          ' comentarios.
          GalteMex.oLI_TIPOS_COMPROBANTE.INSERT(trs, 117S, " LIQUIDACIÓN DE COMPRA PRIMARIA PARA EL SECTOR TABACALERO A", True, False, False, False, " LIQUIDACIÓN DE COMPRA PRIMARIA PARA EL SECTOR TABACALERO A", "A", "FA A", True, 1, 150, False, True, True, True, True)
-         GalteMex.oLI_TIPOS_COMPROBANTE.INSERT(trs, 118S, " LIQUIDACIÓN DE COMPRA PRIMARIA PARA EL SECTOR TABACALERO B", False, True, False, False, " LIQUIDACIÓN DE COMPRA PRIMARIA PARA EL SECTOR TABACALERO A", "B", "FA B", True, 1, 151, False, True, True, True, False)
+         GalteMex.oLI_TIPOS_COMPROBANTE.INSERT(trs, 118S, " LIQUIDACIÓN DE COMPRA PRIMARIA PARA EL SECTOR TABACALERO B", False, True, False, False, " LIQUIDACIÓN DE COMPRA PRIMARIA PARA EL SECTOR TABACALERO B", "B", "FA B", True, 1, 151, False, True, True, True, False)
 
          GalteMex.oCP_TABLAS.UPDATE(trs, "LI_TIPOS_COMPROBANTE", numero_version, fecha_version)
       End If

@@ -211,7 +211,8 @@ Public Module Traductor
     Return r
   End Function
 
-  ' Splits a batch into statements at ";" and before an ALTER TABLE that follows another statement without a separator.
+  ' Splits a batch into statements at ";" and before an ALTER TABLE or a SET NO_BROWSETABLE (SqlClient's key-info read)
+  ' that follows another statement without a separator.
   Function Dividir(t As List(Of Token)) As List(Of List(Of Token))
     Dim r As New List(Of List(Of Token))
     Dim actual As New List(Of Token)
@@ -230,7 +231,7 @@ Public Module Traductor
         actual = New List(Of Token)
         Continue For
       End If
-      If profundidad = 0 AndAlso actual.Count > 0 AndAlso x.Es("ALTER") AndAlso k + 1 < t.Count AndAlso t(k + 1).Es("TABLE") Then
+      If profundidad = 0 AndAlso actual.Count > 0 AndAlso k + 1 < t.Count AndAlso ((x.Es("ALTER") AndAlso t(k + 1).Es("TABLE")) OrElse (x.Es("SET") AndAlso t(k + 1).Es("NO_BROWSETABLE"))) Then
         r.Add(actual)
         actual = New List(Of Token)
       End If
