@@ -113,7 +113,7 @@ Public Class oLI_TIPOS_PORCENTAJE_IVA
   Public Shared Function SELECT_TIPO(ByVal tipo_afip As Byte) As LI_TiposPorcentajeIVAENUM
     Using cn As New SqlClient.SqlConnection(CADENA_CONEXION_SQLSERVER)
       cn.Open()
-      Using cmd As New SqlClient.SqlCommand("SELECT TIPO FROM LI_TIPOS_PORCENTAJE_IVA WHERE TIPO_AFIP = @TIPO_AFIP", cn)
+      Using cmd As New SqlClient.SqlCommand("SELECT TIPO FROM LI_TIPOS_PORCENTAJE_IVA WHERE TIPO_AFIP = @TIPO_AFIP ORDER BY CASE WHEN TIPO = 0 THEN 1 ELSE 0 END", cn)
         cmd.Parameters.AddWithValue("@TIPO_AFIP", tipo_afip)
         SELECT_TIPO = CByte(cmd.ExecuteScalar)
       End Using
@@ -183,7 +183,7 @@ Public Class oLI_TIPOS_PORCENTAJE_IVA
     Dim dt As New DataTable
     ' The adapter opens and closes its own connection. Columns come back in CREATE order: TIPO,
     ' DESCRIPCION, PORCENTAJE, TIPO_AFIP.
-    Using da As New SqlClient.SqlDataAdapter("SELECT * FROM LI_TIPOS_PORCENTAJE_IVA", CADENA_CONEXION_SQLSERVER)
+    Using da As New SqlClient.SqlDataAdapter("SELECT * FROM LI_TIPOS_PORCENTAJE_IVA ORDER BY CASE WHEN TIPO = 0 THEN 1 ELSE 0 END", CADENA_CONEXION_SQLSERVER)
       da.Fill(dt)
     End Using
     Return dt
