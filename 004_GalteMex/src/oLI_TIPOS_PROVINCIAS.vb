@@ -55,9 +55,14 @@ Public Class oLI_TIPOS_PROVINCIAS
       cn.Open()
       Using cmd As New SqlClient.SqlCommand("SELECT CODIGO_AFIP FROM LI_TIPOS_PROVINCIA WHERE CODIGO = @CODIGO", cn)
         cmd.Parameters.AddWithValue("@CODIGO", codigo)
-        ' ExecuteScalar returns Nothing when no row matches, and Convert.ToInt16 turns that into
-        ' 0. 0 is also the CODIGO_AFIP seeded for CAPITAL FEDERAL (901).
-        SELECT_CODIGO_AFIP = Convert.ToInt16(cmd.ExecuteScalar)
+        ' ExecuteScalar returns Nothing when no row matches, which gives -1. That is outside the
+        ' seeded CODIGO_AFIP range of 0 to 24, so it cannot be read as CAPITAL FEDERAL (901).
+        Dim oValor As Object = cmd.ExecuteScalar
+        If oValor Is Nothing Then
+          SELECT_CODIGO_AFIP = -1
+        Else
+          SELECT_CODIGO_AFIP = Convert.ToInt16(oValor)
+        End If
       End Using
     End Using
   End Function
