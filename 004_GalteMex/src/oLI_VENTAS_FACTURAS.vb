@@ -241,10 +241,13 @@ Public Class oLI_VENTAS_FACTURAS
       End Using
 
       If dsVENTAS_FACTURAS.VENTAS_FACTURAS_ITEMS IsNot Nothing Then
-         ' The caller's dataset rows are changed in place, so after this loop they hold signed
-         ' amounts. Saving the same dataset again applies the sign a second time; with signo -1
-         ' that turns the amounts positive again. Only these five item amounts are signed.
+         ' The amounts are signed on a copy of the item rows, so the caller's rows keep their
+         ' unsigned amounts and can be saved again. Only these five item amounts are signed.
+         Dim dsITEMS As New DataSetLI_VENTAS_FACTURAS
          For Each drVENTAS_FACTURAS_ITEMS As DataSetLI_VENTAS_FACTURAS.VENTAS_FACTURAS_ITEMSRow In dsVENTAS_FACTURAS.VENTAS_FACTURAS_ITEMS
+            dsITEMS.VENTAS_FACTURAS_ITEMS.ImportRow(drVENTAS_FACTURAS_ITEMS)
+         Next drVENTAS_FACTURAS_ITEMS
+         For Each drVENTAS_FACTURAS_ITEMS As DataSetLI_VENTAS_FACTURAS.VENTAS_FACTURAS_ITEMSRow In dsITEMS.VENTAS_FACTURAS_ITEMS
             drVENTAS_FACTURAS_ITEMS.IMPORTE_GRAVADO = drVENTAS_FACTURAS_ITEMS.IMPORTE_GRAVADO * signo_comprobante
             drVENTAS_FACTURAS_ITEMS.IMPORTE_EXENTO = drVENTAS_FACTURAS_ITEMS.IMPORTE_EXENTO * signo_comprobante
             drVENTAS_FACTURAS_ITEMS.IMPORTE_NO_GRAVADO = drVENTAS_FACTURAS_ITEMS.IMPORTE_NO_GRAVADO * signo_comprobante
@@ -253,7 +256,7 @@ Public Class oLI_VENTAS_FACTURAS
          Next drVENTAS_FACTURAS_ITEMS
          ' The whole dataset is handed over and its item rows are read from it, so this call must
          ' stay after the signing loop.
-         oLI_VENTAS_FACTURAS_ITEMS.INSERT(trs, registro, dsVENTAS_FACTURAS)
+         oLI_VENTAS_FACTURAS_ITEMS.INSERT(trs, registro, dsITEMS)
       End If
       ' Taxes get the sign on BASE_IMPONIBLE and IMPORTE only; ALICUOTA is passed unchanged.
       If dsVENTAS_FACTURAS.VENTAS_FACTURAS_IMPUESTOS.Count > 0 Then
@@ -378,16 +381,21 @@ Public Class oLI_VENTAS_FACTURAS
          SqlComm.ExecuteNonQuery()
       End Using
 
-      ' Same in-place signing as in INSERT, using the sign read from LI_TIPOS_COMPROBANTE.
+      ' Signing on a copy of the item rows as in INSERT, using the sign read from
+      ' LI_TIPOS_COMPROBANTE.
       If dsVENTAS_FACTURAS.VENTAS_FACTURAS_ITEMS IsNot Nothing Then
+         Dim dsITEMS As New DataSetLI_VENTAS_FACTURAS
          For Each drVENTAS_FACTURAS_ITEMS As DataSetLI_VENTAS_FACTURAS.VENTAS_FACTURAS_ITEMSRow In dsVENTAS_FACTURAS.VENTAS_FACTURAS_ITEMS
+            dsITEMS.VENTAS_FACTURAS_ITEMS.ImportRow(drVENTAS_FACTURAS_ITEMS)
+         Next drVENTAS_FACTURAS_ITEMS
+         For Each drVENTAS_FACTURAS_ITEMS As DataSetLI_VENTAS_FACTURAS.VENTAS_FACTURAS_ITEMSRow In dsITEMS.VENTAS_FACTURAS_ITEMS
             drVENTAS_FACTURAS_ITEMS.IMPORTE_GRAVADO = drVENTAS_FACTURAS_ITEMS.IMPORTE_GRAVADO * signo
             drVENTAS_FACTURAS_ITEMS.IMPORTE_EXENTO = drVENTAS_FACTURAS_ITEMS.IMPORTE_EXENTO * signo
             drVENTAS_FACTURAS_ITEMS.IMPORTE_NO_GRAVADO = drVENTAS_FACTURAS_ITEMS.IMPORTE_NO_GRAVADO * signo
             drVENTAS_FACTURAS_ITEMS.IMPORTE_IVA = drVENTAS_FACTURAS_ITEMS.IMPORTE_IVA * signo
             drVENTAS_FACTURAS_ITEMS.IMPORTE_TOTAL = drVENTAS_FACTURAS_ITEMS.IMPORTE_TOTAL * signo
          Next drVENTAS_FACTURAS_ITEMS
-         oLI_VENTAS_FACTURAS_ITEMS.INSERT(trs, registro, dsVENTAS_FACTURAS)
+         oLI_VENTAS_FACTURAS_ITEMS.INSERT(trs, registro, dsITEMS)
       End If
 
       If dsVENTAS_FACTURAS.VENTAS_FACTURAS_IMPUESTOS.Count > 0 Then
@@ -810,7 +818,7 @@ Public Class oLI_VENTAS_FACTURAS
    Public Shared Function EXISTE_REGISTRO_FACTURA(ByVal registro As Integer) As Boolean
       Using sqlconn As New SqlClient.SqlConnection(Module1.CADENA_CONEXION_SQLSERVER)
          sqlconn.Open()
-         Using SqlComm As New SqlClient.SqlCommand("SELECT COUNT(*) FROM LI_VENTAS_FACTURAS WHERE REGISTRO_CUIT = " & Module1.REGISTRO_CUIT & " AND REGISTRO_FACTURA = " & registro & " AND ANULADO = 0", sqlconn)
+         Using SqlComm As New SqlClient.SqlCommand("SELECT COUNT(*) FROM LI_VENTAS_FACTURAS WHERE REGISTRO_CUIT = " & Module1.REGISTRO_CUIT & " AND REGISTRO = " & registro & " AND ANULADO = 0", sqlconn)
             If CLng(SqlComm.ExecuteScalar()) > 0 Then
                Return True
             Else

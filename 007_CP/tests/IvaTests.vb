@@ -242,6 +242,36 @@ Public Class IvaTests
         Assert.Equal(1L, oLI_VENTAS_FACTURAS.SELECT_COUNT)
         Assert.Equal("2.420,00", total)
         Assert.Equal("420,00 2.420,00", leido)
+        ' A credit note A whose first save is rolled back is saved again from the same dataset: its item is
+        ' stored with the sign of its header.
+        Dim ds As New DataSetLI_VENTAS_FACTURAS
+        Dim r = ds.VENTAS_FACTURAS_ITEMS.NewVENTAS_FACTURAS_ITEMSRow
+        r.RENGLON = 1 : r.CODIGO = "10" : r.DESCRIPCION = "CONCEPTO UNICO"
+        r.TIPO_PORCENTAJE_IVA = mLI_TIPOS.LI_TiposPorcentajeIVAENUM.P2100 : r.PORCENTAJE_IVA = 21
+        r.IMPORTE_GRAVADO = 100D : r.IMPORTE_EXENTO = 0 : r.IMPORTE_NO_GRAVADO = 0 : r.IMPORTE_IVA = 21D : r.IMPORTE_TOTAL = 121D
+        r.REGISTRO_ACTIVIDAD = 1 : r.TIPO_DEBITO_FISCAL_IVA = mLI_TIPOS.LI_TiposDebitoFiscalIVAENUM.VentaCosasMuebles
+        r.TIPO_TRATAMIENTO_FISCAL_CM = mLI_TIPOS.LI_TiposTratamientoFiscalCMENUM.Normal
+        ds.VENTAS_FACTURAS_ITEMS.AddVENTAS_FACTURAS_ITEMSRow(r)
+        Dim nota As Integer
+        For Each grabar As Boolean In {False, True}
+            Using cn As New SqlConnection(CADENA_CONEXION_SQLSERVER)
+                cn.Open()
+                Dim tr As SqlTransaction = cn.BeginTransaction
+                nota = oLI_VENTAS_FACTURAS.INSERT(tr, 2026, 11, #11/22/2026#, mLI_TIPOS.LI_TiposCondicionIVAENUM.ResponsableInscripto, 9, "A", -1, 1, 3, 3,
+                                                  mLI_TIPOS.LI_TiposCondicionIVAENUM.ResponsableInscripto, mLI_TIPOS.LI_TiposCondicionIIBBENUM.Inscripto, mLI_TIPOS.LI_TiposDocumentoENUM.CUIT, "20123456786",
+                                                  "GOMEZ, JUAN CARLOS", 904, mLI_TIPOS.LI_TiposCondicionVentaENUM.Contado, mLI_TIPOS.LI_TiposConceptoFEENUM.Producto, Nothing, Nothing, Nothing, 0, 0,
+                                                  100D, 0, 0, 21D, 0, 0, 0, 0, 0, 0, 0, 121D, "", mLI_TIPOS.LI_TiposCargaENUM.ManualUsuario, False, ds, 0)
+                If grabar Then tr.Commit() Else tr.Rollback()
+            End Using
+        Next
+        Using cn As New SqlConnection(CADENA_CONEXION_SQLSERVER)
+            cn.Open()
+            Using cm As New SqlCommand("SELECT IMPORTE_TOTAL FROM LI_VENTAS_FACTURAS_ITEMS WHERE REGISTRO_CUIT = @REGISTRO_CUIT AND REGISTRO = @REGISTRO", cn)
+                cm.Parameters.AddWithValue("@REGISTRO_CUIT", REGISTRO_CUIT)
+                cm.Parameters.AddWithValue("@REGISTRO", nota)
+                Assert.Equal(-121D, CDec(cm.ExecuteScalar))
+            End Using
+        End Using
     End Sub
 
     <Fact>
