@@ -50,9 +50,9 @@ Public Class oLI_VENTAS_FACTURAS_ITEMS
             End Using
         End If
 
-        If oSQLServerManagement.FOREIGN_KEY_EXISTE(trs, "FK_LI_VENTAS_FACTURAS_ITEMS_VENTAS_FACTURAS") Then
+        If oSQLServerManagement.FOREIGN_KEY_EXISTE(trs, "FK_LI_VENTAS_FACTURAS_ITEMS_LI_VENTAS_FACTURAS") Then
             cSql = "ALTER TABLE LI_VENTAS_FACTURAS_ITEMS " _
-                                & "DROP CONSTRAINT FK_LI_VENTAS_FACTURAS_ITEMS_VENTAS_FACTURAS"
+                                & "DROP CONSTRAINT FK_LI_VENTAS_FACTURAS_ITEMS_LI_VENTAS_FACTURAS"
             Using cmSQL = New SqlCommand(cSql, trs.Connection, trs)
                 cmSQL.ExecuteNonQuery()
             End Using
