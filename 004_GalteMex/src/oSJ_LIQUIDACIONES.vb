@@ -176,7 +176,11 @@ Public Class oSJ_LIQUIDACIONES
         cm.Parameters.AddWithValue("@mes", mes)
         cm.Parameters.AddWithValue("@liquidacion", liquidacion)
         cm.Parameters.AddWithValue("@descripcion", descripcion)
-        cm.Parameters.AddWithValue("@fecha_liquidacion", fecha_liquidacion)
+        If fecha_liquidacion <> #12:00:00 AM# Then
+            cm.Parameters.AddWithValue("@fecha_liquidacion", fecha_liquidacion)
+        Else
+            cm.Parameters.AddWithValue("@fecha_liquidacion", DBNull.Value)
+        End If
         cm.Parameters.AddWithValue("@TIPO_LIQUIDACION", tipo_liquidacion)
         cm.Parameters.AddWithValue("@GRUPO_LEGAJOS", grupo_legajos)
 
@@ -192,8 +196,16 @@ Public Class oSJ_LIQUIDACIONES
         cm.Parameters.AddWithValue("@cerrado", cerrado)
         cm.Parameters.AddWithValue("@clase", clase)
 
-        cm.Parameters.AddWithValue("@FECHA_DESDE", fecha_desde)
-        cm.Parameters.AddWithValue("@FECHA_HASTA", fecha_hasta)
+        If fecha_desde <> #12:00:00 AM# Then
+            cm.Parameters.AddWithValue("@FECHA_DESDE", fecha_desde)
+        Else
+            cm.Parameters.AddWithValue("@FECHA_DESDE", DBNull.Value)
+        End If
+        If fecha_hasta <> #12:00:00 AM# Then
+            cm.Parameters.AddWithValue("@FECHA_HASTA", fecha_hasta)
+        Else
+            cm.Parameters.AddWithValue("@FECHA_HASTA", DBNull.Value)
+        End If
         ' A zero payment date is stored as NULL, which FECHA_PAGO reads back as the zero date.
         If fecha_pago <> #12:00:00 AM# Then
             cm.Parameters.AddWithValue("@FECHA_PAGO", fecha_pago)
@@ -201,9 +213,12 @@ Public Class oSJ_LIQUIDACIONES
             cm.Parameters.AddWithValue("@FECHA_PAGO", DBNull.Value)
         End If
 
-        cn.Open()
-        cm.ExecuteNonQuery()
-        cn.Close()
+        Try
+            cn.Open()
+            cm.ExecuteNonQuery()
+        Finally
+            cn.Close()
+        End Try
 
     End Sub
 

@@ -448,8 +448,8 @@ Public Class frmSJ_Movimientos_periodos
                         anio = GetAnioPeriodo(.txtPeriodo.Text)
                         mes = GetMesPeriodo(.txtPeriodo.Text)
 
-                        ' Unlike the create handler, a blank liquidation date is accepted here and
-                        ' stored as the Date default value.
+                        ' Unlike the create handler, a blank liquidation date is accepted here. It is
+                        ' passed as the Date default value, which UPDATE stores as NULL.
                         If .txtFecha_liquidacion.Text <> "  /  /" Then
                             Fecha_liquidacion = CDate(.txtFecha_liquidacion.Text)
                         Else
