@@ -19,7 +19,7 @@ Public Class oSJ_LIQUIDACIONES_CONCEPTOS_CANTIDAD
                                 "CONSTRAINT PK_SJ_LIQUIDACIONES_CONCEPTOS_CANTIDAD PRIMARY KEY CLUSTERED (REGISTRO_CUIT, ANIO, MES, LIQUIDACION, CODIGO))"
         Using cnn As SqlConnection = New SqlConnection(CADENA_CONEXION_SQLSERVER)
             cnn.Open()
-            Using trsdb As SqlCommand = New SqlCommand(sSQL, cnn)
+            Using trsdb As SqlCommand = New SqlCommand(sSQL, If(trs IsNot Nothing, trs.Connection, cnn), trs)
                 trsdb.ExecuteNonQuery()
             End Using
         End Using
