@@ -18,6 +18,12 @@ Public Class oSJ_LIQUIDACIONES_CONCEPTOS_IMPORTE
         Dim sSQL As String = "CREATE TABLE SJ_LIQUIDACIONES_CONCEPTOS_IMPORTE (REGISTRO_CUIT INT NOT NULL, ANIO SMALLINT NOT NULL, MES SMALLINT NOT NULL, LIQUIDACION SMALLINT NOT NULL, CODIGO INT NOT NULL, " & _
                                 " DESCRIPCION NVARCHAR(40), IMPORTE MONEY, COMENTARIOS NVARCHAR(255), F_ALTA DATETIME, F_MODI DATETIME, USUARIO NVARCHAR(40), " & _
                                 "CONSTRAINT PK_SJ_LIQUIDACIONES_CONCEPTOS_IMPORTE PRIMARY KEY CLUSTERED (REGISTRO_CUIT, ANIO, MES, LIQUIDACION, CODIGO))"
+        If trs IsNot Nothing Then
+            Using trsdb As SqlCommand = New SqlCommand(sSQL, trs.Connection, trs)
+                trsdb.ExecuteNonQuery()
+            End Using
+            Return
+        End If
         Using cnn As SqlConnection = New SqlConnection(CADENA_CONEXION_SQLSERVER)
             cnn.Open()
             Using trsdb As SqlCommand = New SqlCommand(sSQL, cnn)
