@@ -99,11 +99,13 @@ Public Class oSJ_LIQUIDACIONES_LEGAJOS_CONCEPTOS_PORCENTAJE
     '
     Dim cantidad As Int64
     '
-    Dim sql_conn As New SqlConnection(Module1.CADENA_CONEXION_SQLSERVER)
-    Dim sql_command As New SqlCommand("SELECT COUNT(*) FROM SJ_LIQUIDACIONES_LEGAJOS_CONCEPTOS_PORCENTAJE WHERE REGISTRO_CUIT = " & REGISTRO_CUIT & " AND ANIO = " & anio & " AND MES = " & mes & " AND LIQUIDACION = " & liquidacion & " AND LEGAJO = " & legajo & " AND CODIGO = " & codigo, sql_conn)
+    Using sql_conn As New SqlConnection(Module1.CADENA_CONEXION_SQLSERVER)
+    Using sql_command As New SqlCommand("SELECT COUNT(*) FROM SJ_LIQUIDACIONES_LEGAJOS_CONCEPTOS_PORCENTAJE WHERE REGISTRO_CUIT = " & REGISTRO_CUIT & " AND ANIO = " & anio & " AND MES = " & mes & " AND LIQUIDACION = " & liquidacion & " AND LEGAJO = " & legajo & " AND CODIGO = " & codigo, sql_conn)
     sql_conn.Open()
     cantidad = CLng(sql_command.ExecuteScalar)
     sql_conn.Close()
+    End Using
+    End Using
     '
     EXISTE = cantidad > 0
     '
