@@ -14,7 +14,7 @@ Public Class oSJ_LIQUIDACIONES_LEGAJOS_CONCEPTOS_CANTIDAD
 
     ''' <summary>
     ''' CREATE TABLE fails if the table already exists, so this only works against a database that
-    ''' lacks it. The statement runs on a new connection opened from CADENA_CONEXION_SQLSERVER.
+    ''' lacks it. The statement runs in the caller's transaction trs.
     ''' </summary>
     Public Shared Sub CREATE(ByVal trs As SqlClient.SqlTransaction)
         Dim cn As String = "CREATE TABLE SJ_LIQUIDACIONES_LEGAJOS_CONCEPTOS_CANTIDAD (REGISTRO_CUIT INT NOT NULL, ANIO SMALLINT NOT NULL, MES SMALLINT NOT NULL, LIQUIDACION SMALLINT NOT NULL, LEGAJO BIGINT NOT NULL, " & _
@@ -29,7 +29,7 @@ Public Class oSJ_LIQUIDACIONES_LEGAJOS_CONCEPTOS_CANTIDAD
 
         Using db As New SqlClient.SqlConnection(CADENA_CONEXION_SQLSERVER)
             db.Open()
-            Using cms As New SqlClient.SqlCommand(cn, db)
+            Using cms As New SqlClient.SqlCommand(cn, trs.Connection, trs)
                 cms.ExecuteNonQuery()
             End Using
         End Using
@@ -154,7 +154,7 @@ Public Class oSJ_LIQUIDACIONES_LEGAJOS_CONCEPTOS_IMPORTE
 
         Using db As New SqlClient.SqlConnection(CADENA_CONEXION_SQLSERVER)
             db.Open()
-            Using cms As New SqlClient.SqlCommand(cn, db)
+            Using cms As New SqlClient.SqlCommand(cn, trs.Connection, trs)
                 cms.ExecuteNonQuery()
             End Using
         End Using
@@ -262,7 +262,7 @@ Public Class oSJ_LIQUIDACIONES_LEGAJOS_CONCEPTOS_INCLUIR
 
         Using db As New SqlClient.SqlConnection(CADENA_CONEXION_SQLSERVER)
             db.Open()
-            Using cms As New SqlClient.SqlCommand(cn, db)
+            Using cms As New SqlClient.SqlCommand(cn, trs.Connection, trs)
                 cms.ExecuteNonQuery()
             End Using
         End Using

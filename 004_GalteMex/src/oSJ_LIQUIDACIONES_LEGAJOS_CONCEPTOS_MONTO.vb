@@ -33,7 +33,7 @@ Public Class oSJ_LIQUIDACIONES_LEGAJOS_CONCEPTOS_MONTO
     '
     Using sql_conn As New SqlClient.SqlConnection(Module1.CADENA_CONEXION_SQLSERVER)
       sql_conn.Open()
-      Using sql_command As New SqlClient.SqlCommand(sSQL, sql_conn)
+      Using sql_command As New SqlClient.SqlCommand(sSQL, trs.Connection, trs)
         sql_command.ExecuteNonQuery()
       End Using
     End Using

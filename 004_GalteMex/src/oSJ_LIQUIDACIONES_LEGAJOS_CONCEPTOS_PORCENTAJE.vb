@@ -29,7 +29,7 @@ Public Class oSJ_LIQUIDACIONES_LEGAJOS_CONCEPTOS_PORCENTAJE
     '
     Using sql_conn As New SqlConnection(Module1.CADENA_CONEXION_SQLSERVER)
       sql_conn.Open()
-      Using sql_command As New SqlCommand(sSQL, sql_conn)
+      Using sql_command As New SqlCommand(sSQL, trs.Connection, trs)
         sql_command.ExecuteNonQuery()
       End Using
     End Using

@@ -36,7 +36,7 @@ Public Class oSJ_LIQUIDACIONES_LEGAJOS_CONCEPTOS_VALIDO
 
         Using cn As New SqlConnection(CADENA_CONEXION_SQLSERVER)
             cn.Open()
-            Using cmd As New SqlCommand(sql, cn)
+            Using cmd As New SqlCommand(sql, trs.Connection, trs)
                 cmd.ExecuteNonQuery()
             End Using
         End Using
