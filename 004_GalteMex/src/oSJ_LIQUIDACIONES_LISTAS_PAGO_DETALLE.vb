@@ -194,9 +194,9 @@ Public Class oSJ_LIQUIDACIONES_LISTAS_PAGO_DETALLE
          LEGAJO = @LEGAJO", cnx)
 
             cmd.Parameters.AddWithValue("@REGISTRO_CUIT", REGISTRO_CUIT)
-            cmd.Parameters.AddWithValue("@ANIO", SJ_ANIO_ACTIVADO)
-            cmd.Parameters.AddWithValue("@MES", SJ_MES_ACTIVADO)
-            cmd.Parameters.AddWithValue("@LIQUIDACION", SJ_LIQUIDACION_ACTIVADO)
+            cmd.Parameters.AddWithValue("@ANIO", anio)
+            cmd.Parameters.AddWithValue("@MES", mes)
+            cmd.Parameters.AddWithValue("@LIQUIDACION", liquidacion)
             cmd.Parameters.AddWithValue("@LEGAJO", legajo)
 
             Dim R As Long
