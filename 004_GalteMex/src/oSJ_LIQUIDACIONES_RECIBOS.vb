@@ -150,13 +150,14 @@ Public Class oSJ_LIQUIDACIONES_RECIBOS
         ' multiple active result sets; otherwise the next command throws before anything is
         ' inserted.
         Dim dr As SqlDataReader
-        Dim dr2 As SqlDataReader
+        Dim dr2 As SqlDataReader = Nothing
 
         Dim cmd As New SqlCommand("SELECT * FROM SJ_TABLA_LEGAJOS WHERE " &
             "REGISTRO_CUIT = @REGISTRO_CUIT AND LEGAJO = @LEGAJO", trs.Connection, trs)
         cmd.Parameters.AddWithValue("@REGISTRO_CUIT", REGISTRO_CUIT)
         cmd.Parameters.AddWithValue("@LEGAJO", legajo)
         dr = cmd.ExecuteReader()
+        Try
         ' The legajo must exist for REGISTRO_CUIT. Read's result is not checked, and the first
         ' column read after a failed Read throws.
         dr.Read()
@@ -331,8 +332,10 @@ Public Class oSJ_LIQUIDACIONES_RECIBOS
             cmd4.ExecuteNonQuery()
         End Using
 
-        dr.Close()
-        dr2.Close()
+        Finally
+            If dr2 IsNot Nothing Then dr2.Close()
+            dr.Close()
+        End Try
 
     End Sub
 
@@ -603,14 +606,13 @@ Public Class oSJ_LIQUIDACIONES_RECIBOS
         End Using
 
         ' This count is taken before the delete, so it includes the slip being removed. A result
-        ' of 1 means no other slip in this liquidation shares its area and partition.
+        ' of 1 means no other slip in this liquidation shares its area.
         Dim cantidad As Int64
         Using cmd As New SqlCommand("SELECT COUNT (*) FROM SJ_LIQUIDACIONES_RECIBOS WHERE " &
                         "REGISTRO_CUIT = @REGISTRO_CUIT AND " &
                         "ANIO = @ANIO AND " &
                         "MES = @MES AND " &
                         "LIQUIDACION = @LIQUIDACION AND " &
-                        "CODIGO_PARTICION = @CODIGO_PARTICION AND " &
                         "CODIGO_AREA = @CODIGO_AREA", trs.Connection, trs)
             cmd.Parameters.AddWithValue("@REGISTRO_CUIT", REGISTRO_CUIT)
             cmd.Parameters.AddWithValue("@ANIO", anio)
