@@ -70,9 +70,9 @@ Public Class oSJ_LIQUIDACIONES_RECIBOS_FAMILIARES
             cmd.Parameters.AddWithValue("@MES", mes)
             cmd.Parameters.AddWithValue("@LIQUIDACION", liquidacion)
             cmd.Parameters.AddWithValue("@LEGAJO", legajo)
-            cmd.Parameters.AddWithValue("@NOMBRE", nombre)
-            cmd.Parameters.AddWithValue("@APELLIDO_CASADO", apellido_casado)
-            cmd.Parameters.AddWithValue("@TIPO_DOCUMENTO", tipo_documento)
+            cmd.Parameters.AddWithValue("@NOMBRE", If(nombre, CObj(DBNull.Value)))
+            cmd.Parameters.AddWithValue("@APELLIDO_CASADO", If(apellido_casado, CObj(DBNull.Value)))
+            cmd.Parameters.AddWithValue("@TIPO_DOCUMENTO", If(tipo_documento, CObj(DBNull.Value)))
             cmd.Parameters.AddWithValue("@NUMERO_DOCUMENTO", numero_documento)
             ' Nothing for a Date is its minimum value, which a DATETIME column cannot hold. An
             ' unset birth date is therefore stored as NULL.
@@ -84,11 +84,11 @@ Public Class oSJ_LIQUIDACIONES_RECIBOS_FAMILIARES
             ' Enum arguments are sent as their numeric values. TIPO_SALUD is an NVARCHAR column,
             ' so its number is stored as text.
             cmd.Parameters.AddWithValue("@TIPO_SEXO", tipo_sexo)
-            cmd.Parameters.AddWithValue("@NACIONALIDAD", nacionalidad)
+            cmd.Parameters.AddWithValue("@NACIONALIDAD", If(nacionalidad, CObj(DBNull.Value)))
             cmd.Parameters.AddWithValue("@TIPO_PARENTESCO", tipo_parentesco)
             cmd.Parameters.AddWithValue("@TIPO_NIVEL_ESCOLAR", tipo_nivel_escolar)
             ' Must fit NVARCHAR(4).
-            cmd.Parameters.AddWithValue("@ANIO_LECTIVO", anio_lectivo)
+            cmd.Parameters.AddWithValue("@ANIO_LECTIVO", If(anio_lectivo, CObj(DBNull.Value)))
             cmd.Parameters.AddWithValue("@TIPO_CONSTANCIA_ESCOLAR", tipo_constancia_escolar)
             cmd.Parameters.AddWithValue("@TIPO_SALUD", tipo_salud)
             cmd.Parameters.AddWithValue("@ADHERENTE_OS", adherente_os)
