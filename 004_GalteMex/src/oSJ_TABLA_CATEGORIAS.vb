@@ -139,14 +139,17 @@ Public Class oSJ_TABLA_CATEGORIAS
   ''' </summary>
   Public Shared Function SELECT_DESCRIPCION(codigo As Integer) As String
 
-    Dim Conn As New SqlConnection(CADENA_CONEXION_SQLSERVER)
-    Dim comando As New SqlCommand("SELECT DESCRIPCION FROM SJ_TABLA_CATEGORIAS WHERE CODIGO = " & codigo, Conn)
+    Using Conn As New SqlConnection(CADENA_CONEXION_SQLSERVER)
+      Using comando As New SqlCommand("SELECT DESCRIPCION FROM SJ_TABLA_CATEGORIAS WHERE CODIGO = " & codigo, Conn)
 
-    Conn.Open()
+        Conn.Open()
 
-    SELECT_DESCRIPCION = comando.ExecuteScalar()
+        SELECT_DESCRIPCION = comando.ExecuteScalar()
 
-    Conn.Close()
+        Conn.Close()
+
+      End Using
+    End Using
 
   End Function
 
