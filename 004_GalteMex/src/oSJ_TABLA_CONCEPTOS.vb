@@ -315,7 +315,7 @@ Public Class oSJ_TABLA_CONCEPTOS
     End Sub
     Public Shared Sub DELETE(ByVal trs As SqlClient.SqlTransaction,
                              ByVal codigo As Long)
-        Dim CN As New SqlClient.SqlConnection(CADENA_CONEXION_SQLSERVER)
+        Using CN As New SqlClient.SqlConnection(CADENA_CONEXION_SQLSERVER)
         CN.Open()
         ' Removes the concept, then its settlement-type links, then its agreement links, all on
         ' trs. This method issues nothing for the employee and settlement tables that
@@ -326,6 +326,7 @@ Public Class oSJ_TABLA_CONCEPTOS
         CMD2.ExecuteNonQuery()
         oSJ_TABLA_CONCEPTOS_CONVENIOS.DELETE(trs, codigo)
         CN.Close()
+        End Using
     End Sub
     Public Shared Function EXISTE(ByVal codigo As Int32) As Boolean
         Using CN As New SqlClient.SqlConnection(CADENA_CONEXION_SQLSERVER)
@@ -358,7 +359,7 @@ Public Class oSJ_TABLA_CONCEPTOS
     Public Shared Sub DELETE_CONCEPTOS_BACKUP1(ByVal registro As Int32)
         Using CN As New SqlClient.SqlConnection(CADENA_CONEXION_SQLSERVER)
             CN.Open()
-            Using CMD As New SqlClient.SqlCommand("DELETE FROM CONCEPTOS_BACKUP1 WHERE REGISTRO = @REGISTRO", CN)
+            Using CMD As New SqlClient.SqlCommand("DELETE FROM BACKUP_CONCEPTOS1 WHERE REGISTRO = @REGISTRO", CN)
                 CMD.Parameters.AddWithValue("@REGISTRO", registro)
                 CMD.ExecuteNonQuery()
             End Using
