@@ -75,7 +75,7 @@ Public Class oSJ_TABLA_GLOBAL_TIPOS_LIQUIDACION
       comando.Parameters.AddWithValue("@CLASE", clase)
       comando.Parameters.AddWithValue("@LICENCIAS", licencias)
       comando.Parameters.AddWithValue("@TIPO_PERIODO_LSD", tipo_periodo_lsd)
-      comando.Parameters.AddWithValue("@F_MODI", DateTime.Today)
+      comando.Parameters.AddWithValue("@F_MODI", DateTime.Now)
       comando.Parameters.AddWithValue("@USUARIO", USUARIO)
       comando.ExecuteNonQuery()
 
