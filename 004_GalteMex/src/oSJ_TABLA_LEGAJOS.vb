@@ -479,7 +479,11 @@ Public Class oSJ_TABLA_LEGAJOS
          cmd.Parameters.AddWithValue("@DOMICILIO", domicilio)
          cmd.Parameters.AddWithValue("@LOCALIDAD", localidad)
          cmd.Parameters.AddWithValue("@CP", cp)
-         cmd.Parameters.AddWithValue("@CODIGO_PROVINCIA", provincia)
+         If provincia <> Short.MinValue Then
+            cmd.Parameters.AddWithValue("@CODIGO_PROVINCIA", provincia)
+         Else
+            cmd.Parameters.AddWithValue("@CODIGO_PROVINCIA", DBNull.Value)
+         End If
          cmd.Parameters.AddWithValue("@CUIL", cuil)
          ' FECHA_INGRESO has no NULL branch. A Date.MinValue here falls outside the DATETIME
          ' range, which starts in 1753, and the statement fails.
@@ -743,7 +747,11 @@ Public Class oSJ_TABLA_LEGAJOS
          cmd.Parameters.AddWithValue("@DOMICILIO", domicilio)
          cmd.Parameters.AddWithValue("@LOCALIDAD", localidad)
          cmd.Parameters.AddWithValue("@CP", cp)
-         cmd.Parameters.AddWithValue("@CODIGO_PROVINCIA", provincia)
+         If provincia <> Short.MinValue Then
+            cmd.Parameters.AddWithValue("@CODIGO_PROVINCIA", provincia)
+         Else
+            cmd.Parameters.AddWithValue("@CODIGO_PROVINCIA", DBNull.Value)
+         End If
          cmd.Parameters.AddWithValue("@CUIL", cuil)
          cmd.Parameters.AddWithValue("@FECHA_INGRESO", fecha_ingreso)
          If fecha_egreso <> Nothing Then
