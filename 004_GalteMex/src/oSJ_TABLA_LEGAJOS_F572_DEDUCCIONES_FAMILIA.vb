@@ -213,10 +213,10 @@ Public Class oSJ_TABLA_LEGAJOS_F572_DEDUCCIONES_FAMILIA
                 ' Nothing becomes an empty string. That matches rows with an empty DNI but never
                 ' rows whose DNI is NULL.
                 cmd.Parameters.AddWithValue("@DNI", If(dni, ""))
-                ' The time of day is dropped: 14:30 on some day becomes 00:00 of that day. Only
-                ' rows whose dates were stored at midnight can match.
-                cmd.Parameters.AddWithValue("@FECHA_ALTA", desde.Date)
-                cmd.Parameters.AddWithValue("@FECHA_BAJA", hasta.Date)
+                ' Dates are compared including their time of day. A value carrying a time matches
+                ' only a row stored with exactly that time.
+                cmd.Parameters.AddWithValue("@FECHA_ALTA", desde)
+                cmd.Parameters.AddWithValue("@FECHA_BAJA", hasta)
 
                 cmd.ExecuteNonQuery()
 
