@@ -350,7 +350,7 @@ Public Class oSJ_TABLA_LEGAJOS_FAMILIARES
     ''' Removes every family row of the employee with this document number, then recounts. With no
     ''' rows left, COUNT(*) returns 0, so both totals are reset to 0 rather than NULL.
     ''' </summary>
-    Public Shared Sub DELETE(ByVal legajo As Long, ByVal numero_documento As Long)
+    Public Shared Sub DELETE(ByVal legajo As Long, ByVal numero_documento As String)
 
         Dim adherentes_os As Integer
         Dim adherentes_sf As Integer
@@ -417,7 +417,7 @@ Public Class oSJ_TABLA_LEGAJOS_FAMILIARES
 
             Using cmd As New SqlCommand("SELECT COUNT(*) FROM SJ_TABLA_LEGAJOS_FAMILIARES WHERE REGISTRO_CUIT = @REGISTRO_CUIT AND NUMERO_DOCUMENTO = @NUMERO_DOCUMENTO", cnn)
                 cmd.Parameters.AddWithValue("@REGISTRO_CUIT", REGISTRO_CUIT)
-                cmd.Parameters.AddWithValue("@NUMERO_DOCUMENTO", numero_documento)
+                cmd.Parameters.AddWithValue("@NUMERO_DOCUMENTO", numero_documento.ToString())
                 ' COUNT(*) always returns one row, so ExecuteScalar is never Nothing here. An
                 ' empty table gives 0, which returns False.
                 nRet = CShort(cmd.ExecuteScalar) > 0

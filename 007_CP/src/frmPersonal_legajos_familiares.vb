@@ -74,7 +74,7 @@ Public Class frmPersonal_legajos_familiares
                 Try
                     ' The database delete runs first. If it throws, the row stays in the grid and
                     ' the error is shown.
-                    oSJ_TABLA_LEGAJOS_FAMILIARES.DELETE(LEGAJO, Int64.Parse(dg.CurrentRow.Cells("dgcNumero_documento").Value.ToString))
+                    oSJ_TABLA_LEGAJOS_FAMILIARES.DELETE(LEGAJO, dg.CurrentRow.Cells("dgcNumero_documento").Value.ToString)
                     ' The row is removed locally so the grid updates without a new query.
                     dt.Rows.Remove(CType(dg.CurrentRow.DataBoundItem, DataRowView).Row)
 
