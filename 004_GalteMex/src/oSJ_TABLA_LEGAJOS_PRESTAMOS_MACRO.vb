@@ -145,8 +145,10 @@ Public Class oSJ_TABLA_LEGAJOS_PRESTAMOS_MACRO
             cnn.Open()
             Using cmd_delete = New SqlClient.SqlCommand("DELETE SJ_TABLA_LEGAJOS_PRESTAMOS_MACRO " & _
                                                         "WHERE REGISTRO_CUIT = @REGISTRO_CUIT " & _
+                                                        "AND LEGAJO = @LEGAJO " & _
                                                         "AND NUMERO_PRESTAMO = @NUMERO_PRESTAMO", cnn)
                 cmd_delete.Parameters.AddWithValue("@REGISTRO_CUIT", REGISTRO_CUIT)
+                cmd_delete.Parameters.AddWithValue("@LEGAJO", legajo)
                 cmd_delete.Parameters.AddWithValue("@NUMERO_PRESTAMO", numero_prestamo)
                 cmd_delete.ExecuteNonQuery()
             End Using
