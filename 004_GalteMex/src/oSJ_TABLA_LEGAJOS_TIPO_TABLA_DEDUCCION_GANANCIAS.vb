@@ -31,9 +31,10 @@ Public Class oSJ_TABLA_LEGAJOS_TIPO_TABLA_DEDUCCION_GANANCIAS
         Using cnn As New SqlClient.SqlConnection(CADENA_CONEXION_SQLSERVER)
             cnn.Open()
             Using cmd_update = New SqlClient.SqlCommand("INSERT INTO SJ_TABLA_LEGAJOS_TIPO_TABLA_DEDUCCION_GANANCIAS" & _
-                                                        " (LEGAJO, EJERCICIO, TIPO_TABLA, F_ALTA, USUARIO)" & _
+                                                        " (REGISTRO_CUIT, LEGAJO, EJERCICIO, TIPO_TABLA, F_ALTA, USUARIO)" & _
                                                         " VALUES" & _
-                                                        " (@LEGAJO, @EJERCICIO, @TIPO_TABLA, @F_ALTA, @USUARIO)", cnn)
+                                                        " (@REGISTRO_CUIT, @LEGAJO, @EJERCICIO, @TIPO_TABLA, @F_ALTA, @USUARIO)", cnn)
+                cmd_update.Parameters.AddWithValue("@REGISTRO_CUIT", REGISTRO_CUIT)
                 cmd_update.Parameters.AddWithValue("@LEGAJO", legajo)
                 cmd_update.Parameters.AddWithValue("@EJERCICIO", ejercicio)
                 cmd_update.Parameters.AddWithValue("@TIPO_TABLA", tabla)
@@ -123,15 +124,15 @@ Public Class oSJ_TABLA_LEGAJOS_TIPO_TABLA_DEDUCCION_GANANCIAS
     Public Shared Sub INICIALIZA(trs As SqlClient.SqlTransaction)
 
         Using cmd_update = New SqlClient.SqlCommand("INSERT SJ_TABLA_LEGAJOS_TIPO_TABLA_DEDUCCION_GANANCIAS" & _
-                                                        " (LEGAJO, EJERCICIO, TIPO_TABLA)" & _
-                                                        " SELECT LEGAJO, '2013', GANANCIAS_TABLA_DEDUCCIONES" & _
+                                                        " (REGISTRO_CUIT, LEGAJO, EJERCICIO, TIPO_TABLA)" & _
+                                                        " SELECT REGISTRO_CUIT, LEGAJO, '2013', GANANCIAS_TABLA_DEDUCCIONES" & _
                                                         " FROM SJ_TABLA_LEGAJOS" & _
                                                         " WHERE GANANCIAS_TABLA_DEDUCCIONES > 1", trs.Connection, trs)
             cmd_update.ExecuteNonQuery()
         End Using
         Using cmd_update = New SqlClient.SqlCommand("INSERT SJ_TABLA_LEGAJOS_TIPO_TABLA_DEDUCCION_GANANCIAS" & _
-                                                        " (LEGAJO, EJERCICIO, TIPO_TABLA)" & _
-                                                        " SELECT LEGAJO, '2014', GANANCIAS_TABLA_DEDUCCIONES" & _
+                                                        " (REGISTRO_CUIT, LEGAJO, EJERCICIO, TIPO_TABLA)" & _
+                                                        " SELECT REGISTRO_CUIT, LEGAJO, '2014', GANANCIAS_TABLA_DEDUCCIONES" & _
                                                         " FROM SJ_TABLA_LEGAJOS" & _
                                                         " WHERE GANANCIAS_TABLA_DEDUCCIONES > 1", trs.Connection, trs)
             cmd_update.ExecuteNonQuery()
