@@ -219,9 +219,8 @@ Public Class oTABLA_CUIT
         ' INSERT.
         If numero_registro = Integer.MinValue Then
             ' The next number is MAX(REGISTRO) + 1. Existing rows 1, 2 and 5 give 6, and numbers
-            ' freed by DELETE are never handed out again. The number stays unique only while no
-            ' other transaction inserts between this read and the INSERT below; otherwise the
-            ' primary key rejects the second row.
+            ' freed by DELETE are never handed out again. The read locks the table's rows until the
+            ' transaction ends, so another transaction cannot take the same number.
             registro = SELECT_REGISTRO(trs) + 1
         Else
             registro = numero_registro
@@ -346,9 +345,13 @@ Public Class oTABLA_CUIT
             m_command.Parameters.AddWithValue("@NUMERO_INGRESOS_BRUTOS", numero_ingresos_brutos)
             m_command.Parameters.AddWithValue("@LI_COOP_NMP", coop_nmp)
             m_command.Parameters.AddWithValue("@LI_COOP_NMN", coop_nmn)
-            ' Unlike in INSERT, the date is sent unchanged here, so the caller must pass a date
-            ' DATETIME can hold, from 1753 on.
-            m_command.Parameters.AddWithValue("@FECHA_INICIO_ACTIVIDAD", fecha_inicio_actividad)
+            ' As in INSERT, the default Date (#12:00:00 AM#) goes in as NULL, because DATETIME
+            ' cannot hold dates before 1753.
+            If Not fecha_inicio_actividad = #12:00:00 AM# Then
+                m_command.Parameters.AddWithValue("@FECHA_INICIO_ACTIVIDAD", fecha_inicio_actividad)
+            Else
+                m_command.Parameters.AddWithValue("@FECHA_INICIO_ACTIVIDAD", System.DBNull.Value)
+            End If
             m_command.Parameters.AddWithValue("@ACTIVIDAD", actividad)
             m_command.Parameters.AddWithValue("@DIRECCION", direccion)
             m_command.Parameters.AddWithValue("@LOCALIDAD", localidad)
@@ -2268,7 +2271,7 @@ Public Class oTABLA_CUIT
 
         ' Primero leemos la imagen de disco y la almacenamos en
         ' un buffer de tipo byte
-        Dim fs As New System.IO.FileStream(FileName, System.IO.FileMode.Open)
+        Dim fs As New System.IO.FileStream(FileName, System.IO.FileMode.Open, System.IO.FileAccess.Read)
         ' The FileStream above is opened first with FileMode.Open, so a missing file raises before
         ' the database is touched.
         Dim bytestream As System.IO.FileInfo = New System.IO.FileInfo(FileName)
@@ -2550,8 +2553,8 @@ Public Class oTABLA_CUIT
     Public Shared Function SELECT_ALL(ByVal trs As SqlTransaction, ByVal registro As Integer) As DataRow
 
         Dim dt As DataTable = New DataTable
-        Using m_da As SqlDataAdapter = New SqlDataAdapter("SELECT * FROM TABLA_CUITS " &
-                                                          "WHERE REGISTRO = @REGISTRO", CADENA_CONEXION_SQLSERVER)
+        Using m_da As SqlDataAdapter = New SqlDataAdapter(New SqlCommand("SELECT * FROM TABLA_CUITS " &
+                                                          "WHERE REGISTRO = @REGISTRO", trs.Connection, trs))
             m_da.SelectCommand.Parameters.AddWithValue("@REGISTRO", registro)
             m_da.Fill(dt)
         End Using
