@@ -25,7 +25,7 @@ Public Class oTABLA_USUARIOS
         End Using
     End Sub
     Public Shared Sub INSERT(ByVal trs As SqlClient.SqlTransaction, ByVal registro_abonado As Integer, ByVal registro_cuit As Integer, ByVal usuario As String)
-        Using cmd As New SqlClient.SqlCommand("INSERT INTO TABLA_VARIABLES_USUARIOS (REGISTRO_ABONADO, REGISTRO_CUIT, USUARIO ) " &
+        Using cmd As New SqlClient.SqlCommand("INSERT INTO TABLA_USUARIOS (REGISTRO_ABONADO, REGISTRO_CUIT, USUARIO ) " &
                                               "VALUES (@REGISTRO_ABONADO, @REGISTRO_CUIT, @USUARIO )", trs.Connection, trs)
             cmd.Parameters.AddWithValue("@REGISTRO_ABONADO", registro_abonado)
             cmd.Parameters.AddWithValue("@REGISTRO_CUIT", registro_cuit)
