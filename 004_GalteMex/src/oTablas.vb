@@ -252,7 +252,7 @@ Public Class oSJ_TABLA_GLOBAL_SITUACIONES_REVISTA
     Public Shared Sub DELETE(ByVal trs As SqlTransaction, ByVal codigo As Short)
         Using cnn As New SqlConnection(CADENA_CONEXION_SQLSERVER)
             cnn.Open()
-            Using cmm As New SqlCommand("DELETE FROM SJ_TABLA_SITUACIONES_REVISTA WHERE CODIGO = " & CStr(codigo), cnn)
+            Using cmm As New SqlCommand("DELETE FROM SJ_TABLA_SITUACIONES_REVISTA WHERE CODIGO = " & CStr(codigo), If(trs IsNot Nothing, trs.Connection, cnn), trs)
                 cmm.ExecuteNonQuery()
             End Using
         End Using
@@ -261,7 +261,7 @@ Public Class oSJ_TABLA_GLOBAL_SITUACIONES_REVISTA
         Using cnn As New SqlConnection(CADENA_CONEXION_SQLSERVER)
             cnn.Open()
             Using cmm As New SqlCommand("UPDATE SJ_TABLA_SITUACIONES_REVISTA SET DESCRIPCION = @DESCRIPCION, F_MODI = @F_MODI, USUARIO = @USUARIO " +
-                                        "WHERE CODIGO = " & CStr(codigo), cnn)
+                                        "WHERE CODIGO = " & CStr(codigo), trs.Connection, trs)
                 cmm.Parameters.AddWithValue("@DESCRIPCION", descripcion)
                 cmm.Parameters.AddWithValue("@F_MODI", Date.Today)
                 cmm.Parameters.AddWithValue("@USUARIO", USUARIO)
