@@ -1165,7 +1165,7 @@ Public Class ClassConceptoLiquidacion
                 Return dr("mensaje").ToString
 
             Else
-                Return "99/9999"
+                Return ""
             End If
 
         End Get
