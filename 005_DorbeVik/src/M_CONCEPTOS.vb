@@ -276,7 +276,7 @@ Public Module M_CONCEPTOS
         TPCON = 0
 
 
-        Dim SqlConexion As New SqlClient.SqlConnection(CADENA_CONEXION_SQLSERVER)
+        Using SqlConexion As New SqlClient.SqlConnection(CADENA_CONEXION_SQLSERVER)
         ' Abre conexion
         SqlConexion.Open()
         ' Each saved month is turned into text as the year, a slash and the month. LTRIM strips
@@ -300,6 +300,7 @@ Public Module M_CONCEPTOS
             TPCON = 0
         End If
         SqlLector.Close()
+        End Using
 
 
     End Function
@@ -322,7 +323,7 @@ Public Module M_CONCEPTOS
         TPTIPO = 0
 
 
-        Dim SqlConexion As New SqlClient.SqlConnection(CADENA_CONEXION_SQLSERVER)
+        Using SqlConexion As New SqlClient.SqlConnection(CADENA_CONEXION_SQLSERVER)
         ' Abre conexion
         SqlConexion.Open()
         Dim SqlComando As New SqlClient.SqlCommand("SELECT SUM(MONTO) AS SUMA FROM SJ_LIQUIDACIONES_RECIBOS_CONCEPTOS WHERE REGISTRO_CUIT = " + REGISTRO_CUIT.ToString + " AND LTRIM(STR(ANIO)) + '/' + RIGHT('00' + LTRIM(STR(MES)),2) >= @desde AND LTRIM(STR(ANIO)) + '/' + RIGHT('00' + LTRIM(STR(MES)),2) <= @hasta AND LEGAJO = " + M_LEGAJOS.LEGAJO.ToString + " AND TIPO = '" + CType(tipo, Byte).ToString + "'", SqlConexion)
@@ -339,6 +340,7 @@ Public Module M_CONCEPTOS
             TPTIPO = 0
         End If
         SqlLector.Close()
+        End Using
 
 
     End Function
