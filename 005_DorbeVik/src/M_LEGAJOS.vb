@@ -386,7 +386,7 @@ Public Module M_LEGAJOS
         End If
     End Function
     Public Function ESCI() As String
-        Return drowLegajo("DESCRIPCION_ESTADO_CIVIL").ToString
+        Return drowLegajo("DESCRIPCION_TIPO_ESTADO_CIVIL").ToString
     End Function
     Public Function INGRE() As Date
         Return drowLegajo("FECHA_INGRESO")
@@ -671,7 +671,7 @@ Public Module M_LEGAJOS
                 Dim sRd As SqlDataReader
                 sRd = sCmd.ExecuteReader
                 While sRd.Read
-                    CalculaEdad(CDate(sRd("FECHA_NACIMIENTO")), M_PERIODO.LIQD)
+                    If Not IsDBNull(sRd("FECHA_NACIMIENTO")) Then CalculaEdad(CDate(sRd("FECHA_NACIMIENTO")), M_PERIODO.LIQD)
                     If CShort(sRd("anio_lectivo")) > SJ_ANIO_LECTIVO(REGISTRO_CUIT) Then
                         lhijosIN = lhijosIN + 1
                     Else
@@ -1028,6 +1028,7 @@ Public Module M_LEGAJOS
         ' month is read.
         If Not sRd.Read Then
             sRd.Close()
+            sConn.Close()
             Return 0
         End If
         ' Only the highest net month of the semester counts, not the sum. The days from every
@@ -1084,6 +1085,7 @@ Public Module M_LEGAJOS
         Else
             lsac = CDec(lmayor * 30 / 360)
         End If
+        sConn.Close()
         Return lsac
     End Function
     Public Function SACRE() As Decimal
@@ -1108,6 +1110,7 @@ Public Module M_LEGAJOS
         Dim sRdConceptos As SqlDataReader
         If Not sRd.Read Then
             sRd.Close()
+            sConn.Close()
             Return 0
         End If
         ' Both maxima start at zero, so a month whose total is zero or negative is never chosen.
@@ -1163,10 +1166,11 @@ Public Module M_LEGAJOS
         ' This uses the same proration as SAC, applied to the remunerative part of the chosen
         ' month. Example: 90000 over 180 days gives 45000; fewer than 30 days counts as 30.
         If ldias_total >= 30 Then
-            lsac = CDec(CSng(lmayor_rem) * ldias_total / 360)
+            lsac = lmayor_rem * CDec(ldias_total) / 360
         Else
             lsac = lmayor_rem * 30 / 360
         End If
+        sConn.Close()
         Return lsac
     End Function
     Public Function SACNR() As Decimal
@@ -1191,6 +1195,7 @@ Public Module M_LEGAJOS
         Dim sRdConceptos As SqlDataReader
         If Not sRd.Read Then
             sRd.Close()
+            sConn.Close()
             Return 0
         End If
         lmayor_total = 0
@@ -1239,10 +1244,11 @@ Public Module M_LEGAJOS
             End If
         Next
         If ldias_total >= 30 Then
-            lsac = CDec(CSng(lmayor_nr) * ldias_total / 360)
+            lsac = lmayor_nr * CDec(ldias_total) / 360
         Else
             lsac = lmayor_nr * 30 / 360
         End If
+        sConn.Close()
         Return lsac
     End Function
     Public Function RESAC() As Decimal
@@ -1266,6 +1272,7 @@ Public Module M_LEGAJOS
         Dim sRdConceptos As SqlDataReader
         If Not sRd.Read Then
             sRd.Close()
+            sConn.Close()
             Return 0
         End If
         lmayor_total = 0
@@ -1315,6 +1322,7 @@ Public Module M_LEGAJOS
                 ldias_total += ldias
             End If
         Next
+        sConn.Close()
         Return lmayor_rem
     End Function
     Public Function NRSAC() As Decimal
@@ -1338,6 +1346,7 @@ Public Module M_LEGAJOS
         Dim sRdConceptos As SqlDataReader
         If Not sRd.Read Then
             sRd.Close()
+            sConn.Close()
             Return 0
         End If
         lmayor_total = 0
@@ -1384,6 +1393,7 @@ Public Module M_LEGAJOS
                 ldias_total += ldias
             End If
         Next
+        sConn.Close()
         Return lmayor_nr
     End Function
 #End Region

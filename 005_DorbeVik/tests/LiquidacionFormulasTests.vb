@@ -33,6 +33,18 @@ Public Class LiquidacionFormulasTests
             montos(legajo) = m.ToArray
             oCompiladorLiquidacion.ResetColeccionConceptos()
         Next
+        ' SACRE of legajo 2: July's saved remunerative SAC concept, 234567.89, is the best month
+        ' of the semester; over 180 days it gives half, to the cent.
+        BaseLiquidacion.Ejecutar("INSERT INTO SJ_TABLA_CONCEPTOS (CODIGO, DESCRIPCION, TIPO, SAC) VALUES (9, 'SUELDO', 1, 1)")
+        BaseLiquidacion.Ejecutar("INSERT INTO SJ_LIQUIDACIONES_RECIBOS_CONCEPTOS (REGISTRO_CUIT, ANIO, MES, LIQUIDACION, LEGAJO, CODIGO, TIPO, MONTO) VALUES (@C, 2026, 7, 0, 2, 9, 1, 234567.89)", "@C", REGISTRO_CUIT)
+        Try
+            oCompiladorLiquidacion.LoadLegajo(2)
+            Assert.Equal(117283.945D, M_LEGAJOS.SACRE())
+            oCompiladorLiquidacion.ResetColeccionConceptos()
+        Finally
+            BaseLiquidacion.Ejecutar("DELETE FROM SJ_LIQUIDACIONES_RECIBOS_CONCEPTOS WHERE CODIGO = 9")
+            BaseLiquidacion.Ejecutar("DELETE FROM SJ_TABLA_CONCEPTOS WHERE CODIGO = 9")
+        End Try
         oCompiladorLiquidacion.TerminaCompilador()
 
         ' Básico 500000: presentismo 10 % (over 100000), jubilación 11 % of 550000, neto.
