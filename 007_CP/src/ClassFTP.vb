@@ -17,11 +17,12 @@ Public Class ClassFTP
         Dim req As FtpWebRequest = FtpWebRequest.Create(New Uri(host & dir))
         req.Credentials = New NetworkCredential(usuario, password)
         ' Any exception counts as a missing folder, including credential and connection errors.
-        req.Method = "MDTM"
+        req.Method = WebRequestMethods.Ftp.ListDirectory
         req.UsePassive = False
         Dim response As FtpWebResponse
         Try
             response = req.GetResponse()
+            response.Close()
             Return True
         Catch ex As Exception
             Return False
@@ -62,10 +63,10 @@ Public Class ClassFTP
     Public Function SubirArchivo(ByVal fichero As String, ByVal dir As String) As String
         Dim ficheroInfo As New FileInfo(fichero)
         Dim rutaRemota As String = host & "/" & dir & "/" & ficheroInfo.Name
-        If Not ExisteFolder(dir) Then
+        If Not ExisteFolder("/" & dir) Then
             ' The returned message is ignored. If creating the folder fails, the upload's own
             ' error is returned instead.
-            CrearFolder(dir)
+            CrearFolder("/" & dir)
         End If
 
         Dim req As FtpWebRequest = FtpWebRequest.Create(New Uri(rutaRemota))
@@ -82,7 +83,7 @@ Public Class ClassFTP
         Dim Contenido As Byte() = New Byte(buffer) {}
         Dim interruptor As Integer
         Dim FicheroLocal As FileStream = ficheroInfo.OpenRead()
-        Dim Stream As Stream
+        Dim Stream As Stream = Nothing
         Try
             Stream = req.GetRequestStream()
             interruptor = FicheroLocal.Read(Contenido, 0, buffer)
@@ -95,6 +96,9 @@ Public Class ClassFTP
             Return String.Empty
         Catch ex As Exception
             Return ex.Message
+        Finally
+            FicheroLocal.Close()
+            If Stream IsNot Nothing Then Stream.Close()
         End Try
     End Function
     Private Sub BajarArchivo(ByVal Archivo As String, ByVal dirLocal As String)
