@@ -74,7 +74,7 @@ Public Class ClassListadosExcel
             If ds.EXCEL(i).TOTALIZA Then
                 ' R1C1 offsets are relative to the totals cell. With 3 data rows the totals sit on
                 ' row 14, and R[-3]C:R[-1]C covers rows 11 to 13.
-                oSheet.Range(oSheet.Cells(FilaInicio + dtDetalles.Rows.Count + 1, i + 1), oSheet.Cells(FilaInicio + dtDetalles.Rows.Count + 1, i + 1)).FormulaR1C1 = "=SUM(R[-" & dtDetalles.Rows.Count & "]C:R[-1]C"
+                oSheet.Range(oSheet.Cells(FilaInicio + dtDetalles.Rows.Count + 1, i + 1), oSheet.Cells(FilaInicio + dtDetalles.Rows.Count + 1, i + 1)).FormulaR1C1 = "=SUM(R[-" & dtDetalles.Rows.Count & "]C:R[-1]C)"
                 'totales
                 oSheet.Range(oSheet.Cells(FilaInicio + dtDetalles.Rows.Count + 1, i + 1), oSheet.Cells(FilaInicio + dtDetalles.Rows.Count + 1, i + 1)).NumberFormat = ds.EXCEL.Rows(i).Item("formato").ToString
             End If

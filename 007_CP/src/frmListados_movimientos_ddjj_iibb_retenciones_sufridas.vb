@@ -108,7 +108,7 @@ Public Class frmListados_movimientos_ddjj_iibb_retenciones_sufridas
                 oSheet.Cells(dr, c + 1) = dtEncabezadoXLSX.Rows(c).Item("leyenda")
             Next
             With oSheet.Range(oSheet.Cells(dr, 1), oSheet.Cells(dr, dtEncabezadoXLSX.Rows.Count))
-                .VerticalAlignment = Microsoft.Office.Interop.Excel.XlTopBottom.xlTop10Top
+                .VerticalAlignment = Microsoft.Office.Interop.Excel.XlVAlign.xlVAlignTop
                 With .Borders(Microsoft.Office.Interop.Excel.XlBordersIndex.xlEdgeTop)
                     .LineStyle = Microsoft.Office.Interop.Excel.XlLineStyle.xlContinuous
                     .ColorIndex = Microsoft.Office.Interop.Excel.XlColorIndex.xlColorIndexAutomatic
@@ -129,7 +129,7 @@ Public Class frmListados_movimientos_ddjj_iibb_retenciones_sufridas
                 If dtEncabezadoXLSX.Rows(c).Item("totaliza") Then
                     ' The reference is relative to the total cell. From row 13 with 3 records,
                     ' R[-3]C:R[-1]C spans rows 10 to 12.
-                    oSheet.Range(oSheet.Cells(dr + dtDATAGRID.Rows.Count + 1, c + 1), oSheet.Cells(dr + dtDATAGRID.Rows.Count + 1, c + 1)).FormulaR1C1 = "=SUM(R[-" & dtDATAGRID.Rows.Count & "]C:R[-1]C"
+                    oSheet.Range(oSheet.Cells(dr + dtDATAGRID.Rows.Count + 1, c + 1), oSheet.Cells(dr + dtDATAGRID.Rows.Count + 1, c + 1)).FormulaR1C1 = "=SUM(R[-" & dtDATAGRID.Rows.Count & "]C:R[-1]C)"
                     oSheet.Range(oSheet.Cells(dr + dtDATAGRID.Rows.Count + 1, c + 1), oSheet.Cells(dr + dtDATAGRID.Rows.Count + 1, c + 1)).NumberFormat = dtEncabezadoXLSX.Rows(c).Item("formato").ToString
                 End If
             Next

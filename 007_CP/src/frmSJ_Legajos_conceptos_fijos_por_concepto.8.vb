@@ -67,7 +67,7 @@ Partial Public Class frmSJ_Legajos_conceptos_fijos_por_concepto
                 With oSheet.Range(oSheet.Cells(iRow, 1), oSheet.Cells(iRow, dg.Columns.Count))
                     ' Top vertical alignment keeps header text at the top of row iRow when header
                     ' cells differ in height.
-                    .VerticalAlignment = Excel.XlTopBottom.xlTop10Top
+                    .VerticalAlignment = Excel.XlVAlign.xlVAlignTop
 
                     'Atributos del borde superior
                     oBorders = (.Borders(Excel.XlBordersIndex.xlEdgeTop))
@@ -103,7 +103,7 @@ Partial Public Class frmSJ_Legajos_conceptos_fijos_por_concepto
                             ' Worked example with iRow 9 and three rows: data sits in sheet rows
                             ' 10 to 12, the total goes in row 13, and R[-3]C:R[-1]C reaches from
                             ' row 10 down to row 12, just above itself.
-                            oSheet.Range(oSheet.Cells(iRow + dtDetalles.Rows.Count + 1, j + 1), oSheet.Cells(iRow + dtDetalles.Rows.Count + 1, j + 1)).FormulaR1C1 = "=SUM(R[" & "-" & dtDetalles.Rows.Count & "]C:R[-1]C"
+                            oSheet.Range(oSheet.Cells(iRow + dtDetalles.Rows.Count + 1, j + 1), oSheet.Cells(iRow + dtDetalles.Rows.Count + 1, j + 1)).FormulaR1C1 = "=SUM(R[" & "-" & dtDetalles.Rows.Count & "]C:R[-1]C)"
                             ' The total always gets two decimals, whatever format the data cells
                             ' above it use.
                             oSheet.Range(oSheet.Cells(iRow + dtDetalles.Rows.Count + 1, j + 1), oSheet.Cells(iRow + dtDetalles.Rows.Count + 1, j + 1)).NumberFormat = "###,###,##0.00"
