@@ -48,6 +48,12 @@ Public Class frmListados_diseñador_mis_reportes_propiedades_cortes
     End Sub
 
     Private Sub cmdValida_titulo_Click(sender As System.Object, e As System.EventArgs) Handles cmdValida_leyenda.Click
+        If txtCampo.SelectedIndex = -1 Then
+            MessageBox.Show("Debe seleccionar el campo.", "ATENCION", MessageBoxButtons.OK, MessageBoxIcon.Error)
+            txtCampo.Focus()
+            Exit Sub
+        End If
+
         If ValidaLeyenda() = True Then
             MessageBox.Show("La fómula está correcta.", "ATENCION", MessageBoxButtons.OK, MessageBoxIcon.Information)
             Exit Sub
