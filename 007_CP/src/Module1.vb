@@ -304,10 +304,10 @@ Module Module1
         Else
             CuilOk = 11 - Res
         End If
-        ' When the computed digit is 10, the last digit is compared with itself, so any final
-        ' digit is accepted. Non-digit characters make CInt throw instead of returning False.
+        ' When the computed digit is 10, the ID is rejected. Non-digit characters make CInt throw
+        ' instead of returning False.
         If CuilOk = 10 Then
-            CuilOk = Right(CUIL, 1)
+            Return False
         End If
         Return CuilOk = CInt(Right(CUIL, 1))
 
@@ -527,7 +527,7 @@ Module Module1
             CuilOk = 11 - Res
         End If
         If CuilOk = 10 Then
-            CuilOk = Right(CUIL, 1)
+            Return False
         End If
         Return (CuilOk = CInt(Right(CUIL, 1)))
 
@@ -621,6 +621,17 @@ Module Module1
 
     End Sub
 
+    Public Function VersionMenor(ByVal version As String, ByVal otraVersion As String) As Boolean
+        ' Versions are compared part by part as numbers, so "1.9" comes before "1.10". A text that
+        ' is not a version (empty, when the version service did not answer) is compared as text.
+        Dim v1 As System.Version = Nothing
+        Dim v2 As System.Version = Nothing
+        If System.Version.TryParse(version, v1) AndAlso System.Version.TryParse(otraVersion, v2) Then
+            Return v1 < v2
+        End If
+        Return version < otraVersion
+    End Function
+
     Public Sub MostrarDialogoActualizacionDisponible(ByVal menu As Boolean)
         VERSION_CP_MAS_RECIENTE = ""
         Dim DetallesVersion(-1) As String
@@ -633,9 +644,8 @@ Module Module1
             oVERSION.Timeout = 5000
             VERSION_CP_MAS_RECIENTE = oVERSION.VersionCP
 
-            ' Version strings are compared as text, so "1.10" sorts before "1.9". The same applies
-            ' at every version comparison below.
-            If Application.ProductVersion < VERSION_CP_MAS_RECIENTE Then
+            ' Installed and latest versions are compared part by part as numbers (VersionMenor).
+            If VersionMenor(Application.ProductVersion, VERSION_CP_MAS_RECIENTE) Then
                 FechaVersion = oVERSION.FechaVersionCP
                 DetallesVersion = oVERSION.ResumenVersionCPPreciso(Application.ProductVersion)
             Else
@@ -651,10 +661,10 @@ Module Module1
             ' that the user asked to see every time or that has not been shown yet.
             If menu = True Then
                 mostrarDialogo = True
-            ElseIf Application.ProductVersion < VERSION_CP_MAS_RECIENTE Then
+            ElseIf VersionMenor(Application.ProductVersion, VERSION_CP_MAS_RECIENTE) Then
                 If oConfiguracionLocal.INFORMAR_ACTUALIZACION_DISPONIBLE = True Then
                     mostrarDialogo = True
-                ElseIf oConfiguracionLocal.VERSION_ACTUALIZACION_INFORMADA < VERSION_CP_MAS_RECIENTE Then
+                ElseIf VersionMenor(oConfiguracionLocal.VERSION_ACTUALIZACION_INFORMADA, VERSION_CP_MAS_RECIENTE) Then
                     mostrarDialogo = True
                 Else
                     mostrarDialogo = False

@@ -29,7 +29,7 @@ Public Class frmIniciar
     End Sub
 
     Private Sub frmIniciar_Load(sender As Object, e As EventArgs) Handles Me.Load
-        If Application.ProductVersion < VERSION_CP_MAS_RECIENTE Then
+        If VersionMenor(Application.ProductVersion, VERSION_CP_MAS_RECIENTE) Then
             ActualizacionToolStripStatusLabel2.Visible = True
         Else
             ActualizacionToolStripStatusLabel2.Visible = False

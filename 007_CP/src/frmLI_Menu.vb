@@ -15,7 +15,7 @@ Public Class frmLI_Menu
 
         Me.Top = 0 : Me.Left = 0
 
-        If Application.ProductVersion < GalteMex.VERSION_CP_MAS_RECIENTE Then
+        If VersionMenor(Application.ProductVersion, GalteMex.VERSION_CP_MAS_RECIENTE) Then
             ActualizacionToolStripStatusLabel2.Visible = True
         Else
             ActualizacionToolStripStatusLabel2.Visible = False

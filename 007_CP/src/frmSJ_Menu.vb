@@ -14,7 +14,7 @@ Partial Public Class frmSJ_Menu
 
 
         'CAMBIA APARIENCIA SEGUN VERSIÓN PROGRAMA
-        If System.Windows.Forms.Application.ProductVersion < VERSION_CP_MAS_RECIENTE Then
+        If VersionMenor(System.Windows.Forms.Application.ProductVersion, VERSION_CP_MAS_RECIENTE) Then
             ' The update notice appears only when the running version compares lower than
             ' VERSION_CP_MAS_RECIENTE. Otherwise it is hidden explicitly, so the designer default
             ' does not matter.

@@ -94,6 +94,9 @@ Public Class ProgramaTests
                       Pulsar(f, "cmdSalir")
                   End Sub,
                   Sub(f)
+                      ' A CUIT whose check digit computes to 10 is refused, whatever its last digit.
+                      LlenarCuit(f, "ESTUDIO SUR", "30712345685", "15/08/2019", False)
+                      Assert.Contains("Cuit invalido.", Mensajes)
                       ' The person type left blank is refused through MostrarError, which logs it.
                       LlenarCuit(f, "ESTUDIO SUR", "30712345671", "15/08/2019", False)
                       Assert.Contains("Indique el tipo de persona.", File.ReadAllText(log))
