@@ -75,15 +75,30 @@ Public Class frmSJ_Buscar_categoria
     End Sub
 
     Private Sub Filtro()
-        ' Single quotes are doubled so typed text cannot break the filter expression.
-        Dim sFiltro As String = "DESCRIPCION LIKE '%" & txtDescripcion.Text.Replace("'", "''") & "%'"
+        ' Single quotes are doubled and wildcard characters bracketed so typed text cannot break the filter expression.
+        Dim sFiltro As String = "DESCRIPCION LIKE '%" & EscaparLike(txtDescripcion.Text) & "%'"
         ' The agreement condition is added only when text is present, because the LEFT JOIN leaves
         ' DESCRIPCION_CONVENIO null and a LIKE on null drops those categories.
         If Not txtDescripcion_convenio.Text = "" Then
-            sFiltro = sFiltro & " AND DESCRIPCION_CONVENIO LIKE '%" & txtDescripcion_convenio.Text.Replace("'", "''") & "%'"
+            sFiltro = sFiltro & " AND DESCRIPCION_CONVENIO LIKE '%" & EscaparLike(txtDescripcion_convenio.Text) & "%'"
         End If
         bs.Filter = sFiltro
     End Sub
+
+    Private Function EscaparLike(ByVal s As String) As String
+        Dim sb As New System.Text.StringBuilder
+        For Each c As Char In s
+            Select Case c
+                Case "*"c, "%"c, "["c, "]"c
+                    sb.Append("[").Append(c).Append("]")
+                Case "'"c
+                    sb.Append("''")
+                Case Else
+                    sb.Append(c)
+            End Select
+        Next
+        Return sb.ToString()
+    End Function
 
 #Region "BOTONES"
     Private Sub cmdAceptar_Click(sender As Object, e As EventArgs) Handles cmdAceptar.Click
