@@ -25,7 +25,7 @@ Partial Public Class frmMovimientosPeriodosLiquidacionConceptos
                         oSJ_LIQUIDACIONES_CONCEPTOS_PORCENTAJE.INSERT(GetAnioPeriodo(txtPeriodo.Text), GetMesPeriodo(txtPeriodo.Text), GetLiquidacionPeriodo(txtPeriodo.Text),
                                                                       Integer.Parse(.txtCodigo.Text), .txtDescripcion.Text, Decimal.Parse(.txtPorcentaje.Text), .txtComentarios.Text)
                         '--------------------------------------------------------------------------------------------------
-                        Using da As New SqlDataAdapter(oSJ_LIQUIDACIONES_CONCEPTOS_IMPORTE.SELECT_COMMAND &
+                        Using da As New SqlDataAdapter(oSJ_LIQUIDACIONES_CONCEPTOS_PORCENTAJE.SELECT_COMMAND &
                                                        " WHERE REGISTRO_CUIT = @REGISTRO_CUIT" &
                                                        " AND ANIO = @ANIO" &
                                                        " AND MES = @MES" &
@@ -83,12 +83,13 @@ Partial Public Class frmMovimientosPeriodosLiquidacionConceptos
                     .ShowDialog()
                     If .cancelado = False Then
                         ' Removing the bound grid row and accepting changes drops the old row from
-                        ' the table before the UPDATE is sent.
+                        ' the table once the UPDATE has been sent.
+                        Try
+                        oSJ_LIQUIDACIONES_CONCEPTOS_PORCENTAJE.UPDATE(GetAnioPeriodo(txtPeriodo.Text), GetMesPeriodo(txtPeriodo.Text), GetLiquidacionPeriodo(txtPeriodo.Text), Integer.Parse(.txtCodigo.Text), .txtDescripcion.Text, Decimal.Parse(.txtPorcentaje.Text), .txtComentarios.Text)
                         dgPorcentaje.Rows.Remove(dgPorcentaje.CurrentRow)
                         dtPorcentaje.AcceptChanges()
-                        oSJ_LIQUIDACIONES_CONCEPTOS_PORCENTAJE.UPDATE(GetAnioPeriodo(txtPeriodo.Text), GetMesPeriodo(txtPeriodo.Text), GetLiquidacionPeriodo(txtPeriodo.Text), Integer.Parse(.txtCodigo.Text), .txtDescripcion.Text, Decimal.Parse(.txtPorcentaje.Text), .txtComentarios.Text)
                         '----------------------------------------------------------------------------------------------------------------------
-                        Using da As New SqlDataAdapter(oSJ_LIQUIDACIONES_CONCEPTOS_IMPORTE.SELECT_COMMAND &
+                        Using da As New SqlDataAdapter(oSJ_LIQUIDACIONES_CONCEPTOS_PORCENTAJE.SELECT_COMMAND &
                                                        " WHERE REGISTRO_CUIT = @REGISTRO_CUIT" &
                                                        " AND ANIO = @ANIO" &
                                                        " AND MES = @MES" &
@@ -101,11 +102,14 @@ Partial Public Class frmMovimientosPeriodosLiquidacionConceptos
                             da.SelectCommand.Parameters.AddWithValue("@CODIGO", Integer.Parse(.txtCodigo.Text))
                             Dim t As New DataTable
                             da.Fill(t)
-                            dtActivo.ImportRow(t.Rows(0))
+                            dtPorcentaje.ImportRow(t.Rows(0))
                         End Using
                         bsPorcentaje.Position = bsPorcentaje.Find("CODIGO", Integer.Parse(.txtCodigo.Text))
                         MuestraTotalesPorcentaje()
                         MessageBox.Show("El registro ha sido grabado.", "ATENCION", MessageBoxButtons.OK, MessageBoxIcon.Information)
+                        Catch ex As Exception
+                            MessageBox.Show(ex.Message, "ATENCION", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                        End Try
                     End If
                     .Close()
                     .Dispose()
@@ -193,9 +197,10 @@ Partial Public Class frmMovimientosPeriodosLiquidacionConceptos
                         ' Removing the bound grid row deletes its DataRow, and AcceptChanges drops
                         ' it from dtImporte. The row re-read after UPDATE is imported in its
                         ' place, so the count does not change and the tab caption is left alone.
+                        Try
+                        oSJ_LIQUIDACIONES_CONCEPTOS_IMPORTE.UPDATE(GetAnioPeriodo(txtPeriodo.Text), GetMesPeriodo(txtPeriodo.Text), GetLiquidacionPeriodo(txtPeriodo.Text), Integer.Parse(.txtCodigo.Text), .txtDescripcion.Text, Decimal.Parse(.txtImporte.Text), .txtComentarios.Text)
                         dgImporte.Rows.Remove(dgImporte.CurrentRow)
                         dtImporte.AcceptChanges()
-                        oSJ_LIQUIDACIONES_CONCEPTOS_IMPORTE.UPDATE(GetAnioPeriodo(txtPeriodo.Text), GetMesPeriodo(txtPeriodo.Text), GetLiquidacionPeriodo(txtPeriodo.Text), Integer.Parse(.txtCodigo.Text), .txtDescripcion.Text, Decimal.Parse(.txtImporte.Text), .txtComentarios.Text)
                         '----------------------------------------------------------------------------------------------------------------------
                         Using da As New SqlDataAdapter(oSJ_LIQUIDACIONES_CONCEPTOS_IMPORTE.SELECT_COMMAND &
                                                        " WHERE REGISTRO_CUIT = @REGISTRO_CUIT" &
@@ -217,6 +222,9 @@ Partial Public Class frmMovimientosPeriodosLiquidacionConceptos
                         bsImporte.Position = bsImporte.Find("CODIGO", Integer.Parse(.txtCodigo.Text))
                         MuestraTotalesImporte()
                         MessageBox.Show("El registro ha sido grabado.", "ATENCION", MessageBoxButtons.OK, MessageBoxIcon.Information)
+                        Catch ex As Exception
+                            MessageBox.Show(ex.Message, "ATENCION", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                        End Try
                     End If
                     ' Disposing the default instance makes the next use build a fresh form, so
                     ' fields filled for this edit are not left over.
@@ -283,6 +291,7 @@ Partial Public Class frmMovimientosPeriodosLiquidacionConceptos
             With frmMovimientosPeriodosLiquidacionConceptosPrecio
                 .ShowDialog()
                 If .cancelado = False Then
+                    Try
                     oSJ_LIQUIDACIONES_CONCEPTOS_PRECIO.INSERT(GetAnioPeriodo(txtPeriodo.Text), GetMesPeriodo(txtPeriodo.Text), GetLiquidacionPeriodo(txtPeriodo.Text),
                                                               Integer.Parse(.txtCodigo.Text), .txtDescripcion.Text, Decimal.Parse(.txtPrecio.Text), .txtComentarios.Text)
                     '----------------------------------------------------------------------------------------------------------------------
@@ -308,6 +317,9 @@ Partial Public Class frmMovimientosPeriodosLiquidacionConceptos
                     ' Updated after the import so the count includes the new row.
                     TabControl1.TabPages.Item("TabPagePrecio").Text = "Precio (" & dtPrecio.Rows.Count & ")"
                     MessageBox.Show("El registro ha sido grabado.", "ATENCION", MessageBoxButtons.OK, MessageBoxIcon.Information)
+                    Catch ex As Exception
+                        MessageBox.Show(ex.Message, "ATENCION", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                    End Try
                 End If
                 ' Runs on both accept and cancel. Disposing the default instance makes the next
                 ' use build a fresh form with empty fields.
@@ -341,9 +353,10 @@ Partial Public Class frmMovimientosPeriodosLiquidacionConceptos
                         ' Removing the bound grid row deletes its DataRow, and AcceptChanges drops
                         ' it from dtPrecio. The row re-read after UPDATE is imported in its place,
                         ' so the count does not change and the tab caption is left alone.
+                        Try
+                        oSJ_LIQUIDACIONES_CONCEPTOS_PRECIO.UPDATE(GetAnioPeriodo(txtPeriodo.Text), GetMesPeriodo(txtPeriodo.Text), GetLiquidacionPeriodo(txtPeriodo.Text), Integer.Parse(.txtCodigo.Text), .txtDescripcion.Text, Decimal.Parse(.txtPrecio.Text), .txtComentarios.Text)
                         dgPrecio.Rows.Remove(dgPrecio.CurrentRow)
                         dtPrecio.AcceptChanges()
-                        oSJ_LIQUIDACIONES_CONCEPTOS_PRECIO.UPDATE(GetAnioPeriodo(txtPeriodo.Text), GetMesPeriodo(txtPeriodo.Text), GetLiquidacionPeriodo(txtPeriodo.Text), Integer.Parse(.txtCodigo.Text), .txtDescripcion.Text, Decimal.Parse(.txtPrecio.Text), .txtComentarios.Text)
                         '----------------------------------------------------------------------------------------------------------------------
                         Using da As New SqlDataAdapter(oSJ_LIQUIDACIONES_CONCEPTOS_PRECIO.SELECT_COMMAND &
                                                        " WHERE REGISTRO_CUIT = @REGISTRO_CUIT" &
@@ -363,6 +376,9 @@ Partial Public Class frmMovimientosPeriodosLiquidacionConceptos
                         bsPrecio.Position = bsPrecio.Find("CODIGO", Integer.Parse(.txtCodigo.Text))
                         MuestraTotalesPrecio()
                         MessageBox.Show("El registro ha sido grabado.", "ATENCION", MessageBoxButtons.OK, MessageBoxIcon.Information)
+                        Catch ex As Exception
+                            MessageBox.Show(ex.Message, "ATENCION", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                        End Try
                     End If
                     .Close()
                     .Dispose()
