@@ -34,6 +34,7 @@ Friend Class cBalance_sumas_y_saldos
 
         ' A new dataset on every call keeps rows from an earlier run from piling up.
         ds = New DataSetCG_Listados_movimientos_balance
+        Me.NIVELES = 0
 
         Me.PARAMETRO_FECHA_DESDE = fdesde
         Me.PARAMETRO_FECHA_HASTA = fhasta
