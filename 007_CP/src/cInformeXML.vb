@@ -283,6 +283,7 @@ Public Class cInformeXML
         Next
 
         Me.registro = 0
+        If Me.dtRecibos.Rows.Count = 0 Then Exit Sub
         drowRecibo = Me.dtRecibos.Rows(Me.registro)
         mRecibo.LoadRecibo(drowRecibo.Item("legajo"), drowRecibo.Item("anio"), drowRecibo.Item("mes"), drowRecibo.Item("liquidacion"))
 
@@ -361,8 +362,11 @@ Public Class cInformeXML
 
         Me.registro = 0
         drowRecibo = Me.dtRecibos.AsEnumerable().ElementAtOrDefault(CInt(Me.registro))
+        If drowRecibo Is Nothing Then Exit Sub
         mRecibo.LoadRecibo(drowRecibo.Item("legajo"), drowRecibo.Item("anio"), drowRecibo.Item("mes"), drowRecibo.Item("liquidacion"))
 
+        Me.wBook = Nothing
+        Try
         Me.oExcel = New Microsoft.Office.Interop.Excel.Application
         Me.wBook = oExcel.Workbooks.Add
         Me.xlSheet = Me.wBook.ActiveSheet
@@ -410,6 +414,13 @@ Public Class cInformeXML
         Me.wBook.Close(False)
         oExcel.Quit()
         oExcel = Nothing
+        Finally
+            If oExcel IsNot Nothing Then
+                If Me.wBook IsNot Nothing Then Me.wBook.Close(False)
+                oExcel.Quit()
+                oExcel = Nothing
+            End If
+        End Try
 
     End Sub
 
@@ -498,7 +509,7 @@ Public Class cInformeXML
         Next i
 
         rango = Me.xlSheet.Range(Me.xlSheet.Cells(Me.renglon, 1), Me.xlSheet.Cells(Me.renglon, Me.ColumnasInformeXML.Count))
-        rango.VerticalAlignment = Microsoft.Office.Interop.Excel.XlTopBottom.xlTop10Top
+        rango.VerticalAlignment = Microsoft.Office.Interop.Excel.XlVAlign.xlVAlignTop
         fila = rango.Borders(Microsoft.Office.Interop.Excel.XlBordersIndex.xlEdgeTop)
         fila.LineStyle = Microsoft.Office.Interop.Excel.XlLineStyle.xlContinuous
         fila.ColorIndex = Microsoft.Office.Interop.Excel.XlColorIndex.xlColorIndexAutomatic
@@ -772,6 +783,7 @@ cancelado:
 
         Me.pagina = 0
         Me.registro = 0
+        If Me.dtRecibos.Rows.Count = 0 Then Exit Sub
         Me.drowRecibo = Me.dtRecibos.Rows(Me.registro)
         mRecibo.LoadRecibo(drowRecibo.Item("legajo"), drowRecibo.Item("anio"), drowRecibo.Item("mes"), drowRecibo.Item("liquidacion"))
         ImprimirTitulos()
@@ -781,7 +793,7 @@ cancelado:
             Do
                 ImprimirGrupo(1, nueva_pagina)
                 If FALLA_CALCULO Then Exit Do
-                If cancelar Then GoTo cancelado
+                If cancelar Then Exit Do
                 For Each columna As cColumnaInformeXML In Me.ColumnasInformeXML
                     If columna.Totaliza Then
                         columna.AcumuladorGrupo(0) = columna.AcumuladorGrupo(0) + columna.AcumuladorGrupo(1)
@@ -1115,12 +1127,12 @@ cancelado:
                 If columna.Formato <> "" Then
                     texto = Format(columna.AcumuladorGrupo(0), columna.Formato)
                     If columna.Alin = TipoAlineado.Derecha Then
-                        texto = Right(Space(columna.Longitud) & texto, columna.Longitud)
+                        texto = texto.PadLeft(columna.Longitud)
                     End If
                 Else
                     texto = columna.AcumuladorGrupo(0).ToString
                     If columna.Alin = TipoAlineado.Derecha Then
-                        texto = Right(Space(columna.Longitud) & texto, columna.Longitud)
+                        texto = texto.PadLeft(columna.Longitud)
                     End If
                 End If
                 If Len(texto) <= columna.Longitud Then

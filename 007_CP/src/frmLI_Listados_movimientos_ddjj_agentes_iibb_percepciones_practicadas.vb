@@ -206,7 +206,7 @@ Public Class frmLI_Listados_movimientos_ddjj_agentes_iibb_percepciones_practicad
             'CABECERA
 
             With CType(xlsHoja1.Range(xlsHoja1.Cells(nCol, 1), xlsHoja1.Cells(nCol, dtEncabezadoXLSX.Rows.Count)), Excel.Range)
-                .VerticalAlignment = Excel.XlTopBottom.xlTop10Top
+                .VerticalAlignment = Excel.XlVAlign.xlVAlignTop
 
                 With .Borders(Excel.XlBordersIndex.xlEdgeTop)
                     .LineStyle = Excel.XlLineStyle.xlContinuous

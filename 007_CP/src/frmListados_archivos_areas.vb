@@ -83,7 +83,7 @@ Public Class frmListados_archivos_areas
                 Dim xlRange As Microsoft.Office.Interop.Excel.Range = oSheet.Range(oSheet.Cells(row, 1), oSheet.Cells(row, dg.Columns.Count))
 
                 'aca solucionamos la centralizacion
-                xlRange.VerticalAlignment = Microsoft.Office.Interop.Excel.XlTopBottom.xlTop10Top
+                xlRange.VerticalAlignment = Microsoft.Office.Interop.Excel.XlVAlign.xlVAlignTop
 
                 With xlRange.Borders(Microsoft.Office.Interop.Excel.XlBordersIndex.xlEdgeTop)
                     .LineStyle = Microsoft.Office.Interop.Excel.XlLineStyle.xlContinuous

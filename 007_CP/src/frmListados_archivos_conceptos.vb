@@ -128,7 +128,7 @@ Public Class frmListados_archivos_conceptos
         ' Rows.Count; with 3 rows that is rows 8 to 10. With no rows, the bottom border below
         ' lands on the header row itself.
         With oWSheet.Range(oWSheet.Cells(col_ini, 1), oWSheet.Cells(col_ini, d.Columns.Count))
-            .VerticalAlignment = Excel.XlTopBottom.xlTop10Top
+            .VerticalAlignment = Excel.XlVAlign.xlVAlignTop
             With .Borders(Excel.XlBordersIndex.xlEdgeTop)
                 .LineStyle = Excel.XlLineStyle.xlContinuous
                 .ColorIndex = Excel.XlColorIndex.xlColorIndexAutomatic
@@ -287,7 +287,7 @@ Public Class frmListados_archivos_conceptos
             ' Here the header is on row 8 because rows 6 and 7 hold the grouping titles. With 3
             ' rows, data fills rows 9 to 11.
             With oWSheet.Range(oWSheet.Cells(col_ini, 1), oWSheet.Cells(col_ini, d.Columns.Count))
-                .VerticalAlignment = Excel.XlTopBottom.xlTop10Top
+                .VerticalAlignment = Excel.XlVAlign.xlVAlignTop
                 With .Borders(Excel.XlBordersIndex.xlEdgeTop)
                     .LineStyle = Excel.XlLineStyle.xlContinuous
                     .ColorIndex = Excel.XlColorIndex.xlColorIndexAutomatic

@@ -143,7 +143,7 @@ Public Class frmListados_archivos_conceptos_venta
 
         With oSheet.Range(oSheet.Cells(fila_comienzo, 1), oSheet.Cells(fila_comienzo, dtEncabezadoXLSX.Rows.Count))
 
-            .VerticalAlignment = Excel.XlTopBottom.xlTop10Top
+            .VerticalAlignment = Excel.XlVAlign.xlVAlignTop
 
             With .Borders(Excel.XlBordersIndex.xlEdgeTop)
 

@@ -132,7 +132,7 @@ Public Class frmListados_archivos_familiares
             ' las lineas horizontales
             With aHoja.Range(aHoja.Cells(filaInicial, 1), aHoja.Cells(filaInicial, dt.Columns.Count))
 
-                .VerticalAlignment = Excel.XlTopBottom.xlTop10Top
+                .VerticalAlignment = Excel.XlVAlign.xlVAlignTop
                 With .Borders(Excel.XlBordersIndex.xlEdgeTop)
                     .LineStyle = Excel.XlLineStyle.xlContinuous
                     .ColorIndex = Excel.XlColorIndex.xlColorIndexAutomatic

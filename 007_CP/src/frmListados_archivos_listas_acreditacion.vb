@@ -106,7 +106,7 @@ Public Class frmListados_archivos_listas_acreditacion
 
         Dim oRSec As Excel.Range
         oRSec = oHoja.Range(oHoja.Cells(EXCEL_FILA_INICIO, 1), oHoja.Cells(EXCEL_FILA_INICIO, dg.Columns.Count))
-        oRSec.VerticalAlignment = Excel.XlTopBottom.xlTop10Top
+        oRSec.VerticalAlignment = Excel.XlVAlign.xlVAlignTop
 
         With oRSec.Borders(Excel.XlBordersIndex.xlEdgeTop)
             .LineStyle = Excel.XlLineStyle.xlContinuous

@@ -52,7 +52,7 @@ Partial Public Class frmListados_archivos_personal
             ' This needs at least one column row, because Excel has no column 0 to end the range
             ' at.
             Rango = Excel_Hoja.Range(Excel_Hoja.Cells(nFila, 1), Excel_Hoja.Cells(nFila, Me.dtColumnasXLSX.Rows.Count))
-            Rango.VerticalAlignment = Microsoft.Office.Interop.Excel.XlTopBottom.xlTop10Top
+            Rango.VerticalAlignment = Microsoft.Office.Interop.Excel.XlVAlign.xlVAlignTop
 
             Dim borde As Microsoft.Office.Interop.Excel.Border
             borde = Rango.Borders(Microsoft.Office.Interop.Excel.XlBordersIndex.xlEdgeTop)
@@ -208,7 +208,7 @@ Partial Public Class frmListados_archivos_personal
 
                 Dim Rango As Microsoft.Office.Interop.Excel.Range
                 Rango = Excel_Hoja.Range(Excel_Hoja.Cells(nFila, 1), Excel_Hoja.Cells(nFila, Me.dtColumnasXLSX.Rows.Count))
-                Rango.VerticalAlignment = Microsoft.Office.Interop.Excel.XlTopBottom.xlTop10Top
+                Rango.VerticalAlignment = Microsoft.Office.Interop.Excel.XlVAlign.xlVAlignTop
 
                 Dim borde As Microsoft.Office.Interop.Excel.Border
                 borde = Rango.Borders(Microsoft.Office.Interop.Excel.XlBordersIndex.xlEdgeTop)

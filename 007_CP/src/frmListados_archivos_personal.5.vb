@@ -78,7 +78,7 @@ Partial Public Class frmListados_archivos_personal
 
                 'PONER FORMATO A LA CELDAS 
                 With oSheet.Range(oSheet.Cells(fila, 1), oSheet.Cells(fila, dtColumnasXLSX.Rows.Count))
-                    .VerticalAlignment = XlTopBottom.xlTop10Top
+                    .VerticalAlignment = XlVAlign.xlVAlignTop
                     With .Borders(XlBordersIndex.xlEdgeTop)
                         .LineStyle = XlLineStyle.xlContinuous
                         .ColorIndex = XlColorIndex.xlColorIndexAutomatic

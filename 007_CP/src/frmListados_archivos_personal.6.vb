@@ -135,7 +135,7 @@ Partial Public Class frmListados_archivos_personal
                     oSheet.Cells(fila, i + 1) = dtColumnasXLSX.Rows(i)("leyenda")
                 Next
                 With oSheet.Range(oSheet.Cells(fila, 1), oSheet.Cells(fila, dtColumnasXLSX.Rows.Count))
-                    .VerticalAlignment = Excel.XlTopBottom.xlTop10Top
+                    .VerticalAlignment = Excel.XlVAlign.xlVAlignTop
                     With .Borders(Excel.XlBordersIndex.xlEdgeTop)
                         .LineStyle = Excel.XlLineStyle.xlContinuous
                         .ColorIndex = Excel.XlColorIndex.xlColorIndexAutomatic

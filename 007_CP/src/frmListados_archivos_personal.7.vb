@@ -73,7 +73,7 @@ Partial Public Class frmListados_archivos_personal
                     ' The range ends at the column count, so at least one configured column is
                     ' needed to form it.
                     With hoja.Range(hoja.Cells(iFilaActual, 1), hoja.Cells(iFilaActual, dtColumnasXLSX.Rows.Count))
-                        .VerticalAlignment = Microsoft.Office.Interop.Excel.XlTopBottom.xlTop10Top
+                        .VerticalAlignment = Microsoft.Office.Interop.Excel.XlVAlign.xlVAlignTop
                         With .Borders(Microsoft.Office.Interop.Excel.XlBordersIndex.xlEdgeTop)
                             .LineStyle = Microsoft.Office.Interop.Excel.XlLineStyle.xlContinuous
                             .ColorIndex = Microsoft.Office.Interop.Excel.XlColorIndex.xlColorIndexAutomatic

@@ -77,7 +77,7 @@ Partial Public Class frmListados_archivos_personal
                 oSheet.Cells(cFila, X + 1) = dtColumnasXLSX.Rows(X)("leyenda")
             Next
             With oSheet.Range(oSheet.Cells(cFila, 1), oSheet.Cells(cFila, dtColumnasXLSX.Rows.Count))
-                .VerticalAlignment = Excel.XlTopBottom.xlTop10Top
+                .VerticalAlignment = Excel.XlVAlign.xlVAlignTop
                 With .Borders(Excel.XlBordersIndex.xlEdgeTop)
                     .LineStyle = Excel.XlLineStyle.xlContinuous
                     .ColorIndex = Excel.XlColorIndex.xlColorIndexAutomatic

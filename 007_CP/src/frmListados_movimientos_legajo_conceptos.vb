@@ -240,7 +240,7 @@ Public Class frmListados_movimientos_legajo_conceptos
         oRange = hoja_trabajo.Range(hoja_trabajo.Cells(fila, 1), _
                                         hoja_trabajo.Cells(fila, dt.Columns.Count))
 
-        oRange.VerticalAlignment = Microsoft.Office.Interop.Excel.XlTopBottom.xlTop10Top
+        oRange.VerticalAlignment = Microsoft.Office.Interop.Excel.XlVAlign.xlVAlignTop
 
         Dim borde_arriba As Excel.Border
         Dim borde_abajo As Excel.Border

@@ -214,7 +214,7 @@ Public Class frmListados_movimientos_legajos_recibos
                 Next
 
                 With .Range(.Cells(Fila_Encabezado, 1), .Cells(Fila_Encabezado, oRecordset.Columns.Count))
-                    .VerticalAlignment = Excel.XlTopBottom.xlTop10Top
+                    .VerticalAlignment = Excel.XlVAlign.xlVAlignTop
                     With .Borders(Excel.XlBordersIndex.xlEdgeTop)
                         .LineStyle = Excel.XlLineStyle.xlContinuous
                         .ColorIndex = Excel.XlColorIndex.xlColorIndexAutomatic

@@ -347,7 +347,7 @@ Public Class frmListados_movimientos_liquidacion_padron_liquidacion
         Next
 
         With hoja.Range(hoja.Cells(inicio, 1), hoja.Cells(inicio, dt.Columns.Count))
-            .VerticalAlignment = Excel.XlTopBottom.xlTop10Top
+            .VerticalAlignment = Excel.XlVAlign.xlVAlignTop
 
             borde = .Borders(Excel.XlBordersIndex.xlEdgeTop)
             borde.LineStyle = Excel.XlLineStyle.xlContinuous
@@ -569,7 +569,7 @@ Public Class frmListados_movimientos_liquidacion_padron_liquidacion
             Next
 
             rango = hoja.Range(hoja.Cells(inicio, 1), hoja.Cells(inicio, dt.Columns.Count))
-            rango.VerticalAlignment = Excel.XlTopBottom.xlTop10Top
+            rango.VerticalAlignment = Excel.XlVAlign.xlVAlignTop
 
             borde = rango.Borders(Excel.XlBordersIndex.xlEdgeTop)
             borde.LineStyle = Excel.XlLineStyle.xlContinuous
@@ -761,7 +761,7 @@ Public Class frmListados_movimientos_liquidacion_padron_liquidacion
             Next
 
             rango = hoja.Range(hoja.Cells(inicio, 1), hoja.Cells(inicio, dt.Columns.Count))
-            rango.VerticalAlignment = Excel.XlTopBottom.xlTop10Top
+            rango.VerticalAlignment = Excel.XlVAlign.xlVAlignTop
 
             borde = rango.Borders(Excel.XlBordersIndex.xlEdgeTop)
             borde.LineStyle = Excel.XlLineStyle.xlContinuous
@@ -953,7 +953,7 @@ Public Class frmListados_movimientos_liquidacion_padron_liquidacion
             Next
 
             rango = hoja.Range(hoja.Cells(inicio, 1), hoja.Cells(inicio, dt.Columns.Count))
-            rango.VerticalAlignment = Excel.XlTopBottom.xlTop10Top
+            rango.VerticalAlignment = Excel.XlVAlign.xlVAlignTop
 
             borde = rango.Borders(Excel.XlBordersIndex.xlEdgeTop)
             borde.LineStyle = Excel.XlLineStyle.xlContinuous

@@ -30,7 +30,7 @@ Partial Public Class frmListados_movimientos_mensual_listado_conceptos
         ' The column table needs at least one row, since the last header cell is column
         ' dtColumnasXLSX.Rows.Count.
         With oHOJA.Range(oHOJA.Cells(fila_inicial, 1), oHOJA.Cells(fila_inicial, dtColumnasXLSX.Rows.Count))
-            .VerticalAlignment = Microsoft.Office.Interop.Excel.XlTopBottom.xlTop10Top
+            .VerticalAlignment = Microsoft.Office.Interop.Excel.XlVAlign.xlVAlignTop
             With .Borders(Microsoft.Office.Interop.Excel.XlBordersIndex.xlEdgeTop)
                 .LineStyle = Microsoft.Office.Interop.Excel.XlLineStyle.xlContinuous
                 .ColorIndex = Microsoft.Office.Interop.Excel.XlColorIndex.xlColorIndexAutomatic

@@ -99,7 +99,7 @@ Partial Public Class frmListados_movimientos_mensual_listado_conceptos
             Next
 
             With oSheet.Range(oSheet.Cells(FilaEncabezado, 1), oSheet.Cells(FilaEncabezado, dtColumnasXLSX.Rows.Count))
-                .VerticalAlignment = Microsoft.Office.Interop.Excel.XlTopBottom.xlTop10Top
+                .VerticalAlignment = Microsoft.Office.Interop.Excel.XlVAlign.xlVAlignTop
                 With .Borders(Microsoft.Office.Interop.Excel.XlBordersIndex.xlEdgeTop)
                     .LineStyle = Microsoft.Office.Interop.Excel.XlLineStyle.xlContinuous
                     .ColorIndex = Microsoft.Office.Interop.Excel.XlColorIndex.xlColorIndexAutomatic

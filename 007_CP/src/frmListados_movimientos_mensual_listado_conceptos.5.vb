@@ -73,7 +73,7 @@ Partial Public Class frmListados_movimientos_mensual_listado_conceptos
             ' dtColumnasXLSX needs at least one row. With none, the range ends at column 0, which
             ' Excel rejects.
             With oWS.Range(oWS.Cells(FilaTitulo, 1), oWS.Cells(FilaTitulo, dtColumnasXLSX.Rows.Count))
-                .VerticalAlignment = Microsoft.Office.Interop.Excel.XlTopBottom.xlTop10Top
+                .VerticalAlignment = Microsoft.Office.Interop.Excel.XlVAlign.xlVAlignTop
 
                 With .Borders(Microsoft.Office.Interop.Excel.XlBordersIndex.xlEdgeTop)
                     .LineStyle = Microsoft.Office.Interop.Excel.XlLineStyle.xlContinuous
@@ -243,7 +243,7 @@ Partial Public Class frmListados_movimientos_mensual_listado_conceptos
                 oWS.Cells(FilaTitulo, IndiceColumna + 1) = dtColumnasXLSX.Rows(IndiceColumna)("leyenda")
             Next
             With oWS.Range(oWS.Cells(FilaTitulo, 1), oWS.Cells(FilaTitulo, dtColumnasXLSX.Rows.Count))
-                .VerticalAlignment = Microsoft.Office.Interop.Excel.XlTopBottom.xlTop10Top
+                .VerticalAlignment = Microsoft.Office.Interop.Excel.XlVAlign.xlVAlignTop
 
                 With .Borders(Microsoft.Office.Interop.Excel.XlBordersIndex.xlEdgeTop)
                     .LineStyle = Microsoft.Office.Interop.Excel.XlLineStyle.xlContinuous

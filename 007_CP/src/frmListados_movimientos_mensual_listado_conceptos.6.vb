@@ -60,7 +60,7 @@ Partial Public Class frmListados_movimientos_mensual_listado_conceptos
                 ' Needs at least one row in the column table. With none the end cell would be
                 ' column 0, which Excel does not accept.
                 objRangoXLSX = objHojaXLSX.Range(objHojaXLSX.Cells(Y, 1), objHojaXLSX.Cells(Y, dtColumnasXLSX.Rows.Count))
-                objRangoXLSX.VerticalAlignment = Microsoft.Office.Interop.Excel.XlTopBottom.xlTop10Top
+                objRangoXLSX.VerticalAlignment = Microsoft.Office.Interop.Excel.XlVAlign.xlVAlignTop
                 objBordeXLSX = objRangoXLSX.Borders(Microsoft.Office.Interop.Excel.XlBordersIndex.xlEdgeTop)
                 objBordeXLSX.LineStyle = Microsoft.Office.Interop.Excel.XlLineStyle.xlContinuous
                 objBordeXLSX.ColorIndex = Microsoft.Office.Interop.Excel.XlColorIndex.xlColorIndexAutomatic
@@ -210,7 +210,7 @@ Partial Public Class frmListados_movimientos_mensual_listado_conceptos
                     objHojaXLSX.Cells(Y, CX + 1) = dtColumnasXLSX.Rows(CX)("leyenda")
                 Next
                 objRangoXLSX = objHojaXLSX.Range(objHojaXLSX.Cells(Y, 1), objHojaXLSX.Cells(Y, dtColumnasXLSX.Rows.Count))
-                objRangoXLSX.VerticalAlignment = Microsoft.Office.Interop.Excel.XlTopBottom.xlTop10Top
+                objRangoXLSX.VerticalAlignment = Microsoft.Office.Interop.Excel.XlVAlign.xlVAlignTop
                 objBordeXLSX = objRangoXLSX.Borders(Microsoft.Office.Interop.Excel.XlBordersIndex.xlEdgeTop)
                 objBordeXLSX.LineStyle = Microsoft.Office.Interop.Excel.XlLineStyle.xlContinuous
                 objBordeXLSX.ColorIndex = Microsoft.Office.Interop.Excel.XlColorIndex.xlColorIndexAutomatic

@@ -107,7 +107,7 @@ Partial Public Class frmListados_movimientos_mensual_totales_generales
                 Next
 
                 rango = worksheet.Range(worksheet.Cells(fila_comprobante, 1), worksheet.Cells(fila_comprobante, dtColumnasXLSX.Rows.Count))
-                rango.VerticalAlignment = Microsoft.Office.Interop.Excel.XlTopBottom.xlTop10Top
+                rango.VerticalAlignment = Microsoft.Office.Interop.Excel.XlVAlign.xlVAlignTop
 
                 borde = rango.Borders(Microsoft.Office.Interop.Excel.XlBordersIndex.xlEdgeTop)
                 With borde
@@ -259,7 +259,7 @@ Partial Public Class frmListados_movimientos_mensual_totales_generales
             Next
 
             rango = worksheet.Range(worksheet.Cells(fila_comprobante, 1), worksheet.Cells(fila_comprobante, dtColumnasXLSX.Rows.Count))
-            rango.VerticalAlignment = Microsoft.Office.Interop.Excel.XlTopBottom.xlTop10Top
+            rango.VerticalAlignment = Microsoft.Office.Interop.Excel.XlVAlign.xlVAlignTop
 
             borde = rango.Borders(Microsoft.Office.Interop.Excel.XlBordersIndex.xlEdgeTop)
             With borde

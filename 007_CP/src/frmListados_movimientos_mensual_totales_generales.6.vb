@@ -109,7 +109,7 @@ Partial Public Class frmListados_movimientos_mensual_totales_generales
                 Next
 
                 With hoja.Range(hoja.Cells(fila, 1), hoja.Cells(fila, dtColumnasXLSX.Rows.Count))
-                    .VerticalAlignment = XlTopBottom.xlTop10Top
+                    .VerticalAlignment = XlVAlign.xlVAlignTop
 
                     With .Borders(XlBordersIndex.xlEdgeTop)
                         .LineStyle = Excel.XlLineStyle.xlContinuous
@@ -277,7 +277,7 @@ Partial Public Class frmListados_movimientos_mensual_totales_generales
             Next
 
             With hoja.Range(hoja.Cells(fila, 1), hoja.Cells(fila, dtColumnasXLSX.Rows.Count))
-                .VerticalAlignment = XlTopBottom.xlTop10Top
+                .VerticalAlignment = XlVAlign.xlVAlignTop
 
                 With .Borders(XlBordersIndex.xlEdgeTop)
                     .LineStyle = Excel.XlLineStyle.xlContinuous

@@ -115,7 +115,7 @@ Partial Public Class frmListados_movimientos_mensual_totales_generales
             Next
 
             With xHoja.Range(xHoja.Cells(fila, 1), xHoja.Cells(fila, dtColumnasXLSX.Rows.Count))
-                .VerticalAlignment = Excel.XlTopBottom.xlTop10Top
+                .VerticalAlignment = Excel.XlVAlign.xlVAlignTop
                 With .Borders(Excel.XlBordersIndex.xlEdgeTop)
                     .LineStyle = Excel.XlLineStyle.xlContinuous
                     .ColorIndex = Excel.XlColorIndex.xlColorIndexAutomatic
@@ -272,7 +272,7 @@ Partial Public Class frmListados_movimientos_mensual_totales_generales
         Next
 
         With xHoja.Range(xHoja.Cells(fila, 1), xHoja.Cells(fila, dtColumnasXLSX.Rows.Count))
-            .VerticalAlignment = Excel.XlTopBottom.xlTop10Top
+            .VerticalAlignment = Excel.XlVAlign.xlVAlignTop
             With .Borders(Excel.XlBordersIndex.xlEdgeTop)
                 .LineStyle = Excel.XlLineStyle.xlContinuous
                 .ColorIndex = Excel.XlColorIndex.xlColorIndexAutomatic

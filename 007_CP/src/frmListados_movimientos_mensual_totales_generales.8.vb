@@ -86,7 +86,7 @@ Partial Public Class frmListados_movimientos_mensual_totales_generales
                     xlsHoja.Cells(inicio, j + 1) = Me.dtColumnasXLSX.Rows(j)("leyenda")
                 Next
                 With xlsHoja.Range(xlsHoja.Cells(inicio, 1), xlsHoja.Cells(inicio, Me.dtColumnasXLSX.Rows.Count))
-                    .VerticalAlignment = Excel.XlTopBottom.xlTop10Top
+                    .VerticalAlignment = Excel.XlVAlign.xlVAlignTop
                     With .Borders(Excel.XlBordersIndex.xlEdgeTop)
                         .LineStyle = Excel.XlLineStyle.xlContinuous
                         .ColorIndex = Excel.XlColorIndex.xlColorIndexAutomatic
@@ -206,7 +206,7 @@ Partial Public Class frmListados_movimientos_mensual_totales_generales
                 xlsHoja.Cells(inicio, j + 1) = Me.dtColumnasXLSX.Rows(j)("leyenda")
             Next
             With xlsHoja.Range(xlsHoja.Cells(inicio, 1), xlsHoja.Cells(inicio, Me.dtColumnasXLSX.Rows.Count))
-                .VerticalAlignment = Excel.XlTopBottom.xlTop10Top
+                .VerticalAlignment = Excel.XlVAlign.xlVAlignTop
                 With .Borders(Excel.XlBordersIndex.xlEdgeTop)
                     .LineStyle = Excel.XlLineStyle.xlContinuous
                     .ColorIndex = Excel.XlColorIndex.xlColorIndexAutomatic

@@ -240,7 +240,7 @@ Public Class frmListados_movimientos_percepciones_sufridas_IVA
             Dim border As Microsoft.Office.Interop.Excel.Border
 
             With objRango
-                .VerticalAlignment = Microsoft.Office.Interop.Excel.XlTopBottom.xlTop10Top
+                .VerticalAlignment = Microsoft.Office.Interop.Excel.XlVAlign.xlVAlignTop
 
                 border = objRango.Borders(Microsoft.Office.Interop.Excel.XlBordersIndex.xlEdgeTop)
                 border.LineStyle = Microsoft.Office.Interop.Excel.XlLineStyle.xlContinuous

@@ -686,7 +686,7 @@ Public Class frmMovimientos_listas_pago
                     hoja.Cells(fila, n + 1) = dg.Columns.Item(n).HeaderText
                 Next
                 With hoja.Range(hoja.Cells(fila, 1), hoja.Cells(fila, dg.Columns.Count))
-                    .VerticalAlignment = Microsoft.Office.Interop.Excel.XlTopBottom.xlTop10Top
+                    .VerticalAlignment = Microsoft.Office.Interop.Excel.XlVAlign.xlVAlignTop
                     With .Borders(Microsoft.Office.Interop.Excel.XlBordersIndex.xlEdgeTop)
                         .LineStyle = Microsoft.Office.Interop.Excel.XlLineStyle.xlContinuous
                         .ColorIndex = Microsoft.Office.Interop.Excel.XlColorIndex.xlColorIndexAutomatic

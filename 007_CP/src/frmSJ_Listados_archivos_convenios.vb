@@ -72,7 +72,7 @@ Public Class frmSJ_Listados_archivos_convenios
                 Next
                 '-------------------------------------------------------
                 With .Range(.Cells(nRow, 1), .Cells(nRow, dg.Columns.Count))
-                    .VerticalAlignment = Excel.XlTopBottom.xlTop10Top
+                    .VerticalAlignment = Excel.XlVAlign.xlVAlignTop
                     With .Borders(Excel.XlBordersIndex.xlEdgeTop)
                         .LineStyle = Excel.XlLineStyle.xlContinuous
                         .ColorIndex = Excel.XlColorIndex.xlColorIndexAutomatic

@@ -74,7 +74,7 @@ Public Class frmSJ_Listados_archivos_grupos_liquidacion
             Next
 
             With HOJA_DE_EXCEL.Range(HOJA_DE_EXCEL.Cells(nro_fila, 1), HOJA_DE_EXCEL.Cells(nro_fila, dg.Columns.Count))
-                .VerticalAlignment = Microsoft.Office.Interop.Excel.XlTopBottom.xlTop10Top
+                .VerticalAlignment = Microsoft.Office.Interop.Excel.XlVAlign.xlVAlignTop
                 With .Borders(Microsoft.Office.Interop.Excel.XlBordersIndex.xlEdgeTop)
                     .LineStyle = Microsoft.Office.Interop.Excel.XlLineStyle.xlContinuous
                     .ColorIndex = Microsoft.Office.Interop.Excel.XlColorIndex.xlColorIndexAutomatic

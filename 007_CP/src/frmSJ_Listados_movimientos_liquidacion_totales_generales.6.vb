@@ -152,7 +152,7 @@ Partial Public Class frmSJ_Listados_movimientos_liquidacion_totales_generales
                 Next
 
                 Dim range_rows_total As Excel.Range = oSheet.Range(oSheet.Cells(indice_fila_origen_en_excel, 1), oSheet.Cells(indice_fila_origen_en_excel, dataset_datos.TOTALES_GENERALES.Columns.Count))
-                range_rows_total.VerticalAlignment = Excel.XlTopBottom.xlTop10Top
+                range_rows_total.VerticalAlignment = Excel.XlVAlign.xlVAlignTop
                 Dim border_rows_total_top As Excel.Border = range_rows_total.Borders(Excel.XlBordersIndex.xlEdgeTop)
                 border_rows_total_top.LineStyle = Excel.XlLineStyle.xlContinuous
                 border_rows_total_top.ColorIndex = Excel.XlColorIndex.xlColorIndexAutomatic
@@ -446,7 +446,7 @@ Partial Public Class frmSJ_Listados_movimientos_liquidacion_totales_generales
 
 
             Dim range_rows_total_general As Excel.Range = oSheet.Range(oSheet.Cells(indice_fila_origen_en_excel, 1), oSheet.Cells(indice_fila_origen_en_excel, dataset_datos.TOTALES_GENERALES.Columns.Count))
-            range_rows_total_general.VerticalAlignment = Excel.XlTopBottom.xlTop10Top
+            range_rows_total_general.VerticalAlignment = Excel.XlVAlign.xlVAlignTop
             Dim border_rows_total_general_top As Excel.Border = range_rows_total_general.Borders(Excel.XlBordersIndex.xlEdgeTop)
             border_rows_total_general_top.LineStyle = Excel.XlLineStyle.xlContinuous
             border_rows_total_general_top.ColorIndex = Excel.XlColorIndex.xlColorIndexAutomatic

@@ -150,7 +150,7 @@ Partial Public Class frmSJ_Listados_movimientos_liquidacion_totales_generales
                 Next
                 'pie de cabecera de grilla
                 With o_hoja.Range(o_hoja.Cells(fila, 1), o_hoja.Cells(fila, ds.TOTALES_GENERALES.Columns.Count))
-                    .VerticalAlignment = Microsoft.Office.Interop.Excel.XlTopBottom.xlTop10Top
+                    .VerticalAlignment = Microsoft.Office.Interop.Excel.XlVAlign.xlVAlignTop
                     ' Color of the Border is black
                     With .Borders(Microsoft.Office.Interop.Excel.XlBordersIndex.xlEdgeTop)
                         .LineStyle = Microsoft.Office.Interop.Excel.XlLineStyle.xlContinuous
@@ -340,7 +340,7 @@ Partial Public Class frmSJ_Listados_movimientos_liquidacion_totales_generales
             Next
             'pie de cabecera de grilla
             With o_hoja.Range(o_hoja.Cells(fila, 1), o_hoja.Cells(fila, ds.TOTALES_GENERALES.Columns.Count))
-                .VerticalAlignment = Microsoft.Office.Interop.Excel.XlTopBottom.xlTop10Top
+                .VerticalAlignment = Microsoft.Office.Interop.Excel.XlVAlign.xlVAlignTop
                 ' Color of the Border is black
                 With .Borders(Microsoft.Office.Interop.Excel.XlBordersIndex.xlEdgeTop)
                     .LineStyle = Microsoft.Office.Interop.Excel.XlLineStyle.xlContinuous

@@ -104,7 +104,7 @@ Partial Public Class frmSJ_Listados_movimientos_liquidacion_totales_generales
                 Next
 
                 With hojaActiva.Range(hojaActiva.Cells(f, 1), hojaActiva.Cells(f, dsReporte.TOTALES_GENERALES.Columns.Count))
-                    .VerticalAlignment = Microsoft.Office.Interop.Excel.XlTopBottom.xlTop10Top
+                    .VerticalAlignment = Microsoft.Office.Interop.Excel.XlVAlign.xlVAlignTop
                     With .Borders(XlBordersIndex.xlEdgeTop)
                         .LineStyle = XlLineStyle.xlContinuous
                         .ColorIndex = XlColorIndex.xlColorIndexAutomatic
@@ -262,7 +262,7 @@ Partial Public Class frmSJ_Listados_movimientos_liquidacion_totales_generales
             Next
 
             With hojaActiva.Range(hojaActiva.Cells(f, 1), hojaActiva.Cells(f, dsReporte.TOTALES_GENERALES.Columns.Count))
-                .VerticalAlignment = Microsoft.Office.Interop.Excel.XlTopBottom.xlTop10Top
+                .VerticalAlignment = Microsoft.Office.Interop.Excel.XlVAlign.xlVAlignTop
                 With .Borders(XlBordersIndex.xlEdgeTop)
                     .LineStyle = XlLineStyle.xlContinuous
                     .ColorIndex = XlColorIndex.xlColorIndexAutomatic

@@ -109,7 +109,7 @@ Partial Public Class frmSJ_Listados_movimientos_liquidacion_totales_generales
                 Next
                 '-------------------------
                 With HojaExcel.Range(HojaExcel.Cells(fila, 1), HojaExcel.Cells(fila, Data.TOTALES_GENERALES.Columns.Count))
-                    .VerticalAlignment = Excel.XlTopBottom.xlTop10Top
+                    .VerticalAlignment = Excel.XlVAlign.xlVAlignTop
                     With .Borders(Excel.XlBordersIndex.xlEdgeTop)
                         .LineStyle = Excel.XlLineStyle.xlContinuous
                         .ColorIndex = Excel.XlColorIndex.xlColorIndexAutomatic
@@ -278,7 +278,7 @@ Partial Public Class frmSJ_Listados_movimientos_liquidacion_totales_generales
             Next
             '-------------------------
             With HojaExcel.Range(HojaExcel.Cells(fila, 1), HojaExcel.Cells(fila, Data.TOTALES_GENERALES.Columns.Count))
-                .VerticalAlignment = Excel.XlTopBottom.xlTop10Top
+                .VerticalAlignment = Excel.XlVAlign.xlVAlignTop
                 With .Borders(Excel.XlBordersIndex.xlEdgeTop)
                     .LineStyle = Excel.XlLineStyle.xlContinuous
                     .ColorIndex = Excel.XlColorIndex.xlColorIndexAutomatic

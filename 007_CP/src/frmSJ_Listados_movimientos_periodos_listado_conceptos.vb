@@ -421,7 +421,7 @@ Public Class frmSJ_Listados_movimientos_periodos_listado_conceptos
             ' with the query above.
             mRango_Titulos = mHoja1.Range(mHoja1.Cells(mFila, 1), mHoja1.Cells(mFila, mTabla.Columns.Count))
 
-            mRango_Titulos.VerticalAlignment = Microsoft.Office.Interop.Excel.XlTopBottom.xlTop10Top
+            mRango_Titulos.VerticalAlignment = Microsoft.Office.Interop.Excel.XlVAlign.xlVAlignTop
 
             Dim mBorderTop As Microsoft.Office.Interop.Excel.Border = mRango_Titulos.Borders(Microsoft.Office.Interop.Excel.XlBordersIndex.xlEdgeTop)
             mBorderTop.LineStyle = Microsoft.Office.Interop.Excel.XlLineStyle.xlContinuous
@@ -612,7 +612,7 @@ Public Class frmSJ_Listados_movimientos_periodos_listado_conceptos
                 Dim mRango_Titulos As Microsoft.Office.Interop.Excel.Range
                 mRango_Titulos = mHoja.Range(mHoja.Cells(mFila, 1), mHoja.Cells(mFila, mTabla.Columns.Count))
 
-                mRango_Titulos.VerticalAlignment = Microsoft.Office.Interop.Excel.XlTopBottom.xlTop10Top
+                mRango_Titulos.VerticalAlignment = Microsoft.Office.Interop.Excel.XlVAlign.xlVAlignTop
 
                 Dim mBorderTop As Microsoft.Office.Interop.Excel.Border = mRango_Titulos.Borders(Microsoft.Office.Interop.Excel.XlBordersIndex.xlEdgeTop)
                 mBorderTop.LineStyle = Microsoft.Office.Interop.Excel.XlLineStyle.xlContinuous
@@ -772,7 +772,7 @@ Public Class frmSJ_Listados_movimientos_periodos_listado_conceptos
                 Dim mRango_Titulos As Microsoft.Office.Interop.Excel.Range
                 mRango_Titulos = mHoja.Range(mHoja.Cells(mFila, 1), mHoja.Cells(mFila, mTabla.Columns.Count))
 
-                mRango_Titulos.VerticalAlignment = Microsoft.Office.Interop.Excel.XlTopBottom.xlTop10Top
+                mRango_Titulos.VerticalAlignment = Microsoft.Office.Interop.Excel.XlVAlign.xlVAlignTop
 
                 Dim mBorderTop As Microsoft.Office.Interop.Excel.Border = mRango_Titulos.Borders(Microsoft.Office.Interop.Excel.XlBordersIndex.xlEdgeTop)
                 mBorderTop.LineStyle = Microsoft.Office.Interop.Excel.XlLineStyle.xlContinuous
@@ -929,7 +929,7 @@ Public Class frmSJ_Listados_movimientos_periodos_listado_conceptos
                 Dim mRango_Titulos As Microsoft.Office.Interop.Excel.Range
                 mRango_Titulos = mHoja.Range(mHoja.Cells(mFila, 1), mHoja.Cells(mFila, mTabla.Columns.Count))
 
-                mRango_Titulos.VerticalAlignment = Microsoft.Office.Interop.Excel.XlTopBottom.xlTop10Top
+                mRango_Titulos.VerticalAlignment = Microsoft.Office.Interop.Excel.XlVAlign.xlVAlignTop
 
                 Dim mBorderTop As Microsoft.Office.Interop.Excel.Border = mRango_Titulos.Borders(Microsoft.Office.Interop.Excel.XlBordersIndex.xlEdgeTop)
                 mBorderTop.LineStyle = Microsoft.Office.Interop.Excel.XlLineStyle.xlContinuous

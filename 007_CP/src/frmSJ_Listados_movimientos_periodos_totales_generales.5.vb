@@ -117,7 +117,7 @@ Partial Public Class frmSJ_Listados_movimientos_periodos_totales_generales
                 Next
                 With Hoja.Range(Hoja.Cells(CurrentRow, 1), _
                                  Hoja.Cells(CurrentRow, Tabla_Exportar.Columns.Count))
-                    .VerticalAlignment = Microsoft.Office.Interop.Excel.XlTopBottom.xlTop10Top
+                    .VerticalAlignment = Microsoft.Office.Interop.Excel.XlVAlign.xlVAlignTop
                     With .Borders(Microsoft.Office.Interop.Excel.XlBordersIndex.xlEdgeTop)
                         .LineStyle = Microsoft.Office.Interop.Excel.XlLineStyle.xlContinuous
                         .ColorIndex = Microsoft.Office.Interop.Excel.XlColorIndex.xlColorIndexAutomatic
@@ -286,7 +286,7 @@ Partial Public Class frmSJ_Listados_movimientos_periodos_totales_generales
             Next
             With Hoja.Range(Hoja.Cells(CurrentRow, 1), _
                              Hoja.Cells(CurrentRow, Tabla_Exportar.Columns.Count))
-                .VerticalAlignment = Microsoft.Office.Interop.Excel.XlTopBottom.xlTop10Top
+                .VerticalAlignment = Microsoft.Office.Interop.Excel.XlVAlign.xlVAlignTop
                 With .Borders(Microsoft.Office.Interop.Excel.XlBordersIndex.xlEdgeTop)
                     .LineStyle = Microsoft.Office.Interop.Excel.XlLineStyle.xlContinuous
                     .ColorIndex = Microsoft.Office.Interop.Excel.XlColorIndex.xlColorIndexAutomatic

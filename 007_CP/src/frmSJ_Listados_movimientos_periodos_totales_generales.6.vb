@@ -98,7 +98,7 @@ Partial Public Class frmSJ_Listados_movimientos_periodos_totales_generales
                     hoja.Cells(Filas_vertical_excel, I + 1) = dtTotales.Columns(I).ColumnName
                 Next
                 With hoja.Range(hoja.Cells(Filas_vertical_excel, 1), hoja.Cells(Filas_vertical_excel, dtTotales.Columns.Count))
-                    .VerticalAlignment = Microsoft.Office.Interop.Excel.XlTopBottom.xlTop10Top
+                    .VerticalAlignment = Microsoft.Office.Interop.Excel.XlVAlign.xlVAlignTop
                     ' Agregar lineas cabecera y pie
                     With .Borders(Microsoft.Office.Interop.Excel.XlBordersIndex.xlEdgeTop)
                         .LineStyle = Microsoft.Office.Interop.Excel.XlLineStyle.xlContinuous
@@ -250,7 +250,7 @@ Partial Public Class frmSJ_Listados_movimientos_periodos_totales_generales
                 hoja.Cells(Filas_vertical_excel, I + 1) = dtTotales.Columns(I).ColumnName
             Next
             With hoja.Range(hoja.Cells(Filas_vertical_excel, 1), hoja.Cells(Filas_vertical_excel, dtTotales.Columns.Count))
-                .VerticalAlignment = Microsoft.Office.Interop.Excel.XlTopBottom.xlTop10Top
+                .VerticalAlignment = Microsoft.Office.Interop.Excel.XlVAlign.xlVAlignTop
                 ' Agregar lineas cabecera y pie
                 With .Borders(Microsoft.Office.Interop.Excel.XlBordersIndex.xlEdgeTop)
                     .LineStyle = Microsoft.Office.Interop.Excel.XlLineStyle.xlContinuous

@@ -91,7 +91,7 @@ Partial Public Class frmSJ_Listados_movimientos_periodos_totales_generales
                     excel_hoja.Cells(fila, n_col + 1) = tblConsulta.Columns(n_col).ColumnName
                 Next
                 With excel_hoja.Range(excel_hoja.Cells(fila, 1), excel_hoja.Cells(fila, tblConsulta.Columns.Count))
-                    .VerticalAlignment = Microsoft.Office.Interop.Excel.XlTopBottom.xlTop10Top
+                    .VerticalAlignment = Microsoft.Office.Interop.Excel.XlVAlign.xlVAlignTop
                     With .Borders(Microsoft.Office.Interop.Excel.XlBordersIndex.xlEdgeTop)
                         .LineStyle = Microsoft.Office.Interop.Excel.XlLineStyle.xlContinuous
                         .ColorIndex = Microsoft.Office.Interop.Excel.XlColorIndex.xlColorIndexAutomatic
@@ -226,7 +226,7 @@ Partial Public Class frmSJ_Listados_movimientos_periodos_totales_generales
                 excel_hoja.Cells(fila2, n_col + 1) = tblConsulta.Columns(n_col).ColumnName
             Next
             With excel_hoja.Range(excel_hoja.Cells(fila2, 1), excel_hoja.Cells(fila2, tblConsulta.Columns.Count))
-                .VerticalAlignment = Microsoft.Office.Interop.Excel.XlTopBottom.xlTop10Top
+                .VerticalAlignment = Microsoft.Office.Interop.Excel.XlVAlign.xlVAlignTop
                 With .Borders(Microsoft.Office.Interop.Excel.XlBordersIndex.xlEdgeTop)
                     .LineStyle = Microsoft.Office.Interop.Excel.XlLineStyle.xlContinuous
                     .ColorIndex = Microsoft.Office.Interop.Excel.XlColorIndex.xlColorIndexAutomatic

@@ -167,7 +167,7 @@ Partial Public Class frmSJ_Movimientos_liquidacion_legajos_conceptos
             Next
 
             With xlWorkSheet1.Range(xlWorkSheet1.Cells(fila_encabezados, 1), xlWorkSheet1.Cells(fila_encabezados, dg.Columns.Count))
-                .VerticalAlignment = Microsoft.Office.Interop.Excel.XlTopBottom.xlTop10Top
+                .VerticalAlignment = Microsoft.Office.Interop.Excel.XlVAlign.xlVAlignTop
 
                 With .Borders(Microsoft.Office.Interop.Excel.XlBordersIndex.xlEdgeTop)
                     .LineStyle = Microsoft.Office.Interop.Excel.XlLineStyle.xlContinuous
