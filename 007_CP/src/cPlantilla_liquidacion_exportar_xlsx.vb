@@ -175,6 +175,7 @@ Public Class cPlantilla_liquidacion_exportar_xlsx
         Dim xlExcel As New Excel.Application
         Dim xlLibro As Excel.Workbook = xlExcel.Workbooks.Add()
         Dim xlSheet As Excel.Worksheet
+        Try
 
         Dim intFila As Integer = 0, intFilaTitulos As Integer = 0, intRenglon As Integer = 0
         Dim strGroupBy As String = ""
@@ -238,7 +239,7 @@ Public Class cPlantilla_liquidacion_exportar_xlsx
                         If totales_fila Then
                             GrabarXLSX_CalcularTotalesFila(xlSheet, dtDatosColumna, intFilaTitulos, intRenglon, bTotalizaFilas)
                         End If
-                        GrabarXLSX_Formateo(xlSheet, dtOutput, dtDatosColumna, intFilaTitulos, intRenglon, bTotalizaColumnas, totales_fila)
+                        GrabarXLSX_Formateo(xlSheet, dtOutput, dtDatosColumna, intFilaTitulos, intRenglon, bTotalizaColumnas, bTotalizaFilas)
                         intFila = intFila + 1
                         ' A new workbook already holds as many sheets as Excel is set to create,
                         ' so those are reused before any is added. Each added sheet goes after the
@@ -292,9 +293,11 @@ Public Class cPlantilla_liquidacion_exportar_xlsx
             MessageBox.Show(ex.Message, "ATENCION", MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
 
-        xlLibro.Close()     'Cerrar libro
-        xlExcel.Quit()      'Cerrar Excel
-        xlExcel = Nothing
+        Finally
+            xlLibro.Close(False)     'Cerrar libro
+            xlExcel.Quit()      'Cerrar Excel
+            xlExcel = Nothing
+        End Try
 
     End Sub
 
@@ -307,7 +310,7 @@ Public Class cPlantilla_liquidacion_exportar_xlsx
                 ' reaches the first data row and R[-1] the last. With the header on row 7 and 10
                 ' data rows, the formula goes in row 18 and sums rows 8 to 17. renglon is at least
                 ' 1 here, because this is only called after a row has been written to the sheet.
-                xlSheet.Range(xlSheet.Cells(fila_titulos + renglon + 1, iColumna + 1), xlSheet.Cells(fila_titulos + renglon + 1, iColumna + 1)).FormulaR1C1 = "=SUM(R[-" & renglon & "]C:R[-1]C"
+                xlSheet.Range(xlSheet.Cells(fila_titulos + renglon + 1, iColumna + 1), xlSheet.Cells(fila_titulos + renglon + 1, iColumna + 1)).FormulaR1C1 = "=SUM(R[-" & renglon & "]C:R[-1]C)"
             End If
         Next
         If totaliza_columnas Then
@@ -457,7 +460,7 @@ Public Class cPlantilla_liquidacion_exportar_xlsx
             End With
         End If
         With xlSheet.Range(xlSheet.Cells(fila_titulos, 1), xlSheet.Cells(fila_titulos, Columnas))
-            .VerticalAlignment = Excel.XlTopBottom.xlTop10Top
+            .VerticalAlignment = Excel.XlVAlign.xlVAlignTop
             With .Borders(Excel.XlBordersIndex.xlEdgeTop)
                 .LineStyle = Excel.XlLineStyle.xlContinuous
                 .ColorIndex = 0
