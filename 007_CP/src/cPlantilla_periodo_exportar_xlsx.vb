@@ -266,6 +266,9 @@ Public Class cPlantilla_periodo_exportar_xlsx
             dtarray = dtOutput.Select(filtro, campo_activo)
         Catch ex As Exception
             MessageBox.Show(ex.Message, "ATENCION", MessageBoxButtons.OK, MessageBoxIcon.Error)
+            xlWorkBook.Close(False)
+            xlApp.Quit()
+            xlApp = Nothing
             Exit Sub
         End Try
 
@@ -382,7 +385,7 @@ Public Class cPlantilla_periodo_exportar_xlsx
                 ' The relative range covers the renglon rows above the total cell: with 5 data
                 ' rows it spans R[-5]C to R[-1]C. This is called only after at least one row has
                 ' been written, so renglon is at least 1.
-                CType(xlSheet.Range(xlSheet.Cells(fila_titulos + renglon + 1, ncol + 1), xlSheet.Cells(fila_titulos + renglon + 1, ncol + 1)), Microsoft.Office.Interop.Excel.Range).FormulaR1C1 = "=SUM(R[-" & renglon & "]C:R[-1]C"
+                CType(xlSheet.Range(xlSheet.Cells(fila_titulos + renglon + 1, ncol + 1), xlSheet.Cells(fila_titulos + renglon + 1, ncol + 1)), Microsoft.Office.Interop.Excel.Range).FormulaR1C1 = "=SUM(R[-" & renglon & "]C:R[-1]C)"
             End If
         Next
 
@@ -568,7 +571,7 @@ Public Class cPlantilla_periodo_exportar_xlsx
         End If
 
         With CType(xlSheet.Range(xlSheet.Cells(fila_titulos, 1), xlSheet.Cells(fila_titulos, maxcolumna)), Microsoft.Office.Interop.Excel.Range)
-            .VerticalAlignment = Microsoft.Office.Interop.Excel.XlTopBottom.xlTop10Top
+            .VerticalAlignment = Microsoft.Office.Interop.Excel.XlVAlign.xlVAlignTop
             'Top
             With .Borders(Microsoft.Office.Interop.Excel.XlBordersIndex.xlEdgeTop)
                 .LineStyle = Microsoft.Office.Interop.Excel.XlLineStyle.xlContinuous
@@ -712,7 +715,7 @@ Public Class cPlantilla_periodo_exportar_xlsx
                  & " THEN DATEDIFF(YEAR,SJ_TABLA_LEGAJOS.FECHA_NACIMIENTO, SJ_LIQUIDACIONES.FECHA_HASTA)" _
                  & " ELSE DATEDIFF(YEAR,SJ_TABLA_LEGAJOS.FECHA_NACIMIENTO, SJ_LIQUIDACIONES.FECHA_HASTA) -1 END) ELSE -1 END AS EDAD" _
                  & ", CASE WHEN RIGHT('00' + LTRIM(STR(MONTH(SJ_LIQUIDACIONES.FECHA_HASTA))),2) + RIGHT('00' + LTRIM(STR(DAY(SJ_LIQUIDACIONES.FECHA_HASTA))),2) >= RIGHT('00' + LTRIM(STR(MONTH(SJ_TABLA_LEGAJOS.FECHA_INGRESO))),2) + RIGHT('00' + LTRIM(STR(DAY(SJ_TABLA_LEGAJOS.FECHA_INGRESO))),2)" _
-                 & " THEN DATEDIFF(YEAR,SJ_TABLA_LEGAJOS.FECHA_INGRESO, SJ_LIQUIDACIONES.FECHA_HASTA)" _
+                 & " THEN DATEDIFF(YEAR,SJ_TABLA_LEGAJOS.FECHA_INGRESO, SJ_LIQUIDACIONES.FECHA_HASTA) + SJ_TABLA_LEGAJOS.ANTIGUEDAD_RECONOCIDA" _
                  & " ELSE DATEDIFF(YEAR,SJ_TABLA_LEGAJOS.FECHA_INGRESO, SJ_LIQUIDACIONES.FECHA_HASTA) - 1 + SJ_TABLA_LEGAJOS.ANTIGUEDAD_RECONOCIDA END AS ANTIGUEDAD" _
                  & " FROM SJ_TABLA_LEGAJOS" _
                  & " LEFT JOIN SJ_TIPOS_SEXO ON SJ_TIPOS_SEXO.TIPO = SJ_TABLA_LEGAJOS.TIPO_SEXO" _
