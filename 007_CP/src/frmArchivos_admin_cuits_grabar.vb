@@ -99,7 +99,7 @@ Public Class frmArchivos_admin_cuits_grabar
                     ' The reader is expected to return exactly the one row whose REGISTRO was
                     ' passed in.
                     Dim dr As SqlDataReader = CM.ExecuteReader
-                    dr.Read()
+                    If Not dr.Read() Then dr.Close() : Exit Sub
 
                     txtNombre.Text = dr.Item("nombre").ToString
                     txtCuit.Text = dr.Item("cuit").ToString
@@ -334,14 +334,15 @@ Public Class frmArchivos_admin_cuits_grabar
             ' it permanent. If any call throws first, disposing the connection rolls back all of
             ' it, so a new CUIT is never left without its default rows.
             Dim TR As SqlTransaction = CN.BeginTransaction
+            Dim nuevoRegistro As Integer = registro
 
             If registro = 0 Then
-                ' INSERT returns the new key, which replaces the 0 in registro. After a successful
-                ' save, registro holds the id of the saved row for the caller.
-                registro = INSERT(TR, txtNombre.Text, txtCondicion_iva.SelectedValue, txtCuit.Text, txtNumero_inscripcion_rpc.Text, txtNumero_ingresos_brutos.Text, txtCoop_nmp.Text, txtCoop_nmn.Text, Date.Parse(txtFecha_inicio_actividad.Text), txtActividad.Text, txtDireccion.Text, txtLocalidad.Text, txtCP.Text, CShort(txtCodigo_provincia.SelectedValue), txtTipo_persona.SelectedValue, 0, Integer.MinValue)
+                ' INSERT returns the new key, which replaces the 0 in registro once the transaction
+                ' commits. After a successful save, registro holds the id of the saved row for the caller.
+                nuevoRegistro = INSERT(TR, txtNombre.Text, txtCondicion_iva.SelectedValue, txtCuit.Text, txtNumero_inscripcion_rpc.Text, txtNumero_ingresos_brutos.Text, txtCoop_nmp.Text, txtCoop_nmn.Text, Date.Parse(txtFecha_inicio_actividad.Text), txtActividad.Text, txtDireccion.Text, txtLocalidad.Text, txtCP.Text, CShort(txtCodigo_provincia.SelectedValue), txtTipo_persona.SelectedValue, 0, Integer.MinValue)
                 ' This is set right after the insert and before the default rows below, none of
                 ' which is passed the new id as an argument. Keep this assignment ahead of them.
-                REGISTRO_CUIT = registro
+                REGISTRO_CUIT = nuevoRegistro
 
                 '-------------------------------------------------------------------------------------------------------------------------------------
                 '                                           SE CREA UN REGISTRO BASICO DE ACTIVIDAD
@@ -371,6 +372,7 @@ Public Class frmArchivos_admin_cuits_grabar
             End If
             ' Nothing is committed unless the whole block above completed.
             TR.Commit()
+            registro = nuevoRegistro
         End Using
 
         MessageBox.Show("El registro ha sido grabado." & vbCrLf & vbCrLf & "Nota: Como parte del alta de la CUIT se incluyeron registros por defecto en distintas talbas y que pueden modificadas mas tarde por el usuario.", "ATENCION", MessageBoxButtons.OK, MessageBoxIcon.Asterisk)
