@@ -12,7 +12,7 @@ Public Class frmArchivos_parametros_logotipo
         OpenFileDialog1.Filter = "Archivo de mapa de bits .BMP|*.bmp"
 
         If Not (OpenFileDialog1.ShowDialog() = Windows.Forms.DialogResult.Cancel) Then
-            Dim fs As FileStream = New FileStream(OpenFileDialog1.FileName, FileMode.Open)
+            Dim fs As FileStream = New FileStream(OpenFileDialog1.FileName, FileMode.Open, FileAccess.Read)
             Dim f As FileInfo = New FileInfo(OpenFileDialog1.FileName)
             Dim filesize As Long = f.Length
             ' VB array bounds are upper indexes, so this holds filesize+1 bytes. For example, a
@@ -30,6 +30,7 @@ Public Class frmArchivos_parametros_logotipo
     End Sub
     Private Sub cmdBorrar_Click(sender As Object, e As EventArgs) Handles cmdBorrar.Click
         oTABLA_CUIT.DELETE_LOGOTIPO(PARAMETRO_REGISTRO_CUIT)
+        PictureBox1.Image = Nothing
         MessageBox.Show("Se ha eliminado la imágen.", "ATENCION", MessageBoxButtons.OK)
     End Sub
     Private Sub frmArchivos_parametros_logotipo_Load(sender As Object, e As EventArgs) Handles Me.Load

@@ -47,7 +47,7 @@ Public Class frmSJ_Archivos_parametros_firma_recibos
         Dim respuesta = ventana_dialogo.ShowDialog()
         ' Any result other than Cancel goes on to read the chosen file.
         If respuesta <> DialogResult.Cancel Then
-            Dim logo = New FileStream(ventana_dialogo.FileName, FileMode.Open)
+            Dim logo = New FileStream(ventana_dialogo.FileName, FileMode.Open, FileAccess.Read)
             archivoInfo = New System.IO.FileInfo(ventana_dialogo.FileName)
             tamanioArchivo = archivoInfo.Length
             ReDim archivoBytes(CInt(tamanioArchivo))
