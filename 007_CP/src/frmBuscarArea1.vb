@@ -46,9 +46,12 @@ Public Class frmBuscarArea1
         da.SelectCommand.Parameters.AddWithValue("@codigo", txtCodigo.Text)
         da.SelectCommand.Parameters.AddWithValue("@descripcion", txtDescripcion.Text)
         Dim dt As New DataTable
-        cnn.Open()
-        da.Fill(dt)
-        cnn.Close()
+        Try
+            cnn.Open()
+            da.Fill(dt)
+        Finally
+            cnn.Close()
+        End Try
 
         With frmBuscarArea2
             .dg.DataSource = dt
