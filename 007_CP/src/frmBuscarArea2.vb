@@ -1,5 +1,9 @@
 Public Class frmBuscarArea2
-    Public Cancelado As Boolean = False
+    ''' <summary>
+    ''' Stays True unless Aceptar picks a row, so closing the window with its close box reads as
+    ''' cancelled.
+    ''' </summary>
+    Public Cancelado As Boolean = True
     Public Codigo As Short
 
     Private Sub cmdAceptar_Click(sender As System.Object, e As System.EventArgs) Handles cmdAceptar.Click
