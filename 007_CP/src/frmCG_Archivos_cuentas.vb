@@ -282,6 +282,7 @@ Public Class frmCG_Archivos_cuentas
 
       ' After the import the tree is rebuilt from the root accounts.
       PoblarArbol(Integer.MinValue)
+      If VistaTablaToolStripMenuItem.Checked Then VistaTabla()
       tv.ExpandAll()
 
       If tv.Nodes.Count > 0 Then
@@ -561,7 +562,7 @@ Public Class frmCG_Archivos_cuentas
 
     ' Single quotes are doubled for the DataView expression, e.g. O'BRIEN becomes TEXTO_BUSCAR
     ' LIKE '%O''BRIEN%'.
-    StrFilter = "TEXTO_BUSCAR LIKE '%" & txtBuscar.Text.Replace("'", "''") & "%'"
+    StrFilter = "TEXTO_BUSCAR LIKE '%" & System.Text.RegularExpressions.Regex.Replace(txtBuscar.Text, "[\[\]\*%]", "[$0]").Replace("'", "''") & "%'"
 
     bsRegistros.Filter = StrFilter
   End Sub

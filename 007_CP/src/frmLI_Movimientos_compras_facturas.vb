@@ -577,7 +577,7 @@ Public Class frmLI_Movimientos_compras_facturas
     Private Sub txtBuscar_TextChanged(sender As Object, e As EventArgs) Handles txtBuscar.TextChanged
         ' Doubling single quotes keeps a typed apostrophe from closing the string literal in the
         ' filter expression.
-        Dim SQL As String = "TEXTO_BUSCAR LIKE '%" & txtBuscar.Text.Replace("'", "''") & "%'"
+        Dim SQL As String = "TEXTO_BUSCAR LIKE '%" & System.Text.RegularExpressions.Regex.Replace(txtBuscar.Text, "[\[\]\*%]", "[$0]").Replace("'", "''") & "%'"
 
         Me.bsFACTURAS.Filter = SQL
 

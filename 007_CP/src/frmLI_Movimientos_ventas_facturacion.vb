@@ -484,7 +484,7 @@ Public Class frmLI_Movimientos_ventas_facturacion
 
     Private Sub txtBuscar_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtBuscar.TextChanged
         Dim filtro As String
-        filtro = "TEXTO_BUSCAR LIKE '%" & txtBuscar.Text.Replace("'", "''") & "%'"
+        filtro = "TEXTO_BUSCAR LIKE '%" & System.Text.RegularExpressions.Regex.Replace(txtBuscar.Text, "[\[\]\*%]", "[$0]").Replace("'", "''") & "%'"
         bsFACTURAS.Filter = filtro
     End Sub
 

@@ -180,7 +180,7 @@ Public Class frmSJ_Archivos_categorias
     Private Sub txtBuscar_TextChanged(sender As Object, e As EventArgs) Handles txtBuscar.TextChanged
         ' Single quotes are doubled so an apostrophe in the search text cannot break the filter
         ' expression. Empty text gives LIKE '%%', which shows every row.
-        Dim filterString As String = "TEXTO_BUSCAR LIKE '%" & txtBuscar.Text.Replace("'", "''") & "%'"
+        Dim filterString As String = "TEXTO_BUSCAR LIKE '%" & System.Text.RegularExpressions.Regex.Replace(txtBuscar.Text, "[\[\]\*%]", "[$0]").Replace("'", "''") & "%'"
         bsTABLA_CATEGORIAS.Filter = filterString
     End Sub
 

@@ -422,7 +422,7 @@ Public Class frmSJ_Archivos_conceptos
 
         If txtBuscar.Text.Trim <> "" Then
             ' Reemplaza los espacios por caracteres comodín para búsquedas más flexibles
-            textoFiltro = "TEXTO_BUSCAR LIKE '%" & txtBuscar.Text.Replace("'", "''").Replace(" ", "%' AND TEXTO_BUSCAR LIKE '%") & "%'"
+            textoFiltro = "TEXTO_BUSCAR LIKE '%" & System.Text.RegularExpressions.Regex.Replace(txtBuscar.Text, "[\[\]\*%]", "[$0]").Replace("'", "''").Replace(" ", "%' AND TEXTO_BUSCAR LIKE '%") & "%'"
         Else
             textoFiltro = ""
         End If

@@ -214,15 +214,15 @@ Public Class frmSJ_Buscar_legajo
         ' The name condition is always present, so later conditions can start with AND. An empty
         ' name gives '%%', which drops only rows whose NOMBRE is null. Quotes are doubled so typed
         ' text cannot break the filter expression.
-        Dim FILTRO_TEXTO As String = "NOMBRE LIKE '%" & txtNombre.Text.Replace("'", "''") & "%'"
+        Dim FILTRO_TEXTO As String = "NOMBRE LIKE '%" & System.Text.RegularExpressions.Regex.Replace(txtNombre.Text, "[\[\]\*%]", "[$0]").Replace("'", "''") & "%'"
         If txtNumero_documento.Text <> "" Then
-            FILTRO_TEXTO += " AND NUMERO_DOCUMENTO LIKE '%" & txtNumero_documento.Text.Replace("'", "''") & "%'"
+            FILTRO_TEXTO += " AND NUMERO_DOCUMENTO LIKE '%" & System.Text.RegularExpressions.Regex.Replace(txtNumero_documento.Text, "[\[\]\*%]", "[$0]").Replace("'", "''") & "%'"
         End If
         If txtTipo_sexo.Text <> "" Then
-            FILTRO_TEXTO += " AND DESCRIPCION_TIPO_SEXO LIKE '%" & txtTipo_sexo.Text.Replace("'", "''") & "%'"
+            FILTRO_TEXTO += " AND DESCRIPCION_TIPO_SEXO LIKE '%" & System.Text.RegularExpressions.Regex.Replace(txtTipo_sexo.Text, "[\[\]\*%]", "[$0]").Replace("'", "''") & "%'"
         End If
         If txtTipo_estado_civil.Text <> "" Then
-            FILTRO_TEXTO += " AND DESCRIPCION_TIPO_ESTADO_CIVIL LIKE '%" & txtTipo_estado_civil.Text.Replace("'", "''") & "%'"
+            FILTRO_TEXTO += " AND DESCRIPCION_TIPO_ESTADO_CIVIL LIKE '%" & System.Text.RegularExpressions.Regex.Replace(txtTipo_estado_civil.Text, "[\[\]\*%]", "[$0]").Replace("'", "''") & "%'"
         End If
         If txtCuil.Text <> "  -        -" Then
             ' Drops the mask dashes before comparing, e.g. "20-12345678-9" becomes "20123456789".
@@ -231,16 +231,16 @@ Public Class frmSJ_Buscar_legajo
             FILTRO_TEXTO += " AND CUIL LIKE '%" & Strings.Left(txtCuil.Text, 2) & Strings.Mid(txtCuil.Text, 4, 8) & Strings.Right(txtCuil.Text, 1) & "'"
         End If
         If txtCodigo_situacion_revista.Text <> "" Then
-            FILTRO_TEXTO += " AND DESCRIPCION_SITUACION_REVISTA LIKE '%" & txtCodigo_situacion_revista.Text.Replace("'", "''") & "%'"
+            FILTRO_TEXTO += " AND DESCRIPCION_SITUACION_REVISTA LIKE '%" & System.Text.RegularExpressions.Regex.Replace(txtCodigo_situacion_revista.Text, "[\[\]\*%]", "[$0]").Replace("'", "''") & "%'"
         End If
         If txtCodigo_condicion.Text <> "" Then
-            FILTRO_TEXTO += " AND DESCRIPCION_CONDICION LIKE '%" & txtCodigo_condicion.Text.Replace("'", "''") & "%'"
+            FILTRO_TEXTO += " AND DESCRIPCION_CONDICION LIKE '%" & System.Text.RegularExpressions.Regex.Replace(txtCodigo_condicion.Text, "[\[\]\*%]", "[$0]").Replace("'", "''") & "%'"
         End If
         If txtFuncion.Text <> "" Then
-            FILTRO_TEXTO += " AND FUNCION LIKE '%" & txtFuncion.Text.Replace("'", "''") & "%'"
+            FILTRO_TEXTO += " AND FUNCION LIKE '%" & System.Text.RegularExpressions.Regex.Replace(txtFuncion.Text, "[\[\]\*%]", "[$0]").Replace("'", "''") & "%'"
         End If
         If txtCodigo_categoria.Text <> "" Then
-            FILTRO_TEXTO += " AND DESCRIPCION_CATEGORIA LIKE '%" & txtCodigo_categoria.Text.Replace("'", "''") & "%'"
+            FILTRO_TEXTO += " AND DESCRIPCION_CATEGORIA LIKE '%" & System.Text.RegularExpressions.Regex.Replace(txtCodigo_categoria.Text, "[\[\]\*%]", "[$0]").Replace("'", "''") & "%'"
         End If
         If ing1 <> Nothing Then
             ' Bounds are inclusive and written as yyyyMMdd, e.g. a parsed 5 March 2020 becomes

@@ -379,7 +379,7 @@ Public Class frmSJ_movimientos_recibos
 
     Private Sub txtBuscar_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtBuscar.TextChanged
 
-        Dim filtro As String = "TEXTO_BUSCAR LIKE '%" & Replace(Me.txtBuscar.Text, "'", "''") & "%'"
+        Dim filtro As String = "TEXTO_BUSCAR LIKE '%" & Replace(System.Text.RegularExpressions.Regex.Replace(Me.txtBuscar.Text, "[\[\]\*%]", "[$0]"), "'", "''") & "%'"
         bsREGISTROS.Filter = filtro
 
     End Sub
