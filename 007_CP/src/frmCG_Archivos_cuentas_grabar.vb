@@ -385,8 +385,8 @@ Public Class frmCG_Archivos_cuentas_grabar
 
     Private Sub txtDescripcion_cuenta_ajuste_LostFocus(sender As System.Object, e As System.EventArgs) Handles txtDescripcion_cuenta_ajuste.LostFocus
         txtDescripcion_cuenta_ajuste.Text = ""
-        If oCG_TABLA_CUENTAS.EXISTE(txtDescripcion_cuenta_ajuste.Text) Then
-            Dim REGISTRO_ = oCG_TABLA_CUENTAS.REGISTRO(txtDescripcion_cuenta_ajuste.Text)
+        If oCG_TABLA_CUENTAS.EXISTE(txtCodigo_cuenta_ajuste.Text) Then
+            Dim REGISTRO_ = oCG_TABLA_CUENTAS.REGISTRO(txtCodigo_cuenta_ajuste.Text)
             txtDescripcion_cuenta_ajuste.Text = oCG_TABLA_CUENTAS.SELECT_DESCRIPCION(REGISTRO_)
         End If
 
