@@ -45,6 +45,8 @@ Public Class frmCG_Archivos_plantillas
     End Sub
 
     Private Sub BorrarToolStripButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BorrarToolStripButton.Click
+        If oSeguridad.BORRAR(USUARIO, "CONTABILIDAD GENERAL", "ARCHIVOS", "PLANTILLAS") = False Then Exit Sub
+
         If dg.CurrentRow Is Nothing Then
             MostrarError("Seleccione un registro.", "ARCHIVOS > PLANTILLAS > Borrar", "", Nothing)
             Exit Sub
