@@ -55,14 +55,13 @@ Public Class frmCG_Archivos_tabla_indices_ipc
 
         If MostrarPregunta("Importar y luego grabar reemplaza la tabla de Indices de precio en forma íntegra." & vbCrLf & vbCrLf & "Ignorar y continuar?", "ARCHIVOS > TABLA DE INDICES DE PRECIO > Importar tabla de indices", MessageBoxDefaultButton.Button2) = DialogResult.No Then Exit Sub
 
-        ' Rows are cleared before the file is chosen, so cancelling the dialog still leaves the
-        ' table empty.
-        TablaIndices.Rows.Clear()
-
         fm = New OpenFileDialog
         fm.Filter = "Excel *.XLSX|*.XLSX|Excel *.XLS|*.XLS|Todo *.*|*.*"
 
         If fm.ShowDialog = Windows.Forms.DialogResult.Cancel Then Exit Sub
+
+        ' Rows are cleared only once a file has been chosen.
+        TablaIndices.Rows.Clear()
 
 
         PathDelArchivo = fm.FileName
@@ -70,13 +69,21 @@ Public Class frmCG_Archivos_tabla_indices_ipc
 
         'Abrir el workbook Excel
         Excel = New Microsoft.Office.Interop.Excel.Application()
-        Libro = Excel.Workbooks.Open(PathDelArchivo)
+        Libro = Nothing
+        Try
+            Libro = Excel.Workbooks.Open(PathDelArchivo)
 
 
-        'Obtenemos el nombre de la pestaña Excel
-        NombreDeLaHoja = CType(Libro.Sheets(1), Microsoft.Office.Interop.Excel.Worksheet).Name
-        Libro.Close()
-        Excel.Quit()
+            'Obtenemos el nombre de la pestaña Excel
+            NombreDeLaHoja = CType(Libro.Sheets(1), Microsoft.Office.Interop.Excel.Worksheet).Name
+        Finally
+            If Libro IsNot Nothing Then
+                Libro.Close()
+                If System.Runtime.InteropServices.Marshal.IsComObject(Libro) Then System.Runtime.InteropServices.Marshal.ReleaseComObject(Libro)
+            End If
+            Excel.Quit()
+            If System.Runtime.InteropServices.Marshal.IsComObject(Excel) Then System.Runtime.InteropServices.Marshal.ReleaseComObject(Excel)
+        End Try
 
         'Abrir la hoja Excel
         Cnxt = New System.Data.OleDb.OleDbConnectionStringBuilder
@@ -195,7 +202,7 @@ Public Class frmCG_Archivos_tabla_indices_ipc
             Dim Tran As SqlClient.SqlTransaction = ConnSQLServer.BeginTransaction
 
             For f As Integer = 0 To TablaIndices.Rows.Count - 1
-                r = TablaIndices(f)
+                r = TablaIndices.Rows(f)
 
                 If Not GalteMex.oCG_TABLA_INDICES_PRECIO.EXISTE(r("ANIO"), r("MES")) Then
                     ' Only ANIO, MES and IPC are passed, so calculated coefficients are not
