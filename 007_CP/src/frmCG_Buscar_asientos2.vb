@@ -6,6 +6,7 @@ Public Class frmCG_Buscar_asientos2
     Public REGISTRO As Integer
 
     Private Sub cmdAceptar_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdAceptar.Click
+        If Me.dg.CurrentRow Is Nothing Then Exit Sub
         Me.CANCELADO = False
         REGISTRO = CInt(Me.dg.CurrentRow.Cells("dgcRegistro").Value)
         Me.Hide()
