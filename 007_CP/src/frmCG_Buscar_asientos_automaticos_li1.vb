@@ -40,13 +40,13 @@ Public Class frmCG_Buscar_asientos_automaticos_li1
         SQL_WHERE = ""
 
         If IsDate(Me.txtPeriodo_desde.Text) Then
-            ' This rebuilds the period as MM/YYYY text, so MES 3 and ANIO 2024 give '03/2024'.
-            ' That text is compared as a string with the entry.
-            SQL_WHERE = SQL_WHERE & " AND RIGHT('00' + LTRIM(STR(CG_AUTOMATICOS_LI.MES)), 2) + '/' + LTRIM(STR(CG_AUTOMATICOS_LI.ANIO)) >= '" & txtPeriodo_desde.Text & "'"
+            ' This builds the period as the number ANIO * 100 + MES, so MES 3 and ANIO 2024 give 202403.
+            ' That number is compared with the entry built the same way from its MM/YYYY text.
+            SQL_WHERE = SQL_WHERE & " AND CG_AUTOMATICOS_LI.ANIO * 100 + CG_AUTOMATICOS_LI.MES >= " & (CInt(Split(txtPeriodo_desde.Text, "/")(1)) * 100 + CInt(Split(txtPeriodo_desde.Text, "/")(0))).ToString()
         End If
 
         If IsDate(Me.txtPeriodo_hasta.Text) Then
-            SQL_WHERE = SQL_WHERE & " AND RIGHT('00' + LTRIM(STR(CG_AUTOMATICOS_LI.MES)), 2) + '/' + LTRIM(STR(CG_AUTOMATICOS_LI.ANIO)) <= '" & txtPeriodo_hasta.Text & "'"
+            SQL_WHERE = SQL_WHERE & " AND CG_AUTOMATICOS_LI.ANIO * 100 + CG_AUTOMATICOS_LI.MES <= " & (CInt(Split(txtPeriodo_hasta.Text, "/")(1)) * 100 + CInt(Split(txtPeriodo_hasta.Text, "/")(0))).ToString()
         End If
 
         If SQL_WHERE <> "" Then
