@@ -1,4 +1,5 @@
 Imports Microsoft.Office.Interop
+Imports System.Runtime.InteropServices
 
 Imports CrystalDecisions.CrystalReports.Engine
 
@@ -138,6 +139,8 @@ Public Class frmCG_Listados_archivos_cuentas
     frmReportesViewer.Text = Me.Text
     frmReportesViewer.ShowDialog()
     frmReportesViewer.Dispose()
+    cr.Close()
+    cr.Dispose()
 
 
     Me.Cursor = Cursors.Default
@@ -163,11 +166,12 @@ Public Class frmCG_Listados_archivos_cuentas
       ProcesandoToolStripStatusLabel.Text = "Procesando..."
       Me.Cursor = Cursors.WaitCursor
       Dim appXL As Excel.Application
-      Dim wbXl As Excel.Workbook
-      Dim shXL As Excel.Worksheet
+      Dim wbXl As Excel.Workbook = Nothing
+      Dim shXL As Excel.Worksheet = Nothing
 
       ' Start Excel And get Application object.
       appXL = New Excel.Application
+      Try
 
       ' Get a new workbook.
       wbXl = appXL.Workbooks.Add
@@ -201,7 +205,7 @@ Public Class frmCG_Listados_archivos_cuentas
       Next columna
       ' ' bordes superior e inferior del header 
       Dim miRange As Excel.Range = shXL.Range(shXL.Cells(fila, 1), shXL.Cells(fila, dtEncabezadoXLSX.Rows.Count))
-      miRange.VerticalAlignment = Excel.XlTopBottom.xlTop10Top
+      miRange.VerticalAlignment = Excel.XlVAlign.xlVAlignTop
 
       Dim linea1 As Excel.Border
       linea1 = miRange.Borders(Excel.XlBordersIndex.xlEdgeTop)
@@ -212,6 +216,9 @@ Public Class frmCG_Listados_archivos_cuentas
       linea2 = miRange.Borders(Excel.XlBordersIndex.xlEdgeBottom)
       linea2.LineStyle = Excel.XlLineStyle.xlContinuous
       linea2.ColorIndex = Excel.XlColorIndex.xlColorIndexAutomatic
+      LiberarObjetoCOM(linea1)
+      LiberarObjetoCOM(linea2)
+      LiberarObjetoCOM(miRange)
 
       Dim dt As New DataTable
 
@@ -289,9 +296,14 @@ Public Class frmCG_Listados_archivos_cuentas
       ' Closing with alerts off discards the workbook without a save prompt when SaveAs failed.
       wbXl.Close()
 
+      Finally
       appXL.Quit()
+      LiberarObjetoCOM(shXL)
+      LiberarObjetoCOM(wbXl)
+      LiberarObjetoCOM(appXL)
 
       appXL = Nothing
+      End Try
 
       ' carga el archivo en excel
       If ArchivoCreado = True Then
@@ -300,6 +312,12 @@ Public Class frmCG_Listados_archivos_cuentas
       End If
       ProcesandoToolStripStatusLabel.Text = ""
 
+    End If
+  End Sub
+
+  Private Sub LiberarObjetoCOM(ByVal obj As Object)
+    If obj IsNot Nothing AndAlso Marshal.IsComObject(obj) Then
+      Marshal.ReleaseComObject(obj)
     End If
   End Sub
 
