@@ -15,8 +15,8 @@ Public Class frmCG_Menu
         Me.Top = 0 : Me.Left = 0
 
         ' The update notice in the status bar shows only when the running version compares below
-        ' the most recent one.
-        If Application.ProductVersion < GalteMex.VERSION_CP_MAS_RECIENTE Then
+        ' the most recent one (VersionMenor).
+        If VersionMenor(Application.ProductVersion, GalteMex.VERSION_CP_MAS_RECIENTE) Then
             ActualizacionToolStripStatusLabel2.Visible = True
         Else
             ActualizacionToolStripStatusLabel2.Visible = False
