@@ -89,6 +89,9 @@ Public Class frmCG_Movimientos_asientos
 
 
                 bsREGISTROS.Position = bsREGISTROS.Find("REGISTRO", .PARAMETRO_REGISTRO)
+
+                'MARCO EN LA BARRA EL TOTAL DE REGISTROS
+                TOTALIZA()
             End If
 
             .Dispose()
@@ -367,9 +370,24 @@ Public Class frmCG_Movimientos_asientos
     End Sub
 
     Private Sub txtBuscar_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtBuscar.TextChanged
-        Dim Filtro As String = "TEXTO_BUSCAR LIKE '%" & txtBuscar.Text.Replace("'", "''") & "%'"
+        Dim Filtro As String = "TEXTO_BUSCAR LIKE '%" & EscaparLike(txtBuscar.Text) & "%'"
         bsREGISTROS.Filter = Filtro
     End Sub
+
+    Private Function EscaparLike(ByVal texto As String) As String
+        Dim sb As New System.Text.StringBuilder
+        For Each c As Char In texto
+            Select Case c
+                Case "["c, "]"c, "*"c, "%"c
+                    sb.Append("[").Append(c).Append("]")
+                Case "'"c
+                    sb.Append("''")
+                Case Else
+                    sb.Append(c)
+            End Select
+        Next
+        Return sb.ToString
+    End Function
 
     Private Sub txtBuscar_KeyPress(sender As Object, e As KeyPressEventArgs) Handles txtBuscar.KeyPress
         Module1.KeyPressed(e, Module1.KeyPressedEnum.Mayusculas)

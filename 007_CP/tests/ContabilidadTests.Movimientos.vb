@@ -56,7 +56,7 @@ Partial Public Class ContabilidadTests
         Cuentas({"1", "ACTIVO", "1", ""}, {"11", "CAJA", "1", "1"}, {"12", "DEUDORES", "1", "1"})
         Asiento(1, #3/31/2026#, "VENTA MARZO", {"12", 500D, 0D}, {"11", 0D, 500D})
         Asiento(2, #4/30/2026#, "COBRO ABRIL", {"11", 200D, 0D}, {"12", 0D, 200D})
-        Dim todos, filtrados As New List(Of String)
+        Dim todos, filtrados, porcentaje As New List(Of String)
         Contabilidad(Sub(f)
                      End Sub,
                      Menu("MovimientosAsientosToolStripMenuItem"),
@@ -64,10 +64,14 @@ Partial Public Class ContabilidadTests
                          todos = Columna(Campo(Of DataGridView)(f, "dg"), "DESCRIPCION")
                          Escribir(f, "txtBuscar", "COBRO")
                          filtrados = Columna(Campo(Of DataGridView)(f, "dg"), "DESCRIPCION")
+                         ' A percent sign is searched as typed, not taken as a wildcard.
+                         Escribir(f, "txtBuscar", "5% DTO")
+                         porcentaje = Columna(Campo(Of DataGridView)(f, "dg"), "DESCRIPCION")
                          Salir(f)
                      End Sub)
         Assert.Equal({"VENTA MARZO", "COBRO ABRIL"}, todos)
         Assert.Equal({"COBRO ABRIL"}, filtrados)
+        Assert.Empty(porcentaje)
     End Sub
 
     <Fact>
