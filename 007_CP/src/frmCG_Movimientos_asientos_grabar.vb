@@ -62,6 +62,7 @@ Public Class frmCG_Movimientos_asientos_grabar
                     Else
                         numero = 1
                     End If
+                    dr.Close()
                 End Using
 
                 ' Eight digits match txtNumero's MaxLength of 8.
@@ -450,6 +451,7 @@ Public Class frmCG_Movimientos_asientos_grabar
                     a_sa(r + 1).ORDEN = a_sa(r).ORDEN
                     a_sa(r).ORDEN = orden_columna
                 End If
+                Exit For
             End If
         Next
     End Sub

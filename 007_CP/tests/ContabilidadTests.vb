@@ -152,7 +152,7 @@ Public Class ContabilidadTests
                                           Escribir(f, "txtImporte", importe)
                                           Clic(f, "cmdAceptar")
                                       End Sub
-        Dim avisos As New List(Of String)
+        Dim avisos, haber As New List(Of String)
         Contabilidad(Sub(f)
                      End Sub,
                      Menu("MovimientosAsientosToolStripMenuItem"),
@@ -168,12 +168,18 @@ Public Class ContabilidadTests
                          Clic(f, "cmdGrabar")
                          avisos.AddRange(Mensajes)
                          Clic(f, "HaberToolStripButton1")
+                         ' The first line moves down one place, below the 90 credit.
+                         Dim dg As DataGridView = Campo(Of DataGridView)(f, "dg")
+                         dg.CurrentCell = dg.Rows(0).Cells.Cast(Of DataGridViewCell).First(Function(c) c.Visible)
+                         Clic(f, "DownToolStripButton2")
+                         haber = Columna(dg, "IMPORTE_HABER")
                          Clic(f, "cmdGrabar")
                          Clic(f, "cmdCancelar")
                      End Sub,
                      renglon("11", "100"), renglon("41", "90"), renglon("41", "10"),
                      Sub(f) f.Close())
         Assert.Equal({"No balancea."}, avisos)
+        Assert.Equal({"90", "", "10"}, haber)
         Assert.Contains(REFUSADA, Mensajes)
         Assert.Equal("100,00", Campo(Of Control)(grabar, "txtTotal_haber").Text)
         Assert.True(grabar.CANCELADO)
