@@ -179,7 +179,7 @@ Public Class frmCG_Movimientos_automaticos_li
 				Using con As New SqlClient.SqlConnection(CADENA_CONEXION_SQLSERVER)
 					con.Open()
 
-					Dim SQL As String = oCG_AUTOMATICOS_LI.SQL & " WHERE CG_AUTOMATICOS_LI.REGISTRO_CUIT = @REGISTRO_CUIT AND ANIO = @ANIO AND " & .SQL_WHERE
+					Dim SQL As String = oCG_AUTOMATICOS_LI.SQL & " WHERE CG_AUTOMATICOS_LI.REGISTRO_CUIT = @REGISTRO_CUIT AND CG_AUTOMATICOS_LI.EJERCICIO = @ANIO AND " & .SQL_WHERE
 					Using DA As New SqlClient.SqlDataAdapter(SQL, con)
 						DA.SelectCommand.Parameters.AddWithValue("@REGISTRO_CUIT", REGISTRO_CUIT)
 						DA.SelectCommand.Parameters.AddWithValue("@ANIO", CInt(CG_EJERCICIO))
