@@ -259,6 +259,8 @@ Public Class frmCG_Movimientos_mayores
         frmReportesViewer.crv.ReportSource = rpt
         frmReportesViewer.ShowDialog()
         frmReportesViewer.Dispose()
+        rpt.Close()
+        rpt.Dispose()
 
         Me.Cursor = Cursors.Default
 
