@@ -44,7 +44,7 @@ Public Class oCG_TABLA_PLANTILLAS
         ' example, existing 1, 2 and 5 give 6. MAX returns one NULL row when the company has no
         ' templates, so the first template gets 1.
         Using cmd As New SqlClient.SqlCommand("SELECT MAX(REGISTRO) " & _
-                                              "FROM CG_TABLA_PLANTILLAS " & _
+                                              "FROM CG_TABLA_PLANTILLAS WITH (UPDLOCK, HOLDLOCK) " & _
                                               "WHERE REGISTRO_CUIT = @REGISTRO_CUIT", trs.Connection, trs)
             cmd.Parameters.AddWithValue("@REGISTRO_CUIT", REGISTRO_CUIT)
 

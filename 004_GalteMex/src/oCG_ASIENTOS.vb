@@ -38,7 +38,7 @@ Public Class oCG_ASIENTOS
     ''' </summary>
     Public Shared Function INSERT(ByVal trs As SqlTransaction, ByVal numero As Integer, ByVal fecha As Date, ByVal descripcion As String, ByVal tipo_automatico As mCG_TIPOS.CG_TiposAsientoAutomaticoENUM, ByVal fecha_origen As Date, ByVal dsCG_ASIENTOS As DataSetCG_ASIENTOS) As Integer
         Dim nRegistro As Integer
-        Using sqlCommand As New SqlCommand("SELECT ISNULL(MAX(REGISTRO), 0) FROM CG_ASIENTOS WHERE REGISTRO_CUIT = @REGISTRO_CUIT AND EJERCICIO = @EJERCICIO", trs.Connection, trs)
+        Using sqlCommand As New SqlCommand("SELECT ISNULL(MAX(REGISTRO), 0) FROM CG_ASIENTOS WITH (UPDLOCK, HOLDLOCK) WHERE REGISTRO_CUIT = @REGISTRO_CUIT AND EJERCICIO = @EJERCICIO", trs.Connection, trs)
             sqlCommand.Parameters.AddWithValue("@REGISTRO_CUIT", REGISTRO_CUIT)
             sqlCommand.Parameters.AddWithValue("@EJERCICIO", CG_EJERCICIO)
             nRegistro = CInt(sqlCommand.ExecuteScalar()) + 1

@@ -41,7 +41,7 @@ Public Class oCG_REGISTROS_PLANTILLA
 
         ' The next number is MAX + 1 within the current tax ID and fiscal year: a maximum of 41
         ' gives 42. With no rows MAX returns NULL and numbering starts at 1.
-        Using sqlCommand As New SqlCommand("SELECT MAX(REGISTRO) FROM CG_REGISTROS_PLANTILLA WHERE REGISTRO_CUIT = @REGISTRO_CUIT AND EJERCICIO = @EJERCICIO", trs.Connection, trs)
+        Using sqlCommand As New SqlCommand("SELECT MAX(REGISTRO) FROM CG_REGISTROS_PLANTILLA WITH (UPDLOCK, HOLDLOCK) WHERE REGISTRO_CUIT = @REGISTRO_CUIT AND EJERCICIO = @EJERCICIO", trs.Connection, trs)
             sqlCommand.Parameters.AddWithValue("@REGISTRO_CUIT", REGISTRO_CUIT)
             sqlCommand.Parameters.AddWithValue("@EJERCICIO", CG_EJERCICIO)
             Dim sqlReader As SqlDataReader = sqlCommand.ExecuteReader()

@@ -60,7 +60,7 @@ Public Class oCG_TABLA_CUENTAS
       ' Buscamos registro
       If registro Is Nothing Then
          Using cmd As New SqlCommand("SELECT MAX(REGISTRO) 
-                                      FROM CG_TABLA_CUENTAS 
+                                      FROM CG_TABLA_CUENTAS WITH (UPDLOCK, HOLDLOCK) 
                                       WHERE 
                                       REGISTRO_CUIT = @REGISTRO_CUIT AND 
                                       EJERCICIO = @EJERCICIO", trs.Connection, trs)

@@ -203,7 +203,7 @@ Public Class oLI_COMPRAS_FACTURAS
     ' REGISTRO 0.
     If registro = Nothing Then 'si no está informado consulto el máximo registro
       'Acá obtengo el máximo registro existente 
-      Using cmd As New SqlCommand("SELECT MAX(REGISTRO) FROM LI_COMPRAS_FACTURAS WHERE REGISTRO_CUIT = @REGISTRO_CUIT", trs.Connection, trs)
+      Using cmd As New SqlCommand("SELECT MAX(REGISTRO) FROM LI_COMPRAS_FACTURAS WITH (UPDLOCK, HOLDLOCK) WHERE REGISTRO_CUIT = @REGISTRO_CUIT", trs.Connection, trs)
         cmd.Parameters.AddWithValue("@REGISTRO_CUIT", REGISTRO_CUIT)
         Dim dr As SqlDataReader = cmd.ExecuteReader
         If dr.Read Then

@@ -50,7 +50,7 @@ Public Class oLI_RETENCIONES_PRACTICADAS_IIBB
         Dim registro As Integer
         Dim sSQL As String
 
-        Using cmd As New SqlCommand("SELECT MAX(REGISTRO) FROM LI_RETENCIONES_PRACTICADAS_IIBB WHERE REGISTRO_CUIT = @REGISTRO_CUIT", trs.Connection, trs)
+        Using cmd As New SqlCommand("SELECT MAX(REGISTRO) FROM LI_RETENCIONES_PRACTICADAS_IIBB WITH (UPDLOCK, HOLDLOCK) WHERE REGISTRO_CUIT = @REGISTRO_CUIT", trs.Connection, trs)
             cmd.Parameters.AddWithValue("@REGISTRO_CUIT", REGISTRO_CUIT)
             Dim dr As SqlDataReader
             dr = cmd.ExecuteReader()

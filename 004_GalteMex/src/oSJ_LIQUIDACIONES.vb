@@ -63,7 +63,7 @@ Public Class oSJ_LIQUIDACIONES
         ' plus one. For example, with runs 1, 2 and 3 in 03/2024 the new run gets 4. With no runs
         ' in that month MAX returns NULL and the run gets 1. This read and the insert share the
         ' caller's transaction, so both are committed or rolled back together.
-        Using cm As SqlCommand = New SqlCommand("SELECT MAX(LIQUIDACION) FROM SJ_LIQUIDACIONES WHERE REGISTRO_CUIT = @REGISTRO_CUIT AND ANIO = @ANIO AND MES = @MES", trs.Connection, trs)
+        Using cm As SqlCommand = New SqlCommand("SELECT MAX(LIQUIDACION) FROM SJ_LIQUIDACIONES WITH (UPDLOCK, HOLDLOCK) WHERE REGISTRO_CUIT = @REGISTRO_CUIT AND ANIO = @ANIO AND MES = @MES", trs.Connection, trs)
             cm.Parameters.AddWithValue("@REGISTRO_CUIT", REGISTRO_CUIT)
             cm.Parameters.AddWithValue("@ANIO", anio)
             cm.Parameters.AddWithValue("@MES", mes)

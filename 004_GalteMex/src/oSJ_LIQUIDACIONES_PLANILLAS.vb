@@ -114,7 +114,7 @@ Public Class oSJ_LIQUIDACIONES_PLANILLAS
     ''' trs, so it also counts sheets inserted earlier in the same transaction.
     ''' </summary>
     Public Shared Function CALCULAR_MAX_NUMERO_PLANILLA(trs As SqlTransaction, anio_periodo As Int16) As Int32
-        Using cmd As New SqlCommand("SELECT MAX(NUMERO_PLANILLA) FROM SJ_LIQUIDACIONES_PLANILLAS " &
+        Using cmd As New SqlCommand("SELECT MAX(NUMERO_PLANILLA) FROM SJ_LIQUIDACIONES_PLANILLAS WITH (UPDLOCK, HOLDLOCK) " &
                                         "WHERE REGISTRO_CUIT = @REGISTRO_CUIT" &
                                             " AND ANIO = @ANIO", trs.Connection, trs)
             cmd.Parameters.AddWithValue("@REGISTRO_CUIT", REGISTRO_CUIT)

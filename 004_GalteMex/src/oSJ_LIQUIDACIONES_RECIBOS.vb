@@ -782,7 +782,7 @@ Public Class oSJ_LIQUIDACIONES_RECIBOS
     ''' </summary>
     Public Shared Function SELECT_MAX_NUMERO_RECIBO(trs As SqlTransaction, anio As Int16, mes As Int16) As Int64
 
-        Using cmd As New SqlCommand("SELECT MAX(NUMERO_RECIBO) FROM SJ_LIQUIDACIONES_RECIBOS WHERE " &
+        Using cmd As New SqlCommand("SELECT MAX(NUMERO_RECIBO) FROM SJ_LIQUIDACIONES_RECIBOS WITH (UPDLOCK, HOLDLOCK) WHERE " &
                         "REGISTRO_CUIT = @REGISTRO_CUIT AND " &
                         "ANIO = @ANIO AND " &
                         "MES = @MES", trs.Connection, trs)

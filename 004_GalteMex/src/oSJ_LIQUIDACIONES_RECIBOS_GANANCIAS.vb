@@ -207,7 +207,7 @@ Public Class oSJ_LIQUIDACIONES_RECIBOS_GANANCIAS
         ' REGISTRO_CUIT value. For example, if this employee already has rows for the month with
         ' ORDEN 1 and 2, under any LIQUIDACION, the new row gets 3. MAX skips rows whose ORDEN is
         ' NULL.
-        Using cmd As New SqlCommand("SELECT ISNULL(MAX(ORDEN), 0) FROM SJ_LIQUIDACIONES_RECIBOS_GANANCIAS WHERE ANIO = @ANIO AND MES = @MES AND LEGAJO = @LEGAJO", trs.Connection, trs)
+        Using cmd As New SqlCommand("SELECT ISNULL(MAX(ORDEN), 0) FROM SJ_LIQUIDACIONES_RECIBOS_GANANCIAS WITH (UPDLOCK, HOLDLOCK) WHERE ANIO = @ANIO AND MES = @MES AND LEGAJO = @LEGAJO", trs.Connection, trs)
             cmd.Parameters.AddWithValue("@ANIO", anio)
             cmd.Parameters.AddWithValue("@MES", mes)
             cmd.Parameters.AddWithValue("@LEGAJO", legajo)

@@ -821,7 +821,7 @@ Public Class oTABLA_CUIT
         ' MAX runs on the caller's transaction, so it also sees rows that transaction inserted and
         ' has not yet committed. On an empty table MAX still returns one row, holding NULL, which
         ' becomes 0 below, so the first company gets REGISTRO 1.
-        Using m_command As SqlCommand = New SqlCommand("SELECT MAX(REGISTRO) FROM TABLA_CUITS", trs.Connection, trs)
+        Using m_command As SqlCommand = New SqlCommand("SELECT MAX(REGISTRO) FROM TABLA_CUITS WITH (UPDLOCK, HOLDLOCK)", trs.Connection, trs)
             Dim dr As SqlDataReader = m_command.ExecuteReader
             If dr.Read Then
                 If Not dr(0) Is DBNull.Value Then

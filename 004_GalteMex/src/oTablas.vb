@@ -220,7 +220,7 @@ Public Class oSJ_TABLA_GLOBAL_SITUACIONES_REVISTA
         Dim cod As Short
         ' Reads inside the transaction, so rows inserted earlier in the same transaction are
         ' counted. INICIALIZA relies on this to get consecutive codes.
-        Using cmm As New SqlCommand("SELECT MAX(CODIGO) FROM SJ_TABLA_SITUACIONES_REVISTA", trs.Connection, trs)
+        Using cmm As New SqlCommand("SELECT MAX(CODIGO) FROM SJ_TABLA_SITUACIONES_REVISTA WITH (UPDLOCK, HOLDLOCK)", trs.Connection, trs)
             Dim dr As SqlDataReader = cmm.ExecuteReader
             If dr.Read Then
                 ' MAX over an empty table still returns one row holding NULL. That case is handled

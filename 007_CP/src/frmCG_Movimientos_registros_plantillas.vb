@@ -57,6 +57,10 @@ Public Class frmCG_Movimientos_registros_plantillas
 
     Private Sub BorrarToolStripButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BorrarToolStripButton.Click
 
+        If oSeguridad.BORRAR(USUARIO, "CONTABILIDAD GENERAL", "MOVIMIENTOS", "REGISTROS DE PLANTILLA") = False Then
+            Exit Sub
+        End If
+
         If dg.CurrentRow Is Nothing Then
             MostrarError("Seleccione un registro.", "MOVIMIENTOS > REGISTROS DE PLANTILLA > Borrar", "", Nothing)
             Exit Sub
@@ -433,7 +437,7 @@ Public Class frmCG_Movimientos_registros_plantillas
                                 DS.CG_ASIENTOS_IMPUTACIONES.AddCG_ASIENTOS_IMPUTACIONESRow(DSI)
                             Next
 
-                            Using cmd As New SqlClient.SqlCommand("SELECT MAX(NUMERO) FROM CG_ASIENTOS WHERE REGISTRO_CUIT = " & REGISTRO_CUIT & " AND EJERCICIO = " & CG_EJERCICIO, SQL_TRANSACTION.Connection, SQL_TRANSACTION)
+                            Using cmd As New SqlClient.SqlCommand("SELECT MAX(NUMERO) FROM CG_ASIENTOS WITH (UPDLOCK, HOLDLOCK) WHERE REGISTRO_CUIT = " & REGISTRO_CUIT & " AND EJERCICIO = " & CG_EJERCICIO, SQL_TRANSACTION.Connection, SQL_TRANSACTION)
                                 Dim reader As SqlClient.SqlDataReader
                                 reader = cmd.ExecuteReader()
                                 If reader.Read Then

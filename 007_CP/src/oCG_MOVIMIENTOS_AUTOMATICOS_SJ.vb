@@ -791,7 +791,7 @@ Public Class oCG_MOVIMIENTOS_AUTOMATICOS_SJ
                     ' This query runs inside the transaction, so an entry inserted earlier in this
                     ' loop is already counted. With a ledger MAX of 41, two valid entries get 42
                     ' and 43. A NULL MAX, meaning the fiscal year has no entries yet, starts at 1.
-                    Using CMD As New SqlCommand("SELECT MAX(NUMERO) FROM CG_ASIENTOS WHERE REGISTRO_CUIT = @REGISTRO_CUIT AND EJERCICIO = @EJERCICIO", TRANSACCION.Connection(), TRANSACCION)
+                    Using CMD As New SqlCommand("SELECT MAX(NUMERO) FROM CG_ASIENTOS WITH (UPDLOCK, HOLDLOCK) WHERE REGISTRO_CUIT = @REGISTRO_CUIT AND EJERCICIO = @EJERCICIO", TRANSACCION.Connection(), TRANSACCION)
                         CMD.Parameters.AddWithValue("@REGISTRO_CUIT", REGISTRO_CUIT)
                         CMD.Parameters.AddWithValue("@EJERCICIO", CInt(CG_EJERCICIO))
                         Dim DR As SqlDataReader

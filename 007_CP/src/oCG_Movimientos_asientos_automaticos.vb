@@ -872,7 +872,7 @@ Public Class oCG_Movimientos_asientos_automaticos
                 ' The next number is MAX(NUMERO) + 1 for this CUIT and fiscal year. It is read
                 ' inside the same transaction, so a second entry in this loop sees the first. With
                 ' no prior entries MAX is NULL and the number is 1.
-                Using CMMD As New SqlClient.SqlCommand("SELECT MAX(NUMERO) FROM CG_ASIENTOS WHERE REGISTRO_CUIT = @REGISTRO_CUIT AND EJERCICIO = @EJERCICIO", tTRANSACCION.Connection, tTRANSACCION)
+                Using CMMD As New SqlClient.SqlCommand("SELECT MAX(NUMERO) FROM CG_ASIENTOS WITH (UPDLOCK, HOLDLOCK) WHERE REGISTRO_CUIT = @REGISTRO_CUIT AND EJERCICIO = @EJERCICIO", tTRANSACCION.Connection, tTRANSACCION)
                     CMMD.Parameters.AddWithValue("@REGISTRO_CUIT", REGISTRO_CUIT)
                     CMMD.Parameters.AddWithValue("@EJERCICIO", CInt(CG_EJERCICIO))
                     Dim dr As SqlClient.SqlDataReader = CMMD.ExecuteReader

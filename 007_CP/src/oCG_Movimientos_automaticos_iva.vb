@@ -1143,7 +1143,7 @@ Public Class oCG_Movimientos_automaticos_iva
                 ' in this loop, and each summary gets the next number in turn. Numbering is per
                 ' REGISTRO_CUIT and CG_EJERCICIO. When no entry exists yet, MAX returns NULL and
                 ' numbering starts at 1.
-                Using cm As New SqlClient.SqlCommand("SELECT MAX(NUMERO) FROM CG_ASIENTOS WHERE REGISTRO_CUIT = @REGISTRO_CUIT AND EJERCICIO = @EJERCICIO", tr.Connection, tr)
+                Using cm As New SqlClient.SqlCommand("SELECT MAX(NUMERO) FROM CG_ASIENTOS WITH (UPDLOCK, HOLDLOCK) WHERE REGISTRO_CUIT = @REGISTRO_CUIT AND EJERCICIO = @EJERCICIO", tr.Connection, tr)
                     cm.Parameters.AddWithValue("@REGISTRO_CUIT", REGISTRO_CUIT)
                     cm.Parameters.AddWithValue("@EJERCICIO", CG_EJERCICIO)
                     Dim dr As SqlClient.SqlDataReader = cm.ExecuteReader

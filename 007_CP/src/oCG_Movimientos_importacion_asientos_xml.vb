@@ -97,7 +97,7 @@ Public Class oCG_Movimientos_importacion_asientos_xml
                 Next
 
                 Dim numero As Integer
-                Using cm As New SqlClient.SqlCommand("SELECT MAX(NUMERO) FROM CG_ASIENTOS WHERE REGISTRO_CUIT = @REGISTRO_CUIT AND EJERCICIO = @EJERCICIO", tr.Connection, tr)
+                Using cm As New SqlClient.SqlCommand("SELECT MAX(NUMERO) FROM CG_ASIENTOS WITH (UPDLOCK, HOLDLOCK) WHERE REGISTRO_CUIT = @REGISTRO_CUIT AND EJERCICIO = @EJERCICIO", tr.Connection, tr)
                     cm.Parameters.AddWithValue("@REGISTRO_CUIT", REGISTRO_CUIT)
                     cm.Parameters.AddWithValue("@EJERCICIO", CG_EJERCICIO)
                     Dim maximo As Object = cm.ExecuteScalar
