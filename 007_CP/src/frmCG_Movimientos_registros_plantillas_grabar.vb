@@ -60,12 +60,6 @@ Public Class frmCG_Movimientos_registros_plantillas_grabar
         ' Editing: the amounts come from the saved entry, not from the template defaults.
         If PARAMETRO_MOVIMIENTO_PLANTILLAS_REGISTRO <> 0 Then    'Editando un registro
 
-            ' Clear every amount first, so a template field with no saved value shows 0.00 instead
-            ' of a leftover value.
-            For i = 0 To DATASET_MOVIMIENTOS_REGISTROS_PLANILLAS.CAMPOS.Count - 1
-                DATASET_MOVIMIENTOS_REGISTROS_PLANILLAS.CAMPOS.Rows(i)("IMPORTE_CARGADO") = Format$(0, "###,###,##0.00")
-            Next
-
             Using oConn As New SqlConnection(CADENA_CONEXION_SQLSERVER)
                 oConn.Open()
                 Dim oCmd As New SqlCommand("SELECT * " & vbCrLf & _
@@ -87,6 +81,23 @@ Public Class frmCG_Movimientos_registros_plantillas_grabar
                 txtDescripcion.Text = oReader("DESCRIPCION").ToString
                 oReader.Close()
             End Using
+
+            ' The fields are reloaded from the template stored with the entry.
+            DATASET_MOVIMIENTOS_REGISTROS_PLANILLAS.CAMPOS.Clear()
+            Using oAdapter As New SqlDataAdapter(oCG_TABLA_PLANTILLAS_CAMPOS.SQL & _
+                                                " WHERE REGISTRO_CUIT = @REGISTRO_CUIT" & _
+                                                " AND REGISTRO = @REGISTRO", _
+                                                 CADENA_CONEXION_SQLSERVER)
+                oAdapter.SelectCommand.Parameters.AddWithValue("@REGISTRO_CUIT", REGISTRO_CUIT)
+                oAdapter.SelectCommand.Parameters.AddWithValue("@REGISTRO", PARAMETRO_REGISTRO_TABLA_PLANTILLA)
+                oAdapter.Fill(DATASET_MOVIMIENTOS_REGISTROS_PLANILLAS.CAMPOS)
+            End Using
+
+            ' Clear every amount first, so a template field with no saved value shows 0.00 instead
+            ' of a leftover value.
+            For i = 0 To DATASET_MOVIMIENTOS_REGISTROS_PLANILLAS.CAMPOS.Count - 1
+                DATASET_MOVIMIENTOS_REGISTROS_PLANILLAS.CAMPOS.Rows(i)("IMPORTE_CARGADO") = Format$(0, "###,###,##0.00")
+            Next
 
             Dim sSQL As String = "SELECT * " & vbCrLf & _
                                 "FROM CG_REGISTROS_PLANTILLA_CAMPOS " & vbCrLf & _
