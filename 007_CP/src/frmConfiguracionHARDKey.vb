@@ -93,6 +93,11 @@ Public Class frmConfiguracionHARDKey
             oConfiguracionLocal.HARDKEY_IP = txtNumero_ip.Text
         End If
 
+        oConfiguracionLocal.HARDKEY_AUTODESCONEXION = AUTODESCONEXION
+        oConfiguracionLocal.HARDKEY_REINTENTOSRED = REINTENTOSRED
+        oConfiguracionLocal.HARDKEY_TIMEOUT = TIMEOUT
+        oConfiguracionLocal.HARDKEY_WATCHDOGS = WATCHDOGS
+
         Try
             oConfiguracionLocal.Grabar()
         Catch ex As Exception
