@@ -17,6 +17,7 @@ Public Class frmHerramientasTablaConceptosReemplazarFormula
                            "HERRAMIENTAS > CONCEPTOS > Reemplazar fórmulas",
                            MessageBoxDefaultButton.Button2) = DialogResult.No Then Exit Sub
         Cursor = Cursors.WaitCursor
+        Try
         Using cn As New SqlConnection(CADENA_CONEXION_SQLSERVER)
             cn.Open()
             ' All seven updates share this one transaction; if any command throws, Commit is never
@@ -63,8 +64,13 @@ Public Class frmHerramientasTablaConceptosReemplazarFormula
             ' The changes to all seven columns become permanent together, only here.
             sqlTran.Commit()
         End Using
-        Cursor = Cursors.Default
-        MostrarInformacion("Proceso concluído.",
-                           "HERRAMIENTAS > CONCEPTOS > Reemplazar fórmulas")
+            Cursor = Cursors.Default
+            MostrarInformacion("Proceso concluído.",
+                               "HERRAMIENTAS > CONCEPTOS > Reemplazar fórmulas")
+        Catch ex As Exception
+            Cursor = Cursors.Default
+            MostrarExclamacion(ex.Message,
+                               "HERRAMIENTAS > CONCEPTOS > Reemplazar fórmulas")
+        End Try
     End Sub
 End Class
