@@ -162,12 +162,12 @@ Public Class frmHerramientas_consultas_web_service
             ' entry is appended as its Code line followed by its Msg.
             If IsNothing(oFERecuperaLastCbte.Errors) = False Then
                 For i As Integer = 0 To oFERecuperaLastCbte.Errors.Length() - 1
-                    txtRespuesta.Text = txtRespuesta.Text & "oFERecuperaLastCbte.Errors(i).Code: " & oFERecuperaLastCbte.Errors(i).Code.ToString & vbCrLf & "oFERecuperaLastCbte.Errors(i).Msg: " & oFERecuperaLastCbte.Errors(i).Msg
+                    txtRespuesta.Text = txtRespuesta.Text & "oFERecuperaLastCbte.Errors(i).Code: " & oFERecuperaLastCbte.Errors(i).Code.ToString & vbCrLf & "oFERecuperaLastCbte.Errors(i).Msg: " & oFERecuperaLastCbte.Errors(i).Msg & vbCrLf
                 Next
             End If
             If IsNothing(oFERecuperaLastCbte.Events) = False Then
                 For i As Integer = 0 To oFERecuperaLastCbte.Events.Length() - 1
-                    txtRespuesta.Text = txtRespuesta.Text & "objFERecuperaLastCbte.Events(i).Code: " & oFERecuperaLastCbte.Events(i).Code.ToString & vbCrLf & "oFERecuperaLastCbte.Events(i).Msg: " & oFERecuperaLastCbte.Events(i).Msg
+                    txtRespuesta.Text = txtRespuesta.Text & "objFERecuperaLastCbte.Events(i).Code: " & oFERecuperaLastCbte.Events(i).Code.ToString & vbCrLf & "oFERecuperaLastCbte.Events(i).Msg: " & oFERecuperaLastCbte.Events(i).Msg & vbCrLf
                 Next
             End If
         Else
@@ -854,6 +854,7 @@ Public Class frmHerramientas_consultas_web_service
             ' tipo/descripcion/desde/hasta layout of the other tables.
             With frmHerramientas_consultas_web_service_puntos_venta
 
+                If feptoVentaResponse.ResultGet Is Nothing = False Then
                 For Each ptoVenta As FE.Wsfev1.PtoVenta In feptoVentaResponse.ResultGet
                     Dim dr As DataRow = .dt.NewRow
 
@@ -864,6 +865,7 @@ Public Class frmHerramientas_consultas_web_service
 
                     .dt.Rows.Add(dr)
                 Next
+                End If
 
                 'Muestra errores
                 If feptoVentaResponse.Errors Is Nothing = False Then
@@ -953,17 +955,21 @@ Public Class frmHerramientas_consultas_web_service
                             dt_row("cotizacion") = DBNull.Value
                             dt_row("fecha") = DBNull.Value
                             'Vacío
+
+                            .dt.Rows.Add(dt_row)
                         End If
                     Else
                         'Error
                         dt_row("tipo") = dr("tipo").ToString
-                        dt_row("cotizacion") = Nothing
-                        dt_row("fecha") = Nothing
+                        dt_row("cotizacion") = DBNull.Value
+                        dt_row("fecha") = DBNull.Value
+
+                        .dt.Rows.Add(dt_row)
                     End If
 
 
                     'Muestra errores
-                    If feCotizacionResponse.Errors Is Nothing = False Then
+                    If feCotizacionResponse Is Nothing = False AndAlso feCotizacionResponse.Errors Is Nothing = False Then
                         ' Errors and events from every currency go into the same dtErrores and
                         ' dtEventos tables. No column records which currency produced them.
                         For Each WSError As FE.Wsfev1.Err In feCotizacionResponse.Errors
@@ -977,7 +983,7 @@ Public Class frmHerramientas_consultas_web_service
                     End If
 
                     'Muestra eventos
-                    If feCotizacionResponse.Events Is Nothing = False Then
+                    If feCotizacionResponse Is Nothing = False AndAlso feCotizacionResponse.Events Is Nothing = False Then
                         For Each Evento As FE.Wsfev1.Evt In feCotizacionResponse.Events
                             Dim dr_eventos As DataRow = .dtEventos.NewRow
 
@@ -1043,7 +1049,7 @@ Public Class frmHerramientas_consultas_web_service
         txtRespuesta.Text = ""
 
         'Muestra la información
-        If feCotizacionResponse Is Nothing = False Then
+        If feCotizacionResponse Is Nothing = False AndAlso feCotizacionResponse.ResultGet Is Nothing = False Then
             txtRespuesta.Text = "Fecha de cotización: " & feCotizacionResponse.ResultGet.FchCotiz
             txtRespuesta.Text = txtRespuesta.Text & vbCrLf & "Importe de cotización: " & feCotizacionResponse.ResultGet.MonCotiz
 
@@ -1108,6 +1114,11 @@ Public Class frmHerramientas_consultas_web_service
             ' ever returns the same currency Id twice, or an Id of Nothing. That exception fails
             ' the whole table.
             dt.PrimaryKey = New DataColumn() {dt.Columns("TIPO")}
+
+            If feMonedaResponse.ResultGet Is Nothing Then
+                If feMonedaResponse.Errors Is Nothing = False AndAlso feMonedaResponse.Errors.Length > 0 Then Throw New Exception(feMonedaResponse.Errors(0).Code.ToString & " - " & feMonedaResponse.Errors(0).Msg)
+                Throw New Exception("Se obtuvo una respuesta vacía")
+            End If
 
             For Each monedaTipo As FE.Wsfev1.Moneda In feMonedaResponse.ResultGet
                 Dim dr As DataRow = dt.NewRow
