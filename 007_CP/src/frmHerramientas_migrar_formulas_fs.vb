@@ -10,8 +10,8 @@ Public Class frmHerramientas_migrar_formulas_fs
     ''' <summary>
     ''' Runs 102 UPDATE statements one after another on a single connection. There are 25 in the
     ''' CAMPOS section and 7 in each of the 11 sections after it. None has a WHERE clause, so each
-    ''' statement rewrites every row of the table. No transaction wraps them, so each statement
-    ''' commits on its own. If one throws, the earlier ones stay applied, the later ones never run,
+    ''' statement rewrites every row of the table. One transaction wraps them, so they commit
+    ''' together. If one throws, the transaction is rolled back, the later ones never run,
     ''' and the exception leaves this handler before the message box.
     ''' </summary>
     Private Sub cmdIniciar_Click(sender As System.Object, e As System.EventArgs) Handles cmdIniciar.Click
@@ -20,6 +20,10 @@ Public Class frmHerramientas_migrar_formulas_fs
         ' when a statement throws.
         Using cnSQLSERVER As New SqlConnection(CADENA_CONEXION_SQLSERVER)
             cnSQLSERVER.Open()
+            Using comandoSQLSERVER As New SqlCommand("SET XACT_ABORT ON; BEGIN TRANSACTION", cnSQLSERVER)
+                comandoSQLSERVER.ExecuteNonQuery()
+            End Using
+            Try
 
 
             Dim sCadena As String
@@ -410,42 +414,41 @@ Public Class frmHerramientas_migrar_formulas_fs
             End Using
 
             '----------------- TMIM ------------------
-            sCadena = "UPDATE SJ_TABLA_CONCEPTOS SET FORMULA_IMPORTE = REPLACE(UPPER(FORMULA_IMPORTE), 'TMIM','TMIMP')"
-            ' This section must run before the IM( section. With the current order, TMIM( becomes
-            ' TMIMP( here, and the IM( step then finds no IM( in it. In the reverse order, TMIM(
-            ' would become TMIMP( and then TMIMPP(. The step is also not repeatable: TMIMP
-            ' contains TMIM, so a second run of this tool, or text already holding TMIMP, turns it
-            ' into TMIMPP.
+            sCadena = "UPDATE SJ_TABLA_CONCEPTOS SET FORMULA_IMPORTE = REPLACE(REPLACE(UPPER(FORMULA_IMPORTE), 'TMIMP','TMIM'), 'TMIM','TMIMP')"
+            ' This section runs before the IM( section. With the current order, TMIM( becomes
+            ' TMIMP( here, and the IM( step then finds no IM( in it. TMIMP is first folded back
+            ' to TMIM, so a second run of this tool, or text already holding TMIMP, leaves it
+            ' as TMIMP.
             Using comandoSQLSERVER As New SqlCommand(sCadena, cnSQLSERVER)
                 comandoSQLSERVER.ExecuteNonQuery()
             End Using
 
-            sCadena = "UPDATE SJ_TABLA_CONCEPTOS SET FORMULA_PORCENTAJE = REPLACE(UPPER(FORMULA_PORCENTAJE), 'TMIM','TMIMP')"
+            sCadena = "UPDATE SJ_TABLA_CONCEPTOS SET FORMULA_PORCENTAJE = REPLACE(REPLACE(UPPER(FORMULA_PORCENTAJE), 'TMIMP','TMIM'), 'TMIM','TMIMP')"
             Using comandoSQLSERVER As New SqlCommand(sCadena, cnSQLSERVER)
                 comandoSQLSERVER.ExecuteNonQuery()
             End Using
 
-            sCadena = "UPDATE SJ_TABLA_CONCEPTOS SET FORMULA_PRECIO = REPLACE(UPPER(FORMULA_PRECIO), 'TMIM','TMIMP')"
+            sCadena = "UPDATE SJ_TABLA_CONCEPTOS SET FORMULA_PRECIO = REPLACE(REPLACE(UPPER(FORMULA_PRECIO), 'TMIMP','TMIM'), 'TMIM','TMIMP')"
             Using comandoSQLSERVER As New SqlCommand(sCadena, cnSQLSERVER)
                 comandoSQLSERVER.ExecuteNonQuery()
             End Using
 
-            sCadena = "UPDATE SJ_TABLA_CONCEPTOS SET FORMULA_CANTIDAD = REPLACE(UPPER(FORMULA_CANTIDAD), 'TMIM','TMIMP')"
+            sCadena = "UPDATE SJ_TABLA_CONCEPTOS SET FORMULA_CANTIDAD = REPLACE(REPLACE(UPPER(FORMULA_CANTIDAD), 'TMIMP','TMIM'), 'TMIM','TMIMP')"
             Using comandoSQLSERVER As New SqlCommand(sCadena, cnSQLSERVER)
                 comandoSQLSERVER.ExecuteNonQuery()
             End Using
 
-            sCadena = "UPDATE SJ_TABLA_CONCEPTOS SET FORMULA_MONTO = REPLACE(UPPER(FORMULA_MONTO), 'TMIM','TMIMP')"
+            sCadena = "UPDATE SJ_TABLA_CONCEPTOS SET FORMULA_MONTO = REPLACE(REPLACE(UPPER(FORMULA_MONTO), 'TMIMP','TMIM'), 'TMIM','TMIMP')"
             Using comandoSQLSERVER As New SqlCommand(sCadena, cnSQLSERVER)
                 comandoSQLSERVER.ExecuteNonQuery()
             End Using
 
-            sCadena = "UPDATE SJ_TABLA_CONCEPTOS SET FORMULA_INCLUIR = REPLACE(UPPER(FORMULA_INCLUIR), 'TMIM','TMIMP')"
+            sCadena = "UPDATE SJ_TABLA_CONCEPTOS SET FORMULA_INCLUIR = REPLACE(REPLACE(UPPER(FORMULA_INCLUIR), 'TMIMP','TMIM'), 'TMIM','TMIMP')"
             Using comandoSQLSERVER As New SqlCommand(sCadena, cnSQLSERVER)
                 comandoSQLSERVER.ExecuteNonQuery()
             End Using
 
-            sCadena = "UPDATE SJ_TABLA_CONCEPTOS SET FORMULA_VALIDO = REPLACE(UPPER(FORMULA_VALIDO), 'TMIM','TMIMP')"
+            sCadena = "UPDATE SJ_TABLA_CONCEPTOS SET FORMULA_VALIDO = REPLACE(REPLACE(UPPER(FORMULA_VALIDO), 'TMIMP','TMIM'), 'TMIM','TMIMP')"
             Using comandoSQLSERVER As New SqlCommand(sCadena, cnSQLSERVER)
                 comandoSQLSERVER.ExecuteNonQuery()
             End Using
@@ -605,6 +608,16 @@ Public Class frmHerramientas_migrar_formulas_fs
             Using comandoSQLSERVER As New SqlCommand(sCadena, cnSQLSERVER)
                 comandoSQLSERVER.ExecuteNonQuery()
             End Using
+
+                Using comandoSQLSERVER As New SqlCommand("COMMIT TRANSACTION", cnSQLSERVER)
+                    comandoSQLSERVER.ExecuteNonQuery()
+                End Using
+            Catch
+                Using comandoSQLSERVER As New SqlCommand("IF @@TRANCOUNT > 0 ROLLBACK TRANSACTION", cnSQLSERVER)
+                    comandoSQLSERVER.ExecuteNonQuery()
+                End Using
+                Throw
+            End Try
         End Using
 
         ' Reached only when every statement ran without an exception. The connection is already

@@ -497,6 +497,16 @@ Class Conexion
         Case AccionEspecial.Nada
           w.Done(token, masBit, 0, 0)
           Return True
+        Case AccionEspecial.Comenzar
+          If trs Is Nothing Then trs = pg.BeginTransaction()
+          w.Done(token, masBit, 0, 0)
+          Return True
+        Case AccionEspecial.Confirmar, AccionEspecial.Deshacer
+          If trs IsNot Nothing AndAlso s.Accion = AccionEspecial.Confirmar Then trs.Commit()
+          If trs IsNot Nothing AndAlso s.Accion = AccionEspecial.Deshacer Then trs.Rollback()
+          trs = Nothing
+          w.Done(token, masBit, 0, 0)
+          Return True
         Case AccionEspecial.CrearBase
           If BaseDatos.NombreReal(s.Nombre) IsNot Nothing Then
             Throw New ErrorTds(1801, "Database '" & s.Nombre & "' already exists. Choose a different database name.")

@@ -20,6 +20,9 @@ Public Enum AccionEspecial
   Renombrar
   Respaldar
   Reindexar
+  Comenzar
+  Confirmar
+  Deshacer
 End Enum
 
 Public Class Sentencia
@@ -351,6 +354,10 @@ Public Module Traductor
       s.Nombre = t(2).Texto
       Return s
     End If
+    ' BEGIN TRANSACTION, COMMIT TRANSACTION and [IF @@TRANCOUNT > 0] ROLLBACK TRANSACTION sent as text.
+    If primera = "BEGIN" AndAlso (segunda = "TRANSACTION" OrElse segunda = "TRAN") Then s.Accion = AccionEspecial.Comenzar : Return s
+    If primera = "COMMIT" Then s.Accion = AccionEspecial.Confirmar : Return s
+    If primera = "ROLLBACK" OrElse (primera = "IF" AndAlso t.Exists(Function(x) x.Es("ROLLBACK"))) Then s.Accion = AccionEspecial.Deshacer : Return s
     If (primera = "ALTER" AndAlso (segunda = "DATABASE" OrElse segunda = "LOGIN" OrElse segunda = "INDEX")) OrElse
        primera = "BACKUP" OrElse primera = "USE" OrElse primera = "DBCC" OrElse primera = "SET" OrElse primera = "PRINT" Then
       s.Accion = AccionEspecial.Nada
