@@ -150,7 +150,7 @@ Public Class frmIVA_Archivos_parametros_puntos_venta_grabar
             Exit Sub
         End If
 
-        If txtCodigo_concepto_venta.Text <> "" And oLI_TABLA_PUNTOS_VENTA.EXISTE(NUMERO) Then
+        If txtCodigo_concepto_venta.Text <> "" Then
             If Not oLI_TABLA_CONCEPTOS.EXISTE(txtCodigo_concepto_venta.Text) Then
                 MostrarError("El concepto no existe.", "ATENCION")
                 txtCodigo_concepto_venta.Focus()
