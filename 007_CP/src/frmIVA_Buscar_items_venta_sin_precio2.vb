@@ -1,5 +1,9 @@
 Public Class frmIVA_Buscar_items_venta_sin_precio2
-    Public Cancelado As Boolean = False
+    ''' <summary>
+    ''' Stays True unless Aceptar picks a row, so closing the window with its close box reads as
+    ''' cancelled.
+    ''' </summary>
+    Public Cancelado As Boolean = True
 
     Public codigo As String
 
