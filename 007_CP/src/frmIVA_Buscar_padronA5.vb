@@ -10,6 +10,7 @@ Public Class frmIVA_Buscar_padronA5
     Private Sub cmdDescargar_Click(sender As System.Object, e As System.EventArgs) Handles cmdDescargar.Click
 
         Dim oTOKEN As FE.ClassLoginTicket
+        PERSONA5 = Nothing
 
         Try
             Me.Cursor = Cursors.WaitCursor
