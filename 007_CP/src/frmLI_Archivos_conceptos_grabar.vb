@@ -126,7 +126,11 @@ Public Class frmLI_Archivos_conceptos_grabar
                     Tra_lec_cri_PB_grabarcomando.Parameters.AddWithValue("@REGISTRO_CUIT", REGISTRO_CUIT)
                     Tra_lec_cri_PB_grabarcomando.Parameters.AddWithValue("@CODIGO", PARAMETRO_CODIGO)
                     Using Tra_lec_cri_PB_grabarreader = Tra_lec_cri_PB_grabarcomando.ExecuteReader
-                        Tra_lec_cri_PB_grabarreader.Read()
+                        If Not Tra_lec_cri_PB_grabarreader.Read() Then
+                            MessageBox.Show("Registro inexistente.", "ATENCION", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                            Me.Close()
+                            Exit Sub
+                        End If
 
                             ' The code is the row's key together with REGISTRO_CUIT, so it is
                             ' locked while editing.
