@@ -86,7 +86,7 @@ Public Class frmLI_Archivos_jurisdicciones_cm
     End Sub
 
     Private Sub ModificarToolStripButton_Click(sender As Object, e As EventArgs) Handles ModificarToolStripButton.Click
-        If oSeguridad.MODIFICAR(USUARIO, "LIQUIDACION IVA", "ARCHIVOS", "ACTIVIDADES") = False Then Exit Sub
+        If oSeguridad.MODIFICAR(USUARIO, "LIQUIDACION IVA", "ARCHIVOS", "ITEMS DE VENTA") = False Then Exit Sub
 
         If dg.CurrentRow Is Nothing Then
             MessageBox.Show("Seleccione un registro.", "ATENCION", MessageBoxButtons.OK, MessageBoxIcon.Error)
