@@ -321,13 +321,17 @@ Public Class frmLI_Archivos_personas
                     Dim registro As Integer = oLI_TABLA_PERSONAS.SELECT_REGISTRO(mLI_TIPOS.LI_TiposDocumentoENUM.CUIT, persona.datosGenerales.idPersona.ToString.Trim)
                     With frmLI_Archivos_personas_grabar
                         .REGISTRO = registro
-                        .txtNombre.Text = persona.datosGenerales.nombre
+                        If Not persona.datosGenerales.razonSocial Is Nothing Then
+                            .txtNombre.Text = persona.datosGenerales.razonSocial
+                        Else
+                            .txtNombre.Text = persona.datosGenerales.apellido & ", " & persona.datosGenerales.nombre
+                        End If
                         .txtTipo_documento.SelectedValue = mLI_TIPOS.LI_TiposDocumentoENUM.CUIT
                         .txtNumero_documento.Text = persona.datosGenerales.idPersona.ToString.Trim
                         .txtCalle.Text = persona.datosGenerales.domicilioFiscal.direccion
                         .txtLocalidad.Text = persona.datosGenerales.domicilioFiscal.localidad
                         .txtCP.Text = persona.datosGenerales.domicilioFiscal.codPostal
-                        .txtCodigo_provincia.SelectedValue = persona.datosGenerales.domicilioFiscal.idProvincia
+                        .txtCodigo_provincia.SelectedValue = oLI_TIPOS_PROVINCIAS.SELECT_CODIGO(persona.datosGenerales.domicilioFiscal.idProvincia)
 
                         .ShowDialog()
                         If .CANCELADO = False Then
@@ -352,6 +356,11 @@ Public Class frmLI_Archivos_personas
                                                           "")
                                 SQLtransaction.Commit()
                             End Using
+
+                            For Each drViejo As DataRow In dtRegistros.Select("REGISTRO = " & registro)
+                                drViejo.Delete()
+                            Next
+                            dtRegistros.AcceptChanges()
 
                             Dim SQLSELECT As String = oLI_TABLA_PERSONAS.SQL & " WHERE TIPO_DOCUMENTO = @tipo_documento AND NUMERO_DOCUMENTO = @numero_documento"
                             Using SQLdataAdapterMONEDAS As New SqlClient.SqlDataAdapter(SQLSELECT, CADENA_CONEXION_SQLSERVER)
@@ -386,9 +395,23 @@ Public Class frmLI_Archivos_personas
         KeyPressed(e, KeyPressedEnum.Mayusculas)
     End Sub
     Private Sub txtBuscar_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtBuscar.TextChanged
-        Dim filtro As String = "TEXTO_BUSCAR LIKE '%" & Me.txtBuscar.Text.Replace("'", "''") & "%'"
+        Dim filtro As String = "TEXTO_BUSCAR LIKE '%" & EscaparLike(Me.txtBuscar.Text) & "%'"
         bsREGISTROS.Filter = filtro
     End Sub
+
+    Private Function EscaparLike(ByVal texto As String) As String
+        Dim sb As New System.Text.StringBuilder
+        For Each c As Char In texto
+            If c = "*"c OrElse c = "%"c OrElse c = "["c OrElse c = "]"c Then
+                sb.Append("[").Append(c).Append("]")
+            ElseIf c = "'"c Then
+                sb.Append("''")
+            Else
+                sb.Append(c)
+            End If
+        Next
+        Return sb.ToString
+    End Function
 
 #End Region
 
