@@ -11,6 +11,7 @@ Public Class frmLI_Buscar_persona2
     End Sub
 
     Private Sub cmdAceptar_Click(sender As System.Object, e As System.EventArgs) Handles cmdAceptar.Click
+        If dg.CurrentRow Is Nothing Then Exit Sub
         cancelado = False
         numero = Convert.ToInt32(dg.CurrentRow.Cells("dgcNumero").Value)
         Me.Hide()
