@@ -391,17 +391,14 @@ Partial Public Class frmLI_Herramientas_compras_importar_libre_iva_afip
                             ROW_ITEMS.DESCRIPCION = oLI_TABLA_CONCEPTOS.SELECT_DESCRIPCION(myRowIMPORTADO.X_CODIGO_CONCEPTO)
                             ROW_ITEMS.TIPO_PORCENTAJE_IVA = mLI_TIPOS.LI_TiposPorcentajeIVAENUM.P0000  ' pongo 0 en items porque ingreso el total dle item directamente
                             ROW_ITEMS.PORCENTAJE_IVA = 0
-                            ' CInt rounds each amount to a whole number before adding, with halves
-                            ' going to the even neighbour. So 1210.40 + 254.50 becomes 1210 + 254
-                            ' = 1464, while the header gravado passed to INSERT keeps the
-                            ' unrounded sum. An amount beyond the Integer range throws, which
-                            ' rolls back the whole import.
-                            ROW_ITEMS.IMPORTE_GRAVADO = CInt(myRowIMPORTADO.IMPORTE_GRAVADO) + CInt(myRowIMPORTADO.IMPORTE_IVA) + CInt(myRowIMPORTADO.IMPORTE_EXENTO) + CInt(myRowIMPORTADO.IMPORTE_NO_GRAVADO) ' lo unifico directamente en el gravado
+                            ' The amounts are added as they are, cents included, so the item
+                            ' matches the header gravado passed to INSERT.
+                            ROW_ITEMS.IMPORTE_GRAVADO = myRowIMPORTADO.IMPORTE_GRAVADO + myRowIMPORTADO.IMPORTE_IVA + myRowIMPORTADO.IMPORTE_EXENTO + myRowIMPORTADO.IMPORTE_NO_GRAVADO ' lo unifico directamente en el gravado
                             ROW_ITEMS.IMPORTE_EXENTO = 0
                             ROW_ITEMS.IMPORTE_NO_GRAVADO = 0
                             ROW_ITEMS.IMPORTE_IVA = 0
                             ROW_ITEMS.IMPORTE_IVA_COMPUTABLE = 0
-                            ROW_ITEMS.IMPORTE_TOTAL = CInt(myRowIMPORTADO.IMPORTE_GRAVADO) + CInt(myRowIMPORTADO.IMPORTE_IVA) + CInt(myRowIMPORTADO.IMPORTE_EXENTO) + CInt(myRowIMPORTADO.IMPORTE_NO_GRAVADO)
+                            ROW_ITEMS.IMPORTE_TOTAL = myRowIMPORTADO.IMPORTE_GRAVADO + myRowIMPORTADO.IMPORTE_IVA + myRowIMPORTADO.IMPORTE_EXENTO + myRowIMPORTADO.IMPORTE_NO_GRAVADO
                             ROW_ITEMS.TIPO_CREDITO_FISCAL_IVA = oLI_TABLA_CONCEPTOS.SELECT_TIPO_CREDITO_FISCAL_IVA(myRowIMPORTADO.X_CODIGO_CONCEPTO)
                             dsFACTURA.COMPRAS_FACTURAS_ITEMS.AddCOMPRAS_FACTURAS_ITEMSRow(ROW_ITEMS)
                         End If

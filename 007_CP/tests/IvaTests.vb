@@ -383,6 +383,35 @@ Public Class IvaTests
                 End Using
             End Using
         End Using
+        ' A Factura B, whose IVA is not discriminated, is saved with one item carrying its amount, cents included.
+        IO.File.WriteAllLines(csv, {
+            "Fecha;Tipo;Punto de Venta;Número Desde;Número Hasta;Cód. Autorización;Tipo Doc. Emisor;Nro. Doc. Emisor;Denominación Emisor;;;Tipo Cambio;Moneda;Neto 0%;IVA 0%;Neto 2,5%;IVA 2,5%;Neto 5%;IVA 5%;Neto 10,5%;IVA 10,5%;Neto 21%;IVA 21%;Neto 27%;Imp. Neto Gravado;Imp. Neto No Gravado;Imp. Op. Exentas;Otros Tributos;IVA;Imp. Total",
+            "14/11/2026;6;4;9;9;76000000000003;80;20123456786;GOMEZ, JUAN CARLOS;;;1;$;;;;;;;;;;;;100,50;;;0;0;100,50"})
+        EnMenuLI("HerramientasComprasImportarToolStripMenuItem",
+                 Sub(f)
+                     PulsarMenu(f, "ImportarMisComprobantesToolStripButton1")
+                     f.Enabled = True
+                     PulsarMenu(f, "GrabarToolStripButton1")
+                 End Sub,
+                 Sub(d)
+                     Todos(d).OfType(Of ComboBox).First(Function(c) c.Name = "" AndAlso c.Visible AndAlso c.DropDownStyle <> ComboBoxStyle.DropDownList).Text = csv
+                     Todos(d).OfType(Of Button).First(Function(b) b.Text.Replace("&", "") = "Open" OrElse b.Text.Replace("&", "") = "Abrir").PerformClick()
+                 End Sub,
+                 Sub(p)
+                     Poner(p, "txtCodigo_concepto", "10")
+                     Pulsar(p, "cmdAceptar")
+                 End Sub)
+        IO.File.Delete(csv)
+        Using cn As New SqlConnection(CADENA_CONEXION_SQLSERVER)
+            cn.Open()
+            Using cm As New SqlCommand("SELECT F.IMPORTE_GRAVADO, I.IMPORTE_GRAVADO, I.IMPORTE_TOTAL FROM LI_COMPRAS_FACTURAS F JOIN LI_COMPRAS_FACTURAS_ITEMS I ON I.REGISTRO_CUIT = F.REGISTRO_CUIT AND I.REGISTRO = F.REGISTRO WHERE F.REGISTRO_CUIT = @REGISTRO_CUIT AND F.NUMERO1 = 4 AND F.NUMERO2 = 9", cn)
+                cm.Parameters.AddWithValue("@REGISTRO_CUIT", REGISTRO_CUIT)
+                Using dr As SqlDataReader = cm.ExecuteReader
+                    Assert.True(dr.Read)
+                    Assert.Equal({100.5D, 100.5D, 100.5D}, {dr.GetDecimal(0), dr.GetDecimal(1), dr.GetDecimal(2)})
+                End Using
+            End Using
+        End Using
     End Sub
 
 End Class
