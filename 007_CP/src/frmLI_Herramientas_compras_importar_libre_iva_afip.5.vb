@@ -264,7 +264,7 @@ Partial Public Class frmLI_Herramientas_compras_importar_libre_iva_afip
         Me.PVToolStripProgressBar1.Visible = True
         Me.PVToolStripProgressBar1.Minimum = 0
         ' Value takes I, which runs from 0 to Count - 1.
-        Me.PVToolStripProgressBar1.Maximum = Me.ds.IMPORTADO.Count - 1
+        Me.PVToolStripProgressBar1.Maximum = Math.Max(0, Me.ds.IMPORTADO.Count - 1)
 
         Me.CancelarToolStrip2.Visible = True
         ' Hiding the menu keeps other commands from starting while DoEvents lets UI events run.
