@@ -47,8 +47,9 @@ Partial Public Class frmLI_Herramientas_compras_importar_libre_iva_afip
                         ' holds for either sign.
                         Dim Signo As Integer = oLI_TIPOS_COMPROBANTE.SELECT_SIGNO(oLI_TIPOS_COMPROBANTE.SELECT_TIPO(TipoComprobante))
 
-                        ' Any conversion failure skips just this row. The row is never added to
-                        ' IMPORTADO, and reading goes on with the next line.
+                        ' Any conversion failure skips just this row, with a message naming it.
+                        ' The row is never added to IMPORTADO, and reading goes on with the next
+                        ' line.
                         Try
 
                             RowIMPORTADORow.RENGLON = I
@@ -127,6 +128,7 @@ Partial Public Class frmLI_Herramientas_compras_importar_libre_iva_afip
 
                         Catch ex As Exception
                             RowIMPORTADORow.X_OBSERVACIONES = ex.Message
+                            Melrilia_Logger.MostrarError($"No pudo importarse el renglón {I}: {ex.Message}", "HERRAMIENTAS > IMPORTAR LIBRO IVA COMPRAS", "", Nothing)
                         End Try
 
                         I += 1
@@ -135,7 +137,7 @@ Partial Public Class frmLI_Herramientas_compras_importar_libre_iva_afip
                         ' import and keeps the rows read so far.
                         Application.DoEvents()
                         If Me.CancelarToolStrip2.Visible = False Then
-                            Me.Cursor = Cursors.WaitCursor
+                            Me.Cursor = Cursors.Default
                             Exit Sub
                         End If
 
@@ -145,12 +147,12 @@ Partial Public Class frmLI_Herramientas_compras_importar_libre_iva_afip
             End Using
 
         Catch ex As Exception
-            Me.Cursor = Cursors.WaitCursor
+            Me.Cursor = Cursors.Default
             Melrilia_Logger.MostrarExepcion("Error crítico durante la importación en el renglón " & I.ToString, "HERRAMIENTAS > IMPORTAR LIBRO IVA COMPRAS", ex, "")
             Exit Sub
         End Try
 
-        Me.Cursor = Cursors.WaitCursor
+        Me.Cursor = Cursors.Default
         PVToolStripProgressBar1.Visible = False
 
     End Sub
@@ -265,13 +267,14 @@ Partial Public Class frmLI_Herramientas_compras_importar_libre_iva_afip
 
                         Catch ex As Exception
                             RowIMPORTADORow.X_OBSERVACIONES = ex.Message
+                            Melrilia_Logger.MostrarError($"No pudo importarse el renglón {I}: {ex.Message}", "HERRAMIENTAS > IMPORTAR LIBRO IVA COMPRAS", "", Nothing)
                         End Try
 
                         I += 1
 
                         Application.DoEvents()
                         If Me.CancelarToolStrip2.Visible = False Then
-                            Me.Cursor = Cursors.WaitCursor
+                            Me.Cursor = Cursors.Default
                             Exit Sub
                         End If
                     End If
@@ -279,12 +282,12 @@ Partial Public Class frmLI_Herramientas_compras_importar_libre_iva_afip
             End Using
 
         Catch ex As Exception
-            Me.Cursor = Cursors.WaitCursor
+            Me.Cursor = Cursors.Default
             Melrilia_Logger.MostrarExepcion("Error crítico durante la importación en el renglón " & I.ToString, "HERRAMIENTAS > IMPORTAR LIBRO IVA COMPRAS", ex, "")
             Exit Sub
         End Try
 
-        Me.Cursor = Cursors.WaitCursor
+        Me.Cursor = Cursors.Default
         PVToolStripProgressBar1.Visible = False
     End Sub
 
