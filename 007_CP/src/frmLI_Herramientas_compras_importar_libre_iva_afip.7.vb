@@ -49,7 +49,7 @@ Partial Public Class frmLI_Herramientas_compras_importar_libre_iva_afip
                         Dim rowIMPORTADO As DataSetLI_Herramientas_compras_importar_libro_iva.IMPORTADORow
                         rowIMPORTADO = ds.IMPORTADO.NewIMPORTADORow
 
-                        Dim TIPO_COMPROBANTE As Short = Short.Parse(line(1))
+                        Dim TIPO_COMPROBANTE As Short
                         Dim prueba = Short.TryParse(line(1), TIPO_COMPROBANTE) 'Defino si es FACTURA O NOTA DE credito
                         If Not prueba Then
                             Melrilia_Logger.Module1.MostrarError("No pudo inferirse el tipo de comprobante.", "HERRAMIENTAS > IMPORTAR LIBRO IVA COMPRAS", "", Nothing)
@@ -226,7 +226,7 @@ Partial Public Class frmLI_Herramientas_compras_importar_libre_iva_afip
 
         PVToolStripProgressBar1.Visible = True
         PVToolStripProgressBar1.Minimum = 0
-        PVToolStripProgressBar1.Maximum = ds.IMPORTADO.Count - 1
+        PVToolStripProgressBar1.Maximum = Math.Max(0, ds.IMPORTADO.Count - 1)
 
         For intFila As Integer = 0 To ds.IMPORTADO.Count - 1
 
