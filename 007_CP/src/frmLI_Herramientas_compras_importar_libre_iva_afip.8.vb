@@ -362,7 +362,7 @@ Partial Public Class frmLI_Herramientas_compras_importar_libre_iva_afip
                 Return False
             End If
 
-            Dim drCOMPROBANTE As DataRow = dTIPOS_COMPROBANTE(0)
+            Dim drCOMPROBANTE As DataRow = dr(0)
             Dim TIPO_COMPROBANTE_CP As Short = drCOMPROBANTE("TIPO")
 
             'verifico si el vendedor existe en la tabla de personas
