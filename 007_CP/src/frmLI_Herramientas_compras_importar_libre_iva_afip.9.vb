@@ -211,6 +211,10 @@ Está seguro?", "HERRAMIENTAS > VENTAS > Importar mis comprobantes de venta", Me
                 End If
                 Exit Sub
             End Try
+            If Not String.IsNullOrEmpty(zTempFolder) Then
+                Try : IO.Directory.Delete(zTempFolder, True) : Catch
+                End Try
+            End If
             Me.Cursor = Cursors.Default
             ' Only a run that was not cancelled binds the results, reports errors and remembers
             ' the folder.
@@ -340,6 +344,10 @@ Está seguro?", "HERRAMIENTAS > VENTAS > Importar mis comprobantes de venta", Me
                 End If
                 Exit Sub
             End Try
+            If Not String.IsNullOrEmpty(zTempFolder) Then
+                Try : IO.Directory.Delete(zTempFolder, True) : Catch
+                End Try
+            End If
             Me.Cursor = Cursors.Default
             If Me.CancelarToolStrip2.Visible Then
                 MenuToolStrip1.Visible = True
