@@ -75,8 +75,8 @@ Public Class frmLI_Listados_archivos_personas
             For I As Integer = 0 To dt_provincia.Rows.Count - 1
                 lvi_provincia = Me.lvProvincia.Items.Add("")
                 ' A NULL code becomes "" through ToString. That empty string is the marker the
-                ' print, screen and Excel paths test to switch to a CODIGO_PROVINCIA IS NULL
-                ' filter.
+                ' print, screen and Excel paths test to switch to a filter for persons with no
+                ' matching province row.
                 lvi_provincia.SubItems.Add(dt_provincia.Rows(I)!codigo.ToString)
                 lvi_provincia.SubItems.Add(dt_provincia.Rows(I)!nombre.ToString)
                 lvi_provincia.Checked = True
@@ -226,7 +226,7 @@ Public Class frmLI_Listados_archivos_personas
             con.Open()
             For Each prov As ListViewItem In Me.lvProvincia.CheckedItems
                 ' An empty code means the group built from a NULL province. "= @CODIGO_PROVINCIA"
-                ' never matches NULL, so that group needs its own IS NULL query.
+                ' never matches it, so that group needs its own query for unmatched provinces.
                 If prov.SubItems(1).Text <> "" Then
                     sql = "SELECT * FROM LI_TABLA_PERSONAS" & _
                           " WHERE EXISTS (SELECT TOP 1 * FROM LI_VENTAS_FACTURAS WHERE REGISTRO_CUIT = @REGISTRO_CUIT AND TIPO_DOCUMENTO = LI_TABLA_PERSONAS.TIPO_DOCUMENTO AND NUMERO_DOCUMENTO = LI_TABLA_PERSONAS.NUMERO_DOCUMENTO) AND " & _
@@ -241,7 +241,7 @@ Public Class frmLI_Listados_archivos_personas
                 Else
                     sql = "SELECT * FROM LI_TABLA_PERSONAS" & _
                           " WHERE EXISTS (SELECT TOP 1 * FROM LI_VENTAS_FACTURAS WHERE REGISTRO_CUIT = @REGISTRO_CUIT AND TIPO_DOCUMENTO = LI_TABLA_PERSONAS.TIPO_DOCUMENTO AND NUMERO_DOCUMENTO = LI_TABLA_PERSONAS.NUMERO_DOCUMENTO) AND " & _
-                                "CODIGO_PROVINCIA IS NULL AND " & _
+                                "NOT EXISTS (SELECT * FROM LI_TIPOS_PROVINCIA AS P WHERE P.CODIGO = LI_TABLA_PERSONAS.CODIGO_PROVINCIA) AND " & _
                                 PARAMETRO_WHERE
 
                     Using da As New SqlClient.SqlDataAdapter(sql, con)
@@ -401,7 +401,7 @@ Public Class frmLI_Listados_archivos_personas
         Dim nombre As String = ""
         '******** 1RA PESTAÑA
         nombre = "LISTADO DE CLIENTE"
-        Me.SaveDlg.Filter = "Archivo de Microsoft Excel (*.XLSX)|XLSX"
+        Me.SaveDlg.Filter = "Archivo de Microsoft Excel (*.XLSX)|*.XLSX"
         Me.SaveDlg.DefaultExt = "XLSX"
         Me.SaveDlg.FileName = nombre
         Me.SaveDlg.InitialDirectory = Environment.GetFolderPath(Environment.SpecialFolder.Personal)
@@ -460,7 +460,7 @@ Public Class frmLI_Listados_archivos_personas
                 pagina.Cells(fila_inicio, (I + 1)) = dt_exc.Columns(I).ColumnName
             Next
             Dim rango As Microsoft.Office.Interop.Excel.Range = pagina.Range(pagina.Cells(fila_inicio, 1), pagina.Cells(fila_inicio, dt_exc.Columns.Count))
-            rango.VerticalAlignment = Microsoft.Office.Interop.Excel.XlTopBottom.xlTop10Top
+            rango.VerticalAlignment = Microsoft.Office.Interop.Excel.XlVAlign.xlVAlignTop
             Dim bordes As Microsoft.Office.Interop.Excel.Border = rango.Borders(Microsoft.Office.Interop.Excel.XlBordersIndex.xlEdgeTop)
             bordes.LineStyle = Microsoft.Office.Interop.Excel.XlLineStyle.xlContinuous
             bordes.ColorIndex = Microsoft.Office.Interop.Excel.XlColorIndex.xlColorIndexAutomatic
@@ -509,7 +509,7 @@ Public Class frmLI_Listados_archivos_personas
         Dim nombre As String = ""
 
         nombre = "LISTADO DE PERSONAS POR CONDICION EN IVA"
-        Me.SaveDlg.Filter = "Archivo de Microsoft Excel (*.XLSX)|XLSX"
+        Me.SaveDlg.Filter = "Archivo de Microsoft Excel (*.XLSX)|*.XLSX"
         Me.SaveDlg.DefaultExt = "XLSX"
         Me.SaveDlg.FileName = nombre
         Me.SaveDlg.InitialDirectory = Environment.GetFolderPath(Environment.SpecialFolder.Personal)
@@ -575,7 +575,7 @@ Public Class frmLI_Listados_archivos_personas
                     pag_I.Cells(fila_inicio, (K + 1)) = dt_exc.Columns(K).ColumnName
                 Next
                 Dim rango As Microsoft.Office.Interop.Excel.Range = pag_I.Range(pag_I.Cells(fila_inicio, 1), pag_I.Cells(fila_inicio, dt_exc.Columns.Count))
-                rango.VerticalAlignment = Microsoft.Office.Interop.Excel.XlTopBottom.xlTop10Top
+                rango.VerticalAlignment = Microsoft.Office.Interop.Excel.XlVAlign.xlVAlignTop
                 Dim bordes As Microsoft.Office.Interop.Excel.Border = rango.Borders(Microsoft.Office.Interop.Excel.XlBordersIndex.xlEdgeTop)
                 bordes.LineStyle = Microsoft.Office.Interop.Excel.XlLineStyle.xlContinuous
                 bordes.ColorIndex = Microsoft.Office.Interop.Excel.XlColorIndex.xlColorIndexAutomatic
@@ -619,7 +619,7 @@ Public Class frmLI_Listados_archivos_personas
         Dim nombre As String = ""
 
         nombre = "LISTADO DE PERSONAS AGRUPADO POR PROVINCIA"
-        Me.SaveDlg.Filter = "Archivo de Microsoft Excel (*.XLSX)|XLSX"
+        Me.SaveDlg.Filter = "Archivo de Microsoft Excel (*.XLSX)|*.XLSX"
         Me.SaveDlg.DefaultExt = "XLSX"
         Me.SaveDlg.FileName = nombre
         Me.SaveDlg.InitialDirectory = Environment.GetFolderPath(Environment.SpecialFolder.Personal)
@@ -664,18 +664,18 @@ Public Class frmLI_Listados_archivos_personas
                 Dim fila_inicio As Integer = 9
                 Dim dt_exc As New DataTable
                 Dim filtro_provincia As String
-                ' As in Imprimir_por_provincia, the empty code selects the NULL-province persons
-                ' with IS NULL, because equality never matches NULL.
+                ' As in Imprimir_por_provincia, the empty code selects the persons with no
+                ' matching province row, because equality never matches them.
                 If item.SubItems(1).Text <> "" Then
                     filtro_provincia = "LI_TABLA_PERSONAS.CODIGO_PROVINCIA = @CODIGO_PROVINCIA"
                 Else
-                    filtro_provincia = "LI_TABLA_PERSONAS.CODIGO_PROVINCIA IS NULL"
+                    filtro_provincia = "NOT EXISTS (SELECT * FROM LI_TIPOS_PROVINCIA AS P WHERE P.CODIGO = LI_TABLA_PERSONAS.CODIGO_PROVINCIA)"
                 End If
                 Dim sql As String = "SELECT NOMBRE, DESCRIPCION_TIPO_DOCUMENTO AS [TIPO DOCUMENTO], NUMERO_DOCUMENTO AS [NUMERO DOCUMENTO], DESCRIPCION_TIPO_CONDICION_IVA AS [CONDICION IVA], NUMERO_INSCRIPTO_IIBB AS [Nº INSC. IIBB], CALLE, NUMERO_CASA AS [Nº CASA], PISO, LOCALIDAD, CP, NOMBRE_PROVINCIA FROM (" & oLI_TABLA_PERSONAS.SQL & " WHERE EXISTS (SELECT TOP 1 * FROM LI_VENTAS_FACTURAS WHERE REGISTRO_CUIT = @REGISTRO_CUIT AND TIPO_DOCUMENTO = LI_TABLA_PERSONAS.TIPO_DOCUMENTO AND NUMERO_DOCUMENTO = LI_TABLA_PERSONAS.NUMERO_DOCUMENTO) AND " & filtro_provincia & " AND " & PARAMETRO_WHERE & ") AS SUBCONSULTA ORDER BY NOMBRE"
 
                 Using da_exc As New SqlClient.SqlDataAdapter(sql, CADENA_CONEXION_SQLSERVER)
                     da_exc.SelectCommand.Parameters.AddWithValue("@REGISTRO_CUIT", REGISTRO_CUIT)
-                    ' Always added, even when filter_provincia is the IS NULL form. SQL Server
+                    ' Always added, even when filter_provincia is the unmatched form. SQL Server
                     ' ignores a declared parameter the text does not use.
                     da_exc.SelectCommand.Parameters.AddWithValue("@CODIGO_PROVINCIA", item.SubItems(1).Text)
                     da_exc.Fill(dt_exc)
@@ -685,7 +685,7 @@ Public Class frmLI_Listados_archivos_personas
                     pag_I.Cells(fila_inicio, (K + 1)) = dt_exc.Columns(K).ColumnName
                 Next
                 Dim rango As Microsoft.Office.Interop.Excel.Range = pag_I.Range(pag_I.Cells(fila_inicio, 1), pag_I.Cells(fila_inicio, dt_exc.Columns.Count))
-                rango.VerticalAlignment = Microsoft.Office.Interop.Excel.XlTopBottom.xlTop10Top
+                rango.VerticalAlignment = Microsoft.Office.Interop.Excel.XlVAlign.xlVAlignTop
                 Dim bordes As Microsoft.Office.Interop.Excel.Border = rango.Borders(Microsoft.Office.Interop.Excel.XlBordersIndex.xlEdgeTop)
                 bordes.LineStyle = Microsoft.Office.Interop.Excel.XlLineStyle.xlContinuous
                 bordes.ColorIndex = Microsoft.Office.Interop.Excel.XlColorIndex.xlColorIndexAutomatic
@@ -741,6 +741,8 @@ Public Class frmLI_Listados_archivos_personas
                         End If
                         .Dispose()
                     End With
+                Else
+                    Me.TituloFiltroToolStripStatusLabel.Text = ""
                 End If
             End If
             .Dispose()

@@ -49,7 +49,7 @@ Public Class frmLI_Listados_archivos_personas_pantalla_por_provincia
                 '-------------------------------------------------------------------------------------------------------------------------
                 ' CARGO TODO LO QUE NO TIENE PROVINCIA
                 '-------------------------------------------------------------------------------------------------------------------------
-                Dim sSQL As String = oLI_TABLA_PERSONAS.SQL & " WHERE LI_TABLA_PERSONAS.CODIGO_PROVINCIA IS NULL AND " & PARAMETRO_WHERE
+                Dim sSQL As String = oLI_TABLA_PERSONAS.SQL & " WHERE NOT EXISTS (SELECT * FROM LI_TIPOS_PROVINCIA AS P WHERE P.CODIGO = LI_TABLA_PERSONAS.CODIGO_PROVINCIA) AND " & PARAMETRO_WHERE
 
                 Using da As New SqlClient.SqlDataAdapter(sSQL, cn)
                     dtDATAGRID2.Rows.Clear()
