@@ -343,8 +343,8 @@ Public Class frmLI_Listados_movimientos_compras_facturas
                   LI_TIPOS_PROVINCIA.CODIGO = LI_COMPRAS_FACTURAS.CODIGO_JURISDICCION 
                   WHERE 
                   LI_COMPRAS_FACTURAS.REGISTRO_CUIT = " & REGISTRO_CUIT & " AND 
-                  LI_COMPRAS_FACTURAS.FECHA >= '" & Format(Date.Parse(txtFecha_contable_desde.Text), "yyyyMMdd") & "' AND 
-                  LI_COMPRAS_FACTURAS.FECHA <= '" & Format(Date.Parse(txtFecha_contable_hasta.Text), "yyyyMMdd") & "' AND " & SQL_WHERE & "
+                  LI_COMPRAS_FACTURAS.FECHA_CONTABLE >= '" & Format(Date.Parse(txtFecha_contable_desde.Text), "yyyyMMdd") & "' AND 
+                  LI_COMPRAS_FACTURAS.FECHA_CONTABLE <= '" & Format(Date.Parse(txtFecha_contable_hasta.Text), "yyyyMMdd") & "' AND " & SQL_WHERE & "
                   GROUP BY
                   ISNULL(LI_COMPRAS_FACTURAS.CODIGO_JURISDICCION, 0), 
                   LI_TIPOS_PROVINCIA.NOMBRE 
@@ -382,7 +382,7 @@ Public Class frmLI_Listados_movimientos_compras_facturas
                 conn.Open()
                 ' Ordering by FECHA_CONTABLE and then REGISTRO gives the order described on the
                 ' ungrouped tab.
-                Dim strSQL As String = "SELECT REGISTRO_CUIT, REGISTRO FROM LI_COMPRAS_FACTURAS WHERE REGISTRO_CUIT = " & REGISTRO_CUIT & " AND LI_COMPRAS_FACTURAS.FECHA_CONTABLE >= '" & Format(Date.Parse(txtFecha_contable_desde.Text), "yyyyMMdd") & "' AND LI_COMPRAS_FACTURAS.FECHA_CONTABLE <= '" & Format(Date.Parse(txtFecha_contable_hasta.Text), "yyyyMMdd") & "' AND " & SQL_WHERE & " ORDER BY LI_COMPRAS_FACTURAS.FECHA_CONTABLE, LI_COMPRAS_FACTURAS.REGISTRO"
+                Dim strSQL As String = "SELECT REGISTRO_CUIT, REGISTRO FROM LI_COMPRAS_FACTURAS WHERE REGISTRO_CUIT = " & REGISTRO_CUIT & " AND LI_COMPRAS_FACTURAS.ANULADO = 0 AND LI_COMPRAS_FACTURAS.FECHA_CONTABLE >= '" & Format(Date.Parse(txtFecha_contable_desde.Text), "yyyyMMdd") & "' AND LI_COMPRAS_FACTURAS.FECHA_CONTABLE <= '" & Format(Date.Parse(txtFecha_contable_hasta.Text), "yyyyMMdd") & "' AND " & SQL_WHERE & " ORDER BY LI_COMPRAS_FACTURAS.FECHA_CONTABLE, LI_COMPRAS_FACTURAS.REGISTRO"
                 Using adp As New System.Data.SqlClient.SqlDataAdapter(strSQL, conn)
                     adp.Fill(DataSet.REGISTROS_FACTURAS)
                 End Using
@@ -560,7 +560,7 @@ Public Class frmLI_Listados_movimientos_compras_facturas
                                  REGISTRO 
                                  FROM (" & CONSULTA_SQL() & ") AS T  
                                  WHERE 
-                                 CODIGO_JURISDICCION = @CODIGO_JURISDICCION 
+                                 ISNULL(CODIGO_JURISDICCION, 0) = @CODIGO_JURISDICCION 
                                  ORDER BY 
                                  FECHA_CONTABLE, 
                                  REGISTRO"
@@ -837,7 +837,7 @@ Public Class frmLI_Listados_movimientos_compras_facturas
         End If
 
         sArchivoSeleccionado = "COMPRAS POR CONDICION IVA"
-        SaveDlg.Filter = "Archivo de Microsoft Excel (*.XLSX)|XLSX"
+        SaveDlg.Filter = "Archivo de Microsoft Excel (*.XLSX)|*.XLSX"
         SaveDlg.DefaultExt = "XLSX"
         SaveDlg.FileName = sArchivoSeleccionado
         SaveDlg.InitialDirectory = Environment.GetFolderPath(Environment.SpecialFolder.Personal)
@@ -873,7 +873,7 @@ Public Class frmLI_Listados_movimientos_compras_facturas
             REGISTRO_CUIT = " & REGISTRO_CUIT & " AND 
             LI_COMPRAS_FACTURAS.TIPO_CONDICION_IVA = @TIPO_CONDICION_IVA AND 
             FECHA_CONTABLE >= '" & Date.Parse(txtFecha_contable_desde.Text).ToString("yyyyMMdd") & "' AND 
-            FECHA_CONTABLE <= '" & Date.Parse(txtFecha_contable_hasta.Text).ToString("yyyyMMdd") & "' 
+            FECHA_CONTABLE <= '" & Date.Parse(txtFecha_contable_hasta.Text).ToString("yyyyMMdd") & "' AND " & SQL_WHERE & " 
             ORDER BY 
             FECHA_CONTABLE, 
             REGISTRO", CADENA_CONEXION_SQLSERVER)
@@ -925,7 +925,7 @@ Public Class frmLI_Listados_movimientos_compras_facturas
         End If
 
         sArchivoSeleccionado = "COMPRAS POR PROVEEDOR"
-        SaveDlg.Filter = "Archivo de Microsoft Excel (*.XLSX)|XLSX"
+        SaveDlg.Filter = "Archivo de Microsoft Excel (*.XLSX)|*.XLSX"
         SaveDlg.DefaultExt = "XLSX"
         SaveDlg.FileName = sArchivoSeleccionado
         SaveDlg.InitialDirectory = Environment.GetFolderPath(Environment.SpecialFolder.Personal)
@@ -998,7 +998,7 @@ Public Class frmLI_Listados_movimientos_compras_facturas
         End If
 
         sArchivoSeleccionado = "COMPRAS POR JURISDICCION"
-        SaveDlg.Filter = "Archivo de Microsoft Excel (*.XLSX)|XLSX"
+        SaveDlg.Filter = "Archivo de Microsoft Excel (*.XLSX)|*.XLSX"
         SaveDlg.DefaultExt = "XLSX"
         SaveDlg.FileName = sArchivoSeleccionado
         SaveDlg.InitialDirectory = Environment.GetFolderPath(Environment.SpecialFolder.Personal)
@@ -1024,7 +1024,7 @@ Public Class frmLI_Listados_movimientos_compras_facturas
                     oHoja.Name = (Indice + 1).ToString
                     dt = New DataTable
 
-                    Using da As New SqlClient.SqlDataAdapter(oLI_COMPRAS_FACTURAS.SQL & " WHERE REGISTRO_CUIT = " & REGISTRO_CUIT & " AND CODIGO_JURISDICCION = @CODIGO_JURISDICCION AND FECHA_CONTABLE >= '" & Date.Parse(txtFecha_contable_desde.Text).ToString("yyyyMMdd") & "' AND FECHA_CONTABLE <= '" & Date.Parse(txtFecha_contable_hasta.Text).ToString("yyyyMMdd") & "' AND " & SQL_WHERE & " ORDER BY FECHA_CONTABLE, REGISTRO", CADENA_CONEXION_SQLSERVER)
+                    Using da As New SqlClient.SqlDataAdapter(oLI_COMPRAS_FACTURAS.SQL & " WHERE REGISTRO_CUIT = " & REGISTRO_CUIT & " AND ISNULL(CODIGO_JURISDICCION, 0) = @CODIGO_JURISDICCION AND FECHA_CONTABLE >= '" & Date.Parse(txtFecha_contable_desde.Text).ToString("yyyyMMdd") & "' AND FECHA_CONTABLE <= '" & Date.Parse(txtFecha_contable_hasta.Text).ToString("yyyyMMdd") & "' AND " & SQL_WHERE & " ORDER BY FECHA_CONTABLE, REGISTRO", CADENA_CONEXION_SQLSERVER)
                         ' Position 1 is the CODIGO value as shown, including 0 for the ISNULL
                         ' group.
                         da.SelectCommand.Parameters.AddWithValue("@CODIGO_JURISDICCION", .SubItems(1).Text)
@@ -1073,7 +1073,7 @@ Public Class frmLI_Listados_movimientos_compras_facturas
         End If
 
         sArchivoSeleccionado = "COMPRAS POR CONDICION DE VENTA"
-        SaveDlg.Filter = "Archivo de Microsoft Excel (*.XLSX)|XLSX"
+        SaveDlg.Filter = "Archivo de Microsoft Excel (*.XLSX)|*.XLSX"
         SaveDlg.DefaultExt = "XLSX"
         SaveDlg.FileName = sArchivoSeleccionado
         SaveDlg.InitialDirectory = Environment.GetFolderPath(Environment.SpecialFolder.Personal)
@@ -1099,7 +1099,7 @@ Public Class frmLI_Listados_movimientos_compras_facturas
                     oHoja.Name = (Indice + 1).ToString
                     dt = New DataTable
 
-                    Using da As New SqlClient.SqlDataAdapter(oLI_COMPRAS_FACTURAS.SQL & " WHERE REGISTRO_CUIT = " & REGISTRO_CUIT & " AND LI_COMPRAS_FACTURAS.CONDICION_VENTA = @CONDICION_VENTA AND FECHA_CONTABLE >= '" & Date.Parse(txtFecha_contable_desde.Text).ToString("yyyyMMdd") & "' AND FECHA_CONTABLE <= '" & Date.Parse(txtFecha_contable_hasta.Text).ToString("yyyyMMdd") & "' ORDER BY FECHA_CONTABLE, REGISTRO", CADENA_CONEXION_SQLSERVER)
+                    Using da As New SqlClient.SqlDataAdapter(oLI_COMPRAS_FACTURAS.SQL & " WHERE REGISTRO_CUIT = " & REGISTRO_CUIT & " AND LI_COMPRAS_FACTURAS.CONDICION_VENTA = @CONDICION_VENTA AND FECHA_CONTABLE >= '" & Date.Parse(txtFecha_contable_desde.Text).ToString("yyyyMMdd") & "' AND FECHA_CONTABLE <= '" & Date.Parse(txtFecha_contable_hasta.Text).ToString("yyyyMMdd") & "' AND " & SQL_WHERE & " ORDER BY FECHA_CONTABLE, REGISTRO", CADENA_CONEXION_SQLSERVER)
                         da.SelectCommand.Parameters.AddWithValue("@CONDICION_VENTA", .SubItems(1).Text)
                         da.Fill(dt)
                     End Using
@@ -1144,7 +1144,7 @@ Public Class frmLI_Listados_movimientos_compras_facturas
         End If
 
         sArchivoSeleccionado = "COMPRAS POR MES"
-        SaveDlg.Filter = "Archivo de Microsoft Excel (*.XLSX)|XLSX"
+        SaveDlg.Filter = "Archivo de Microsoft Excel (*.XLSX)|*.XLSX"
         SaveDlg.DefaultExt = "XLSX"
         SaveDlg.FileName = sArchivoSeleccionado
         SaveDlg.InitialDirectory = Environment.GetFolderPath(Environment.SpecialFolder.Personal)
@@ -1173,7 +1173,7 @@ Public Class frmLI_Listados_movimientos_compras_facturas
                     ' The MM/yyyy period expression here must stay identical to the one in
                     ' RecargarListViews, because the parameter value is the PERIODO text taken
                     ' from the list.
-                    Using da As New SqlClient.SqlDataAdapter(oLI_COMPRAS_FACTURAS.SQL & " WHERE REGISTRO_CUIT = " & REGISTRO_CUIT & " AND RIGHT('00' + LTRIM(STR(MONTH(FECHA_CONTABLE))), 2) + '/' + LTRIM(STR(YEAR(FECHA_CONTABLE))) = @PERIODO AND FECHA_CONTABLE >= '" & Date.Parse(txtFecha_contable_desde.Text).ToString("yyyyMMdd") & "' AND FECHA_CONTABLE <= '" & Date.Parse(txtFecha_contable_hasta.Text).ToString("yyyyMMdd") & "' ORDER BY FECHA_CONTABLE, REGISTRO", CADENA_CONEXION_SQLSERVER)
+                    Using da As New SqlClient.SqlDataAdapter(oLI_COMPRAS_FACTURAS.SQL & " WHERE REGISTRO_CUIT = " & REGISTRO_CUIT & " AND RIGHT('00' + LTRIM(STR(MONTH(FECHA_CONTABLE))), 2) + '/' + LTRIM(STR(YEAR(FECHA_CONTABLE))) = @PERIODO AND FECHA_CONTABLE >= '" & Date.Parse(txtFecha_contable_desde.Text).ToString("yyyyMMdd") & "' AND FECHA_CONTABLE <= '" & Date.Parse(txtFecha_contable_hasta.Text).ToString("yyyyMMdd") & "' AND " & SQL_WHERE & " ORDER BY FECHA_CONTABLE, REGISTRO", CADENA_CONEXION_SQLSERVER)
                         da.SelectCommand.Parameters.AddWithValue("@PERIODO", .SubItems(1).Text)
                         da.Fill(dt)
                     End Using
@@ -1212,7 +1212,7 @@ Public Class frmLI_Listados_movimientos_compras_facturas
         Dim dt As DataTable
 
         sArchivoSeleccionado = "COMPRAS NO AGRUPADO"
-        SaveDlg.Filter = "Archivo de Microsoft Excel (*.XLSX)|XLSX"
+        SaveDlg.Filter = "Archivo de Microsoft Excel (*.XLSX)|*.XLSX"
         SaveDlg.DefaultExt = "XLSX"
         SaveDlg.FileName = sArchivoSeleccionado
         SaveDlg.InitialDirectory = Environment.GetFolderPath(Environment.SpecialFolder.Personal)
@@ -1229,7 +1229,7 @@ Public Class frmLI_Listados_movimientos_compras_facturas
             oHoja = oLibro.Sheets.Item(1)
             dt = New DataTable
 
-            Using da As New SqlClient.SqlDataAdapter(oLI_COMPRAS_FACTURAS.SQL & " WHERE REGISTRO_CUIT = " & REGISTRO_CUIT & " AND FECHA_CONTABLE >= '" & Date.Parse(txtFecha_contable_desde.Text).ToString("yyyyMMdd") & "' AND FECHA_CONTABLE <= '" & Date.Parse(txtFecha_contable_hasta.Text).ToString("yyyyMMdd") & "' ORDER BY FECHA_CONTABLE, REGISTRO", CADENA_CONEXION_SQLSERVER)
+            Using da As New SqlClient.SqlDataAdapter(oLI_COMPRAS_FACTURAS.SQL & " WHERE REGISTRO_CUIT = " & REGISTRO_CUIT & " AND LI_COMPRAS_FACTURAS.ANULADO = 0 AND FECHA_CONTABLE >= '" & Date.Parse(txtFecha_contable_desde.Text).ToString("yyyyMMdd") & "' AND FECHA_CONTABLE <= '" & Date.Parse(txtFecha_contable_hasta.Text).ToString("yyyyMMdd") & "' AND " & SQL_WHERE & " ORDER BY FECHA_CONTABLE, REGISTRO", CADENA_CONEXION_SQLSERVER)
                 da.Fill(dt)
             End Using
             oExportarExcel.Imprimir(oHoja, "LISTADO DE COMPRAS", "", "DESDE: " & txtFecha_contable_desde.Text & " - HASTA: " & txtFecha_contable_hasta.Text, dt)
@@ -1329,11 +1329,11 @@ Public Class frmLI_Listados_movimientos_compras_facturas
 
     Private Sub FiltroEstaSemanaToolStripMenuItem_Click(sender As System.Object, e As System.EventArgs) Handles FiltroEstaSemanaToolStripMenuItem.Click
         ' DayOfWeek counts Sunday as 0, so the start is the Sunday on or before today and the end
-        ' is the Sunday after. For example, on Wednesday 13/03/2024 (DayOfWeek 3), the range is
-        ' 10/03/2024 to 17/03/2024, both inclusive. DateSerial accepts a day of 0 or less and
+        ' is the Saturday on or after today. For example, on Wednesday 13/03/2024 (DayOfWeek 3), the range is
+        ' 10/03/2024 to 16/03/2024, both inclusive. DateSerial accepts a day of 0 or less and
         ' rolls it back into the previous month.
         txtFecha_contable_desde.Text = Format(DateSerial(Date.Today.Year, Date.Today.Month, Date.Today.Day - Date.Today.DayOfWeek), "dd/MM/yyyy")
-        txtFecha_contable_hasta.Text = Format(DateSerial(Date.Today.Year, Date.Today.Month, Date.Today.Day - Date.Today.DayOfWeek + 7), "dd/MM/yyyy")
+        txtFecha_contable_hasta.Text = Format(DateSerial(Date.Today.Year, Date.Today.Month, Date.Today.Day - Date.Today.DayOfWeek + 6), "dd/MM/yyyy")
         RecargarListViews()
     End Sub
 
