@@ -10,6 +10,7 @@ Public Class frmLI_Listados_movimientos_compras_facturas_no_agrupado
     Dim dt As New DataTable
 
     Private Sub frmListadosMovimientosFacturas_no_agrupado_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+        Cursor = Cursors.WaitCursor
         Using cn As New SqlClient.SqlConnection(CADENA_CONEXION_SQLSERVER)
             cn.Open()
             ' The inner query must expose FECHA_CONTABLE, NOMBRE, TIPO_COMPROBANTE, NUMERO1 and
@@ -29,7 +30,6 @@ Public Class frmLI_Listados_movimientos_compras_facturas_no_agrupado
         dg.AutoGenerateColumns = False
         dg.DataSource = dt
 
-        Cursor = Cursors.WaitCursor
         Totaliza()
         Cursor = Cursors.Default
     End Sub
