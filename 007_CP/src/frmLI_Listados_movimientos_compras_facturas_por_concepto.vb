@@ -352,13 +352,13 @@ Public Class frmLI_Listados_movimientos_compras_facturas_por_concepto
                 objHoja_Late.Name = (i + 1).ToString
                 Dim dt2 As New DataTable
                 Using oConexion As New SqlConnection(CADENA_CONEXION_SQLSERVER)
-                    ' Net adds gravado, exento and no gravado, but the total adds gravado, exento
+                    ' Net adds gravado, exento and no gravado, and the total adds those three
                     ' and IVA. With gravado 100, exento 10, no gravado 5 and IVA 21, this gives
-                    ' net 115 and total 131.
+                    ' net 115 and total 136.
                     Dim stSQL As String = "SELECT 
                                  LI_COMPRAS_FACTURAS_ITEMS.IMPORTE_GRAVADO + LI_COMPRAS_FACTURAS_ITEMS.IMPORTE_EXENTO + LI_COMPRAS_FACTURAS_ITEMS.IMPORTE_NO_GRAVADO AS IMPORTE_NETO, 
                                  LI_COMPRAS_FACTURAS_ITEMS.IMPORTE_IVA, 
-                                 LI_COMPRAS_FACTURAS_ITEMS.IMPORTE_GRAVADO + LI_COMPRAS_FACTURAS_ITEMS.IMPORTE_EXENTO + LI_COMPRAS_FACTURAS_ITEMS.IMPORTE_IVA AS IMPORTE_TOTAL, 
+                                 LI_COMPRAS_FACTURAS_ITEMS.IMPORTE_GRAVADO + LI_COMPRAS_FACTURAS_ITEMS.IMPORTE_EXENTO + LI_COMPRAS_FACTURAS_ITEMS.IMPORTE_NO_GRAVADO + LI_COMPRAS_FACTURAS_ITEMS.IMPORTE_IVA AS IMPORTE_TOTAL, 
                                  LI_COMPRAS_FACTURAS.FECHA_CONTABLE, 
                                  LI_COMPRAS_FACTURAS.LETRA, 
                                  LI_COMPRAS_FACTURAS.NUMERO1, 
@@ -520,7 +520,8 @@ Public Class frmLI_Listados_movimientos_compras_facturas_por_concepto
          LEFT JOIN LI_TIPOS_COMPROBANTE ON LI_TIPOS_COMPROBANTE.TIPO = LI_COMPRAS_FACTURAS.TIPO_COMPROBANTE 
          WHERE 
          LI_COMPRAS_FACTURAS_ITEMS.REGISTRO_CUIT = @REGISTRO_CUIT AND 
-         LI_COMPRAS_FACTURAS_ITEMS.TIPO_CREDITO_FISCAL_IVA = @TIPO_CREDITO_FISCAL_IVA AND 
+         (LI_COMPRAS_FACTURAS_ITEMS.TIPO_CREDITO_FISCAL_IVA = @TIPO_CREDITO_FISCAL_IVA OR 
+         (@TIPO_CREDITO_FISCAL_IVA IS NULL AND NOT EXISTS (SELECT 1 FROM LI_TIPOS_CREDITO_FISCAL_IVA WHERE LI_TIPOS_CREDITO_FISCAL_IVA.TIPO = LI_COMPRAS_FACTURAS_ITEMS.TIPO_CREDITO_FISCAL_IVA))) AND 
          LI_COMPRAS_FACTURAS.FECHA_CONTABLE >= @FECHA_DESDE AND 
          LI_COMPRAS_FACTURAS.FECHA_CONTABLE <= @FECHA_HASTA"
                 Using Adaptador As New SqlDataAdapter(stSQL, CADENA_CONEXION_SQLSERVER)
