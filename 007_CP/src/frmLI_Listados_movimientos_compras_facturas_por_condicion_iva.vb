@@ -48,6 +48,8 @@ Public Class frmLI_Listados_movimientos_compras_facturas_por_condicion_iva
                 da.SelectCommand.Parameters.AddWithValue("@TIPO_CONDICION_IVA", lvPorCondicionIVA.CheckedItems(i).SubItems(1).Text)
                 da.Fill(dt)
 
+                If dt.Rows.Count = 0 Then Continue For
+
                 dr = dt.Rows(0)
             End Using
 
