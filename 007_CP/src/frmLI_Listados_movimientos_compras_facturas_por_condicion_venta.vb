@@ -58,7 +58,7 @@ Public Class frmLI_Listados_movimientos_compras_facturas_por_condicion_venta
         ' conditions with SUM_TOTAL 100.00 and 250.50 give a total of 350.50.
         For Each otRow As DataSetListados_movimientos_compras_facturas_por_condicion_venta.CONDICIONES_VENTARow In oDsListados_movimientos_compras_facturas_por_condicion_venta.CONDICIONES_VENTA
             For i As Integer = 2 To oDsListados_movimientos_compras_facturas_por_condicion_venta.CONDICIONES_VENTA.Columns.Count - 1
-                oCONDICIONES_VENTARow.Item(i) = CDec(oCONDICIONES_VENTARow.Item(i)) + CDec(otRow.Item(i))
+                If Not IsDBNull(otRow.Item(i)) Then oCONDICIONES_VENTARow.Item(i) = CDec(oCONDICIONES_VENTARow.Item(i)) + CDec(otRow.Item(i))
             Next
         Next
         oDsListados_movimientos_compras_facturas_por_condicion_venta.CONDICIONES_VENTA.AddCONDICIONES_VENTARow(oCONDICIONES_VENTARow)

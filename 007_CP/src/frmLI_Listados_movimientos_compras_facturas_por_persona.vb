@@ -66,7 +66,7 @@ Public Class frmLI_Listados_movimientos_compras_facturas_por_persona
         ' The TOTAL row has not been added yet, so it is not summed into itself.
         For Each o_r3 As DataSetListados_movimientos_compras_facturas_por_persona.PERSONASRow In t.PERSONAS
             For U_COLUMNA As Integer = 4 To t.PERSONAS.Columns.Count - 1
-                o_r4.Item(U_COLUMNA) = CDec(o_r4.Item(U_COLUMNA)) + CDec(o_r3.Item(U_COLUMNA))
+                If Not IsDBNull(o_r3.Item(U_COLUMNA)) Then o_r4.Item(U_COLUMNA) = CDec(o_r4.Item(U_COLUMNA)) + CDec(o_r3.Item(U_COLUMNA))
             Next
         Next
         ' The TOTAL row must stay last; the styling and RowEnter both find it by its position.
