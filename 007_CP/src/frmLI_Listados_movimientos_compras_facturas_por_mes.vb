@@ -19,8 +19,8 @@ Public Class frmLI_Listados_movimientos_compras_facturas_por_mes
         For iIndice = 0 To lvPorMes.CheckedItems.Count - 1
             'Cargar el datatable que trajo de la base de datos 
             dtDatos = New DataTable
-            ' The HAVING clause makes a period with no vouchers return no row at all, so the
-            ' dtDatos(0) read below expects at least one voucher per checked period.
+            ' The HAVING clause makes a period with no vouchers return no row at all; such a
+            ' period is left out of the grid.
             sql = "SELECT 
                               COUNT(*) AS CANTIDAD_REGISTROS,
                               SUM(IMPORTE_GRAVADO) AS SUM_GRAVADO, 
@@ -44,7 +44,8 @@ Public Class frmLI_Listados_movimientos_compras_facturas_por_mes
                 ' MES shown in the grid.
                 da.SelectCommand.Parameters.AddWithValue("@PERIODO_MES", lvPorMes.CheckedItems(iIndice).SubItems(1).Text)
                 da.Fill(dtDatos)
-                drDatos = dtDatos(0)
+                If dtDatos.Rows.Count = 0 Then Continue For
+                drDatos = dtDatos.Rows(0)
             End Using
 
             'Generar un registro en el dataset
