@@ -61,7 +61,7 @@ Public Class frmLI_Listados_movimientos_ddjj_iibb_retenciones_practicadas_mision
         ' periodo needs at least 7 characters. Characters 0-1 go last and characters 3-6 go first,
         ' so "MM/AAAA" gives "AAAA-MM". A shorter value throws.
         sNombreArchivo = "RETENCIONES_IIBB_MISIONES_PRACTICADAS_" + periodo.Substring(3, 4) + "-" + periodo.Substring(0, 2)
-        SaveDlg.Filter = "Archivo de Microsoft Excel (*.XLSX)|XLSX"
+        SaveDlg.Filter = "Archivo de Microsoft Excel (*.XLSX)|*.XLSX"
         SaveDlg.DefaultExt = "XLSX"
         SaveDlg.FileName = sNombreArchivo
         SaveDlg.InitialDirectory = System.Environment.GetFolderPath(Environment.SpecialFolder.MyDocuments)
@@ -75,6 +75,7 @@ Public Class frmLI_Listados_movimientos_ddjj_iibb_retenciones_practicadas_mision
             Dim libro As Excel.Workbook = excel.Workbooks.Add
             ' With alerts off, SaveAs replaces an existing file without asking.
             excel.DisplayAlerts = False
+            Try
 
             Dim hoja_trabajo As Excel.Worksheet = CType(libro.Worksheets(1), Excel.Worksheet)
 
@@ -97,7 +98,7 @@ Public Class frmLI_Listados_movimientos_ddjj_iibb_retenciones_practicadas_mision
             Next
 
             With hoja_trabajo.Range(hoja_trabajo.Cells(fila, 1), hoja_trabajo.Cells(fila, dg.Columns.Count))
-                .VerticalAlignment = XlTopBottom.xlTop10Top
+                .VerticalAlignment = XlVAlign.xlVAlignTop
                 With .Borders(XlBordersIndex.xlEdgeTop)
                     .LineStyle = XlLineStyle.xlContinuous
                     .ColorIndex = XlColorIndex.xlColorIndexAutomatic
@@ -116,19 +117,19 @@ Public Class frmLI_Listados_movimientos_ddjj_iibb_retenciones_practicadas_mision
 
             ' Totals go one row below the data. With 3 records, data fills rows 8-10 and the
             ' totals go in row 11.
-            hoja_trabajo.Range(hoja_trabajo.Cells(fila + dg.Rows.Count + 1, 7), hoja_trabajo.Cells(fila + dg.Rows.Count + 1, 7)).FormulaR1C1 = "=SUM(R[-" & dg.Rows.Count & "]C:R[-1]C"
+            hoja_trabajo.Range(hoja_trabajo.Cells(fila + dg.Rows.Count + 1, 7), hoja_trabajo.Cells(fila + dg.Rows.Count + 1, 7)).FormulaR1C1 = "=SUM(R[-" & dg.Rows.Count & "]C:R[-1]C)"
             hoja_trabajo.Range(hoja_trabajo.Cells(fila + dg.Rows.Count + 1, 7), hoja_trabajo.Cells(fila + dg.Rows.Count + 1, 7)).NumberFormat = "###,###,##0.00"
-            hoja_trabajo.Range(hoja_trabajo.Cells(fila + dg.Rows.Count + 1, 9), hoja_trabajo.Cells(fila + dg.Rows.Count + 1, 9)).FormulaR1C1 = "=SUM(R[-" & dg.Rows.Count & "]C:R[-1]C"
+            hoja_trabajo.Range(hoja_trabajo.Cells(fila + dg.Rows.Count + 1, 9), hoja_trabajo.Cells(fila + dg.Rows.Count + 1, 9)).FormulaR1C1 = "=SUM(R[-" & dg.Rows.Count & "]C:R[-1]C)"
             hoja_trabajo.Range(hoja_trabajo.Cells(fila + dg.Rows.Count + 1, 9), hoja_trabajo.Cells(fila + dg.Rows.Count + 1, 9)).NumberFormat = "###,###,##0.00"
 
             For i As Integer = 0 To dg.Columns.Count - 1
-                hoja_trabajo.Range(hoja_trabajo.Cells(fila + 1, 7), hoja_trabajo.Cells(fila + dg.Columns.Count, 7)).NumberFormat = "###,###,##0.00"
-                hoja_trabajo.Range(hoja_trabajo.Cells(fila + 1, 8), hoja_trabajo.Cells(fila + dg.Columns.Count, 8)).NumberFormat = "###,###,##0.00"
-                hoja_trabajo.Range(hoja_trabajo.Cells(fila + 1, 9), hoja_trabajo.Cells(fila + dg.Columns.Count, 9)).NumberFormat = "###,###,##0.00"
+                hoja_trabajo.Range(hoja_trabajo.Cells(fila + 1, 7), hoja_trabajo.Cells(fila + dg.Rows.Count, 7)).NumberFormat = "###,###,##0.00"
+                hoja_trabajo.Range(hoja_trabajo.Cells(fila + 1, 8), hoja_trabajo.Cells(fila + dg.Rows.Count, 8)).NumberFormat = "###,###,##0.00"
+                hoja_trabajo.Range(hoja_trabajo.Cells(fila + 1, 9), hoja_trabajo.Cells(fila + dg.Rows.Count, 9)).NumberFormat = "###,###,##0.00"
             Next
 
-            hoja_trabajo.Range(hoja_trabajo.Cells(fila, 7), hoja_trabajo.Cells(fila + dg.Columns.Count, 7)).HorizontalAlignment = XlHAlign.xlHAlignRight
-            hoja_trabajo.Range(hoja_trabajo.Cells(fila, 9), hoja_trabajo.Cells(fila + dg.Columns.Count, 9)).HorizontalAlignment = XlHAlign.xlHAlignRight
+            hoja_trabajo.Range(hoja_trabajo.Cells(fila, 7), hoja_trabajo.Cells(fila + dg.Rows.Count + 1, 7)).HorizontalAlignment = XlHAlign.xlHAlignRight
+            hoja_trabajo.Range(hoja_trabajo.Cells(fila, 9), hoja_trabajo.Cells(fila + dg.Rows.Count + 1, 9)).HorizontalAlignment = XlHAlign.xlHAlignRight
 
             With hoja_trabajo.Range(hoja_trabajo.Cells(fila + dg.Rows.Count, 1), hoja_trabajo.Cells(fila + dg.Rows.Count, dg.Columns.Count)).Borders(XlBordersIndex.xlEdgeBottom)
                 .LineStyle = XlLineStyle.xlContinuous
@@ -149,9 +150,12 @@ Public Class frmLI_Listados_movimientos_ddjj_iibb_retenciones_practicadas_mision
 
             ' Excel is closed even when saving failed, and the file is opened only after a
             ' successful save.
-            libro.Close()
-            excel.Quit()
-            excel = Nothing
+            Finally
+                Me.Cursor = Cursors.Default
+                libro.Close()
+                excel.Quit()
+                excel = Nothing
+            End Try
             If bExito = True Then
                 System.Diagnostics.Process.Start(sNombreArchivo)
             End If
