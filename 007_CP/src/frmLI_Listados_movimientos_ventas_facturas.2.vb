@@ -47,7 +47,7 @@ Partial Public Class frmLI_Listados_movimientos_ventas_facturas
         oExportarExcel.AgregarCampo("MONTO_IMPUESTOS_INTERNOS", "IMPUESTOS INTERNOS", "DERECHA", True, "###,###,##0.00")
 
         oExportarExcel.AgregarCampo("MONTO_PERCEPCION_IVA_NO_CATEGORIZADO", "PERCEPCION IVA NO CATEGORIZADO", "DERECHA", True, "###,###,##0.00")
-        oExportarExcel.AgregarCampo("IMPORTE_OTROS_TRIBUTOS", "OTROS TRIBUTOS", "IZQUIERDA", True, "###,###,##0.00")
+        oExportarExcel.AgregarCampo("IMPORTE_OTROS_TRIBUTOS", "OTROS TRIBUTOS", "DERECHA", True, "###,###,##0.00")
         oExportarExcel.AgregarCampo("MONTO_TOTAL", "TOTAL", "DERECHA", True, "###,###,##0.00")
         oExportarExcel.AgregarCampo("DESCRIPCION", "DESCRIPCION", "IZQUIERDA", False, "")
 
