@@ -460,6 +460,7 @@ Public Class frmLI_Listados_movimientos_compras_facturas
             Next
         End Using
 
+        Try
         oCrDetallado.DataSourceConnections.Item(0).SetConnection(SERVIDOR_INSTANCIA_SQLSERVER, NOMBRE_BASE_DATOS, INTEGRATED_SECURITY)
         oCrDetallado.DataSourceConnections.Item(0).SetLogon(LOGIN_NAME_SQLSERVER, PASSWORD_SQLSERVER)
         oCrDetallado.Database.Tables("REGISTROS_FACTURAS").SetDataSource(dsListado.REGISTROS_FACTURAS)
@@ -482,6 +483,9 @@ Public Class frmLI_Listados_movimientos_compras_facturas
         frmReportesViewerConResumen.crv2.ReportSource = oCrResumido
         frmReportesViewerConResumen.Text = Me.Text
         frmReportesViewerConResumen.Show()
+        Catch ex As Exception
+            MessageBox.Show(ex.Message, "ATENCION", MessageBoxButtons.OK, MessageBoxIcon.Error)
+        End Try
 
         Cursor = Cursors.Default
     End Sub
@@ -515,6 +519,7 @@ Public Class frmLI_Listados_movimientos_compras_facturas
             Next
         End Using
 
+        Try
         oCrDetallado.DataSourceConnections.Item(0).SetConnection(SERVIDOR_INSTANCIA_SQLSERVER, NOMBRE_BASE_DATOS, INTEGRATED_SECURITY)
         oCrDetallado.DataSourceConnections.Item(0).SetLogon(LOGIN_NAME_SQLSERVER, PASSWORD_SQLSERVER)
         oCrDetallado.Database.Tables("REGISTROS_FACTURAS").SetDataSource(dsListado.REGISTROS_FACTURAS)
@@ -538,6 +543,9 @@ Public Class frmLI_Listados_movimientos_compras_facturas
         frmReportesViewerConResumen.Text = Me.Text
         ' ShowDialog blocks until the viewer closes, and only then is the cursor restored.
         frmReportesViewerConResumen.ShowDialog()
+        Catch ex As Exception
+            MessageBox.Show(ex.Message, "ATENCION", MessageBoxButtons.OK, MessageBoxIcon.Error)
+        End Try
         Cursor = Cursors.Default
     End Sub
 
@@ -692,6 +700,7 @@ Public Class frmLI_Listados_movimientos_compras_facturas
             Next
         End Using
 
+        Try
         oCrDetallado.DataSourceConnections.Item(0).SetConnection(SERVIDOR_INSTANCIA_SQLSERVER, NOMBRE_BASE_DATOS, INTEGRATED_SECURITY)
         oCrDetallado.DataSourceConnections.Item(0).SetLogon(LOGIN_NAME_SQLSERVER, PASSWORD_SQLSERVER)
         oCrDetallado.Database.Tables("REGISTROS_FACTURAS").SetDataSource(dsListado.REGISTROS_FACTURAS)
@@ -714,6 +723,9 @@ Public Class frmLI_Listados_movimientos_compras_facturas
         frmReportesViewerConResumen.crv2.ReportSource = oCrResumido
         frmReportesViewerConResumen.Text = Me.Text
         frmReportesViewerConResumen.Show()
+        Catch ex As Exception
+            MessageBox.Show(ex.Message, "ATENCION", MessageBoxButtons.OK, MessageBoxIcon.Error)
+        End Try
         Cursor = Cursors.Default
     End Sub
 

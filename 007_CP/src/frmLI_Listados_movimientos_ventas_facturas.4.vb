@@ -122,8 +122,8 @@ Partial Public Class frmLI_Listados_movimientos_ventas_facturas
 
     ''' <summary>
     ''' Same flow as ImprimirPorPersona, with one query per checked VAT condition code taken from
-    ''' SubItems(1). The report setup here has no Try, so an error goes to the caller and the wait
-    ''' cursor is not restored.
+    ''' SubItems(1). An error in the report setup is shown in a message box and the wait cursor is
+    ''' restored.
     ''' </summary>
     Private Sub ImprimirPorCondicionIVA()
         If lvCondicionIVA.CheckedItems.Count = 0 Then
@@ -157,6 +157,7 @@ Partial Public Class frmLI_Listados_movimientos_ventas_facturas
             Next
         End Using
 
+        Try
         rpt_detallado.DataSourceConnections.Item(0).SetConnection(SERVIDOR_INSTANCIA_SQLSERVER, NOMBRE_BASE_DATOS, INTEGRATED_SECURITY)
         rpt_detallado.DataSourceConnections.Item(0).SetLogon(LOGIN_NAME_SQLSERVER, PASSWORD_SQLSERVER)
         rpt_detallado.Database.Tables.Item("REGISTROS_VENTAS_FACTURAS").SetDataSource(ds.REGISTROS_VENTAS_FACTURAS)
@@ -183,6 +184,9 @@ Partial Public Class frmLI_Listados_movimientos_ventas_facturas
         ' ShowDialog blocks until the viewer closes, and only then does the cursor return to
         ' default.
         frmReportesViewerConResumen.ShowDialog()
+        Catch ex As Exception
+            MessageBox.Show(ex.Message, "ATENCION", MessageBoxButtons.OK, MessageBoxIcon.Error)
+        End Try
         Cursor = Cursors.Default
     End Sub
 

@@ -111,6 +111,7 @@ Partial Public Class frmLI_Listados_movimientos_ventas_facturas
 
 
         'ENCABEZADO Y GRILLAS DEL DETALLE
+        Try
         With crLI_Listados_movimientos_ventas_facturas_por_mes_detallado
             .DataSourceConnections.Item(0).SetConnection(SERVIDOR_INSTANCIA_SQLSERVER, NOMBRE_BASE_DATOS, INTEGRATED_SECURITY)
             .DataSourceConnections.Item(0).SetLogon(LOGIN_NAME_SQLSERVER, PASSWORD_SQLSERVER)
@@ -138,6 +139,9 @@ Partial Public Class frmLI_Listados_movimientos_ventas_facturas
         frmReportesViewerConResumen.crv2.ReportSource = crLI_Listados_movimientos_ventas_facturas_por_mes_resumido
         frmReportesViewerConResumen.Text = Me.Text
         frmReportesViewerConResumen.Show()
+        Catch ex As Exception
+            MessageBox.Show(ex.Message, "ATENCION", MessageBoxButtons.OK, MessageBoxIcon.Error)
+        End Try
 
         Me.Cursor = Cursors.Default
 
