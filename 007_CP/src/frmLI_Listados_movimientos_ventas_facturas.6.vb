@@ -51,6 +51,7 @@ Partial Public Class frmLI_Listados_movimientos_ventas_facturas
 
             ' CheckedItems follow list order, so sheet 1 belongs to the first checked item in the
             ' list.
+            Try
             For x = 0 To lvCondicionIVA.CheckedItems.Count - 1
 
                 Dim oitem As ListViewItem = lvCondicionIVA.CheckedItems(x)
@@ -91,6 +92,13 @@ Partial Public Class frmLI_Listados_movimientos_ventas_facturas
                 oExportarExcel.Imprimir(oHOJA, "LISTADOS DE FACTURACION POR CONDICION DE IVA", oitem.SubItems(2).Text, "DESDE: " + txtFecha_desde.Text + " - HASTA: " + txtFecha_hasta.Text, oDT)
 
             Next
+            Catch
+                Me.Cursor = Cursors.Default
+                ProcesandoToolStripStatusLabel.Text = ""
+                oLIBRO.Close(False)
+                oEXCEL.Quit()
+                Throw
+            End Try
 
             Me.Cursor = Cursors.Default
             ' If the save fails, Excel's message is shown and the file is not opened. The workbook
@@ -153,6 +161,7 @@ Partial Public Class frmLI_Listados_movimientos_ventas_facturas
 
             Dim oHOJA As Microsoft.Office.Interop.Excel.Worksheet
 
+            Try
             For x = 0 To lvPorProvincia.CheckedItems.Count - 1
 
                 Dim oitem As ListViewItem = lvPorProvincia.CheckedItems(x)
@@ -190,6 +199,13 @@ Partial Public Class frmLI_Listados_movimientos_ventas_facturas
                 oExportarExcel.Imprimir(oHOJA, "LISTADOS DE FACTURACION POR PROVINCIA", oitem.SubItems(2).Text, "DESDE: " + txtFecha_desde.Text + " - HASTA: " + txtFecha_hasta.Text, oDT)
 
             Next
+            Catch
+                Me.Cursor = Cursors.Default
+                ProcesandoToolStripStatusLabel.Text = ""
+                oLIBRO.Close(False)
+                oEXCEL.Quit()
+                Throw
+            End Try
 
             Me.Cursor = Cursors.Default
             Try
@@ -248,6 +264,7 @@ Partial Public Class frmLI_Listados_movimientos_ventas_facturas
 
             Dim oHOJA As Microsoft.Office.Interop.Excel.Worksheet
 
+            Try
             For x = 0 To lvPersonas.CheckedItems.Count - 1
 
                 Dim oitem As ListViewItem = lvPersonas.CheckedItems(x)
@@ -282,6 +299,13 @@ Partial Public Class frmLI_Listados_movimientos_ventas_facturas
                 oExportarExcel.Imprimir(oHOJA, "LISTADOS DE FACTURACION POR CLIENTE", oitem.SubItems(1).Text + " - " + oitem.SubItems(3).Text + " " + oitem.SubItems(4).Text, "DESDE: " + txtFecha_desde.Text + " - HASTA: " + txtFecha_hasta.Text, oDT)
 
             Next
+            Catch
+                Me.Cursor = Cursors.Default
+                ProcesandoToolStripStatusLabel.Text = ""
+                oLIBRO.Close(False)
+                oEXCEL.Quit()
+                Throw
+            End Try
 
             Me.Cursor = Cursors.Default
             Try
@@ -340,6 +364,7 @@ Partial Public Class frmLI_Listados_movimientos_ventas_facturas
 
             Dim oHOJA As Microsoft.Office.Interop.Excel.Worksheet
 
+            Try
             For x = 0 To lvCondicionVenta.CheckedItems.Count - 1
 
                 Dim oitem As ListViewItem = lvCondicionVenta.CheckedItems(x)
@@ -367,6 +392,13 @@ Partial Public Class frmLI_Listados_movimientos_ventas_facturas
                 oExportarExcel.Imprimir(oHOJA, "LISTADOS DE FACTURACION POR CONDICION DE VENTA", oitem.SubItems(2).Text, "DESDE: " + txtFecha_desde.Text + " - HASTA: " + txtFecha_hasta.Text, oDT)
 
             Next
+            Catch
+                Me.Cursor = Cursors.Default
+                ProcesandoToolStripStatusLabel.Text = ""
+                oLIBRO.Close(False)
+                oEXCEL.Quit()
+                Throw
+            End Try
 
             Me.Cursor = Cursors.Default
             Try
