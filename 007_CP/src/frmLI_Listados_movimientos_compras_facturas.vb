@@ -883,6 +883,7 @@ Public Class frmLI_Listados_movimientos_compras_facturas
                     Using da As New SqlClient.SqlDataAdapter(oLI_COMPRAS_FACTURAS.SQL & " 
             WHERE 
             REGISTRO_CUIT = " & REGISTRO_CUIT & " AND 
+            LI_COMPRAS_FACTURAS.ANULADO = 0 AND 
             LI_COMPRAS_FACTURAS.TIPO_CONDICION_IVA = @TIPO_CONDICION_IVA AND 
             FECHA_CONTABLE >= '" & Date.Parse(txtFecha_contable_desde.Text).ToString("yyyyMMdd") & "' AND 
             FECHA_CONTABLE <= '" & Date.Parse(txtFecha_contable_hasta.Text).ToString("yyyyMMdd") & "' AND " & SQL_WHERE & " 
@@ -963,7 +964,7 @@ Public Class frmLI_Listados_movimientos_compras_facturas
                     oHoja.Name = (Indice + 1).ToString
                     dt = New DataTable
 
-                    Using da As New SqlClient.SqlDataAdapter(oLI_COMPRAS_FACTURAS.SQL & " WHERE REGISTRO_CUIT = " & REGISTRO_CUIT & " AND TIPO_DOCUMENTO = @TIPO_DOCUMENTO AND NUMERO_DOCUMENTO = @NUMERO_DOCUMENTO AND FECHA_CONTABLE >= '" & Date.Parse(txtFecha_contable_desde.Text).ToString("yyyyMMdd") & "' AND FECHA_CONTABLE <= '" & Date.Parse(txtFecha_contable_hasta.Text).ToString("yyyyMMdd") & "' AND " & SQL_WHERE & " ORDER BY FECHA_CONTABLE, REGISTRO", CADENA_CONEXION_SQLSERVER)
+                    Using da As New SqlClient.SqlDataAdapter(oLI_COMPRAS_FACTURAS.SQL & " WHERE REGISTRO_CUIT = " & REGISTRO_CUIT & " AND LI_COMPRAS_FACTURAS.ANULADO = 0 AND TIPO_DOCUMENTO = @TIPO_DOCUMENTO AND NUMERO_DOCUMENTO = @NUMERO_DOCUMENTO AND FECHA_CONTABLE >= '" & Date.Parse(txtFecha_contable_desde.Text).ToString("yyyyMMdd") & "' AND FECHA_CONTABLE <= '" & Date.Parse(txtFecha_contable_hasta.Text).ToString("yyyyMMdd") & "' AND " & SQL_WHERE & " ORDER BY FECHA_CONTABLE, REGISTRO", CADENA_CONEXION_SQLSERVER)
                         da.SelectCommand.Parameters.AddWithValue("@TIPO_DOCUMENTO", .SubItems(2).Text)
                         da.SelectCommand.Parameters.AddWithValue("@NUMERO_DOCUMENTO", .SubItems(4).Text)
                         da.Fill(dt)
@@ -1036,7 +1037,7 @@ Public Class frmLI_Listados_movimientos_compras_facturas
                     oHoja.Name = (Indice + 1).ToString
                     dt = New DataTable
 
-                    Using da As New SqlClient.SqlDataAdapter(oLI_COMPRAS_FACTURAS.SQL & " WHERE REGISTRO_CUIT = " & REGISTRO_CUIT & " AND ISNULL(CODIGO_JURISDICCION, 0) = @CODIGO_JURISDICCION AND FECHA_CONTABLE >= '" & Date.Parse(txtFecha_contable_desde.Text).ToString("yyyyMMdd") & "' AND FECHA_CONTABLE <= '" & Date.Parse(txtFecha_contable_hasta.Text).ToString("yyyyMMdd") & "' AND " & SQL_WHERE & " ORDER BY FECHA_CONTABLE, REGISTRO", CADENA_CONEXION_SQLSERVER)
+                    Using da As New SqlClient.SqlDataAdapter(oLI_COMPRAS_FACTURAS.SQL & " WHERE REGISTRO_CUIT = " & REGISTRO_CUIT & " AND LI_COMPRAS_FACTURAS.ANULADO = 0 AND ISNULL(CODIGO_JURISDICCION, 0) = @CODIGO_JURISDICCION AND FECHA_CONTABLE >= '" & Date.Parse(txtFecha_contable_desde.Text).ToString("yyyyMMdd") & "' AND FECHA_CONTABLE <= '" & Date.Parse(txtFecha_contable_hasta.Text).ToString("yyyyMMdd") & "' AND " & SQL_WHERE & " ORDER BY FECHA_CONTABLE, REGISTRO", CADENA_CONEXION_SQLSERVER)
                         ' Position 1 is the CODIGO value as shown, including 0 for the ISNULL
                         ' group.
                         da.SelectCommand.Parameters.AddWithValue("@CODIGO_JURISDICCION", .SubItems(1).Text)
@@ -1111,7 +1112,7 @@ Public Class frmLI_Listados_movimientos_compras_facturas
                     oHoja.Name = (Indice + 1).ToString
                     dt = New DataTable
 
-                    Using da As New SqlClient.SqlDataAdapter(oLI_COMPRAS_FACTURAS.SQL & " WHERE REGISTRO_CUIT = " & REGISTRO_CUIT & " AND LI_COMPRAS_FACTURAS.CONDICION_VENTA = @CONDICION_VENTA AND FECHA_CONTABLE >= '" & Date.Parse(txtFecha_contable_desde.Text).ToString("yyyyMMdd") & "' AND FECHA_CONTABLE <= '" & Date.Parse(txtFecha_contable_hasta.Text).ToString("yyyyMMdd") & "' AND " & SQL_WHERE & " ORDER BY FECHA_CONTABLE, REGISTRO", CADENA_CONEXION_SQLSERVER)
+                    Using da As New SqlClient.SqlDataAdapter(oLI_COMPRAS_FACTURAS.SQL & " WHERE REGISTRO_CUIT = " & REGISTRO_CUIT & " AND LI_COMPRAS_FACTURAS.ANULADO = 0 AND LI_COMPRAS_FACTURAS.CONDICION_VENTA = @CONDICION_VENTA AND FECHA_CONTABLE >= '" & Date.Parse(txtFecha_contable_desde.Text).ToString("yyyyMMdd") & "' AND FECHA_CONTABLE <= '" & Date.Parse(txtFecha_contable_hasta.Text).ToString("yyyyMMdd") & "' AND " & SQL_WHERE & " ORDER BY FECHA_CONTABLE, REGISTRO", CADENA_CONEXION_SQLSERVER)
                         da.SelectCommand.Parameters.AddWithValue("@CONDICION_VENTA", .SubItems(1).Text)
                         da.Fill(dt)
                     End Using
@@ -1185,7 +1186,7 @@ Public Class frmLI_Listados_movimientos_compras_facturas
                     ' The MM/yyyy period expression here must stay identical to the one in
                     ' RecargarListViews, because the parameter value is the PERIODO text taken
                     ' from the list.
-                    Using da As New SqlClient.SqlDataAdapter(oLI_COMPRAS_FACTURAS.SQL & " WHERE REGISTRO_CUIT = " & REGISTRO_CUIT & " AND RIGHT('00' + LTRIM(STR(MONTH(FECHA_CONTABLE))), 2) + '/' + LTRIM(STR(YEAR(FECHA_CONTABLE))) = @PERIODO AND FECHA_CONTABLE >= '" & Date.Parse(txtFecha_contable_desde.Text).ToString("yyyyMMdd") & "' AND FECHA_CONTABLE <= '" & Date.Parse(txtFecha_contable_hasta.Text).ToString("yyyyMMdd") & "' AND " & SQL_WHERE & " ORDER BY FECHA_CONTABLE, REGISTRO", CADENA_CONEXION_SQLSERVER)
+                    Using da As New SqlClient.SqlDataAdapter(oLI_COMPRAS_FACTURAS.SQL & " WHERE REGISTRO_CUIT = " & REGISTRO_CUIT & " AND LI_COMPRAS_FACTURAS.ANULADO = 0 AND RIGHT('00' + LTRIM(STR(MONTH(FECHA_CONTABLE))), 2) + '/' + LTRIM(STR(YEAR(FECHA_CONTABLE))) = @PERIODO AND FECHA_CONTABLE >= '" & Date.Parse(txtFecha_contable_desde.Text).ToString("yyyyMMdd") & "' AND FECHA_CONTABLE <= '" & Date.Parse(txtFecha_contable_hasta.Text).ToString("yyyyMMdd") & "' AND " & SQL_WHERE & " ORDER BY FECHA_CONTABLE, REGISTRO", CADENA_CONEXION_SQLSERVER)
                         da.SelectCommand.Parameters.AddWithValue("@PERIODO", .SubItems(1).Text)
                         da.Fill(dt)
                     End Using

@@ -284,7 +284,7 @@ Public Class frmLI_Listados_movimientos_compras_facturas_por_concepto
         Dim str_Archivo As String = ""
         str_Archivo = "COMPRAS POR CONCEPTO"
         ''CREO EL TITULO DEL ARCHIVO
-        SaveDlg.Filter = "Archivo de Microsoft Excel (*.XLSX)|XLSX"
+        SaveDlg.Filter = "Archivo de Microsoft Excel (*.XLSX)|*.XLSX"
         SaveDlg.DefaultExt = "XLSX"
         SaveDlg.FileName = str_Archivo
         SaveDlg.InitialDirectory = Environment.GetFolderPath(Environment.SpecialFolder.MyDocuments)
@@ -439,7 +439,7 @@ Public Class frmLI_Listados_movimientos_compras_facturas_por_concepto
         Dim str_Archivo As String = ""
         str_Archivo = "COMPRAS POR TIPO DE CREDITO FISCAL"
         ''CREO EL TITULO DEL ARCHIVO
-        SaveDlg.Filter = "Archivo de Microsoft Excel (*.XLSX)|XLSX"
+        SaveDlg.Filter = "Archivo de Microsoft Excel (*.XLSX)|*.XLSX"
         SaveDlg.DefaultExt = "XLSX"
         SaveDlg.FileName = str_Archivo
         SaveDlg.InitialDirectory = Environment.GetFolderPath(Environment.SpecialFolder.MyDocuments)

@@ -25,7 +25,7 @@ Partial Public Class frmLI_Listados_movimientos_ventas_facturas
         Dim DESTINO As String = ""
         DESTINO = "FACTURACION POR CONDICION IVA"
 
-        SaveDlg.Filter = "Archivo de Microsoft Excel (*.XLSX)|XLSX"
+        SaveDlg.Filter = "Archivo de Microsoft Excel (*.XLSX)|*.XLSX"
         SaveDlg.DefaultExt = "XLSX"
         SaveDlg.FileName = DESTINO
         SaveDlg.InitialDirectory = System.Environment.GetFolderPath(Environment.SpecialFolder.MyDocuments)
@@ -139,7 +139,7 @@ Partial Public Class frmLI_Listados_movimientos_ventas_facturas
         Dim DESTINO As String = ""
         DESTINO = "FACTURACION POR PROVINCIA"
 
-        SaveDlg.Filter = "Archivo de Microsoft Excel (*.XLSX)|XLSX"
+        SaveDlg.Filter = "Archivo de Microsoft Excel (*.XLSX)|*.XLSX"
         SaveDlg.DefaultExt = "XLSX"
         SaveDlg.FileName = DESTINO
         SaveDlg.InitialDirectory = System.Environment.GetFolderPath(Environment.SpecialFolder.MyDocuments)
@@ -242,7 +242,7 @@ Partial Public Class frmLI_Listados_movimientos_ventas_facturas
         Dim DESTINO As String = ""
         DESTINO = "FACTURACION POR CLIENTE"
 
-        SaveDlg.Filter = "Archivo de Microsoft Excel (*.XLSX)|XLSX"
+        SaveDlg.Filter = "Archivo de Microsoft Excel (*.XLSX)|*.XLSX"
         SaveDlg.DefaultExt = "XLSX"
         SaveDlg.FileName = DESTINO
         SaveDlg.InitialDirectory = System.Environment.GetFolderPath(Environment.SpecialFolder.MyDocuments)
@@ -342,7 +342,7 @@ Partial Public Class frmLI_Listados_movimientos_ventas_facturas
         Dim DESTINO As String = ""
         DESTINO = "FACTURACION POR CONDICION DE VENTA"
 
-        SaveDlg.Filter = "Archivo de Microsoft Excel (*.XLSX)|XLSX"
+        SaveDlg.Filter = "Archivo de Microsoft Excel (*.XLSX)|*.XLSX"
         SaveDlg.DefaultExt = "XLSX"
         SaveDlg.FileName = DESTINO
         SaveDlg.InitialDirectory = System.Environment.GetFolderPath(Environment.SpecialFolder.MyDocuments)

@@ -16,7 +16,7 @@ Partial Public Class frmLI_Listados_movimientos_ventas_facturas
         Dim strExcelFullPath As String = ""
         strExcelFullPath = "FACTURACION POR MES"
 
-        SaveDlg.Filter = "Archivo de Microsoft Excel (*.XLSX)|XLSX"
+        SaveDlg.Filter = "Archivo de Microsoft Excel (*.XLSX)|*.XLSX"
         SaveDlg.DefaultExt = "XLSX"
         SaveDlg.FileName = strExcelFullPath
         SaveDlg.InitialDirectory = Environment.GetFolderPath(Environment.SpecialFolder.Personal)
@@ -94,7 +94,7 @@ Partial Public Class frmLI_Listados_movimientos_ventas_facturas
         Dim strExcelFullPath As String = ""
         strExcelFullPath = "FACTURACION NO AGRUPADO"
 
-        SaveDlg.Filter = "Archivo de Microsoft Excel (*.XLSX)|XLSX"
+        SaveDlg.Filter = "Archivo de Microsoft Excel (*.XLSX)|*.XLSX"
         SaveDlg.DefaultExt = "XLSX"
         SaveDlg.FileName = strExcelFullPath
         SaveDlg.InitialDirectory = Environment.GetFolderPath(Environment.SpecialFolder.Personal)
@@ -196,7 +196,7 @@ Partial Public Class frmLI_Listados_movimientos_ventas_facturas
     End Sub
     Private Sub FiltroEstaSemanaToolStripMenuItem_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles FiltroEstaSemanaToolStripMenuItem.Click
         txtFecha_desde.Text = Format(DateSerial(Date.Today.Year, Date.Today.Month, Date.Today.Day - Date.Today.DayOfWeek), "dd/MM/yyyy")
-        txtFecha_hasta.Text = Format(DateSerial(Date.Today.Year, Date.Today.Month, Date.Today.Day - Date.Today.DayOfWeek + 7), "dd/MM/yyyy")
+        txtFecha_hasta.Text = Format(DateSerial(Date.Today.Year, Date.Today.Month, Date.Today.Day - Date.Today.DayOfWeek + 6), "dd/MM/yyyy")
         LoadListViews()
     End Sub
     Private Sub FiltroEsteMesToolStripMenuItem_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles FiltroEsteMesToolStripMenuItem.Click

@@ -190,10 +190,10 @@ Public Class frmLI_Movimientos_compras_facturas
         Using CNX As New SqlConnection(CADENA_CONEXION_SQLSERVER)
             CNX.Open()
 
-            ' DayOfWeek is 0 on Sunday, so the range runs from this week's Sunday to the next
-            ' Sunday, both inclusive. On a Wednesday (3) that is day − 3 through day + 4.
+            ' DayOfWeek is 0 on Sunday, so the range runs from this week's Sunday to its
+            ' Saturday, both inclusive. On a Wednesday (3) that is day − 3 through day + 3.
             ' DateSerial rolls a day below 1, or past the month's end, into the adjacent month.
-            Dim QRY As String = oLI_COMPRAS_FACTURAS.SQL & " WHERE LI_COMPRAS_FACTURAS.REGISTRO_CUIT = " & REGISTRO_CUIT & " AND FECHA_CONTABLE >= '" & Format(DateSerial(Date.Today.Year, Date.Today.Month, Date.Today.Day - Date.Today.DayOfWeek), "yyyyMMdd") & "' AND FECHA_CONTABLE <= '" & Format(DateSerial(Date.Today.Year, Date.Today.Month, Date.Today.Day - Date.Today.DayOfWeek + 7), "yyyyMMdd") & "' ORDER BY LI_COMPRAS_FACTURAS.FECHA_CONTABLE, LI_COMPRAS_FACTURAS.REGISTRO"
+            Dim QRY As String = oLI_COMPRAS_FACTURAS.SQL & " WHERE LI_COMPRAS_FACTURAS.REGISTRO_CUIT = " & REGISTRO_CUIT & " AND FECHA_CONTABLE >= '" & Format(DateSerial(Date.Today.Year, Date.Today.Month, Date.Today.Day - Date.Today.DayOfWeek), "yyyyMMdd") & "' AND FECHA_CONTABLE <= '" & Format(DateSerial(Date.Today.Year, Date.Today.Month, Date.Today.Day - Date.Today.DayOfWeek + 6), "yyyyMMdd") & "' ORDER BY LI_COMPRAS_FACTURAS.FECHA_CONTABLE, LI_COMPRAS_FACTURAS.REGISTRO"
             Using DA As New SqlDataAdapter(QRY, CNX)
                 dtFACTURAS.Rows.Clear()
                 DA.Fill(dtFACTURAS)

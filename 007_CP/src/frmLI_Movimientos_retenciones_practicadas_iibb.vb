@@ -94,7 +94,7 @@ Public Class frmLI_Movimientos_retenciones_practicadas_iibb
             Using da As New SqlDataAdapter(SQL, cn)
                 da.SelectCommand.Parameters.AddWithValue("@REGISTRO_CUIT", REGISTRO_CUIT)
                 da.SelectCommand.Parameters.AddWithValue("@FECHA_DESDE", Format(DateSerial(Date.Today.Year, Date.Today.Month, Date.Today.Day - (Date.Today.DayOfWeek)), "yyyyMMdd"))
-                da.SelectCommand.Parameters.AddWithValue("@FECHA_HASTA", Format(DateSerial(Date.Today.Year, Date.Today.Month, Date.Today.Day - (Date.Today.DayOfWeek) + 7), "yyyyMMdd"))
+                da.SelectCommand.Parameters.AddWithValue("@FECHA_HASTA", Format(DateSerial(Date.Today.Year, Date.Today.Month, Date.Today.Day - (Date.Today.DayOfWeek) + 6), "yyyyMMdd"))
                 dtDATAGRID.Rows.Clear()
                 da.Fill(dtDATAGRID)
                 TOTALIZA()

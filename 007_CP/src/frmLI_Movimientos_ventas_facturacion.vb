@@ -102,7 +102,7 @@ Public Class frmLI_Movimientos_ventas_facturacion
             Dim SQL As String
             SQL = oLI_VENTAS_FACTURAS.SQL & " WHERE LI_VENTAS_FACTURAS.REGISTRO_CUIT = " & REGISTRO_CUIT & _
             " AND LI_VENTAS_FACTURAS.FECHA >= '" & Format(DateSerial(Date.Today.Year, Date.Today.Month, Date.Today.Day - Date.Today.DayOfWeek), "yyyyMMdd") & "'" & _
-            " AND LI_VENTAS_FACTURAS.FECHA <= '" & Format(DateSerial(Date.Today.Year, Date.Today.Month, (Date.Today.Day - Date.Today.DayOfWeek) + 7), "yyyyMMdd") & "'" & _
+            " AND LI_VENTAS_FACTURAS.FECHA <= '" & Format(DateSerial(Date.Today.Year, Date.Today.Month, (Date.Today.Day - Date.Today.DayOfWeek) + 6), "yyyyMMdd") & "'" & _
             " ORDER BY LI_VENTAS_FACTURAS.FECHA, LI_VENTAS_FACTURAS.NUMERO1, LI_VENTAS_FACTURAS.TIPO_COMPROBANTE, LI_VENTAS_FACTURAS.NUMERO2"
             '------------------------------------------------------------------
             Using da As New SqlDataAdapter(SQL, cn)

@@ -175,7 +175,7 @@ Public Class frmMovimientos_retenciones_practicadas_iva
         Using CONEXION As New SqlConnection(GalteMex.Module1.CADENA_CONEXION_SQLSERVER)
             CONEXION.Open()
 
-            SQL = oLI_COMPRAS_FACTURAS.SQL & " WHERE LI_RETENCIONES_PRACTICADAS_IVA.REGISTRO_CUIT = " & REGISTRO_CUIT & " AND FECHA >= '" & Format(DateSerial(Date.Today.Year, Date.Today.Month, Date.Today.Day - Date.Today.DayOfWeek), "yyyyMMdd") & "' AND FECHA <= '" & Format(DateSerial(Date.Today.Year, Date.Today.Month, Date.Today.Day - Date.Today.DayOfWeek + 7), "yyyyMMdd") & "' ORDER BY LI_RETENCIONES_PRACTICADAS_IVA.FECHA, LI_RETENCIONES_PRACTICADAS_IVA.REGISTRO"
+            SQL = oLI_COMPRAS_FACTURAS.SQL & " WHERE LI_RETENCIONES_PRACTICADAS_IVA.REGISTRO_CUIT = " & REGISTRO_CUIT & " AND FECHA >= '" & Format(DateSerial(Date.Today.Year, Date.Today.Month, Date.Today.Day - Date.Today.DayOfWeek), "yyyyMMdd") & "' AND FECHA <= '" & Format(DateSerial(Date.Today.Year, Date.Today.Month, Date.Today.Day - Date.Today.DayOfWeek + 6), "yyyyMMdd") & "' ORDER BY LI_RETENCIONES_PRACTICADAS_IVA.FECHA, LI_RETENCIONES_PRACTICADAS_IVA.REGISTRO"
 
             Using da = New SqlDataAdapter(SQL, CONEXION)
                 dtDATAGRID.Rows.Clear()

@@ -103,7 +103,7 @@ Public Class frmMovimientos_retenciones_sufridas_iibb
             Dim tSQL As String = oLI_RETENCIONES_SUFRIDAS_IIBB.SQL _
                                  & " WHERE LI_RETENCIONES_SUFRIDAS_IIBB.REGISTRO_CUIT = " & REGISTRO_CUIT _
                                  & " AND FECHA >= '" & Format(DateSerial(Today.Year, Today.Month, Today.Day - Today.DayOfWeek), "yyyyMMdd") & "'" _
-                                 & " AND FECHA <= '" & Format(DateSerial(Today.Year, Today.Month, Today.Day - Today.DayOfWeek + 7), "yyyyMMdd") & "'" _
+                                 & " AND FECHA <= '" & Format(DateSerial(Today.Year, Today.Month, Today.Day - Today.DayOfWeek + 6), "yyyyMMdd") & "'" _
                                  & " ORDER BY LI_RETENCIONES_SUFRIDAS_IIBB.FECHA, LI_RETENCIONES_SUFRIDAS_IIBB.REGISTRO"
             '-------------------------------------------------------------------------------------------------------
             Using tDataAdapter As New SqlClient.SqlDataAdapter(tSQL, tCONEXION)

@@ -219,7 +219,7 @@ Public Class frmMovimientos_retenciones_sufridas_iva
             Dim strSQL As String
             strSQL = oLI_COMPRAS_FACTURAS.SQL & " WHERE LI_RETENCIONES_SUFRIDAS_IVA.REGISTRO_CUIT = " & REGISTRO_CUIT & _
                                      " AND FECHA >= '" & Format(DateSerial(Date.Today.Year, Date.Today.Month, Date.Today.Day - (Date.Today.DayOfWeek)), "yyyyMMdd") & "'" & _
-                                     " AND FECHA <= '" & Format(DateSerial(Date.Today.Year, Date.Today.Month, Date.Today.Day - (Date.Today.DayOfWeek) + 7), "yyyyMMdd") & "'" & _
+                                     " AND FECHA <= '" & Format(DateSerial(Date.Today.Year, Date.Today.Month, Date.Today.Day - (Date.Today.DayOfWeek) + 6), "yyyyMMdd") & "'" & _
                                      " ORDER BY LI_RETENCIONES_SUFRIDAS_IVA.FECHA, LI_RETENCIONES_SUFRIDAS_IVA.REGISTRO"
 
             Using da As New SqlDataAdapter(strSQL, cn)
