@@ -78,6 +78,8 @@ Partial Class frmLI_Listados_movimientos_ventas_facturas_pantalla_por_condicion_
     Me.Column3 = New System.Windows.Forms.DataGridViewTextBoxColumn()
     Me.Column4 = New System.Windows.Forms.DataGridViewTextBoxColumn()
     Me.Column6 = New System.Windows.Forms.DataGridViewTextBoxColumn()
+    Me.Column9 = New System.Windows.Forms.DataGridViewTextBoxColumn()
+    Me.Column10 = New System.Windows.Forms.DataGridViewTextBoxColumn()
     Me.dgc2_importe_total = New System.Windows.Forms.DataGridViewTextBoxColumn()
     Me.dg1 = New System.Windows.Forms.DataGridView()
     Me.Label19 = New System.Windows.Forms.Label()
@@ -150,7 +152,7 @@ Partial Class frmLI_Listados_movimientos_ventas_facturas_pantalla_por_condicion_
     DataGridViewCellStyle1.WrapMode = System.Windows.Forms.DataGridViewTriState.[False]
     Me.dg2.ColumnHeadersDefaultCellStyle = DataGridViewCellStyle1
     Me.dg2.ColumnHeadersHeightSizeMode = System.Windows.Forms.DataGridViewColumnHeadersHeightSizeMode.AutoSize
-    Me.dg2.Columns.AddRange(New System.Windows.Forms.DataGridViewColumn() {Me.dgcRegistro, Me.dgcAnulado, Me.dgcFecha, Me.dgcTipo_comprobante, Me.dgc2Letra, Me.dgcNumero1, Me.dgcNumero2, Me.dgcTipo_documento, Me.dgcNumero_documento, Me.dgcNombre, Me.dgcTipo_condicion_iva, Me.dgcCondicion_venta, Me.dgcDescripcion_tipo_concepto, Me.dgc2_importe_gravado, Me.dgc2_importe_exento, Me.dgc2_importe_iva, Me.dgc2_importe_no_gravado, Me.dgcPercepcion_iva, Me.dgcPercepcion_iibb, Me.Column3, Me.Column4, Me.Column6, Me.dgc2_importe_total})
+    Me.dg2.Columns.AddRange(New System.Windows.Forms.DataGridViewColumn() {Me.dgcRegistro, Me.dgcAnulado, Me.dgcFecha, Me.dgcTipo_comprobante, Me.dgc2Letra, Me.dgcNumero1, Me.dgcNumero2, Me.dgcTipo_documento, Me.dgcNumero_documento, Me.dgcNombre, Me.dgcTipo_condicion_iva, Me.dgcCondicion_venta, Me.dgcDescripcion_tipo_concepto, Me.dgc2_importe_gravado, Me.dgc2_importe_exento, Me.dgc2_importe_iva, Me.dgc2_importe_no_gravado, Me.dgcPercepcion_iva, Me.dgcPercepcion_iibb, Me.Column3, Me.Column4, Me.Column9, Me.Column6, Me.Column10, Me.dgc2_importe_total})
     Me.dg2.Cursor = System.Windows.Forms.Cursors.Default
     DataGridViewCellStyle2.Alignment = System.Windows.Forms.DataGridViewContentAlignment.MiddleRight
     DataGridViewCellStyle2.BackColor = System.Drawing.SystemColors.Window
@@ -370,14 +372,14 @@ Partial Class frmLI_Listados_movimientos_ventas_facturas_pantalla_por_condicion_
     Me.Column4.Name = "Column4"
     Me.Column4.ReadOnly = True
     Me.Column4.Width = 120
-    Me.Column4.DataPropertyName = "MONTO_IMPUESTOS_INTERNOS"
+    Me.Column9.DataPropertyName = "MONTO_IMPUESTOS_INTERNOS"
     DataGridViewCellStyle15.Alignment = System.Windows.Forms.DataGridViewContentAlignment.MiddleRight
     DataGridViewCellStyle15.Format = "#,###,##0.00"
-    Me.Column4.DefaultCellStyle = DataGridViewCellStyle15
-    Me.Column4.HeaderText = "IMPUESTOS INTERNOS"
-    Me.Column4.Name = "Column4"
-    Me.Column4.ReadOnly = True
-    Me.Column4.Width = 120
+    Me.Column9.DefaultCellStyle = DataGridViewCellStyle15
+    Me.Column9.HeaderText = "IMPUESTOS INTERNOS"
+    Me.Column9.Name = "Column9"
+    Me.Column9.ReadOnly = True
+    Me.Column9.Width = 120
     '
     'Column6
     '
@@ -388,13 +390,13 @@ Partial Class frmLI_Listados_movimientos_ventas_facturas_pantalla_por_condicion_
     Me.Column6.HeaderText = "PERC. IVA NO CATEGORIZADO"
     Me.Column6.Name = "Column6"
     Me.Column6.ReadOnly = True
-    Me.Column5.DataPropertyName = "MONTO_OTROS_TRIBUTOS"
+    Me.Column10.DataPropertyName = "MONTO_OTROS_TRIBUTOS"
     DataGridViewCellStyle2.Alignment = System.Windows.Forms.DataGridViewContentAlignment.MiddleRight
     DataGridViewCellStyle2.Format = "###,###,##0.00"
-    Me.Column5.DefaultCellStyle = DataGridViewCellStyle2
-    Me.Column5.HeaderText = "OTROS TRIBUTOS"
-    Me.Column5.Name = "Column5"
-    Me.Column5.ReadOnly = True
+    Me.Column10.DefaultCellStyle = DataGridViewCellStyle2
+    Me.Column10.HeaderText = "OTROS TRIBUTOS"
+    Me.Column10.Name = "Column10"
+    Me.Column10.ReadOnly = True
     '
     'dgc2_importe_total
     '
@@ -694,6 +696,8 @@ Partial Class frmLI_Listados_movimientos_ventas_facturas_pantalla_por_condicion_
   Friend WithEvents Column3 As System.Windows.Forms.DataGridViewTextBoxColumn
   Friend WithEvents Column4 As System.Windows.Forms.DataGridViewTextBoxColumn
   Friend WithEvents Column6 As System.Windows.Forms.DataGridViewTextBoxColumn
+  Friend WithEvents Column9 As System.Windows.Forms.DataGridViewTextBoxColumn
+  Friend WithEvents Column10 As System.Windows.Forms.DataGridViewTextBoxColumn
   Friend WithEvents dgc2_importe_total As System.Windows.Forms.DataGridViewTextBoxColumn
   Friend WithEvents dgc1Tipo As System.Windows.Forms.DataGridViewTextBoxColumn
   Friend WithEvents dgc1Descripcion As System.Windows.Forms.DataGridViewTextBoxColumn
