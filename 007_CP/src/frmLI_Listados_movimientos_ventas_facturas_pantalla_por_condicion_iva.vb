@@ -49,6 +49,9 @@ Public Class frmLI_Listados_movimientos_ventas_facturas_pantalla_por_condicion_i
           da.Fill(dt)
         End Using
         dRow = dt.Rows(0)
+        For Each col As DataColumn In dt.Columns
+          If IsDBNull(dRow(col)) Then dRow(col) = 0D
+        Next
       End Using
 
       'poner los datos en el dtDATAGRID
