@@ -23,6 +23,9 @@ Public Class frmLI_Listados_movimientos_ventas_facturas_pantalla_por_condicion_v
                     SQL_DATAADAPTER.SelectCommand.Parameters.AddWithValue("@FECHA_HASTA", Format(fecha_hasta, "yyyyMMdd"))
                     SQL_DATAADAPTER.Fill(dtTotales)
                     drTotales = dtTotales.Rows(0)
+                    For Each oColumn As DataColumn In dtTotales.Columns
+                        If IsDBNull(drTotales(oColumn)) Then drTotales(oColumn) = 0D
+                    Next
                 End Using
             End Using
             Dim DATAGRID1Row As DataSetLI_Listados_movimientos_ventas_facturas_por_condicion_venta.DATAGRID1Row = dtTabla1.NewDATAGRID1Row
