@@ -46,6 +46,10 @@ Public Class frmLI_Listados_movimientos_ventas_facturas_pantalla_por_jurisdiccio
                 da.Fill(dt)
                 ' An aggregate without GROUP BY always returns exactly one row, so Rows(0) exists.
                 DR = dt.Rows(0)
+                ' With no matching invoices each SUM is NULL, so those values are taken as 0.
+                For Each col As DataColumn In dt.Columns
+                    If IsDBNull(DR(col)) Then DR(col) = 0
+                Next
             End Using
             fila = OrigenDatos1.JURISDICCIONES.NewJURISDICCIONESRow()
             fila.CODIGO = lvPorJurisdicciones.CheckedItems.Item(i).SubItems(1).Text
