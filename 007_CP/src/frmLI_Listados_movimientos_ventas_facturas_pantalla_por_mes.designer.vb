@@ -50,6 +50,7 @@ Partial Class frmLI_Listados_movimientos_ventas_facturas_pantalla_por_mes
         Dim DataGridViewCellStyle27 As System.Windows.Forms.DataGridViewCellStyle = New System.Windows.Forms.DataGridViewCellStyle
         Dim DataGridViewCellStyle28 As System.Windows.Forms.DataGridViewCellStyle = New System.Windows.Forms.DataGridViewCellStyle
         Dim DataGridViewCellStyle29 As System.Windows.Forms.DataGridViewCellStyle = New System.Windows.Forms.DataGridViewCellStyle
+        Dim DataGridViewCellStyle30 As System.Windows.Forms.DataGridViewCellStyle = New System.Windows.Forms.DataGridViewCellStyle
         Me.Label8 = New System.Windows.Forms.Label
         Me.Label2 = New System.Windows.Forms.Label
         Me.dg2 = New System.Windows.Forms.DataGridView
@@ -146,7 +147,14 @@ Partial Class frmLI_Listados_movimientos_ventas_facturas_pantalla_por_mes
         Me.dg2.ColumnHeadersHeightSizeMode = System.Windows.Forms.DataGridViewColumnHeadersHeightSizeMode.AutoSize
         Me.dg2.Columns.AddRange(New System.Windows.Forms.DataGridViewColumn() {Me.dgcRegistro, Me.dgcAnulado, Me.dgcFecha, Me.dgcTipo_comprobante, Me.dgc2Letra, Me.dgcNumero1, Me.dgcNumero2, Me.dgcTipo_documento, Me.dgcNumero_documento, Me.dgcNombre, Me.dgcTipo_condicion_iva, Me.dgcCondicion_venta, Me.dgcDescripcion_tipo_concepto, Me.dgc2_importe_gravado, Me.dgc2_importe_exento, Me.dgc2_importe_no_gravado, Me.dgc2_importe_iva, Me.Column5, Me.Column6, Me.Column7, Me.Column8, Me.Column10, Me.dgc2_importe_total})
         Me.dg2.Cursor = System.Windows.Forms.Cursors.Default
-        Me.dg2.DefaultCellStyle = DataGridViewCellStyle9
+        DataGridViewCellStyle30.Alignment = System.Windows.Forms.DataGridViewContentAlignment.MiddleLeft
+        DataGridViewCellStyle30.BackColor = System.Drawing.SystemColors.Window
+        DataGridViewCellStyle30.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        DataGridViewCellStyle30.ForeColor = System.Drawing.SystemColors.ControlText
+        DataGridViewCellStyle30.SelectionBackColor = System.Drawing.SystemColors.Highlight
+        DataGridViewCellStyle30.SelectionForeColor = System.Drawing.SystemColors.HighlightText
+        DataGridViewCellStyle30.WrapMode = System.Windows.Forms.DataGridViewTriState.[False]
+        Me.dg2.DefaultCellStyle = DataGridViewCellStyle30
         Me.dg2.Location = New System.Drawing.Point(1, 250)
         Me.dg2.Name = "dg2"
         Me.dg2.ReadOnly = True
@@ -376,9 +384,9 @@ Partial Class frmLI_Listados_movimientos_ventas_facturas_pantalla_por_mes
         'Column5
         '
         Me.Column5.DataPropertyName = "MONTO_OTROS_TRIBUTOS"
-        DataGridViewCellStyle1.Alignment = System.Windows.Forms.DataGridViewContentAlignment.MiddleRight
-        DataGridViewCellStyle1.Format = "###,###,##0.00"
-        Me.Column5.DefaultCellStyle = DataGridViewCellStyle1
+        DataGridViewCellStyle9.Alignment = System.Windows.Forms.DataGridViewContentAlignment.MiddleRight
+        DataGridViewCellStyle9.Format = "###,###,##0.00"
+        Me.Column5.DefaultCellStyle = DataGridViewCellStyle9
         Me.Column5.HeaderText = "OTROS TRIBUTOS"
         Me.Column5.Name = "Column5"
         Me.Column5.ReadOnly = True
