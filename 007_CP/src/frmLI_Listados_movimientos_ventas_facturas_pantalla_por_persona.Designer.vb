@@ -375,11 +375,11 @@ Partial Class frmLI_Listados_movimientos_ventas_facturas_pantalla_por_persona
         Me.Column5.HeaderText = "PERC. IVA NO CATEGORIZADO"
         Me.Column5.Name = "Column5"
         Me.Column5.ReadOnly = True
-        Me.Column5.DataPropertyName = "MONTO_OTROS_TRIBUTOS"
-        DataGridViewCellStyle1.Alignment = System.Windows.Forms.DataGridViewContentAlignment.MiddleRight
-        DataGridViewCellStyle1.Format = "###,###,##0.00"
-        Me.Column5.DefaultCellStyle = DataGridViewCellStyle1
-        Me.Column5.HeaderText = "OTROS TRIBUTOS"
+        Me.Column5.DataPropertyName = "SUM_PERCEPCION_IVA_NO_CATEGORIZADO"
+        DataGridViewCellStyle15.Alignment = System.Windows.Forms.DataGridViewContentAlignment.MiddleRight
+        DataGridViewCellStyle15.Format = "#,###,##0.00"
+        Me.Column5.DefaultCellStyle = DataGridViewCellStyle15
+        Me.Column5.HeaderText = "PERC. IVA NO CATEGORIZADO"
         Me.Column5.Name = "Column5"
         Me.Column5.ReadOnly = True
         '
