@@ -63,6 +63,9 @@ Public Class frmLI_Listados_movimientos_ventas_facturas_pantalla_por_persona
                     ' An aggregate with no GROUP BY always returns exactly one row, so Rows(0)
                     ' exists even when this person has no invoices.
                     DATAROW_SELECT = dtOPTION1.Rows(0)
+                    For Each COLUMNA_SUMA As DataColumn In dtOPTION1.Columns
+                        If IsDBNull(DATAROW_SELECT(COLUMNA_SUMA)) Then DATAROW_SELECT(COLUMNA_SUMA) = 0
+                    Next
                 End Using
             End Using
 
