@@ -56,18 +56,18 @@ Public Class frmLI_Listados_movimientos_ventas_facturas_pantalla_por_provincia
             fila.CODIGO = lvPorProvincias.CheckedItems(i).SubItems(1).Text
             fila.NOMBRE = lvPorProvincias.CheckedItems(i).SubItems(2).Text
 
-            fila.SUM_GRAVADO = CDec(row("sum_gravado"))
-            fila.SUM_EXENTO = CDec(row("sum_exento"))
-            fila.SUM_IVA = CDec(row("sum_iva"))
-            fila.SUM_NO_GRAVADO = CDec(row("sum_no_gravado"))
-            fila.SUM_PERCEPCION_IVA = CDec(row("sum_percepcion_iva"))
-            fila.SUM_PERCEPCION_IIBB = CDec(row("sum_percepcion_iibb"))
-            fila.SUM_PERCEPCION_MUNICIPAL = CDec(row("sum_percepcion_municipal"))
-            fila.SUM_PERCEPCION_NACIONAL = CDec(row("sum_percepcion_nacional"))
-            fila.SUM_IMPUESTO_INTERNO = CDec(row("sum_impuesto_interno"))
-            fila.SUM_PERCEPCION_IVA_NO_CATEGORIZADO = CDec(row("sum_percepcion_iva_no_categorizado"))
-            fila.SUM_OTROS_TRIBUTOS = CDec(row("sum_otros_tributos"))
-            fila.SUM_TOTAL = CDec(row("sum_total"))
+            fila.SUM_GRAVADO = If(row.IsNull("sum_gravado"), 0D, CDec(row("sum_gravado")))
+            fila.SUM_EXENTO = If(row.IsNull("sum_exento"), 0D, CDec(row("sum_exento")))
+            fila.SUM_IVA = If(row.IsNull("sum_iva"), 0D, CDec(row("sum_iva")))
+            fila.SUM_NO_GRAVADO = If(row.IsNull("sum_no_gravado"), 0D, CDec(row("sum_no_gravado")))
+            fila.SUM_PERCEPCION_IVA = If(row.IsNull("sum_percepcion_iva"), 0D, CDec(row("sum_percepcion_iva")))
+            fila.SUM_PERCEPCION_IIBB = If(row.IsNull("sum_percepcion_iibb"), 0D, CDec(row("sum_percepcion_iibb")))
+            fila.SUM_PERCEPCION_MUNICIPAL = If(row.IsNull("sum_percepcion_municipal"), 0D, CDec(row("sum_percepcion_municipal")))
+            fila.SUM_PERCEPCION_NACIONAL = If(row.IsNull("sum_percepcion_nacional"), 0D, CDec(row("sum_percepcion_nacional")))
+            fila.SUM_IMPUESTO_INTERNO = If(row.IsNull("sum_impuesto_interno"), 0D, CDec(row("sum_impuesto_interno")))
+            fila.SUM_PERCEPCION_IVA_NO_CATEGORIZADO = If(row.IsNull("sum_percepcion_iva_no_categorizado"), 0D, CDec(row("sum_percepcion_iva_no_categorizado")))
+            fila.SUM_OTROS_TRIBUTOS = If(row.IsNull("sum_otros_tributos"), 0D, CDec(row("sum_otros_tributos")))
+            fila.SUM_TOTAL = If(row.IsNull("sum_total"), 0D, CDec(row("sum_total")))
 
             DataSetLI_Listados_movimientos_ventas_facturas_por_provincia1.PROVINCIAS.Rows.Add(fila)
 
