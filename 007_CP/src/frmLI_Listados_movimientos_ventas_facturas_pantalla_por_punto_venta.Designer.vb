@@ -426,8 +426,8 @@ Partial Class frmLI_Listados_movimientos_ventas_facturas_pantalla_por_punto_vent
         'dgcNumero1
         '
         Me.dgcNumero1.DataPropertyName = "NUMERO1"
-        DataGridViewCellStyle31.Format = "00000"
-        Me.dgcNumero1.DefaultCellStyle = DataGridViewCellStyle31
+        DataGridViewCellStyle35.Format = "00000"
+        Me.dgcNumero1.DefaultCellStyle = DataGridViewCellStyle35
         Me.dgcNumero1.HeaderText = "PUNTO DE VENTA"
         Me.dgcNumero1.Name = "dgcNumero1"
         Me.dgcNumero1.ReadOnly = True
