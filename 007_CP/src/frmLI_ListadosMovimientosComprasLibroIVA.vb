@@ -272,7 +272,7 @@ Public Class frmLI_ListadosMovimientosComprasLibroIVA
         ' The name puts the year before the month, so files from different periods sort in order.
         Archivo = "LIBRO IVA COMPRAS PERIODO " & Me.txtPeriodo.Text.Substring(3, 4) & "-" & Me.txtPeriodo.Text.Substring(0, 2)
 
-        SaveDlg.Filter = "Archivo de Microsoft Excel (*.XLSX)|XLSX"
+        SaveDlg.Filter = "Archivo de Microsoft Excel (*.XLSX)|*.XLSX"
         SaveDlg.DefaultExt = "XLSX"
         SaveDlg.FileName = Archivo
         SaveDlg.InitialDirectory = Environment.GetFolderPath(Environment.SpecialFolder.MyDocuments)

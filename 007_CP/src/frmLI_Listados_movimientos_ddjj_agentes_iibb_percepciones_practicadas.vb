@@ -157,7 +157,7 @@ Public Class frmLI_Listados_movimientos_ddjj_agentes_iibb_percepciones_practicad
         ' throws here.
         Leyenda = "PERCEPCIONES_IIBB_MISIONES_PRACTICADAS_" & Me.PARAMETRO_PERIODO.Substring(3, 4) & "-" & Me.PARAMETRO_PERIODO.Substring(0, 2)
 
-        SaveDlg.Filter = "Archivo de Microsoft Excel (*.XLSX)|XLSX"
+        SaveDlg.Filter = "Archivo de Microsoft Excel (*.XLSX)|*.XLSX"
         SaveDlg.DefaultExt = "XLSX"
         SaveDlg.FileName = Leyenda
         SaveDlg.InitialDirectory = Environment.GetFolderPath(Environment.SpecialFolder.Personal)

@@ -380,7 +380,7 @@ Public Class frmLI_Listados_movimientos_ventas_libro_iva
         ' For "03/2024" the suggested name is "LIBRO IVA PERIODO 2024-03".
         nombre_archivo = "LIBRO IVA PERIODO " & txtPeriodo.Text.Substring(3, 4) & "-" & txtPeriodo.Text.Substring(0, 2)
 
-        SaveDlg.Filter = "Archivo de Microsoft Excel (*.XLSX)|XLSX"
+        SaveDlg.Filter = "Archivo de Microsoft Excel (*.XLSX)|*.XLSX"
         SaveDlg.DefaultExt = "XLSX"
         SaveDlg.FileName = nombre_archivo
         SaveDlg.InitialDirectory = Environment.GetFolderPath(Environment.SpecialFolder.Personal)
@@ -435,62 +435,73 @@ Public Class frmLI_Listados_movimientos_ventas_libro_iva
         oClassListadosExcel.AgregarCampo("MONTO_TOTAL", "TOTAL", "DERECHA", True, "###,###,##0.00")
 
         Dim NewInstance As Microsoft.Office.Interop.Excel.Application
-        Dim NewWorkBook As Microsoft.Office.Interop.Excel.Workbook
-        Dim NewWorkSheet As Microsoft.Office.Interop.Excel.Worksheet
+        Dim NewWorkBook As Microsoft.Office.Interop.Excel.Workbook = Nothing
+        Dim NewWorkSheet As Microsoft.Office.Interop.Excel.Worksheet = Nothing
         Dim Retorno As Boolean
 
         'CREO UNA INSTANCIA DE EXCEL
         NewInstance = New Microsoft.Office.Interop.Excel.Application()
 
-        'CREO EL NUEVO LIBRO
-        NewWorkBook = NewInstance.Workbooks.Add()
-
-        ' With alerts off, SaveAs replaces an existing file of the same name without asking.
-        NewInstance.DisplayAlerts = False
-
-        'CREO LA NUEVA HOJA
-        NewWorkSheet = CType(NewWorkBook.Sheets(1), Microsoft.Office.Interop.Excel.Worksheet)
-
-        '---------------------------------------------------------
-        'Cargo informacion del reporte e imprimo
-        Dim NewDataTable As New DataTable
-        Using cn As New SqlClient.SqlConnection(CADENA_CONEXION_SQLSERVER)
-            cn.Open()
-            ' The WHERE clause matches the one in Pantalla, so the workbook holds the same rows as
-            ' the grid, voided ones included with zero amounts.
-            Using da As New SqlClient.SqlDataAdapter(SQL() & " WHERE LI_VENTAS_FACTURAS.REGISTRO_CUIT = @REGISTRO_CUIT AND YEAR(LI_VENTAS_FACTURAS.FECHA) = @ANIO AND MONTH(LI_VENTAS_FACTURAS.FECHA) = @MES ORDER BY LI_VENTAS_FACTURAS.FECHA, LI_VENTAS_FACTURAS.REGISTRO", cn)
-                da.SelectCommand.Parameters.AddWithValue("@REGISTRO_CUIT", REGISTRO_CUIT)
-                da.SelectCommand.Parameters.AddWithValue("@ANIO", txtPeriodo.Text.Substring(3, 4))
-                da.SelectCommand.Parameters.AddWithValue("@MES", txtPeriodo.Text.Substring(0, 2))
-                da.Fill(NewDataTable)
-            End Using
-        End Using
-
-        oClassListadosExcel.Imprimir(NewWorkSheet, "LIBRO IVA VENTAS", "", txtPeriodo.Text, NewDataTable)
-
-        ' The cursor goes back to default here, before the save; the callers reset it again
-        ' afterwards.
-        Me.Cursor = Cursors.Default
-
         Try
 
-            NewWorkBook.SaveAs(NombreArchivo)
+            'CREO EL NUEVO LIBRO
+            NewWorkBook = NewInstance.Workbooks.Add()
 
-            Retorno = True
+            ' With alerts off, SaveAs replaces an existing file of the same name without asking.
+            NewInstance.DisplayAlerts = False
 
-        Catch exc As Exception
+            'CREO LA NUEVA HOJA
+            NewWorkSheet = CType(NewWorkBook.Sheets(1), Microsoft.Office.Interop.Excel.Worksheet)
 
-            Retorno = False
-            MessageBox.Show(exc.Message, "ATENCION", MessageBoxButtons.OK, MessageBoxIcon.Error)
+            '---------------------------------------------------------
+            'Cargo informacion del reporte e imprimo
+            Dim NewDataTable As New DataTable
+            Using cn As New SqlClient.SqlConnection(CADENA_CONEXION_SQLSERVER)
+                cn.Open()
+                ' The WHERE clause matches the one in Pantalla, so the workbook holds the same rows as
+                ' the grid, voided ones included with zero amounts.
+                Using da As New SqlClient.SqlDataAdapter(SQL() & " WHERE LI_VENTAS_FACTURAS.REGISTRO_CUIT = @REGISTRO_CUIT AND YEAR(LI_VENTAS_FACTURAS.FECHA) = @ANIO AND MONTH(LI_VENTAS_FACTURAS.FECHA) = @MES ORDER BY LI_VENTAS_FACTURAS.FECHA, LI_VENTAS_FACTURAS.REGISTRO", cn)
+                    da.SelectCommand.Parameters.AddWithValue("@REGISTRO_CUIT", REGISTRO_CUIT)
+                    da.SelectCommand.Parameters.AddWithValue("@ANIO", txtPeriodo.Text.Substring(3, 4))
+                    da.SelectCommand.Parameters.AddWithValue("@MES", txtPeriodo.Text.Substring(0, 2))
+                    da.Fill(NewDataTable)
+                End Using
+            End Using
+
+            oClassListadosExcel.Imprimir(NewWorkSheet, "LIBRO IVA VENTAS", "", txtPeriodo.Text, NewDataTable)
+
+            ' The cursor goes back to default here, before the save; the callers reset it again
+            ' afterwards.
+            Me.Cursor = Cursors.Default
+
+            Try
+
+                NewWorkBook.SaveAs(NombreArchivo)
+
+                Retorno = True
+
+            Catch exc As Exception
+
+                Retorno = False
+                MessageBox.Show(exc.Message, "ATENCION", MessageBoxButtons.OK, MessageBoxIcon.Error)
+
+            End Try
+
+        Finally
+
+            ' The workbook is closed, Excel quit and the COM references released on every path,
+            ' including when the query or the sheet fill throws.
+            If NewWorkSheet IsNot Nothing AndAlso System.Runtime.InteropServices.Marshal.IsComObject(NewWorkSheet) Then System.Runtime.InteropServices.Marshal.ReleaseComObject(NewWorkSheet)
+            If NewWorkBook IsNot Nothing Then
+                NewWorkBook.Close(False)
+                If System.Runtime.InteropServices.Marshal.IsComObject(NewWorkBook) Then System.Runtime.InteropServices.Marshal.ReleaseComObject(NewWorkBook)
+            End If
+            NewInstance.Quit()
+            If System.Runtime.InteropServices.Marshal.IsComObject(NewInstance) Then System.Runtime.InteropServices.Marshal.ReleaseComObject(NewInstance)
+
+            NewInstance = Nothing
 
         End Try
-
-        ' The workbook is closed and Excel quit on both the success and the failure path of
-        ' SaveAs.
-        NewWorkBook.Close()
-        NewInstance.Quit()
-
-        NewInstance = Nothing
 
         ExportarXLSX = Retorno
 
@@ -608,6 +619,9 @@ Public Class frmLI_Listados_movimientos_ventas_libro_iva
             Retorno = False
         End Try
 
+        reporte_detallado.Close()
+        reporte_detallado.Dispose()
+
         Me.Cursor = Cursors.Default
 
         ' The summary is exported only if the detailed PDF was written, and mail goes out only if
@@ -638,6 +652,9 @@ Public Class frmLI_Listados_movimientos_ventas_libro_iva
                 MostrarExepcion(titulo_error, subtitulo_error, ex, "")
                 Retorno = False
             End Try
+
+            reporte_resumido.Close()
+            reporte_resumido.Dispose()
 
             Me.Cursor = Cursors.Default
 
@@ -695,6 +712,11 @@ Public Class frmLI_Listados_movimientos_ventas_libro_iva
                 Me.Cursor = Cursors.Default
 
             End If
+
+        Else
+
+            reporte_resumido.Close()
+            reporte_resumido.Dispose()
 
         End If
 

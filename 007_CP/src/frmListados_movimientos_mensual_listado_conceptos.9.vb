@@ -263,7 +263,7 @@ Partial Public Class frmListados_movimientos_mensual_listado_conceptos
         ' the name in "-3", not "-03".
         FILE_NAME = "LISTADO POR CONCEPTO " & Me.txtCodigo.Text & " " & UCase(tc.TabPages(tc.SelectedIndex).Text) & " PERIODO " & Format(GetAnioPeriodo(Me.txtPeriodo.Text), "0000") & "-" & Format(GetMesPeriodo(Me.txtPeriodo.Text))
 
-        Me.SaveDlg.Filter = "Archivo de Microsoft Excel (*.XLSX)|XLSX"
+        Me.SaveDlg.Filter = "Archivo de Microsoft Excel (*.XLSX)|*.XLSX"
         Me.SaveDlg.DefaultExt = "XLSX"
         Me.SaveDlg.FileName = FILE_NAME
         Me.SaveDlg.InitialDirectory = Environment.GetFolderPath(Environment.SpecialFolder.Personal)

@@ -20,7 +20,7 @@ Partial Public Class frmSJ_Legajos_conceptos_fijos_por_concepto
 
 
         With SaveDlg
-            .Filter = "Archivo de Microsoft Excel (*.XLSX)|XLSX"
+            .Filter = "Archivo de Microsoft Excel (*.XLSX)|*.XLSX"
             .DefaultExt = "XLSX"
             .FileName = Archivo
             .InitialDirectory = System.Environment.GetFolderPath(SpecialFolder.MyDocuments)

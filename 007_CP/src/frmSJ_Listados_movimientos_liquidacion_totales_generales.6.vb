@@ -26,7 +26,7 @@ Partial Public Class frmSJ_Listados_movimientos_liquidacion_totales_generales
         CCAA = "TOTALES GENERALES AGRUPADO POR PLANILLA " & Format(GetAnioPeriodo(txtPeriodo.Text), "0000") & "-" & Format(GetMesPeriodo(txtPeriodo.Text), "00") & "-" & CStr(GetLiquidacionPeriodo(txtPeriodo.Text))
 
         'Estableciendo media información
-        SaveDlg.Filter = "Archivo de Microsoft Excel (*.XLSX)|XLSX"
+        SaveDlg.Filter = "Archivo de Microsoft Excel (*.XLSX)|*.XLSX"
         ' DefaultExt is appended when the chosen name has no extension.
         SaveDlg.DefaultExt = "XLSX"
         SaveDlg.FileName = CCAA

@@ -326,7 +326,7 @@ Public Class frmSJ_Listados_movimientos_periodos_listado_conceptos
         ' The year is padded to four digits, but the month uses an empty pattern and is not
         ' padded. March to December 2023 gives "... DESDE 2023-3 - HASTA 2023-12".
         mNombre_archivo = "LISTADO POR CONCEPTO ALFABETICO PERIODO DESDE " & Format(GetAnioPeriodo(txtPeriodo_desde.Text), "0000") & "-" & Format(GetMesPeriodo(txtPeriodo_desde.Text), "") & " - HASTA " & Format(GetAnioPeriodo(txtPeriodo_hasta.Text), "0000") & "-" & Format(GetMesPeriodo(txtPeriodo_hasta.Text), "")
-        SaveDlg.Filter = "Archivo de Microsoft Excel (*.XLSX)|XLSX"
+        SaveDlg.Filter = "Archivo de Microsoft Excel (*.XLSX)|*.XLSX"
 
 
         ' DefaultExt is appended when the user types a name without an extension.
@@ -508,7 +508,7 @@ Public Class frmSJ_Listados_movimientos_periodos_listado_conceptos
 
         Dim mNombre_archivo As String = ""
         mNombre_archivo = "LISTADO POR CONCEPTO AGRUPADO POR AREA PERIODO DESDE " & Format(GetAnioPeriodo(txtPeriodo_desde.Text), "0000") & "-" & Format(GetMesPeriodo(txtPeriodo_desde.Text), "") & " - HASTA " & Format(GetAnioPeriodo(txtPeriodo_hasta.Text), "0000") & "-" & Format(GetMesPeriodo(txtPeriodo_hasta.Text), "")
-        SaveDlg.Filter = "Archivo de Microsoft Excel (*.XLSX)|XLSX"
+        SaveDlg.Filter = "Archivo de Microsoft Excel (*.XLSX)|*.XLSX"
 
 
         SaveDlg.DefaultExt = "XLSX"
@@ -684,7 +684,7 @@ Public Class frmSJ_Listados_movimientos_periodos_listado_conceptos
 
         Dim mNombre_archivo As String = ""
         mNombre_archivo = "LISTADO POR CONCEPTO AGRUPADO POR CATEGORIA PERIODO DESDE " & Format(GetAnioPeriodo(txtPeriodo_desde.Text), "0000") & "-" & Format(GetMesPeriodo(txtPeriodo_desde.Text), "") & " - HASTA " & Format(GetAnioPeriodo(txtPeriodo_hasta.Text), "0000") & "-" & Format(GetMesPeriodo(txtPeriodo_hasta.Text), "")
-        SaveDlg.Filter = "Archivo de Microsoft Excel (*.XLSX)|XLSX"
+        SaveDlg.Filter = "Archivo de Microsoft Excel (*.XLSX)|*.XLSX"
 
 
         SaveDlg.DefaultExt = "XLSX"
@@ -843,7 +843,7 @@ Public Class frmSJ_Listados_movimientos_periodos_listado_conceptos
 
         Dim mNombre_archivo As String = ""
         mNombre_archivo = "LISTADO POR CONCEPTO AGRUPADO POR SITUACION DE REVISTA PERIODO DESDE " & Format(GetAnioPeriodo(txtPeriodo_desde.Text), "0000") & "-" & Format(GetMesPeriodo(txtPeriodo_desde.Text), "") & " - HASTA " & Format(GetAnioPeriodo(txtPeriodo_hasta.Text), "0000") & "-" & Format(GetMesPeriodo(txtPeriodo_hasta.Text), "")
-        SaveDlg.Filter = "Archivo de Microsoft Excel (*.XLSX)|XLSX"
+        SaveDlg.Filter = "Archivo de Microsoft Excel (*.XLSX)|*.XLSX"
 
 
         SaveDlg.DefaultExt = "XLSX"

@@ -51,7 +51,7 @@ Partial Public Class frmSJ_Listados_movimientos_periodos_totales_generales
                     Format(GetMesPeriodo(txtPeriodo_hasta.Text), "00")
 
 
-        SaveDlg.Filter = "Archivo de Microsoft Excel (*.XLSX)|XLSX"
+        SaveDlg.Filter = "Archivo de Microsoft Excel (*.XLSX)|*.XLSX"
         SaveDlg.DefaultExt = "XLSX"
         SaveDlg.FileName = Texto
         SaveDlg.InitialDirectory = Environment.GetFolderPath(Environment.SpecialFolder.Personal)

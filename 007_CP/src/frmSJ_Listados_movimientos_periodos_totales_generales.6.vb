@@ -37,7 +37,7 @@ Partial Public Class frmSJ_Listados_movimientos_periodos_totales_generales
         ' The default file name shows the range as YYYY-MM taken from both period boxes.
         archivo = "TOTALES GENERALES AGRUPADO POR CATEGORIA " & "DESDE " & Format(GetAnioPeriodo(txtPeriodo_desde.Text), "0000") & "-" & Format(GetMesPeriodo(txtPeriodo_desde.Text), "00") & " - " & "HASTA " & Format(GetAnioPeriodo(txtPeriodo_hasta.Text), "0000") & "-" & Format(GetMesPeriodo(txtPeriodo_hasta.Text), "00")
 
-        SaveDlg.Filter = "Archivo de Microsoft Excel (*.XLSX)|XLSX"
+        SaveDlg.Filter = "Archivo de Microsoft Excel (*.XLSX)|*.XLSX"
         SaveDlg.DefaultExt = "XLSX"
         SaveDlg.FileName = archivo
 

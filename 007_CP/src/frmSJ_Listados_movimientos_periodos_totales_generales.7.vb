@@ -41,7 +41,7 @@ Partial Public Class frmSJ_Listados_movimientos_periodos_totales_generales
         ' Default file name taken from the period range, with the year padded to four digits and
         ' the month to two.
         ruta_informe = "TOTALES GENERALES AGRUPADO POR SITUACION DE REVISTA DESDE " & Format(GetAnioPeriodo(txtPeriodo_desde.Text), "0000") & "-" & Format(GetMesPeriodo(txtPeriodo_desde.Text), "00") & " - HASTA " & Format(GetAnioPeriodo(txtPeriodo_hasta.Text), "0000") & "-" & Format(GetMesPeriodo(txtPeriodo_hasta.Text), "00")
-        SaveDlg.Filter = "Archivo de Microsoft Excel (*.XLSX)|XLSX"
+        SaveDlg.Filter = "Archivo de Microsoft Excel (*.XLSX)|*.XLSX"
         SaveDlg.DefaultExt = "XLSX"
         SaveDlg.FileName = ruta_informe
         SaveDlg.InitialDirectory = System.Environment.GetFolderPath(Environment.SpecialFolder.MyDocuments)
