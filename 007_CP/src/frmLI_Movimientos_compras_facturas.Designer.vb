@@ -569,7 +569,7 @@ Partial Class frmLI_Movimientos_compras_facturas
         Me.Column17.HeaderText = "FECHA"
         Me.Column17.Name = "Column17"
         Me.Column17.ReadOnly = True
-        Me.Column17.Width = 5
+        Me.Column17.Width = 100
         '
         'dgcTipo_comprobante
         '
