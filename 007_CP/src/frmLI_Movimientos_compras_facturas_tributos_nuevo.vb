@@ -94,9 +94,9 @@ Public Class frmLI_Movimientos_compras_facturas_tributos_nuevo
 
         End If
 
-        ' The agreement check runs only when that table has rows. With an empty table, any
-        ' jurisdiction passes.
-        If oLI_TABLA_JURISDICCIONES_CM.SELECT_COUNT > 0 Then
+        ' The agreement check runs only when that table has rows and a code was entered. With an
+        ' empty table, any jurisdiction passes.
+        If txtCodigo_jurisdiccion.Text <> "" AndAlso oLI_TABLA_JURISDICCIONES_CM.SELECT_COUNT > 0 Then
             If Not oLI_TABLA_JURISDICCIONES_CM.EXISTE(lngCodigo_jurisdiccion) Then
                 MostrarError("La jurisdicción indicada no existe en la tabla de Jurisdicciones del Convenio Multilateral.", "MOVIMIENTOS > COMPRAS > FACTURAS > TRIBUTOS > Nuevo",
                                "Si está inscripto en la jurisdicción debe actualizar la tabla de Jurisdicciones del convenio multilateral ingresando por el menú Archivos, caso contrario no puede tomar el crédito fiscal.")
