@@ -419,7 +419,7 @@ Public Class frmLI_Movimientos_periodos
 
                     ' When the year has no months left, its node is removed from the tree.
                     If lv.Items.Count = 0 Then
-                        tv.Nodes.Remove(tv.SelectedNode)
+                        tv.Nodes.Item(0).Nodes.RemoveByKey(anio.ToString)
 
                         ' The tree may select another node after the removal. LoadLV skips the
                         ' root, so only a year node reloads the list.
