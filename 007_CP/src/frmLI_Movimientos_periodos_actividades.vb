@@ -63,7 +63,7 @@ Public Class frmLI_Movimientos_periodos_actividades
         Dim frm As frmLI_Movimientos_periodos_actividades_grabar
         Dim cSentenciaSQL As String
 
-        If oSeguridad.AGREGAR(USUARIO, "LIQUIDACION IVA", "ARCHIVOS", "ITEMS DE VENTA") Then
+        If oSeguridad.AGREGAR(USUARIO, "LIQUIDACION IVA", "ARCHIVOS", "ACTIVIDADES") Then
 
             ' This is the My.Forms default instance. Disposing it after each use makes the next
             ' access build a fresh form, so no earlier input carries over.
@@ -179,7 +179,7 @@ Public Class frmLI_Movimientos_periodos_actividades
         Dim mTransaccion As SqlTransaction
         Dim nRegistro As Integer
 
-        If oSeguridad.BORRAR(USUARIO, "LIQUIDACION IVA", "ARCHIVOS", "ITEMS DE VENTA") Then
+        If oSeguridad.BORRAR(USUARIO, "LIQUIDACION IVA", "ARCHIVOS", "ACTIVIDADES") Then
 
             If IsNothing(dg.CurrentRow) Then
                 MessageBox.Show("No seleccionó el registro.", "ATENCION", MessageBoxButtons.OK, MessageBoxIcon.Error)
