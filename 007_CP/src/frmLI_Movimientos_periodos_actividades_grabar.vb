@@ -97,6 +97,12 @@ Public Class frmLI_Movimientos_periodos_actividades_grabar
             Exit Sub
         End If
 
+        If txtTipo_regimen_iibb.SelectedValue Is Nothing Then
+            MessageBox.Show("Tipo de régimen incorrecto.", "ATENCION", MessageBoxButtons.OK, MessageBoxIcon.Error)
+            txtTipo_regimen_iibb.Focus()
+            Exit Sub
+        End If
+
         Dim PORCENTAJE_IIBB_INSCRIPTO As Decimal
 
         ' Parsing follows the current culture's separators, and empty text fails.
