@@ -80,7 +80,7 @@ Public Class frmLI_Movimientos_retenciones_practicadas_iva_grabar
                 Me.txtBase_calculo.Text = Format(READER("BASE_CALCULO"), "###,###,##0.00").ToString
                 Me.txtFecha_emision_retencion.Text = Format(READER("FECHA_EMISION_RETENCION"), "dd/MM/yyyy")
                 Me.txtCodigo_condicion.Text = READER("CODIGO_CONDICION").ToString
-                Me.txtImporte_retencion.Text = Format(READER("BASE_CALCULO"), "###,###,##0.00").ToString
+                Me.txtImporte_retencion.Text = Format(READER("IMPORTE_RETENCION"), "###,###,##0.00").ToString
                 Me.txtPorcentaje_exclusion.Text = Format(READER("PORCENTAJE_EXCLUSION"), "###,###,##0.00").ToString
                 Me.txtFecha_boletin.Text = Format(READER("FECHA_BOLETIN"), "dd/MM/yyyy")
                 ' This works because the constructor has already bound the list with ValueMember

@@ -73,6 +73,34 @@ Partial Public Class IvaTests
     End Sub
 
     <Fact>
+    Public Sub RetencionPracticadaDeIVAModificadaConservaSuImporte()
+        IniciarPrograma()
+        AltaCuit()
+        NuevoPeriodo("11/2026")
+        ContabilidadTests.Transaccion(Sub(tr) oLI_RETENCIONES_PRACTICADAS_IVA.INSERT(tr, 2026, 11, 1, #11/3/2026#, "00010000101", 12100D, 767, 1, 10000D, #11/4/2026#, 1, 0, 600D, 0, #10/1/2026#, 1, "20123456786", ""))
+        Dim leido As String = Nothing
+        EnMenuLI("MovimientosRetencionesPracticadasIVAToolStripMenuItem",
+                 Sub(f)
+                     Dim dg As DataGridView = Buscar(Of DataGridView)(f, "dg")
+                     dg.CurrentCell = dg.Rows(0).Cells.Cast(Of DataGridViewCell).First(Function(c) c.Visible)
+                     PulsarMenu(f, "ModificarToolStripButton1")
+                 End Sub,
+                 Sub(g)
+                     ' Opened and saved unchanged: the withholding keeps its amount, not its base.
+                     leido = Buscar(Of Control)(g, "txtImporte_retencion").Text
+                     Pulsar(g, "cmdAceptar")
+                 End Sub)
+        Assert.Equal("600,00", leido)
+        Using cn As New SqlConnection(CADENA_CONEXION_SQLSERVER)
+            cn.Open()
+            Using cm As New SqlCommand("SELECT IMPORTE_RETENCION FROM LI_RETENCIONES_PRACTICADAS_IVA WHERE REGISTRO_CUIT = @REGISTRO_CUIT", cn)
+                cm.Parameters.AddWithValue("@REGISTRO_CUIT", REGISTRO_CUIT)
+                Assert.Equal(600D, CDec(cm.ExecuteScalar))
+            End Using
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub PersonasSeAgreganYSeListan()
         IniciarPrograma()
         AltaCuit()
