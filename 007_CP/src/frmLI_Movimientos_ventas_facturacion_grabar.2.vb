@@ -36,7 +36,7 @@ Partial Public Class frmLI_Movimientos_ventas_facturacion_grabar
 
         ' DESCRIPCION starts with the AFIP code, so sorting by DESCRIPCION orders the list by that
         ' code text.
-        Using da As New SqlClient.SqlDataAdapter("SELECT TIPO, RIGHT('000' + STR(TIPO_AFIP), 3) + ' - ' + DESCRIPCION AS DESCRIPCION, TIPO_AFIP FROM LI_TIPOS_COMPROBANTE", CADENA_CONEXION_SQLSERVER)
+        Using da As New SqlClient.SqlDataAdapter("SELECT TIPO, RIGHT('000' + LTRIM(STR(TIPO_AFIP)), 3) + ' - ' + DESCRIPCION AS DESCRIPCION, TIPO_AFIP FROM LI_TIPOS_COMPROBANTE", CADENA_CONEXION_SQLSERVER)
             Dim dt As New DataTable
             da.Fill(dt)
             ' This local bs hides the form-level bs for the rest of the block; only the field bs

@@ -31,7 +31,7 @@ Partial Public Class frmMovimientos_compras_facturas_grabar
         Using oSQLCon As New SqlConnection(CADENA_CONEXION_SQLSERVER)
             oSQLCon.Open()
 
-            Using oSQLDataAdapter As New SqlDataAdapter("SELECT TIPO, RIGHT('000' + STR(TIPO_AFIP), 3) + ' - ' + DESCRIPCION AS DESCRIPCION, TIPO_AFIP FROM LI_TIPOS_COMPROBANTE", oSQLCon)
+            Using oSQLDataAdapter As New SqlDataAdapter("SELECT TIPO, RIGHT('000' + LTRIM(STR(TIPO_AFIP)), 3) + ' - ' + DESCRIPCION AS DESCRIPCION, TIPO_AFIP FROM LI_TIPOS_COMPROBANTE", oSQLCon)
                 Dim oDataTable As New DataTable
                 oSQLDataAdapter.Fill(oDataTable)
 
