@@ -162,8 +162,8 @@ Public Class frmLI_Movimientos_ventas_facturas_tributos
             End If
             oDialogo.txtJurisdiccion_municipal.Text = MOVIMIENTOS_renglon.JURISDICCION_MUNICIPAL
 
-            oDialogo.txtBase_imponible.Text = Format(MOVIMIENTOS_renglon.BASE_IMPONIBLE, "###,###,##0.00")
-            oDialogo.txtAlicuota.Text = Format(MOVIMIENTOS_renglon.ALICUOTA, "###,###,##0.00")
+            oDialogo.txtBase_imponible.Text = If(MOVIMIENTOS_renglon.BASE_IMPONIBLE = Decimal.MinValue, "", Format(MOVIMIENTOS_renglon.BASE_IMPONIBLE, "###,###,##0.00"))
+            oDialogo.txtAlicuota.Text = If(MOVIMIENTOS_renglon.ALICUOTA = Single.MinValue, "", Format(MOVIMIENTOS_renglon.ALICUOTA, "###,###,##0.00"))
             oDialogo.txtImporte.Text = Format(MOVIMIENTOS_renglon.IMPORTE, "###,###,##0.00")
 
             oDialogo.ShowDialog()
