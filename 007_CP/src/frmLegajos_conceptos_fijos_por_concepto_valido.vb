@@ -40,6 +40,9 @@ Public Class frmLegajos_conceptos_fijos_por_concepto_valido
     End Sub
 
     Private Sub cmdGrabar_Click(sender As System.Object, e As System.EventArgs) Handles cmdGrabar.Click
+        If txtLegajo.Enabled Then
+            Call txtLegajo_LostFocus(sender, e)
+        End If
         If txtNombre.Text = "" Then
             MessageBox.Show("Código inexistente.", "ATENCION", MessageBoxButtons.OK, MessageBoxIcon.Error)
             txtLegajo.Focus()

@@ -45,6 +45,9 @@ Public Class frmLegajos_conceptos_fijos_por_concepto_vigencia
     End Sub
 
     Private Sub cmdGrabar_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdGrabar.Click
+        If txtLegajo.Enabled Then
+            txtLegajo_LostFocus(sender, e)
+        End If
         ' The name is only filled after a successful lookup, so an empty name means the legajo does not exist.
         If txtNombre.Text = "" Then
             MessageBox.Show("Legajo inexistente.", "ATENCION", MessageBoxButtons.OK, MessageBoxIcon.Error)
