@@ -62,6 +62,7 @@ Partial Public Class frmLegajos_conceptos_mensuales_por_legajo
         dtPorcentaje.Rows.Clear()
         dtPrecio.Rows.Clear()
         dtCantidad.Rows.Clear()
+        dtMonto.Rows.Clear()
         dtIncluir.Rows.Clear()
         dtValido.Rows.Clear()
 
