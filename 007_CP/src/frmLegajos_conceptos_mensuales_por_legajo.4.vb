@@ -1,4 +1,5 @@
 Imports GalteMex
+Imports System.Collections.Generic
 
 Partial Public Class frmLegajos_conceptos_mensuales_por_legajo
     Inherits System.Windows.Forms.Form
@@ -74,9 +75,9 @@ Partial Public Class frmLegajos_conceptos_mensuales_por_legajo
     ''' </summary>
     Private Sub ModificarImporte()
 
-        ' Only CurrentRow is checked here, but the fields below index SelectedRows, which needs at
-        ' least one selected row.
-        If IsNothing(dgImporte.CurrentRow) Then
+        ' The fields below index SelectedRows, which needs at least one selected row, so both a
+        ' current row and a selection are required.
+        If IsNothing(dgImporte.CurrentRow) OrElse dgImporte.SelectedRows.Count = 0 Then
             MessageBox.Show("Seleccione un registro.", "ATENCION", MessageBoxButtons.OK, MessageBoxIcon.Error)
             Exit Sub
         End If
@@ -108,10 +109,14 @@ Partial Public Class frmLegajos_conceptos_mensuales_por_legajo
                 Dim hastaMes As Int16 = GetMesPeriodo(.txtHasta.Text)
                 Dim cantidadPeriodos As Int32 = DateDiff(DateInterval.Month, DateSerial(desdeAnio, desdeMes, 1), DateSerial(hastaAnio, hastaMes, 1)) + 1
 
+                Try
                 Using oAccesoDatosTransacc As New SqlClient.SqlConnection(CADENA_CONEXION_SQLSERVER)
                     oAccesoDatosTransacc.Open()
 
                     Dim oTransaccion As SqlClient.SqlTransaction = oAccesoDatosTransacc.BeginTransaction()
+
+                    Dim filasGrilla As New List(Of DataGridViewRow)
+                    Dim filasGuardadas As New List(Of DataRow)
 
                     For Each dr As DataGridViewRow In dgImporte.SelectedRows
 
@@ -128,10 +133,10 @@ Partial Public Class frmLegajos_conceptos_mensuales_por_legajo
                                                                                                 txtDescripcion.Text, _
                                                                                                 Decimal.Parse(.txtImporte.Text), _
                                                                                                 .txtComentarios.Text)
-                        ' The grid row is dropped here, and the row as stored after the update is
-                        ' imported into dtImporte below. The table then holds the saved values
-                        ' rather than an edited copy.
-                        dgImporte.Rows.Remove(dr)
+                        ' The grid row is dropped after Commit, and the row as stored after the
+                        ' update is then imported into dtImporte. The table then holds the saved
+                        ' values rather than an edited copy.
+                        filasGrilla.Add(dr)
 
                         ' con el siguiente agrego una fila clonada de las modificadas
 
@@ -153,7 +158,7 @@ Partial Public Class frmLegajos_conceptos_mensuales_por_legajo
                             ' Rows(0) expects the update to have left a row for this key. If the
                             ' query returns none, this throws, Commit is never reached, and
                             ' closing the connection rolls back every update made in the loop.
-                            dtImporte.ImportRow(dtOrigen.Rows(0))
+                            filasGuardadas.Add(dtOrigen.Rows(0))
 
                         End Using
 
@@ -163,6 +168,13 @@ Partial Public Class frmLegajos_conceptos_mensuales_por_legajo
                     ' so the new value lands in all of them or in none.
                     oTransaccion.Commit()
 
+                    For Each dr As DataGridViewRow In filasGrilla
+                        dgImporte.Rows.Remove(dr)
+                    Next
+                    For Each fila As DataRow In filasGuardadas
+                        dtImporte.ImportRow(fila)
+                    Next
+
                 End Using
 
                 ' Totals are recomputed only after Commit, so a failed save leaves them as they
@@ -170,6 +182,10 @@ Partial Public Class frmLegajos_conceptos_mensuales_por_legajo
                 TotalizaSolapaImporte()
 
                 MessageBox.Show("El registro ha sido grabado.", "ATENCION", MessageBoxButtons.OK, MessageBoxIcon.Information)
+
+                Catch ex As Exception
+                    MessageBox.Show("Error al intentar grabar el registro." + vbCrLf + vbCrLf + ex.Message, "ATENCION", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                End Try
 
             End If
             ' Close and Dispose run for both outcomes. Disposing the default form instance makes
@@ -185,7 +201,7 @@ Partial Public Class frmLegajos_conceptos_mensuales_por_legajo
     ''' </summary>
     Private Sub ModificarCantidad()
 
-        If IsNothing(dgCantidad.CurrentRow) Then
+        If IsNothing(dgCantidad.CurrentRow) OrElse dgCantidad.SelectedRows.Count = 0 Then
             MessageBox.Show("Seleccione un registro.", "ATENCION", MessageBoxButtons.OK, MessageBoxIcon.Error)
             Exit Sub
         End If
@@ -208,10 +224,14 @@ Partial Public Class frmLegajos_conceptos_mensuales_por_legajo
                 Dim hastaMes As Int16 = GetMesPeriodo(.txtHasta.Text)
                 Dim cantidadPeriodos As Int32 = DateDiff(DateInterval.Month, DateSerial(desdeAnio, desdeMes, 1), DateSerial(hastaAnio, hastaMes, 1)) + 1
 
+                Try
                 Using oAccesoDatosTransacc As New SqlClient.SqlConnection(CADENA_CONEXION_SQLSERVER)
                     oAccesoDatosTransacc.Open()
 
                     Dim oTransaccion As SqlClient.SqlTransaction = oAccesoDatosTransacc.BeginTransaction()
+
+                    Dim filasGrilla As New List(Of DataGridViewRow)
+                    Dim filasGuardadas As New List(Of DataRow)
 
                     For Each dr As DataGridViewRow In dgCantidad.SelectedRows
 
@@ -227,7 +247,7 @@ Partial Public Class frmLegajos_conceptos_mensuales_por_legajo
                                                                                                 Decimal.Parse(.txtCantidad.Text), _
                                                                                                 .txtComentarios.Text)
 
-                        dgCantidad.Rows.Remove(dr)
+                        filasGrilla.Add(dr)
 
                         ' con el siguiente agrego una fila clonada de las modificadas
 
@@ -246,7 +266,7 @@ Partial Public Class frmLegajos_conceptos_mensuales_por_legajo
 
                             ' If no row comes back for this key, this throws and the quantity
                             ' updates are not committed.
-                            dtCantidad.ImportRow(dtOrigen.Rows(0))
+                            filasGuardadas.Add(dtOrigen.Rows(0))
 
                         End Using
 
@@ -255,11 +275,22 @@ Partial Public Class frmLegajos_conceptos_mensuales_por_legajo
                     ' Reached only when every selected period has been updated and reloaded.
                     oTransaccion.Commit()
 
+                    For Each dr As DataGridViewRow In filasGrilla
+                        dgCantidad.Rows.Remove(dr)
+                    Next
+                    For Each fila As DataRow In filasGuardadas
+                        dtCantidad.ImportRow(fila)
+                    Next
+
                 End Using
 
                 TotalizaSolapaCantidad()
 
                 MessageBox.Show("El registro ha sido grabado.", "ATENCION", MessageBoxButtons.OK, MessageBoxIcon.Information)
+
+                Catch ex As Exception
+                    MessageBox.Show("Error al intentar grabar el registro." + vbCrLf + vbCrLf + ex.Message, "ATENCION", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                End Try
 
             End If
             .Close()
@@ -273,7 +304,7 @@ Partial Public Class frmLegajos_conceptos_mensuales_por_legajo
     ''' </summary>
     Private Sub ModificarPrecio()
 
-        If IsNothing(dgPrecio.CurrentRow) Then
+        If IsNothing(dgPrecio.CurrentRow) OrElse dgPrecio.SelectedRows.Count = 0 Then
             MessageBox.Show("Seleccione un registro.", "ATENCION", MessageBoxButtons.OK, MessageBoxIcon.Error)
             Exit Sub
         End If
@@ -296,10 +327,14 @@ Partial Public Class frmLegajos_conceptos_mensuales_por_legajo
                 Dim hastaMes As Int16 = GetMesPeriodo(.txtHasta.Text)
                 Dim cantidadPeriodos As Int32 = DateDiff(DateInterval.Month, DateSerial(desdeAnio, desdeMes, 1), DateSerial(hastaAnio, hastaMes, 1)) + 1
 
+                Try
                 Using oAccesoDatosTransacc As New SqlClient.SqlConnection(CADENA_CONEXION_SQLSERVER)
                     oAccesoDatosTransacc.Open()
 
                     Dim oTransaccion As SqlClient.SqlTransaction = oAccesoDatosTransacc.BeginTransaction()
+
+                    Dim filasGrilla As New List(Of DataGridViewRow)
+                    Dim filasGuardadas As New List(Of DataRow)
 
                     For Each dr As DataGridViewRow In dgPrecio.SelectedRows
 
@@ -316,7 +351,7 @@ Partial Public Class frmLegajos_conceptos_mensuales_por_legajo
                                                                                                 Decimal.Parse(.txtPrecio.Text), _
                                                                                                 .txtComentarios.Text)
 
-                        dgPrecio.Rows.Remove(dr)
+                        filasGrilla.Add(dr)
 
                         ' con el siguiente agrego una fila clonada de las modificadas
 
@@ -335,7 +370,7 @@ Partial Public Class frmLegajos_conceptos_mensuales_por_legajo
 
                             ' If no row comes back for this key, this throws and the price updates
                             ' are not committed.
-                            dtPrecio.ImportRow(dtOrigen.Rows(0))
+                            filasGuardadas.Add(dtOrigen.Rows(0))
 
                         End Using
 
@@ -344,11 +379,22 @@ Partial Public Class frmLegajos_conceptos_mensuales_por_legajo
                     ' Reached only when every selected period has been updated and reloaded.
                     oTransaccion.Commit()
 
+                    For Each dr As DataGridViewRow In filasGrilla
+                        dgPrecio.Rows.Remove(dr)
+                    Next
+                    For Each fila As DataRow In filasGuardadas
+                        dtPrecio.ImportRow(fila)
+                    Next
+
                 End Using
 
                 TotalizaSolapaPrecio()
 
                 MessageBox.Show("El registro ha sido grabado.", "ATENCION", MessageBoxButtons.OK, MessageBoxIcon.Information)
+
+                Catch ex As Exception
+                    MessageBox.Show("Error al intentar grabar el registro." + vbCrLf + vbCrLf + ex.Message, "ATENCION", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                End Try
 
             End If
             .Close()
@@ -363,7 +409,7 @@ Partial Public Class frmLegajos_conceptos_mensuales_por_legajo
     ''' </summary>
     Private Sub ModificarMonto()
 
-        If IsNothing(dgMonto.CurrentRow) Then
+        If IsNothing(dgMonto.CurrentRow) OrElse dgMonto.SelectedRows.Count = 0 Then
             MessageBox.Show("Seleccione un registro.", "ATENCION", MessageBoxButtons.OK, MessageBoxIcon.Error)
             Exit Sub
         End If
@@ -388,10 +434,14 @@ Partial Public Class frmLegajos_conceptos_mensuales_por_legajo
                 Dim hastaMes As Int16 = GetMesPeriodo(.txtHasta.Text)
                 Dim cantidadPeriodos As Int32 = DateDiff(DateInterval.Month, DateSerial(desdeAnio, desdeMes, 1), DateSerial(hastaAnio, hastaMes, 1)) + 1
 
+                Try
                 Using oAccesoDatosTransacc As New SqlClient.SqlConnection(CADENA_CONEXION_SQLSERVER)
                     oAccesoDatosTransacc.Open()
 
                     Dim oTransaccion As SqlClient.SqlTransaction = oAccesoDatosTransacc.BeginTransaction()
+
+                    Dim filasGrilla As New List(Of DataGridViewRow)
+                    Dim filasGuardadas As New List(Of DataRow)
 
                     For Each dr As DataGridViewRow In dgMonto.SelectedRows
 
@@ -408,7 +458,7 @@ Partial Public Class frmLegajos_conceptos_mensuales_por_legajo
                                                                                                 Decimal.Parse(.txtMonto.Text), _
                                                                                                 .txtComentarios.Text)
 
-                        dgMonto.Rows.Remove(dr)
+                        filasGrilla.Add(dr)
 
                         ' con el siguiente agrego una fila clonada de las modificadas
 
@@ -427,7 +477,7 @@ Partial Public Class frmLegajos_conceptos_mensuales_por_legajo
 
                             ' If no row comes back for this key, this throws and the updates are
                             ' not committed.
-                            dtMonto.ImportRow(dtOrigen.Rows(0))
+                            filasGuardadas.Add(dtOrigen.Rows(0))
 
                         End Using
 
@@ -436,11 +486,22 @@ Partial Public Class frmLegajos_conceptos_mensuales_por_legajo
                     ' Reached only when every selected period has been updated and reloaded.
                     oTransaccion.Commit()
 
+                    For Each dr As DataGridViewRow In filasGrilla
+                        dgMonto.Rows.Remove(dr)
+                    Next
+                    For Each fila As DataRow In filasGuardadas
+                        dtMonto.ImportRow(fila)
+                    Next
+
                 End Using
 
                 TotalizaSolapaMonto()
 
                 MessageBox.Show("El registro ha sido grabado.", "ATENCION", MessageBoxButtons.OK, MessageBoxIcon.Information)
+
+                Catch ex As Exception
+                    MessageBox.Show("Error al intentar grabar el registro." + vbCrLf + vbCrLf + ex.Message, "ATENCION", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                End Try
 
             End If
             .Close()
@@ -454,7 +515,7 @@ Partial Public Class frmLegajos_conceptos_mensuales_por_legajo
     ''' </summary>
     Private Sub ModificarPorcentaje()
 
-        If IsNothing(dgPorcentaje.CurrentRow) Then
+        If IsNothing(dgPorcentaje.CurrentRow) OrElse dgPorcentaje.SelectedRows.Count = 0 Then
             MessageBox.Show("Seleccione un registro.", "ATENCION", MessageBoxButtons.OK, MessageBoxIcon.Error)
             Exit Sub
         End If
@@ -477,10 +538,14 @@ Partial Public Class frmLegajos_conceptos_mensuales_por_legajo
                 Dim hastaMes As Int16 = GetMesPeriodo(.txtHasta.Text)
                 Dim cantidadPeriodos As Int32 = DateDiff(DateInterval.Month, DateSerial(desdeAnio, desdeMes, 1), DateSerial(hastaAnio, hastaMes, 1)) + 1
 
+                Try
                 Using oAccesoDatosTransacc As New SqlClient.SqlConnection(CADENA_CONEXION_SQLSERVER)
                     oAccesoDatosTransacc.Open()
 
                     Dim oTransaccion As SqlClient.SqlTransaction = oAccesoDatosTransacc.BeginTransaction()
+
+                    Dim filasGrilla As New List(Of DataGridViewRow)
+                    Dim filasGuardadas As New List(Of DataRow)
 
                     For Each dr As DataGridViewRow In dgPorcentaje.SelectedRows
 
@@ -497,7 +562,7 @@ Partial Public Class frmLegajos_conceptos_mensuales_por_legajo
                                                                                                 Decimal.Parse(.txtPorcentaje.Text), _
                                                                                                 .txtComentarios.Text)
 
-                        dgPorcentaje.Rows.Remove(dr)
+                        filasGrilla.Add(dr)
 
                         ' con el siguiente agrego una fila clonada de las modificadas
 
@@ -516,7 +581,7 @@ Partial Public Class frmLegajos_conceptos_mensuales_por_legajo
 
                             ' If no row comes back for this key, this throws and the percentage
                             ' updates are not committed.
-                            dtPorcentaje.ImportRow(dtOrigen.Rows(0))
+                            filasGuardadas.Add(dtOrigen.Rows(0))
 
                         End Using
 
@@ -525,11 +590,22 @@ Partial Public Class frmLegajos_conceptos_mensuales_por_legajo
                     ' Reached only when every selected period has been updated and reloaded.
                     oTransaccion.Commit()
 
+                    For Each dr As DataGridViewRow In filasGrilla
+                        dgPorcentaje.Rows.Remove(dr)
+                    Next
+                    For Each fila As DataRow In filasGuardadas
+                        dtPorcentaje.ImportRow(fila)
+                    Next
+
                 End Using
 
                 TotalizaSolapaPorcentaje()
 
                 MessageBox.Show("El registro ha sido grabado.", "ATENCION", MessageBoxButtons.OK, MessageBoxIcon.Information)
+
+                Catch ex As Exception
+                    MessageBox.Show("Error al intentar grabar el registro." + vbCrLf + vbCrLf + ex.Message, "ATENCION", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                End Try
 
             End If
             .Close()
