@@ -12,11 +12,11 @@ Partial Public Class frmLegajos_conceptos_mensuales_por_legajo
 #Region "Rutinas Incluir"
     ''' <summary>
     ''' Saves the Incluir flag and comment chosen in the dialog for every selected period of this
-    ''' employee and code, all in one transaction. Only warns when the grid has no current row.
+    ''' employee and code, all in one transaction. Warns when the grid has no current or selected row.
     ''' </summary>
     Private Sub ModificarIncluir()
         'ARMADO DE CONTROL SI ES MARCADO O NO MARCADO
-        If IsNothing(dgIncluir.CurrentRow) = True Then
+        If IsNothing(dgIncluir.CurrentRow) = True OrElse dgIncluir.SelectedRows.Count = 0 Then
             MessageBox.Show("Seleccione un registro.", "ATENCION", MessageBoxButtons.OK, MessageBoxIcon.Error)
             Exit Sub
         End If
@@ -107,7 +107,7 @@ Partial Public Class frmLegajos_conceptos_mensuales_por_legajo
     ''' </summary>
     Private Sub ModificarValido()
         'ARMADO DE CONTROL SI ES MARCADO O NO MARCADO
-        If IsNothing(dgValido.CurrentRow) = True Then
+        If IsNothing(dgValido.CurrentRow) = True OrElse dgValido.SelectedRows.Count = 0 Then
             MessageBox.Show("Seleccione un registro.", "ATENCION", MessageBoxButtons.OK, MessageBoxIcon.Error)
             Exit Sub
         End If
@@ -344,6 +344,17 @@ Partial Public Class frmLegajos_conceptos_mensuales_por_legajo
 
 #Region "Rutinas Imprimir"
     ''' <summary>
+    ''' Closes and disposes the report currently shown in the shared viewer, if any.
+    ''' </summary>
+    Private Sub LiberarReporteAnterior()
+        Dim oAnterior As ReportDocument = TryCast(frmReportesViewer.crv.ReportSource, ReportDocument)
+        If oAnterior IsNot Nothing Then
+            frmReportesViewer.crv.ReportSource = Nothing
+            oAnterior.Close()
+            oAnterior.Dispose()
+        End If
+    End Sub
+    ''' <summary>
     ''' Builds the Importe report for this employee and code and shows it in the shared viewer.
     ''' Connection and logon are set before VerifyDatabase so the check runs against the configured
     ''' server and database.
@@ -363,6 +374,7 @@ Partial Public Class frmLegajos_conceptos_mensuales_por_legajo
 
         ' frmReportesViewer is the default instance, so printing another tab replaces the report
         ' in the same viewer window.
+        LiberarReporteAnterior()
         frmReportesViewer.crv.ReportSource = oReporte
         frmReportesViewer.Text = Me.Text & " - Importe"
         frmReportesViewer.Show()
@@ -383,6 +395,7 @@ Partial Public Class frmLegajos_conceptos_mensuales_por_legajo
         oReporte.SetParameterValue("LEGAJO", PARAMETRO_LEGAJO)
         oReporte.SetParameterValue("CODIGO", txtCodigo.Text)
 
+        LiberarReporteAnterior()
         frmReportesViewer.crv.ReportSource = oReporte
         frmReportesViewer.Text = Me.Text & " - Porcentaje"
         frmReportesViewer.Show()
@@ -403,6 +416,7 @@ Partial Public Class frmLegajos_conceptos_mensuales_por_legajo
         oReporte.SetParameterValue("LEGAJO", PARAMETRO_LEGAJO)
         oReporte.SetParameterValue("CODIGO", txtCodigo.Text)
 
+        LiberarReporteAnterior()
         frmReportesViewer.crv.ReportSource = oReporte
         frmReportesViewer.Text = Me.Text & " - Cantidad"
         frmReportesViewer.Show()
@@ -423,6 +437,7 @@ Partial Public Class frmLegajos_conceptos_mensuales_por_legajo
         oReporte.SetParameterValue("LEGAJO", PARAMETRO_LEGAJO)
         oReporte.SetParameterValue("CODIGO", txtCodigo.Text)
 
+        LiberarReporteAnterior()
         frmReportesViewer.crv.ReportSource = oReporte
         frmReportesViewer.Text = Me.Text & " - Incluir"
         frmReportesViewer.Show()
@@ -443,6 +458,7 @@ Partial Public Class frmLegajos_conceptos_mensuales_por_legajo
         oReporte.SetParameterValue("LEGAJO", PARAMETRO_LEGAJO)
         oReporte.SetParameterValue("CODIGO", txtCodigo.Text)
 
+        LiberarReporteAnterior()
         frmReportesViewer.crv.ReportSource = oReporte
         frmReportesViewer.Text = Me.Text & " - Monto"
         frmReportesViewer.Show()
@@ -463,6 +479,7 @@ Partial Public Class frmLegajos_conceptos_mensuales_por_legajo
         oReporte.SetParameterValue("LEGAJO", PARAMETRO_LEGAJO)
         oReporte.SetParameterValue("CODIGO", txtCodigo.Text)
 
+        LiberarReporteAnterior()
         frmReportesViewer.crv.ReportSource = oReporte
         frmReportesViewer.Text = Me.Text & " - Precio"
         frmReportesViewer.Show()
@@ -483,6 +500,7 @@ Partial Public Class frmLegajos_conceptos_mensuales_por_legajo
         oReporte.SetParameterValue("LEGAJO", PARAMETRO_LEGAJO)
         oReporte.SetParameterValue("CODIGO", txtCodigo.Text)
 
+        LiberarReporteAnterior()
         frmReportesViewer.crv.ReportSource = oReporte
         frmReportesViewer.Text = Me.Text & " - Valido"
         frmReportesViewer.Show()
