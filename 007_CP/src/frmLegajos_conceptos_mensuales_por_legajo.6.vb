@@ -41,9 +41,9 @@ Partial Public Class frmLegajos_conceptos_mensuales_por_legajo
                 da.Fill(dtActivo)
                 bsActivo.DataSource = dtActivo
                 ' PERIODO is a two-digit month, a slash and the year, so month 3 gives "03/"
-                ' followed by the year. Sorting on it is by text, so rows order by month first and
-                ' year second.
-                bsActivo.Sort = "PERIODO"
+                ' followed by the year. Sorting on it by text would order rows by month first, so
+                ' the rows are sorted by year and then month.
+                bsActivo.Sort = "ANIO, MES"
                 dgActivo.AutoGenerateColumns = False
                 dgActivo.DataSource = bsActivo
             End Using
@@ -63,7 +63,7 @@ Partial Public Class frmLegajos_conceptos_mensuales_por_legajo
                 da.SelectCommand.Parameters.AddWithValue("@CODIGO", txtCodigo.Text)
                 da.Fill(dtImporte)
                 bsImporte.DataSource = dtImporte
-                bsImporte.Sort = "PERIODO"
+                bsImporte.Sort = "ANIO, MES"
                 dgImporte.AutoGenerateColumns = False
                 dgImporte.DataSource = bsImporte
             End Using
@@ -83,7 +83,7 @@ Partial Public Class frmLegajos_conceptos_mensuales_por_legajo
                 da.SelectCommand.Parameters.AddWithValue("@CODIGO", txtCodigo.Text)
                 da.Fill(dtPrecio)
                 bsPrecio.DataSource = dtPrecio
-                bsPrecio.Sort = "PERIODO"
+                bsPrecio.Sort = "ANIO, MES"
                 dgPrecio.AutoGenerateColumns = False
                 dgPrecio.DataSource = bsPrecio
             End Using
@@ -103,7 +103,7 @@ Partial Public Class frmLegajos_conceptos_mensuales_por_legajo
                 da.SelectCommand.Parameters.AddWithValue("@CODIGO", txtCodigo.Text)
                 da.Fill(dtPorcentaje)
                 bsPorcentaje.DataSource = dtPorcentaje
-                bsPorcentaje.Sort = "PERIODO"
+                bsPorcentaje.Sort = "ANIO, MES"
                 dgPorcentaje.AutoGenerateColumns = False
                 dgPorcentaje.DataSource = bsPorcentaje
             End Using
@@ -123,7 +123,7 @@ Partial Public Class frmLegajos_conceptos_mensuales_por_legajo
                 da.SelectCommand.Parameters.AddWithValue("@CODIGO", txtCodigo.Text)
                 da.Fill(dtIncluir)
                 bsIncluir.DataSource = dtIncluir
-                bsIncluir.Sort = "PERIODO"
+                bsIncluir.Sort = "ANIO, MES"
                 dgIncluir.AutoGenerateColumns = False
                 dgIncluir.DataSource = bsIncluir
             End Using
@@ -143,7 +143,7 @@ Partial Public Class frmLegajos_conceptos_mensuales_por_legajo
                 da.SelectCommand.Parameters.AddWithValue("@CODIGO", txtCodigo.Text)
                 da.Fill(dtCantidad)
                 bsCantidad.DataSource = dtCantidad
-                bsCantidad.Sort = "PERIODO"
+                bsCantidad.Sort = "ANIO, MES"
                 dgCantidad.AutoGenerateColumns = False
                 dgCantidad.DataSource = bsCantidad
             End Using
@@ -163,7 +163,7 @@ Partial Public Class frmLegajos_conceptos_mensuales_por_legajo
                 da.SelectCommand.Parameters.AddWithValue("@CODIGO", txtCodigo.Text)
                 da.Fill(dtMonto)
                 bsMonto.DataSource = dtMonto
-                bsMonto.Sort = "PERIODO"
+                bsMonto.Sort = "ANIO, MES"
                 dgMonto.AutoGenerateColumns = False
                 dgMonto.DataSource = bsMonto
             End Using
@@ -183,7 +183,7 @@ Partial Public Class frmLegajos_conceptos_mensuales_por_legajo
                 da.SelectCommand.Parameters.AddWithValue("@CODIGO", txtCodigo.Text)
                 da.Fill(dtValido)
                 bsValido.DataSource = dtValido
-                bsValido.Sort = "PERIODO"
+                bsValido.Sort = "ANIO, MES"
                 dgValido.AutoGenerateColumns = False
                 dgValido.DataSource = bsValido
             End Using
@@ -237,7 +237,7 @@ Partial Public Class frmLegajos_conceptos_mensuales_por_legajo
                     End Using
 
                     FillActivo()
-                    TotalizaBarraCantidad()
+                    TotalizaBarraActivo()
                     ' The "MM/yyyy" format matches the PERIODO text built in the SELECT, which
                     ' lets Find land on the first inserted month.
                     bsActivo.Position = bsActivo.Find("PERIODO", Format(DateSerial(desdeAnio, desdeMes, 1), "MM/yyyy"))
@@ -250,10 +250,12 @@ Partial Public Class frmLegajos_conceptos_mensuales_por_legajo
     End Sub
 
     Private Sub ModificarActivo()
-        If IsNothing(dgActivo.CurrentRow) Then
+        If IsNothing(dgActivo.CurrentRow) OrElse dgActivo.SelectedRows.Count = 0 Then
             MessageBox.Show("Seleccione un registro.", "ATENCION", MessageBoxButtons.OK, MessageBoxIcon.Error)
             Exit Sub
         End If
+
+        If Not ValidaDatos() Then Exit Sub
 
         With frmLegajosConceptosMensualesPorLegajoActivo
             .PARAMETRO_LEGAJO = PARAMETRO_LEGAJO
@@ -379,6 +381,7 @@ Partial Public Class frmLegajos_conceptos_mensuales_por_legajo
         rptDoc.SetParameterValue("NOMBRE_EMPRESA", oTABLA_CUIT.SELECT_NOMBRE(REGISTRO_CUIT))
         rptDoc.SetParameterValue("LEGAJO", PARAMETRO_LEGAJO)
         rptDoc.SetParameterValue("CODIGO", txtCodigo.Text)
+        LiberarReporteAnterior()
         frmReportesViewer.crv.ReportSource = rptDoc
         frmReportesViewer.Text = Me.Text & " - Activo"
         ' Show is modeless, so this screen stays usable while the report is open.
