@@ -331,6 +331,7 @@ Partial Class frmLegajos_conceptos_mensuales_por_legajo
         '
         'dgcf_alta_importe
         '
+        Me.dgcf_alta_importe.DataPropertyName = "F_ALTA"
         DataGridViewCellStyle4.Format = "d"
         Me.dgcf_alta_importe.DefaultCellStyle = DataGridViewCellStyle4
         Me.dgcf_alta_importe.HeaderText = "F.ALTA"
@@ -339,6 +340,7 @@ Partial Class frmLegajos_conceptos_mensuales_por_legajo
         '
         'dgcf_modi_importe
         '
+        Me.dgcf_modi_importe.DataPropertyName = "F_MODI"
         DataGridViewCellStyle5.Format = "d"
         Me.dgcf_modi_importe.DefaultCellStyle = DataGridViewCellStyle5
         Me.dgcf_modi_importe.HeaderText = "F.MODI"
@@ -347,6 +349,7 @@ Partial Class frmLegajos_conceptos_mensuales_por_legajo
         '
         'dgcusuario_importe
         '
+        Me.dgcusuario_importe.DataPropertyName = "USUARIO"
         Me.dgcusuario_importe.HeaderText = "USUARIO"
         Me.dgcusuario_importe.Name = "dgcusuario_importe"
         Me.dgcusuario_importe.ReadOnly = True
@@ -676,7 +679,7 @@ Partial Class frmLegajos_conceptos_mensuales_por_legajo
         '
         'dgcf_modi_monto
         '
-        Me.dgcf_modi_monto.DataPropertyName = "F.MODI"
+        Me.dgcf_modi_monto.DataPropertyName = "F_MODI"
         Me.dgcf_modi_monto.HeaderText = "F.MODI"
         Me.dgcf_modi_monto.Name = "dgcf_modi_monto"
         Me.dgcf_modi_monto.ReadOnly = True
