@@ -93,7 +93,7 @@ Public Class frmListados_archivos_categorias
         Dim bAbrirExcel As Boolean
         Dim sFile As String = ""
         sFile = "CATEGORIAS"
-        SaveDlg.Filter = "Archivo de Microsoft Excel (*.XLSX)|XLSX"
+        SaveDlg.Filter = "Archivo de Microsoft Excel (*.XLSX)|*.XLSX"
         SaveDlg.DefaultExt = "XLSX"
         SaveDlg.FileName = sFile
         SaveDlg.InitialDirectory = System.Environment.GetFolderPath(System.Environment.SpecialFolder.Personal)
@@ -201,7 +201,7 @@ Public Class frmListados_archivos_categorias
         Dim bAbrirExcel As Boolean
         Dim sFile As String = ""
         sFile = "CATEGORIAS AGRUPADO POR CONVENIO"
-        SaveDlg.Filter = "Archivo de Microsoft Excel (*.XLSX)|XLSX"
+        SaveDlg.Filter = "Archivo de Microsoft Excel (*.XLSX)|*.XLSX"
         SaveDlg.DefaultExt = "XLSX"
         SaveDlg.FileName = sFile
         SaveDlg.InitialDirectory = System.Environment.GetFolderPath(System.Environment.SpecialFolder.Personal)
@@ -214,6 +214,7 @@ Public Class frmListados_archivos_categorias
         Dim xlWorkBook As Excel.Workbook
         Dim xlWorkSheet As Excel.Worksheet
 
+        Try
         xlWorkBook = xlApp.Workbooks.Add()
         Me.Cursor = Cursors.WaitCursor
 
@@ -242,10 +243,10 @@ Public Class frmListados_archivos_categorias
             xlWorkSheet.Cells(5, 1) = "CATEGORIAS"
             xlWorkSheet.Range(xlWorkSheet.Cells(5, 1), xlWorkSheet.Cells(5, 1)).Font.Underline = Excel.XlUnderlineStyle.xlUnderlineStyleSingle
 
-            xlWorkSheet.Cells(6, 1) = "AGRUPADO: AREA"
+            xlWorkSheet.Cells(6, 1) = "AGRUPADO: CONVENIO"
             xlWorkSheet.Range(xlWorkSheet.Cells(6, 1), xlWorkSheet.Cells(6, 1)).Font.Underline = Excel.XlUnderlineStyle.xlUnderlineStyleSingle
 
-            xlWorkSheet.Cells(7, 1) = "CATEGORIA: " & oItem.SubItems(1).Text & " - " & oItem.SubItems(2).Text
+            xlWorkSheet.Cells(7, 1) = "CONVENIO: " & oItem.SubItems(1).Text & " - " & oItem.SubItems(2).Text
             xlWorkSheet.Range(xlWorkSheet.Cells(7, 1), xlWorkSheet.Cells(7, 1)).Font.Underline = Excel.XlUnderlineStyle.xlUnderlineStyleSingle
 
             Dim dtDatos As DataTable
@@ -302,6 +303,13 @@ Public Class frmListados_archivos_categorias
             xlWorkSheet.Range(xlWorkSheet.Cells(iRow, 1), xlWorkSheet.Cells(iRow + dtDatos.Rows.Count, xlWorkSheet.Columns.Count)).Columns.AutoFit()
 
         Next
+        Catch
+            If xlWorkBook IsNot Nothing Then xlWorkBook.Close(False)
+            xlApp.Quit()
+            xlApp = Nothing
+            Me.Cursor = Cursors.Default
+            Throw
+        End Try
         Me.Cursor = Cursors.Default
         Try
             xlWorkBook.SaveAs(sFile)

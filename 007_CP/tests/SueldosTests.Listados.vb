@@ -80,7 +80,7 @@ Partial Public Class SueldosTests
         Next
         Assert.Contains(Libro("CATEGORIAS."), Function(fila) fila.Contains("ADMINISTRATIVO A") AndAlso fila.Contains("EMPLEADOS DE COMERCIO"))
         Dim agrupado() As String = Libro("CATEGORIAS AGRUPADO POR CONVENIO")
-        Assert.Contains("CATEGORIA: 130 - EMPLEADOS DE COMERCIO", agrupado)
+        Assert.Contains("CONVENIO: 130 - EMPLEADOS DE COMERCIO", agrupado)
         Assert.Contains(agrupado, Function(fila) fila.Contains("ADMINISTRATIVO A"))
     End Sub
 
