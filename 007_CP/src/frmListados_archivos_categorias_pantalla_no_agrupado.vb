@@ -14,11 +14,11 @@ Public Class frmListados_archivos_categorias_pantalla_no_agrupado
 
             ' The star returns two DESCRIPCION columns, and the grid's DESCRIPCION binds to the
             ' first one, the category's, so the agreement's description gets its own alias. The
-            ' inner join drops categories with no matching agreement.
+            ' left join keeps categories with no matching agreement.
             Dim sql As String = "" & _
                     "SELECT *, SJ_TABLA_CONVENIOS.DESCRIPCION AS DESCRIPCION_CONVENIO " & _
                     "FROM SJ_TABLA_CATEGORIAS " & _
-                    "INNER JOIN SJ_TABLA_CONVENIOS ON SJ_TABLA_CONVENIOS.CODIGO = SJ_TABLA_CATEGORIAS.CODIGO_CONVENIO " & _
+                    "LEFT JOIN SJ_TABLA_CONVENIOS ON SJ_TABLA_CONVENIOS.CODIGO = SJ_TABLA_CATEGORIAS.CODIGO_CONVENIO " & _
                     "ORDER BY SJ_TABLA_CATEGORIAS.CODIGO"
 
             Using da As New SqlDataAdapter(sql, cn)
