@@ -41,6 +41,7 @@ Public Class frmListados_contabilidad_imputaciones
                 ' question defaults to the second button, so pressing Enter stops the import.
                 If oCG_ASIENTOS.EXISTE_DESCRIPCION(oCG_Movimientos_importacion_asientos_xml.dsASIENTOS.ASIENTOS1.Item(0).DESCRIPCION) Then
                     If MostrarPregunta("Se encontró un asiento con idéntica descripción. " & vbCrLf & vbCrLf & "Ignorar y continuar?", "MOVIMIENTOS > IMPORTAR ASIENTO > Importar", Windows.Forms.MessageBoxDefaultButton.Button2) = Windows.Forms.DialogResult.No Then
+                        GrabarToolStripButton1.Enabled = False
                         Exit Sub
                     End If
                 End If
@@ -48,6 +49,7 @@ Public Class frmListados_contabilidad_imputaciones
                 ' Fills the ERRORES table; saving is enabled only when this leaves it empty.
                 oCG_Movimientos_importacion_asientos_xml.ÇontrolErrores()
                 If oCG_Movimientos_importacion_asientos_xml.dsASIENTOS.ERRORES.Count > 0 Then
+                    txtLog.Text = ""
                     For i = 0 To oCG_Movimientos_importacion_asientos_xml.dsASIENTOS.ERRORES.Count - 1
                         Dim rw As DataSetCG_Movimientos_imprtar_asientos_xml.ERRORESRow = oCG_Movimientos_importacion_asientos_xml.dsASIENTOS.ERRORES.Item(i)
                         txtLog.Text = txtLog.Text & rw.ERRORR & vbCrLf & vbCrLf
