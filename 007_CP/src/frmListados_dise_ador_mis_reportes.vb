@@ -392,9 +392,9 @@ Public Class frmListados_diseñador_mis_reportes
                 oPlantilla.LoadArchivoXML(OpenDlg.FileName)
                 MostrarPlantilla()
                 Me.Text = TituloVentana
-                ' The file name becomes the proposed template name for the next save. It is set
+                ' An imported template has no saved name yet. It is cleared
                 ' only when loading succeeded.
-                Nombre = Path.GetFileNameWithoutExtension(OpenDlg.FileName)
+                Nombre = ""
             Catch ex As Exception
                 MessageBox.Show(ex.Message, "ATENCION", MessageBoxButtons.OK, MessageBoxIcon.Error)
             End Try
