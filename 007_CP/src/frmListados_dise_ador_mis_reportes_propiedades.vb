@@ -152,9 +152,9 @@ Public Class frmListados_diseñador_mis_reportes_propiedades
             ' by Titulo_campo.
             lvi.SubItems.Add(CType(ListaCampos.Item(frm.txtCampo.Text), cCampoRecibo).Tipo)
             If frm.chkObligatorio.Checked Then
-                lvi.SubItems.Add("SI")
+                lvi.SubItems.Add("√")
             Else
-                lvi.SubItems.Add("NO")
+                lvi.SubItems.Add("X")
             End If
         End If
 
@@ -234,6 +234,8 @@ Public Class frmListados_diseñador_mis_reportes_propiedades
             For iCont = 0 To lbCamposOrderBy2.Items.Count - 1
                 If lbCamposOrderBy2.Items(iCont).ToString = frm.txtCampo.Text Then
                     MessageBox.Show("El campo no está disponible porque forma parte de la lista de campos para ordenar.", "ATENCION", MessageBoxButtons.OK, MessageBoxIcon.Warning)
+                    frm.Dispose()
+                    frm = Nothing
                     Exit Sub
                 End If
             Next

@@ -163,15 +163,18 @@ Partial Public Class SueldosTests
     End Sub
 
     ''' <summary>
-    ''' Listados > Reportes del usuario: a report with one column (CON(1)) designed and saved, then printed on the
-    ''' printer the print dialog gives on a machine with none: its page is an image in the user's documents.
+    ''' Listados > Reportes del usuario: a report with one column (CON(1)) and a required parameter (AÑO, filled with
+    ''' the active year) designed and saved, then printed on the printer the print dialog gives on a machine with
+    ''' none: its page is an image in the user's documents. The parameter is listed as required ("*").
     ''' </summary>
     <Fact>
     Public Sub ReporteDelUsuarioImpreso()
+        Dim requerido As String = ""
         Try
             Liquidado("DiseñarReportesDelUsuarioToolStripMenuItem",
                 Sub(diseno)
                     Elegir(diseno, "NuevaColumnaToolStripButton")
+                    Elegir(diseno, "PropiedadesToolStripButton")
                     Elegir(diseno, "GrabarRegistroToolStripButton")
                     Siguiente(diseno, "ImprimirReportesDelUsuarioToolStripMenuItem")
                 End Sub,
@@ -181,12 +184,25 @@ Partial Public Class SueldosTests
                     Escribir(columna, "txtFormula", "CON(1)")
                     Pulsar(columna, "cmdAceptar")
                 End Sub,
+                Sub(propiedades)
+                    Pulsar(propiedades, "cmdAgregarParametro")
+                    propiedades.Enabled = True
+                    Pulsar(propiedades, "cmdAceptar")
+                End Sub,
+                Sub(parametro)
+                    Buscar(Of ComboBox)(parametro, "txtCampo").SelectedItem = "AÑO"
+                    Buscar(Of ComboBox)(parametro, "txtOperador").SelectedItem = "Igual"
+                    Escribir(parametro, "txtLeyenda", "AÑO")
+                    Buscar(Of CheckBox)(parametro, "chkObligatorio").Checked = True
+                    Pulsar(parametro, "cmdAceptar")
+                End Sub,
                 Sub(nombre)
                     Escribir(nombre, "txtNombre", "BASICOS")
                     Pulsar(nombre, "cmdAceptar")
                 End Sub,
                 Sub(imprimir)
                     Buscar(Of ListView)(imprimir, "lv").Items(0).Selected = True
+                    requerido = Buscar(Of ListView)(imprimir, "lvParametros").Items(0).Text
                     Elegir(imprimir, "ImprimirToolStripButton")
                     Siguiente(imprimir, Nothing)
                 End Sub,
@@ -197,6 +213,7 @@ Partial Public Class SueldosTests
                 Assert.Contains(Enumerable.Range(0, 400), Function(y) Enumerable.Range(0, imagen.Width).Any(Function(x) imagen.GetPixel(x, y).R < 128))
             End Using
             IO.File.Delete(pagina)
+            Assert.Equal("*", requerido)
         Finally
             oSJ_TABLA_PLANTILLAS_REPORTE.DELETE("BASICOS")
         End Try
