@@ -177,7 +177,7 @@ Public Class frmListados_imprimir_mis_reportes
                     Exit Sub
                 End If
             Case "CODIGO_AREA"
-                If IsNumeric(txtValor.Text) Then
+                If EnRangoShort(txtValor.Text) Then
                     txtDescripcion.Text = oSJ_TABLA_AREAS.SELECT_DESCRIPCION(CShort(txtValor.Text))
                 Else
                     Exit Sub
@@ -189,7 +189,7 @@ Public Class frmListados_imprimir_mis_reportes
                     Exit Sub
                 End If
             Case "CODIGO_SITUACION"
-                If IsNumeric(txtValor.Text) Then
+                If EnRangoShort(txtValor.Text) Then
                     txtDescripcion.Text = oSJ_TABLA_GLOBAL_SITUACIONES_REVISTA.SELECT_DESCRIPCION(CShort(txtValor.Text))
                 Else
                     Exit Sub
@@ -205,6 +205,13 @@ Public Class frmListados_imprimir_mis_reportes
         lvParametros.SelectedItems(0).SubItems(3).Text = txtDescripcion.Text
 
     End Sub
+
+    ' True when the text is numeric and converts to a Short.
+    Private Function EnRangoShort(ByVal texto As String) As Boolean
+        If Not IsNumeric(texto) Then Return False
+        Dim d As Double = Math.Round(CDbl(texto))
+        Return d >= Short.MinValue AndAlso d <= Short.MaxValue
+    End Function
 
     Private Sub cmdBuscar_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdBuscar.Click
         Dim Legajo As Long, Codigo As Short, CodigoCategoria As Integer, CodigoSituacion As Short, CodigoPeriodo As String
@@ -357,6 +364,10 @@ Public Class frmListados_imprimir_mis_reportes
             End If
 
         Catch ex As Exception
+            ToolStripProgressBar.Visible = False
+            Me.ToolStrip1.Visible = True
+            Me.ToolStrip2.Visible = False
+            lv.Enabled = True
             MessageBox.Show(ex.Message, "ATENCION", MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
 
@@ -419,6 +430,7 @@ Public Class frmListados_imprimir_mis_reportes
 
         If SaveDlg.ShowDialog <> Windows.Forms.DialogResult.Cancel Then
 
+            Try
             oPlantilla.GenerarDataTableRecibos()
 
             If oPlantilla.dtRecibos.Rows.Count = 0 Then
@@ -454,6 +466,12 @@ Public Class frmListados_imprimir_mis_reportes
 
             End If
 
+            Catch ex As Exception
+                ToolStripProgressBar.Visible = False
+                Me.ToolStrip1.Visible = True
+                Me.ToolStrip2.Visible = False
+                MessageBox.Show(ex.Message, "ATENCION", MessageBoxButtons.OK, MessageBoxIcon.Error)
+            End Try
 
         End If
 
