@@ -163,7 +163,7 @@ Partial Class frmListados_movimientos_balance
         Me.CancelarProcesoToolStripButton1.ImageTransparentColor = System.Drawing.Color.Linen
         Me.CancelarProcesoToolStripButton1.Name = "CancelarProcesoToolStripButton1"
         Me.CancelarProcesoToolStripButton1.Size = New System.Drawing.Size(67, 22)
-        Me.CancelarProcesoToolStripButton1.Text = "&Cálculo"
+        Me.CancelarProcesoToolStripButton1.Text = "&Cancelar"
         Me.CancelarProcesoToolStripButton1.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
         Me.CancelarProcesoToolStripButton1.Visible = False
         '
