@@ -207,10 +207,10 @@ Public Class frmListados_movimientos_balance
         rpt.VerifyDatabase()
 
         rpt.SetParameterValue("INCLUIR_CUENTAS_SIN_MOVIMIENTOS", Me.chkIncluirCuentasSinMovimientos.Checked)
-        ' Dates are read again from the text boxes at print time, not taken from the values passed
-        ' to the calculation.
-        rpt.SetParameterValue("FECHA_DESDE", DateTime.Parse(Me.txtFecha_desde.Text))
-        rpt.SetParameterValue("FECHA_HASTA", DateTime.Parse(Me.txtFecha_hasta.Text))
+        ' Dates are taken from the values passed to the calculation, not read again from the text
+        ' boxes at print time.
+        rpt.SetParameterValue("FECHA_DESDE", oBalance.PARAMETRO_FECHA_DESDE)
+        rpt.SetParameterValue("FECHA_HASTA", oBalance.PARAMETRO_FECHA_HASTA)
         rpt.SetParameterValue("NOMBRE_EMPRESA", oTABLA_CUIT.SELECT_NOMBRE(REGISTRO_CUIT))
         rpt.SetParameterValue("NOMBRE_SOFTWARE", Application.ProductName)
 
