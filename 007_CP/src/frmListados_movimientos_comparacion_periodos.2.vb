@@ -276,7 +276,7 @@ Partial Public Class frmListados_movimientos_comparacion_periodos
         dgConceptos_modificaciones3.DataSource = Nothing
 
         If Not IsNothing(dgConceptos_modificaciones1.CurrentRow) Then
-            If Not IsNothing(dgConceptos_modificaciones2.CurrentRow) Then
+            If Not IsNothing(dgConceptos_modificaciones2.CurrentRow) AndAlso Not IsNothing(dgConceptos_modificaciones1.CurrentRow.Cells(0).Value) AndAlso Not IsNothing(dgConceptos_modificaciones2.CurrentRow.Cells(0).Value) Then
                 ' The code comes from the first cell of the first grid and the employee from the
                 ' first cell of the second grid. Both grids must keep those columns first.
                 dsCompara.MODIFICACIONES_CONCEPTOS3.DefaultView.RowFilter = "CODIGO = " & dgConceptos_modificaciones1.CurrentRow.Cells(0).Value.ToString & " AND LEGAJO = " & dgConceptos_modificaciones2.CurrentRow.Cells(0).Value.ToString
