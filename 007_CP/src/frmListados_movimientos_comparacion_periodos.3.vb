@@ -38,7 +38,9 @@ Partial Public Class frmListados_movimientos_comparacion_periodos
 
 
         ' A fresh dataset drops the previous comparison before the grids are rebound below.
+        Me.CompararToolStripButton.Enabled = False
         dsCompara = New DataSetSJ_Listados_comparacion_periodos ' Limpio cualquier comparación de servicio previa.
+        Try
         Using cnn As New SqlConnection(GalteMex.Module1.CADENA_CONEXION_SQLSERVER)
             cnn.Open()
 
@@ -293,6 +295,9 @@ Partial Public Class frmListados_movimientos_comparacion_periodos
             End If
 
         End Using
+        Finally
+            Me.CompararToolStripButton.Enabled = True
+        End Try
 
         frmProgreso.Close()
         frmProgreso.Dispose()
