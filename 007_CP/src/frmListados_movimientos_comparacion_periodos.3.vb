@@ -409,6 +409,9 @@ Partial Public Class frmListados_movimientos_comparacion_periodos
         frmReportesViewer.crv.ReportSource = oReporte
         frmReportesViewer.Text = "Alta de legajos"
         frmReportesViewer.ShowDialog()
+        frmReportesViewer.crv.ReportSource = Nothing
+        oReporte.Close()
+        oReporte.Dispose()
 
     End Sub
 
@@ -431,6 +434,9 @@ Partial Public Class frmListados_movimientos_comparacion_periodos
         frmReportesViewer.crv.ReportSource = oReporte
         frmReportesViewer.Text = "Bajas de legajos"
         frmReportesViewer.ShowDialog()
+        frmReportesViewer.crv.ReportSource = Nothing
+        oReporte.Close()
+        oReporte.Dispose()
 
     End Sub
 
@@ -453,6 +459,9 @@ Partial Public Class frmListados_movimientos_comparacion_periodos
         frmReportesViewer.crv.ReportSource = oReporte
         frmReportesViewer.Text = "Modificaciones de legajos"
         frmReportesViewer.ShowDialog()
+        frmReportesViewer.crv.ReportSource = Nothing
+        oReporte.Close()
+        oReporte.Dispose()
 
     End Sub
 
@@ -474,6 +483,9 @@ Partial Public Class frmListados_movimientos_comparacion_periodos
         frmReportesViewer.crv.ReportSource = oReporte
         frmReportesViewer.Text = "Alta de conceptos"
         frmReportesViewer.ShowDialog()
+        frmReportesViewer.crv.ReportSource = Nothing
+        oReporte.Close()
+        oReporte.Dispose()
     End Sub
 
 

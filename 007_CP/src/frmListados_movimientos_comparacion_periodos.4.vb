@@ -36,6 +36,9 @@ Partial Public Class frmListados_movimientos_comparacion_periodos
         frmReportesViewer.Text = "Baja de conceptos"
         ' This is modal and returns only after the user closes the viewer.
         frmReportesViewer.ShowDialog()
+        frmReportesViewer.crv.ReportSource = Nothing
+        REPORTE.Close()
+        REPORTE.Dispose()
     End Sub
 
 
@@ -66,6 +69,9 @@ Partial Public Class frmListados_movimientos_comparacion_periodos
         frmReportesViewer.crv.ReportSource = REPORTE
         frmReportesViewer.Text = "Modificacion de conceptos"
         frmReportesViewer.ShowDialog()
+        frmReportesViewer.crv.ReportSource = Nothing
+        REPORTE.Close()
+        REPORTE.Dispose()
     End Sub
 
 End Class
