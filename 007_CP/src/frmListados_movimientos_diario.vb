@@ -158,6 +158,8 @@ Public Class frmListados_movimientos_diario
         frmReportesViewer.crv.ReportSource = o
         frmReportesViewer.ShowDialog()
         frmReportesViewer.Dispose()
+        o.Close()
+        o.Dispose()
 
         Me.Cursor = Cursors.Default
 
