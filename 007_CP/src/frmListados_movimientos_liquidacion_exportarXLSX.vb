@@ -778,7 +778,7 @@ Public Class frmListados_movimientos_liquidacion_exportarXLSX
                 oPlantillaXLSX.ajustar_ancho = Integer.Parse(.txtAjustarAncho.Text)
                 oPlantillaXLSX.ajustar_largo = Integer.Parse(.txtAjustarLargo.Text)
 
-                oPlantillaXLSX.ajustar_porcentaje = Integer.Parse(.txtAjustePorcentual.Text)
+                oPlantillaXLSX.ajustar_porcentaje = Decimal.Parse(.txtAjustePorcentual.Text)
                 oPlantillaXLSX.fuente = .txtFuente.Text
                 oPlantillaXLSX.tamano_fuente = Decimal.Parse(.txtTamanoFuente.Text)
 
