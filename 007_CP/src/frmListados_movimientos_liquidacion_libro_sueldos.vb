@@ -14,10 +14,10 @@ Public Class frmListados_movimientos_liquidacion_libro_sueldos
 
     ''' <summary>
     ''' MEMBRETE and PAGINA_INICIAL keep their values between actions. Until the letterhead dialog
-    ''' has been confirmed once, they are False and 0.
+    ''' has been confirmed once, they are False and 1.
     ''' </summary>
     Private MEMBRETE As Boolean
-    Private PAGINA_INICIAL As Integer
+    Private PAGINA_INICIAL As Integer = 1
 
     Private Sub frmListadosMovimientosLibroSueldos_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Me.Top = 0
@@ -714,21 +714,29 @@ Public Class frmListados_movimientos_liquidacion_libro_sueldos
     ''' <summary>
     ''' Unlike printing and on-screen preview, this path doesn't check the period or the checked
     ''' items and doesn't show the letterhead dialog. It uses the MEMBRETE and PAGINA_INICIAL from
-    ''' the last print, or False and 0 if nothing has been printed yet.
+    ''' the last print, or False and 1 if nothing has been printed yet.
     ''' </summary>
     Private Sub EnviarEnFormatoPDFToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles EnviarEnFormatoPDFToolStripMenuItem.Click
         Select Case tc.SelectedIndex
             Case 0 ' No agrupado
-                EnviarMAIL(CrearReportDocumentNoAgrupado)
+                Using cr As ReportDocument = CrearReportDocumentNoAgrupado()
+                    EnviarMAIL(cr)
+                End Using
 
             Case 1 'Agrupado por área
-                EnviarMAIL(CrearReportDocumentPorArea)
+                Using cr As ReportDocument = CrearReportDocumentPorArea()
+                    EnviarMAIL(cr)
+                End Using
 
             Case 2 ' agrupado por categoría
-                EnviarMAIL(CrearReportDocumentPorCategoria)
+                Using cr As ReportDocument = CrearReportDocumentPorCategoria()
+                    EnviarMAIL(cr)
+                End Using
 
             Case 3 'Agrupado por situación de revista
-                EnviarMAIL(CrearReportDocumentPorSituacion)
+                Using cr As ReportDocument = CrearReportDocumentPorSituacion()
+                    EnviarMAIL(cr)
+                End Using
 
         End Select
 

@@ -168,6 +168,8 @@ Public Class ReportesTests
         Dim pdf As String = File.ReadAllText(Path.Combine(PATH_MIS_DOCUMENTOS, "LIBRO_DE_SUELDOS_2026-11.pdf"))
         Assert.Contains("crLibro_sueldos_liquidacion_agrupado_area", pdf)
         Assert.Contains("AREAS \(1 filas\)", pdf)
+        ' Sent before any print, the book's pages are numbered from 1.
+        Assert.Contains("PAGINA_INICIAL = 1", pdf)
         ' The receipts of the areas listed, read by the report itself.
         Assert.Contains("1 | 7 | GOMEZ JUAN | 20203334445 |", pdf)
     End Sub
