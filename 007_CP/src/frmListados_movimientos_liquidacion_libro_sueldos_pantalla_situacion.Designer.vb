@@ -418,7 +418,7 @@ Partial Class frmListados_movimientos_liquidacion_libro_sueldos_pantalla_situaci
         '
         Me.dgcCantidad.DataPropertyName = "CANTIDAD"
         DataGridViewCellStyle5.Alignment = System.Windows.Forms.DataGridViewContentAlignment.MiddleRight
-        DataGridViewCellStyle5.Format = "#,###,##0.00;#,###,##0.00; "
+        DataGridViewCellStyle5.Format = "#,###,##0.00;-#,###,##0.00; "
         DataGridViewCellStyle5.NullValue = Nothing
         Me.dgcCantidad.DefaultCellStyle = DataGridViewCellStyle5
         Me.dgcCantidad.HeaderText = "CANTIDAD"
