@@ -18,6 +18,7 @@ Public Class frmListados_movimientos_liquidacion_padron_liquidacion_pantalla_are
         ' ListView raises this event with no selection while the selection moves between items.
         dg.DataSource = Nothing
         If lv.SelectedItems.Count = 0 Then
+            RegistrosToolStripStatusLabel.Text = "REGISTROS: 0"
             Exit Sub
         End If
 
