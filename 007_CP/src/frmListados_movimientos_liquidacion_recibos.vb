@@ -191,7 +191,7 @@ Public Class frmListados_movimientos_liquidacion_recibos
 
                     da.Fill(dtRecibos)
 
-                    If dtRecibos.Rows.Count = 10000 Then
+                    If dtRecibos.Rows.Count > 10000 Then
                         MessageBox.Show("Se ha superado los 10.000 registros. " & vbNewLine & "Establezca filtros para reducir la cantidad de registros.", "ATENCION", MessageBoxButtons.OK, MessageBoxIcon.Information)
                     End If
 
