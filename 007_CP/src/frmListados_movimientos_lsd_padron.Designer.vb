@@ -719,7 +719,7 @@ Partial Class frmListados_movimientos_lsd_padron
         'Column48
         '
         Me.Column48.DataPropertyName = "REMUNERACION_TOTAL"
-        DataGridViewCellStyle33.Alignment = System.Windows.Forms.DataGridViewContentAlignment.MiddleLeft
+        DataGridViewCellStyle33.Alignment = System.Windows.Forms.DataGridViewContentAlignment.MiddleRight
         DataGridViewCellStyle33.Format = "###,###,##0.00"
         Me.Column48.DefaultCellStyle = DataGridViewCellStyle33
         Me.Column48.HeaderText = "REMUN. TOTAL"
