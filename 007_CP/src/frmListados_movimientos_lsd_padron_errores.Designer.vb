@@ -757,7 +757,7 @@ Partial Class frmListados_movimientos_lsd_padron_errores
         'Column48
         '
         Me.Column48.DataPropertyName = "REMUNERACION_TOTAL"
-        DataGridViewCellStyle50.Alignment = System.Windows.Forms.DataGridViewContentAlignment.MiddleLeft
+        DataGridViewCellStyle50.Alignment = System.Windows.Forms.DataGridViewContentAlignment.MiddleRight
         DataGridViewCellStyle50.Format = "###,###,##0.00"
         Me.Column48.DefaultCellStyle = DataGridViewCellStyle50
         Me.Column48.HeaderText = "REMUN. TOTAL"
