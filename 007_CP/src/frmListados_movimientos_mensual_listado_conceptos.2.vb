@@ -301,10 +301,11 @@ Partial Public Class frmListados_movimientos_mensual_listado_conceptos
             lvSituacion.Items.Clear()
             lvLiquidacion.Items.Clear()
             txtDescripcion.Text = ""
-            ' IsNumeric guards the Integer.Parse calls below. An empty or non-numeric code leaves
-            ' the lists and description cleared.
-            If IsNumeric(txtCodigo.Text) Then
-                txtDescripcion.Text = GalteMex.oSJ_TABLA_CONCEPTOS.SELECT_DESCRIPCION(Integer.Parse(txtCodigo.Text))
+            ' Integer.TryParse guards the Integer.Parse calls made later. An empty, non-numeric or
+            ' out-of-range code leaves the lists and description cleared.
+            Dim codigo_concepto As Integer
+            If Integer.TryParse(txtCodigo.Text, codigo_concepto) Then
+                txtDescripcion.Text = GalteMex.oSJ_TABLA_CONCEPTOS.SELECT_DESCRIPCION(codigo_concepto)
                 CargarLV()
                 ' This runs after CargarLV so that it acts on the freshly filled lists.
                 SeleccionarTodoToolStripButton_Click(sender, e)
