@@ -10,9 +10,9 @@ Partial Public Class frmListados_movimientos_mensual_listado_conceptos
             txtPeriodo.Focus()
             Exit Sub
         End If
-        ' IsNumeric runs before any Integer.Parse below. The existence check reads the parsed
+        ' The Integer check runs before any Integer.Parse below. The existence check reads the parsed
         ' code, so it must come after this one.
-        If Not IsNumeric(txtCodigo.Text) Then
+        If Not Integer.TryParse(txtCodigo.Text, Nothing) Then
             MessageBox.Show("Código inválido.", "ATENCION", MessageBoxButtons.OK, MessageBoxIcon.Error)
             txtCodigo.Focus()
             Exit Sub
@@ -171,7 +171,7 @@ Partial Public Class frmListados_movimientos_mensual_listado_conceptos
             txtPeriodo.Focus()
             Exit Sub
         End If
-        If Not IsNumeric(txtCodigo.Text) Then
+        If Not Integer.TryParse(txtCodigo.Text, Nothing) Then
             MessageBox.Show("Código inválido.", "ATENCION", MessageBoxButtons.OK, MessageBoxIcon.Error)
             txtCodigo.Focus()
             Exit Sub
@@ -208,7 +208,7 @@ Partial Public Class frmListados_movimientos_mensual_listado_conceptos
             txtPeriodo.Focus()
             Exit Sub
         End If
-        If Not IsNumeric(txtCodigo.Text) Then
+        If Not Integer.TryParse(txtCodigo.Text, Nothing) Then
             MessageBox.Show("Código inválido.", "ATENCION", MessageBoxButtons.OK, MessageBoxIcon.Error)
             txtCodigo.Focus()
             Exit Sub
@@ -367,6 +367,8 @@ Partial Public Class frmListados_movimientos_mensual_listado_conceptos
         End With
         ' The PDF is written to PathPDF with default PDF format options.
         r.Export()
+        r.Close()
+        r.Dispose()
         Me.Cursor = Cursors.Default
     End Sub
 
@@ -417,6 +419,8 @@ Partial Public Class frmListados_movimientos_mensual_listado_conceptos
             .FormatOptions = CrFormatTypeOptions
         End With
         r.Export()
+        r.Close()
+        r.Dispose()
         Me.Cursor = Cursors.Default
     End Sub
 
