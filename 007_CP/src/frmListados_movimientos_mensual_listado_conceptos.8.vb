@@ -84,6 +84,7 @@ Partial Public Class frmListados_movimientos_mensual_listado_conceptos
         End With
 
         report.Export()
+        report.Dispose()
 
         Me.Cursor = Cursors.Default
     End Sub
@@ -149,6 +150,7 @@ Partial Public Class frmListados_movimientos_mensual_listado_conceptos
         End With
 
         report.Export()
+        report.Dispose()
 
         Me.Cursor = Cursors.Default
     End Sub
@@ -214,6 +216,7 @@ Partial Public Class frmListados_movimientos_mensual_listado_conceptos
         End With
 
         report.Export()
+        report.Dispose()
 
         Me.Cursor = Cursors.Default
     End Sub
@@ -258,6 +261,7 @@ Partial Public Class frmListados_movimientos_mensual_listado_conceptos
         End With
 
         report.Export()
+        report.Dispose()
 
         Me.Cursor = Cursors.Default
     End Sub
