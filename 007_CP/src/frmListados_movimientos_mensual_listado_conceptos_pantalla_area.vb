@@ -38,6 +38,7 @@ Public Class frmListados_movimientos_mensual_listado_conceptos_pantalla_area
         Me.Cursor = Cursors.WaitCursor
 
         'Grilla
+        Try
         Using TA As New SqlClient.SqlDataAdapter(SENTENCIA_SQL, CADENA_CONEXION_SQLSERVER)
             TA.SelectCommand.Parameters.AddWithValue("@REGISTRO_CUIT", REGISTRO_CUIT)
             ' CInt widens the Short, so the parameter is sent as int.
@@ -49,6 +50,10 @@ Public Class frmListados_movimientos_mensual_listado_conceptos_pantalla_area
             TA.SelectCommand.Parameters.AddWithValue("@CODIGO", PARAMETRO_CODIGO)
             TA.Fill(D)
         End Using
+        Catch ex As Exception
+            MyError = True
+            MessageBox.Show(ex.Message, "ATENCION", MessageBoxButtons.OK, MessageBoxIcon.Error)
+        End Try
 
         Me.Cursor = Cursors.Default
 
