@@ -38,6 +38,7 @@ Public Class frmListados_movimientos_mensual_listado_conceptos_pantalla_categori
             Dim ERROR_ As Boolean = False
 
             Me.Cursor = Cursors.WaitCursor
+            Try
             Using da As New SqlDataAdapter(strSQL, CADENA_CONEXION_SQLSERVER)
                 da.SelectCommand.Parameters.AddWithValue("@REGISTRO_CUIT", REGISTRO_CUIT)
                 da.SelectCommand.Parameters.AddWithValue("@ANIO", CInt(PARAMETRO_ANIO))
@@ -48,6 +49,10 @@ Public Class frmListados_movimientos_mensual_listado_conceptos_pantalla_categori
                 da.SelectCommand.Parameters.AddWithValue("@CODIGO", PARAMETRO_CODIGO)
                 da.Fill(dt)
             End Using
+            Catch ex As Exception
+                ERROR_ = True
+                MessageBox.Show(ex.Message, Me.Text, MessageBoxButtons.OK, MessageBoxIcon.Error)
+            End Try
 
             Me.Cursor = Cursors.Default
 
