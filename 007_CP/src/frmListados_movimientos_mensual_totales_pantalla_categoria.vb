@@ -58,7 +58,7 @@ Public Class frmListados_movimientos_mensual_totales_pantalla_categoria
         strSQL = "SELECT " & _
                     "SJ_LIQUIDACIONES_RECIBOS_CONCEPTOS.CODIGO, " & _
                     "SJ_LIQUIDACIONES_RECIBOS_CONCEPTOS.TIPO, " & _
-                    "(SELECT TOP 1 DESCRIPCION FROM SJ_LIQUIDACIONES_RECIBOS_CONCEPTOS AS X WHERE CODIGO = SJ_LIQUIDACIONES_RECIBOS_CONCEPTOS.CODIGO AND ANIO = @anio AND MES = @mes) AS DESCRIPCION, " & _
+                    "(SELECT TOP 1 DESCRIPCION FROM SJ_LIQUIDACIONES_RECIBOS_CONCEPTOS AS X WHERE X.REGISTRO_CUIT = @registro_cuit AND X.CODIGO = SJ_LIQUIDACIONES_RECIBOS_CONCEPTOS.CODIGO AND X.ANIO = @anio AND X.MES = @mes) AS DESCRIPCION, " & _
                     "SUM(SJ_LIQUIDACIONES_RECIBOS_CONCEPTOS.CANTIDAD) AS SUMA_CANTIDAD, " & _
                     "SUM(SJ_LIQUIDACIONES_RECIBOS_CONCEPTOS.MONTO) AS SUMA_MONTO " & _
                     "FROM SJ_LIQUIDACIONES_RECIBOS_CONCEPTOS " & _
@@ -95,6 +95,8 @@ Public Class frmListados_movimientos_mensual_totales_pantalla_categoria
 
         Catch ex As Exception
             Me.Cursor = Cursors.Default
+            flagError = True
+            MessageBox.Show(ex.Message)
             If flagError Then
                 Exit Sub
             End If
@@ -272,7 +274,7 @@ Public Class frmListados_movimientos_mensual_totales_pantalla_categoria
 
         Dim strSQL As String = ""
 
-        ' Unlike the query in Load, this description lookup also matches REGISTRO_CUIT.
+        ' As in Load, this description lookup matches REGISTRO_CUIT.
         strSQL = "SELECT " & _
                     "SJ_LIQUIDACIONES_RECIBOS_CONCEPTOS.CODIGO, " & _
                     "(SELECT TOP 1 DESCRIPCION FROM SJ_LIQUIDACIONES_RECIBOS_CONCEPTOS AS T WHERE T.REGISTRO_CUIT = SJ_LIQUIDACIONES_RECIBOS_CONCEPTOS.REGISTRO_CUIT  AND T.ANIO = SJ_LIQUIDACIONES_RECIBOS_CONCEPTOS.ANIO AND T.MES = SJ_LIQUIDACIONES_RECIBOS_CONCEPTOS.MES AND T.CODIGO = SJ_LIQUIDACIONES_RECIBOS_CONCEPTOS.CODIGO) AS DESCRIPCION, " & _
