@@ -47,11 +47,11 @@ Public Class frmListados_movimientos_mensual_totales_pantalla_planilla
 
         Dim texto As String = ""
         ' Rows are grouped by code and type, so a code that appears under two types gives two
-        ' rows. The description is taken from any row of that code in the month, not only from the
-        ' chosen runs.
+        ' rows. The description is taken from any row of that code in the month for this company,
+        ' not only from the chosen runs.
         texto = "SELECT SJ_LIQUIDACIONES_RECIBOS_CONCEPTOS.CODIGO, SJ_LIQUIDACIONES_RECIBOS_CONCEPTOS.TIPO, " &
             "(SELECT TOP 1 DESCRIPCION FROM SJ_LIQUIDACIONES_RECIBOS_CONCEPTOS AS X " &
-            "WHERE CODIGO = SJ_LIQUIDACIONES_RECIBOS_CONCEPTOS.CODIGO AND ANIO = @anio AND MES = @mes) AS DESCRIPCION, " &
+            "WHERE X.REGISTRO_CUIT = @registro_cuit AND CODIGO = SJ_LIQUIDACIONES_RECIBOS_CONCEPTOS.CODIGO AND ANIO = @anio AND MES = @mes) AS DESCRIPCION, " &
             "SUM(SJ_LIQUIDACIONES_RECIBOS_CONCEPTOS.CANTIDAD) AS SUMA_CANTIDAD, " &
             "SUM(SJ_LIQUIDACIONES_RECIBOS_CONCEPTOS.MONTO) AS SUMA_MONTO FROM SJ_LIQUIDACIONES_RECIBOS_CONCEPTOS " &
             "INNER JOIN SJ_LIQUIDACIONES_RECIBOS " &
