@@ -18,7 +18,7 @@ Public Class frmListados_movimientos_mensuales_libro_sueldos
     ''' </summary>
     Dim PAGINA_INICIAL As Integer
     ''' <summary>
-    ''' Period text the lists were loaded for when the form opened.
+    ''' Period text the lists were last loaded (or cleared) for.
     ''' </summary>
     Dim periodo_mostrado As String = ""
 
@@ -243,11 +243,12 @@ Public Class frmListados_movimientos_mensuales_libro_sueldos
     End Sub
 
     Private Sub txtPeriodo_LostFocus(sender As Object, e As EventArgs) Handles txtPeriodo.LostFocus
-        ' Leaving the box with the same text as the period loaded at start keeps the lists and
+        ' Leaving the box with the same text as the period last loaded keeps the lists and
         ' their check marks.
         If periodo_mostrado = txtPeriodo.Text Then
             Exit Sub
         End If
+        periodo_mostrado = txtPeriodo.Text
 
         ' The lists are cleared before the period is validated. An incomplete or invalid period
         ' leaves every grouped tab empty, and the grouped views and prints stop at "Seleccione el
