@@ -128,9 +128,9 @@ Public Class frmListados_movimientos_mensuales_libro_sueldos_pantalla_area
             End If
 
             ' Sort key groups items by kind, then by code. Kinds 1 and 2 keep this value; kinds 3
-            ' to 7 replace it below. Example: kind 1, code 150 gives 10000150. Codes must stay
-            ' below 10,000,000 or one band spills into the next.
-            dr2.Item("orden") = 10000000 * CInt(dr1.Item("tipo")) + CLng(dr1.Item("codigo"))
+            ' to 7 replace it below. Example: kind 1, code 150 gives 150; kind 2, code 150 gives
+            ' 10000150. Codes must stay below 10,000,000 or one band spills into the next.
+            dr2.Item("orden") = 10000000 * (CInt(dr1.Item("tipo")) - 1) + CLng(dr1.Item("codigo"))
 
             ' A kind outside 1 to 7 keeps the generic order and adds to no total.
             Select Case CUShort(dr1.Item("tipo"))

@@ -162,9 +162,9 @@ Public Class frmListados_movimientos_mensuales_libro_sueldos_pantalla_no_agrupad
 				End If
 
 				' Rows sort by ORDEN: tipo picks a block of ten million and codigo orders items
-				' inside it. For example, tipo 1 with codigo 150 gives 10000150. A codigo of
+				' inside it. For example, tipo 2 with codigo 150 gives 10000150. A codigo of
 				' 10000000 or more would spill into the next block.
-				nuevaFila("orden") = 10000000 * CInt(r2("tipo")) + CLng(r2("codigo"))
+				nuevaFila("orden") = 10000000 * (CInt(r2("tipo")) - 1) + CLng(r2("codigo"))
 
 				Select Case CUShort(r2("tipo"))
 
