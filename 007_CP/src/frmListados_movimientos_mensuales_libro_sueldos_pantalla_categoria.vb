@@ -33,18 +33,28 @@ Public Class frmListados_movimientos_mensuales_libro_sueldos_pantalla_categoria
                      "ORDER BY SJ_LIQUIDACIONES_RECIBOS.NOMBRE, SJ_LIQUIDACIONES_RECIBOS.LIQUIDACION"
 
         Dim dt As New DataTable
+        Dim hubo_error As Boolean = False
         Cursor = Cursors.WaitCursor
 
-        Using da As New SqlDataAdapter(SQL_SELECT, CADENA_CONEXION_SQLSERVER)
-            da.SelectCommand.Parameters.AddWithValue("@REGISTRO_CUIT", REGISTRO_CUIT)
-            da.SelectCommand.Parameters.AddWithValue("@ANIO", PARAMETRO_ANIO)
-            da.SelectCommand.Parameters.AddWithValue("@MES", PARAMETRO_MES)
-            ' SubItems(1) is the CODIGO column of the list.
-            da.SelectCommand.Parameters.AddWithValue("@CODIGO_CATEGORIA", lvi.SubItems(1).Text)
-            da.Fill(dt)
-        End Using
+        Try
+            Using da As New SqlDataAdapter(SQL_SELECT, CADENA_CONEXION_SQLSERVER)
+                da.SelectCommand.Parameters.AddWithValue("@REGISTRO_CUIT", REGISTRO_CUIT)
+                da.SelectCommand.Parameters.AddWithValue("@ANIO", PARAMETRO_ANIO)
+                da.SelectCommand.Parameters.AddWithValue("@MES", PARAMETRO_MES)
+                ' SubItems(1) is the CODIGO column of the list.
+                da.SelectCommand.Parameters.AddWithValue("@CODIGO_CATEGORIA", lvi.SubItems(1).Text)
+                da.Fill(dt)
+            End Using
+        Catch ex As Exception
+            MessageBox.Show(ex.Message, "ATENCION", MessageBoxButtons.OK, MessageBoxIcon.Error)
+            hubo_error = True
+        End Try
 
         Cursor = Cursors.Default
+
+        If hubo_error Then
+            Exit Sub
+        End If
 
         ' Binding can move the current cell and raise dg1_CurrentCellChanged, which reloads the
         ' items and totals for the new row.
@@ -150,10 +160,10 @@ Public Class frmListados_movimientos_mensuales_libro_sueldos_pantalla_categoria
                 drH.Item("unitario") = drD.Item("precio")
             End If
 
-            ' For tipo 1 and 2 the sort key is tipo times 10,000,000 plus codigo, so tipo 1 with
-            ' codigo 45 gives 10000045; tipo 3 to 7 overwrite it below. Kinds stay grouped only
-            ' while codigo stays under 10,000,000.
-            drH.Item("orden") = 10000000 * CInt(drD.Item("tipo")) + CLng(drD.Item("codigo"))
+            ' For tipo 1 and 2 the sort key is (tipo - 1) times 10,000,000 plus codigo, so tipo 2
+            ' with codigo 45 gives 10000045; tipo 3 to 7 overwrite it below. Kinds stay grouped
+            ' only while codigo stays under 10,000,000.
+            drH.Item("orden") = 10000000 * (CInt(drD.Item("tipo")) - 1) + CLng(drD.Item("codigo"))
 
             Select Case CUShort(drD.Item("tipo"))
                 Case 1
@@ -164,8 +174,6 @@ Public Class frmListados_movimientos_mensuales_libro_sueldos_pantalla_categoria
                     drH.Item("remunerativo") = -CDec(drD.Item("suma_monto"))
                     remunerativo_descuento += CDec(drD.Item("monto"))
                 Case 3
-                    ' This is the same band tipo 2 gets above, so tipo 2 and tipo 3 rows sort
-                    ' together by codigo.
                     drH.Item("orden") = 20000000 + CLng(drD.Item("codigo"))
                     drH.Item("sac") = drD.Item("monto")
                     sac += CDec(drD.Item("monto"))
