@@ -170,8 +170,8 @@ Public Class frmListados_movimientos_mensuales_libro_sueldos_pantalla_categoria
                     drH.Item("remunerativo") = drD.Item("monto")
                     remunerativo += CDec(drD.Item("monto"))
                 Case 2
-                    ' The row shows suma_monto negated, while the total adds monto.
-                    drH.Item("remunerativo") = -CDec(drD.Item("suma_monto"))
+                    ' The row shows monto negated, and the total adds monto.
+                    drH.Item("remunerativo") = -CDec(drD.Item("monto"))
                     remunerativo_descuento += CDec(drD.Item("monto"))
                 Case 3
                     drH.Item("orden") = 20000000 + CLng(drD.Item("codigo"))

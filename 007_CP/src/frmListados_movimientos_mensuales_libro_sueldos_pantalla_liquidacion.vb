@@ -131,19 +131,19 @@ Public Class frmListados_movimientos_mensuales_libro_sueldos_pantalla_liquidacio
                     dr("unitario") = drt("precio")
                 End If
 
-                ' Sort key puts items in type order, then code. Type 1, code 45 gives 10000045.
+                ' Sort key puts items in type order, then code. Type 2, code 45 gives 10000045.
                 ' Types 3 to 7 replace it below with a fixed base per type. A code of 10000000 or
                 ' more would run into the next group's range.
-                dr("orden") = 10000000 * CInt(drt("tipo")) + CLng(drt("codigo"))
+                dr("orden") = 10000000 * (CInt(drt("tipo")) - 1) + CLng(drt("codigo"))
 
                 Select Case CUShort(drt("tipo"))
                     Case 1 'REMUNERATIVO CON APORTES
                         dr("remunerativo") = drt("monto")
                         Remunerativo_CON_APORTES_positivo += CDec(drt("monto"))
                     Case 2 'REMUNERATIVO CON APORTES en negativo
-                        ' The grid shows this item as negated suma_monto. The total adds monto
-                        ' instead, and the sum is subtracted from the taxed total at the end.
-                        dr("remunerativo") = -CDec(drt("suma_monto"))
+                        ' The grid shows this item as negated monto. The total adds monto
+                        ' too, and the sum is subtracted from the taxed total at the end.
+                        dr("remunerativo") = -CDec(drt("monto"))
                         Remunerativo_CON_APORTES_negativo += CDec(drt("monto"))
                     Case 3 'SAC
                         dr("orden") = 20000000 + CLng(drt("codigo"))

@@ -174,7 +174,7 @@ Public Class frmListados_movimientos_mensuales_libro_sueldos_pantalla_no_agrupad
 					' The tipo 2 total is subtracted from the taxable total below, not added to
 					' it.
 					Case 2
-						nuevaFila("remunerativo") = -CDec(r2("suma_monto"))
+						nuevaFila("remunerativo") = -CDec(r2("monto"))
 						total_remunerativo_suma_monto += CDec(r2("monto"))
 					Case 3
 						' Tipos 3 to 7 replace the ORDEN from above with a fixed block base plus

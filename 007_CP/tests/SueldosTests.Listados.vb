@@ -127,6 +127,35 @@ Partial Public Class SueldosTests
     End Sub
 
     ''' <summary>
+    ''' Listados > Listados por mes > Libro de sueldos by liquidation on screen, with concept 2 a deduction (type 2) on the
+    ''' receipts: GOMEZ ANA's 45000 shows negative, and her taxed total is net of it.
+    ''' </summary>
+    <Fact>
+    Public Sub LibroDeSueldosMensualPorLiquidacionConDescuento()
+        Dim conceptos() As String = Nothing, total As String = Nothing
+        Try
+            SinRecibos()
+            Liquidado(Nothing)
+            Ejecutar("UPDATE SJ_LIQUIDACIONES_RECIBOS_CONCEPTOS SET TIPO = 2 WHERE REGISTRO_CUIT = @C AND CODIGO = 2")
+            EnMenu("ListadosMovimientosMensualesLibroSueldosToolStripMenuItem",
+                   Sub(f)
+                       Buscar(Of TabControl)(f, "tc").SelectedIndex = 4
+                       Elegir(f, "PantallaToolStripButton")
+                   End Sub,
+                   Sub(p)
+                       Buscar(Of ListView)(p, "lv").Items(0).Selected = True
+                       conceptos = Grilla(p, "dg2")
+                       total = Buscar(Of Control)(p, "txtTotal_remunerativo").Text
+                       p.Close()
+                   End Sub)
+        Finally
+            SinRecibos()
+        End Try
+        Assert.Equal({"1|SUELDO BASICO| ||812.000,00|||||", "2|ADICIONAL FIJO| ||-45.000,00|||||"}, conceptos)
+        Assert.Equal("767.000,00", total)
+    End Sub
+
+    ''' <summary>
     ''' Listados > Exportar a Microsoft Excel: a template with the fields LEGAJO and NOMBRE is saved, and exported
     ''' for the active liquidation, one row per employee. Mono leaves the MDI parent disabled after each dialog
     ''' (Me.Hide): it is enabled again before the next click.
