@@ -146,17 +146,16 @@ Public Class frmListados_movimientos_mensuales_libro_sueldos_pantalla_situacion
                 fila("unitario") = dr("precio")
             End If
             'Magia para ordenar la tabla de memoria
-            fila("orden") = 10000000 * CType(dr("tipo"), Integer) + CType(dr("codigo"), Long)
+            fila("orden") = 10000000 * (CType(dr("tipo"), Integer) - 1) + CType(dr("codigo"), Long)
             Select Case CUShort(dr("tipo"))
                 Case 1
                     fila("remunerativo") = dr("monto")
                     REmunerativo_con_ap += CType((dr("monto")), Decimal)
                 Case 2
-                    fila("remunerativo") = -CType((dr("suma_monto")), Decimal)
+                    fila("remunerativo") = -CType((dr("monto")), Decimal)
                     REmunerativo_sin_ap += CType((dr("monto")), Decimal)
                 Case 3
-                    ' Types 3 to 7 override the band one step down, e.g. type 3 code 45 gives
-                    ' 20000045. This puts type 3 in the same 20,000,000 band as type 2.
+                    ' Types 3 to 7 override the band, e.g. type 3 code 45 gives 20000045.
                     fila("orden") = 20000000 + CType(dr("codigo"), Long)
                     fila("sac") = dr("monto")
                     SAC += CType((dr("monto")), Decimal)
