@@ -432,12 +432,11 @@ Public Class frmListados_movimientos_liquidacion_exportarXLSX
     End Sub
 
     Private Sub BorrarColumnaToolStripButton_Click(sender As System.Object, e As System.EventArgs) Handles BorrarColumnaToolStripButton.Click
-        ' Rows are removed by their key, which equals campo (sub-item 1).
         If lv.SelectedItems.Count <> 0 Then
             Dim lvi As ListViewItem
 
             For Each lvi In lv.SelectedItems
-                lv.Items.RemoveByKey(lvi.SubItems(1).Text)
+                lv.Items.Remove(lvi)
             Next
         End If
     End Sub

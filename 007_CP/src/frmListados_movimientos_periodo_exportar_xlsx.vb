@@ -414,7 +414,7 @@ Public Class frmListados_movimientos_periodo_exportar_xlsx
     Private Sub BorrarColumnaToolStripButton_Click(sender As Object, e As EventArgs) Handles BorrarColumnaToolStripButton.Click
         If lv.SelectedItems.Count = 0 Then Exit Sub
         For Each i As ListViewItem In lv.SelectedItems
-            lv.Items.RemoveByKey(i.SubItems(1).Text)
+            lv.Items.Remove(i)
         Next
 
     End Sub
