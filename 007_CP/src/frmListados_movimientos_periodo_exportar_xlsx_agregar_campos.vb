@@ -172,7 +172,7 @@ Public Class frmListados_movimientos_periodo_exportar_xlsx_agregar_campos
             ' Hide fields the caller already has, matching subitem 1 against the keys of
             ' lvSeleccion.
             If Me.lvSeleccion.Items.ContainsKey(lvii.SubItems.Item(1).Text) Then
-                Me.lv.Items.RemoveByKey(lvii.SubItems.Item(1).Text)
+                Me.lv.Items.Remove(lvii)
             End If
         Next
     End Sub
