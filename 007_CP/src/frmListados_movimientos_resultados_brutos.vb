@@ -134,7 +134,7 @@ Public Class frmListados_movimientos_resultados_brutos
 
         ' The first argument names a column of the RESULTADOS_BRUTOS table passed to Imprimir, so
         ' it must match a query alias or a column of LI_PERIODOS.
-        oExportarExcel.AgregarCampo("MES", "MES", "IZQUIERDA", False, "")
+        oExportarExcel.AgregarCampo("DESCRIPCION_MES", "MES", "IZQUIERDA", False, "")
         oExportarExcel.AgregarCampo("VENTAS_GRAVADO", "VENTAS GRAVADAS", "DERECHA", True, "###,###,##0.00")
         oExportarExcel.AgregarCampo("VENTAS_EXENTO", "VENTAS EXENTAS", "DERECHA", True, "###,###,##0.00")
         oExportarExcel.AgregarCampo("VENTAS_NO_GRAVADO", "VENTAS NO GRAVADAS", "DERECHA", True, "###,###,##0.00")
