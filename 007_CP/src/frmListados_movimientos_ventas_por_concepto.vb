@@ -221,7 +221,7 @@ Public Class frmListados_movimientos_ventas_por_concepto
         Dim NombreArchivoExcel As String = ""
         NombreArchivoExcel = "VENTAS POR ITEMS DE VENTA"
 
-        SaveDlg.Filter = "Archivo de Microsoft Excel (*.XLSX)|XLSX"
+        SaveDlg.Filter = "Archivo de Microsoft Excel (*.XLSX)|*.XLSX"
         SaveDlg.DefaultExt = "XLSX"
         SaveDlg.FileName = NombreArchivoExcel
         ' Personal is the user's Documents folder.
@@ -251,7 +251,7 @@ Public Class frmListados_movimientos_ventas_por_concepto
                 ' Returns one row per concept code used in the range; voided invoices (ANULADO <>
                 ' 0) are left out. Ordered by code, so the sheet order follows code order.
                 Dim SELECT_STR As String = "SELECT 
-         LI_TABLA_CONCEPTOS.CODIGO, 
+         LI_VENTAS_FACTURAS_ITEMS.CODIGO, 
          LI_TABLA_CONCEPTOS.DESCRIPCION 
          FROM LI_VENTAS_FACTURAS_ITEMS 
          INNER JOIN LI_VENTAS_FACTURAS ON 
@@ -266,9 +266,9 @@ Public Class frmListados_movimientos_ventas_por_concepto
          FECHA >= @FECHA_DESDE AND 
          FECHA <= @FECHA_HASTA 
          GROUP BY 
-         LI_TABLA_CONCEPTOS.CODIGO, 
+         LI_VENTAS_FACTURAS_ITEMS.CODIGO, 
          LI_TABLA_CONCEPTOS.DESCRIPCION 
-         ORDER BY LI_TABLA_CONCEPTOS.CODIGO"
+         ORDER BY LI_VENTAS_FACTURAS_ITEMS.CODIGO"
                 Using da As New SqlClient.SqlDataAdapter(SELECT_STR, cn)
                     da.SelectCommand.Parameters.AddWithValue("@REGISTRO_CUIT", REGISTRO_CUIT)
                     da.SelectCommand.Parameters.AddWithValue("@FECHA_DESDE", Date.Parse(txtFecha_desde.Text))
@@ -405,7 +405,7 @@ Public Class frmListados_movimientos_ventas_por_concepto
         Dim NombreArchivoExcel As String = ""
         NombreArchivoExcel = "VENTAS POR TIPO DE DEBITO FISCAL"
 
-        SaveDlg.Filter = "Archivo de Microsoft Excel (*.XLSX)|XLSX"
+        SaveDlg.Filter = "Archivo de Microsoft Excel (*.XLSX)|*.XLSX"
         SaveDlg.DefaultExt = "XLSX"
         SaveDlg.FileName = NombreArchivoExcel
         SaveDlg.InitialDirectory = Environment.GetFolderPath(Environment.SpecialFolder.Personal)
@@ -431,7 +431,7 @@ Public Class frmListados_movimientos_ventas_por_concepto
                 ' is written per type in that order.
                 Dim SELECT_STR As String = "
              SELECT 
-             LI_TIPOS_DEBITO_FISCAL_IVA.TIPO, 
+             LI_VENTAS_FACTURAS_ITEMS.TIPO_DEBITO_FISCAL_IVA AS TIPO, 
              LI_TIPOS_DEBITO_FISCAL_IVA.DESCRIPCION 
              FROM LI_VENTAS_FACTURAS_ITEMS 
              INNER JOIN LI_VENTAS_FACTURAS ON 
@@ -441,12 +441,13 @@ Public Class frmListados_movimientos_ventas_por_concepto
              LI_TIPOS_DEBITO_FISCAL_IVA.TIPO = LI_VENTAS_FACTURAS_ITEMS.TIPO_DEBITO_FISCAL_IVA 
              WHERE 
              LI_VENTAS_FACTURAS.REGISTRO_CUIT = @REGISTRO_CUIT AND 
+             LI_VENTAS_FACTURAS.ANULADO = 0 AND 
              LI_VENTAS_FACTURAS.FECHA >= @FECHA_DESDE AND 
              LI_VENTAS_FACTURAS.FECHA <= @FECHA_HASTA 
              GROUP BY 
-             LI_TIPOS_DEBITO_FISCAL_IVA.TIPO, 
+             LI_VENTAS_FACTURAS_ITEMS.TIPO_DEBITO_FISCAL_IVA, 
              LI_TIPOS_DEBITO_FISCAL_IVA.DESCRIPCION 
-             ORDER BY LI_TIPOS_DEBITO_FISCAL_IVA.TIPO"
+             ORDER BY LI_VENTAS_FACTURAS_ITEMS.TIPO_DEBITO_FISCAL_IVA"
                 Using da As New SqlClient.SqlDataAdapter(SELECT_STR, cn)
                     da.SelectCommand.Parameters.AddWithValue("@REGISTRO_CUIT", REGISTRO_CUIT)
                     da.SelectCommand.Parameters.AddWithValue("@FECHA_DESDE", Date.Parse(txtFecha_desde.Text))
@@ -495,6 +496,7 @@ Public Class frmListados_movimientos_ventas_por_concepto
                                  WHERE 
                                  LI_VENTAS_FACTURAS_ITEMS.REGISTRO_CUIT = @REGISTRO_CUIT AND 
                                  LI_VENTAS_FACTURAS_ITEMS.TIPO_DEBITO_FISCAL_IVA = @TIPO_DEBITO_FISCAL_IVA AND 
+                                 LI_VENTAS_FACTURAS.ANULADO = 0 AND 
                                  LI_VENTAS_FACTURAS.FECHA >= @FECHA_DESDE AND 
                                  LI_VENTAS_FACTURAS.FECHA <= @FECHA_HASTA"
 
