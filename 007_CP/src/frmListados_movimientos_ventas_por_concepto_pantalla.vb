@@ -19,11 +19,11 @@ Public Class frmListados_movimientos_ventas_por_concepto_pantalla
         Using sqlConnection As New SqlClient.SqlConnection(GalteMex.CADENA_CONEXION_SQLSERVER)
             sqlConnection.Open()
 
-            ' The LEFT JOIN keeps items whose code has no concept entry; they fall into one group
-            ' with NULL code and description, which sorts first.
+            ' The LEFT JOIN keeps items whose code has no concept entry; they are grouped by the
+            ' item's own code, with a NULL description.
             Dim SQL As String = _
                 "SELECT " & _
-                    "LI_TABLA_CONCEPTOS.CODIGO, " & _
+                    "LI_VENTAS_FACTURAS_ITEMS.CODIGO, " & _
                     "LI_TABLA_CONCEPTOS.DESCRIPCION, " & _
                     "SUM(LI_VENTAS_FACTURAS_ITEMS.IMPORTE_GRAVADO + LI_VENTAS_FACTURAS_ITEMS.IMPORTE_EXENTO + LI_VENTAS_FACTURAS_ITEMS.IMPORTE_NO_GRAVADO) AS SUM_NETO, " & _
                     "SUM(LI_VENTAS_FACTURAS_ITEMS.IMPORTE_IVA) AS SUM_IVA, " & _
@@ -38,10 +38,10 @@ Public Class frmListados_movimientos_ventas_por_concepto_pantalla
                     "AND FECHA >= @FECHA_DESDE " & _
                     "AND FECHA <= @FECHA_HASTA " & _
                 "GROUP BY " & _
-                    "LI_TABLA_CONCEPTOS.CODIGO, " & _
+                    "LI_VENTAS_FACTURAS_ITEMS.CODIGO, " & _
                     "LI_TABLA_CONCEPTOS.DESCRIPCION " & _
                 "ORDER BY " & _
-                    "LI_TABLA_CONCEPTOS.CODIGO " & _
+                    "LI_VENTAS_FACTURAS_ITEMS.CODIGO " & _
                 ""
 
             Using sqlDataAdapter As New SqlClient.SqlDataAdapter(SQL, sqlConnection)
