@@ -388,6 +388,8 @@ Public Class frmListados_movimientos_mensuales_libro_sueldos
             frmReportesViewer.ShowDialog()
 
         End With
+        crRPT.Close()
+        crRPT.Dispose()
 
         Me.Cursor = Cursors.Default
     End Sub
@@ -457,6 +459,8 @@ Public Class frmListados_movimientos_mensuales_libro_sueldos
             frmReportesViewer.ShowDialog()
 
         End With
+        crRPT.Close()
+        crRPT.Dispose()
 
         Me.Cursor = Cursors.Default
     End Sub
@@ -518,6 +522,8 @@ Public Class frmListados_movimientos_mensuales_libro_sueldos
             frmReportesViewer.ShowDialog()
 
         End With
+        crRPT.Close()
+        crRPT.Dispose()
 
         Me.Cursor = Cursors.Default
     End Sub
@@ -578,6 +584,8 @@ Public Class frmListados_movimientos_mensuales_libro_sueldos
             frmReportesViewer.ShowDialog()
 
         End With
+        crRPT.Close()
+        crRPT.Dispose()
 
         Me.Cursor = Cursors.Default
     End Sub
@@ -641,6 +649,8 @@ Public Class frmListados_movimientos_mensuales_libro_sueldos
             frmReportesViewer.ShowDialog()
 
         End With
+        crRPT.Close()
+        crRPT.Dispose()
 
         Me.Cursor = Cursors.Default
     End Sub

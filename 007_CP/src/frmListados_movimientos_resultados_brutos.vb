@@ -195,6 +195,8 @@ Public Class frmListados_movimientos_resultados_brutos
             frmReportesViewer.Text = Me.Text
             frmReportesViewer.ShowDialog()
         End With
+        oReporte.Close()
+        oReporte.Dispose()
     End Sub
 
     Private Sub ExcelToolStripButton_Click(sender As Object, e As EventArgs) Handles ExcelToolStripButton.Click

@@ -158,6 +158,10 @@ Public Class frmListados_movimientos_ventas_por_concepto
             frmReportesViewerConResumen.Text = Me.Text
             frmReportesViewerConResumen.ShowDialog()
             frmReportesViewerConResumen.Dispose()
+            cr_detallado.Close()
+            cr_detallado.Dispose()
+            cr_resumido.Close()
+            cr_resumido.Dispose()
         ElseIf estado_tab = tcTipo_debito.Name Then
 
             Dim cr_detallado As crLI_Listados_movimientos_ventas_por_tipo_debito_fiscal_detallado
@@ -172,6 +176,10 @@ Public Class frmListados_movimientos_ventas_por_concepto
             frmReportesViewerConResumen.Text = Me.Text
             frmReportesViewerConResumen.ShowDialog()
             frmReportesViewerConResumen.Dispose()
+            cr_detallado.Close()
+            cr_detallado.Dispose()
+            cr_resumido.Close()
+            cr_resumido.Dispose()
 
         End If
 

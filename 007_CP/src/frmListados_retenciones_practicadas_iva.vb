@@ -156,6 +156,8 @@ Public Class frmListados_retenciones_practicadas_iva
         frmReportesViewer.Text = Me.Text
         frmReportesViewer.ShowDialog()
         frmReportesViewer.Dispose()
+        oCR.Close()
+        oCR.Dispose()
 
     End Sub
 
