@@ -148,7 +148,7 @@ Public Class frmMoimientosSJ_F1357A2021
                             Exit Sub
                         End If
 
-                        If oSJ_F1357.EXISTE_MENSUAL(Int16.Parse(txtAnio.Text), 12, dr("legajo")) Then
+                        If oSJ_F1357.EXISTE_ANUAL(ANIO, Legajo) Then
                             MessageBox.Show("Liquidación anua existente.", "ATENCION", MessageBoxButtons.OK, MessageBoxIcon.Error)
                             Me.Cursor = Cursors.Default
                             Exit Sub
