@@ -65,7 +65,7 @@ Partial Class frmMovimientosF1357F_Tipo
         Me.FinalToolStripButton3.ImageTransparentColor = System.Drawing.Color.Magenta
         Me.FinalToolStripButton3.Name = "FinalToolStripButton3"
         Me.FinalToolStripButton3.Size = New System.Drawing.Size(780, 36)
-        Me.FinalToolStripButton3.Text = "1 - F1357 Final"
+        Me.FinalToolStripButton3.Text = "2 - F1357 Final"
         '
         'CancelarToolStripButton5
         '
