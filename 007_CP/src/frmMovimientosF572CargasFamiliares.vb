@@ -95,6 +95,7 @@ Public Class frmMovimientosF572CargasFamiliares
     End Sub
 
     Private Sub cmdCopiarEjercicioAnterior_Click(sender As Object, e As EventArgs) Handles cmdCopiarEjercicioAnterior.Click
+        If Not (TellaNo.oSeguridad.AGREGAR(USUARIO, "SUELDOS Y JORNALES", "MOVIMIENTOS", "GANANCIAS - F.572 - CARGA DE FORMULARIOS") AndAlso TellaNo.oSeguridad.BORRAR(USUARIO, "SUELDOS Y JORNALES", "MOVIMIENTOS", "GANANCIAS - F.572 - CARGA DE FORMULARIOS")) Then Exit Sub
         With frmMovimientosF572CargasFamiliaresCopiarEjercicioAnterior
             .ShowDialog()
             If Not .CANCELADO Then
@@ -147,7 +148,7 @@ Public Class frmMovimientosF572CargasFamiliares
                         oCmd.Parameters.AddWithValue("@FECHA_FIN", DateSerial(PARAMETRO_ANIO, 12, 31))
                         oCmd.Parameters.AddWithValue("@ANIO_ORIGEN", .txtAnio.Text)
                         Dim vcRowsCopied As Integer = oCmd.ExecuteNonQuery
-                        oTX.Commit()
+                        If vcRowsCopied > 0 Then oTX.Commit() Else oTX.Rollback()
                         FillDataGrid()
                         If vcRowsCopied > 0 Then
                             MessageBox.Show("Los registros han sido copiados.", "ATENCION", MessageBoxButtons.OK, MessageBoxIcon.Information)
