@@ -7,9 +7,9 @@ Public Class frmMovimientosF572OtrosEmpleadoresEditar
 
     ''' <summary>
     ''' Only the two buttons set this flag. Closing the window any other way leaves it at its
-    ''' previous value, which is False on a new instance.
+    ''' previous value, which is True on a new instance.
     ''' </summary>
-    Public CANCELADO As Boolean
+    Public CANCELADO As Boolean = True
     Public PARAMETRO_ANIO As Int16
     Public PARAMETRO_LEGAJO As Int64
 
@@ -106,7 +106,7 @@ Public Class frmMovimientosF572OtrosEmpleadoresEditar
     End Sub
 
     Private Sub txtDomicilio_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtDomicilio.KeyPress
-        KeyPressed(e, KeyPressedEnum.Entero)
+        KeyPressed(e, KeyPressedEnum.Otros)
     End Sub
 
     Private Sub txtFecha_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtFecha.KeyPress
@@ -175,7 +175,7 @@ Public Class frmMovimientosF572OtrosEmpleadoresEditar
         Dim mes As Int16
         ' The month must also fit an Int16 before the dialog can close. The value is parsed here
         ' only as a check and is not kept.
-        If Not Int16.TryParse(txtMes.Text, mes) Then
+        If Not Int16.TryParse(txtMes.Text, mes) OrElse mes < 1 OrElse mes > 12 Then
             MessageBox.Show("Período incorrecto.", "ATENCION", MessageBoxButtons.OK, MessageBoxIcon.Error)
             txtMes.Focus()
             Exit Sub
