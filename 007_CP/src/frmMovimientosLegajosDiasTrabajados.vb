@@ -115,7 +115,8 @@ Public Class frmMovimientosLegajosDiasTrabajados
                 Using cn As New SqlConnection(CADENA_CONEXION_SQLSERVER)
                     ' Read back the saved entry so NOMBRE comes from the join. Rows(0) requires
                     ' this query to return at least one row.
-                    Using da As New SqlDataAdapter(SQL & " WHERE SJ_TABLA_LEGAJOS_DIAS_TRABAJADOS.LEGAJO = @LEGAJO AND SJ_TABLA_LEGAJOS_DIAS_TRABAJADOS.MES = @MES AND SJ_TABLA_LEGAJOS_DIAS_TRABAJADOS.ANIO = @ANIO", cn)
+                    Using da As New SqlDataAdapter(SQL & " WHERE SJ_TABLA_LEGAJOS_DIAS_TRABAJADOS.REGISTRO_CUIT = @REGISTRO_CUIT AND SJ_TABLA_LEGAJOS_DIAS_TRABAJADOS.LEGAJO = @LEGAJO AND SJ_TABLA_LEGAJOS_DIAS_TRABAJADOS.MES = @MES AND SJ_TABLA_LEGAJOS_DIAS_TRABAJADOS.ANIO = @ANIO", cn)
+                        da.SelectCommand.Parameters.AddWithValue("@REGISTRO_CUIT", GalteMex.Module1.REGISTRO_CUIT)
                         da.SelectCommand.Parameters.AddWithValue("@LEGAJO", Long.Parse(.txtLegajo.Text))
                         da.SelectCommand.Parameters.AddWithValue("@MES", GalteMex.Module1.GetMesPeriodo(txtPeriodo.Text))
                         da.SelectCommand.Parameters.AddWithValue("@ANIO", GalteMex.Module1.GetAnioPeriodo(txtPeriodo.Text))
@@ -170,7 +171,8 @@ Public Class frmMovimientosLegajosDiasTrabajados
                 GalteMex.oSJ_TABLA_LEGAJOS_DIAS_TRABAJADOS.UPDATE(Long.Parse(.txtLegajo.Text), GalteMex.Module1.GetAnioPeriodo(txtPeriodo.Text), GalteMex.Module1.GetMesPeriodo(txtPeriodo.Text), Int16.Parse(.txtCantidad.Text), .txtComentarios.Text)
 
                 Using cn As New SqlConnection(CADENA_CONEXION_SQLSERVER)
-                    Using da As New SqlDataAdapter(SQL & " WHERE SJ_TABLA_LEGAJOS_DIAS_TRABAJADOS.LEGAJO = @LEGAJO AND SJ_TABLA_LEGAJOS_DIAS_TRABAJADOS.MES = @MES AND SJ_TABLA_LEGAJOS_DIAS_TRABAJADOS.ANIO = @ANIO", cn)
+                    Using da As New SqlDataAdapter(SQL & " WHERE SJ_TABLA_LEGAJOS_DIAS_TRABAJADOS.REGISTRO_CUIT = @REGISTRO_CUIT AND SJ_TABLA_LEGAJOS_DIAS_TRABAJADOS.LEGAJO = @LEGAJO AND SJ_TABLA_LEGAJOS_DIAS_TRABAJADOS.MES = @MES AND SJ_TABLA_LEGAJOS_DIAS_TRABAJADOS.ANIO = @ANIO", cn)
+                        da.SelectCommand.Parameters.AddWithValue("@REGISTRO_CUIT", GalteMex.Module1.REGISTRO_CUIT)
                         da.SelectCommand.Parameters.AddWithValue("@LEGAJO", Long.Parse(.txtLegajo.Text))
                         da.SelectCommand.Parameters.AddWithValue("@MES", GalteMex.Module1.GetMesPeriodo(txtPeriodo.Text))
                         da.SelectCommand.Parameters.AddWithValue("@ANIO", GalteMex.Module1.GetAnioPeriodo(txtPeriodo.Text))
