@@ -459,7 +459,7 @@ Partial Public Class frmMovimientosPeriodosLiquidacionConceptos
                 If Not .cancelado Then
                     ' Decimal.Parse uses the current culture's decimal separator and throws on
                     ' text it cannot read.
-                    oSJ_LIQUIDACIONES_CONCEPTOS_IMPORTE.INSERT(GetAnioPeriodo(txtPeriodo.Text), GetMesPeriodo(txtPeriodo.Text), GetLiquidacionPeriodo(txtPeriodo.Text), Integer.Parse(.txtCodigo.Text), .txtDescripcion.Text, Decimal.Parse(.txtImporte.Text), .txtDescripcion.Text)
+                    oSJ_LIQUIDACIONES_CONCEPTOS_IMPORTE.INSERT(GetAnioPeriodo(txtPeriodo.Text), GetMesPeriodo(txtPeriodo.Text), GetLiquidacionPeriodo(txtPeriodo.Text), Integer.Parse(.txtCodigo.Text), .txtDescripcion.Text, Decimal.Parse(.txtImporte.Text), .txtComentarios.Text)
 
                     Using da As New SqlDataAdapter(oSJ_LIQUIDACIONES_CONCEPTOS_IMPORTE.SELECT_COMMAND & " WHERE REGISTRO_CUIT = @REGISTRO_CUIT AND ANIO = @ANIO AND MES = @MES AND LIQUIDACION = @LIQUIDACION AND CODIGO = @CODIGO", CADENA_CONEXION_SQLSERVER)
                         da.SelectCommand.Parameters.AddWithValue("@REGISTRO_CUIT", REGISTRO_CUIT)
