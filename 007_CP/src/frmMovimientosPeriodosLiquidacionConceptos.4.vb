@@ -389,7 +389,7 @@ Partial Public Class frmMovimientosPeriodosLiquidacionConceptos
                 MuestraTotalesMonto()
                 bsIncluir.Position = bsIncluir.Find("CODIGO", Integer.Parse(.txtCodigo.Text))
 
-                TabControl1.TabPages.Item("TabPageMonto").Text = "Monto (" & dtMonto.Rows.Count & ")"
+                TabControl1.TabPages.Item("TabPageIncluir").Text = "Incluir (" & dtIncluir.Rows.Count & ")"
 
                 MessageBox.Show("El registro ha sido grabado.", "ATENCION", MessageBoxButtons.OK, MessageBoxIcon.Information)
                 MuestraTotalesIncluir()
