@@ -22,7 +22,7 @@ Partial Public Class frmMovimientosPeriodosLiquidacionConceptos
                     ' txtPeriodo, plus the concept code of the row.
                     oSJ_LIQUIDACIONES_CONCEPTOS_INCLUIR.DELETE(GetAnioPeriodo(txtPeriodo.Text), GetMesPeriodo(txtPeriodo.Text), GetLiquidacionPeriodo(txtPeriodo.Text), CInt(x.Cells("dgcIncluirCodigo").Value))
 
-                    dgIncluir.Rows.Remove(dgIncluir.CurrentRow)
+                    dgIncluir.Rows.Remove(x)
                     ' A DataTable's Rows.Count still includes rows marked deleted; AcceptChanges
                     ' drops them, so the tab caption below shows only the rows that remain.
                     dtIncluir.AcceptChanges()
@@ -66,7 +66,7 @@ Partial Public Class frmMovimientosPeriodosLiquidacionConceptos
                     oSJ_LIQUIDACIONES_CONCEPTOS_VALIDO.INSERT(GetAnioPeriodo(txtPeriodo.Text), GetMesPeriodo(txtPeriodo.Text), GetLiquidacionPeriodo(txtPeriodo.Text), Integer.Parse(.txtCodigo.Text), .txtDescripcion.Text, .txtComentarios.Text)
                     ' The row just written is read back from the database and imported; this
                     ' expects the query to return it, and an empty result throws at Rows(0).
-                    Using da As New SqlDataAdapter(oSJ_LIQUIDACIONES_CONCEPTOS_INCLUIR.SELECT_COMMAND & " WHERE REGISTRO_CUIT = " & REGISTRO_CUIT & " AND ANIO = " & GetAnioPeriodo(txtPeriodo.Text) & " AND MES = " & GetMesPeriodo(txtPeriodo.Text) & " AND LIQUIDACION = " & GetLiquidacionPeriodo(txtPeriodo.Text) & " AND CODIGO = " & Integer.Parse(.txtCodigo.Text), CADENA_CONEXION_SQLSERVER)
+                    Using da As New SqlDataAdapter(oSJ_LIQUIDACIONES_CONCEPTOS_VALIDO.SELECT_COMMAND & " WHERE REGISTRO_CUIT = " & REGISTRO_CUIT & " AND ANIO = " & GetAnioPeriodo(txtPeriodo.Text) & " AND MES = " & GetMesPeriodo(txtPeriodo.Text) & " AND LIQUIDACION = " & GetLiquidacionPeriodo(txtPeriodo.Text) & " AND CODIGO = " & Integer.Parse(.txtCodigo.Text), CADENA_CONEXION_SQLSERVER)
                         Dim dtN As New DataTable
                         da.Fill(dtN)
                         dtValido.ImportRow(dtN.Rows(0))
@@ -103,7 +103,7 @@ Partial Public Class frmMovimientosPeriodosLiquidacionConceptos
                     dgValido.Rows.Remove(dgValido.CurrentRow)
                     dtValido.AcceptChanges()
                     oSJ_LIQUIDACIONES_CONCEPTOS_VALIDO.UPDATE(GetAnioPeriodo(txtPeriodo.Text), GetMesPeriodo(txtPeriodo.Text), GetLiquidacionPeriodo(txtPeriodo.Text), Integer.Parse(.txtCodigo.Text), .txtDescripcion.Text, .txtComentarios.Text)
-                    Using da As New SqlDataAdapter(oSJ_LIQUIDACIONES_CONCEPTOS_INCLUIR.SELECT_COMMAND & " WHERE REGISTRO_CUIT = " & REGISTRO_CUIT & " AND ANIO = " & GetAnioPeriodo(txtPeriodo.Text) & " AND MES = " & GetMesPeriodo(txtPeriodo.Text) & " AND LIQUIDACION = " & GetLiquidacionPeriodo(txtPeriodo.Text) & " AND CODIGO = " & Integer.Parse(.txtCodigo.Text), CADENA_CONEXION_SQLSERVER)
+                    Using da As New SqlDataAdapter(oSJ_LIQUIDACIONES_CONCEPTOS_VALIDO.SELECT_COMMAND & " WHERE REGISTRO_CUIT = " & REGISTRO_CUIT & " AND ANIO = " & GetAnioPeriodo(txtPeriodo.Text) & " AND MES = " & GetMesPeriodo(txtPeriodo.Text) & " AND LIQUIDACION = " & GetLiquidacionPeriodo(txtPeriodo.Text) & " AND CODIGO = " & Integer.Parse(.txtCodigo.Text), CADENA_CONEXION_SQLSERVER)
                         Dim dtN As New DataTable
                         da.Fill(dtN)
                         dtValido.ImportRow(dtN.Rows(0))
@@ -134,7 +134,7 @@ Partial Public Class frmMovimientosPeriodosLiquidacionConceptos
                 For Each x As DataGridViewRow In dgValido.SelectedRows
                     oSJ_LIQUIDACIONES_CONCEPTOS_VALIDO.DELETE(GetAnioPeriodo(txtPeriodo.Text), GetMesPeriodo(txtPeriodo.Text), GetLiquidacionPeriodo(txtPeriodo.Text), CInt(x.Cells("dgcValidoCodigo").Value))
 
-                    dgValido.Rows.Remove(dgValido.CurrentRow)
+                    dgValido.Rows.Remove(x)
                     ' AcceptChanges drops the deleted rows so dtValido.Rows.Count below counts
                     ' only the remaining rows.
                     dtValido.AcceptChanges()
