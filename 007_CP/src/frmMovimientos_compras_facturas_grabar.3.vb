@@ -332,12 +332,14 @@ Partial Public Class frmMovimientos_compras_facturas_grabar
             Dim txSQLSERVER As SqlTransaction
             txSQLSERVER = cnSQLSERVER.BeginTransaction
 
+            Dim INT_REGISTRO As Integer = PARAMETRO_REGISTRO
+
             ' For a new invoice, the year and month passed to INSERT come from the accounting
             ' date, not the document date.
             If PARAMETRO_REGISTRO = 0 Then
-                ' PARAMETRO_REGISTRO takes the new ID, so a later save from this same instance
-                ' goes through UPDATE.
-                PARAMETRO_REGISTRO = oLI_COMPRAS_FACTURAS.INSERT(txSQLSERVER, CShort(dtFECHA_CONTABLE.Year), CShort(dtFECHA_CONTABLE.Month), dtFecha, dtFECHA_CONTABLE, CShort(txtDescripcion_tipo_comprobante.SelectedValue), _
+                ' PARAMETRO_REGISTRO takes the new ID once the transaction commits, so a later
+                ' save from this same instance goes through UPDATE.
+                INT_REGISTRO = oLI_COMPRAS_FACTURAS.INSERT(txSQLSERVER, CShort(dtFECHA_CONTABLE.Year), CShort(dtFECHA_CONTABLE.Month), dtFecha, dtFECHA_CONTABLE, CShort(txtDescripcion_tipo_comprobante.SelectedValue), _
                                                         oLI_TIPOS_COMPROBANTE.SELECT_SIGNO(CShort(txtDescripcion_tipo_comprobante.SelectedValue)), _
                                                         oLI_TIPOS_COMPROBANTE.SELECT_LETRA(CShort(txtDescripcion_tipo_comprobante.SelectedValue)), Integer.Parse(txtNumero1.Text), Integer.Parse(txtNumero2.Text), CType(txtTipo_condicion_iva.SelectedValue, mLI_TIPOS.LI_TiposCondicionIVAENUM), _
                                                         CType(txtTipo_documento.SelectedValue, Short), txtNumero_documento.Text, _
@@ -374,6 +376,7 @@ Partial Public Class frmMovimientos_compras_facturas_grabar
             End If
 
             txSQLSERVER.Commit()
+            PARAMETRO_REGISTRO = INT_REGISTRO
 
 
         End Using
