@@ -86,8 +86,6 @@ Partial Public Class frmMovimientos_compras_facturas_grabar
                 .ShowDialog()
 
                 If Not .CANCELADO Then
-                    renglon += 1
-                    r.RENGLON = renglon
                     r.CODIGO = .txtCodigo.Text
                     r.DESCRIPCION = .txtDescripcion.Text
                     ' For letter "C" the whole amount is stored as taxed with the non-taxed rate
