@@ -317,7 +317,7 @@ Public Class frmMovimientos_listas_pago_agregar_grupo1
         KeyPressed(e, KeyPressedEnum.Entero)
     End Sub
     Private Sub txtDescripcion_grupo_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtDescripcion_grupo.KeyPress
-        KeyPressed(e, KeyPressedEnum.Entero)
+        KeyPressed(e, KeyPressedEnum.Otros)
     End Sub
     Private Sub cmdBuscarAreaDesde_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdBuscarAreaDesde.Click
         With frmBuscarArea1
