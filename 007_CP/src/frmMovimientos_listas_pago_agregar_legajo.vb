@@ -37,8 +37,9 @@ Public Class frmMovimientos_listas_pago_agregar_legajo
     Private Sub txtLegajo1_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtLegajo1.LostFocus
         ' Cleared first so a non-numeric number leaves the name empty and Grabar rejects it.
         txtLegajo2.Text = ""
-        If IsNumeric(txtLegajo1.Text) Then
-            txtLegajo2.Text = oSJ_TABLA_LEGAJOS.SELECT_NOMBRE(Long.Parse(txtLegajo1.Text))
+        Dim nroLegajo As Long
+        If IsNumeric(txtLegajo1.Text) AndAlso Long.TryParse(txtLegajo1.Text, nroLegajo) Then
+            txtLegajo2.Text = oSJ_TABLA_LEGAJOS.SELECT_NOMBRE(nroLegajo)
         End If
     End Sub
 
@@ -52,8 +53,8 @@ Public Class frmMovimientos_listas_pago_agregar_legajo
             Exit Sub
         End If
 
-        ' Index 0 is the blank item.
-        If txtCalculo.SelectedIndex = 0 Then
+        ' Index 0 is the blank item; -1 means nothing was selected.
+        If txtCalculo.SelectedIndex <= 0 Then
             MessageBox.Show("Seleccione el cálculo que realiza.", "ATENCION", MessageBoxButtons.OK, MessageBoxIcon.Error)
             txtCalculo.Focus()
             Exit Sub
