@@ -6,7 +6,7 @@ Public Class frmMovimientos_listas_pago_agregar_valor
 
     Private Sub cmdAceptar_Click(sender As Object, e As EventArgs) Handles cmdAceptar.Click
         ' Index 0 is the blank item.
-        If txtCalculo.SelectedIndex = 0 Then
+        If txtCalculo.SelectedIndex <= 0 Then
             MessageBox.Show("Seleccione el cálculo que realiza.", "ATENCION", MessageBoxButtons.OK, MessageBoxIcon.Error)
             txtCalculo.Focus()
             Exit Sub
