@@ -208,7 +208,7 @@ Partial Class frmMovimientos_listas_pago_grabar
         Me.Label6.Name = "Label6"
         Me.Label6.Size = New System.Drawing.Size(93, 13)
         Me.Label6.TabIndex = 8
-        Me.Label6.Text = "FECHA DE PAGO"
+        Me.Label6.Text = "FORMA DE PAGO"
         '
         'txtFecha_pago
         '
