@@ -42,7 +42,7 @@ Public Class frmMovimientos_listas_pago_grabar
 
         ' The duplicate list-number check runs only while the number field is editable.
         If txtNumero.Enabled Then
-            If GalteMex.oSJ_LIQUIDACIONES_LISTAS_PAGO.EXISTE(anio, mes, liquidacion, numero) Then
+            If GalteMex.oSJ_LIQUIDACIONES_LISTAS_PAGO.EXISTE(anio, mes, liquidacion, CShort(Val(txtNumero.Text))) Then
                 MessageBox.Show("Numero de lista repetido en el período.", "ATENCION", MessageBoxButtons.OK, MessageBoxIcon.Error)
                 txtNumero.Focus()
                 Exit Sub
