@@ -39,6 +39,7 @@ Public Class frmMovimientos_retenciones_practicadas_iva
         bsDATAGRID.DataSource = dtDATAGRID
         bsDATAGRID.Sort = "FECHA_EMISION_COMPROBANTE, REGISTRO"
         dg.DataSource = bsDATAGRID
+        TOTALIZA()
 
     End Sub
 
@@ -242,7 +243,7 @@ Public Class frmMovimientos_retenciones_practicadas_iva
                     CONEXION.Open()
                     Dim SQL As String
 
-                    SQL = oLI_COMPRAS_FACTURAS.SQL & " WHERE LI_RETENCIONES_PRACTICADAS_IVA.REGISTRO_CUIT = " & REGISTRO_CUIT & " AND " & .SQL_WHERE
+                    SQL = oLI_RETENCIONES_PRACTICADAS_IVA.SQL & " WHERE LI_RETENCIONES_PRACTICADAS_IVA.REGISTRO_CUIT = " & REGISTRO_CUIT & " AND " & .SQL_WHERE
                     Using da = New SqlDataAdapter(SQL, CONEXION)
                         dtDATAGRID.Rows.Clear()
                         da.Fill(dtDATAGRID)
