@@ -68,7 +68,7 @@ Public Class frmMovimientos_retenciones_sufridas_iibb_grabar
 
         ' Se Crea el Data Reader
         Dim dataReader As SqlClient.SqlDataReader = oComando.ExecuteReader()
-        dataReader.Read()
+        If Not dataReader.Read() Then Exit Sub
 
         ' Carga los datos en pantalla.
         txtFecha.Text = Format(dataReader("FECHA"), "dd/MM/yyyy")
