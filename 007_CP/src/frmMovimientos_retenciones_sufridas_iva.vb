@@ -56,6 +56,7 @@ Public Class frmMovimientos_retenciones_sufridas_iva
         bsDATAGRID.Sort = "FECHA, REGISTRO"
 
         dg.DataSource = bsDATAGRID
+        Call TOTALIZA()
 
 
     End Sub
@@ -319,7 +320,7 @@ Public Class frmMovimientos_retenciones_sufridas_iva
                 cn.Open()
 
                 Dim strSQL As String
-                strSQL = oLI_COMPRAS_FACTURAS.SQL & " WHERE LI_RETENCIONES_SUFRIDAS_IVA.REGISTRO_CUIT = " & REGISTRO_CUIT & _
+                strSQL = oLI_RETENCIONES_SUFRIDAS_IVA.SQL & " WHERE LI_RETENCIONES_SUFRIDAS_IVA.REGISTRO_CUIT = " & REGISTRO_CUIT & _
                     " AND " & frm.SQL_WHERE
 
                 Using da As New SqlDataAdapter(strSQL, cn)
