@@ -25,12 +25,16 @@ Public Class frmMovimientos_retenciones_sufridas_iva_grabar
                     oCONSULTA_SQLSERVER.Parameters.AddWithValue("@REGISTRO_CUIT", GalteMex.Module1.REGISTRO_CUIT)
                     oCONSULTA_SQLSERVER.Parameters.AddWithValue("@REGISTRO", PARAMETRO_REGISTRO)
                     Dim oREADER_SQLSERVER As SqlDataReader = oCONSULTA_SQLSERVER.ExecuteReader
-                    oREADER_SQLSERVER.Read()
-                    txtFecha.Text = Format(oREADER_SQLSERVER("FECHA"), "dd/MM/yyyy")
-                    txtNumero_documento.Text = oREADER_SQLSERVER("NUMERO_DOCUMENTO").ToString
-                    txtNumero_certificado.Text = oREADER_SQLSERVER("NUMERO_CERTIFICADO").ToString
-                    txtImporte.Text = Format(oREADER_SQLSERVER("IMPORTE"), "###,###,##0.00")
-                    txtCodigo_regimen.Text = oREADER_SQLSERVER("CODIGO_REGIMEN").ToString
+                    If oREADER_SQLSERVER.Read() Then
+                        txtFecha.Text = Format(oREADER_SQLSERVER("FECHA"), "dd/MM/yyyy")
+                        txtNumero_documento.Text = oREADER_SQLSERVER("NUMERO_DOCUMENTO").ToString
+                        txtNumero_certificado.Text = oREADER_SQLSERVER("NUMERO_CERTIFICADO").ToString
+                        txtImporte.Text = Format(oREADER_SQLSERVER("IMPORTE"), "###,###,##0.00")
+                        txtCodigo_regimen.Text = oREADER_SQLSERVER("CODIGO_REGIMEN").ToString
+                    Else
+                        MessageBox.Show("El registro no existe.", "ATENCION", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                    End If
+                    oREADER_SQLSERVER.Close()
                 End Using
             End Using
         End If
@@ -111,7 +115,7 @@ Public Class frmMovimientos_retenciones_sufridas_iva_grabar
             ' year and month, not on the typed date.
             If oLI_RETENCIONES_SUFRIDAS_IVA.EXISTE(txtNumero_documento.Text, LI_ANIO_ACTIVADO, LI_MES_ACTIVADO, txtNumero_certificado.Text) Then
                 MostrarError("Número de certificado de retención existente.", "MOVIMIENTOS > RETENCIONES SUFRIDAS DE IVA > Grabar", "", Nothing)
-                txtFecha.Focus()
+                txtNumero_certificado.Focus()
                 Exit Sub
             End If
         End If
