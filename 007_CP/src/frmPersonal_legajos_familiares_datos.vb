@@ -127,7 +127,10 @@ Public Class frmPersonal_legajos_familiares_datos
                     txtAnio_lectivo.Text = oReader.Item("anio_lectivo").ToString
                     txtTipo_constancia_escolar.SelectedValue = oReader.Item("TIPO_CONSTANCIA_ESCOLAR")
                     txtTipo_salud.SelectedValue = oReader.Item("TIPO_SALUD")
-                    txtGrupo_familiar.Text = oReader.Item("grupo_familiar").ToString
+                    Dim grupo As Integer
+                    If Integer.TryParse(oReader.Item("grupo_familiar").ToString, grupo) AndAlso grupo >= 0 AndAlso grupo < txtGrupo_familiar.Items.Count Then
+                        txtGrupo_familiar.SelectedIndex = grupo
+                    End If
                     chkAdherente_OS.Checked = CBool(oReader.Item("adherente_os"))
                     chkAdherente_SF.Checked = CBool(oReader.Item("adherente_sf"))
                     chkActivo.Checked = CBool(oReader.Item("activo"))
