@@ -25,6 +25,7 @@ Public Class frmReportesSendMail
    Private Sub cmdEnviar_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdEnviar.Click
       If txtSubject.Text = "" Then
          MessageBox.Show("Falta el asunto del mensaje.", "ATENCION", MessageBoxButtons.OK, MessageBoxIcon.Hand)
+         Exit Sub
       End If
       ' An empty body is allowed once confirmed; answering No keeps the dialog open with focus on
       ' the body.
