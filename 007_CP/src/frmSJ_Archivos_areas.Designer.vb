@@ -121,7 +121,7 @@ Partial Class frmSJ_Archivos_areas
         '
         'dgc1Usuario
         '
-        Me.dgc1Usuario.DataPropertyName = "dgcUsuario"
+        Me.dgc1Usuario.DataPropertyName = "USUARIO"
         Me.dgc1Usuario.HeaderText = "USUARIO"
         Me.dgc1Usuario.Name = "dgc1Usuario"
         Me.dgc1Usuario.ReadOnly = True
