@@ -97,7 +97,7 @@ Public Class frmSJ_Archivos_categorias_grabar
     Private Sub cmdGrabar_Click(sender As Object, e As EventArgs) Handles cmdGrabar.Click
         ' The checks run in order. The first field that fails gets focus, and the later fields are
         ' not checked.
-        If Not IsNumeric(txtCodigo.Text) = True Then
+        If Not Integer.TryParse(txtCodigo.Text, Nothing) = True Then
             MessageBox.Show("Código incorrecto.", "ATENCION", MessageBoxButtons.OK, MessageBoxIcon.Error)
             txtCodigo.Focus()
         ElseIf txtDescripcion.Text = "" Then
