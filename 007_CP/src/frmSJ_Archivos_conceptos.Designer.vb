@@ -488,7 +488,7 @@ Partial Class frmSJ_Archivos_conceptos
         '
         'Column13
         '
-        Me.Column13.DataPropertyName = "IMPRIMIR PORCENTAJE"
+        Me.Column13.DataPropertyName = "IMPRIMIR_PORCENTAJE"
         Me.Column13.HeaderText = "IMPRIMIR PORCENTAJE"
         Me.Column13.Name = "Column13"
         Me.Column13.ReadOnly = True
