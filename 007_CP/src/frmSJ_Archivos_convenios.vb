@@ -9,6 +9,7 @@ Public Class frmSJ_Archivos_convenios
     Private Sub frmSM_Archivos_convenios_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         '-------------------------------------------------------------------------
         Me.WindowState = FormWindowState.Maximized
+        TOTALIZA()
 
     End Sub
     Public Sub New()
@@ -142,6 +143,7 @@ Public Class frmSJ_Archivos_convenios
         dg1.Rows.Remove(dg1.CurrentRow)
         ' Without AcceptChanges the removed row would stay in the table in Deleted state.
         dtTABLA_CONVENIOS.AcceptChanges()
+        TOTALIZA()
 
         MessageBox.Show("El registro se ha borrado.", "ATENCION", MessageBoxButtons.OK, MessageBoxIcon.Information)
 
