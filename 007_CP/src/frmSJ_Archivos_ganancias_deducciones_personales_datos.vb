@@ -34,6 +34,7 @@ Public Class frmSJ_Archivos_ganancias_deducciones_personales_datos
                     txtMinimo.Text = Format(CDec(reader("minimo")), "0.00")
                     txtConyuge.Text = Format(CDec(reader("conyuge")), "0.00")
                     txtHijo.Text = Format(CDec(reader("hijo")), "0.00")
+                    If Not IsDBNull(reader("hijo_incapacitado")) Then txtHijo_incapacitado.Text = Format(CDec(reader("hijo_incapacitado")), "0.00")
                     txtFamiliar.Text = Format(CDec(reader("familiar")), "0.00")
                     txtEspecial.Text = Format(CDec(reader("especial")), "0.00")
                 End If
