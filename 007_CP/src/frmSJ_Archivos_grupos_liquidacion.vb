@@ -47,6 +47,7 @@ Public Class frmSJ_Archivos_grupos_liquidacion
         Me.WindowState = FormWindowState.Maximized
         Me.Top = 0
         Me.Left = 0
+        Totaliza()
     End Sub
 
     Private Sub frmSJ_Archivos_grupos_legajos_KeyDown(sender As Object, e As KeyEventArgs) Handles Me.KeyDown
@@ -141,6 +142,7 @@ Public Class frmSJ_Archivos_grupos_liquidacion
             ' from dtREGISTROS.
             dg.Rows.Remove(dg.CurrentRow)
             dtREGISTROS.AcceptChanges()
+            Totaliza()
 
             MessageBox.Show("El registro se ha borrado.", "ATENCION", MessageBoxButtons.OK, MessageBoxIcon.Information)
 
@@ -167,10 +169,6 @@ Public Class frmSJ_Archivos_grupos_liquidacion
                 .ShowDialog()
 
                 If .cancelado = False Then
-                    ' The old row is dropped first. The renamed row read back below takes its
-                    ' place in sorted order.
-                    dg.Rows.Remove(dg.CurrentRow)
-                    dtREGISTROS.AcceptChanges()
                     Using cn As New SqlClient.SqlConnection(CADENA_CONEXION_SQLSERVER)
                         cn.Open()
                         Dim tr As SqlClient.SqlTransaction
@@ -179,6 +177,11 @@ Public Class frmSJ_Archivos_grupos_liquidacion
                         GalteMex.oSJ_TABLA_GRUPOS_LIQUIDACION.UPDATE(tr, DESCRIPCION, .txtDescripcion.Text)
                         tr.Commit()
                     End Using
+
+                    ' The old row is dropped once the update is committed. The renamed row read
+                    ' back below takes its place in sorted order.
+                    dg.Rows.Remove(dg.CurrentRow)
+                    dtREGISTROS.AcceptChanges()
 
                     '--------------------------------------------------------
                     Using da As New SqlClient.SqlDataAdapter("SELECT * FROM SJ_TABLA_GRUPOS_LIQUIDACION WHERE REGISTRO_CUIT = @REGISTRO_CUIT AND DESCRIPCION = @DESCRIPCION", CADENA_CONEXION_SQLSERVER)
