@@ -99,6 +99,7 @@ Public Class frmSJ_Archivos_imputaciones_contables
 
         Me.Cursor = Cursors.WaitCursor
 
+        Try
         'Los SQLConnection se cierran y destruyen, incluso ante una excepción.
         Using CONEXION As New SqlConnection(GalteMex.Module1.CADENA_CONEXION_SQLSERVER)
 
@@ -143,6 +144,15 @@ Public Class frmSJ_Archivos_imputaciones_contables
                         "ATENCION", _
                         MessageBoxButtons.OK, _
                         MessageBoxIcon.Information)
+        Catch ex As Exception
+            Me.Cursor = Cursors.Default
+            MessageBox.Show("No se pudieron grabar los cambios." & vbCrLf & ex.Message, _
+                            "ATENCION", _
+                            MessageBoxButtons.OK, _
+                            MessageBoxIcon.Error)
+        Finally
+            Me.Cursor = Cursors.Default
+        End Try
 
     End Sub
 
