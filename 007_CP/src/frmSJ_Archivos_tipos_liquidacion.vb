@@ -47,6 +47,8 @@ Public Class frmSJ_Archivos_tipos_liquidacion
 
     Private Sub frmSM_Archivos_tipos_liquidacion_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         Me.WindowState = FormWindowState.Maximized
+
+        TOTALIZA()
     End Sub
 
     ''' <summary>
@@ -145,6 +147,8 @@ Public Class frmSJ_Archivos_tipos_liquidacion
         ' Removing a bound row only marks it Deleted. AcceptChanges drops it from dtTABLA so the
         ' table matches the grid.
         dtTABLA.AcceptChanges()
+
+        TOTALIZA()
 
         MessageBox.Show("El registro se ha borrado.", "ATENCION", MessageBoxButtons.OK, MessageBoxIcon.Information)
 
