@@ -72,6 +72,9 @@ Public Class frmSJ_Buscar_area
         bs.Filter = filtering
     End Sub
     Private Sub cmdAceptar_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdAceptar.Click
+        If dg.CurrentRow Is Nothing Then
+            Exit Sub
+        End If
         CANCELADO = False
         ' Cells(0) is dgcCodigo, bound to CODIGO. Short.Parse throws for a code outside the Short
         ' range.
