@@ -25,15 +25,17 @@ Public Class frmSJ_Buscar_grupo_legajos1
     ''' </summary>
     Private Sub txtCodigo_categoria_desde_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtCodigo_categoria_desde.LostFocus
         txtDescripcion_categoria_desde.Text = ""
-        If IsNumeric(txtCodigo_categoria_desde.Text) Then
-            txtDescripcion_categoria_desde.Text = oSJ_TABLA_CATEGORIAS.SELECT_DESCRIPCION(Short.Parse(txtCodigo_categoria_desde.Text))
+        Dim codigo As Integer
+        If Integer.TryParse(txtCodigo_categoria_desde.Text, codigo) Then
+            txtDescripcion_categoria_desde.Text = oSJ_TABLA_CATEGORIAS.SELECT_DESCRIPCION(codigo)
         End If
     End Sub
 
     Private Sub txtCodigo_categoria_hasta_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtCodigo_categoria_hasta.LostFocus
         txtDescripcion_categoria_hasta.Text = ""
-        If IsNumeric(txtCodigo_categoria_hasta.Text) Then
-            txtDescripcion_categoria_hasta.Text = oSJ_TABLA_CATEGORIAS.SELECT_DESCRIPCION(Short.Parse(txtCodigo_categoria_hasta.Text))
+        Dim codigo As Integer
+        If Integer.TryParse(txtCodigo_categoria_hasta.Text, codigo) Then
+            txtDescripcion_categoria_hasta.Text = oSJ_TABLA_CATEGORIAS.SELECT_DESCRIPCION(codigo)
         End If
     End Sub
 
@@ -103,15 +105,17 @@ Public Class frmSJ_Buscar_grupo_legajos1
 #Region "Situacion"
     Private Sub txtCodigo_situacion_desde_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtCodigo_situacion_desde.LostFocus
         txtDescripcion_situacion_desde.Text = ""
-        If IsNumeric(txtCodigo_situacion_desde.Text) Then
-            txtDescripcion_situacion_desde.Text = oSJ_TABLA_GLOBAL_SITUACIONES_REVISTA.SELECT_DESCRIPCION(Short.Parse(txtCodigo_situacion_desde.Text))
+        Dim codigo As Short
+        If Short.TryParse(txtCodigo_situacion_desde.Text, codigo) Then
+            txtDescripcion_situacion_desde.Text = oSJ_TABLA_GLOBAL_SITUACIONES_REVISTA.SELECT_DESCRIPCION(codigo)
         End If
     End Sub
 
     Private Sub txtCodigo_situacion_hasta_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtCodigo_situacion_hasta.LostFocus
         txtDescripcion_situacion_hasta.Text = ""
-        If IsNumeric(txtCodigo_situacion_hasta.Text) Then
-            txtDescripcion_situacion_hasta.Text = oSJ_TABLA_GLOBAL_SITUACIONES_REVISTA.SELECT_DESCRIPCION(Short.Parse(txtCodigo_situacion_hasta.Text))
+        Dim codigo As Short
+        If Short.TryParse(txtCodigo_situacion_hasta.Text, codigo) Then
+            txtDescripcion_situacion_hasta.Text = oSJ_TABLA_GLOBAL_SITUACIONES_REVISTA.SELECT_DESCRIPCION(codigo)
         End If
     End Sub
 
@@ -182,8 +186,9 @@ Public Class frmSJ_Buscar_grupo_legajos1
 
     Private Sub txtCodigo_area_desde_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtCodigo_area_desde.LostFocus
         txtDescripcion_area_desde.Text = ""
-        If IsNumeric(txtCodigo_area_desde.Text) Then
-            txtDescripcion_area_desde.Text = oSJ_TABLA_AREAS.SELECT_DESCRIPCION(Short.Parse(txtCodigo_area_desde.Text))
+        Dim codigo As Short
+        If Short.TryParse(txtCodigo_area_desde.Text, codigo) Then
+            txtDescripcion_area_desde.Text = oSJ_TABLA_AREAS.SELECT_DESCRIPCION(codigo)
         End If
     End Sub
 
@@ -196,8 +201,9 @@ Public Class frmSJ_Buscar_grupo_legajos1
 
     Private Sub txtCodigo_area_hasta_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtCodigo_area_hasta.LostFocus
         txtDescripcion_area_hasta.Text = ""
-        If IsNumeric(txtCodigo_area_hasta.Text) Then
-            txtDescripcion_area_hasta.Text = oSJ_TABLA_AREAS.SELECT_DESCRIPCION(Short.Parse(txtCodigo_area_hasta.Text))
+        Dim codigo As Short
+        If Short.TryParse(txtCodigo_area_hasta.Text, codigo) Then
+            txtDescripcion_area_hasta.Text = oSJ_TABLA_AREAS.SELECT_DESCRIPCION(codigo)
         End If
     End Sub
 
