@@ -141,7 +141,7 @@ Public Class frmSJ_Buscar_legajo
         KeyPressed(e, KeyPressedEnum.Mayusculas)
     End Sub
 
-    Private Sub dg_KeyDown(sender As Object, e As KeyEventArgs)
+    Private Sub dg_KeyDown(sender As Object, e As KeyEventArgs) Handles dg.KeyDown
 
         If e.KeyCode = Keys.Enter Then
             If dg.CurrentRow Is Nothing Then Exit Sub
@@ -164,7 +164,7 @@ Public Class frmSJ_Buscar_legajo
         End If
         CANCELADO = False
         ' Cell 0 is the LEGAJO column only while dgcLegajo stays first in the grid's column list.
-        LEGAJO = Short.Parse(dg.CurrentRow.Cells(0).Value.ToString)
+        LEGAJO = Long.Parse(dg.CurrentRow.Cells(0).Value.ToString)
         ' Hiding ends ShowDialog without disposing the form. The outcome is carried in CANCELADO
         ' and LEGAJO, which the caller reads afterwards.
         Me.Hide()
