@@ -123,8 +123,8 @@ Public Class frmSJ_Buscar_recibo
         ' RIGHT('00' + ..., 2) zero-pads the month so text order matches calendar order: month 4
         ' becomes "/04" and sorts before "/10". Both bounds are inclusive, and "    /" is the
         ' empty text of the "9999/99" mask.
-        If Me.txtMes_desde.Text <> "    /" Then SQL_WHERE += " AND LTRIM(STR(SJ_LIQUIDACIONES_RECIBOS.ANIO)) + '/' + RIGHT('00' + LTRIM(STR(SJ_LIQUIDACIONES_RECIBOS.MES)), 2) >= '" & Me.txtMes_desde.Text & "'"
-        If Me.txtMes_hasta.Text <> "    /" Then SQL_WHERE += " AND LTRIM(STR(SJ_LIQUIDACIONES_RECIBOS.ANIO)) + '/' + RIGHT('00' + LTRIM(STR(SJ_LIQUIDACIONES_RECIBOS.MES)), 2) <= '" & Me.txtMes_hasta.Text & "'"
+        If Me.txtMes_desde.Text <> "    /" Then SQL_WHERE += " AND LTRIM(STR(SJ_LIQUIDACIONES_RECIBOS.ANIO)) + '/' + RIGHT('00' + LTRIM(STR(SJ_LIQUIDACIONES_RECIBOS.MES)), 2) >= '" & MesConDosDigitos(Me.txtMes_desde.Text) & "'"
+        If Me.txtMes_hasta.Text <> "    /" Then SQL_WHERE += " AND LTRIM(STR(SJ_LIQUIDACIONES_RECIBOS.ANIO)) + '/' + RIGHT('00' + LTRIM(STR(SJ_LIQUIDACIONES_RECIBOS.MES)), 2) <= '" & MesConDosDigitos(Me.txtMes_hasta.Text) & "'"
 
         CANCELADO = False
         ' Hiding instead of closing keeps the instance alive, so the caller can read CANCELADO and
@@ -132,6 +132,15 @@ Public Class frmSJ_Buscar_recibo
         Me.Hide()
 
     End Sub
+
+    ''' <summary>
+    ''' Zero-pads the month after the "/" so a bound typed as "2023/3" compares as "2023/03".
+    ''' </summary>
+    Private Function MesConDosDigitos(ByVal texto As String) As String
+        Dim i As Integer = texto.LastIndexOf("/"c)
+        If i < 0 Then Return texto
+        Return texto.Substring(0, i + 1) & texto.Substring(i + 1).Trim.PadLeft(2, "0"c)
+    End Function
 
     Private Sub frmBuscarLegajos1_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
 
