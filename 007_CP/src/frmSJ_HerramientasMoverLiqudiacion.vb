@@ -472,12 +472,14 @@ Public Class frmSJ_HerramientasMoverLiqudiacion
                 ' Any exception in any statement undoes every update made so far. The run stays
                 ' entirely under its origin period.
                 myTrx.Rollback()
+                Me.Cursor = Cursors.Default
+                MessageBox.Show("El proceso no pudo completarse." & vbNewLine & vbNewLine & ex.Message, "ATENCION", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                Return
             End Try
 
         End Using
 
-        ' This runs once the connection's Using block has ended, after either the commit or the
-        ' rollback path.
+        ' This runs once the connection's Using block has ended, after the commit path only.
         Me.Cursor = Cursors.Default
         MessageBox.Show("El proceso ha concluído.", "ATENCION", MessageBoxButtons.OK, MessageBoxIcon.Information)
 
