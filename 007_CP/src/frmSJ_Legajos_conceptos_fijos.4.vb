@@ -37,78 +37,85 @@ Partial Public Class frmSJ_Legajos_conceptos_fijos
             ' A result of 0 means no source was chosen. At this point the destination still has
             ' all its items.
             Dim LEGAJO_ORIGEN = oSJ_BuscarLegajo.Buscar(True, False)
-            If LEGAJO_ORIGEN = 0 Then Exit Sub
+            If LEGAJO_ORIGEN = 0 OrElse LEGAJO_ORIGEN = LEGAJO_DESTINO Then Exit Sub
 
             ' A CONTINUACION SE BORRAN LOS CONCEPTOS FIJOS QUE TUVIERA EL LEGAJO DESTINO
+            Try
             Using cn As New SqlConnection(CADENA_CONEXION_SQLSERVER)
                 cn.Open()
+                Dim DBTrans As SqlTransaction = cn.BeginTransaction
                 ' All deletes run before any insert. For each table, the destination's rows are
                 ' gone before the source's rows are added under the same codes.
-                Using cm1 As New SqlCommand("DELETE FROM SJ_TABLA_LEGAJOS_CONCEPTOS_FIJOS_CANTIDAD WHERE REGISTRO_CUIT = " & REGISTRO_CUIT & " AND LEGAJO = " & LEGAJO_DESTINO, cn)
+                Using cm1 As New SqlCommand("DELETE FROM SJ_TABLA_LEGAJOS_CONCEPTOS_FIJOS_CANTIDAD WHERE REGISTRO_CUIT = " & REGISTRO_CUIT & " AND LEGAJO = " & LEGAJO_DESTINO, cn, DBTrans)
                     cm1.ExecuteNonQuery()
                 End Using
-                Using cm2 As New SqlCommand("DELETE FROM SJ_TABLA_LEGAJOS_CONCEPTOS_FIJOS_IMPORTE WHERE REGISTRO_CUIT = " & REGISTRO_CUIT & " AND LEGAJO = " & LEGAJO_DESTINO, cn)
+                Using cm2 As New SqlCommand("DELETE FROM SJ_TABLA_LEGAJOS_CONCEPTOS_FIJOS_IMPORTE WHERE REGISTRO_CUIT = " & REGISTRO_CUIT & " AND LEGAJO = " & LEGAJO_DESTINO, cn, DBTrans)
                     cm2.ExecuteNonQuery()
                 End Using
-                Using cm2bis As New SqlCommand("DELETE FROM SJ_TABLA_LEGAJOS_CONCEPTOS_FIJOS_INCLUIR WHERE REGISTRO_CUIT = " & REGISTRO_CUIT & " AND LEGAJO = " & LEGAJO_DESTINO, cn)
+                Using cm2bis As New SqlCommand("DELETE FROM SJ_TABLA_LEGAJOS_CONCEPTOS_FIJOS_INCLUIR WHERE REGISTRO_CUIT = " & REGISTRO_CUIT & " AND LEGAJO = " & LEGAJO_DESTINO, cn, DBTrans)
                     cm2bis.ExecuteNonQuery()
                 End Using
-                Using cm3 As New SqlCommand("DELETE FROM SJ_TABLA_LEGAJOS_CONCEPTOS_FIJOS_MONTO WHERE REGISTRO_CUIT = " & REGISTRO_CUIT & " AND LEGAJO = " & LEGAJO_DESTINO, cn)
+                Using cm3 As New SqlCommand("DELETE FROM SJ_TABLA_LEGAJOS_CONCEPTOS_FIJOS_MONTO WHERE REGISTRO_CUIT = " & REGISTRO_CUIT & " AND LEGAJO = " & LEGAJO_DESTINO, cn, DBTrans)
                     cm3.ExecuteNonQuery()
                 End Using
-                Using cm4 As New SqlCommand("DELETE FROM SJ_TABLA_LEGAJOS_CONCEPTOS_FIJOS_PORCENTAJE WHERE REGISTRO_CUIT = " & REGISTRO_CUIT & " AND LEGAJO = " & LEGAJO_DESTINO, cn)
+                Using cm4 As New SqlCommand("DELETE FROM SJ_TABLA_LEGAJOS_CONCEPTOS_FIJOS_PORCENTAJE WHERE REGISTRO_CUIT = " & REGISTRO_CUIT & " AND LEGAJO = " & LEGAJO_DESTINO, cn, DBTrans)
                     cm4.ExecuteNonQuery()
                 End Using
-                Using cm5 As New SqlCommand("DELETE FROM SJ_TABLA_LEGAJOS_CONCEPTOS_FIJOS_PRECIO WHERE REGISTRO_CUIT = " & REGISTRO_CUIT & " AND LEGAJO = " & LEGAJO_DESTINO, cn)
+                Using cm5 As New SqlCommand("DELETE FROM SJ_TABLA_LEGAJOS_CONCEPTOS_FIJOS_PRECIO WHERE REGISTRO_CUIT = " & REGISTRO_CUIT & " AND LEGAJO = " & LEGAJO_DESTINO, cn, DBTrans)
                     cm5.ExecuteNonQuery()
                 End Using
-                Using cm6 As New SqlCommand("DELETE FROM SJ_TABLA_LEGAJOS_CONCEPTOS_FIJOS_VALIDO WHERE REGISTRO_CUIT = " & REGISTRO_CUIT & " AND LEGAJO = " & LEGAJO_DESTINO, cn)
+                Using cm6 As New SqlCommand("DELETE FROM SJ_TABLA_LEGAJOS_CONCEPTOS_FIJOS_VALIDO WHERE REGISTRO_CUIT = " & REGISTRO_CUIT & " AND LEGAJO = " & LEGAJO_DESTINO, cn, DBTrans)
                     cm6.ExecuteNonQuery()
                 End Using
-                Using cm7 As New SqlCommand("DELETE FROM SJ_TABLA_LEGAJOS_CONCEPTOS_FIJOS_VIGENCIA WHERE REGISTRO_CUIT = " & REGISTRO_CUIT & " AND LEGAJO = " & LEGAJO_DESTINO, cn)
+                Using cm7 As New SqlCommand("DELETE FROM SJ_TABLA_LEGAJOS_CONCEPTOS_FIJOS_VIGENCIA WHERE REGISTRO_CUIT = " & REGISTRO_CUIT & " AND LEGAJO = " & LEGAJO_DESTINO, cn, DBTrans)
                     cm7.ExecuteNonQuery()
                 End Using
 
                 ' INSERTAR EN CADA TABLA LOS CONCEPTOS FIJOS QUE TUVIERA EL LEGAJO ORIGEN
-                Using cm1 As New SqlCommand("INSERT SJ_TABLA_LEGAJOS_CONCEPTOS_FIJOS_CANTIDAD (REGISTRO_CUIT, LEGAJO, CODIGO, CANTIDAD, COMENTARIOS, F_ALTA, F_MODI, USUARIO) SELECT REGISTRO_CUIT, " & LEGAJO_DESTINO & ", CODIGO, CANTIDAD, COMENTARIOS, '" & Format(DateTime.Now, "yyyyMMdd") & "', NULL, @USUARIO FROM SJ_TABLA_LEGAJOS_CONCEPTOS_FIJOS_CANTIDAD WHERE REGISTRO_CUIT = " & REGISTRO_CUIT & " AND LEGAJO = " & LEGAJO_ORIGEN, cn)
+                Using cm1 As New SqlCommand("INSERT SJ_TABLA_LEGAJOS_CONCEPTOS_FIJOS_CANTIDAD (REGISTRO_CUIT, LEGAJO, CODIGO, CANTIDAD, COMENTARIOS, F_ALTA, F_MODI, USUARIO) SELECT REGISTRO_CUIT, " & LEGAJO_DESTINO & ", CODIGO, CANTIDAD, COMENTARIOS, '" & Format(DateTime.Now, "yyyyMMdd") & "', NULL, @USUARIO FROM SJ_TABLA_LEGAJOS_CONCEPTOS_FIJOS_CANTIDAD WHERE REGISTRO_CUIT = " & REGISTRO_CUIT & " AND LEGAJO = " & LEGAJO_ORIGEN, cn, DBTrans)
                     ' USUARIO is sent as an empty string rather than Nothing. SqlClient treats a
                     ' parameter whose value is Nothing as not supplied, and the command would
                     ' fail.
                     cm1.Parameters.AddWithValue("@USUARIO", If(USUARIO, ""))
                     cm1.ExecuteNonQuery()
                 End Using
-                Using cm2 As New SqlCommand("INSERT SJ_TABLA_LEGAJOS_CONCEPTOS_FIJOS_IMPORTE (REGISTRO_CUIT, LEGAJO, CODIGO, IMPORTE, COMENTARIOS, F_ALTA, F_MODI, USUARIO) SELECT REGISTRO_CUIT, " & LEGAJO_DESTINO & ", CODIGO, IMPORTE, COMENTARIOS, '" & Format(DateTime.Now, "yyyyMMdd") & "', NULL, @USUARIO FROM SJ_TABLA_LEGAJOS_CONCEPTOS_FIJOS_IMPORTE WHERE REGISTRO_CUIT = " & REGISTRO_CUIT & " AND LEGAJO = " & LEGAJO_ORIGEN, cn)
+                Using cm2 As New SqlCommand("INSERT SJ_TABLA_LEGAJOS_CONCEPTOS_FIJOS_IMPORTE (REGISTRO_CUIT, LEGAJO, CODIGO, IMPORTE, COMENTARIOS, F_ALTA, F_MODI, USUARIO) SELECT REGISTRO_CUIT, " & LEGAJO_DESTINO & ", CODIGO, IMPORTE, COMENTARIOS, '" & Format(DateTime.Now, "yyyyMMdd") & "', NULL, @USUARIO FROM SJ_TABLA_LEGAJOS_CONCEPTOS_FIJOS_IMPORTE WHERE REGISTRO_CUIT = " & REGISTRO_CUIT & " AND LEGAJO = " & LEGAJO_ORIGEN, cn, DBTrans)
                     cm2.Parameters.AddWithValue("@USUARIO", If(USUARIO, ""))
                     cm2.ExecuteNonQuery()
                 End Using
-                Using cm2bis As New SqlCommand("INSERT SJ_TABLA_LEGAJOS_CONCEPTOS_FIJOS_INCLUIR (REGISTRO_CUIT, LEGAJO, CODIGO, INCLUIR, COMENTARIOS, F_ALTA, F_MODI, USUARIO) SELECT REGISTRO_CUIT, " & LEGAJO_DESTINO & ", CODIGO, INCLUIR, COMENTARIOS, '" & Format(DateTime.Now, "yyyyMMdd") & "', NULL, @USUARIO FROM SJ_TABLA_LEGAJOS_CONCEPTOS_FIJOS_INCLUIR WHERE REGISTRO_CUIT = " & REGISTRO_CUIT & " AND LEGAJO = " & LEGAJO_ORIGEN, cn)
+                Using cm2bis As New SqlCommand("INSERT SJ_TABLA_LEGAJOS_CONCEPTOS_FIJOS_INCLUIR (REGISTRO_CUIT, LEGAJO, CODIGO, INCLUIR, COMENTARIOS, F_ALTA, F_MODI, USUARIO) SELECT REGISTRO_CUIT, " & LEGAJO_DESTINO & ", CODIGO, INCLUIR, COMENTARIOS, '" & Format(DateTime.Now, "yyyyMMdd") & "', NULL, @USUARIO FROM SJ_TABLA_LEGAJOS_CONCEPTOS_FIJOS_INCLUIR WHERE REGISTRO_CUIT = " & REGISTRO_CUIT & " AND LEGAJO = " & LEGAJO_ORIGEN, cn, DBTrans)
                     cm2bis.Parameters.AddWithValue("@USUARIO", If(USUARIO, ""))
                     cm2bis.ExecuteNonQuery()
                 End Using
-                Using cm3 As New SqlCommand("INSERT SJ_TABLA_LEGAJOS_CONCEPTOS_FIJOS_MONTO (REGISTRO_CUIT, LEGAJO, CODIGO, MONTO, COMENTARIOS, F_ALTA, F_MODI, USUARIO) SELECT REGISTRO_CUIT, " & LEGAJO_DESTINO & ", CODIGO, MONTO, COMENTARIOS, '" & Format(DateTime.Now, "yyyyMMdd") & "', NULL, @USUARIO FROM SJ_TABLA_LEGAJOS_CONCEPTOS_FIJOS_MONTO WHERE REGISTRO_CUIT = " & REGISTRO_CUIT & " AND LEGAJO = " & LEGAJO_ORIGEN, cn)
+                Using cm3 As New SqlCommand("INSERT SJ_TABLA_LEGAJOS_CONCEPTOS_FIJOS_MONTO (REGISTRO_CUIT, LEGAJO, CODIGO, MONTO, COMENTARIOS, F_ALTA, F_MODI, USUARIO) SELECT REGISTRO_CUIT, " & LEGAJO_DESTINO & ", CODIGO, MONTO, COMENTARIOS, '" & Format(DateTime.Now, "yyyyMMdd") & "', NULL, @USUARIO FROM SJ_TABLA_LEGAJOS_CONCEPTOS_FIJOS_MONTO WHERE REGISTRO_CUIT = " & REGISTRO_CUIT & " AND LEGAJO = " & LEGAJO_ORIGEN, cn, DBTrans)
                     cm3.Parameters.AddWithValue("@USUARIO", If(USUARIO, ""))
                     cm3.ExecuteNonQuery()
                 End Using
-                Using cm4 As New SqlCommand("INSERT SJ_TABLA_LEGAJOS_CONCEPTOS_FIJOS_PORCENTAJE (REGISTRO_CUIT, LEGAJO, CODIGO, PORCENTAJE, COMENTARIOS, F_ALTA, F_MODI, USUARIO) SELECT REGISTRO_CUIT, " & LEGAJO_DESTINO & ", CODIGO, PORCENTAJE, COMENTARIOS, '" & Format(DateTime.Now, "yyyyMMdd") & "', NULL, @USUARIO FROM SJ_TABLA_LEGAJOS_CONCEPTOS_FIJOS_PORCENTAJE WHERE REGISTRO_CUIT = " & REGISTRO_CUIT & " AND LEGAJO = " & LEGAJO_ORIGEN, cn)
+                Using cm4 As New SqlCommand("INSERT SJ_TABLA_LEGAJOS_CONCEPTOS_FIJOS_PORCENTAJE (REGISTRO_CUIT, LEGAJO, CODIGO, PORCENTAJE, COMENTARIOS, F_ALTA, F_MODI, USUARIO) SELECT REGISTRO_CUIT, " & LEGAJO_DESTINO & ", CODIGO, PORCENTAJE, COMENTARIOS, '" & Format(DateTime.Now, "yyyyMMdd") & "', NULL, @USUARIO FROM SJ_TABLA_LEGAJOS_CONCEPTOS_FIJOS_PORCENTAJE WHERE REGISTRO_CUIT = " & REGISTRO_CUIT & " AND LEGAJO = " & LEGAJO_ORIGEN, cn, DBTrans)
                     cm4.Parameters.AddWithValue("@USUARIO", If(USUARIO, ""))
                     cm4.ExecuteNonQuery()
                 End Using
-                Using cm5 As New SqlCommand("INSERT SJ_TABLA_LEGAJOS_CONCEPTOS_FIJOS_PRECIO (REGISTRO_CUIT, LEGAJO, CODIGO, PRECIO, COMENTARIOS, F_ALTA, F_MODI, USUARIO) SELECT REGISTRO_CUIT, " & LEGAJO_DESTINO & ", CODIGO, PRECIO, COMENTARIOS, '" & Format(DateTime.Now, "yyyyMMdd") & "', NULL, @USUARIO FROM SJ_TABLA_LEGAJOS_CONCEPTOS_FIJOS_PRECIO WHERE REGISTRO_CUIT = " & REGISTRO_CUIT & " AND LEGAJO = " & LEGAJO_ORIGEN, cn)
+                Using cm5 As New SqlCommand("INSERT SJ_TABLA_LEGAJOS_CONCEPTOS_FIJOS_PRECIO (REGISTRO_CUIT, LEGAJO, CODIGO, PRECIO, COMENTARIOS, F_ALTA, F_MODI, USUARIO) SELECT REGISTRO_CUIT, " & LEGAJO_DESTINO & ", CODIGO, PRECIO, COMENTARIOS, '" & Format(DateTime.Now, "yyyyMMdd") & "', NULL, @USUARIO FROM SJ_TABLA_LEGAJOS_CONCEPTOS_FIJOS_PRECIO WHERE REGISTRO_CUIT = " & REGISTRO_CUIT & " AND LEGAJO = " & LEGAJO_ORIGEN, cn, DBTrans)
                     cm5.Parameters.AddWithValue("@USUARIO", If(USUARIO, ""))
                     cm5.ExecuteNonQuery()
                 End Using
-                Using cm6 As New SqlCommand("INSERT SJ_TABLA_LEGAJOS_CONCEPTOS_FIJOS_VALIDO (REGISTRO_CUIT, LEGAJO, CODIGO, VALIDO, COMENTARIOS, F_ALTA, F_MODI, USUARIO) SELECT REGISTRO_CUIT, " & LEGAJO_DESTINO & ", CODIGO, VALIDO, COMENTARIOS, '" & Format(DateTime.Now, "yyyyMMdd") & "', NULL, @USUARIO FROM SJ_TABLA_LEGAJOS_CONCEPTOS_FIJOS_VALIDO WHERE REGISTRO_CUIT = " & REGISTRO_CUIT & " AND LEGAJO = " & LEGAJO_ORIGEN, cn)
+                Using cm6 As New SqlCommand("INSERT SJ_TABLA_LEGAJOS_CONCEPTOS_FIJOS_VALIDO (REGISTRO_CUIT, LEGAJO, CODIGO, VALIDO, COMENTARIOS, F_ALTA, F_MODI, USUARIO) SELECT REGISTRO_CUIT, " & LEGAJO_DESTINO & ", CODIGO, VALIDO, COMENTARIOS, '" & Format(DateTime.Now, "yyyyMMdd") & "', NULL, @USUARIO FROM SJ_TABLA_LEGAJOS_CONCEPTOS_FIJOS_VALIDO WHERE REGISTRO_CUIT = " & REGISTRO_CUIT & " AND LEGAJO = " & LEGAJO_ORIGEN, cn, DBTrans)
                     cm6.Parameters.AddWithValue("@USUARIO", If(USUARIO, ""))
                     cm6.ExecuteNonQuery()
                 End Using
                 ' This is the only table where a value changes. VIGENCIA_DESDE is set to the
                 ' active period, while VIGENCIA_HASTA is kept from the source.
-                Using cm7 As New SqlCommand("INSERT SJ_TABLA_LEGAJOS_CONCEPTOS_FIJOS_VIGENCIA (REGISTRO_CUIT, LEGAJO, CODIGO, VIGENCIA_DESDE, VIGENCIA_HASTA, COMENTARIOS, F_ALTA, F_MODI, USUARIO) SELECT REGISTRO_CUIT, " & LEGAJO_DESTINO & ", CODIGO, @PERIODO, VIGENCIA_HASTA, COMENTARIOS, '" & Format(DateTime.Now, "yyyyMMdd") & "', NULL, @USUARIO FROM SJ_TABLA_LEGAJOS_CONCEPTOS_FIJOS_VIGENCIA WHERE REGISTRO_CUIT = " & REGISTRO_CUIT & " AND LEGAJO = " & LEGAJO_ORIGEN, cn)
+                Using cm7 As New SqlCommand("INSERT SJ_TABLA_LEGAJOS_CONCEPTOS_FIJOS_VIGENCIA (REGISTRO_CUIT, LEGAJO, CODIGO, VIGENCIA_DESDE, VIGENCIA_HASTA, COMENTARIOS, F_ALTA, F_MODI, USUARIO) SELECT REGISTRO_CUIT, " & LEGAJO_DESTINO & ", CODIGO, @PERIODO, VIGENCIA_HASTA, COMENTARIOS, '" & Format(DateTime.Now, "yyyyMMdd") & "', NULL, @USUARIO FROM SJ_TABLA_LEGAJOS_CONCEPTOS_FIJOS_VIGENCIA WHERE REGISTRO_CUIT = " & REGISTRO_CUIT & " AND LEGAJO = " & LEGAJO_ORIGEN, cn, DBTrans)
                     cm7.Parameters.AddWithValue("@PERIODO", If(SJ_PERIODO_ACTIVO(), ""))
                     cm7.Parameters.AddWithValue("@USUARIO", If(USUARIO, ""))
                     cm7.ExecuteNonQuery()
                 End Using
+                DBTrans.Commit()
             End Using
+            Catch ex As Exception
+                MessageBox.Show("Error al intentar copiar los conceptos fijos." & vbNewLine & vbNewLine & ex.Message, "ATENCION", MessageBoxButtons.OK, MessageBoxIcon.Stop)
+                Exit Sub
+            End Try
 
             ' All eight tables were rewritten, so every tab is reloaded, not just the current one.
             FillVigencia()
