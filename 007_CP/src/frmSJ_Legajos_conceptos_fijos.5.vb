@@ -39,10 +39,6 @@ Partial Public Class frmSJ_Legajos_conceptos_fijos
 
                 ' CANCELADO is set by the dialog. Saving happens only when it was accepted.
                 If .CANCELADO = False Then
-                    ' The old grid row is removed because the row read back after saving is
-                    ' imported as a new row. Keeping both would show the concept twice.
-                    dgVigencia.Rows.Remove(dgVigencia.CurrentRow)
-
                     Using sqlConn As New SqlClient.SqlConnection(CADENA_CONEXION_SQLSERVER)
                         sqlConn.Open()
 
@@ -54,6 +50,10 @@ Partial Public Class frmSJ_Legajos_conceptos_fijos
 
                         oTrans.Commit()
                     End Using
+
+                    ' The old row is removed after the save because the row read back is
+                    ' imported as a new row. Keeping both would show the concept twice.
+                    dgVigencia.Rows.Remove(dgVigencia.CurrentRow)
 
                     ' The row is read again with joins to get the concept description, name,
                     ' category, situation and area. The dialog does not return these, but the grid
@@ -178,8 +178,7 @@ Partial Public Class frmSJ_Legajos_conceptos_fijos
                 .ShowDialog()
 
                 If .CANCELADO = False Then
-                    dgImporte.Rows.Remove(dgImporte.CurrentRow)
-
+                    Try
                     Using sqlConn As New SqlClient.SqlConnection(CADENA_CONEXION_SQLSERVER)
                         sqlConn.Open()
 
@@ -189,6 +188,8 @@ Partial Public Class frmSJ_Legajos_conceptos_fijos
 
                         oTrans.Commit()
                     End Using
+
+                    dgImporte.Rows.Remove(dgImporte.CurrentRow)
 
                     Using sqlConn As New SqlClient.SqlConnection(CADENA_CONEXION_SQLSERVER)
                         sqlConn.Open()
@@ -207,6 +208,9 @@ Partial Public Class frmSJ_Legajos_conceptos_fijos
                     End Using
 
                     MessageBox.Show("El registro ha sido grabado.", "ATENCION", MessageBoxButtons.OK, MessageBoxIcon.Information)
+                    Catch ex As Exception
+                        MessageBox.Show("Error al intentar grabar el registro." & vbCrLf & vbCrLf & ex.Message, "ATENCION", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                    End Try
                 End If
 
                 .Close()

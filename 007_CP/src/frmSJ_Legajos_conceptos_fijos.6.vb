@@ -50,12 +50,6 @@ Partial Public Class frmSJ_Legajos_conceptos_fijos
                 ' and Dispose come only after all its text boxes have been read.
                 If Not .CANCELADO Then
 
-                    ' The old row comes out before the update because dtPorcentaje is searched
-                    ' with Rows.Find, so it has a primary key on CODIGO. Importing the re-read row
-                    ' while the old one is still there would raise a duplicate key error. This
-                    ' only holds because the code cannot be edited in the dialog.
-                    dgPorcentaje.Rows.Remove(dgPorcentaje.CurrentRow)
-
                     Using cn As New SqlConnection(CADENA_CONEXION_SQLSERVER)
 
                         cn.Open()
@@ -69,6 +63,12 @@ Partial Public Class frmSJ_Legajos_conceptos_fijos
                         t.Commit()
 
                     End Using
+
+                    ' The old row comes out after the update because dtPorcentaje is searched
+                    ' with Rows.Find, so it has a primary key on CODIGO. Importing the re-read row
+                    ' while the old one is still there would raise a duplicate key error. This
+                    ' only holds because the code cannot be edited in the dialog.
+                    dgPorcentaje.Rows.Remove(dgPorcentaje.CurrentRow)
 
                     ' The re-read runs on a new connection after the commit, so it sees the saved
                     ' values together with the joined descriptions the grid shows.
@@ -355,11 +355,6 @@ Partial Public Class frmSJ_Legajos_conceptos_fijos
 
                 If Not .CANCELADO Then
 
-                    ' The row must be gone before ImportRow below for the same key reason as in
-                    ' ModificarPorcentaje. The code stays locked, so the re-read row has the same
-                    ' CODIGO.
-                    dgPrecio.Rows.Remove(dgPrecio.CurrentRow)
-
                     Using cn As New SqlConnection(CADENA_CONEXION_SQLSERVER)
 
                         cn.Open()
@@ -371,6 +366,11 @@ Partial Public Class frmSJ_Legajos_conceptos_fijos
                         t.Commit()
 
                     End Using
+
+                    ' The row must be gone before ImportRow below for the same key reason as in
+                    ' ModificarPorcentaje. The code stays locked, so the re-read row has the same
+                    ' CODIGO.
+                    dgPrecio.Rows.Remove(dgPrecio.CurrentRow)
 
                     Using cn As New SqlConnection(CADENA_CONEXION_SQLSERVER)
 

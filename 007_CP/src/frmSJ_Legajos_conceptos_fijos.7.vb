@@ -229,10 +229,6 @@ Partial Class frmSJ_Legajos_conceptos_fijos
                 .cmdBuscarConcepto.Enabled = False
                 .ShowDialog()
                 If .CANCELADO = False Then
-                    ' This removal clears the old row so that the fresh copy imported below does
-                    ' not share its code with a row already in dtMonto.
-                    dgMonto.Rows.Remove(dgMonto.CurrentRow)
-
                     Using oSQLCon_sqlserver As New SqlConnection(GalteMex.Module1.CADENA_CONEXION_SQLSERVER)
                         oSQLCon_sqlserver.Open()
                         Dim oSQLTra_sqlserver As SqlTransaction = oSQLCon_sqlserver.BeginTransaction()
@@ -241,6 +237,10 @@ Partial Class frmSJ_Legajos_conceptos_fijos
 
                         oSQLTra_sqlserver.Commit()
                     End Using
+
+                    ' This removal clears the old row so that the fresh copy imported below does
+                    ' not share its code with a row already in dtMonto.
+                    dgMonto.Rows.Remove(dgMonto.CurrentRow)
 
                     Using oSQLCon_sqlserver As New SqlConnection(GalteMex.Module1.CADENA_CONEXION_SQLSERVER)
                         oSQLCon_sqlserver.Open()
