@@ -53,7 +53,7 @@ Partial Public Class frmSJ_Legajos_conceptos_fijos
 
                     ' The old row is removed after the save because the row read back is
                     ' imported as a new row. Keeping both would show the concept twice.
-                    dgVigencia.Rows.Remove(dgVigencia.CurrentRow)
+                    dtVigencia.Rows.Remove(dtVigencia.Rows.Find(CInt(.txtCodigo.Text)))
 
                     ' The row is read again with joins to get the concept description, name,
                     ' category, situation and area. The dialog does not return these, but the grid
@@ -189,7 +189,7 @@ Partial Public Class frmSJ_Legajos_conceptos_fijos
                         oTrans.Commit()
                     End Using
 
-                    dgImporte.Rows.Remove(dgImporte.CurrentRow)
+                    dtImporte.Rows.Remove(dtImporte.Rows.Find(CInt(.txtCodigo.Text)))
 
                     Using sqlConn As New SqlClient.SqlConnection(CADENA_CONEXION_SQLSERVER)
                         sqlConn.Open()

@@ -68,7 +68,7 @@ Partial Public Class frmSJ_Legajos_conceptos_fijos
                     ' with Rows.Find, so it has a primary key on CODIGO. Importing the re-read row
                     ' while the old one is still there would raise a duplicate key error. This
                     ' only holds because the code cannot be edited in the dialog.
-                    dgPorcentaje.Rows.Remove(dgPorcentaje.CurrentRow)
+                    dtPorcentaje.Rows.Remove(dtPorcentaje.Rows.Find(CInt(.txtCodigo.Text)))
 
                     ' The re-read runs on a new connection after the commit, so it sees the saved
                     ' values together with the joined descriptions the grid shows.
@@ -370,7 +370,7 @@ Partial Public Class frmSJ_Legajos_conceptos_fijos
                     ' The row must be gone before ImportRow below for the same key reason as in
                     ' ModificarPorcentaje. The code stays locked, so the re-read row has the same
                     ' CODIGO.
-                    dgPrecio.Rows.Remove(dgPrecio.CurrentRow)
+                    dtPrecio.Rows.Remove(dtPrecio.Rows.Find(CInt(.txtCodigo.Text)))
 
                     Using cn As New SqlConnection(CADENA_CONEXION_SQLSERVER)
 

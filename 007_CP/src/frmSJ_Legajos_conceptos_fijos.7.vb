@@ -60,7 +60,7 @@ Partial Class frmSJ_Legajos_conceptos_fijos
                     ' The delete routines look rows up with a single-value Rows.Find on the code,
                     ' so the table is keyed on the code. Importing a second row with the same code
                     ' would break that key.
-                    dgCantidad.Rows.Remove(dgCantidad.CurrentRow)
+                    dtCantidad.Rows.Remove(dtCantidad.Rows.Find(CInt(.txtCodigo.Text)))
 
                     Using oSQLCon_sqlserver As New SqlConnection(GalteMex.Module1.CADENA_CONEXION_SQLSERVER)
                         oSQLCon_sqlserver.Open()
@@ -240,7 +240,7 @@ Partial Class frmSJ_Legajos_conceptos_fijos
 
                     ' This removal clears the old row so that the fresh copy imported below does
                     ' not share its code with a row already in dtMonto.
-                    dgMonto.Rows.Remove(dgMonto.CurrentRow)
+                    dtMonto.Rows.Remove(dtMonto.Rows.Find(CInt(.txtCodigo.Text)))
 
                     Using oSQLCon_sqlserver As New SqlConnection(GalteMex.Module1.CADENA_CONEXION_SQLSERVER)
                         oSQLCon_sqlserver.Open()

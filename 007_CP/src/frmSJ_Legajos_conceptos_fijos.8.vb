@@ -44,7 +44,7 @@ Partial Public Class frmSJ_Legajos_conceptos_fijos
                         ' The table's primary key is CODIGO alone, since Rows.Find below takes one
                         ' value. The old row has to leave the bound table before ImportRow adds
                         ' the refreshed copy, or the two rows would collide on the key.
-                        dgIncluir.Rows.Remove(dgIncluir.CurrentRow)
+                        dtIncluir.Rows.Remove(dtIncluir.Rows.Find(CInt(.txtCodigo.Text)))
                         Using CN As New SqlConnection(CADENA_CONEXION_SQLSERVER)
                             CN.Open()
                             ' If UPDATE throws, Commit is never reached. Disposing the connection
@@ -214,7 +214,7 @@ Partial Public Class frmSJ_Legajos_conceptos_fijos
                     If Not .CANCELADO Then
                         ' The row is removed before ImportRow for the same reason: dtValido is
                         ' keyed on CODIGO, and the refreshed copy must not meet the old one.
-                        dgValido.Rows.Remove(dgValido.CurrentRow)
+                        dtValido.Rows.Remove(dtValido.Rows.Find(CInt(.txtCodigo.Text)))
                         Using CN As New SqlConnection(CADENA_CONEXION_SQLSERVER)
                             CN.Open()
                             Dim TRAN As SqlTransaction = CN.BeginTransaction

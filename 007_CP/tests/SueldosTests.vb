@@ -401,6 +401,42 @@ Public Class SueldosTests
         Assert.Equal({20000D, 45000D}, Consultar("SELECT IMPORTE FROM SJ_TABLA_LEGAJOS_CONCEPTOS_FIJOS_IMPORTE WHERE REGISTRO_CUIT = @C AND CODIGO = 2 ORDER BY LEGAJO").Select(Function(r) CDec(r(0))))
     End Sub
 
+    ''' <summary>
+    ''' Personal > Conceptos fijos of legajo 1: its amount saved again as it is (Modificar), then copied from the same
+    ''' legajo picked in the search; the amount stays.
+    ''' </summary>
+    <Fact>
+    Public Sub ConceptosFijosModificadosYCopiadosDelMismoLegajo()
+        Try
+            EnMenu("ConceptosFijosToolStripMenuItem",
+                Sub(fijos)
+                    Escribir(fijos, "txtLegajo", "1")
+                    Invocar(fijos, "txtLegajo_LostFocus")
+                    Dim dg As DataGridView = Buscar(Of DataGridView)(fijos, "dgImporte")
+                    dg.CurrentCell = dg.Rows(0).Cells("dgcImporteImporte")
+                    Elegir(fijos, "ModificarVigenciaToolStripButton")
+                    Elegir(fijos, "CopiarDeseOtroLegajoToolStripButton1")
+                End Sub,
+                Sub(d) Grabar(d),
+                Sub(busqueda)
+                    Dim dg As DataGridView = Buscar(Of DataGridView)(busqueda, "dg")
+                    dg.CurrentCell = dg.Rows.Cast(Of DataGridViewRow).First(Function(r) CLng(r.Cells(0).Value) = 1).Cells(0)
+                    Pulsar(busqueda, "cmdAceptar")
+                End Sub)
+            Assert.Contains("El registro ha sido grabado.", Mensajes)
+            Assert.Equal({20000D}, Consultar("SELECT IMPORTE FROM SJ_TABLA_LEGAJOS_CONCEPTOS_FIJOS_IMPORTE WHERE REGISTRO_CUIT = @C AND LEGAJO = 1").Select(Function(r) CDec(r(0))))
+        Finally
+            If Not oSJ_TABLA_LEGAJOS_CONCEPTOS_FIJOS_IMPORTE.EXISTE(1, 2) Then
+                Using cn As New SqlConnection(CADENA_CONEXION_SQLSERVER)
+                    cn.Open()
+                    Dim tr As SqlTransaction = cn.BeginTransaction
+                    oSJ_TABLA_LEGAJOS_CONCEPTOS_FIJOS_IMPORTE.INSERT(tr, 1, 2, 20000D, "")
+                    tr.Commit()
+                End Using
+            End If
+        End Try
+    End Sub
+
     ''' <summary>Movimientos > Periodos > Nuevo: the saved period stops at the licence check.</summary>
     <Fact>
     Public Sub PeriodoNuevoSeDetieneEnLaLlave()
