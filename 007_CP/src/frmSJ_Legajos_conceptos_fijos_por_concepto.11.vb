@@ -452,7 +452,8 @@ Partial Public Class frmSJ_Legajos_conceptos_fijos_por_concepto
     Private Function QueLibro(ArchivoXLS As String) As String
         Dim Libro As String = ""
         Dim XApp As New Microsoft.Office.Interop.Excel.Application
-        Dim xWb As Microsoft.Office.Interop.Excel.Workbook
+        Dim xWb As Microsoft.Office.Interop.Excel.Workbook = Nothing
+        Try
         xWb = XApp.Workbooks.Open(ArchivoXLS)
         If xWb.Sheets.Count > 1 Then
             Dim xWsheet As Microsoft.Office.Interop.Excel.Worksheet
@@ -474,8 +475,10 @@ Partial Public Class frmSJ_Legajos_conceptos_fijos_por_concepto
         End If
         ' The workbook is closed and Excel quit before returning, so the caller reads the file
         ' through OLE DB.
-        xWb.Close()
-        XApp.Quit()
+        Finally
+            If xWb IsNot Nothing Then xWb.Close()
+            XApp.Quit()
+        End Try
         Return Libro
     End Function
 #End Region

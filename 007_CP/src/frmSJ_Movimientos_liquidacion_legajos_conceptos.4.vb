@@ -147,7 +147,9 @@ Partial Public Class frmSJ_Movimientos_liquidacion_legajos_conceptos
 
         Dim objExcel As New Microsoft.Office.Interop.Excel.Application
 
-        Dim bx As Microsoft.Office.Interop.Excel.Workbook = objExcel.Workbooks.Open(ArchivoXLS)
+        Dim bx As Microsoft.Office.Interop.Excel.Workbook = Nothing
+        Try
+        bx = objExcel.Workbooks.Open(ArchivoXLS)
 
         If (bx.Sheets.Count > 1) Then
 
@@ -171,8 +173,10 @@ Partial Public Class frmSJ_Movimientos_liquidacion_legajos_conceptos
             Libro = CType(bx.Worksheets(1), Microsoft.Office.Interop.Excel.Worksheet).Name
         End If
 
-        bx.Close()
-        objExcel.Quit()
+        Finally
+            If bx IsNot Nothing Then bx.Close()
+            objExcel.Quit()
+        End Try
 
         Return Libro
 
