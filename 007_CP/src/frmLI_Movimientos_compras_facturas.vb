@@ -640,7 +640,7 @@ Public Class frmLI_Movimientos_compras_facturas
             ' selected row, removes it and appends a fresh copy from the database, and the
             ' BindingSource sort puts that copy in place.
             Dim REGISTRO As Integer = Me.dg.SelectedRows(0).Cells("dgcRegistro").Value
-            dg.Rows.Remove(dg.SelectedRows(0))
+            dtFACTURAS.Rows.Remove(CType(dg.SelectedRows(0).DataBoundItem, DataRowView).Row)
 
             Using DA As New SqlClient.SqlDataAdapter(oLI_COMPRAS_FACTURAS.SQL & " WHERE REGISTRO_CUIT = @REGISTRO_CUIT AND REGISTRO = @REGISTRO", CADENA_CONEXION_SQLSERVER)
                 DA.SelectCommand.Parameters.AddWithValue("@REGISTRO_CUIT", REGISTRO_CUIT)
@@ -649,6 +649,8 @@ Public Class frmLI_Movimientos_compras_facturas
                 DA.Fill(dtFACTURAS)
             End Using
         Next
+
+        TOTALIZA()
 
         MostrarInformacion("Los registros han sido grabados.", "MOVIMIENTOS > COMPRAS > COMPROBANTES")
     End Sub
