@@ -42,6 +42,7 @@ Public Class frmLI_Movimientos_retenciones_practicadas_iibb
         bsDATAGRID.DataSource = dtDATAGRID
         bsDATAGRID.Sort = "FECHA, REGISTRO"
         dg.DataSource = bsDATAGRID
+        TOTALIZA()
 
     End Sub
 
