@@ -57,6 +57,7 @@ Public Class frmListados_archivos_areas
                 Dim oSheet As Microsoft.Office.Interop.Excel.Worksheet
 
                 ' Get a new workbook.
+                Try
                 oXL = New Microsoft.Office.Interop.Excel.Application
                 oWB = oXL.Workbooks.Add
 
@@ -125,8 +126,21 @@ Public Class frmListados_archivos_areas
                 End Try
 
                 oWB.Close()
-                oXL.Quit()
-                oXL = Nothing
+                Finally
+                    Me.Cursor = Cursors.Default
+                    If oSheet IsNot Nothing AndAlso System.Runtime.InteropServices.Marshal.IsComObject(oSheet) Then System.Runtime.InteropServices.Marshal.ReleaseComObject(oSheet)
+                    If oWB IsNot Nothing AndAlso System.Runtime.InteropServices.Marshal.IsComObject(oWB) Then System.Runtime.InteropServices.Marshal.ReleaseComObject(oWB)
+                    If oXL IsNot Nothing Then
+                        oXL.DisplayAlerts = False
+                        oXL.Quit()
+                        If System.Runtime.InteropServices.Marshal.IsComObject(oXL) Then System.Runtime.InteropServices.Marshal.ReleaseComObject(oXL)
+                        oXL = Nothing
+                    End If
+                    oSheet = Nothing
+                    oWB = Nothing
+                    GC.Collect()
+                    GC.WaitForPendingFinalizers()
+                End Try
 
                 MessageBox.Show("Proceso concluído.", "ATENCION", MessageBoxButtons.OK, MessageBoxIcon.Information)
 
@@ -171,6 +185,8 @@ Public Class frmListados_archivos_areas
                 ' Disposing the default instance means the next print gets a fresh viewer.
                 .Dispose()
             End With
+            rptComprobantes.Close()
+            rptComprobantes.Dispose()
         End If
     End Sub
 

@@ -16,6 +16,8 @@ Public Class frmListados_contabilidad_imputaciones
         ' The viewer is disposed after each report; the next use of the default form instance gets
         ' a new one.
         frmReportesViewer.Dispose()
+        CrListadosSesiones_asientos.Close()
+        CrListadosSesiones_asientos.Dispose()
         Me.Cursor = Cursors.Default
     End Sub
 
@@ -75,6 +77,8 @@ Public Class frmListados_contabilidad_imputaciones
         frmReportesViewer.Text = MyBase.Text
         frmReportesViewer.ShowDialog()
         frmReportesViewer.Dispose()
+        CrListadosSesiones_asientos.Close()
+        CrListadosSesiones_asientos.Dispose()
         Me.Cursor = Cursors.Default
     End Sub
 
