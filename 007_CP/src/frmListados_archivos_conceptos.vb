@@ -65,7 +65,7 @@ Public Class frmListados_archivos_conceptos
         'Selecciona el archivo a exportar
         '''''''''''''''''''''''''''''''''
         mArchiExc = "CONCEPTOS"
-        SaveDlg.Filter = "Archivo de Microsoft Excel (*.XLSX)|XLSX"
+        SaveDlg.Filter = "Archivo de Microsoft Excel (*.XLSX)|*.XLSX"
         SaveDlg.DefaultExt = "XLSX"
         SaveDlg.FileName = mArchiExc
 
@@ -199,7 +199,7 @@ Public Class frmListados_archivos_conceptos
         '''''''''''''''''''''''''''''''''
 
         mArchiExc = "CONCEPTOS AGRUPADO POR TIPO"
-        SaveDlg.Filter = "Archivo de Microsoft Excel (*.XLSX)|XLSX"
+        SaveDlg.Filter = "Archivo de Microsoft Excel (*.XLSX)|*.XLSX"
         SaveDlg.DefaultExt = "XLSX"
         SaveDlg.FileName = mArchiExc
 
@@ -220,6 +220,7 @@ Public Class frmListados_archivos_conceptos
         oExcel = New Excel.Application    'Crea la aplicacion Excel
         oBook = oExcel.Workbooks.Add()
 
+        Try
         Me.Cursor = Cursors.WaitCursor
 
         ' With no type ticked the loop does nothing, and the workbook is saved with only its
@@ -323,6 +324,14 @@ Public Class frmListados_archivos_conceptos
             oWSheet.Range(oWSheet.Cells(col_ini, 1), oWSheet.Cells(col_ini + d.Rows.Count, oWSheet.Columns.Count)).Columns.AutoFit()
 
         Next
+        Catch ex As Exception
+            Me.Cursor = Cursors.Default
+            oBook.Close(False)
+            oExcel.Quit()
+            oExcel = Nothing
+            MessageBox.Show(ex.Message, "ATENCION", MessageBoxButtons.OK, MessageBoxIcon.Error)
+            Exit Sub
+        End Try
 
         Me.Cursor = Cursors.Default
         Try
