@@ -110,8 +110,9 @@ Public Class frmListados_archivos_conceptos_venta
 
 
         Dim oExcel As New Excel.Application
-        Dim oBooK As Excel.Workbook
+        Dim oBooK As Excel.Workbook = Nothing
         Dim oSheet As Excel.Worksheet
+        Try
         oBooK = oExcel.Workbooks.Add
 
 
@@ -228,9 +229,14 @@ Public Class frmListados_archivos_conceptos_venta
 
         End Try
 
-        ' Runs whether or not the save worked, so Excel is always closed and quit.
-        oBooK.Close()
-        oExcel.Quit()
+        Finally
+
+            ' Runs whether or not the save worked, so Excel is always closed and quit.
+            Cursor = Cursors.Default
+            If oBooK IsNot Nothing Then oBooK.Close()
+            oExcel.Quit()
+
+        End Try
         oExcel = Nothing
 
         If VisibilidadCtaCte Then
@@ -286,6 +292,8 @@ INTEGRATED_SECURITY)
             .Dispose()
 
         End With
+        Formulario.Close()
+        Formulario.Dispose()
 
 
         Cursor = Cursors.Default
