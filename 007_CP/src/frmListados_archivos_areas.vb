@@ -125,7 +125,7 @@ Public Class frmListados_archivos_areas
                     MessageBox.Show(ex.Message, "ATENCION", MessageBoxButtons.OK, MessageBoxIcon.Error)
                 End Try
 
-                oWB.Close()
+                oWB.Close(False)
                 Finally
                     Me.Cursor = Cursors.Default
                     If oSheet IsNot Nothing AndAlso System.Runtime.InteropServices.Marshal.IsComObject(oSheet) Then System.Runtime.InteropServices.Marshal.ReleaseComObject(oSheet)

@@ -187,7 +187,7 @@ Public Class frmListados_archivos_categorias
             bAbrirExcel = False
             MessageBox.Show(ex.Message, "ATENCION", MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
-        xlWorkBook.Close()
+        xlWorkBook.Close(False)
         xlApp.Quit()
         xlApp = Nothing
         MessageBox.Show("Proceso concluído.", "ATENCION", MessageBoxButtons.OK, MessageBoxIcon.Information)
@@ -318,7 +318,7 @@ Public Class frmListados_archivos_categorias
             bAbrirExcel = False
             MessageBox.Show(ex.Message, "ATENCION", MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
-        xlWorkBook.Close()
+        xlWorkBook.Close(False)
         xlApp.Quit()
         xlApp = Nothing
         MessageBox.Show("Proceso concluído.", "ATENCION", MessageBoxButtons.OK, MessageBoxIcon.Information)

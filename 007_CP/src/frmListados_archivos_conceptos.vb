@@ -175,7 +175,7 @@ Public Class frmListados_archivos_conceptos
         End Try
 
         ' The workbook is closed and Excel quit even when SaveAs failed.
-        oBook.Close()
+        oBook.Close(False)
 
         oExcel.Quit()
         oExcel = Nothing
@@ -342,7 +342,7 @@ Public Class frmListados_archivos_conceptos
             MessageBox.Show(ex.Message, "ATENCION", MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
 
-        oBook.Close()
+        oBook.Close(False)
 
         oExcel.Quit()
         oExcel = Nothing

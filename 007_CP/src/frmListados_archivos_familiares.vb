@@ -178,7 +178,7 @@ Public Class frmListados_archivos_familiares
             End Try
 
             ' Excel is closed and quit even when SaveAs failed.
-            WB.Close()
+            WB.Close(False)
             XL.Quit()
 
             XL = Nothing

@@ -147,7 +147,7 @@ Public Class frmListados_archivos_listas_acreditacion
 
         ' Close and Quit run whether or not SaveAs succeeded; without Quit the hidden Excel
         ' instance keeps running.
-        Call oLibro.Close()
+        Call oLibro.Close(False)
         Call oExcel.Quit()
         oExcel = Nothing
 
