@@ -17,7 +17,7 @@ Partial Public Class frmListados_archivos_personal
 
         nombreArchivo = "PADRON"
 
-        SaveDlg.Filter = "Archivo de Microsoft Excel (*.XLSX)|XLSX"
+        SaveDlg.Filter = "Archivo de Microsoft Excel (*.XLSX)|*.XLSX"
         ' DefaultExt appends .XLSX when the user types a name without an extension.
         SaveDlg.DefaultExt = "XLSX"
         SaveDlg.FileName = nombreArchivo
@@ -30,6 +30,7 @@ Partial Public Class frmListados_archivos_personal
 
             Dim Excel_Aplicacion As New Microsoft.Office.Interop.Excel.Application
             Dim Excel_Libro As Microsoft.Office.Interop.Excel.Workbook = Excel_Aplicacion.Workbooks.Add()
+            Try
             Dim Excel_Hoja As Microsoft.Office.Interop.Excel.Worksheet = Excel_Libro.Worksheets(1)
 
             Dim x As Integer
@@ -128,11 +129,13 @@ Partial Public Class frmListados_archivos_personal
                 bExito = False
                 MessageBox.Show(ex.Message, "ATENCION", MessageBoxButtons.OK, MessageBoxIcon.Error)
             End Try
+            Finally
             ' The workbook is closed and Excel quit whether or not the save worked, so no Excel
             ' instance is left open by this method.
-            Excel_Libro.Close()
+            Excel_Libro.Close(False)
             Excel_Aplicacion.Quit()
             Excel_Aplicacion = Nothing
+            End Try
 
             ' Shown after both success and failure. Only a successful save opens the file.
             MessageBox.Show("Proceso concluído.", "ATENCION", MessageBoxButtons.OK, MessageBoxIcon.Information)
@@ -156,7 +159,7 @@ Partial Public Class frmListados_archivos_personal
 
         nombreArchivo = "PADRON - AGRUPADO POR AREA"
 
-        SaveDlg.Filter = "Archivo de Microsoft Excel (*.XLSX)|XLSX"
+        SaveDlg.Filter = "Archivo de Microsoft Excel (*.XLSX)|*.XLSX"
         SaveDlg.DefaultExt = "XLSX"
         SaveDlg.FileName = nombreArchivo
         SaveDlg.InitialDirectory = System.Environment.GetFolderPath(Environment.SpecialFolder.Personal)
@@ -167,6 +170,7 @@ Partial Public Class frmListados_archivos_personal
 
             Dim Excel_Aplicacion As New Microsoft.Office.Interop.Excel.Application
             Dim Excel_Libro As Microsoft.Office.Interop.Excel.Workbook = Excel_Aplicacion.Workbooks.Add()
+            Try
             Dim Excel_Hoja As Microsoft.Office.Interop.Excel.Worksheet
 
             Dim x As Integer
@@ -281,9 +285,11 @@ Partial Public Class frmListados_archivos_personal
                 bExito = False
                 MessageBox.Show(ex.Message, "ATENCION", MessageBoxButtons.OK, MessageBoxIcon.Error)
             End Try
-            Excel_Libro.Close()
+            Finally
+            Excel_Libro.Close(False)
             Excel_Aplicacion.Quit()
             Excel_Aplicacion = Nothing
+            End Try
 
             MessageBox.Show("Proceso concluído.", "ATENCION", MessageBoxButtons.OK, MessageBoxIcon.Information)
 
