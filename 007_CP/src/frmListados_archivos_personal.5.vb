@@ -30,6 +30,7 @@ Partial Public Class frmListados_archivos_personal
             Dim oExcel As New Microsoft.Office.Interop.Excel.Application
             Dim oBooks As Microsoft.Office.Interop.Excel.Workbook
             Dim oSheet As Microsoft.Office.Interop.Excel.Worksheet
+            Try
 
             'Creando el libro y la hoja
             oBooks = oExcel.Workbooks.Add
@@ -158,6 +159,13 @@ Partial Public Class frmListados_archivos_personal
                 oSheet.Range(oSheet.Cells(fila, 1), oSheet.Cells(fila + dtPADRON.Rows.Count, oSheet.Columns.Count)).Columns.AutoFit()
             Next
 
+            Catch objErrorHoja As Exception
+                Me.Cursor = Cursors.Default
+                If oBooks IsNot Nothing Then oBooks.Close(SaveChanges:=False)
+                oExcel.Quit()
+                Throw
+            End Try
+
             Me.Cursor = Cursors.Default
 
             'Guardando el libro 
@@ -171,7 +179,7 @@ Partial Public Class frmListados_archivos_personal
                 MessageBox.Show(objExcepcion.Message, "ATENCION", MessageBoxButtons.OK, MessageBoxIcon.Error)
             End Try
             'Cerrando el libro
-            oBooks.Close()
+            oBooks.Close(SaveChanges:=False)
             'Liberando el objeto de Excel del procesador
             oExcel.Quit()
             oExcel = Nothing
