@@ -99,6 +99,7 @@ Partial Public Class frmListados_archivos_personal
             oBooks = oExcel.Workbooks.Add
             oSheets = oBooks.Worksheets
 
+            Try
             For item As Integer = 0 To Me.lvSituacion.CheckedItems.Count - 1
                 Dim itemSituacion As ListViewItem = Me.lvSituacion.CheckedItems(item)
 
@@ -204,6 +205,13 @@ Partial Public Class frmListados_archivos_personal
                 oSheet.Range(oSheet.Cells(fila, 1), oSheet.Cells(fila + dt.Rows.Count, oSheet.Columns.Count)).Columns.AutoFit()
 
             Next
+            Catch
+                Me.Cursor = Cursors.Default
+                oBooks.Close(False)
+                oExcel.Quit()
+                oExcel = Nothing
+                Throw
+            End Try
 
             ' The cursor is restored before saving so an error message is not shown under the wait
             ' cursor.
@@ -217,7 +225,7 @@ Partial Public Class frmListados_archivos_personal
             End Try
 
             ' Excel is closed and quit whether or not the save succeeded.
-            oBooks.Close()
+            oBooks.Close(False)
             oExcel.Quit()
             oExcel = Nothing
 
