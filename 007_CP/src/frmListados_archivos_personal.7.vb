@@ -31,6 +31,7 @@ Partial Public Class frmListados_archivos_personal
             Dim libro As Microsoft.Office.Interop.Excel.Workbook = appExcel.Workbooks.Add
             Dim hoja As Microsoft.Office.Interop.Excel.Worksheet
 
+            Try
             With libro
 
                 For x As Integer = 0 To lvConvenios.CheckedItems.Count - 1
@@ -148,6 +149,13 @@ Partial Public Class frmListados_archivos_personal
                 Next
 
             End With
+            Catch
+                libro.Close(False)
+                appExcel.Quit()
+                appExcel = Nothing
+                Me.Cursor = Cursors.Default
+                Throw
+            End Try
 
             Me.Cursor = Cursors.Default
 
@@ -164,7 +172,7 @@ Partial Public Class frmListados_archivos_personal
                 MessageBox.Show(ex.Message, "ATENCION", MessageBoxButtons.OK, MessageBoxIcon.Error)
             End Try
 
-            libro.Close()
+            libro.Close(False)
             ' Quit is needed so the Excel instance started by this method ends when the export is
             ' done.
             appExcel.Quit()
