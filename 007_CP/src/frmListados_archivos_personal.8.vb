@@ -24,7 +24,7 @@ Partial Public Class frmListados_archivos_personal
         Dim vArchivo_origen As String = ""
         vArchivo_origen = "PADRON - AGRUPADO POR GRUPO DE LIQUIDACION"
         '----------------------------------------------------------------
-        SaveDlg.Filter = "Archivo de Microsoft Excel (*.XLSX)|XLSX"
+        SaveDlg.Filter = "Archivo de Microsoft Excel (*.XLSX)|*.XLSX"
         SaveDlg.DefaultExt = "XLSX"
         SaveDlg.FileName = vArchivo_origen
         SaveDlg.InitialDirectory = Environment.GetFolderPath(Environment.SpecialFolder.Personal)
@@ -38,6 +38,7 @@ Partial Public Class frmListados_archivos_personal
 
         ' If no group is checked, the loop never runs and the new workbook is saved with its
         ' default sheets left empty.
+        Try
         For pItem As Integer = 0 To lvGruposLiquidacion.CheckedItems.Count - 1
             Dim Item = lvGruposLiquidacion.CheckedItems.Item(pItem)
 
@@ -145,6 +146,12 @@ Partial Public Class frmListados_archivos_personal
             ' captions and data both set the widths.
             oSheet.Range(oSheet.Cells(cFila, 1), oSheet.Cells(cFila + ds.Rows.Count, oSheet.Columns.Count)).Columns.AutoFit()
         Next
+        Catch
+            Me.Cursor = Cursors.Default
+            oDocument.Close(False)
+            oAppExCl.Quit()
+            Throw
+        End Try
 
         ' The cursor is reset before saving, so a save error is shown with the normal cursor.
         Me.Cursor = Cursors.Default
@@ -159,7 +166,7 @@ Partial Public Class frmListados_archivos_personal
             MessageBox.Show(ex.Message, "ATENCION", MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
 
-        oDocument.Close()
+        oDocument.Close(False)
 
         oAppExCl.Quit()
         oAppExCl = Nothing
@@ -285,7 +292,7 @@ Partial Public Class frmListados_archivos_personal
                 If dt.Rows.Count > 0 Then
                     ' StreamWriter(path) overwrites an existing file and writes UTF-8. The widths
                     ' below count characters, so letters such as Ñ take more bytes than columns.
-                    Dim fs As New StreamWriter(obj.FileName)
+                    Using fs As New StreamWriter(obj.FileName)
                     For Each Fila As DataRow In dt.Rows
                         ' Each value is padded with spaces, then cut to a fixed width: LEGAJO 12,
                         ' NOMBRE 50, NUMERO_DOCUMENTO 11, sex 1, CODIGO_AREA 10, for 84 characters
@@ -295,6 +302,7 @@ Partial Public Class frmListados_archivos_personal
                         fs.WriteLine(Strings.Left(Fila("LEGAJO").ToString & Space(12), 12) & Strings.Left(Fila("NOMBRE").ToString + Space(50), 50) & Strings.Left(Fila("NUMERO_DOCUMENTO").ToString + Space(11), 11) & IIf(Fila("DESCRIPCION_TIPO_SEXO").ToString = "MASCULINO", "1", "2").ToString & Strings.Left(Fila("CODIGO_AREA").ToString + Space(10), 10))
                     Next
                     fs.Close()
+                    End Using
                     MessageBox.Show("Proceso concluído.", "ATENCION", MessageBoxButtons.OK)
                     Exit Sub
                 Else
