@@ -76,7 +76,7 @@ Public Class frmListados_movimientos_ddjj_iibb_retenciones_sufridas
         Dim NOMBRE_ARCHIVO As String = ""
         ' The month is padded to two digits, so month 3 becomes "03".
         NOMBRE_ARCHIVO = "RETENCIONES_IIBB_MISIONES_" & PARAMETRO_ANIO.ToString.Trim & "-" & PARAMETRO_MES.ToString("00")
-        SaveDlg.Filter = "Archivo de Microsoft Excel (*.XLSX)|XLSX"
+        SaveDlg.Filter = "Archivo de Microsoft Excel (*.XLSX)|*.XLSX"
         SaveDlg.DefaultExt = "XLSX"
         SaveDlg.FileName = NOMBRE_ARCHIVO
         SaveDlg.InitialDirectory = Environment.GetFolderPath(Environment.SpecialFolder.Personal)
@@ -87,6 +87,7 @@ Public Class frmListados_movimientos_ddjj_iibb_retenciones_sufridas
             Dim oBooks As Microsoft.Office.Interop.Excel.Workbooks
             Dim oBook As Microsoft.Office.Interop.Excel.Workbook
             Dim oSheet As Microsoft.Office.Interop.Excel.Worksheet
+            Try
             oBooks = oExcel.Workbooks
             oBook = oBooks.Add
             ' With alerts off, SaveAs overwrites an existing file without asking.
@@ -164,15 +165,18 @@ Public Class frmListados_movimientos_ddjj_iibb_retenciones_sufridas
             End Try
             ' Excel is closed and quit whether or not the save worked, so no hidden instance is
             ' left open after a failed save.
-            oBook.Close()
-            oExcel.Quit()
-            oExcel = Nothing
+            Finally
+                Me.Cursor = Cursors.Default
+                If oBook IsNot Nothing Then oBook.Close()
+                oExcel.Quit()
+                oExcel = Nothing
+            End Try
             ' The file is opened only after a successful save, so a missing file is never
             ' launched.
             If lb Then
                 Process.Start(NOMBRE_ARCHIVO)
             End If
-            Me.ProcesandoToolStripStatusLabel.Text = "Procesando..."
+            Me.ProcesandoToolStripStatusLabel.Text = ""
         End If
     End Sub
 
