@@ -97,7 +97,7 @@ Public Class frmListados_movimientos_legajo_conceptos
 
         If PeriodoOk(txtHasta.Text) = False Then
             MessageBox.Show("Período incorrecto.", "ATENCION", MessageBoxButtons.OK, MessageBoxIcon.Stop)
-            txtDesde.Focus() : Exit Sub
+            txtHasta.Focus() : Exit Sub
         End If
 
         Dim oReport As New crListados_movimientos_legajos_conceptos
@@ -151,7 +151,7 @@ Public Class frmListados_movimientos_legajo_conceptos
 
         If PeriodoOk(txtHasta.Text) = False Then
             MessageBox.Show("Período incorrecto.", "ATENCION", MessageBoxButtons.OK, MessageBoxIcon.Stop)
-            txtDesde.Focus() : Exit Sub
+            txtHasta.Focus() : Exit Sub
         End If
 
         Dim resultado_grabar As Boolean
@@ -185,7 +185,7 @@ Public Class frmListados_movimientos_legajo_conceptos
         ' year to four digits and the month to two.
         strArchivo = "LISTADO POR CONCEPTO LEGAJO " & txtLegajo.Text & " CODIGO " & txtCodigo.Text & " - DESDE " & Format(GetAnioPeriodo(txtDesde.Text), "0000") & "-" & Format(GetMesPeriodo(txtDesde.Text), "00") & " - HASTA " & Format(GetAnioPeriodo(txtHasta.Text), "0000") & "-" & Format(GetMesPeriodo(txtHasta.Text), "00")
 
-        SaveDlg.Filter = "Archivo de Microsoft Excel (*.XLSX)|XLSX"
+        SaveDlg.Filter = "Archivo de Microsoft Excel (*.XLSX)|*.XLSX"
         SaveDlg.DefaultExt = "XLSX"
         SaveDlg.FileName = strArchivo
         SaveDlg.InitialDirectory = Environment.GetFolderPath(Environment.SpecialFolder.Personal)
@@ -200,10 +200,11 @@ Public Class frmListados_movimientos_legajo_conceptos
 
         Me.Cursor = Cursors.WaitCursor
 
-        Dim aplicacion As Excel.Application
-        Dim libros_trabajo As Excel.Workbook
-        Dim hoja_trabajo As Excel.Worksheet
+        Dim aplicacion As Excel.Application = Nothing
+        Dim libros_trabajo As Excel.Workbook = Nothing
+        Dim hoja_trabajo As Excel.Worksheet = Nothing
 
+        Try
         ' Each export starts its own Excel instance, which Quit below closes again.
         aplicacion = New Excel.Application()
         libros_trabajo = aplicacion.Workbooks.Add
@@ -314,9 +315,18 @@ Public Class frmListados_movimientos_legajo_conceptos
             MessageBox.Show(ex.Message, "ATENCION", MessageBoxButtons.OK, MessageBoxIcon.Stop)
         End Try
 
-        libros_trabajo.Close()
-        aplicacion.Quit()
-        aplicacion = Nothing
+        Finally
+            If libros_trabajo IsNot Nothing Then libros_trabajo.Close(False)
+            If aplicacion IsNot Nothing Then aplicacion.Quit()
+            If hoja_trabajo IsNot Nothing AndAlso System.Runtime.InteropServices.Marshal.IsComObject(hoja_trabajo) Then System.Runtime.InteropServices.Marshal.ReleaseComObject(hoja_trabajo)
+            If libros_trabajo IsNot Nothing AndAlso System.Runtime.InteropServices.Marshal.IsComObject(libros_trabajo) Then System.Runtime.InteropServices.Marshal.ReleaseComObject(libros_trabajo)
+            If aplicacion IsNot Nothing AndAlso System.Runtime.InteropServices.Marshal.IsComObject(aplicacion) Then System.Runtime.InteropServices.Marshal.ReleaseComObject(aplicacion)
+            hoja_trabajo = Nothing
+            libros_trabajo = Nothing
+            aplicacion = Nothing
+            GC.Collect()
+            GC.WaitForPendingFinalizers()
+        End Try
 
         If resultado_grabar = True Then
             ' The saved file opens in whatever program the system associates with its extension.
@@ -374,7 +384,7 @@ Public Class frmListados_movimientos_legajo_conceptos
 
         If PeriodoOk(txtHasta.Text) = False Then
             MessageBox.Show("Período incorrecto.", "ATENCION", MessageBoxButtons.OK, MessageBoxIcon.Stop)
-            txtDesde.Focus() : Exit Sub
+            txtHasta.Focus() : Exit Sub
         End If
 
         ' txtDescripcion is filled only for a numeric code, so a non-blank description also means
