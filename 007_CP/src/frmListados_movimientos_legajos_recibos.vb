@@ -175,7 +175,7 @@ Public Class frmListados_movimientos_legajos_recibos
         Dim Nombre_Archivo As String = ""
         Nombre_Archivo = "SJ_LIQUIDACIONES - LEGAJO " & txtLegajo.Text & " - " & txtNombre.Text
 
-        SaveDlg.Filter = "Archivo de Microsoft Excel (*.XLSX)|XLSX"
+        SaveDlg.Filter = "Archivo de Microsoft Excel (*.XLSX)|*.XLSX"
         SaveDlg.DefaultExt = "XLSX"
         SaveDlg.FileName = Nombre_Archivo
         SaveDlg.InitialDirectory = Environment.GetFolderPath(Environment.SpecialFolder.Personal)
@@ -186,8 +186,10 @@ Public Class frmListados_movimientos_legajos_recibos
 
             ' Crear una instancia de Excel
             Dim oExcel As New Excel.Application
+            Dim oBook As Excel.Workbook = Nothing
+            Try
             ' Crear un documento en Excel con extensión xlsx
-            Dim oBook As Excel.Workbook = oExcel.Workbooks.Add
+            oBook = oExcel.Workbooks.Add
             ' Crear una hoja en el documento anterior
             oExcel.DisplayAlerts = False
             ' Excel worksheet indexes start at 1.
@@ -287,11 +289,14 @@ Public Class frmListados_movimientos_legajos_recibos
                 MessageBox.Show(ex.Message, "ATENCION", MessageBoxButtons.OK, MessageBoxIcon.Error)
             End Try
 
+            Finally
+            Me.Cursor = Cursors.Default
             ' Cerrar el libro y la aplicación Excel (proceso en memoria)
-            oBook.Close()
+            If oBook IsNot Nothing Then oBook.Close()
             oExcel.Quit()
             ' Terminar y salir
             oExcel = Nothing
+            End Try
 
             If Resultado Then
                 ' This opens the saved file with whatever program Windows associates with it.
