@@ -239,7 +239,7 @@ Public Class frmListados_movimientos_liquidacion_padron_liquidacion
         ' The default file name ends with the year, month and liquidation zero-padded, so month 3
         ' and liquidation 1 end the name in -03-01.
         archivo = "NOMINA DE LIQUIDACION ALFABETICO PERIODO " & Format(GetAnioPeriodo(txtPeriodo.Text), "0000") & "-" & Format(GetMesPeriodo(txtPeriodo.Text), "00") & "-" & Format(GetLiquidacionPeriodo(txtPeriodo.Text), "00")
-        SaveDlg.Filter = "Archivo de Microsoft Excel (*.XLSX)|XLSX"
+        SaveDlg.Filter = "Archivo de Microsoft Excel (*.XLSX)|*.XLSX"
         ' DefaultExt adds .XLSX when the user types a name without an extension.
         SaveDlg.DefaultExt = "XLSX"
         SaveDlg.FileName = archivo
@@ -410,8 +410,13 @@ Public Class frmListados_movimientos_liquidacion_padron_liquidacion
 
         ' Close and Quit run after a successful save and after a failed one alike.
         libro.Close()
+        If Marshal.IsComObject(borde) Then Marshal.ReleaseComObject(borde)
+        If Marshal.IsComObject(rango) Then Marshal.ReleaseComObject(rango)
+        If Marshal.IsComObject(hoja) Then Marshal.ReleaseComObject(hoja)
+        If Marshal.IsComObject(libro) Then Marshal.ReleaseComObject(libro)
 
         aplicacion.Quit()
+        If Marshal.IsComObject(aplicacion) Then Marshal.ReleaseComObject(aplicacion)
         aplicacion = Nothing
 
         ' This message also appears after a failed save, following the error message.
@@ -437,7 +442,7 @@ Public Class frmListados_movimientos_liquidacion_padron_liquidacion
         salir = True
 
         archivo = "NOMINA DE LIQUIDACIÓN AGRUPADO POR AREA PERIODO " & Format(GetAnioPeriodo(txtPeriodo.Text), "0000") & "-" & Format(GetMesPeriodo(txtPeriodo.Text), "00") & "-" & Format(GetLiquidacionPeriodo(txtPeriodo.Text), "00")
-        SaveDlg.Filter = "Archivo de Microsoft Excel (*.XLSX)|XLSX"
+        SaveDlg.Filter = "Archivo de Microsoft Excel (*.XLSX)|*.XLSX"
         SaveDlg.DefaultExt = "XLSX"
         SaveDlg.FileName = archivo
         SaveDlg.InitialDirectory = Environment.GetFolderPath(Environment.SpecialFolder.Personal)
@@ -457,6 +462,7 @@ Public Class frmListados_movimientos_liquidacion_padron_liquidacion
         Dim borde As Excel.Border
 
         Excel1 = New Excel.Application()
+        Try
         libro = Excel1.Workbooks.Add()
 
         Dim indice As Integer
@@ -609,6 +615,15 @@ Public Class frmListados_movimientos_liquidacion_padron_liquidacion
             rango = hoja.Range(hoja.Cells(inicio, 1), hoja.Cells(inicio + dt.Rows.Count, hoja.Columns.Count))
             rango.Columns.AutoFit()
         Next
+        Catch
+            Me.Cursor = System.Windows.Forms.Cursors.Default
+            If libro IsNot Nothing Then
+                libro.Close(False)
+            End If
+            Excel1.Quit()
+            Excel1 = Nothing
+            Throw
+        End Try
 
         Me.Cursor = System.Windows.Forms.Cursors.Default
 
@@ -645,7 +660,7 @@ Public Class frmListados_movimientos_liquidacion_padron_liquidacion
         salir = True
 
         archivo = "NOMINA DE LIQUIDACION AGRUPADO POR CATEGORIA PERIODO " & Format(GetAnioPeriodo(txtPeriodo.Text), "0000") & "-" & Format(GetMesPeriodo(txtPeriodo.Text), "00") & "-" & Format(GetLiquidacionPeriodo(txtPeriodo.Text), "00")
-        SaveDlg.Filter = "Archivo de Microsoft Excel (*.XLSX)|XLSX"
+        SaveDlg.Filter = "Archivo de Microsoft Excel (*.XLSX)|*.XLSX"
         SaveDlg.DefaultExt = "XLSX"
         SaveDlg.FileName = archivo
         SaveDlg.InitialDirectory = Environment.GetFolderPath(Environment.SpecialFolder.Personal)
@@ -665,6 +680,7 @@ Public Class frmListados_movimientos_liquidacion_padron_liquidacion
         Dim borde As Excel.Border
 
         Excel1 = New Excel.Application()
+        Try
         libro = Excel1.Workbooks.Add()
 
         Dim indice As Integer
@@ -801,6 +817,15 @@ Public Class frmListados_movimientos_liquidacion_padron_liquidacion
             rango = hoja.Range(hoja.Cells(inicio, 1), hoja.Cells(inicio + dt.Rows.Count, hoja.Columns.Count))
             rango.Columns.AutoFit()
         Next
+        Catch
+            Me.Cursor = System.Windows.Forms.Cursors.Default
+            If libro IsNot Nothing Then
+                libro.Close(False)
+            End If
+            Excel1.Quit()
+            Excel1 = Nothing
+            Throw
+        End Try
 
         Me.Cursor = System.Windows.Forms.Cursors.Default
 
@@ -838,7 +863,7 @@ Public Class frmListados_movimientos_liquidacion_padron_liquidacion
         salir = True
 
         archivo = "NOMINA DE LIQUIDACION AGRUPADO POR SITUACION DE REVISTA PERIODO " & Format(GetAnioPeriodo(txtPeriodo.Text), "0000") & "-" & Format(GetMesPeriodo(txtPeriodo.Text), "00") & "-" & Format(GetLiquidacionPeriodo(txtPeriodo.Text), "00")
-        SaveDlg.Filter = "Archivo de Microsoft Excel (*.XLSX)|XLSX"
+        SaveDlg.Filter = "Archivo de Microsoft Excel (*.XLSX)|*.XLSX"
         SaveDlg.DefaultExt = "XLSX"
         SaveDlg.FileName = archivo
         SaveDlg.InitialDirectory = Environment.GetFolderPath(Environment.SpecialFolder.Personal)
@@ -858,6 +883,7 @@ Public Class frmListados_movimientos_liquidacion_padron_liquidacion
         Dim borde As Excel.Border
 
         Excel1 = New Excel.Application()
+        Try
         libro = Excel1.Workbooks.Add()
 
         Dim indice As Integer
@@ -993,6 +1019,15 @@ Public Class frmListados_movimientos_liquidacion_padron_liquidacion
             rango = hoja.Range(hoja.Cells(inicio, 1), hoja.Cells(inicio + dt.Rows.Count, hoja.Columns.Count))
             rango.Columns.AutoFit()
         Next
+        Catch
+            Me.Cursor = System.Windows.Forms.Cursors.Default
+            If libro IsNot Nothing Then
+                libro.Close(False)
+            End If
+            Excel1.Quit()
+            Excel1 = Nothing
+            Throw
+        End Try
 
         Me.Cursor = System.Windows.Forms.Cursors.Default
 
