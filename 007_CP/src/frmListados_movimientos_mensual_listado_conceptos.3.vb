@@ -11,6 +11,7 @@ Partial Public Class frmListados_movimientos_mensual_listado_conceptos
         Dim oEX As New Microsoft.Office.Interop.Excel.Application
         Dim oLIBROS As Microsoft.Office.Interop.Excel.Workbook = oEX.Workbooks.Add()
         Dim oHOJA As Microsoft.Office.Interop.Excel.Worksheet = oLIBROS.Worksheets.Item(1)
+        Try
         oHOJA.Name = "Hoja1"
         oHOJA.Cells(1, 1) = GalteMex.oTABLA_CUIT.SELECT_NOMBRE(GalteMex.Module1.REGISTRO_CUIT)
         oHOJA.Cells(2, 1) = GalteMex.oTABLA_CUIT.SELECT_DIRECCION(GalteMex.Module1.REGISTRO_CUIT)
@@ -96,11 +97,13 @@ Partial Public Class frmListados_movimientos_mensual_listado_conceptos
         Catch ex As Exception
             Throw ex
         End Try
-        ' Closing after SaveAs leaves no unsaved changes, and Quit ends the Excel instance created
-        ' at the top of the method.
-        oLIBROS.Close()
+        Finally
+        ' Close runs whether or not the export succeeded and discards unsaved changes, and Quit
+        ' ends the Excel instance created at the top of the method.
+        oLIBROS.Close(False)
         oEX.Quit()
         oEX = Nothing
+        End Try
     End Sub
     ''' <summary>
     ''' Proposes a file name in My Documents, exports once a file is chosen, then opens the saved
@@ -110,7 +113,7 @@ Partial Public Class frmListados_movimientos_mensual_listado_conceptos
         Dim nombreArchivo As String = ""
         ' The year is padded to four digits by "0000".
         nombreArchivo = "LISTADO POR CONCEPTO " & txtCodigo.Text & " NO AGRUPADO PERIODO " & Format(GalteMex.Module1.GetAnioPeriodo(txtPeriodo.Text), "0000") & "-" & Format(GalteMex.Module1.GetMesPeriodo(txtPeriodo.Text), "")
-        SaveDlg.Filter = "Archivo de Microsoft Excel (*.XLSX)|XLSX"
+        SaveDlg.Filter = "Archivo de Microsoft Excel (*.XLSX)|*.XLSX"
         SaveDlg.DefaultExt = "XLSX"
         SaveDlg.FileName = nombreArchivo
         SaveDlg.InitialDirectory = Environment.GetFolderPath(Environment.SpecialFolder.MyDocuments)
@@ -136,7 +139,7 @@ Partial Public Class frmListados_movimientos_mensual_listado_conceptos
     Private Sub Exportar_xlsx_liquidacion()
         Dim nombreArchivo As String = ""
         nombreArchivo = "LISTADO POR CONCEPTO " & txtCodigo.Text & " AGRUPADO POR LIQUIDACION PERIODO " & Format(GalteMex.Module1.GetAnioPeriodo(txtPeriodo.Text), "0000") & "-" & Format(GalteMex.Module1.GetMesPeriodo(txtPeriodo.Text), "")
-        SaveDlg.Filter = "Archivo de Microsoft Excel (*.XLSX)|XLSX"
+        SaveDlg.Filter = "Archivo de Microsoft Excel (*.XLSX)|*.XLSX"
         SaveDlg.DefaultExt = "XLSX"
         SaveDlg.FileName = nombreArchivo
         SaveDlg.InitialDirectory = Environment.GetFolderPath(Environment.SpecialFolder.MyDocuments)
@@ -158,7 +161,7 @@ Partial Public Class frmListados_movimientos_mensual_listado_conceptos
     Private Sub Exportar_xlsx_area()
         Dim nombreArchivo As String = ""
         nombreArchivo = "LISTADO POR CONCEPTO " & txtCodigo.Text & " AGRUPADO POR AREA PERIODO " & Format(GalteMex.Module1.GetAnioPeriodo(txtPeriodo.Text), "0000") & "-" & Format(GalteMex.Module1.GetMesPeriodo(txtPeriodo.Text), "")
-        SaveDlg.Filter = "Archivo de Microsoft Excel (*.XLSX)|XLSX"
+        SaveDlg.Filter = "Archivo de Microsoft Excel (*.XLSX)|*.XLSX"
         SaveDlg.DefaultExt = "XLSX"
         SaveDlg.FileName = nombreArchivo
         SaveDlg.InitialDirectory = Environment.GetFolderPath(Environment.SpecialFolder.MyDocuments)
@@ -180,7 +183,7 @@ Partial Public Class frmListados_movimientos_mensual_listado_conceptos
     Private Sub Exportar_xlsx__categoria()
         Dim nombreArchivo As String = ""
         nombreArchivo = "LISTADO POR CONCEPTO " & txtCodigo.Text & " AGRUPADO POR CATEGORIA PERIODO " & Format(GalteMex.Module1.GetAnioPeriodo(txtPeriodo.Text), "0000") & "-" & Format(GalteMex.Module1.GetMesPeriodo(txtPeriodo.Text), "")
-        SaveDlg.Filter = "Archivo de Microsoft Excel (*.XLSX)|XLSX"
+        SaveDlg.Filter = "Archivo de Microsoft Excel (*.XLSX)|*.XLSX"
         SaveDlg.DefaultExt = "XLSX"
         SaveDlg.FileName = nombreArchivo
         SaveDlg.InitialDirectory = Environment.GetFolderPath(Environment.SpecialFolder.MyDocuments)
@@ -203,7 +206,7 @@ Partial Public Class frmListados_movimientos_mensual_listado_conceptos
     Private Sub Exportar_xlsx_planilla()
         Dim nombreArchivo As String = ""
         nombreArchivo = "LISTADO POR CONCEPTO " & txtCodigo.Text & " " & UCase(tc.TabPages.Item(tc.SelectedIndex).Text) & " PERIODO " & Format(GalteMex.Module1.GetAnioPeriodo(txtPeriodo.Text), "0000") & "-" & Format(GalteMex.Module1.GetMesPeriodo(txtPeriodo.Text), "")
-        SaveDlg.Filter = "Archivo de Microsoft Excel (*.XLSX)|XLSX"
+        SaveDlg.Filter = "Archivo de Microsoft Excel (*.XLSX)|*.XLSX"
         SaveDlg.DefaultExt = "XLSX"
         SaveDlg.FileName = nombreArchivo
         SaveDlg.InitialDirectory = Environment.GetFolderPath(Environment.SpecialFolder.MyDocuments)
@@ -225,7 +228,7 @@ Partial Public Class frmListados_movimientos_mensual_listado_conceptos
     Private Sub Exportar_xlsx_situacion_revista()
         Dim nombreArchivo As String = ""
         nombreArchivo = "LISTADO POR CONCEPTO " & txtCodigo.Text & " AGRUPADO POR SITUACION DE REVISTA PERIODO " & Format(GalteMex.Module1.GetAnioPeriodo(txtPeriodo.Text), "0000") & "-" & Format(GalteMex.Module1.GetMesPeriodo(txtPeriodo.Text), "")
-        SaveDlg.Filter = "Archivo de Microsoft Excel (*.XLSX)|XLSX"
+        SaveDlg.Filter = "Archivo de Microsoft Excel (*.XLSX)|*.XLSX"
         SaveDlg.DefaultExt = "XLSX"
         SaveDlg.FileName = nombreArchivo
         SaveDlg.InitialDirectory = Environment.GetFolderPath(Environment.SpecialFolder.MyDocuments)
