@@ -1,4 +1,5 @@
 Imports GalteMex
+Imports System.Runtime.InteropServices
 
 Partial Public Class frmListados_movimientos_mensual_listado_conceptos
     Inherits System.Windows.Forms.Form
@@ -14,6 +15,7 @@ Partial Public Class frmListados_movimientos_mensual_listado_conceptos
         Dim dtDatos As DataTable
         Dim dtPlanillas As New DataTable
 
+        Try
         oBooks = oExcel.Workbooks
         oBook = oBooks.Add
 
@@ -68,7 +70,10 @@ Partial Public Class frmListados_movimientos_mensual_listado_conceptos
             End If
             ' Excel rejects a sheet name that is already used in the book or longer than 31
             ' characters.
-            oSheet.Name = dtPlanillas.Rows(L).Item("numero_planilla").ToString
+            Dim rowPlanilla As DataRow = dtPlanillas.Select("LIQUIDACION = '" & lvPlanillas.CheckedItems(L).SubItems(1).Text.Replace("'", "''") & _
+                 "' AND CODIGO_AREA = '" & lvPlanillas.CheckedItems(L).SubItems(2).Text.Replace("'", "''") & _
+                 "' AND CODIGO_PARTICION = '" & lvPlanillas.CheckedItems(L).SubItems(4).Text.Replace("'", "''") & "'")(0)
+            oSheet.Name = rowPlanilla.Item("numero_planilla").ToString
 
             oSheet.Cells(1, 1) = oTABLA_CUIT.SELECT_NOMBRE(REGISTRO_CUIT)
             oSheet.Cells(2, 1) = oTABLA_CUIT.SELECT_DIRECCION(REGISTRO_CUIT)
@@ -84,10 +89,10 @@ Partial Public Class frmListados_movimientos_mensual_listado_conceptos
             oSheet.Cells(7, 1) = "AGRUPADO POR PLANILLA"
             oSheet.Range(oSheet.Cells(7, 1), oSheet.Cells(7, 1)).Font.Underline = Microsoft.Office.Interop.Excel.XlUnderlineStyle.xlUnderlineStyleSingle
 
-            oSheet.Cells(8, 1) = "LIQUIDACION: " & dtPlanillas.Rows(L).Item("liquidacion").ToString & _
-                 " AREA: " & dtPlanillas.Rows(L).Item("codigo_area").ToString & " - " & _
-                 oSJ_TABLA_AREAS.SELECT_DESCRIPCION(dtPlanillas.Rows(L).Item("codigo_area")) & _
-                 " PLANILLA: " & Format(dtPlanillas.Rows(L).Item("numero_planilla"), "000000")
+            oSheet.Cells(8, 1) = "LIQUIDACION: " & rowPlanilla.Item("liquidacion").ToString & _
+                 " AREA: " & rowPlanilla.Item("codigo_area").ToString & " - " & _
+                 oSJ_TABLA_AREAS.SELECT_DESCRIPCION(rowPlanilla.Item("codigo_area")) & _
+                 " PLANILLA: " & Format(rowPlanilla.Item("numero_planilla"), "000000")
 
             ' Rows 1 to 8 hold the company and report captions; the table header is row 9 and data
             ' starts at row 10.
@@ -197,16 +202,22 @@ Partial Public Class frmListados_movimientos_mensual_listado_conceptos
 
             oBook.SaveAs(PathArchivoXLSX)
         Catch ex As Exception
-            Throw ex
+            Throw
         End Try
 
-        ' The workbook has just been saved, so closing it does not bring up a save prompt before
-        ' Quit.
-        oBook.Close()
+        Finally
+        ' Closing without saving changes keeps a save prompt from coming up before Quit.
+        If oBook IsNot Nothing Then oBook.Close(False)
 
         oExcel.Quit()
 
+        If oSheet IsNot Nothing AndAlso Marshal.IsComObject(oSheet) Then Marshal.ReleaseComObject(oSheet)
+        If oBook IsNot Nothing AndAlso Marshal.IsComObject(oBook) Then Marshal.ReleaseComObject(oBook)
+        If oBooks IsNot Nothing AndAlso Marshal.IsComObject(oBooks) Then Marshal.ReleaseComObject(oBooks)
+        If Marshal.IsComObject(oExcel) Then Marshal.ReleaseComObject(oExcel)
+
         oExcel = Nothing
+        End Try
 
     End Sub
 
