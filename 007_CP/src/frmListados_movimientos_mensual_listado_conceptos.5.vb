@@ -19,6 +19,7 @@ Partial Public Class frmListados_movimientos_mensual_listado_conceptos
         Dim oWS As Microsoft.Office.Interop.Excel.Worksheet
 
         Dim IndiceHoja As Integer = 0
+        Try
         ' With no checked areas the loop is skipped, and the workbook is saved with only its
         ' default blank sheets.
         For IndiceHoja = 0 To lvAreas.CheckedItems.Count - 1
@@ -36,8 +37,8 @@ Partial Public Class frmListados_movimientos_mensual_listado_conceptos
                 oWS = oWB.Worksheets.Add(System.Reflection.Missing.Value, oWB.Worksheets(IndiceHoja))
             End If
             ' Excel rejects a sheet name longer than 31 characters, a name another sheet already
-            ' uses, or one containing : \ / ? * [ ]. In those cases this assignment throws.
-            oWS.Name = ITEM.SubItems(2).Text
+            ' uses, or one containing : \ / ? * [ ], so the description is adapted first.
+            oWS.Name = NombreHojaValido(oWB, oWS, ITEM.SubItems(2).Text)
 
             ' The company header for REGISTRO_CUIT is repeated on every sheet.
             oWS.Cells(1, 1) = oTABLA_CUIT.SELECT_NOMBRE(REGISTRO_CUIT)
@@ -186,14 +187,15 @@ Partial Public Class frmListados_movimientos_mensual_listado_conceptos
         Try
             oWB.SaveAs(PathArchivoXLSX)
         Catch e As Exception
-            ' A failed save leaves the method here, so Close and Quit below run only after a
-            ' successful save.
+            ' A failed save leaves the method here, after Close and Quit below have run.
             Throw e
         End Try
 
-        ' The workbook was just saved, so closing it has no pending changes.
-        oWB.Close()
+        Finally
+        ' Unsaved changes are discarded; a successful save has already written them.
+        oWB.Close(False)
         oAPP.Quit()
+        End Try
 
         oAPP = Nothing
 
@@ -210,6 +212,7 @@ Partial Public Class frmListados_movimientos_mensual_listado_conceptos
         Dim oWS As Microsoft.Office.Interop.Excel.Worksheet
 
         Dim IndiceHoja As Integer = 0
+        Try
         For IndiceHoja = 0 To lvCategorias.CheckedItems.Count - 1
 
             Dim ITEM As ListViewItem = lvCategorias.CheckedItems.Item(IndiceHoja)
@@ -219,7 +222,7 @@ Partial Public Class frmListados_movimientos_mensual_listado_conceptos
             Else
                 oWS = oWB.Worksheets.Add(System.Reflection.Missing.Value, oWB.Worksheets(IndiceHoja))
             End If
-            oWS.Name = ITEM.SubItems(2).Text
+            oWS.Name = NombreHojaValido(oWB, oWS, ITEM.SubItems(2).Text)
 
             oWS.Cells(1, 1) = oTABLA_CUIT.SELECT_NOMBRE(REGISTRO_CUIT)
             oWS.Cells(2, 1) = oTABLA_CUIT.SELECT_DIRECCION(REGISTRO_CUIT)
@@ -345,11 +348,39 @@ Partial Public Class frmListados_movimientos_mensual_listado_conceptos
             Throw e
         End Try
 
-        oWB.Close()
+        Finally
+        oWB.Close(False)
         oAPP.Quit()
+        End Try
 
         oAPP = Nothing
 
     End Sub
+
+    ''' <summary>
+    ''' Returns Texto as a sheet name Excel accepts: : \ / ? * [ ] become _, the name is cut to
+    ''' 31 characters, and a name used by another sheet of oWB gets a numbered ending.
+    ''' </summary>
+    Private Function NombreHojaValido(ByVal oWB As Microsoft.Office.Interop.Excel.Workbook, ByVal oWS As Microsoft.Office.Interop.Excel.Worksheet, ByVal Texto As String) As String
+        For Each c As Char In ":\/?*[]"
+            Texto = Texto.Replace(c, "_"c)
+        Next
+        If Texto.Length > 31 Then Texto = Texto.Substring(0, 31)
+        Dim Nombre As String = Texto
+        Dim Numero As Integer = 1
+        Dim Usado As Boolean = True
+        Do While Usado
+            Usado = False
+            For Each Hoja As Microsoft.Office.Interop.Excel.Worksheet In oWB.Worksheets
+                If Hoja.Index <> oWS.Index AndAlso String.Compare(Hoja.Name, Nombre, True) = 0 Then Usado = True
+            Next
+            If Usado Then
+                Numero += 1
+                Dim Sufijo As String = " (" & Numero.ToString & ")"
+                Nombre = Texto.Substring(0, Math.Min(Texto.Length, 31 - Sufijo.Length)) & Sufijo
+            End If
+        Loop
+        Return Nombre
+    End Function
 
 End Class

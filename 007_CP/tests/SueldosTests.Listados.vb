@@ -294,6 +294,28 @@ Partial Public Class SueldosTests
         End Using
     End Sub
 
+    ''' <summary>
+    ''' Listados > Listados por mes > Listado por concepto (concept 1) grouped by area to .xlsx, the area named longer
+    ''' than a sheet's name takes (31 characters): the book holds the area's sheet with both employees.
+    ''' </summary>
+    <Fact>
+    Public Sub ListadoPorConceptoPorAreaDeNombreLargo()
+        Liquidado(Nothing)
+        Try
+            Ejecutar("UPDATE SJ_TABLA_AREAS SET DESCRIPCION = @P0 WHERE REGISTRO_CUIT = @C AND CODIGO = 1", "ADMINISTRACION Y FINANZAS CASA CENTRAL")
+            EnMenu("ListadosMovimientosMensualesConceptosToolStripMenuItem",
+                   Sub(f)
+                       Escribir(f, "txtCodigo", "1")
+                       Invocar(f, "txtCodigo_LostFocus")
+                       Buscar(Of TabControl)(f, "tc").SelectedIndex = 2
+                       Exportar(f, "ExcelToolStripButton")
+                   End Sub, AddressOf Guardar)
+            Assert.Equal({"2|GOMEZ ANA|27276543216|ADMINISTRATIVO A|0|0|0|0|812000", "1|PEREZ JUAN|20201234566|ADMINISTRATIVO A|0|0|0|0|812000"}, Libro("LISTADO POR CONCEPTO 1 AGRUPADO POR AREA").Skip(7))
+        Finally
+            Ejecutar("UPDATE SJ_TABLA_AREAS SET DESCRIPCION = @P0 WHERE REGISTRO_CUIT = @C AND CODIGO = 1", "AREA 1")
+        End Try
+    End Sub
+
     ''' <summary>The attachment of the mail the SMTP sink (.run/correo of the checkout) received for the address, decoded.</summary>
     Private Shared Function Adjunto(destino As String) As Byte()
         Dim carpeta As String = IO.Path.Combine(IO.Path.GetDirectoryName(GetType(SueldosTests).Assembly.Location), "..", "..", "..", "..", ".run", "correo")

@@ -84,6 +84,15 @@ Namespace Microsoft.Office.Interop.Excel
         End Property
 
         ''' <summary>
+        ''' The sheet's place in the workbook, from 1.
+        ''' </summary>
+        Public ReadOnly Property Index As Integer
+            Get
+                Return Hoja.Position
+            End Get
+        End Property
+
+        ''' <summary>
         ''' All the cells; Cells(fila, columna) is one of them.
         ''' </summary>
         Public ReadOnly Property Cells As Range
