@@ -21,6 +21,7 @@ Partial Public Class frmListados_movimientos_mensual_listado_conceptos
         Dim objBordeXLSX As Microsoft.Office.Interop.Excel.Border
 
         objDocumentoXLSX = objAplicacionXLSX.Workbooks.Add
+        Try
         Dim Y As Integer
         For X As Integer = 0 To lvSituacion.CheckedItems.Count - 1
             With lvSituacion.CheckedItems.Item(X)
@@ -153,15 +154,17 @@ Partial Public Class frmListados_movimientos_mensual_listado_conceptos
         Me.Cursor = Cursors.Default
         'GUARDAR DOCUMENTO XLSX
         Try
-            ' A failed save propagates to the caller, and the Close and Quit below run only after
-            ' a successful save.
+            ' A failed save propagates to the caller, and the Close and Quit below run whether
+            ' or not the export succeeded.
             objDocumentoXLSX.SaveAs(PathArchivoXLSX)
         Catch ex As Exception
             Throw ex
         End Try
-        ' The workbook was just saved, so closing it leaves no unsaved changes.
-        objDocumentoXLSX.Close()
+        Finally
+        ' The workbook is closed without saving again; a successful export was saved above.
+        objDocumentoXLSX.Close(False)
         objAplicacionXLSX.Quit()
+        End Try
         objAplicacionXLSX = Nothing
     End Sub
 
@@ -178,6 +181,7 @@ Partial Public Class frmListados_movimientos_mensual_listado_conceptos
         Dim objBordeXLSX As Microsoft.Office.Interop.Excel.Border
 
         objDocumentoXLSX = objAplicacionXLSX.Workbooks.Add
+        Try
         Dim Y As Integer
         For X As Integer = 0 To lvLiquidacion.CheckedItems.Count - 1
             With lvLiquidacion.CheckedItems.Item(X)
@@ -291,8 +295,10 @@ Partial Public Class frmListados_movimientos_mensual_listado_conceptos
         Catch ex As Exception
             Throw ex
         End Try
-        objDocumentoXLSX.Close()
+        Finally
+        objDocumentoXLSX.Close(False)
         objAplicacionXLSX.Quit()
+        End Try
         objAplicacionXLSX = Nothing
     End Sub
 
