@@ -60,6 +60,7 @@ Partial Public Class frmListados_movimientos_mensual_totales_generales
             Dim worksheet As Microsoft.Office.Interop.Excel.Worksheet
             Dim borde As Microsoft.Office.Interop.Excel.Border
             Dim rango As Microsoft.Office.Interop.Excel.Range
+            Try
 
             Me.Cursor = System.Windows.Forms.Cursors.WaitCursor
 
@@ -399,9 +400,12 @@ Partial Public Class frmListados_movimientos_mensual_totales_generales
                 resultado = False
             End Try
 
-            workbook.Close()
-            excel.Quit()
-            excel = Nothing
+            Finally
+                Me.Cursor = System.Windows.Forms.Cursors.Default
+                workbook.Close(False)
+                excel.Quit()
+                excel = Nothing
+            End Try
 
             ' This message appears whether or not the save succeeded. Only a successful save opens
             ' the file.
