@@ -199,11 +199,12 @@ Partial Public Class frmListados_movimientos_mensual_totales_generales
                     dtsuma.Rows.Add(filaN)
                 Next
 
+                dtsuma.DefaultView.Sort = "ORDEN"
                 For k = 0 To dtsuma.Rows.Count - 1
                     For l = 0 To dtColumnasXLSX.Rows.Count - 1
                         ' dtColumnasXLSX decides both which dtsuma fields appear and in what
                         ' column order. Each "campo" must name a dtsuma column.
-                        worksheet.Cells(fila_comprobante + 1 + k, l + 1) = dtsuma.Rows(k).Item(dtColumnasXLSX.Rows(l).Item("campo").ToString)
+                        worksheet.Cells(fila_comprobante + 1 + k, l + 1) = dtsuma.DefaultView(k).Item(dtColumnasXLSX.Rows(l).Item("campo").ToString)
                     Next
                 Next
 
@@ -360,9 +361,10 @@ Partial Public Class frmListados_movimientos_mensual_totales_generales
                 dtsuma.Rows.Add(fila)
             Next
 
+            dtsuma.DefaultView.Sort = "ORDEN"
             For k = 0 To dtsuma.Rows.Count - 1
                 For l = 0 To dtColumnasXLSX.Rows.Count - 1
-                    worksheet.Cells(fila_comprobante + 1 + k, l + 1) = dtsuma.Rows(k).Item(dtColumnasXLSX.Rows(l).Item("campo").ToString)
+                    worksheet.Cells(fila_comprobante + 1 + k, l + 1) = dtsuma.DefaultView(k).Item(dtColumnasXLSX.Rows(l).Item("campo").ToString)
                 Next
             Next
 

@@ -63,6 +63,7 @@ Partial Public Class frmListados_movimientos_mensual_totales_generales
             Cursor = Cursors.WaitCursor
             Dim App As New Microsoft.Office.Interop.Excel.Application
             Dim libro As Microsoft.Office.Interop.Excel.Workbook = App.Workbooks.Add
+            Try
 
             Dim hoja As Microsoft.Office.Interop.Excel.Worksheet
             Dim fila As Integer
@@ -213,9 +214,10 @@ Partial Public Class frmListados_movimientos_mensual_totales_generales
 
                 Next
 
+                dtTotales.DefaultView.Sort = "ORDEN"
                 For fila_totales = 0 To dtTotales.Rows.Count - 1
                     For columna_esta = 0 To dtColumnasXLSX.Rows.Count - 1
-                        hoja.Cells(fila + 1 + fila_totales, columna_esta + 1) = dtTotales.Rows(fila_totales).Item(dtColumnasXLSX.Rows(columna_esta).Item("campo").ToString)
+                        hoja.Cells(fila + 1 + fila_totales, columna_esta + 1) = dtTotales.DefaultView(fila_totales).Item(dtColumnasXLSX.Rows(columna_esta).Item("campo").ToString)
                     Next
                 Next
 
@@ -383,9 +385,10 @@ Partial Public Class frmListados_movimientos_mensual_totales_generales
 
             Next
 
+            dtTotales.DefaultView.Sort = "ORDEN"
             For fila_totales = 0 To dtTotales.Rows.Count - 1
                 For columna_esta = 0 To dtColumnasXLSX.Rows.Count - 1
-                    hoja.Cells(fila + 1 + fila_totales, columna_esta + 1) = dtTotales.Rows(fila_totales).Item(dtColumnasXLSX.Rows(columna_esta).Item("campo").ToString)
+                    hoja.Cells(fila + 1 + fila_totales, columna_esta + 1) = dtTotales.DefaultView(fila_totales).Item(dtColumnasXLSX.Rows(columna_esta).Item("campo").ToString)
                 Next
             Next
 
@@ -412,6 +415,11 @@ Partial Public Class frmListados_movimientos_mensual_totales_generales
             hoja.Range(hoja.Cells(fila, 1), hoja.Cells(fila + dtTotales.Rows.Count, hoja.Columns.Count)).Columns.Autofit()
 
             Cursor = Cursors.Default
+            Catch
+                libro.Close(False)
+                App.Quit()
+                Throw
+            End Try
 
             Try
                 ' A failed save shows the error and prevents the file from being opened below. The
