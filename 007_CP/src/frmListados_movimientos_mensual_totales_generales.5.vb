@@ -44,7 +44,7 @@ Partial Public Class frmListados_movimientos_mensual_totales_generales
         ' The default file name carries the period, with the year padded to 4 digits and the month
         ' to 2. For example, year 24 and month 3 give "0024-03".
         archivo = "TOTALES GENERALES AGRUPADO POR PLANILLA " & Format(GetAnioPeriodo(txtPeriodo.Text), "0000") & "-" & Format(GetMesPeriodo(txtPeriodo.Text), "00")
-        SaveDlg.Filter = "Archivo de Microsoft Excel (*.XLSX)|XLSX"
+        SaveDlg.Filter = "Archivo de Microsoft Excel (*.XLSX)|*.XLSX"
         SaveDlg.DefaultExt = "XLSX"
         SaveDlg.FileName = archivo
         SaveDlg.InitialDirectory = Environment.GetFolderPath(Environment.SpecialFolder.Personal)

@@ -39,7 +39,7 @@ Partial Public Class frmListados_movimientos_mensual_totales_generales
         ' liquidation number. A month of 7 is written "07".
         sNombreArchivo = "TOTALES GENERALES AGRUPADO POR CATEGORIA " & Format(GetAnioPeriodo(txtPeriodo.Text), "0000") & "-" & Format(GetMesPeriodo(txtPeriodo.Text), "00") & "-" & CStr(GetLiquidacionPeriodo(txtPeriodo.Text))
 
-        SaveDlg.Filter = "Archivo de Microsoft Excel (*.XLSX)|XLSX"
+        SaveDlg.Filter = "Archivo de Microsoft Excel (*.XLSX)|*.XLSX"
         SaveDlg.DefaultExt = "XLSX"
         SaveDlg.FileName = sNombreArchivo
         SaveDlg.InitialDirectory = Environment.GetFolderPath(Environment.SpecialFolder.Personal)
@@ -67,6 +67,7 @@ Partial Public Class frmListados_movimientos_mensual_totales_generales
         Dim lParametros As New List(Of SqlParameter)
 
         xLibro = xApp.Workbooks.Add
+        Try
 
         'recorre las hojas
         Me.Cursor = Cursors.WaitCursor
@@ -210,6 +211,7 @@ Partial Public Class frmListados_movimientos_mensual_totales_generales
                 dtf.Rows.Add(rowCF)
             Next
 
+            dtf = New DataView(dtf, "", "ORDEN", DataViewRowState.CurrentRows).ToTable()
             For x As Integer = 0 To dtf.Rows.Count - 1
                 For y As Integer = 0 To dtColumnasXLSX.Rows.Count - 1
                     ' Column order and content come entirely from dtColumnasXLSX. Row x of dtf
@@ -374,6 +376,7 @@ Partial Public Class frmListados_movimientos_mensual_totales_generales
             dtf.Rows.Add(rowF)
         Next
 
+        dtf = New DataView(dtf, "", "ORDEN", DataViewRowState.CurrentRows).ToTable()
         For x As Integer = 0 To dtf.Rows.Count - 1
             For y As Integer = 0 To dtColumnasXLSX.Rows.Count - 1
                 xHoja.Cells(fila + 1 + x, y + 1) = dtf.Rows(x).Item(dtColumnasXLSX.Rows(y).Item("campo").ToString())
@@ -399,6 +402,13 @@ Partial Public Class frmListados_movimientos_mensual_totales_generales
         End With
 
         xHoja.Range(xHoja.Cells(fila, 1), xHoja.Cells(fila + dtf.Rows.Count, xHoja.Columns.Count)).Columns.AutoFit()
+
+        Catch
+            xLibro.Close(False)
+            xApp.Quit()
+            Me.Cursor = Cursors.Default
+            Throw
+        End Try
 
         Me.Cursor = Cursors.Default
 
