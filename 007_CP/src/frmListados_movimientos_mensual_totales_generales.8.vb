@@ -38,7 +38,7 @@ Partial Public Class frmListados_movimientos_mensual_totales_generales
         Dim Archivo As String = ""
 
         Archivo = "TOTALES GENERALES AGRUPADO POR SITUACION DE REVISTA " & Format(GalteMex.Module1.GetAnioPeriodo(Me.txtPeriodo.Text), "0000") & "-" & Format(GalteMex.Module1.GetMesPeriodo(Me.txtPeriodo.Text), "00") & "-" & GalteMex.Module1.GetLiquidacionPeriodo(Me.txtPeriodo.Text)
-        SaveDlg.Filter = "Archivo de Microsoft Excel (*.XLSX)|XLSX"
+        SaveDlg.Filter = "Archivo de Microsoft Excel (*.XLSX)|*.XLSX"
         SaveDlg.DefaultExt = "XLSX"
         SaveDlg.FileName = Archivo
         SaveDlg.InitialDirectory = Environment.GetFolderPath(Environment.SpecialFolder.MyDocuments)
@@ -49,6 +49,7 @@ Partial Public Class frmListados_movimientos_mensual_totales_generales
             Dim xlsApp As New Excel.Application()
             Dim xlsLibro As Excel.Workbook = xlsApp.Workbooks.Add
             Dim xlsHoja As Excel.Worksheet
+            Try
             Me.Cursor = Cursors.WaitCursor
 
             For i = 0 To Me.lvSituacion.CheckedItems.Count - 1
@@ -104,7 +105,7 @@ Partial Public Class frmListados_movimientos_mensual_totales_generales
                 ' amount. Values are concatenated into the text, so the status code goes through
                 ' CShort first.
                 Dim Sql As String = "SELECT SJ_LIQUIDACIONES_RECIBOS_CONCEPTOS.CODIGO, SJ_LIQUIDACIONES_RECIBOS_CONCEPTOS.TIPO, SUM(SJ_LIQUIDACIONES_RECIBOS_CONCEPTOS.CANTIDAD) AS SUMA_CANTIDAD, SUM(SJ_LIQUIDACIONES_RECIBOS_CONCEPTOS.MONTO) AS SUMA_MONTO FROM SJ_LIQUIDACIONES_RECIBOS_CONCEPTOS INNER JOIN SJ_LIQUIDACIONES_RECIBOS ON SJ_LIQUIDACIONES_RECIBOS.REGISTRO_CUIT = SJ_LIQUIDACIONES_RECIBOS_CONCEPTOS.REGISTRO_CUIT AND SJ_LIQUIDACIONES_RECIBOS.ANIO = SJ_LIQUIDACIONES_RECIBOS_CONCEPTOS.ANIO AND SJ_LIQUIDACIONES_RECIBOS.MES = SJ_LIQUIDACIONES_RECIBOS_CONCEPTOS.MES AND SJ_LIQUIDACIONES_RECIBOS.LIQUIDACION = SJ_LIQUIDACIONES_RECIBOS_CONCEPTOS.LIQUIDACION AND SJ_LIQUIDACIONES_RECIBOS.LEGAJO = SJ_LIQUIDACIONES_RECIBOS_CONCEPTOS.LEGAJO WHERE SJ_LIQUIDACIONES_RECIBOS_CONCEPTOS.REGISTRO_CUIT = " & GalteMex.Module1.REGISTRO_CUIT & " AND SJ_LIQUIDACIONES_RECIBOS_CONCEPTOS.ANIO = " & GalteMex.Module1.GetAnioPeriodo(Me.txtPeriodo.Text) & " AND SJ_LIQUIDACIONES_RECIBOS_CONCEPTOS.MES = " & GalteMex.Module1.GetMesPeriodo(Me.txtPeriodo.Text) & " AND SJ_LIQUIDACIONES_RECIBOS.CODIGO_SITUACION = " & CShort(Situacion.SubItems(1).Text)
-                Sql &= " AND SJ_LIQUIDACIONES_RECIBOS_CONCEPTOS.TIPO <= 9 GROUP BY SJ_LIQUIDACIONES_RECIBOS_CONCEPTOS.CODIGO, SJ_LIQUIDACIONES_RECIBOS_CONCEPTOS.TIPO"
+                Sql &= " AND SJ_LIQUIDACIONES_RECIBOS_CONCEPTOS.TIPO <= 9 GROUP BY SJ_LIQUIDACIONES_RECIBOS_CONCEPTOS.CODIGO, SJ_LIQUIDACIONES_RECIBOS_CONCEPTOS.TIPO ORDER BY SJ_LIQUIDACIONES_RECIBOS_CONCEPTOS.TIPO, SJ_LIQUIDACIONES_RECIBOS_CONCEPTOS.CODIGO"
 
                 Using da As New SqlClient.SqlDataAdapter(Sql, GalteMex.Module1.CADENA_CONEXION_SQLSERVER)
                     da.Fill(dtSql)
@@ -236,7 +237,7 @@ Partial Public Class frmListados_movimientos_mensual_totales_generales
             If Situaciones <> "" Then
                 Sql_total &= " AND (" & Situaciones & ")"
             End If
-            Sql_total &= " AND SJ_LIQUIDACIONES_RECIBOS_CONCEPTOS.TIPO <= 9 GROUP BY SJ_LIQUIDACIONES_RECIBOS_CONCEPTOS.CODIGO, SJ_LIQUIDACIONES_RECIBOS_CONCEPTOS.TIPO"
+            Sql_total &= " AND SJ_LIQUIDACIONES_RECIBOS_CONCEPTOS.TIPO <= 9 GROUP BY SJ_LIQUIDACIONES_RECIBOS_CONCEPTOS.CODIGO, SJ_LIQUIDACIONES_RECIBOS_CONCEPTOS.TIPO ORDER BY SJ_LIQUIDACIONES_RECIBOS_CONCEPTOS.TIPO, SJ_LIQUIDACIONES_RECIBOS_CONCEPTOS.CODIGO"
             dtSql.Rows.Clear()
             Using da As New SqlClient.SqlDataAdapter(Sql_total, GalteMex.Module1.CADENA_CONEXION_SQLSERVER)
                 da.Fill(dtSql)
@@ -316,6 +317,13 @@ Partial Public Class frmListados_movimientos_mensual_totales_generales
                 ' Opens the saved file with the program associated with its extension.
                 System.Diagnostics.Process.Start(Archivo)
             End If
+            Finally
+                Me.Cursor = Cursors.Default
+                If xlsApp IsNot Nothing Then
+                    xlsLibro.Close(False)
+                    xlsApp.Quit()
+                End If
+            End Try
         End If
     End Sub
 
