@@ -186,6 +186,8 @@ Public Class frmListados_movimientos_percepciones_sufridas_IVA
         frmReportesViewer.crv.ReportSource = Reporte
         frmReportesViewer.Text = Me.Text
         frmReportesViewer.ShowDialog()
+        Reporte.Close()
+        Reporte.Dispose()
     End Sub
     Private Sub ExcelToolStripButton_Click(sender As Object, e As EventArgs) Handles ExcelToolStripButton.Click
         Dim launch_file As Boolean = True
@@ -310,7 +312,7 @@ Public Class frmListados_movimientos_percepciones_sufridas_IVA
                 ' Opens the saved file with the program associated with .XLSX.
                 Process.Start(nombre_archivo_XLSX)
             End If
-            ProcesandoToolStripStatusLabel.Text = "Procesando..."
+            ProcesandoToolStripStatusLabel.Text = ""
 
         End If
 
