@@ -478,6 +478,7 @@ Public Class frmMovimientos_listas_pago
             ' for this to select the right entry.
             .txtForma_pago.SelectedIndex = Byte.Parse(lv.SelectedItems(0).SubItems(4).Text.Substring(0, 1))
             .txtFecha_pago.Text = lv.SelectedItems(0).SubItems(5).Text
+            .txtObservaciones.Text = lv.SelectedItems(0).SubItems(10).Text
             .ShowDialog()
             If Not .cancelado Then
                 Using cn As New SqlClient.SqlConnection(CADENA_CONEXION_SQLSERVER)
@@ -661,7 +662,7 @@ Public Class frmMovimientos_listas_pago
         Dim okey_abrir As Boolean = True
         Dim archivo As String = "LISTA DE ACREDITACION MACRUSUELDO PERIODO " & Format(GetAnioPeriodo(txtPeriodo.Text), "0000") & "-" & Format(GetMesPeriodo(txtPeriodo.Text), "00") & "-" & Format(GetLiquidacionPeriodo(txtPeriodo.Text), "00") & "-" & lv.SelectedItems(0).SubItems(1).Text
         With SaveDlg
-            .Filter = "Archivo de Microsoft Excel (*.XLSX)|XLSX"
+            .Filter = "Archivo de Microsoft Excel (*.XLSX)|*.XLSX"
             .DefaultExt = "XLSX"
             .FileName = archivo
             .InitialDirectory = Environment.GetFolderPath(Environment.SpecialFolder.MyDocuments)
@@ -669,6 +670,7 @@ Public Class frmMovimientos_listas_pago
                 archivo = .FileName
                 Me.Cursor = Cursors.WaitCursor
                 Dim app As New Microsoft.Office.Interop.Excel.Application
+                Try
                 Dim book As Microsoft.Office.Interop.Excel.Workbook = app.Workbooks.Add()
                 Dim hoja As Microsoft.Office.Interop.Excel.Worksheet = book.Worksheets(1)
                 hoja.Cells(1, 1) = oTABLA_CUIT.SELECT_NOMBRE(REGISTRO_CUIT)
@@ -738,8 +740,12 @@ Public Class frmMovimientos_listas_pago
                     MessageBox.Show(ex.Message, "ATENCION", MessageBoxButtons.OK, MessageBoxIcon.Error)
                 End Try
                 book.Close()
-                app.Quit()
-                app = Nothing
+                Finally
+                    Me.Cursor = Cursors.Default
+                    app.DisplayAlerts = False
+                    app.Quit()
+                    app = Nothing
+                End Try
                 MessageBox.Show("Exportación concluída.", "ATENCION", MessageBoxButtons.OK, MessageBoxIcon.Information)
 
                 If okey_abrir = True Then
