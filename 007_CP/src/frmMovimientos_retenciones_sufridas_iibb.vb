@@ -45,6 +45,7 @@ Public Class frmMovimientos_retenciones_sufridas_iibb
         Me.bsDATAGRID.Sort = "FECHA, REGISTRO"
         '---------------------------------------------------------------------
         Me.dg.DataSource = Me.bsDATAGRID
+        TOTALIZA()
     End Sub
     Private Sub frmMovimientos_retenciones_iva_sufridas_Load(sender As System.Object, e As System.EventArgs) Handles MyBase.Load
         Me.Top = 0
