@@ -182,6 +182,7 @@ Public Class frmSJ_Archivos_categorias
         ' expression. Empty text gives LIKE '%%', which shows every row.
         Dim filterString As String = "TEXTO_BUSCAR LIKE '%" & System.Text.RegularExpressions.Regex.Replace(txtBuscar.Text, "[\[\]\*%]", "[$0]").Replace("'", "''") & "%'"
         bsTABLA_CATEGORIAS.Filter = filterString
+        TOTALIZA()
     End Sub
 
     Private Sub txtBuscar_KeyPress(sender As Object, e As KeyPressEventArgs) Handles txtBuscar.KeyPress
