@@ -164,6 +164,7 @@ Public Class frmSJ_Archivos_conceptos
     End Sub
 
     Private Sub ModificarToolStripButton_Click(sender As Object, e As EventArgs) Handles ModificarToolStripButton.Click
+        If Not oSeguridad.MODIFICAR(USUARIO, "SUELDOS Y JORNALES", "ARCHIVOS", "CONCEPTOS") Then Exit Sub
 
         If dg.CurrentRow Is Nothing Then
             Melrilia_Logger.MostrarError("Seleccione un registro.", "Modificar concepto.")
@@ -349,6 +350,7 @@ Public Class frmSJ_Archivos_conceptos
     End Sub
 
     Private Sub CopiarToolStripButton1_Click(sender As Object, e As EventArgs) Handles CopiarToolStripButton1.Click
+        If Not oSeguridad.AGREGAR(USUARIO, "SUELDOS Y JORNALES", "ARCHIVOS", "CONCEPTOS") Then Exit Sub
         If dg.CurrentRow Is Nothing Then
 
             MostrarError("Seleccione un registro desde donde desea copiar.", "ARCHIVOS > CONCEPTOS > Copiar")
