@@ -50,7 +50,7 @@ Public Class frmSJ_Archivos_parametros_firma_recibos
             Dim logo = New FileStream(ventana_dialogo.FileName, FileMode.Open, FileAccess.Read)
             archivoInfo = New System.IO.FileInfo(ventana_dialogo.FileName)
             tamanioArchivo = archivoInfo.Length
-            ReDim archivoBytes(CInt(tamanioArchivo))
+            ReDim archivoBytes(CInt(tamanioArchivo) - 1)
             logo.Read(archivoBytes, 0, CInt(tamanioArchivo))
             logo.Close()
 
