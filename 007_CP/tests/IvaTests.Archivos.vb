@@ -70,13 +70,6 @@ Partial Public Class IvaTests
         Assert.Equal({"11/2026|5/11/2026|GOMEZ, JUAN CARLOS|20123456786|CALLE 2|1|1000,0000|3,00|30,00",
                       "11/2026|6/11/2026|PROVEEDOR SA|30500010912|CALLE 3|2|500,0000|2,50|12,50"}, filas)
         Assert.Equal("TOTAL: $ 42,50", total)
-    End Sub
-
-    <Fact>
-    Public Sub RetencionPracticadaDeIVAModificadaConservaSuImporte()
-        IniciarPrograma()
-        AltaCuit()
-        NuevoPeriodo("11/2026")
         ContabilidadTests.Transaccion(Sub(tr) oLI_RETENCIONES_PRACTICADAS_IVA.INSERT(tr, 2026, 11, 1, #11/3/2026#, "00010000101", 12100D, 767, 1, 10000D, #11/4/2026#, 1, 0, 600D, 0, #10/1/2026#, 1, "20123456786", ""))
         Dim leido As String = Nothing
         EnMenuLI("MovimientosRetencionesPracticadasIVAToolStripMenuItem",
@@ -86,7 +79,7 @@ Partial Public Class IvaTests
                      PulsarMenu(f, "ModificarToolStripButton1")
                  End Sub,
                  Sub(g)
-                     ' Opened and saved unchanged: the withholding keeps its amount, not its base.
+                     ' A VAT withholding opened and saved unchanged keeps its amount, not its base.
                      leido = Buscar(Of Control)(g, "txtImporte_retencion").Text
                      Pulsar(g, "cmdAceptar")
                  End Sub)

@@ -127,35 +127,6 @@ Partial Public Class SueldosTests
     End Sub
 
     ''' <summary>
-    ''' Listados > Listados por mes > Libro de sueldos by liquidation on screen, with concept 2 a deduction (type 2) on the
-    ''' receipts: GOMEZ ANA's 45000 shows negative, and her taxed total is net of it.
-    ''' </summary>
-    <Fact>
-    Public Sub LibroDeSueldosMensualPorLiquidacionConDescuento()
-        Dim conceptos() As String = Nothing, total As String = Nothing
-        Try
-            SinRecibos()
-            Liquidado(Nothing)
-            Ejecutar("UPDATE SJ_LIQUIDACIONES_RECIBOS_CONCEPTOS SET TIPO = 2 WHERE REGISTRO_CUIT = @C AND CODIGO = 2")
-            EnMenu("ListadosMovimientosMensualesLibroSueldosToolStripMenuItem",
-                   Sub(f)
-                       Buscar(Of TabControl)(f, "tc").SelectedIndex = 4
-                       Elegir(f, "PantallaToolStripButton")
-                   End Sub,
-                   Sub(p)
-                       Buscar(Of ListView)(p, "lv").Items(0).Selected = True
-                       conceptos = Grilla(p, "dg2")
-                       total = Buscar(Of Control)(p, "txtTotal_remunerativo").Text
-                       p.Close()
-                   End Sub)
-        Finally
-            SinRecibos()
-        End Try
-        Assert.Equal({"1|SUELDO BASICO| ||812.000,00|||||", "2|ADICIONAL FIJO| ||-45.000,00|||||"}, conceptos)
-        Assert.Equal("767.000,00", total)
-    End Sub
-
-    ''' <summary>
     ''' Listados > Exportar a Microsoft Excel: a template with the fields LEGAJO and NOMBRE is saved, and exported
     ''' for the active liquidation, one row per employee. Mono leaves the MDI parent disabled after each dialog
     ''' (Me.Hide): it is enabled again before the next click.
@@ -292,28 +263,6 @@ Partial Public Class SueldosTests
             Assert.Contains("AGRUPADO POR PLANILLA", filas)
             Assert.Equal({"2|GOMEZ ANA|27276543216|ADMINISTRATIVO A|0|0|0|0|812000", "1|PEREZ JUAN|20201234566|ADMINISTRATIVO A|0|0|0|0|812000"}, filas.Skip(7))
         End Using
-    End Sub
-
-    ''' <summary>
-    ''' Listados > Listados por mes > Listado por concepto (concept 1) grouped by area to .xlsx, the area named longer
-    ''' than a sheet's name takes (31 characters): the book holds the area's sheet with both employees.
-    ''' </summary>
-    <Fact>
-    Public Sub ListadoPorConceptoPorAreaDeNombreLargo()
-        Liquidado(Nothing)
-        Try
-            Ejecutar("UPDATE SJ_TABLA_AREAS SET DESCRIPCION = @P0 WHERE REGISTRO_CUIT = @C AND CODIGO = 1", "ADMINISTRACION Y FINANZAS CASA CENTRAL")
-            EnMenu("ListadosMovimientosMensualesConceptosToolStripMenuItem",
-                   Sub(f)
-                       Escribir(f, "txtCodigo", "1")
-                       Invocar(f, "txtCodigo_LostFocus")
-                       Buscar(Of TabControl)(f, "tc").SelectedIndex = 2
-                       Exportar(f, "ExcelToolStripButton")
-                   End Sub, AddressOf Guardar)
-            Assert.Equal({"2|GOMEZ ANA|27276543216|ADMINISTRATIVO A|0|0|0|0|812000", "1|PEREZ JUAN|20201234566|ADMINISTRATIVO A|0|0|0|0|812000"}, Libro("LISTADO POR CONCEPTO 1 AGRUPADO POR AREA").Skip(7))
-        Finally
-            Ejecutar("UPDATE SJ_TABLA_AREAS SET DESCRIPCION = @P0 WHERE REGISTRO_CUIT = @C AND CODIGO = 1", "AREA 1")
-        End Try
     End Sub
 
     ''' <summary>The attachment of the mail the SMTP sink (.run/correo of the checkout) received for the address, decoded.</summary>

@@ -361,6 +361,42 @@ Partial Public Class SueldosTests
         Assert.Equal({"1|SUELDO BASICO| |1.624.000,00||||||", "2|ADICIONAL FIJO| |65.000,00||||||"}, totales.Take(2))
         Assert.Equal({"2|GOMEZ ANA|27276543216|ADMINISTRATIVO A|0|0|0|0|812000", "1|PEREZ JUAN|20201234566|ADMINISTRATIVO A|0|0|0|0|812000"}, Libro("LISTADO POR CONCEPTO 1 NO AGRUPADO PERIODO 2026-11").Skip(6))
         Assert.Equal({"1|SUELDO BASICO|0|1624000|0|0|0|0|0|0", "2|ADICIONAL FIJO|0|65000|0|0|0|0|0|0"}, Libro("TOTALES GENERALES AGRUPADO POR PLANILLA 2026-11.XLSX").Skip(8))
+        ' By concept grouped by area to .xlsx, the area named longer than a sheet's name takes (31 characters): the book
+        ' holds the area's sheet with both employees.
+        Try
+            Ejecutar("UPDATE SJ_TABLA_AREAS SET DESCRIPCION = @P0 WHERE REGISTRO_CUIT = @C AND CODIGO = 1", "ADMINISTRACION Y FINANZAS CASA CENTRAL")
+            EnMenu("ListadosMovimientosMensualesConceptosToolStripMenuItem",
+                   Sub(f)
+                       Escribir(f, "txtCodigo", "1")
+                       Invocar(f, "txtCodigo_LostFocus")
+                       Buscar(Of TabControl)(f, "tc").SelectedIndex = 2
+                       Exportar(f, "ExcelToolStripButton")
+                   End Sub, AddressOf Guardar)
+            Assert.Equal({"2|GOMEZ ANA|27276543216|ADMINISTRATIVO A|0|0|0|0|812000", "1|PEREZ JUAN|20201234566|ADMINISTRATIVO A|0|0|0|0|812000"}, Libro("LISTADO POR CONCEPTO 1 AGRUPADO POR AREA").Skip(7))
+        Finally
+            Ejecutar("UPDATE SJ_TABLA_AREAS SET DESCRIPCION = @P0 WHERE REGISTRO_CUIT = @C AND CODIGO = 1", "AREA 1")
+        End Try
+        ' Salary book by liquidation on screen, with concept 2 a deduction (type 2) on the receipts: GOMEZ ANA's 45000
+        ' shows negative, and her taxed total is net of it.
+        Dim descuento() As String = Nothing, total As String = Nothing
+        Try
+            Ejecutar("UPDATE SJ_LIQUIDACIONES_RECIBOS_CONCEPTOS SET TIPO = 2 WHERE REGISTRO_CUIT = @C AND CODIGO = 2")
+            EnMenu("ListadosMovimientosMensualesLibroSueldosToolStripMenuItem",
+                   Sub(f)
+                       Buscar(Of TabControl)(f, "tc").SelectedIndex = 4
+                       Elegir(f, "PantallaToolStripButton")
+                   End Sub,
+                   Sub(p)
+                       Buscar(Of ListView)(p, "lv").Items(0).Selected = True
+                       descuento = Grilla(p, "dg2")
+                       total = Buscar(Of Control)(p, "txtTotal_remunerativo").Text
+                       p.Close()
+                   End Sub)
+        Finally
+            SinRecibos()
+        End Try
+        Assert.Equal({"1|SUELDO BASICO| ||812.000,00|||||", "2|ADICIONAL FIJO| ||-45.000,00|||||"}, descuento)
+        Assert.Equal("767.000,00", total)
     End Sub
 
     ''' <summary>Listados > Listados por períodos (11/2026 to 11/2026): by concept, salary book and general totals by area, on screen and in their .xlsx.</summary>

@@ -399,14 +399,8 @@ Public Class SueldosTests
             Assert.True(hoja.Cell(11, 1).IsEmpty)
         End Using
         Assert.Equal({20000D, 45000D}, Consultar("SELECT IMPORTE FROM SJ_TABLA_LEGAJOS_CONCEPTOS_FIJOS_IMPORTE WHERE REGISTRO_CUIT = @C AND CODIGO = 2 ORDER BY LEGAJO").Select(Function(r) CDec(r(0))))
-    End Sub
-
-    ''' <summary>
-    ''' Personal > Conceptos fijos of legajo 1: its amount saved again as it is (Modificar), then copied from the same
-    ''' legajo picked in the search; the amount stays.
-    ''' </summary>
-    <Fact>
-    Public Sub ConceptosFijosModificadosYCopiadosDelMismoLegajo()
+        ' Personal > Conceptos fijos of legajo 1: its amount saved again as it is (Modificar), then copied from the same
+        ' legajo picked in the search; the amount stays.
         Try
             EnMenu("ConceptosFijosToolStripMenuItem",
                 Sub(fijos)
