@@ -119,6 +119,7 @@ Partial Public Class frmSJ_Legajos_conceptos_fijos_por_concepto
         frm.SetParameterValue("CODIGO", Integer.Parse(txtCodigo.Text))
         ' frmReportesViewer is a single default instance shared by every print method. A new
         ' report replaces the one being shown in it.
+        LiberarReporteAnterior()
         frmReportesViewer.crv.ReportSource = frm
         frmReportesViewer.Text = Me.Text & " - Vigencia"
         frmReportesViewer.Show()
@@ -136,6 +137,7 @@ Partial Public Class frmSJ_Legajos_conceptos_fijos_por_concepto
         frm.SetParameterValue("REGISTRO_CUIT", REGISTRO_CUIT)
         frm.SetParameterValue("NOMBRE_EMPRESA", oTABLA_CUIT.SELECT_NOMBRE(REGISTRO_CUIT))
         frm.SetParameterValue("CODIGO", Integer.Parse(txtCodigo.Text))
+        LiberarReporteAnterior()
         frmReportesViewer.crv.ReportSource = frm
         frmReportesViewer.Text = Me.Text & " - Importe"
         frmReportesViewer.Show()
@@ -150,6 +152,7 @@ Partial Public Class frmSJ_Legajos_conceptos_fijos_por_concepto
         frm.SetParameterValue("REGISTRO_CUIT", REGISTRO_CUIT)
         frm.SetParameterValue("NOMBRE_EMPRESA", oTABLA_CUIT.SELECT_NOMBRE(REGISTRO_CUIT))
         frm.SetParameterValue("CODIGO", Integer.Parse(txtCodigo.Text))
+        LiberarReporteAnterior()
         frmReportesViewer.crv.ReportSource = frm
         frmReportesViewer.Text = Me.Text & " - Porcentaje"
         frmReportesViewer.Show()
@@ -164,6 +167,7 @@ Partial Public Class frmSJ_Legajos_conceptos_fijos_por_concepto
         frm.SetParameterValue("REGISTRO_CUIT", REGISTRO_CUIT)
         frm.SetParameterValue("NOMBRE_EMPRESA", oTABLA_CUIT.SELECT_NOMBRE(REGISTRO_CUIT))
         frm.SetParameterValue("CODIGO", Integer.Parse(txtCodigo.Text))
+        LiberarReporteAnterior()
         frmReportesViewer.crv.ReportSource = frm
         frmReportesViewer.Text = Me.Text & " - Precio"
         frmReportesViewer.Show()
@@ -178,6 +182,7 @@ Partial Public Class frmSJ_Legajos_conceptos_fijos_por_concepto
         frm.SetParameterValue("REGISTRO_CUIT", REGISTRO_CUIT)
         frm.SetParameterValue("NOMBRE_EMPRESA", oTABLA_CUIT.SELECT_NOMBRE(REGISTRO_CUIT))
         frm.SetParameterValue("CODIGO", Integer.Parse(txtCodigo.Text))
+        LiberarReporteAnterior()
         frmReportesViewer.crv.ReportSource = frm
         frmReportesViewer.Text = Me.Text & " - Cantidad"
         frmReportesViewer.Show()
@@ -192,6 +197,7 @@ Partial Public Class frmSJ_Legajos_conceptos_fijos_por_concepto
         frm.SetParameterValue("REGISTRO_CUIT", REGISTRO_CUIT)
         frm.SetParameterValue("NOMBRE_EMPRESA", oTABLA_CUIT.SELECT_NOMBRE(REGISTRO_CUIT))
         frm.SetParameterValue("CODIGO", Integer.Parse(txtCodigo.Text))
+        LiberarReporteAnterior()
         frmReportesViewer.crv.ReportSource = frm
         frmReportesViewer.Text = Me.Text & " - Monto"
         frmReportesViewer.Show()
@@ -206,6 +212,7 @@ Partial Public Class frmSJ_Legajos_conceptos_fijos_por_concepto
         frm.SetParameterValue("REGISTRO_CUIT", REGISTRO_CUIT)
         frm.SetParameterValue("NOMBRE_EMPRESA", oTABLA_CUIT.SELECT_NOMBRE(REGISTRO_CUIT))
         frm.SetParameterValue("CODIGO", Integer.Parse(txtCodigo.Text))
+        LiberarReporteAnterior()
         frmReportesViewer.crv.ReportSource = frm
         frmReportesViewer.Text = Me.Text & " - Incluir"
         frmReportesViewer.Show()
@@ -220,9 +227,19 @@ Partial Public Class frmSJ_Legajos_conceptos_fijos_por_concepto
         frm.SetParameterValue("REGISTRO_CUIT", REGISTRO_CUIT)
         frm.SetParameterValue("NOMBRE_EMPRESA", oTABLA_CUIT.SELECT_NOMBRE(REGISTRO_CUIT))
         frm.SetParameterValue("CODIGO", Integer.Parse(txtCodigo.Text))
+        LiberarReporteAnterior()
         frmReportesViewer.crv.ReportSource = frm
         frmReportesViewer.Text = Me.Text & " - Válido"
         frmReportesViewer.Show()
+    End Sub
+
+    Private Sub LiberarReporteAnterior()
+        Dim anterior As CrystalDecisions.CrystalReports.Engine.ReportDocument = TryCast(frmReportesViewer.crv.ReportSource, CrystalDecisions.CrystalReports.Engine.ReportDocument)
+        If anterior IsNot Nothing Then
+            frmReportesViewer.crv.ReportSource = Nothing
+            anterior.Close()
+            anterior.Dispose()
+        End If
     End Sub
 
     ''' <summary>
