@@ -324,7 +324,7 @@ Partial Public Class frmSJ_Legajos_conceptos_fijos_por_concepto
             Dim desde As String
             Dim hasta As String
             Dim Mensaje As String = ""
-            Dim comentarios As String
+            Dim comentarios As String = ""
             Try
                 ' LEGAJO, DESDE and HASTA are required headers. A missing column, or an empty or
                 ' non-numeric legajo, throws here and ends the whole read. MENSAJE and COMENTARIOS
