@@ -239,6 +239,7 @@ Public Class frmSJ_Listados_744
 
                         End If
 
+                        READER_LIQUIDACIONES_RECIBOS.Close()
                     End Using
 
                 Loop
