@@ -308,6 +308,7 @@ Partial Public Class frmSJ_Listados_F931_V41
                 ' payroll total.
                 remuneraciones(r) = remuremunera_1_9 + remuremunera_sac + remuremunera_vaca
             Next
+            If filaLog("EVENTO").ToString <> "" Then dtLog.Rows.Add(filaLog)
             ' TIPO_PARENTESCO 2 counts as spouse, and any number of such rows sets CONYUGE to
             ' True.
             Dim SQLconyuge As String = "SELECT COUNT(*) FROM SJ_TABLA_LEGAJOS_FAMILIARES WHERE REGISTRO_CUIT = " & REGISTRO_CUIT & " AND LEGAJO = " & legajo & " AND TIPO_PARENTESCO = " & 2
@@ -325,9 +326,9 @@ Partial Public Class frmSJ_Listados_F931_V41
             Using cm As New SqlClient.SqlCommand(SQLhijos, cnLegajo)
                 cantidad_hijos = CShort(cm.ExecuteScalar)
             End Using
-            ' Rows are ordered by FECHA descending. The month comparison is made on text built
-            ' from FECHA.
-            Dim SQLhistorial As String = "SELECT * FROM SJ_TABLA_LEGAJOS_HISTORIAL_SITUACION_SICOSS WHERE REGISTRO_CUIT = " & REGISTRO_CUIT & " AND LEGAJO = " & legajo & " AND STR(YEAR(FECHA)) + '/' + RIGHT('00' + STR(MONTH(FECHA)),2) <= '" & Format(SJ_ANIO_ACTIVADO, "0000") & "/" & Format(SJ_MES_ACTIVADO, "00") & "' ORDER BY FECHA DESC"
+            ' Rows are ordered by FECHA descending. The month comparison is made on year * 100 +
+            ' month of FECHA.
+            Dim SQLhistorial As String = "SELECT * FROM SJ_TABLA_LEGAJOS_HISTORIAL_SITUACION_SICOSS WHERE REGISTRO_CUIT = " & REGISTRO_CUIT & " AND LEGAJO = " & legajo & " AND YEAR(FECHA) * 100 + MONTH(FECHA) <= " & CInt(SJ_ANIO_ACTIVADO) * 100 + CInt(SJ_MES_ACTIVADO) & " ORDER BY FECHA DESC"
             Using cm As New SqlClient.SqlCommand(SQLhistorial, cnLegajo)
                 Dim drHistorial As SqlClient.SqlDataReader = cm.ExecuteReader
                 ' The history reader's Read result is not checked, so at least one history row
