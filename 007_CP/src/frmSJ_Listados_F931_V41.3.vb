@@ -28,6 +28,7 @@ Partial Public Class frmSJ_Listados_F931_V41
         ' such as accented letters in names, as "?".
         Dim sw As New IO.StreamWriter(SaveDlg.FileName, False, System.Text.Encoding.ASCII)
         Dim REGISTRO As DataSetLISTADOS_SICOSS.REGISTROS931Row
+        Try
         ' A Format mask such as "00" pads short values but never cuts long ones, so 123 formatted
         ' as "00" writes three characters and widens the record.
         For I = 0 To dtExportado.Count - 1
@@ -193,8 +194,10 @@ Partial Public Class frmSJ_Listados_F931_V41
             ' Every record ends with CRLF, including the last one.
             sw.Write(vbCrLf)
         Next
+        Finally
         ' Closing the writer flushes the buffered records to disk.
         sw.Close()
+        End Try
     End Sub
 
     ''' <summary>
