@@ -158,6 +158,16 @@ Partial Public Class frmSJ_Listados_F931_V41
 
                 Dim legajo As Integer = R(0)
 
+                ' The roll list holds only legajos employed in the period: an egreso before the
+                ' month leaves the legajo out.
+                Using CMD As New SqlCommand("SELECT COUNT(*) FROM SJ_TABLA_LEGAJOS WHERE REGISTRO_CUIT = @REGISTRO_CUIT AND LEGAJO = @LEGAJO AND FECHA_INGRESO <= @FECHA_HASTA AND ISNULL(FECHA_EGRESO, @FECHA_HASTA) >= @FECHA_DESDE", CN)
+                    CMD.Parameters.AddWithValue("@REGISTRO_CUIT", REGISTRO_CUIT)
+                    CMD.Parameters.AddWithValue("@LEGAJO", legajo)
+                    CMD.Parameters.AddWithValue("@FECHA_DESDE", fechadesde)
+                    CMD.Parameters.AddWithValue("@FECHA_HASTA", fechahasta)
+                    If CInt(CMD.ExecuteScalar) > 0 Then legajos_en_tabla_legajos.Add(legajo)
+                End Using
+
                 sql931 = "SELECT COUNT(DISTINCT LEGAJO) FROM SJ_LIQUIDACIONES_RECIBOS" & _
                 " WHERE REGISTRO_CUIT = @REGISTRO_CUIT" & _
                 " AND LEGAJO = @LEGAJO" & _

@@ -75,8 +75,8 @@ Partial Public Class frmSJ_Listados_F931_V42
 
     ''' <summary>
     ''' Adds one declaration record for each employee number of the active company that has payslips
-    ''' in the active year and month. The numbers are merged with legajos_alta, and each one is
-    ''' added once, in ascending order. Records added before a cancel stay in place.
+    ''' in the active year and month or is employed in it (legajos_alta). The two lists are merged,
+    ''' and each number is added once, in ascending order. Records added before a cancel stay in place.
     ''' </summary>
     Private Sub PROCESO()
         cancelado = False
@@ -99,6 +99,15 @@ Partial Public Class frmSJ_Listados_F931_V42
 
             For Each fila As DataRow In dtLegajos.Rows
                 Dim legajo As Integer = CInt(fila(0))
+                ' legajos_alta holds only legajos employed in the period: an egreso before the month
+                ' leaves the legajo out.
+                Using cmd As New SqlCommand("SELECT COUNT(*) FROM SJ_TABLA_LEGAJOS WHERE REGISTRO_CUIT = @REGISTRO_CUIT AND LEGAJO = @LEGAJO AND FECHA_INGRESO <= @FECHA_HASTA AND ISNULL(FECHA_EGRESO, @FECHA_HASTA) >= @FECHA_DESDE", cn)
+                    cmd.Parameters.AddWithValue("@REGISTRO_CUIT", REGISTRO_CUIT)
+                    cmd.Parameters.AddWithValue("@LEGAJO", legajo)
+                    cmd.Parameters.AddWithValue("@FECHA_DESDE", fecha_desde)
+                    cmd.Parameters.AddWithValue("@FECHA_HASTA", fecha_hasta)
+                    If CInt(cmd.ExecuteScalar()) > 0 Then legajos_alta.Add(legajo)
+                End Using
                 ' The query is filtered to a single employee, so the count is 0 or 1. Any payslip
                 ' in the period makes it 1.
                 Dim sql As String = "SELECT COUNT(DISTINCT LEGAJO) FROM SJ_LIQUIDACIONES_RECIBOS WHERE REGISTRO_CUIT = @REGISTRO_CUIT AND LEGAJO = @LEGAJO AND ANIO = @ANIO AND MES = @MES"
