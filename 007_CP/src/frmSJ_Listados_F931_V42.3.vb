@@ -128,6 +128,7 @@ Partial Public Class frmSJ_Listados_F931_V42
                 Else
                     remuneracion_total = 0
                 End If
+                rdlector.Close()
             End Using
 
             ' SUMA de conceptos agrupados por tipo
@@ -528,6 +529,10 @@ Partial Public Class frmSJ_Listados_F931_V42
                 End If
 
             Next
+
+            If Not rowLog.IsNull("EVENTO") AndAlso rowLog("EVENTO").ToString <> "" Then
+                dtLog.AddLOGRow(rowLog)
+            End If
 
             ''''''''' FAMILIARES ''''''''''''''
 
