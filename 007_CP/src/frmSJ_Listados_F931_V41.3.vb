@@ -487,6 +487,7 @@ Partial Public Class frmSJ_Listados_F931_V41
                 SalirToolStripButton1.Visible = False
                 CancelarToolStripButton1.Visible = True
 
+                Try
                 PROCESO()
                 ' The split below reads dtPadron after PROCESO returns. OMITIR931 is checked
                 ' first, so a row that is both omitted and invalid is counted as omitted, not as
@@ -509,9 +510,11 @@ Partial Public Class frmSJ_Listados_F931_V41
                 Totaliza()
                 GrabarArchivoTXT()
 
+                Finally
                 GenerarToolStripButton1.Visible = True
                 SalirToolStripButton1.Visible = True
                 CancelarToolStripButton1.Visible = False
+                End Try
 
                 ' Messages appear in a fixed order: errors, then omitted employees, then warnings,
                 ' then the completion notice.

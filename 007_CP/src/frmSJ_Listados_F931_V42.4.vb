@@ -16,6 +16,7 @@ Partial Public Class frmSJ_Listados_F931_V42
         ' Passing False overwrites any existing file. ASCII encoding turns every non-ASCII
         ' character, such as accented letters in names or localities, into "?".
         Dim s As IO.StreamWriter = New IO.StreamWriter(SaveDlg.FileName, False, Encoding.ASCII)
+        Try
         For m = 0 To dtExportado.Count - 1
             renglon = renglon + 1
             Dim r As DataSetLISTADOS_SICOSS.REGISTROS931Row = dtExportado.Item(m)
@@ -119,7 +120,9 @@ Partial Public Class frmSJ_Listados_F931_V42
             ' Every record, including the last one, ends with CRLF.
             s.Write(vbCrLf)
         Next
-        s.Close()
+        Finally
+            s.Close()
+        End Try
     End Sub
 
     ''' <summary>
@@ -396,6 +399,7 @@ Partial Public Class frmSJ_Listados_F931_V42
                 SalirToolStripButton1.Visible = False
                 CancelarToolStripButton1.Visible = True
 
+                Try
                 PROCESO()
 
                 ' The order of the checks decides where a row goes. OMITIR931 is tested first, so
@@ -417,9 +421,11 @@ Partial Public Class frmSJ_Listados_F931_V42
                 TOTALIZA()
                 GRABAR_TXT()
 
+                Finally
                 GenerarToolStripButton1.Visible = True ''habilito el boton para que se pueda comenzar una nueva exportacion
                 SalirToolStripButton1.Visible = True
                 CancelarToolStripButton1.Visible = False
+                End Try
 
                 If dtErrores.Rows.Count > 0 Then
                     MessageBox.Show("Se han encontrado " & dtErrores.Rows.Count.ToString() & " errores." & vbCrLf & "Haga click en la solapa de errores para explorar.", "ATENCION", MessageBoxButtons.OK, MessageBoxIcon.Error)
