@@ -105,6 +105,7 @@ Partial Public Class frmSJ_Listados_F931_V42_docentes
                 Else
                     REMUNERACION_TOTAL = 0
                 End If
+                r_c21.Close()
             End Using
 
             ' One row per TIPO_SICOSS because of GROUP BY. Each type is used directly as an index,
@@ -433,6 +434,9 @@ Partial Public Class frmSJ_Listados_F931_V42_docentes
                 End If
 
             Next
+            If Not rLog.IsNull("EVENTO") Then
+                dtLog.Rows.Add(rLog)
+            End If
             sql0 = "SELECT COUNT(*) " &
                     "FROM SJ_TABLA_LEGAJOS_FAMILIARES " &
                     "INNER JOIN SJ_TABLA_LEGAJOS ON SJ_TABLA_LEGAJOS.REGISTRO_CUIT = SJ_TABLA_LEGAJOS_FAMILIARES.REGISTRO_CUIT AND SJ_TABLA_LEGAJOS.LEGAJO = SJ_TABLA_LEGAJOS_FAMILIARES.LEGAJO " &
