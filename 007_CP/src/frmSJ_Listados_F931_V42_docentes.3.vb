@@ -28,6 +28,7 @@ Partial Public Class frmSJ_Listados_F931_V42_docentes
         ' ASCII encoding turns every non-ASCII character, such as accented letters, into "?". Each
         ' character still takes one byte, so the fixed widths hold.
         Dim objWriter As New System.IO.StreamWriter(SaveDlg.FileName, False, System.Text.Encoding.ASCII)
+        Try
 
         For i As Integer = 0 To dtExportado.Count - 1
 
@@ -110,8 +111,10 @@ Partial Public Class frmSJ_Listados_F931_V42_docentes
             objWriter.Write(vbNewLine)
         Next
 
+        Finally
         ' Close flushes the buffered text. The file is only complete after this call.
         objWriter.Close()
+        End Try
 
     End Sub
 
@@ -445,6 +448,7 @@ Partial Public Class frmSJ_Listados_F931_V42_docentes
             SalirToolStripButton1.Visible = False
             CancelarToolStripButton1.Visible = True
 
+            Try
             PROCESO()
 
             For Each row As DataSetLISTADOS_SICOSS.REGISTROS931Row In dtPadron.Rows
@@ -467,9 +471,11 @@ Partial Public Class frmSJ_Listados_F931_V42_docentes
             TOTALIZA()
             GRABAR_TXT()
 
+            Finally
             GenerarToolStripButton1.Visible = True
             SalirToolStripButton1.Visible = True
             CancelarToolStripButton1.Visible = False
+            End Try
 
             If dtErrores.Rows.Count > 0 Then
                 MessageBox.Show("Se han encontrado " & dtErrores.Rows.Count.ToString & " errores." & vbNewLine & "Haga click en la solapa de errores para explorar.", "ATENCION", MessageBoxButtons.OK, MessageBoxIcon.Error)
