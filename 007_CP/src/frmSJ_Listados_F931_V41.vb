@@ -95,7 +95,7 @@ Partial Public Class frmSJ_Listados_F931_V41
         bsPadron.DataSource = dtPadron
         bsPadron.Sort = "NOMBRE"
         dgPadron.AutoGenerateColumns = False
-        dgPadron.DataSource = dtPadron
+        dgPadron.DataSource = bsPadron
 
         bsExportados.DataSource = dtExportado
         bsExportados.Sort = "RENGLON"
@@ -110,7 +110,7 @@ Partial Public Class frmSJ_Listados_F931_V41
         bsErrores.DataSource = dtErrores
         bsErrores.Sort = "NOMBRE"
         dgErrores.AutoGenerateColumns = False
-        dgErrores.DataSource = dtErrores
+        dgErrores.DataSource = bsErrores
 
         bsLog.DataSource = dtLog
         dgLog.AutoGenerateColumns = False

@@ -51,7 +51,7 @@ Partial Public Class frmSJ_Listados_F931_V42
         bsPadron.DataSource = dtPadron
         bsPadron.Sort = "NOMBRE"
         dgPadron.AutoGenerateColumns = False
-        dgPadron.DataSource = dtPadron
+        dgPadron.DataSource = bsPadron
 
         bsExportados.DataSource = dtExportado
         bsExportados.Sort = "RENGLON"
@@ -66,7 +66,7 @@ Partial Public Class frmSJ_Listados_F931_V42
         bsErrores.DataSource = dtErrores
         bsErrores.Sort = "NOMBRE"
         dgErrores.AutoGenerateColumns = False
-        dgErrores.DataSource = dtErrores
+        dgErrores.DataSource = bsErrores
 
         bsLog.DataSource = dtLog
         dgLog.AutoGenerateColumns = False

@@ -66,7 +66,7 @@ Partial Public Class frmSJ_Listados_F931_V42_docentes
         bsPadron.DataSource = dtPadron
         bsPadron.Sort = "NOMBRE"
         dgPadron.AutoGenerateColumns = False
-        dgPadron.DataSource = dtPadron
+        dgPadron.DataSource = bsPadron
 
         bsExportados.DataSource = dtExportado
         ' Exported records are listed in the order they were numbered, not by name.
@@ -82,7 +82,7 @@ Partial Public Class frmSJ_Listados_F931_V42_docentes
         bsErrores.DataSource = dtErrores
         bsErrores.Sort = "NOMBRE"
         dgErrores.AutoGenerateColumns = False
-        dgErrores.DataSource = dtErrores
+        dgErrores.DataSource = bsErrores
 
         bsLog.DataSource = dtLog
         dgLog.AutoGenerateColumns = False
@@ -116,7 +116,7 @@ Partial Public Class frmSJ_Listados_F931_V42_docentes
          FROM SJ_TABLA_LEGAJOS 
          WHERE 
          REGISTRO_CUIT = @REGISTRO_CUIT AND 
-         FECHA_INGRESO <= ISNULL(FECHA_EGRESO, @ULTIMA_FECHA) AND 
+         FECHA_INGRESO <= @ULTIMA_FECHA AND 
          ISNULL(FECHA_EGRESO, @ULTIMA_FECHA) >= @PRIMER_FECHA ORDER BY LEGAJO"
             Using DA_SELECT_LEGAJOS As New SqlDataAdapter(SQL_SELECT_LEGAJOS, CONEXION_SQLSERVER)
                 DA_SELECT_LEGAJOS.SelectCommand.Parameters.AddWithValue("@REGISTRO_CUIT", REGISTRO_CUIT)
