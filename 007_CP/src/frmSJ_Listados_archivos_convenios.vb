@@ -157,6 +157,8 @@ Public Class frmSJ_Listados_archivos_convenios
         ' Disposing the default instance means the next use of frmReportesViewer gets a fresh
         ' form.
         frmReportesViewer.Dispose()
+        RPT.Close()
+        RPT.Dispose()
     End Sub
 
 End Class
