@@ -51,14 +51,17 @@ Public Class frmSJ_Listados_ddjj_cece
         CancelarToolStripButton1.Visible = True
 
         ' Order matters: TOTALIZA and GRABAR_TXT read the table that PROCESO fills.
-        Call PROCESO()
-        Call TOTALIZA()
-        Call GRABAR_TXT()
-
-        ' pasamos los controles a su posicion final
-        GenerarToolStripButton1.Visible = True
-        SalirToolStripButton1.Visible = True
-        CancelarToolStripButton1.Visible = False
+        Try
+            Call PROCESO()
+            If cancelado Then Exit Sub
+            Call TOTALIZA()
+            Call GRABAR_TXT()
+        Finally
+            ' pasamos los controles a su posicion final
+            GenerarToolStripButton1.Visible = True
+            SalirToolStripButton1.Visible = True
+            CancelarToolStripButton1.Visible = False
+        End Try
 
         Melrilia_Logger.Module1.MostrarInformacion("Proceso concluido.", "LISTADOS > CECE")
     End Sub
@@ -104,6 +107,7 @@ Public Class frmSJ_Listados_ddjj_cece
                 ' Keeps the form repainting and the progress bar moving during the row-by-row
                 ' loop.
                 Application.DoEvents()
+                If cancelado Then Exit For
             Next
         End Using
     End Sub
@@ -317,7 +321,7 @@ Public Class frmSJ_Listados_ddjj_cece
     End Sub
 
     Private Sub frmSJ_Listados_ddjj_cece_KeyDown(sender As Object, e As KeyEventArgs) Handles Me.KeyDown
-        If e.KeyCode = Keys.Escape Then
+        If e.KeyCode = Keys.Escape AndAlso SalirToolStripButton1.Visible Then
             ' KeyPreview lets the form see Escape even when a child control has focus.
             SalirToolStripButton1_Click(sender, e)
         End If
@@ -325,5 +329,9 @@ Public Class frmSJ_Listados_ddjj_cece
 
     Private Sub SalirToolStripButton1_Click(sender As Object, e As EventArgs) Handles SalirToolStripButton1.Click
         Close()
+    End Sub
+
+    Private Sub CancelarToolStripButton1_Click(sender As Object, e As EventArgs) Handles CancelarToolStripButton1.Click
+        cancelado = True
     End Sub
 End Class
