@@ -38,9 +38,25 @@ Public Class frmSJ_Listados_ddjj_facecys
         GenerarToolStripButton1.Visible = False
         SalirToolStripButton1.Visible = False
         CancelarToolStripButton1.Visible = True
-        PROCESO()
-        ' Must run after PROCESO because it reads the rows that PROCESO added.
-        TOTALIZA()
+        Try
+            PROCESO()
+            ' Must run after PROCESO because it reads the rows that PROCESO added.
+            TOTALIZA()
+        Catch ex As Exception
+            MostrarExepcion("Error al procesar los legajos.", "LISTADOS > DDJJ > FAECYS > Generar", ex, "")
+            GenerarToolStripButton1.Visible = True
+            SalirToolStripButton1.Visible = True
+            CancelarToolStripButton1.Visible = False
+            Exit Sub
+        End Try
+
+        ' Cancelar leaves the buttons restored and exports nothing.
+        If cancelado Then
+            GenerarToolStripButton1.Visible = True
+            SalirToolStripButton1.Visible = True
+            CancelarToolStripButton1.Visible = False
+            Exit Sub
+        End If
 
         ' Only the export is guarded, so a failure there still lets the buttons be restored below.
         Try
@@ -99,6 +115,7 @@ Public Class frmSJ_Listados_ddjj_facecys
                 ' Lets the form repaint and move the progress bar between legajos while the loop
                 ' runs on the UI thread.
                 Application.DoEvents()
+                If cancelado Then Exit For
             Next
         End Using
     End Sub
@@ -331,12 +348,16 @@ Public Class frmSJ_Listados_ddjj_facecys
     Private Sub frmSJ_Listados_ddjj_cece_KeyDown(sender As Object, e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
         Select Case e.KeyCode
             Case Keys.Escape
-                SalirToolStripButton1_Click(sender, e)
+                If SalirToolStripButton1.Visible Then SalirToolStripButton1_Click(sender, e)
         End Select
     End Sub
 
     Private Sub SalirToolStripButton1_Click(sender As System.Object, e As System.EventArgs) Handles SalirToolStripButton1.Click
         Me.Close()
+    End Sub
+
+    Private Sub CancelarToolStripButton1_Click(sender As System.Object, e As System.EventArgs) Handles CancelarToolStripButton1.Click
+        cancelado = True
     End Sub
 
     Public Sub GrabarXLSX()
@@ -362,6 +383,7 @@ Public Class frmSJ_Listados_ddjj_facecys
         ' Needs Excel installed on the machine, since the workbook is built through Office
         ' Interop.
         xlApp = New Microsoft.Office.Interop.Excel.Application
+        Try
         xlLibro = xlApp.Workbooks.Add
         xlHoja1 = xlLibro.Worksheets(1)
 
@@ -393,7 +415,10 @@ Public Class frmSJ_Listados_ddjj_facecys
 
         xlLibro.SaveAs(SaveFileDialog.FileName)
         xlLibro.Close()
-        xlApp.Quit()
+        Finally
+            xlApp.DisplayAlerts = False
+            xlApp.Quit()
+        End Try
 
         xlApp = Nothing
 
