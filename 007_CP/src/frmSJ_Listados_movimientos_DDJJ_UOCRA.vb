@@ -134,7 +134,7 @@ Public Class frmSJ_Listados_movimientos_DDJJ_UOCRA
             r2.BRUTO_SINDICAL = bruto_sindical
             r2.BRUTO_FCL = bruto_fcl
             r2.FECHA_INGRESO = R("FECHA_INGRESO")
-            r2.FECHA_EGRESO = R("FECHA_EGRESO")
+            If Not IsDBNull(R("FECHA_EGRESO")) Then r2.FECHA_EGRESO = R("FECHA_EGRESO")
             r2.CP = R("CP").ToString
             r2.UOCRA_CONVENIO = R("UOCRA_CONVENIO")
             r2.UOCRA_CATEGORIA = R("UOCRA_CATEGORIA")
