@@ -284,6 +284,9 @@ Partial Public Class frmSJ_Listados_movimientos_comparacion_liquidacion
             frmReportesViewer.WindowState = FormWindowState.Maximized
             frmReportesViewer.Text = "Alta de legajos"
             frmReportesViewer.ShowDialog()
+            frmReportesViewer.crv.ReportSource = Nothing
+            oRPT.Close()
+            oRPT.Dispose()
         End If
     End Sub
 
@@ -305,6 +308,9 @@ Partial Public Class frmSJ_Listados_movimientos_comparacion_liquidacion
         frmReportesViewer.WindowState = FormWindowState.Maximized
         frmReportesViewer.Text = "Bajas de legajos"
         frmReportesViewer.ShowDialog()
+        frmReportesViewer.crv.ReportSource = Nothing
+        oRPT.Close()
+        oRPT.Dispose()
     End Sub
 
     Private Sub cmdPadronImprimirModificaciones_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdPadronImprimirModificaciones.Click
@@ -325,6 +331,9 @@ Partial Public Class frmSJ_Listados_movimientos_comparacion_liquidacion
         frmReportesViewer.WindowState = FormWindowState.Maximized
         frmReportesViewer.Text = "Modificaciones de legajos"
         frmReportesViewer.ShowDialog()
+        frmReportesViewer.crv.ReportSource = Nothing
+        oRPT.Close()
+        oRPT.Dispose()
     End Sub
 
 End Class

@@ -27,6 +27,9 @@ Partial Public Class frmSJ_Listados_movimientos_comparacion_liquidacion
         frmReportesViewer.WindowState = FormWindowState.Maximized
         frmReportesViewer.Text = "Alta de legajos"
         frmReportesViewer.ShowDialog()
+        frmReportesViewer.crv.ReportSource = Nothing
+        reporte.Close()
+        reporte.Dispose()
     End Sub
 
     ''' <summary>
@@ -50,6 +53,9 @@ Partial Public Class frmSJ_Listados_movimientos_comparacion_liquidacion
         frmReportesViewer.WindowState = FormWindowState.Maximized
         frmReportesViewer.Text = "Alta de conceptos"
         frmReportesViewer.ShowDialog()
+        frmReportesViewer.crv.ReportSource = Nothing
+        reporte.Close()
+        reporte.Dispose()
     End Sub
 
     ''' <summary>
@@ -73,6 +79,9 @@ Partial Public Class frmSJ_Listados_movimientos_comparacion_liquidacion
         frmReportesViewer.WindowState = FormWindowState.Maximized
         frmReportesViewer.Text = "Baja de conceptos"
         frmReportesViewer.ShowDialog()
+        frmReportesViewer.crv.ReportSource = Nothing
+        reporte.Close()
+        reporte.Dispose()
     End Sub
 
     Private Sub txtPeriodo_LostFocus(sender As Object, e As EventArgs) Handles txtPeriodo.LostFocus
