@@ -28,6 +28,8 @@ Partial Public Class frmSJ_Listados_movimientos_comparacion_liquidacion
         ' A fresh dataset each run drops the results of any earlier comparison.
         dsCompara = New DataSetSJ_ComparacionLiquidacion
 
+        CompararToolStripButton.Enabled = False
+        Try
         Using cn As New SqlClient.SqlConnection(CADENA_CONEXION_SQLSERVER)
             cn.Open()
 
@@ -274,6 +276,9 @@ Partial Public Class frmSJ_Listados_movimientos_comparacion_liquidacion
 
 
         End Using
+        Finally
+            CompararToolStripButton.Enabled = True
+        End Try
 
         frmProgreso.Close()
         frmProgreso.Dispose()
