@@ -74,6 +74,7 @@ Partial Public Class frmSJ_Listados_movimientos_liquidacion_totales_generales
             Dim oSheets As Microsoft.Office.Interop.Excel.Sheets
             Dim oSheet As Microsoft.Office.Interop.Excel.Worksheet
 
+            Try
             'ABRIR DOCUMENTO VACIO
             oBooks = oExcel.Workbooks
             ' A new workbook may already contain one or more blank sheets, depending on the Excel
@@ -532,10 +533,17 @@ Partial Public Class frmSJ_Listados_movimientos_liquidacion_totales_generales
                 ok = False
             End Try
 
-            oBook.Close()
-
-            oExcel.Quit()
-            oExcel = Nothing
+            Finally
+                Cursor = Cursors.Default
+                If oBook IsNot Nothing Then
+                    oBook.Close(False)
+                    If System.Runtime.InteropServices.Marshal.IsComObject(oBook) Then System.Runtime.InteropServices.Marshal.ReleaseComObject(oBook)
+                End If
+                If oBooks IsNot Nothing AndAlso System.Runtime.InteropServices.Marshal.IsComObject(oBooks) Then System.Runtime.InteropServices.Marshal.ReleaseComObject(oBooks)
+                oExcel.Quit()
+                If System.Runtime.InteropServices.Marshal.IsComObject(oExcel) Then System.Runtime.InteropServices.Marshal.ReleaseComObject(oExcel)
+                oExcel = Nothing
+            End Try
 
             ' This message appears whether or not the save succeeded. Only ok decides whether the
             ' file is opened.
