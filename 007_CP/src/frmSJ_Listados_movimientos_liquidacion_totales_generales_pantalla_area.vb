@@ -30,9 +30,9 @@ Public Class frmSJ_Listados_movimientos_liquidacion_totales_generales_pantalla_a
             AREAS = AREAS & "SJ_LIQUIDACIONES_RECIBOS.CODIGO_AREA = @CODIGO_AREA" & AREAS_VALORES.Count & " OR "
             AREAS_VALORES.Add(ITEM_SELECCIONADO.SubItems(1).Text)
         Next
-        ' Removes the trailing " OR " (4 characters) and closes the parenthesis. lv must hold at
-        ' least one item before the form loads, or the length passed to Left becomes negative.
-        AREAS = Microsoft.VisualBasic.Left(AREAS, AREAS.Length - 4) & ")"
+        ' Removes the trailing " OR " (4 characters) and closes the parenthesis. When lv holds no
+        ' items, AREAS is left empty so the query below runs without an area filter.
+        AREAS = If(AREAS_VALORES.Count = 0, "", Microsoft.VisualBasic.Left(AREAS, AREAS.Length - 4) & ")")
         Dim sSQL As String = ""
         If AREAS <> "" Then
             ' DESCRIPCION comes from a TOP 1 subquery per code within the same CUIT, year, month
