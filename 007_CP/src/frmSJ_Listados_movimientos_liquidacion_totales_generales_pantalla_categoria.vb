@@ -33,7 +33,11 @@ Public Class frmSJ_Listados_movimientos_liquidacion_totales_generales_pantalla_c
         ' Each category appended a trailing " OR " of four characters. Cutting four drops the last
         ' one, and the ")" closes the group. Two categories yield "(... = @CODIGO_CATEGORIA0 OR
         ' ... = @CODIGO_CATEGORIA1)".
-        tl_where_area = Microsoft.VisualBasic.Left(tl_where_area, tl_where_area.Length - 4) & ")"
+        If li_indice_categoria > 0 Then
+            tl_where_area = Microsoft.VisualBasic.Left(tl_where_area, tl_where_area.Length - 4) & ")"
+        Else
+            tl_where_area = ""
+        End If
 
         Dim ls_sql1 As String = ""
         If tl_where_area <> "" Then
