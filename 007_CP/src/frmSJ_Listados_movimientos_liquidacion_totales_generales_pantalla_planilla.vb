@@ -34,7 +34,7 @@ Public Class frmSJ_Listados_movimientos_liquidacion_totales_generales_pantalla_p
         ' Drops the trailing " OR " (four characters) and closes the group. With two areas the
         ' result is "(SJ_LIQUIDACIONES_RECIBOS.CODIGO_AREA = @CODIGO_AREA0 OR
         ' SJ_LIQUIDACIONES_RECIBOS.CODIGO_AREA = @CODIGO_AREA1)".
-        ITEMS_SELECCIONADO = Microsoft.VisualBasic.Left(ITEMS_SELECCIONADO, ITEMS_SELECCIONADO.Length - 4) & ")"
+        ITEMS_SELECCIONADO = If(AREAS.Count = 0, "", Microsoft.VisualBasic.Left(ITEMS_SELECCIONADO, ITEMS_SELECCIONADO.Length - 4) & ")")
 
         ' CONSTRUYE LA SELECCION 
         Dim DS_TABLA As New DataTable
