@@ -22,7 +22,7 @@ Partial Public Class frmSJ_Listados_movimientos_lsd_docentes
         If oFormTiposLiquidaciones.CANCELADO = False Then
 
             txtGrupo.Text = oFormTiposLiquidaciones.lv.SelectedItems(0).Index + 1
-            txtGrupo_descripcion.Text = oFormTiposLiquidaciones.lv.SelectedItems(0).Index & " - " & oFormTiposLiquidaciones.lv.SelectedItems(0).SubItems(1).Text
+            txtGrupo_descripcion.Text = (oFormTiposLiquidaciones.lv.SelectedItems(0).Index + 1) & " - " & oFormTiposLiquidaciones.lv.SelectedItems(0).SubItems(1).Text
 
         Else
 
@@ -153,7 +153,7 @@ Partial Public Class frmSJ_Listados_movimientos_lsd_docentes
          FROM SJ_TABLA_LEGAJOS 
          WHERE 
          REGISTRO_CUIT = @REGISTRO_CUIT AND 
-         FECHA_INGRESO <= ISNULL(FECHA_EGRESO, @ULTIMA_FECHA) AND 
+         FECHA_INGRESO <= @ULTIMA_FECHA AND 
          ISNULL(FECHA_EGRESO, @ULTIMA_FECHA) >= @PRIMER_FECHA ORDER BY LEGAJO"
 
             Using oDataAdapter As New SqlClient.SqlDataAdapter(sSQL, oConnection)
@@ -173,7 +173,7 @@ Partial Public Class frmSJ_Listados_movimientos_lsd_docentes
 
                     dtLEGAJOS.AddLEGAJOSRow(dtLEGAJOS.NewLEGAJOSRow)
                     dtLEGAJOS.Item(dtLEGAJOS.Count - 1).LEGAJO = dtLEGAJOS_tmp.Rows(dx).Item("LEGAJO")
-                    ' A NULL CUIL becomes an empty string, so all such legajos share one key in
+                    ' A NULL CUIL becomes an empty string, and such legajos are keyed by LEGAJO in
                     ' the check below.
                     dtLEGAJOS.Item(dtLEGAJOS.Count - 1).CUIL = dtLEGAJOS_tmp.Rows(dx).Item("CUIL").ToString
 
@@ -217,12 +217,15 @@ Partial Public Class frmSJ_Listados_movimientos_lsd_docentes
                         Exit Sub
                     Else
 
-                        ' PROCESO_ADD runs once per CUIL. The first legajo in dtLEGAJOS order
-                        ' wins, and later ones with the same CUIL are skipped.
-                        If oCUIL.Contains(.CUIL) = False Then
+                        ' PROCESO_ADD runs once per CUIL, or once per legajo when the CUIL is empty.
+                        ' The first legajo in dtLEGAJOS order wins, and later ones with the same
+                        ' key are skipped.
+                        Dim sCLAVE As String = If(.CUIL = "", "LEGAJO:" & .LEGAJO.ToString, .CUIL)
+
+                        If oCUIL.Contains(sCLAVE) = False Then
 
                             PROCESO_ADD(dtLEGAJOS.Item(dx).LEGAJO, False)
-                            oCUIL.Add(.CUIL)
+                            oCUIL.Add(sCLAVE)
 
                         End If
 

@@ -24,7 +24,7 @@ Partial Public Class frmSJ_Listados_movimientos_lsd_v41b
                 ' One-based group number; PROCESO compares it with 2.
                 txtGrupo.Text = (.lv.SelectedItems(0).Index + 1).ToString
 
-                txtGrupo_descripcion.Text = .lv.SelectedItems(0).Index & " - " & .lv.SelectedItems(0).SubItems(1).Text
+                txtGrupo_descripcion.Text = (.lv.SelectedItems(0).Index + 1) & " - " & .lv.SelectedItems(0).SubItems(1).Text
 
             Else
 
