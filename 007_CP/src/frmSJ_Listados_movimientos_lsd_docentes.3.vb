@@ -515,7 +515,7 @@ Partial Public Class frmSJ_Listados_movimientos_lsd_docentes
                     ' passed over as the same status. A different code moves into slot 1 and
                     ' pushes the newer one to slot 2, so slot 1 holds the earliest status and the
                     ' highest filled slot holds the latest.
-                    Do While READER_14.Read
+                    Do While PADRON_DIA_SITUACION_REVISTA(1) > "01" AndAlso READER_14.Read
                         If CStr(Format(READER_14("CODIGO"), "00")) = PADRON_CODIGO_SITUACION_REVISTA(1) Then
                             'CONTINUAR
                         Else
@@ -540,8 +540,8 @@ Partial Public Class frmSJ_Listados_movimientos_lsd_docentes
                                 ' Slots 2 and 3 are always reset from the values saved before this
                                 ' loop, so a further different code only replaces slot 1. At most
                                 ' three statuses are reported.
-                                Do While READER_14.Read
-                                    If CStr(Format(READER_14("CODIGO"), "00")) = PADRON_CODIGO_SITUACION_REVISTA(2) Then
+                                Do While PADRON_DIA_SITUACION_REVISTA(1) > "01" AndAlso READER_14.Read
+                                    If CStr(Format(READER_14("CODIGO"), "00")) = PADRON_CODIGO_SITUACION_REVISTA(1) Then
                                         'CONTINUAR
                                     Else
                                         PADRON_CODIGO_SITUACION_REVISTA(2) = CODIGO_SITUACION_REVISTA_ANTERIOR_1
