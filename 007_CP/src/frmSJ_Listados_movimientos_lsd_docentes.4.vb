@@ -300,6 +300,7 @@ Partial Public Class frmSJ_Listados_movimientos_lsd_docentes
                         GrabarArchivoTxtRegistros04()
                         sw.Close()
                     Catch ex As Exception
+                        If sw IsNot Nothing Then sw.Close()
                         MostrarExepcion("Error al intentar generar el archivo de salida.", "LISTADOS > MOVIMIENTOS > LIBRO DE SUELDOS DIGITAL", ex, "")
                         ' Leaves before the success message, so "El archivo ha sido grabado."
                         ' appears only when every record was written.
