@@ -201,8 +201,8 @@ Partial Public Class frmSJ_Listados_movimientos_lsd_docentes
             ' the culture's number decimal separator.
             FormateaNumerico = Strings.Right("000000000000000" & Replace(Format(CDec(importe), "0.00"), (System.Globalization.CultureInfo.CurrentCulture.NumberFormat.NumberDecimalSeparator), ""), len)
         Else
-            FormateaNumerico = Strings.Right("-00000000000000" & Replace(Format(Math.Abs(CDec(importe)), "0.00"), (System.Globalization.CultureInfo.CurrentCulture.NumberFormat.CurrencyDecimalSeparator), ""), len)
-            FormateaNumerico = Strings.Right("-00000000000000" & Replace(Format(Math.Abs(CDec(importe)), "0.00"), (System.Globalization.CultureInfo.CurrentCulture.NumberFormat.NumberDecimalSeparator), ""), len)
+            FormateaNumerico = "-" & Strings.Right("000000000000000" & Replace(Format(Math.Abs(CDec(importe)), "0.00"), (System.Globalization.CultureInfo.CurrentCulture.NumberFormat.CurrencyDecimalSeparator), ""), len - 1)
+            FormateaNumerico = "-" & Strings.Right("000000000000000" & Replace(Format(Math.Abs(CDec(importe)), "0.00"), (System.Globalization.CultureInfo.CurrentCulture.NumberFormat.NumberDecimalSeparator), ""), len - 1)
         End If
     End Function
 
