@@ -240,6 +240,7 @@ Partial Public Class frmSJ_Listados_movimientos_lsd_docentes
                 Else
                     REMUNERACION_TOTAL = 0
                 End If
+                READER_3.Close()
             End Using
 
             'OBTENEMOS TODOS LOS TIPOS DE REMUNERACION EN PESOS DEL RECIBO
@@ -365,6 +366,7 @@ Partial Public Class frmSJ_Listados_movimientos_lsd_docentes
                         Else
                             SUMA_MONTO = 0
                         End If
+                        READER_3.Close()
                     End Using
 
                     PADRON_REMUNERACION_1(div_padron) = SUMA_MONTO

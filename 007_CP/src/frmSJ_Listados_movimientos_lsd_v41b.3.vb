@@ -283,6 +283,8 @@ Partial Public Class frmSJ_Listados_movimientos_lsd_v41b
                 Else
                     REMUNERACION_TOTAL = 0
                 End If
+
+                DRSUMA_SICOSS_REMUNERACION_TOTAL.Close()
             End Using
 
             ' Returns one row per TIPO_SICOSS, added into REMUNERACION_TIPO at the index equal to
@@ -500,6 +502,8 @@ Partial Public Class frmSJ_Listados_movimientos_lsd_v41b
                         Else
                             REMUNERACION_A_TOPE(i) = 0
                         End If
+
+                        DRSUMA_REMUNERACION.Close()
                     End Using
 
                     Dim SQLSUMA_ADELANTO_VACACIONES As String = "SELECT SUM(CASE WHEN SJ_LIQUIDACIONES_RECIBOS_CONCEPTOS.TIPO <> " & SJ_TiposConceptoENUM.Descuento & " THEN MONTO ELSE -1 * MONTO END) AS SUMA_MONTO " &
@@ -748,7 +752,7 @@ Partial Public Class frmSJ_Listados_movimientos_lsd_v41b
                                 ' the copies saved above, not from the array entries being
                                 ' overwritten.
                                 While DRREVISTA.Read
-                                    If Format(DRREVISTA("CODIGO"), "00") <> SICOSS_SITUACION_REVISTA(2) Then
+                                    If Format(DRREVISTA("CODIGO"), "00") <> SICOSS_SITUACION_REVISTA(1) Then
                                         SICOSS_SITUACION_REVISTA(2) = SICOSS_SITUACION_REVISTA_1
                                         SICOSS_DIA_REVISTA(2) = SICOSS_DIA_REVISTA_1
                                         SICOSS_SITUACION_REVISTA(3) = SICOSS_SITUACION_REVISTA_2
@@ -762,9 +766,11 @@ Partial Public Class frmSJ_Listados_movimientos_lsd_v41b
                                         Else
                                             SICOSS_DIA_REVISTA(1) = "01"
                                         End If
+                                        Exit While
                                     End If
                                 End While
                             End If
+                            Exit While
                         End If
                     End While
                 End If
