@@ -258,6 +258,7 @@ Partial Public Class frmSJ_Listados_movimientos_lsd_v41b
                         GrabarArchivoTxtRegistros04()
                         sw.Close()
                     Catch ex As Exception
+                        If sw IsNot Nothing Then sw.Close()
                         MostrarExepcion("Error al intentar generar el archivo de salida.", _
                                         "LISTADOS > MOVIMIENTOS > LIBRO DE SUELDOS DIGITAL", ex, "")
                         ' Leaving here skips the success message.
