@@ -159,7 +159,7 @@ Partial Public Class frmSJ_Listados_movimientos_lsd_v41b
             ' Numbering starts at 1.
             Renglon = Renglon + 1
             ' RENGLON is stored on the dtEXPORTAR row, the table shown from NodoPadronExportar.
-            Dim dr As DataSetSM_Listados_libro_sueldos_digital.PADRONRow = dtEXPORTAR.Item(i)
+            Dim dr As DataSetSM_Listados_libro_sueldos_digital.PADRONRow = CType(dvEXPORTAR(i).Row, DataSetSM_Listados_libro_sueldos_digital.PADRONRow)
             dr.RENGLON = Renglon
 
             ' Every record starts with its line break, so the last record in the file is not
@@ -353,8 +353,8 @@ Partial Public Class frmSJ_Listados_movimientos_lsd_v41b
             t = Strings.Right("000000000000000" & Replace(Format(CDec(importe), "0.00"), Globalization.CultureInfo.CurrentCulture.NumberFormat.CurrencyDecimalSeparator, ""), len)
             t = Strings.Right("000000000000000" & Replace(Format(CDec(importe), "0.00"), Globalization.CultureInfo.CurrentCulture.NumberFormat.NumberDecimalSeparator, ""), len)
         Else
-            t = Strings.Right("-00000000000000" & Replace(Format(Math.Abs(CDec(importe)), "0.00"), Globalization.CultureInfo.CurrentCulture.NumberFormat.CurrencyDecimalSeparator, ""), len)
-            t = Strings.Right("-00000000000000" & Replace(Format(Math.Abs(CDec(importe)), "0.00"), Globalization.CultureInfo.CurrentCulture.NumberFormat.NumberDecimalSeparator, ""), len)
+            t = "-" & Strings.Right("000000000000000" & Replace(Format(Math.Abs(CDec(importe)), "0.00"), Globalization.CultureInfo.CurrentCulture.NumberFormat.CurrencyDecimalSeparator, ""), len - 1)
+            t = "-" & Strings.Right("000000000000000" & Replace(Format(Math.Abs(CDec(importe)), "0.00"), Globalization.CultureInfo.CurrentCulture.NumberFormat.NumberDecimalSeparator, ""), len - 1)
         End If
         Return t
 
