@@ -173,7 +173,7 @@ Public Class frmSJ_Listados_movimientos_periodoS_totales_generales_pantalla_area
 
                     Case 9
 
-                        drNew("orden") = 70000000 + CLng(dr("codigo"))
+                        drNew("orden") = 80000000 + CLng(dr("codigo"))
                         drNew("provision_sac") = dr("suma_monto")
                         _provision_sac = _provision_sac + CDec(dr("suma_monto"))
 
@@ -238,10 +238,6 @@ Public Class frmSJ_Listados_movimientos_periodoS_totales_generales_pantalla_area
 
         dgAgrupado.DataSource = Nothing
 
-        If lv.SelectedItems.Count = 0 Then
-            Exit Sub
-        End If
-
         'totales agrupados
         txtTotal_agrupado_remunerativo.Text = ""
         txtTotal_agrupado_sac.Text = ""
@@ -251,6 +247,12 @@ Public Class frmSJ_Listados_movimientos_periodoS_totales_generales_pantalla_area
         txtTotal_agrupado_contribucion.Text = ""
         txtTotal_agrupado_neto.Text = ""
         txtTotal_agrupado_compromiso.Text = ""
+        txtTotal_agrupado_provision_sac.Text = ""
+
+        If lv.SelectedItems.Count = 0 Then
+            RegistrosToolStripStatusLabel.Text = "Registros: 0"
+            Exit Sub
+        End If
 
         Dim dtxs As New DataTable
 
@@ -370,7 +372,7 @@ Public Class frmSJ_Listados_movimientos_periodoS_totales_generales_pantalla_area
 
                 Case 9
 
-                    drNew("orden") = 70000000 + CLng(dr("codigo"))
+                    drNew("orden") = 80000000 + CLng(dr("codigo"))
                     drNew("provision_sac") = dr("suma_monto")
                     _provision_sac = _provision_sac + CDec(dr("suma_monto"))
 

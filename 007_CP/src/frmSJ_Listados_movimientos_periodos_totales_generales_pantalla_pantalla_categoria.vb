@@ -110,7 +110,7 @@ Public Class frmSJ_Listados_movimientos_periodos_totales_generales_pantalla_pant
                 ' Default sort key is 10,000,000 × type + code, so rows sort by type first and
                 ' then by code. Example: type 1, code 150 gives 10,000,150. The cases below
                 ' replace this with 10,000,000 × (type − 1) + code. As a result, type 3 shares the
-                ' 20,000,000 band with type 2, and type 9 shares the 70,000,000 band with type 8.
+                ' 20,000,000 band with type 2.
                 ' Codes of 10,000,000 or more would spill into the next band.
                 reg_prim("orden") = 10000000 * CInt(tpr("tipo")) + CLng(tpr("codigo"))
 
@@ -154,7 +154,7 @@ Public Class frmSJ_Listados_movimientos_periodos_totales_generales_pantalla_pant
                         reg_prim("contribucion") = tpr("suma_monto")
                         total_contribucion = total_contribucion + CDec(tpr("suma_monto"))
                     Case 9
-                        reg_prim("orden") = 70000000 + CLng(tpr("codigo"))
+                        reg_prim("orden") = 80000000 + CLng(tpr("codigo"))
                         reg_prim("provision_sac") = tpr("suma_monto")
                         total_provision_sac = total_provision_sac + CDec(tpr("suma_monto"))
                 End Select
@@ -208,14 +208,6 @@ Public Class frmSJ_Listados_movimientos_periodos_totales_generales_pantalla_pant
         ' the early exit.
         dgAgrupado.DataSource = Nothing
 
-        If lv.SelectedItems.Count = 0 Then
-            Exit Sub
-        End If
-
-        ' lv has FullRowSelect but allows more than one selection. Only the first selected item is
-        ' used.
-        Dim il As ListViewItem = lv.SelectedItems.Item(0)
-
         txtTotal_agrupado_remunerativo.Text = ""
         txtTotal_agrupado_sac.Text = ""
         txtTotal_agrupado_no_remunerativo.Text = ""
@@ -224,6 +216,16 @@ Public Class frmSJ_Listados_movimientos_periodos_totales_generales_pantalla_pant
         txtTotal_agrupado_contribucion.Text = ""
         txtTotal_agrupado_neto.Text = ""
         txtTotal_agrupado_compromiso.Text = ""
+        txtTotal_agrupado_provision_sac.Text = ""
+
+        If lv.SelectedItems.Count = 0 Then
+            RegistrosToolStripStatusLabel.Text = "Registros: 0"
+            Exit Sub
+        End If
+
+        ' lv has FullRowSelect but allows more than one selection. Only the first selected item is
+        ' used.
+        Dim il As ListViewItem = lv.SelectedItems.Item(0)
 
         Dim t As New DataTable
 
@@ -309,7 +311,7 @@ Public Class frmSJ_Listados_movimientos_periodos_totales_generales_pantalla_pant
                     reg_prim("contribucion") = tpr("suma_monto")
                     total_contribucion = total_contribucion + CDec(tpr("suma_monto"))
                 Case 9
-                    reg_prim("orden") = 70000000 + CLng(tpr("codigo"))
+                    reg_prim("orden") = 80000000 + CLng(tpr("codigo"))
                     reg_prim("provision_sac") = tpr("suma_monto")
                     total_provision_sac = total_provision_sac + CDec(tpr("suma_monto"))
             End Select

@@ -169,9 +169,7 @@ Public Class frmSJ_Listados_movimientos_periodos_totales_generales_pantalla_situ
                         dtrTotal.Item("orden") = 70000000 + CLng(dtrConcepto.Item("CODIGO"))
                         dtrTotal.Item("CONTRIBUCION") = dtrConcepto.Item("SUMA_MONTO") : sumaCo_Gral += CDec(dtrConcepto.Item("SUMA_MONTO"))
                     Case mSJ_TIPOS.SJ_TiposConceptoENUM.ProvisionSAC
-                        ' Provision rows share the 70,000,000 band with contributions and sort
-                        ' among them by code.
-                        dtrTotal.Item("orden") = 70000000 + CLng(dtrConcepto.Item("CODIGO"))
+                        dtrTotal.Item("orden") = 80000000 + CLng(dtrConcepto.Item("CODIGO"))
                         dtrTotal.Item("PROVISION_SAC") = dtrConcepto.Item("SUMA_MONTO") : sumaPS_Gral += CDec(dtrConcepto.Item("SUMA_MONTO"))
                 End Select
 
@@ -216,24 +214,27 @@ Public Class frmSJ_Listados_movimientos_periodos_totales_generales_pantalla_situ
 
     ''' <summary>
     ''' ListView raises this on deselection as well as on selection, so switching items runs it
-    ''' twice. The grid is cleared first, but the labels are reset only when an item is selected.
+    ''' twice. The grid and the labels are cleared first, so a deselection leaves them empty.
     ''' </summary>
     Private Sub lv_SelectedIndexChanged(sender As Object, e As EventArgs) Handles lv.SelectedIndexChanged
         dgAgrupado.DataSource = Nothing
+
+        '*****
+        txtTotal_agrupado_remunerativo.Text = ""
+        txtTotal_agrupado_sac.Text = ""
+        txtTotal_agrupado_no_remunerativo.Text = ""
+        txtTotal_agrupado_asignacion_familiar.Text = ""
+        txtTotal_agrupado_retencion.Text = ""
+        txtTotal_agrupado_contribucion.Text = ""
+        txtTotal_agrupado_neto.Text = ""
+        txtTotal_agrupado_compromiso.Text = ""
+        txtTotal_agrupado_provision_sac.Text = ""
+        RegistrosToolStripStatusLabel.Text = "Registros: 0"
 
         If lv.SelectedItems.Count <> 0 Then
             ' Only the first selected item is used.
             Dim lvl As ListViewItem = lv.SelectedItems(0)
 
-            '*****
-            txtTotal_agrupado_remunerativo.Text = ""
-            txtTotal_agrupado_sac.Text = ""
-            txtTotal_agrupado_no_remunerativo.Text = ""
-            txtTotal_agrupado_asignacion_familiar.Text = ""
-            txtTotal_agrupado_retencion.Text = ""
-            txtTotal_agrupado_contribucion.Text = ""
-            txtTotal_agrupado_neto.Text = ""
-            txtTotal_agrupado_compromiso.Text = ""
             '********************************************************
             Dim dtbTotal As New DataTable
 
@@ -322,7 +323,7 @@ Public Class frmSJ_Listados_movimientos_periodos_totales_generales_pantalla_situ
                         dtrTotal.Item("orden") = 70000000 + CLng(dtrConcepto.Item("CODIGO"))
                         dtrTotal.Item("contribucion") = dtrConcepto.Item("SUMA_MONTO") : sumaCo_Agrupado += CDec(dtrConcepto.Item("SUMA_MONTO"))
                     Case 9
-                        dtrTotal.Item("orden") = 70000000 + CLng(dtrConcepto.Item("CODIGO"))
+                        dtrTotal.Item("orden") = 80000000 + CLng(dtrConcepto.Item("CODIGO"))
                         dtrTotal.Item("provision_sac") = dtrConcepto.Item("SUMA_MONTO") : sumaPS_Agrupado += CDec(dtrConcepto.Item("SUMA_MONTO"))
                 End Select
 
