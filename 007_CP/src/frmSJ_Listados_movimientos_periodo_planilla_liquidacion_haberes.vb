@@ -119,6 +119,7 @@ Public Class frmSJ_Listados_movimientos_periodo_planilla_liquidacion_haberes
         ' passes through the box.
         If txtPeriodo.Text <> periodo_mostrado Then
             lvParticiones.Items.Clear()
+            periodo_mostrado = ""
             txtDescripcion.Text = ""
             If PeriodoOk(txtPeriodo.Text) Then
                 ' The description line joins the settlement description and the employee group,
@@ -216,8 +217,8 @@ Public Class frmSJ_Listados_movimientos_periodo_planilla_liquidacion_haberes
                 ' A new table for each sheet. It hides the form-level dt inside this loop.
                 Dim dt As New DataTable
 
-                ' Filters by area and partition only, not by sheet number, so each tab holds every
-                ' receipt of that area and partition in the period. The subqueries total the
+                ' Filters by area, partition and sheet number, so each tab holds only the receipts
+                ' of that sheet in the period. The subqueries total the
                 ' concepts per employee. In TOTAL_REMUNERATIVO, TIPO 1 adds and TIPO 2 subtracts:
                 ' 1000 of type 1 and 150 of type 2 give 850. An employee with no concepts gets
                 ' NULL totals. Under SQL Server's default null concatenation, TEXTO_BUSCAR is NULL
@@ -299,6 +300,7 @@ Public Class frmSJ_Listados_movimientos_periodo_planilla_liquidacion_haberes
                         & " AND SJ_LIQUIDACIONES_RECIBOS.LIQUIDACION = @LIQUIDACION" _
                         & " AND SJ_LIQUIDACIONES_RECIBOS.CODIGO_AREA = @CODIGO_AREA" _
                         & " AND SJ_LIQUIDACIONES_RECIBOS.CODIGO_PARTICION = @CODIGO_PARTICION" _
+                        & " AND SJ_LIQUIDACIONES_RECIBOS.NUMERO_PLANILLA = @NUMERO_PLANILLA" _
                         & " ORDER BY SJ_LIQUIDACIONES_RECIBOS.NOMBRE"
 
                 ' The adapter opens and closes its own connection for each sheet.
@@ -310,6 +312,7 @@ Public Class frmSJ_Listados_movimientos_periodo_planilla_liquidacion_haberes
                     ' The area and partition codes are passed as the text shown in the list.
                     da.SelectCommand.Parameters.AddWithValue("@CODIGO_AREA", lvi.SubItems(1).Text)
                     da.SelectCommand.Parameters.AddWithValue("@CODIGO_PARTICION", lvi.SubItems(3).Text)
+                    da.SelectCommand.Parameters.AddWithValue("@NUMERO_PLANILLA", lvi.SubItems(5).Text)
                     da.Fill(dt)
                 End Using
 
@@ -424,12 +427,14 @@ Public Class frmSJ_Listados_movimientos_periodo_planilla_liquidacion_haberes
         End If
     End Sub
     Private Sub ImpresoraToolStripButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ImpresoraToolStripButton.Click
-        If PeriodoOk(txtPeriodo.Text) = False Then
-            MessageBox.Show("Período incorrecto.", "ATENCION", MessageBoxButtons.OK, MessageBoxIcon.Error)
-            txtPeriodo.Focus()
-            Exit Sub
+        If oSeguridad.IMPRIMIR(USUARIO, "SUELDOS Y JORNALES", "LISTADOS", "PLANILLA DE LIQUIDACION DE HABERES") Then
+            If PeriodoOk(txtPeriodo.Text) = False Then
+                MessageBox.Show("Período incorrecto.", "ATENCION", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                txtPeriodo.Focus()
+                Exit Sub
+            End If
+            Imprimir()
         End If
-        Imprimir()
     End Sub
     Private Sub Imprimir()
 

@@ -2,8 +2,8 @@ Imports System.Data.SqlClient
 Imports GalteMex
 
 ''' <summary>
-''' Lists the pay slips of one period and run for the area and partition selected in lv, rebuilding
-''' the grid on every selection change.
+''' Lists the pay slips of one period and run for the sheet (area, partition and sheet number)
+''' selected in lv, rebuilding the grid on every selection change.
 ''' </summary>
 Public Class frmSJ_Listados_movimientos_periodo_planilla_liquidacion_haberes_pantalla
 
@@ -114,6 +114,7 @@ Public Class frmSJ_Listados_movimientos_periodo_planilla_liquidacion_haberes_pan
             "AND SJ_LIQUIDACIONES_RECIBOS.LIQUIDACION = " & PARAMETRO_LIQUIDACION & " " & _
             "AND SJ_LIQUIDACIONES_RECIBOS.CODIGO_AREA = @CODIGO_AREA " & _
             "AND SJ_LIQUIDACIONES_RECIBOS.CODIGO_PARTICION = @CODIGO_PARTICION " & _
+            "AND SJ_LIQUIDACIONES_RECIBOS.NUMERO_PLANILLA = @NUMERO_PLANILLA " & _
             "ORDER BY SJ_LIQUIDACIONES_RECIBOS.NOMBRE"
             ' The adapter opens and closes its own connection during Fill, and Using disposes it
             ' even if Fill throws.
@@ -124,6 +125,7 @@ Public Class frmSJ_Listados_movimientos_periodo_planilla_liquidacion_haberes_pan
                 ' the filter.
                 da.SelectCommand.Parameters.AddWithValue("@CODIGO_AREA", li.SubItems(1).Text)
                 da.SelectCommand.Parameters.AddWithValue("@CODIGO_PARTICION", li.SubItems(3).Text)
+                da.SelectCommand.Parameters.AddWithValue("@NUMERO_PLANILLA", li.SubItems(5).Text)
                 da.Fill(dt)
             End Using
 
