@@ -68,7 +68,7 @@ Public Class frmSJ_Listados_movimientos_periodos_librosueldos
         lvCategorias.Items.Clear()
         lvSituacion.Items.Clear()
 
-        If Module1.PeriodoOk(txtPeriodo_desde.Text) Then
+        If Module1.PeriodoOk(txtPeriodo_desde.Text) AndAlso Module1.PeriodoOk(txtPeriodo_hasta.Text) Then
             CargarLV()
         End If
 
