@@ -64,7 +64,7 @@ Public Class frmSJ_Listados_movimientos_periodos_librosueldos_pantalla_categoria
 
 
         Me.Cursor = Cursors.WaitCursor
-
+        Try
         Using da As SqlClient.SqlDataAdapter = New SqlClient.SqlDataAdapter(strSQL, CADENA_CONEXION_SQLSERVER)
             da.SelectCommand.Parameters.AddWithValue("@registro_cuit", REGISTRO_CUIT)
             da.SelectCommand.Parameters.AddWithValue("@desde", GetPeriodoYYYYMM(Me.desde))
@@ -73,6 +73,10 @@ Public Class frmSJ_Listados_movimientos_periodos_librosueldos_pantalla_categoria
             da.SelectCommand.Parameters.AddWithValue("@codigo_categoria", it.SubItems(1).Text)
             da.Fill(_dt)
         End Using
+        Catch ex As Exception
+            huboerror = True
+            MessageBox.Show(ex.Message)
+        End Try
 
         Me.Cursor = Cursors.Default
 
@@ -162,7 +166,7 @@ Public Class frmSJ_Listados_movimientos_periodos_librosueldos_pantalla_categoria
 
 
         Me.Cursor = Cursors.WaitCursor
-
+        Try
         Using adapter As SqlClient.SqlDataAdapter = New SqlClient.SqlDataAdapter(strSQL, CADENA_CONEXION_SQLSERVER)
             adapter.SelectCommand.Parameters.AddWithValue("@registro_cuit", REGISTRO_CUIT)
             ' Looked up by the column Name "dgcLegajo", not by its DataPropertyName.
@@ -172,6 +176,10 @@ Public Class frmSJ_Listados_movimientos_periodos_librosueldos_pantalla_categoria
             adapter.SelectCommand.Parameters.AddWithValue("@hasta", GetPeriodoYYYYMM(Me.hasta))
             adapter.Fill(_dt)
         End Using
+        Catch ex As Exception
+            huboerror = True
+            MessageBox.Show(ex.Message)
+        End Try
 
         Me.Cursor = Cursors.Default
 

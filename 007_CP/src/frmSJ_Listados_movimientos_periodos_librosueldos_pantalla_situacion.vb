@@ -59,6 +59,7 @@ Public Class frmSJ_Listados_movimientos_periodos_librosueldos_pantalla_situacion
                         "ORDER BY SJ_TABLA_LEGAJOS.NOMBRE"
         hubo_error = False
         Cursor = Cursors.WaitCursor
+        Try
         Using adaptador As New SqlDataAdapter(consulta_sql, CADENA_CONEXION_SQLSERVER)
             adaptador.SelectCommand.Parameters.AddWithValue("@registro_cuit", REGISTRO_CUIT)
             adaptador.SelectCommand.Parameters.AddWithValue("@desde", GetPeriodoYYYYMM(desde))
@@ -67,6 +68,10 @@ Public Class frmSJ_Listados_movimientos_periodos_librosueldos_pantalla_situacion
             adaptador.SelectCommand.Parameters.AddWithValue("@codigo_situacion", elemento.SubItems(1).Text)
             adaptador.Fill(tabla)
         End Using
+        Catch ex As Exception
+            hubo_error = True
+            MessageBox.Show(ex.Message)
+        End Try
         Cursor = Cursors.Default
 
         If hubo_error Then
@@ -123,6 +128,7 @@ Public Class frmSJ_Listados_movimientos_periodos_librosueldos_pantalla_situacion
                             "GROUP BY SJ_LIQUIDACIONES_RECIBOS_CONCEPTOS.REGISTRO_CUIT, SJ_LIQUIDACIONES_RECIBOS_CONCEPTOS.CODIGO, SJ_TABLA_CONCEPTOS.DESCRIPCION, SJ_LIQUIDACIONES_RECIBOS_CONCEPTOS.TIPO"
         hubo_error = False
         Cursor = Cursors.WaitCursor
+        Try
         Using adaptador As New SqlDataAdapter(consulta_sql, CADENA_CONEXION_SQLSERVER)
             adaptador.SelectCommand.Parameters.AddWithValue("@registro_cuit", REGISTRO_CUIT)
             ' The employee number is read as text from the entered row and matched against LEGAJO.
@@ -132,6 +138,10 @@ Public Class frmSJ_Listados_movimientos_periodos_librosueldos_pantalla_situacion
             adaptador.SelectCommand.Parameters.AddWithValue("@hasta", GetPeriodoYYYYMM(hasta))
             adaptador.Fill(tabla)
         End Using
+        Catch ex As Exception
+            hubo_error = True
+            MessageBox.Show(ex.Message)
+        End Try
         Cursor = Cursors.Default
 
         If hubo_error Then
