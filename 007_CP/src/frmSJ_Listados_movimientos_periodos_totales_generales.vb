@@ -397,7 +397,7 @@ Partial Public Class frmSJ_Listados_movimientos_periodos_totales_generales
         Me.Label1.Name = "Label1"
         Me.Label1.Size = New System.Drawing.Size(44, 13)
         Me.Label1.TabIndex = 4
-        Me.Label1.Text = "DESDE"
+        Me.Label1.Text = "HASTA"
         '
         'txtPeriodo_desde
         '
