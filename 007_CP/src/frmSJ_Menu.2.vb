@@ -580,8 +580,13 @@ Partial Public Class frmSJ_Menu
     Private Sub ConceptosFijosToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ConceptosFijosToolStripMenuItem.Click
         If (oSeguridad.INGRESO(USUARIO, "SUELDOS Y JORNALES", "PERSONAL", "CONCEPTOS FIJOS") = True) Then
             ' The toolbar button opens this screen as a non-modal MDI child. This menu entry
-            ' instead shows it modally and disposes it on close, so the next open from either path
-            ' gets a new instance.
+            ' brings that window to the front when it is already open, and otherwise shows it
+            ' modally and disposes it on close, so the next open from either path gets a new
+            ' instance.
+            If (frmSJ_Legajos_conceptos_fijos.Visible = True) Then
+                frmSJ_Legajos_conceptos_fijos.Focus()
+                Return
+            End If
             Call frmSJ_Legajos_conceptos_fijos.ShowDialog()
             frmSJ_Legajos_conceptos_fijos.Dispose()
         End If
