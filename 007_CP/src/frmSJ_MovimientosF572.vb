@@ -30,6 +30,12 @@ Public Class frmSJ_MovimientosF572
             Exit Sub
         End If
 
+        If txtAnio.Text.Trim = "" Then
+            MessageBox.Show("Ingrese el año.", "ATENCION", MessageBoxButtons.OK, MessageBoxIcon.Error)
+            txtAnio.Focus()
+            Exit Sub
+        End If
+
         ' Case numbers are the item positions set in the designer: 0 family dependants, 1 domestic
         ' staff, through 8 other employers and 9 tax deduction. Reordering or inserting items
         ' there silently changes which screen opens and which tick is set in txtLegajo_LostFocus.
@@ -259,7 +265,7 @@ Public Class frmSJ_MovimientosF572
         lvMenu.Items(8).Checked = CONTADOR_OE > 0
         ' Item 9 is read from a separate source through its own helper, which takes numeric values
         ' instead of the text parameters.
-        lvMenu.Items(9).Checked = oSJ_TABLA_LEGAJOS_GANANCIAS_DEDUCCION_IMPUESTO.EXISTE(Long.Parse(txtLegajo.Text), Short.Parse(txtAnio.Text))
+        lvMenu.Items(9).Checked = txtAnio.Text.Trim <> "" AndAlso oSJ_TABLA_LEGAJOS_GANANCIAS_DEDUCCION_IMPUESTO.EXISTE(Long.Parse(txtLegajo.Text), Short.Parse(txtAnio.Text))
     End Sub
 
     Private Sub cmdBuscarLegajo_Click(ByVal sender As Object, ByVal e As EventArgs) Handles cmdBuscarLegajo.Click
