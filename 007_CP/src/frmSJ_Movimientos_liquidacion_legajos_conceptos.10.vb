@@ -102,7 +102,7 @@ Partial Public Class frmSJ_Movimientos_liquidacion_legajos_conceptos
                     End Using
                     ' Here the type filter uses the slip table's own TIPO column. The fixed
                     ' comment text marks imported rows apart from hand-entered ones.
-                    Dim SQL As String = "INSERT INTO SJ_LIQUIDACIONES_LEGAJOS_CONCEPTOS_PRECIO (ANIO, MES, LIQUIDACION, LEGAJO, CODIGO, DESCRIPCION, PRECIO, COMENTARIOS, F_ALTA, USUARIO) SELECT ANIO, MES, LIQUIDACION, LEGAJO, CODIGO, DESCRIPCION, PRECIO, 'Importado desde recibo', @F_ALTA, @USUARIO FROM SJ_LIQUIDACIONES_RECIBOS_CONCEPTOS WHERE REGISTRO_CUIT = @REGISTRO_CUIT AND ANIO = @ANIO AND MES = @MES AND LIQUIDACION = @LIQUIDACION AND TIPO = @TIPO"
+                    Dim SQL As String = "INSERT INTO SJ_LIQUIDACIONES_LEGAJOS_CONCEPTOS_PRECIO (REGISTRO_CUIT, ANIO, MES, LIQUIDACION, LEGAJO, CODIGO, DESCRIPCION, PRECIO, COMENTARIOS, F_ALTA, USUARIO) SELECT REGISTRO_CUIT, ANIO, MES, LIQUIDACION, LEGAJO, CODIGO, DESCRIPCION, PRECIO, 'Importado desde recibo', @F_ALTA, @USUARIO FROM SJ_LIQUIDACIONES_RECIBOS_CONCEPTOS WHERE REGISTRO_CUIT = @REGISTRO_CUIT AND ANIO = @ANIO AND MES = @MES AND LIQUIDACION = @LIQUIDACION AND TIPO = @TIPO"
                     Using cms As New SqlCommand(SQL, t.Connection, t)
                         ' The registration date is stored as eight-digit year-month-day text.
                         cms.Parameters.AddWithValue("@F_ALTA", Format(Date.Today, "yyyyMMdd"))

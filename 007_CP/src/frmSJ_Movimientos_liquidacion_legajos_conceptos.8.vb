@@ -79,8 +79,8 @@ Partial Public Class frmSJ_Movimientos_liquidacion_legajos_conceptos
                 End Using
 
                 '--- inserta registros
-                Dim Sql As String = "INSERT INTO SJ_LIQUIDACIONES_LEGAJOS_CONCEPTOS_INCLUIR (ANIO, MES, LIQUIDACION, LEGAJO, CODIGO, DESCRIPCION, INCLUIR, COMENTARIOS, F_ALTA, USUARIO) " & _
-                            "SELECT ANIO, MES, LIQUIDACION, LEGAJO, CODIGO, DESCRIPCION, 1, 'Importado desde recibo', '" & Format(Date.Today, "yyyyMMdd") & "', @USUARIO " & _
+                Dim Sql As String = "INSERT INTO SJ_LIQUIDACIONES_LEGAJOS_CONCEPTOS_INCLUIR (REGISTRO_CUIT, ANIO, MES, LIQUIDACION, LEGAJO, CODIGO, DESCRIPCION, INCLUIR, COMENTARIOS, F_ALTA, USUARIO) " & _
+                            "SELECT REGISTRO_CUIT, ANIO, MES, LIQUIDACION, LEGAJO, CODIGO, DESCRIPCION, 1, 'Importado desde recibo', '" & Format(Date.Today, "yyyyMMdd") & "', @USUARIO " & _
                             "FROM SJ_LIQUIDACIONES_RECIBOS_CONCEPTOS " & _
                             "WHERE REGISTRO_CUIT = " & REGISTRO_CUIT & " AND ANIO = " & GetAnioPeriodo(txtPeriodo.Text) & " AND MES = " & GetMesPeriodo(txtPeriodo.Text) & " AND LIQUIDACION = " & GetLiquidacionPeriodo(txtPeriodo.Text) & " AND TIPO = " & tipo
                 Using oCmdInsertSelect As New SqlCommand(Sql, T.Connection, T)
@@ -149,8 +149,8 @@ Partial Public Class frmSJ_Movimientos_liquidacion_legajos_conceptos
                 End Using
 
                 '--- inserta registros
-                Dim Sql As String = "INSERT INTO SJ_LIQUIDACIONES_LEGAJOS_CONCEPTOS_MONTO (ANIO, MES, LIQUIDACION, LEGAJO, CODIGO, DESCRIPCION, MONTO, COMENTARIOS, F_ALTA, USUARIO) " & _
-                            "SELECT ANIO, MES, LIQUIDACION, LEGAJO, CODIGO, DESCRIPCION, MONTO, 'Importado desde recibo', '" & Format(Date.Today, "yyyyMMdd") & "', @USUARIO " & _
+                Dim Sql As String = "INSERT INTO SJ_LIQUIDACIONES_LEGAJOS_CONCEPTOS_MONTO (REGISTRO_CUIT, ANIO, MES, LIQUIDACION, LEGAJO, CODIGO, DESCRIPCION, MONTO, COMENTARIOS, F_ALTA, USUARIO) " & _
+                            "SELECT REGISTRO_CUIT, ANIO, MES, LIQUIDACION, LEGAJO, CODIGO, DESCRIPCION, MONTO, 'Importado desde recibo', '" & Format(Date.Today, "yyyyMMdd") & "', @USUARIO " & _
                             "FROM SJ_LIQUIDACIONES_RECIBOS_CONCEPTOS " & _
                             "WHERE REGISTRO_CUIT = " & REGISTRO_CUIT & " AND ANIO = " & GetAnioPeriodo(txtPeriodo.Text) & " AND MES = " & GetMesPeriodo(txtPeriodo.Text) & " AND LIQUIDACION = " & GetLiquidacionPeriodo(txtPeriodo.Text) & " AND TIPO = " & tipo
                 Using oCmdInsertSelect As New SqlCommand(Sql, T.Connection, T)
@@ -225,8 +225,8 @@ Partial Public Class frmSJ_Movimientos_liquidacion_legajos_conceptos
                 End Using
 
                 '--- inserta registros
-                Dim Sql As String = "INSERT INTO SJ_LIQUIDACIONES_LEGAJOS_CONCEPTOS_PORCENTAJE (ANIO, MES, LIQUIDACION, LEGAJO, CODIGO, DESCRIPCION, PORCENTAJE, COMENTARIOS, F_ALTA, USUARIO) " & _
-                            "SELECT ANIO, MES, LIQUIDACION, LEGAJO, CODIGO, DESCRIPCION, PORCENTAJE, 'Importado desde recibo', '" & Format(Date.Today, "yyyyMMdd") & "', @USUARIO " & _
+                Dim Sql As String = "INSERT INTO SJ_LIQUIDACIONES_LEGAJOS_CONCEPTOS_PORCENTAJE (REGISTRO_CUIT, ANIO, MES, LIQUIDACION, LEGAJO, CODIGO, DESCRIPCION, PORCENTAJE, COMENTARIOS, F_ALTA, USUARIO) " & _
+                            "SELECT REGISTRO_CUIT, ANIO, MES, LIQUIDACION, LEGAJO, CODIGO, DESCRIPCION, PORCENTAJE, 'Importado desde recibo', '" & Format(Date.Today, "yyyyMMdd") & "', @USUARIO " & _
                             "FROM SJ_LIQUIDACIONES_RECIBOS_CONCEPTOS " & _
                             "WHERE REGISTRO_CUIT = " & REGISTRO_CUIT & " AND ANIO = " & GetAnioPeriodo(txtPeriodo.Text) & " AND MES = " & GetMesPeriodo(txtPeriodo.Text) & " AND LIQUIDACION = " & GetLiquidacionPeriodo(txtPeriodo.Text) & " AND TIPO = " & tipo
                 Using oCmdInsertSelect As New SqlCommand(Sql, T.Connection, T)
@@ -302,8 +302,8 @@ Partial Public Class frmSJ_Movimientos_liquidacion_legajos_conceptos
                 End Using
 
                 '--- inserta registros
-                Dim Sql As String = "INSERT INTO SJ_LIQUIDACIONES_LEGAJOS_CONCEPTOS_VALIDO (ANIO, MES, LIQUIDACION, LEGAJO, CODIGO, DESCRIPCION, VALIDO, COMENTARIOS, F_ALTA, USUARIO) " & _
-                            "SELECT ANIO, MES, LIQUIDACION, LEGAJO, CODIGO, DESCRIPCION, 1, 'Importado desde recibo', '" & Format(Date.Today, "yyyyMMdd") & "', @USUARIO " & _
+                Dim Sql As String = "INSERT INTO SJ_LIQUIDACIONES_LEGAJOS_CONCEPTOS_VALIDO (REGISTRO_CUIT, ANIO, MES, LIQUIDACION, LEGAJO, CODIGO, DESCRIPCION, VALIDO, COMENTARIOS, F_ALTA, USUARIO) " & _
+                            "SELECT REGISTRO_CUIT, ANIO, MES, LIQUIDACION, LEGAJO, CODIGO, DESCRIPCION, 1, 'Importado desde recibo', '" & Format(Date.Today, "yyyyMMdd") & "', @USUARIO " & _
                             "FROM SJ_LIQUIDACIONES_RECIBOS_CONCEPTOS " & _
                             "WHERE REGISTRO_CUIT = " & REGISTRO_CUIT & " AND ANIO = " & GetAnioPeriodo(txtPeriodo.Text) & " AND MES = " & GetMesPeriodo(txtPeriodo.Text) & " AND LIQUIDACION = " & GetLiquidacionPeriodo(txtPeriodo.Text) & " AND TIPO = " & tipo
                 Using oCmdInsertSelect As New SqlCommand(Sql, T.Connection, T)
