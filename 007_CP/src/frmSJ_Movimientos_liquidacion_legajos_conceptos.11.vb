@@ -136,8 +136,7 @@ Partial Public Class frmSJ_Movimientos_liquidacion_legajos_conceptos
     End Sub
 
     ''' <summary>
-    ''' Same sequence for the amount entry. Unlike the active and quantity variants, there is no
-    ''' CurrentRow check before the dialog.
+    ''' Same sequence for the amount entry, including the CurrentRow check before the dialog.
     ''' </summary>
     Private Sub ModificarImporte()
         If Not oSeguridad.MODIFICAR(USUARIO, "SUELDOS Y JORNALES", "MOVIMIENTOS", "CONCEPTOS VARIABLES POR LEGAJO") Then Return
@@ -146,6 +145,7 @@ Partial Public Class frmSJ_Movimientos_liquidacion_legajos_conceptos
             MessageBox.Show("El período está cerrado.", "ATENCION", MessageBoxButtons.OK, MessageBoxIcon.Error)
             Return
         End If
+        If IsNothing(dgImporte.CurrentRow) Then Return
         With frmSJ_Movimientos_liquidacion_legajos_conceptos_importe
             .PERIODO = txtPeriodo.Text
             .CODIGO = Integer.Parse(txtCodigo.Text)
@@ -194,6 +194,7 @@ Partial Public Class frmSJ_Movimientos_liquidacion_legajos_conceptos
             MessageBox.Show("El período está cerrado.", "ATENCION", MessageBoxButtons.OK, MessageBoxIcon.Error)
             Return
         End If
+        If IsNothing(dgIncluir.CurrentRow) Then Return
         With frmSJ_Movimientos_liquidacion_legajos_conceptos_incluir
             .PERIODO = txtPeriodo.Text
             .CODIGO = Integer.Parse(txtCodigo.Text)
@@ -246,6 +247,7 @@ Partial Public Class frmSJ_Movimientos_liquidacion_legajos_conceptos
             MessageBox.Show("El período está cerrado.", "ATENCION", MessageBoxButtons.OK, MessageBoxIcon.Error)
             Return
         End If
+        If IsNothing(dgMonto.CurrentRow) Then Return
         With frmSJ_Movimientos_liquidacion_legajos_conceptos_monto
             .PERIODO = txtPeriodo.Text
             .CODIGO = Integer.Parse(txtCodigo.Text)

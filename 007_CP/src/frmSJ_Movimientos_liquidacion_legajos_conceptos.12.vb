@@ -20,6 +20,7 @@ Partial Public Class frmSJ_Movimientos_liquidacion_legajos_conceptos
             Exit Sub
         End If
 
+        If IsNothing(dgPorcentaje.CurrentRow) Then Exit Sub
         With frmSJ_Movimientos_liquidacion_legajos_conceptos_porcentaje
             .PERIODO = txtPeriodo.Text
             ' Integer.Parse throws if the code box does not hold a whole number.
@@ -124,6 +125,7 @@ Partial Public Class frmSJ_Movimientos_liquidacion_legajos_conceptos
             Exit Sub
         End If
 
+        If IsNothing(dgPrecio.CurrentRow) Then Exit Sub
         With frmSJ_Movimientos_liquidacion_legajos_conceptos_precio
             .PERIODO = txtPeriodo.Text
             .CODIGO = Integer.Parse(txtCodigo.Text)
@@ -203,6 +205,7 @@ Partial Public Class frmSJ_Movimientos_liquidacion_legajos_conceptos
             Exit Sub
         End If
 
+        If IsNothing(dgValido.CurrentRow) Then Exit Sub
         With frmSJ_Movimientos_liquidacion_legajos_conceptos_valido
             .PERIODO = txtPeriodo.Text
             .CODIGO = Integer.Parse(txtCodigo.Text)
