@@ -56,7 +56,8 @@ Partial Public Class frmSJ_Movimientos_liquidacion_legajos_conceptos
                         ' The current period's rows for this code are deleted before the insert,
                         ' so the copy replaces them rather than adding beside them; running it
                         ' twice leaves one set of rows.
-                        Using cm0 As New SqlCommand("DELETE FROM SJ_LIQUIDACIONES_LEGAJOS_CONCEPTOS_ACTIVO WHERE REGISTRO_CUIT = " & REGISTRO_CUIT & " AND ANIO = " & GetAnioPeriodo(txtPeriodo.Text) & " AND MES = " & GetMesPeriodo(txtPeriodo.Text) & " AND LIQUIDACION = " & GetLiquidacionPeriodo(txtPeriodo.Text) & " AND CODIGO = " & txtCodigo.Text, cn)
+                        Dim tr As SqlTransaction = cn.BeginTransaction
+                        Using cm0 As New SqlCommand("DELETE FROM SJ_LIQUIDACIONES_LEGAJOS_CONCEPTOS_ACTIVO WHERE REGISTRO_CUIT = " & REGISTRO_CUIT & " AND ANIO = " & GetAnioPeriodo(txtPeriodo.Text) & " AND MES = " & GetMesPeriodo(txtPeriodo.Text) & " AND LIQUIDACION = " & GetLiquidacionPeriodo(txtPeriodo.Text) & " AND CODIGO = " & txtCodigo.Text, cn, tr)
                             cm0.ExecuteNonQuery()
                         End Using
 
@@ -82,7 +83,7 @@ Partial Public Class frmSJ_Movimientos_liquidacion_legajos_conceptos
                         REGISTRO_CUIT, " & GetAnioPeriodo(txtPeriodo.Text) & ", " & GetMesPeriodo(txtPeriodo.Text) & ", " & GetLiquidacionPeriodo(txtPeriodo.Text) & ", 
                         LEGAJO, " & txtCodigo.Text & ", @DESCRIPCION, 
                         COMENTARIOS, 
-                        '" & Format(Date.Now, "yyyyMMdd hh:ss") & "', 
+                        '" & Format(Date.Now, "yyyyMMdd HH:mm:ss") & "', 
                         NULL, @USUARIO 
                         FROM " & IdentificadorSql("SJ_LIQUIDACIONES_LEGAJOS_CONCEPTOS_" & .txtCampo.Text) & " 
                         WHERE 
@@ -90,12 +91,13 @@ Partial Public Class frmSJ_Movimientos_liquidacion_legajos_conceptos
                         ANIO =  " & oSJ_Buscar_periodo.ANIO & " AND 
                         MES = " & oSJ_Buscar_periodo.MES & " AND 
                         LIQUIDACION = " & oSJ_Buscar_periodo.LIQUIDACION & " AND 
-                        CODIGO = " & Long.Parse(.txtCodigo.Text), cn)
+                        CODIGO = " & Long.Parse(.txtCodigo.Text), cn, tr)
                             cm.Parameters.AddWithValue("@DESCRIPCION", txtDescripcion.Text)
                             ' A USUARIO of Nothing is sent as an empty string.
                             cm.Parameters.AddWithValue("@USUARIO", If(USUARIO, ""))
                             cm.ExecuteNonQuery()
                         End Using
+                        tr.Commit()
 
                         FillGridActivo()
 
@@ -130,6 +132,10 @@ Partial Public Class frmSJ_Movimientos_liquidacion_legajos_conceptos
             End If
         End If
 
+        If dtImporte.Rows.Count > 0 Then
+            If MessageBox.Show("Perderá la información actualmente guardada, continúa?", "ATENCION", MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button2) = Windows.Forms.DialogResult.No Then Exit Sub
+        End If
+
         If oSJ_Buscar_periodo.Buscar(True, True) = "" Then Exit Sub
         With frmSJ_Movimientos_liquidacion_legajos_conceptos_dialogo_copiar_campo
             ' The field starts as IMPORTE; the dialog can change it to copy from another field.
@@ -149,7 +155,8 @@ Partial Public Class frmSJ_Movimientos_liquidacion_legajos_conceptos
                     Using cn As New SqlConnection(CADENA_CONEXION_SQLSERVER)
                         cn.Open()
 
-                        Using cm0 As New SqlCommand("DELETE FROM SJ_LIQUIDACIONES_LEGAJOS_CONCEPTOS_IMPORTE WHERE REGISTRO_CUIT = " & REGISTRO_CUIT & " AND ANIO = " & GetAnioPeriodo(txtPeriodo.Text) & " AND MES = " & GetMesPeriodo(txtPeriodo.Text) & " AND LIQUIDACION = " & GetLiquidacionPeriodo(txtPeriodo.Text) & " AND CODIGO = " & txtCodigo.Text, cn)
+                        Dim tr As SqlTransaction = cn.BeginTransaction
+                        Using cm0 As New SqlCommand("DELETE FROM SJ_LIQUIDACIONES_LEGAJOS_CONCEPTOS_IMPORTE WHERE REGISTRO_CUIT = " & REGISTRO_CUIT & " AND ANIO = " & GetAnioPeriodo(txtPeriodo.Text) & " AND MES = " & GetMesPeriodo(txtPeriodo.Text) & " AND LIQUIDACION = " & GetLiquidacionPeriodo(txtPeriodo.Text) & " AND CODIGO = " & txtCodigo.Text, cn, tr)
                             cm0.ExecuteNonQuery()
                         End Using
 
@@ -172,7 +179,7 @@ Partial Public Class frmSJ_Movimientos_liquidacion_legajos_conceptos
                      SELECT 
                      REGISTRO_CUIT, " & GetAnioPeriodo(txtPeriodo.Text) & ", " & GetMesPeriodo(txtPeriodo.Text) & ", " & GetLiquidacionPeriodo(txtPeriodo.Text) & ", 
                      LEGAJO, " & txtCodigo.Text & ", @DESCRIPCION, " & IdentificadorSql(.txtCampo.Text) & ", 
-                     COMENTARIOS, '" & Format(Date.Now, "yyyyMMdd hh:ss") & "', 
+                     COMENTARIOS, '" & Format(Date.Now, "yyyyMMdd HH:mm:ss") & "', 
                      NULL, @USUARIO 
                      FROM " & IdentificadorSql("SJ_LIQUIDACIONES_LEGAJOS_CONCEPTOS_" & .txtCampo.Text) & " 
                      WHERE 
@@ -180,11 +187,12 @@ Partial Public Class frmSJ_Movimientos_liquidacion_legajos_conceptos
                      ANIO =  " & oSJ_Buscar_periodo.ANIO & " AND 
                      MES = " & oSJ_Buscar_periodo.MES & " AND 
                      LIQUIDACION = " & oSJ_Buscar_periodo.LIQUIDACION & " AND 
-                     CODIGO = " & Long.Parse(.txtCodigo.Text), cn)
+                     CODIGO = " & Long.Parse(.txtCodigo.Text), cn, tr)
                             cm.Parameters.AddWithValue("@DESCRIPCION", txtDescripcion.Text)
                             cm.Parameters.AddWithValue("@USUARIO", If(USUARIO, ""))
                             cm.ExecuteNonQuery()
                         End Using
+                        tr.Commit()
 
                         FillGridImporte()
 
