@@ -371,10 +371,11 @@ Partial Public Class frmSJ_Movimientos_liquidacion_legajos_conceptos
                     Else
                         Using cn As New SqlConnection(CADENA_CONEXION_SQLSERVER)
                             cn.Open()
+                            Dim tn As SqlTransaction = cn.BeginTransaction
                             ' The delete covers every employee of this concept in the current
                             ' period for the current REGISTRO_CUIT, not just the employees in the
                             ' source.
-                            Using cmBorrar As New SqlCommand("DELETE FROM SJ_LIQUIDACIONES_LEGAJOS_CONCEPTOS_CANTIDAD WHERE REGISTRO_CUIT = @REGISTRO_CUIT AND ANIO = @ANIO AND MES = @MES AND LIQUIDACION = @LIQUIDACION AND CODIGO = @CODIGO", cn)
+                            Using cmBorrar As New SqlCommand("DELETE FROM SJ_LIQUIDACIONES_LEGAJOS_CONCEPTOS_CANTIDAD WHERE REGISTRO_CUIT = @REGISTRO_CUIT AND ANIO = @ANIO AND MES = @MES AND LIQUIDACION = @LIQUIDACION AND CODIGO = @CODIGO", cn, tn)
                                 cmBorrar.Parameters.AddWithValue("@REGISTRO_CUIT", REGISTRO_CUIT)
                                 cmBorrar.Parameters.AddWithValue("@ANIO", GetAnioPeriodo(txtPeriodo.Text))
                                 cmBorrar.Parameters.AddWithValue("@MES", GetMesPeriodo(txtPeriodo.Text))
@@ -409,7 +410,7 @@ Partial Public Class frmSJ_Movimientos_liquidacion_legajos_conceptos
                      LEGAJO, @CODIGO, @DESCRIPCION, [" & .txtCampo.Text.Replace("]", "]]") & "], 
                      COMENTARIOS, @F_ALTA, 
                      NULL, @USUARIO 
-                     FROM [SJ_LIQUIDACIONES_LEGAJOS_CONCEPTOS_" & .txtCampo.Text.Replace("]", "]]") & "] WHERE REGISTRO_CUIT = @REGISTRO_CUIT AND ANIO = @ANIO_ORIGEN AND MES = @MES_ORIGEN AND LIQUIDACION = @LIQUIDACION_ORIGEN AND CODIGO = @CODIGO_ORIGEN", cn)
+                     FROM [SJ_LIQUIDACIONES_LEGAJOS_CONCEPTOS_" & .txtCampo.Text.Replace("]", "]]") & "] WHERE REGISTRO_CUIT = @REGISTRO_CUIT AND ANIO = @ANIO_ORIGEN AND MES = @MES_ORIGEN AND LIQUIDACION = @LIQUIDACION_ORIGEN AND CODIGO = @CODIGO_ORIGEN", cn, tn)
                                 cmInsertar.Parameters.AddWithValue("@REGISTRO_CUIT", REGISTRO_CUIT)
                                 cmInsertar.Parameters.AddWithValue("@ANIO", GetAnioPeriodo(txtPeriodo.Text))
                                 cmInsertar.Parameters.AddWithValue("@MES", GetMesPeriodo(txtPeriodo.Text))
@@ -426,6 +427,7 @@ Partial Public Class frmSJ_Movimientos_liquidacion_legajos_conceptos
                                 cmInsertar.Parameters.AddWithValue("@CODIGO_ORIGEN", Long.Parse(.txtCodigo.Text))
                                 cmInsertar.ExecuteNonQuery()
                             End Using
+                            tn.Commit()
                             ' The grid is reloaded so it shows the rows that replaced the old
                             ' ones.
                             FillGridCantidad()
