@@ -46,7 +46,7 @@ Partial Public Class frmSJ_Movimientos_liquidacion_legajos_conceptos
                 Exit Sub
             Else
                 ' -- SI ES EL MISMO CONCEPTO SOLO CONTROLO QUE NO SEA EL MISMO PERIODO
-                If .txtCodigo.Text = txtCodigo.Text And oSJ_Buscar_periodo.ANIO = GetAnioPeriodo(txtPeriodo.Text) And oSJ_Buscar_periodo.MES = GetMesPeriodo(txtPeriodo.Text) And oSJ_Buscar_periodo.LIQUIDACION = GetLiquidacionPeriodo(txtPeriodo.Text) Then
+                If Long.Parse(.txtCodigo.Text) = Long.Parse(txtCodigo.Text) And oSJ_Buscar_periodo.ANIO = GetAnioPeriodo(txtPeriodo.Text) And oSJ_Buscar_periodo.MES = GetMesPeriodo(txtPeriodo.Text) And oSJ_Buscar_periodo.LIQUIDACION = GetLiquidacionPeriodo(txtPeriodo.Text) Then
                     MessageBox.Show("El concepto no se puede copiar a sí mismo.", "ATENCION", MessageBoxButtons.OK, MessageBoxIcon.Error)
                 Else
                     ' -- OK
@@ -148,7 +148,7 @@ Partial Public Class frmSJ_Movimientos_liquidacion_legajos_conceptos
                 Exit Sub
             Else
                 ' -- SI ES EL MISMO CONCEPTO SOLO CONTROLO QUE NO SEA EL MISMO PERIODO
-                If .txtCodigo.Text = txtCodigo.Text And oSJ_Buscar_periodo.ANIO = GetAnioPeriodo(txtPeriodo.Text) And oSJ_Buscar_periodo.MES = GetMesPeriodo(txtPeriodo.Text) And oSJ_Buscar_periodo.LIQUIDACION = GetLiquidacionPeriodo(txtPeriodo.Text) And .txtCampo.Text = "IMPORTE" Then
+                If Long.Parse(.txtCodigo.Text) = Long.Parse(txtCodigo.Text) And oSJ_Buscar_periodo.ANIO = GetAnioPeriodo(txtPeriodo.Text) And oSJ_Buscar_periodo.MES = GetMesPeriodo(txtPeriodo.Text) And oSJ_Buscar_periodo.LIQUIDACION = GetLiquidacionPeriodo(txtPeriodo.Text) And .txtCampo.Text = "IMPORTE" Then
                     MessageBox.Show("El concepto no se puede copiar a sí mismo.", "ATENCION", MessageBoxButtons.OK, MessageBoxIcon.Error)
                 Else
                     ' -- OK

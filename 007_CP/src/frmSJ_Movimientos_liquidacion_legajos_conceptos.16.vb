@@ -366,7 +366,7 @@ Partial Public Class frmSJ_Movimientos_liquidacion_legajos_conceptos
                 If Not .cancelado Then
                     ' The copy is refused only when the code, period and field all match the
                     ' target. If any one differs, it is a valid source.
-                    If .txtCodigo.Text = txtCodigo.Text And oSJ_Buscar_periodo.ANIO = GetAnioPeriodo(txtPeriodo.Text) And oSJ_Buscar_periodo.MES = GetMesPeriodo(txtPeriodo.Text) And oSJ_Buscar_periodo.LIQUIDACION = GetLiquidacionPeriodo(txtPeriodo.Text) And .txtCampo.Text = "CANTIDAD" Then
+                    If Long.Parse(.txtCodigo.Text) = Long.Parse(txtCodigo.Text) And oSJ_Buscar_periodo.ANIO = GetAnioPeriodo(txtPeriodo.Text) And oSJ_Buscar_periodo.MES = GetMesPeriodo(txtPeriodo.Text) And oSJ_Buscar_periodo.LIQUIDACION = GetLiquidacionPeriodo(txtPeriodo.Text) And .txtCampo.Text = "CANTIDAD" Then
                         MessageBox.Show("El concepto no se puede copiar a sí mismo.", "ATENCION", MessageBoxButtons.OK, MessageBoxIcon.Error)
                     Else
                         Using cn As New SqlConnection(CADENA_CONEXION_SQLSERVER)

@@ -19,9 +19,10 @@ Partial Public Class frmSJ_Movimientos_liquidacion_legajos_conceptos
                 Return
             End If
 
-            ' IsNumeric runs before the Integer.Parse calls below, so text with letters gets a
-            ' message instead of an exception.
-            If IsNumeric(txtCodigo.Text) = False Then
+            ' Integer.TryParse runs before the Integer.Parse calls below, so text that is not a
+            ' whole number gets a message instead of an exception.
+            Dim codigoActual As Integer
+            If Integer.TryParse(txtCodigo.Text, codigoActual) = False Then
                 MessageBox.Show("Código incorrecto.", "ATENCION",
                                 MessageBoxButtons.OK,
                                 MessageBoxIcon.Error)
@@ -200,7 +201,7 @@ salir:
 
                     ' The field is part of this test because copying a different field of the same
                     ' concept and period reads another table, and that is allowed.
-                    If (.txtCodigo.Text = txtCodigo.Text) And
+                    If (Long.Parse(.txtCodigo.Text) = Long.Parse(txtCodigo.Text)) And
                         (oSJ_Buscar_periodo.ANIO = GetAnioPeriodo(txtPeriodo.Text)) And
                         (oSJ_Buscar_periodo.MES = GetMesPeriodo(txtPeriodo.Text)) And
                         (oSJ_Buscar_periodo.LIQUIDACION = GetLiquidacionPeriodo(txtPeriodo.Text)) And
@@ -213,10 +214,11 @@ salir:
 
                     Using cnMySQL As New SqlClient.SqlConnection(CADENA_CONEXION_SQLSERVER)
                         cnMySQL.Open()
+                        Dim tr As SqlClient.SqlTransaction = cnMySQL.BeginTransaction
 
                         ' Deleting first makes the copy replace the old rows. With no source rows,
                         ' the concept is simply cleared for this period.
-                        Using cm As New SqlClient.SqlCommand("DELETE FROM SJ_LIQUIDACIONES_LEGAJOS_CONCEPTOS_MONTO WHERE REGISTRO_CUIT = " & REGISTRO_CUIT & " AND ANIO = " & GetAnioPeriodo(txtPeriodo.Text) & " AND MES = " & GetMesPeriodo(txtPeriodo.Text) & " AND LIQUIDACION = " & GetLiquidacionPeriodo(txtPeriodo.Text) & " AND CODIGO = " & txtCodigo.Text, cnMySQL)
+                        Using cm As New SqlClient.SqlCommand("DELETE FROM SJ_LIQUIDACIONES_LEGAJOS_CONCEPTOS_MONTO WHERE REGISTRO_CUIT = " & REGISTRO_CUIT & " AND ANIO = " & GetAnioPeriodo(txtPeriodo.Text) & " AND MES = " & GetMesPeriodo(txtPeriodo.Text) & " AND LIQUIDACION = " & GetLiquidacionPeriodo(txtPeriodo.Text) & " AND CODIGO = " & txtCodigo.Text, cnMySQL, tr)
                             cm.ExecuteNonQuery()
                         End Using
                         Dim sSQL As String
@@ -225,8 +227,8 @@ salir:
                         ' [SJ_LIQUIDACIONES_LEGAJOS_CONCEPTOS_PRECIO] and stores the values in
                         ' MONTO. The field text is quoted as an identifier, not passed as a
                         ' parameter, because parameters cannot name columns or tables. Long.Parse
-                        ' throws on a non-numeric source code before anything is inserted, but the
-                        ' delete above has already run.
+                        ' throws on a non-numeric source code before anything is inserted; the
+                        ' delete above is then rolled back with the uncommitted transaction.
                         sSQL = "
                      INSERT INTO 
                      SJ_LIQUIDACIONES_LEGAJOS_CONCEPTOS_MONTO (
@@ -254,11 +256,12 @@ salir:
                      MES = " & oSJ_Buscar_periodo.MES & " AND 
                      LIQUIDACION = " & oSJ_Buscar_periodo.LIQUIDACION & " AND 
                      CODIGO = " & Long.Parse(.txtCodigo.Text)
-                        Using cm As New SqlClient.SqlCommand(sSQL, cnMySQL)
+                        Using cm As New SqlClient.SqlCommand(sSQL, cnMySQL, tr)
                             cm.Parameters.AddWithValue("@DESCRIPCION", txtDescripcion.Text)
                             cm.Parameters.AddWithValue("@USUARIO", USUARIO)
                             cm.ExecuteNonQuery()
                         End Using
+                        tr.Commit()
 
                         FillGridMonto()
 
@@ -329,7 +332,7 @@ salir:
 
                     ' Including the field keeps a copy from PRECIO or MONTO of the same concept
                     ' and period allowed.
-                    If (.txtCodigo.Text = txtCodigo.Text) And
+                    If (Long.Parse(.txtCodigo.Text) = Long.Parse(txtCodigo.Text)) And
                         (oSJ_Buscar_periodo.ANIO = GetAnioPeriodo(txtPeriodo.Text)) And
                         (oSJ_Buscar_periodo.MES = GetMesPeriodo(txtPeriodo.Text)) And
                         (oSJ_Buscar_periodo.LIQUIDACION = GetLiquidacionPeriodo(txtPeriodo.Text)) And
@@ -345,8 +348,9 @@ salir:
                     ' would otherwise remove the source rows.
                     Using cnMySQL As New SqlClient.SqlConnection(CADENA_CONEXION_SQLSERVER)
                         cnMySQL.Open()
+                        Dim tr As SqlClient.SqlTransaction = cnMySQL.BeginTransaction
 
-                        Using cm As New SqlClient.SqlCommand("DELETE FROM SJ_LIQUIDACIONES_LEGAJOS_CONCEPTOS_PORCENTAJE WHERE REGISTRO_CUIT = " & REGISTRO_CUIT & " AND ANIO = " & GetAnioPeriodo(txtPeriodo.Text) & " AND MES = " & GetMesPeriodo(txtPeriodo.Text) & " AND LIQUIDACION = " & GetLiquidacionPeriodo(txtPeriodo.Text) & " AND CODIGO = " & txtCodigo.Text, cnMySQL)
+                        Using cm As New SqlClient.SqlCommand("DELETE FROM SJ_LIQUIDACIONES_LEGAJOS_CONCEPTOS_PORCENTAJE WHERE REGISTRO_CUIT = " & REGISTRO_CUIT & " AND ANIO = " & GetAnioPeriodo(txtPeriodo.Text) & " AND MES = " & GetMesPeriodo(txtPeriodo.Text) & " AND LIQUIDACION = " & GetLiquidacionPeriodo(txtPeriodo.Text) & " AND CODIGO = " & txtCodigo.Text, cnMySQL, tr)
                             cm.ExecuteNonQuery()
                         End Using
 
@@ -380,11 +384,12 @@ salir:
                      ANIO =  " & oSJ_Buscar_periodo.ANIO & " AND 
                      MES = " & oSJ_Buscar_periodo.MES & " AND 
                      LIQUIDACION = " & oSJ_Buscar_periodo.LIQUIDACION & " AND 
-                     CODIGO = " & Long.Parse(.txtCodigo.Text), cnMySQL)
+                     CODIGO = " & Long.Parse(.txtCodigo.Text), cnMySQL, tr)
                             cm.Parameters.AddWithValue("@DESCRIPCION", txtDescripcion.Text)
                             cm.Parameters.AddWithValue("@USUARIO", USUARIO)
                             cm.ExecuteNonQuery()
                         End Using
+                        tr.Commit()
 
                         FillGridPorcentaje()
 
@@ -453,7 +458,7 @@ salir:
 
                     ' This is rejected only when code, period and field all match. Any other field
                     ' of the same concept is a different source table.
-                    If (.txtCodigo.Text = txtCodigo.Text) And
+                    If (Long.Parse(.txtCodigo.Text) = Long.Parse(txtCodigo.Text)) And
                         (oSJ_Buscar_periodo.ANIO = GetAnioPeriodo(txtPeriodo.Text)) And
                         (oSJ_Buscar_periodo.MES = GetMesPeriodo(txtPeriodo.Text)) And
                         (oSJ_Buscar_periodo.LIQUIDACION = GetLiquidacionPeriodo(txtPeriodo.Text)) And
@@ -466,10 +471,11 @@ salir:
 
                     Using cnMySQL As New SqlClient.SqlConnection(CADENA_CONEXION_SQLSERVER)
                         cnMySQL.Open()
+                        Dim tr As SqlClient.SqlTransaction = cnMySQL.BeginTransaction
 
                         ' The delete is kept before the insert so the copy replaces rows instead
                         ' of adding duplicates for each employee.
-                        Using cm As New SqlClient.SqlCommand("DELETE FROM SJ_LIQUIDACIONES_LEGAJOS_CONCEPTOS_PRECIO WHERE REGISTRO_CUIT = " & REGISTRO_CUIT & " AND ANIO = " & GetAnioPeriodo(txtPeriodo.Text) & " AND MES = " & GetMesPeriodo(txtPeriodo.Text) & " AND LIQUIDACION = " & GetLiquidacionPeriodo(txtPeriodo.Text) & " AND CODIGO = " & txtCodigo.Text, cnMySQL)
+                        Using cm As New SqlClient.SqlCommand("DELETE FROM SJ_LIQUIDACIONES_LEGAJOS_CONCEPTOS_PRECIO WHERE REGISTRO_CUIT = " & REGISTRO_CUIT & " AND ANIO = " & GetAnioPeriodo(txtPeriodo.Text) & " AND MES = " & GetMesPeriodo(txtPeriodo.Text) & " AND LIQUIDACION = " & GetLiquidacionPeriodo(txtPeriodo.Text) & " AND CODIGO = " & txtCodigo.Text, cnMySQL, tr)
                             cm.ExecuteNonQuery()
                         End Using
 
@@ -503,11 +509,12 @@ salir:
                      ANIO =  " & oSJ_Buscar_periodo.ANIO & " AND 
                      MES = " & oSJ_Buscar_periodo.MES & " AND 
                      LIQUIDACION = " & oSJ_Buscar_periodo.LIQUIDACION & " AND 
-                     CODIGO = " & Long.Parse(.txtCodigo.Text), cnMySQL)
+                     CODIGO = " & Long.Parse(.txtCodigo.Text), cnMySQL, tr)
                             cm.Parameters.AddWithValue("@DESCRIPCION", txtDescripcion.Text)
                             cm.Parameters.AddWithValue("@USUARIO", USUARIO)
                             cm.ExecuteNonQuery()
                         End Using
+                        tr.Commit()
 
                         FillGridPrecio()
 
