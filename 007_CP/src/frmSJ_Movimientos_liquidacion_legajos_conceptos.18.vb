@@ -19,7 +19,7 @@ Partial Public Class frmSJ_Movimientos_liquidacion_legajos_conceptos
                 txtPeriodo.Focus()
                 Exit Sub
             End If
-            If IsNumeric(txtCodigo.Text) Then
+            If Integer.TryParse(txtCodigo.Text, Nothing) Then
             Else
                 MessageBox.Show("Código incorrecto.", "ATENCION", MessageBoxButtons.OK, MessageBoxIcon.Error)
                 txtCodigo.Focus()
@@ -98,7 +98,7 @@ Partial Public Class frmSJ_Movimientos_liquidacion_legajos_conceptos
                      SELECT 
                      REGISTRO_CUIT, " & GetAnioPeriodo(txtPeriodo.Text) & ", " & GetMesPeriodo(txtPeriodo.Text) & ", " & GetLiquidacionPeriodo(txtPeriodo.Text) & ", 
                      LEGAJO, " & txtCodigo.Text & ", @DESCRIPCION, 
-                     COMENTARIOS, '" & Format(Date.Now, "yyyyMMdd hh:ss") & "', 
+                     COMENTARIOS, '" & Format(Date.Now, "yyyyMMdd HH:mm:ss") & "', 
                      NULL, @USUARIO 
                      FROM SJ_LIQUIDACIONES_LEGAJOS_CONCEPTOS_VALIDO 
                      WHERE 
