@@ -114,9 +114,10 @@ Partial Public Class frmSJ_Movimientos_liquidacion_legajos_conceptos
         ' both the description and the grids empty.
         Me.txtDescripcion.Text = ""
 
-        If IsNumeric(Me.txtCodigo.Text) Then
-            If oSJ_TABLA_CONCEPTOS.EXISTE(Integer.Parse(Me.txtCodigo.Text)) Then
-                Me.txtDescripcion.Text = oSJ_TABLA_CONCEPTOS.SELECT_DESCRIPCION(Integer.Parse(Me.txtCodigo.Text))
+        Dim codigoIngresado As Integer
+        If Integer.TryParse(Me.txtCodigo.Text, codigoIngresado) Then
+            If oSJ_TABLA_CONCEPTOS.EXISTE(codigoIngresado) Then
+                Me.txtDescripcion.Text = oSJ_TABLA_CONCEPTOS.SELECT_DESCRIPCION(codigoIngresado)
                 Call FillDataGrids()
             End If
         End If
