@@ -21,13 +21,13 @@ Partial Public Class frmSJ_Movimientos_liquidacion_legajos_conceptos
             Exit Sub
         End If
 
-        If Not IsNumeric(txtCodigo.Text) Then
+        If Not Integer.TryParse(txtCodigo.Text, Nothing) Then
             MessageBox.Show("Código incorrecto.", "ATENCION", MessageBoxButtons.OK, MessageBoxIcon.Error)
             txtCodigo.Focus()
             Exit Sub
         End If
 
-        ' Runs only after IsNumeric has passed.
+        ' Runs only after Integer.TryParse has passed.
         If oSJ_TABLA_CONCEPTOS.EXISTE(Integer.Parse(txtCodigo.Text)) = False Then
             MessageBox.Show("Código inexistente.", "ATENCION", MessageBoxButtons.OK, MessageBoxIcon.Error)
             txtCodigo.Focus()

@@ -15,7 +15,7 @@ Partial Public Class frmSJ_Movimientos_liquidacion_legajos_conceptos
             Exit Sub
         End If
 
-        If IsNumeric(txtCodigo.Text) = False Then
+        If Integer.TryParse(txtCodigo.Text, Nothing) = False Then
             MessageBox.Show("Código incorrecto.", "ATENCION", MessageBoxButtons.OK, MessageBoxIcon.Error)
             txtCodigo.Focus()
             Exit Sub
@@ -119,7 +119,7 @@ Partial Public Class frmSJ_Movimientos_liquidacion_legajos_conceptos
             Exit Sub
         End If
 
-        If IsNumeric(txtCodigo.Text) = False Then
+        If Integer.TryParse(txtCodigo.Text, Nothing) = False Then
             MessageBox.Show("Código incorrecto.", "ATENCION", MessageBoxButtons.OK, MessageBoxIcon.Error)
             txtCodigo.Focus()
             Exit Sub

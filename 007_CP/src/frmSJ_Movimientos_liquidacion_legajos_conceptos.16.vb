@@ -337,7 +337,7 @@ Partial Public Class frmSJ_Movimientos_liquidacion_legajos_conceptos
                 txtPeriodo.Focus()
                 Exit Sub
             End If
-            If IsNumeric(txtCodigo.Text) = False Then
+            If Integer.TryParse(txtCodigo.Text, Nothing) = False Then
                 MessageBox.Show("Código incorrecto.", "ATENCION", MessageBoxButtons.OK, MessageBoxIcon.Error)
                 txtCodigo.Focus()
                 Exit Sub

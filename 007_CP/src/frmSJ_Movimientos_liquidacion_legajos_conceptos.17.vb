@@ -162,7 +162,7 @@ salir:
                 Return
             End If
 
-            If IsNumeric(txtCodigo.Text) = False Then
+            If Integer.TryParse(txtCodigo.Text, Nothing) = False Then
                 MessageBox.Show("Código incorrecto.", "ATENCION",
                                 MessageBoxButtons.OK,
                                 MessageBoxIcon.Error)
@@ -295,7 +295,7 @@ salir:
                 Return
             End If
 
-            If IsNumeric(txtCodigo.Text) = False Then
+            If Integer.TryParse(txtCodigo.Text, Nothing) = False Then
                 MessageBox.Show("Código incorrecto.", "ATENCION",
                                 MessageBoxButtons.OK,
                                 MessageBoxIcon.Error)
@@ -421,7 +421,7 @@ salir:
                 Return
             End If
 
-            If IsNumeric(txtCodigo.Text) = False Then
+            If Integer.TryParse(txtCodigo.Text, Nothing) = False Then
                 MessageBox.Show("Código incorrecto.", "ATENCION",
                                     MessageBoxButtons.OK,
                                     MessageBoxIcon.Error)

@@ -118,8 +118,9 @@ Partial Public Class frmSJ_Movimientos_liquidacion_legajos_conceptos
 
     Private Function ValidaDatos() As Boolean
 
+        Dim codigo As Integer
 
-        If Not IsNumeric(txtCodigo.Text) Then
+        If Not Integer.TryParse(txtCodigo.Text, codigo) Then
 
             MessageBox.Show("Código incorrecto.", "ATENCION", MessageBoxButtons.OK, MessageBoxIcon.Error)
             txtCodigo.Focus()

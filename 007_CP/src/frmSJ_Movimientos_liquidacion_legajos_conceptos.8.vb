@@ -21,7 +21,7 @@ Partial Public Class frmSJ_Movimientos_liquidacion_legajos_conceptos
         End If
         ' The numeric check runs before Integer.Parse so that non-numeric text shows a message
         ' instead of reaching the parse.
-        If IsNumeric(txtCodigo.Text) = False Then
+        If Integer.TryParse(txtCodigo.Text, Nothing) = False Then
             MessageBox.Show("Código incorrecto.", "ATENCION", MessageBoxButtons.OK, MessageBoxIcon.Error)
             txtCodigo.Focus()
             Exit Sub
@@ -176,7 +176,7 @@ Partial Public Class frmSJ_Movimientos_liquidacion_legajos_conceptos
             Me.txtPeriodo.Focus()
             Exit Sub
         End If
-        If IsNumeric(txtCodigo.Text) = False Then
+        If Integer.TryParse(txtCodigo.Text, Nothing) = False Then
             MessageBox.Show("Código incorrecto.", "ATENCION", MessageBoxButtons.OK, MessageBoxIcon.Error)
             txtCodigo.Focus()
             Exit Sub
@@ -252,7 +252,7 @@ Partial Public Class frmSJ_Movimientos_liquidacion_legajos_conceptos
             Me.txtPeriodo.Focus()
             Exit Sub
         End If
-        If IsNumeric(txtCodigo.Text) = False Then
+        If Integer.TryParse(txtCodigo.Text, Nothing) = False Then
             MessageBox.Show("Código incorrecto.", "ATENCION", MessageBoxButtons.OK, MessageBoxIcon.Error)
             txtCodigo.Focus()
             Exit Sub

@@ -9,7 +9,7 @@ Public Class frmSJ_Movimientos_liquidacion_legajos_conceptos_dialogo_codigo
 
     Private Sub cmdAceptar_Click(sender As System.Object, e As System.EventArgs) Handles cmdAceptar.Click
 
-        If IsNumeric(txtCodigo.Text) = False Then
+        If Integer.TryParse(txtCodigo.Text, Nothing) = False Then
             MessageBox.Show("Código incorrecto.", "ATENCION", MessageBoxButtons.OK, MessageBoxIcon.Error)
             txtCodigo.Focus()
             Exit Sub
@@ -53,7 +53,7 @@ Public Class frmSJ_Movimientos_liquidacion_legajos_conceptos_dialogo_codigo
         ' Cleared first, so a non-numeric code leaves no stale description.
         txtDescripcion.Text = ""
 
-        If IsNumeric(txtCodigo.Text) = False Then
+        If Integer.TryParse(txtCodigo.Text, Nothing) = False Then
             Exit Sub
         End If
         txtDescripcion.Text = oSJ_TABLA_CONCEPTOS.SELECT_DESCRIPCION(Integer.Parse(txtCodigo.Text))

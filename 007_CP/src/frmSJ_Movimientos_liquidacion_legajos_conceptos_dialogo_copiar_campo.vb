@@ -6,7 +6,7 @@ Public Class frmSJ_Movimientos_liquidacion_legajos_conceptos_dialogo_copiar_camp
 
     Private Sub txtCodigo_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtCodigo.LostFocus
         txtDescripcion.Text = ""
-        If IsNumeric(txtCodigo.Text) AndAlso oSJ_TABLA_CONCEPTOS.EXISTE(Integer.Parse(txtCodigo.Text)) Then
+        If Integer.TryParse(txtCodigo.Text, Nothing) AndAlso oSJ_TABLA_CONCEPTOS.EXISTE(Integer.Parse(txtCodigo.Text)) Then
             txtDescripcion.Text = oSJ_TABLA_CONCEPTOS.SELECT_DESCRIPCION(Integer.Parse(txtCodigo.Text))
         End If
     End Sub
