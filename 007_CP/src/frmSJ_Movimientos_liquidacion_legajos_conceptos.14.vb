@@ -223,6 +223,9 @@ Partial Public Class frmSJ_Movimientos_liquidacion_legajos_conceptos
         dtFin.Columns.Add("ERROR", GetType(String))
         ' Keyed on LEGAJO so Rows.Find can spot an employee listed twice in the sheet.
         dtFin.PrimaryKey = New DataColumn() {dtFin.Columns("LEGAJO")}
+        Dim ds As New DataSet
+        ds.EnforceConstraints = False
+        ds.Tables.Add(dtFin)
         Dim PathFileName As String = ""
         OpenDlg.Filter = "Archivo de Microsoft Excel (*.XLSX)|*.XLSX|Archivo de Microsoft Excel (*.XLS)|*.XLS"
         OpenDlg.DefaultExt = "*.XLSX"
@@ -335,12 +338,17 @@ Partial Public Class frmSJ_Movimientos_liquidacion_legajos_conceptos
                             With dtFin.Rows(a)
                                 ' -- IMPORTA
                                 If .Item("ok") = True Then
+                                    Try
                                     Using cn As New SqlClient.SqlConnection(CADENA_CONEXION_SQLSERVER)
                                         cn.Open()
                                         Dim tr As SqlClient.SqlTransaction = cn.BeginTransaction
                                         oSJ_LIQUIDACIONES_LEGAJOS_CONCEPTOS_ACTIVO.INSERT(tr, GetAnioPeriodo(txtPeriodo.Text), GetMesPeriodo(txtPeriodo.Text), GetLiquidacionPeriodo(txtPeriodo.Text), .Item("legajo"), Integer.Parse(txtCodigo.Text), oSJ_TABLA_CONCEPTOS.SELECT_DESCRIPCION(Integer.Parse(txtCodigo.Text)), .Item("comentarios").ToString)
                                         tr.Commit()
                                     End Using
+                                    Catch ex As Exception
+                                        MessageBox.Show(ex.Message, "ATENCION", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                                        Exit For
+                                    End Try
                                 End If
                             End With
                         Next

@@ -37,6 +37,9 @@ Partial Public Class frmSJ_Movimientos_liquidacion_legajos_conceptos
 
         ' The key on LEGAJO is what lets Rows.Find detect an employee repeated in the file.
         dt.PrimaryKey = New DataColumn() {dt.Columns("LEGAJO")}
+        Dim ds As New DataSet
+        ds.EnforceConstraints = False
+        ds.Tables.Add(dt)
 
         Dim filename As String = ""
 
@@ -212,6 +215,7 @@ Partial Public Class frmSJ_Movimientos_liquidacion_legajos_conceptos
                             ' rows commit one by one. If an insert fails partway, the rows already
                             ' committed stay saved. Rows marked not ok in the preview are skipped.
                             If CBool(row("ok")) Then
+                                Try
                                 Using cn As New SqlClient.SqlConnection(CADENA_CONEXION_SQLSERVER)
                                     cn.Open()
 
@@ -224,6 +228,10 @@ Partial Public Class frmSJ_Movimientos_liquidacion_legajos_conceptos
                                     tr.Commit()
 
                                 End Using
+                                Catch ex As Exception
+                                    MessageBox.Show(ex.Message, "ATENCION", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                                    Exit For
+                                End Try
                             End If
 
                         Next
@@ -274,6 +282,9 @@ Partial Public Class frmSJ_Movimientos_liquidacion_legajos_conceptos
         dt.Columns.Add("ERROR", GetType(String))
 
         dt.PrimaryKey = New DataColumn() {dt.Columns("LEGAJO")}
+        Dim ds As New DataSet
+        ds.EnforceConstraints = False
+        ds.Tables.Add(dt)
 
         Dim filename As String = ""
 
@@ -490,6 +501,9 @@ Partial Public Class frmSJ_Movimientos_liquidacion_legajos_conceptos
         dt.Columns.Add("ERROR", GetType(String))
 
         dt.PrimaryKey = New DataColumn() {dt.Columns("LEGAJO")}
+        Dim ds As New DataSet
+        ds.EnforceConstraints = False
+        ds.Tables.Add(dt)
 
         Dim filename As String = ""
 
@@ -635,6 +649,7 @@ Partial Public Class frmSJ_Movimientos_liquidacion_legajos_conceptos
                             Dim row As DataRow = dt.Rows(x)
 
                             If CBool(row("ok")) Then
+                                Try
                                 Using cn As New SqlClient.SqlConnection(CADENA_CONEXION_SQLSERVER)
                                     cn.Open()
 
@@ -644,6 +659,10 @@ Partial Public Class frmSJ_Movimientos_liquidacion_legajos_conceptos
                                     tr.Commit()
 
                                 End Using
+                                Catch ex As Exception
+                                    MessageBox.Show(ex.Message, "ATENCION", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                                    Exit For
+                                End Try
                             End If
 
                         Next

@@ -35,6 +35,9 @@ Partial Public Class frmSJ_Movimientos_liquidacion_legajos_conceptos
             ' The key on LEGAJO lets Rows.Find tell whether the same employee already appeared
             ' higher up in the sheet.
             dtRendidos.PrimaryKey = New DataColumn() {dtRendidos.Columns("LEGAJO")}
+            Dim ds As New DataSet
+            ds.EnforceConstraints = False
+            ds.Tables.Add(dtRendidos)
 
             Dim Archivo As String = ""
 
@@ -200,6 +203,9 @@ Partial Public Class frmSJ_Movimientos_liquidacion_legajos_conceptos
 
             ' The key on LEGAJO lets Rows.Find detect an employee repeated in the sheet.
             dtRendidos.PrimaryKey = New DataColumn() {dtRendidos.Columns("LEGAJO")}
+            Dim ds As New DataSet
+            ds.EnforceConstraints = False
+            ds.Tables.Add(dtRendidos)
 
             Dim Archivo As String = ""
 

@@ -29,6 +29,9 @@ Partial Public Class frmSJ_Movimientos_liquidacion_legajos_conceptos
             ' sheet.
             .PrimaryKey = {.Columns("LEGAJO")}
         End With
+        Dim ds As New DataSet
+        ds.EnforceConstraints = False
+        ds.Tables.Add(dt)
 
 
         Dim archivo As String = ""
@@ -198,6 +201,9 @@ Partial Public Class frmSJ_Movimientos_liquidacion_legajos_conceptos
             .Columns.Add("ERROR", GetType(String))
             .PrimaryKey = {.Columns("LEGAJO")}
         End With
+        Dim ds As New DataSet
+        ds.EnforceConstraints = False
+        ds.Tables.Add(dt)
 
 
         Dim archivo As String = ""
@@ -299,8 +305,9 @@ Partial Public Class frmSJ_Movimientos_liquidacion_legajos_conceptos
                     Dim dtt As DataRow = dt.Rows(n_registro)
                     If dtt("ok") Then
                         ' Each accepted row is committed on its own connection and transaction.
-                        ' There is no Catch here, so an insert error leaves this method with
+                        ' An insert error shows a message and stops the loop, with
                         ' earlier rows already saved.
+                        Try
                         Using conx As New SqlClient.SqlConnection(CADENA_CONEXION_SQLSERVER)
                             conx.Open()
                             Dim tran As SqlClient.SqlTransaction = conx.BeginTransaction
@@ -316,6 +323,10 @@ Partial Public Class frmSJ_Movimientos_liquidacion_legajos_conceptos
                                                                            )
                             tran.Commit()
                         End Using
+                        Catch ex As Exception
+                            MessageBox.Show(ex.Message, "ATENCION", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                            Exit For
+                        End Try
                     End If
                 Next n_registro
             End If
@@ -338,7 +349,7 @@ Partial Public Class frmSJ_Movimientos_liquidacion_legajos_conceptos
             Me.txtPeriodo.Focus()
             Exit Sub
         End If
-        If Not IsNumeric(Me.txtCodigo.Text) Then
+        If Not Integer.TryParse(Me.txtCodigo.Text, Nothing) Then
             MessageBox.Show("Código incorrecto.", "ATENCION", MessageBoxButtons.OK, MessageBoxIcon.Error)
             Me.txtCodigo.Focus()
             Exit Sub
@@ -405,8 +416,8 @@ Partial Public Class frmSJ_Movimientos_liquidacion_legajos_conceptos
                 ' to 'Importado desde recibo', and F_ALTA is today as an eight-digit yyyyMMdd
                 ' string.
                 Dim sentencia_sql As String = "INSERT INTO SJ_LIQUIDACIONES_LEGAJOS_CONCEPTOS_IMPORTE " &
-                                      "(ANIO, MES, LIQUIDACION, LEGAJO, CODIGO, DESCRIPCION, IMPORTE, COMENTARIOS, F_ALTA, USUARIO) " &
-                                      "SELECT ANIO, MES, LIQUIDACION, LEGAJO, CODIGO, DESCRIPCION, IMPORTE, 'Importado desde recibo', " &
+                                      "(REGISTRO_CUIT, ANIO, MES, LIQUIDACION, LEGAJO, CODIGO, DESCRIPCION, IMPORTE, COMENTARIOS, F_ALTA, USUARIO) " &
+                                      "SELECT REGISTRO_CUIT, ANIO, MES, LIQUIDACION, LEGAJO, CODIGO, DESCRIPCION, IMPORTE, 'Importado desde recibo', " &
                                       "'" & Format(DateTime.Today, "yyyyMMdd") & "', @USUARIO " &
                                       "FROM SJ_LIQUIDACIONES_RECIBOS_CONCEPTOS " &
                                       "WHERE REGISTRO_CUIT = " & REGISTRO_CUIT &
