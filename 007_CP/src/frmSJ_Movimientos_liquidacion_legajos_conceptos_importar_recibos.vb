@@ -84,6 +84,7 @@ Public Class frmSJ_Movimientos_liquidacion_legajos_conceptos_importar_recibos
         ' UPDATE throws, the commit is skipped and disposing the connection rolls back every row
         ' already written, so the import is all or nothing.
         Me.Cursor = Cursors.WaitCursor
+        Try
 
         '------------------------------------------------------------------------------
         Dim dt As New DataTable
@@ -347,7 +348,9 @@ Public Class frmSJ_Movimientos_liquidacion_legajos_conceptos_importar_recibos
         End Using
         '------------------------------------------------------------------------------
 
+        Finally
         Me.Cursor = Cursors.Default
+        End Try
 
     End Sub
 
