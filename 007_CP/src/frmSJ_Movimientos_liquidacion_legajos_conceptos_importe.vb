@@ -42,6 +42,7 @@ Public Class frmSJ_Movimientos_liquidacion_legajos_conceptos_importe
 
         ' An empty name label means the employee was not found, because the name is only filled
         ' after a successful lookup.
+        txtLegajo_LostFocus(sender, EventArgs.Empty)
         If txtNombre.Text = "" Then
             MessageBox.Show("Legajo inexistente.", "ATENCION", MessageBoxButtons.OK, MessageBoxIcon.Error)
             txtLegajo.Focus()
