@@ -43,6 +43,7 @@ Public Class frmSJ_Movimientos_liquidacion_legajos_conceptos_incluir
     Private Sub cmdGrabar_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmdGrabar.Click
         ' The name label doubles as the existence check: it is only filled for a legajo that
         ' exists, so a blank name means the typed number was unknown or not numeric.
+        If Me.txtLegajo.Focused Then txtLegajo_LostFocus(sender, e)
         If Me.txtNombre.Text = "" Then
             MessageBox.Show("Código inexistente.", "ATENCION", MessageBoxButtons.OK, MessageBoxIcon.Error)
             Me.txtLegajo.Focus()

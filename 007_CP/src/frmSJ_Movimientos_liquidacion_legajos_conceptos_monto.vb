@@ -52,6 +52,7 @@ Public Class frmSJ_Movimientos_liquidacion_legajos_conceptos_monto
 
     Private Sub cmdGrabar_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdGrabar.Click
         ' The name is only filled after a successful lookup, so an empty name means the legajo does not exist.
+        If txtLegajo.Focused Then txtLegajo_LostFocus(sender, e)
         If txtNombre.Text = "" Then
             MessageBox.Show("Legajo inexistente.", "ATENCION", MessageBoxButtons.OK, MessageBoxIcon.Error)
             txtLegajo.Focus()

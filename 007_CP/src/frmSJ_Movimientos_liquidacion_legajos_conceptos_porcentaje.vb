@@ -36,6 +36,7 @@ Public Class frmSJ_Movimientos_liquidacion_legajos_conceptos_porcentaje
     Private Sub cmdGrabar_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdGrabar.Click
         ' An empty name means the employee was not found, because txtNombre is filled only by a
         ' successful lookup or search.
+        If txtLegajo.Focused Then txtLegajo_LostFocus(sender, e)
         If txtNombre.Text = "" Then
             MessageBox.Show("Legajo inexistente.", "ATENCION", MessageBoxButtons.OK, MessageBoxIcon.Error)
             txtLegajo.Focus()
