@@ -43,6 +43,10 @@ Public Class frmSJ_Movimientos_liquidacion_legajos_conceptos_valido
         ' An empty name means no existing legajo was loaded, since the name is only filled for
         ' legajos that exist. This check also keeps the CLng calls below from seeing non-numeric
         ' text.
+        If txtLegajo.Focused Then
+            Call txtLegajo_LostFocus(sender, e)
+        End If
+
         If txtNombre.Text = "" Then
             MessageBox.Show("Código inexistente.", "ATENCION", MessageBoxButtons.OK, MessageBoxIcon.Stop)
             txtLegajo.Focus()
