@@ -169,7 +169,7 @@ Public Class frmSJ_Movimientos_periodos_grabar
             Exit Sub
         End If
 
-        If Format(CDate(txtFecha_liquidacion.Text), "yyyy/mm") > GetPeriodoYYYYMM(txtPeriodo.Text) Then
+        If Format(CDate(txtFecha_liquidacion.Text), "yyyy/MM") > GetPeriodoYYYYMM(txtPeriodo.Text) Then
             ' Button2 is the default, so pressing Enter answers No and returns to the date.
             If MessageBox.Show("El mes de Fecha de liquidación es posterior al período." & _
                                "Ingnorar y continuar?", "ATENCION", MessageBoxButtons.YesNo, MessageBoxIcon.Question, _
@@ -265,8 +265,8 @@ Public Class frmSJ_Movimientos_periodos_grabar
 
     Private Sub txtPeriodo_LostFocus(sender As Object, e As EventArgs) Handles txtPeriodo.LostFocus
         If txtFecha_retencion.Text = "  /  /" Then
-            If IsDate("01/" & Mid(txtPeriodo.Text, 6, 2) & "/" & Mid(txtPeriodo.Text, 1, 4)) Then
-                txtFecha_retencion.Text = Format(DateSerial(Int32.Parse(Mid(txtPeriodo.Text, 1, 4)), Int32.Parse(Mid(txtPeriodo.Text, 6, 2)), 0), "dd/MM/yyyy")
+            If IsDate("01/" & Mid(txtPeriodo.Text, 1, 2) & "/" & Mid(txtPeriodo.Text, 4, 4)) Then
+                txtFecha_retencion.Text = Format(DateSerial(Int32.Parse(Mid(txtPeriodo.Text, 4, 4)), Int32.Parse(Mid(txtPeriodo.Text, 1, 2)), 0), "dd/MM/yyyy")
             End If
         End If
     End Sub
