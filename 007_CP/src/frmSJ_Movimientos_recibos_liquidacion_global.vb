@@ -221,6 +221,11 @@ Public Class frmSJ_Movimientos_recibos_liquidacion_global
                 If cancelar Then Exit For
             Next
         Catch ex As Exception
+            cn.Close()
+            Panel1.Visible = True
+            Panel2.Visible = False
+            flag_liquidando = False
+            Call oCompiladorLiquidacion.TerminaCompilador()
             MessageBox.Show(ex.Message, "ATENCION")
             Exit Sub
         End Try
@@ -382,7 +387,7 @@ Public Class frmSJ_Movimientos_recibos_liquidacion_global
             Dim rw As DataRow = dtErrores.NewRow
             rw("legajo") = legajo
             rw("nombre") = oSJ_TABLA_LEGAJOS.SELECT_NOMBRE(legajo)
-            rw("comentarios") = "El Neto resultó cero"
+            rw("comentarios") = "El Neto resultó menor a cero"
             dtErrores.Rows.Add(rw)
             Liquidar = False
         End If
