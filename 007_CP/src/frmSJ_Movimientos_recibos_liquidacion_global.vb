@@ -442,7 +442,8 @@ Public Class frmSJ_Movimientos_recibos_liquidacion_global
             If INCLUYO_BONIFICACIONES Then
                 ' The command must carry the transaction. SqlClient refuses a command on a
                 ' connection that has a pending transaction unless the command is enlisted in it.
-                Using cm As New SqlCommand("SELECT * FROM SJ_TABLA_LEGAJOS_FAMILIARES WHERE ACTIVO = 1 AND LEGAJO = @LEGAJO", cn, Transaccion)
+                Using cm As New SqlCommand("SELECT * FROM SJ_TABLA_LEGAJOS_FAMILIARES WHERE REGISTRO_CUIT = @REGISTRO_CUIT AND ACTIVO = 1 AND LEGAJO = @LEGAJO", cn, Transaccion)
+                    cm.Parameters.AddWithValue("@REGISTRO_CUIT", REGISTRO_CUIT)
                     cm.Parameters.AddWithValue("@LEGAJO", legajo)
                     Dim dr As SqlDataReader = cm.ExecuteReader
                     While dr.Read

@@ -43,6 +43,7 @@ Public Class frmSJ_Movimientos_recibos_nuevo
     Public FECHA_PAGO As Date
     Private bsDATAGRID As New BindingSource
     Private dsLIQUIDACION_INDIVIDUAL As New DataSetLIQUIDACION_INDIVIDUAL
+    Private calculoCompleto As Boolean = False
 
     Private Sub frmSJ_Movimientos_liquidacion_individual_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         LiquidarToolStripButton1.Visible = True
@@ -410,6 +411,16 @@ Public Class frmSJ_Movimientos_recibos_nuevo
                 Me.Cursor = Cursors.WaitCursor
 
                 CalcularConceptos()
+                If Not calculoCompleto Then
+                    Me.Cursor = Cursors.Default
+                    StatusStrip1.Items.Item("Status").Text = ""
+                    ToolStripProgressBar.Value = 0
+                    oCompiladorLiquidacion.TerminaCompilador()
+                    Limpiar()
+                    txtLegajo.Enabled = True
+                    cmdBuscarLegajo.Enabled = True
+                    Exit Sub
+                End If
                 MOSTRAR_CALCULOS()
 
                 Me.Cursor = Cursors.Default
@@ -511,8 +522,9 @@ Public Class frmSJ_Movimientos_recibos_nuevo
     Private Sub CalcularConceptos()
         ' FALLA_CALCULO is a shared flag that the formula calls set. It is cleared here and
         ' checked after every call, so the first failure stops the run with its own message. Any
-        ' Exit Sub keeps the rows already added to CONCEPTOS.
+        ' Exit Sub leaves calculoCompleto False, and the callers then discard the calculation.
         M_MODULE1.FALLA_CALCULO = False
+        calculoCompleto = False
         Dim _resultado As TiposOperacionResultado
         Dim _importe As Decimal
         Dim _porcentaje As Decimal
@@ -627,6 +639,7 @@ Public Class frmSJ_Movimientos_recibos_nuevo
         ToolStripProgressBar.Value = 0
         StatusStrip1.Items("Status").Text = ""
         StatusStrip1.Refresh()
+        calculoCompleto = True
     End Sub
 
     Private Sub GrabarToolStripButton2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles GrabarToolStripButton2.Click
@@ -765,7 +778,8 @@ Public Class frmSJ_Movimientos_recibos_nuevo
                 ' The transaction is passed to the command because SqlClient rejects a command on
                 ' a connection that has a pending local transaction unless the command is enlisted
                 ' in it.
-                Using oComando_familiares As New SqlClient.SqlCommand("SELECT * FROM SJ_TABLA_LEGAJOS_FAMILIARES WHERE ACTIVO = 1 AND LEGAJO = @LEGAJO", SqlConnectionOrigen, sqlTransaccion_LIQ)
+                Using oComando_familiares As New SqlClient.SqlCommand("SELECT * FROM SJ_TABLA_LEGAJOS_FAMILIARES WHERE REGISTRO_CUIT = @REGISTRO_CUIT AND ACTIVO = 1 AND LEGAJO = @LEGAJO", SqlConnectionOrigen, sqlTransaccion_LIQ)
+                    oComando_familiares.Parameters.AddWithValue("@REGISTRO_CUIT", REGISTRO_CUIT)
                     oComando_familiares.Parameters.AddWithValue("@LEGAJO", nroLegajo)
                     Dim oDataReader_familiares As SqlClient.SqlDataReader = oComando_familiares.ExecuteReader
                     Do While oDataReader_familiares.Read
@@ -863,7 +877,11 @@ Public Class frmSJ_Movimientos_recibos_nuevo
                 Me.Cursor = Cursors.Default
                 StatusStrip1.Items.Item("Status").Text = ""
 
-                MOSTRAR_CALCULOS()
+                If calculoCompleto Then
+                    MOSTRAR_CALCULOS()
+                Else
+                    CancelarToolStripButton3_Click(sender, e)
+                End If
 
             End If
 
@@ -903,7 +921,11 @@ Public Class frmSJ_Movimientos_recibos_nuevo
                     Me.Cursor = Cursors.Default
                     StatusStrip1.Items.Item("Status").Text = ""
 
-                    MOSTRAR_CALCULOS()
+                    If calculoCompleto Then
+                        MOSTRAR_CALCULOS()
+                    Else
+                        CancelarToolStripButton3_Click(sender, e)
+                    End If
 
                 End If
 
@@ -960,7 +982,11 @@ Public Class frmSJ_Movimientos_recibos_nuevo
                 Me.Cursor = Cursors.Default
                 StatusStrip1.Items.Item("Status").Text = ""
 
-                MOSTRAR_CALCULOS()
+                If calculoCompleto Then
+                    MOSTRAR_CALCULOS()
+                Else
+                    CancelarToolStripButton3_Click(sender, e)
+                End If
             End If
 
         End If
