@@ -313,6 +313,8 @@ Public Class frmSJ_Movimientos_recibos_nuevo_agregar
 
     Private Sub cmdModificarImporte_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdModificarImporte.Click
 
+        If oConcepto Is Nothing Then Exit Sub
+
         ' The override is seeded with the current computed value. Opening a field for editing
         ' therefore changes no total until the user types a new number.
         Me.txtImporte.Enabled = True
@@ -324,6 +326,8 @@ Public Class frmSJ_Movimientos_recibos_nuevo_agregar
 
     Private Sub cmdModificarPorcentaje_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdModificarPorcentaje.Click
 
+        If oConcepto Is Nothing Then Exit Sub
+
         Me.txtPorcentaje.Enabled = True
         Me.cmdBorraPorcentaje.Visible = True
         Me.txtPorcentaje.Focus()
@@ -332,6 +336,8 @@ Public Class frmSJ_Movimientos_recibos_nuevo_agregar
     End Sub
 
     Private Sub cmdModificarPrecio_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdModificarPrecio.Click
+
+        If oConcepto Is Nothing Then Exit Sub
 
         Me.txtPrecio.Enabled = True
         Me.cmdBorraPrecio.Visible = True
@@ -342,6 +348,8 @@ Public Class frmSJ_Movimientos_recibos_nuevo_agregar
 
     Private Sub cmdModificarCantidad_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdModificarCantidad.Click
 
+        If oConcepto Is Nothing Then Exit Sub
+
         Me.txtCantidad.Enabled = True
         Me.cmdBorraCantidad.Visible = True
         Me.txtCantidad.Focus()
@@ -350,6 +358,8 @@ Public Class frmSJ_Movimientos_recibos_nuevo_agregar
     End Sub
 
     Private Sub cmdModificarMonto_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdModificarMonto.Click
+
+        If oConcepto Is Nothing Then Exit Sub
 
         Me.txtMonto.Enabled = True
         Me.cmdBorraMonto.Visible = True
