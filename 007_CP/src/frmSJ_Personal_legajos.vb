@@ -217,7 +217,7 @@ Public Class frmSJ_Personal_legajos
   End Sub
 
   Private Sub BorrarToolStripButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BorrarToolStripButton.Click
-    If oSeguridad.MODIFICAR(USUARIO, "SUELDOS Y JORNALES", "PERSONAL", "LEGAJOS") Then
+    If oSeguridad.BORRAR(USUARIO, "SUELDOS Y JORNALES", "PERSONAL", "LEGAJOS") Then
       If dg.CurrentRow Is Nothing Then
         MostrarError("Seleccione el registro.", "Legajos", "", Nothing)
         Exit Sub
@@ -242,7 +242,7 @@ Public Class frmSJ_Personal_legajos
 
           TR.Commit()
 
-          dg.Rows.Remove(dg.CurrentRow)
+          dt.Rows.Remove(CType(dg.CurrentRow.DataBoundItem, DataRowView).Row)
           Totaliza()
           MessageBox.Show("El registro ha sido borrado.", "ATENCION", MessageBoxButtons.OK, MessageBoxIcon.Information)
         Catch ex As Exception
