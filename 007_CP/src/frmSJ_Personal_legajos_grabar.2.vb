@@ -91,7 +91,7 @@ Partial Public Class frmSJ_Personal_legajos_grabar
             '=====================================================================================================
             Using DA_TIPOS_AREA As New SqlDataAdapter("SELECT " &
                                                      "  CODIGO, " &
-                                                     "  RIGHT('00' + STR(CODIGO), 2) + ' - ' + DESCRIPCION AS DESCRIPCION " &
+                                                     "  RIGHT('00' + LTRIM(STR(CODIGO)), 2) + ' - ' + DESCRIPCION AS DESCRIPCION " &
                                                      "FROM SJ_TABLA_AREAS " &
                                                      "WHERE REGISTRO_CUIT = @REGISTRO_CUIT", ConexionSQLServer)
                 ' Areas, payroll groups and functions are limited to the current REGISTRO_CUIT.
