@@ -114,7 +114,7 @@ Partial Public Class frmSJ_Personal_legajos_grabar
         If txtCuil.Text <> "  -        -" Then
             If (CUITL_VALIDO(Microsoft.VisualBasic.Left(txtCuil.Text, 2) & Microsoft.VisualBasic.Mid(txtCuil.Text, 4, 8) &
                     Microsoft.VisualBasic.Right(txtCuil.Text, 1))) = False Then
-                tbControl.SelectedIndex = 0
+                tbControl.SelectedIndex = 1
                 MessageBox.Show("CUIL inválido.", "ATENCION", MessageBoxButtons.OK, MessageBoxIcon.Error)
                 txtCuil.Focus()
                 Exit Sub
