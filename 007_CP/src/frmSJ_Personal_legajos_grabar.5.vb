@@ -26,13 +26,15 @@ Partial Public Class frmSJ_Personal_legajos_grabar
     End Sub
 
     ''' <summary>
-    ''' The text is reformatted only when it is numeric. Any other text stays as typed.
+    ''' The text is reformatted only when it parses as a Short. Any other text stays as typed.
     ''' </summary>
     Private Sub txtCr_sucursal_LostFocus(sender As Object, e As System.EventArgs) Handles txtCr_sucursal.LostFocus
-        If IsNumeric(Me.txtCr_sucursal.Text) Then
+        Dim Valor As Short
+
+        If Short.TryParse(Me.txtCr_sucursal.Text, Valor) Then
             ' Pads the branch code to three digits: "7" becomes "007" and "45" becomes "045".
             ' Values of 1000 or more keep all their digits.
-            Me.txtCr_sucursal.Text = Format(Short.Parse(Me.txtCr_sucursal.Text), "000")
+            Me.txtCr_sucursal.Text = Format(Valor, "000")
         End If
     End Sub
 
@@ -285,7 +287,7 @@ Partial Public Class frmSJ_Personal_legajos_grabar
             ' ReDim takes an upper bound, so FOTO gets fi.Length + 1 elements. The stream below is
             ' limited to fi.Length, so only the file's own bytes reach the image decoder.
             ReDim FOTO(CInt((fi.Length)))
-            Using fs As New IO.FileStream(OpenDlg.FileName, IO.FileMode.Open)
+            Using fs As New IO.FileStream(OpenDlg.FileName, IO.FileMode.Open, IO.FileAccess.Read)
                 fs.Read(FOTO, 0, CInt((fi.Length)))
                 ' Image.FromStream needs its stream to stay open for as long as the Image lives,
                 ' so the MemoryStream is not wrapped in Using or closed here.
@@ -333,8 +335,10 @@ Partial Public Class frmSJ_Personal_legajos_grabar
         ' instead of showing the previous category.
         txtDescripcion_categoria.Text = ""
 
-        If IsNumeric(txtCodigo_categoria.Text) Then
-            txtDescripcion_categoria.Text = oSJ_TABLA_CATEGORIAS.SELECT_DESCRIPCION(Integer.Parse(txtCodigo_categoria.Text))
+        Dim Codigo As Integer
+
+        If Integer.TryParse(txtCodigo_categoria.Text, Codigo) Then
+            txtDescripcion_categoria.Text = oSJ_TABLA_CATEGORIAS.SELECT_DESCRIPCION(Codigo)
         End If
     End Sub
 
