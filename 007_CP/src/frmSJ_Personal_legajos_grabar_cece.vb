@@ -77,6 +77,6 @@ Public Class frmSJ_Personal_legajos_grabar_cece
     End Sub
 
     Private Sub txtJornada_KeyPress(sender As Object, e As KeyPressEventArgs) Handles txtHoras_jornada.KeyPress
-        KeyPressed(e, KeyPressedEnum.Entero)
+        KeyPressed(e, KeyPressedEnum.Dec)
     End Sub
 End Class
