@@ -47,7 +47,7 @@ Public Class frmLI_Archivos_jurisdicciones_cm
 
     Private Sub NuevoToolStripButton_Click(sender As Object, e As EventArgs) Handles NuevoToolStripButton.Click
         ' When the permission check returns False nothing is saved.
-        If oSeguridad.AGREGAR(USUARIO, "LIQUIDACION IVA", "ARCHIVOS", "ITEMS DE VENTA") = False Then Exit Sub
+        If oSeguridad.AGREGAR(USUARIO, "LIQUIDACION IVA", "ARCHIVOS", "JURISDICCIONES SIFERE") = False Then Exit Sub
         Using frm As frmLI_Archivos_jurisdicciones_cm_grabar = frmLI_Archivos_jurisdicciones_cm_grabar
             frm.ShowDialog()
             If frm.CANCELADO = False Then
@@ -86,7 +86,7 @@ Public Class frmLI_Archivos_jurisdicciones_cm
     End Sub
 
     Private Sub ModificarToolStripButton_Click(sender As Object, e As EventArgs) Handles ModificarToolStripButton.Click
-        If oSeguridad.MODIFICAR(USUARIO, "LIQUIDACION IVA", "ARCHIVOS", "ITEMS DE VENTA") = False Then Exit Sub
+        If oSeguridad.MODIFICAR(USUARIO, "LIQUIDACION IVA", "ARCHIVOS", "JURISDICCIONES SIFERE") = False Then Exit Sub
 
         If dg.CurrentRow Is Nothing Then
             MessageBox.Show("Seleccione un registro.", "ATENCION", MessageBoxButtons.OK, MessageBoxIcon.Error)
@@ -126,7 +126,7 @@ Public Class frmLI_Archivos_jurisdicciones_cm
     End Sub
 
     Private Sub BorrarToolStripButton_Click(sender As Object, e As EventArgs) Handles BorrarToolStripButton.Click
-        If oSeguridad.BORRAR(USUARIO, "LIQUIDACION IVA", "ARCHIVOS", "ITEMS DE VENTA") = False Then Exit Sub
+        If oSeguridad.BORRAR(USUARIO, "LIQUIDACION IVA", "ARCHIVOS", "JURISDICCIONES SIFERE") = False Then Exit Sub
 
         If IsNothing(dg.CurrentRow) Then
             MessageBox.Show("No seleccionó el registro.", "ATENCION", MessageBoxButtons.OK, MessageBoxIcon.Error)

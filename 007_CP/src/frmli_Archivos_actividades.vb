@@ -53,7 +53,7 @@ Public Class frmli_Archivos_actividades
 
     End Sub
     Private Sub NuevoToolStripButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles NuevoToolStripButton.Click
-        If oSeguridad.AGREGAR(USUARIO, "LIQUIDACION IVA", "ARCHIVOS", "ITEMS DE VENTA") = False Then Exit Sub
+        If oSeguridad.AGREGAR(USUARIO, "LIQUIDACION IVA", "ARCHIVOS", "ACTIVIDADES") = False Then Exit Sub
 
         With frmLI_Archivos_actividades_grabar
             .ShowDialog()
@@ -152,7 +152,7 @@ Public Class frmli_Archivos_actividades
     End Sub
 
     Private Sub BorrarToolStripButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BorrarToolStripButton.Click
-        If oSeguridad.BORRAR(USUARIO, "LIQUIDACION IVA", "ARCHIVOS", "ITEMS DE VENTA") = False Then Exit Sub
+        If oSeguridad.BORRAR(USUARIO, "LIQUIDACION IVA", "ARCHIVOS", "ACTIVIDADES") = False Then Exit Sub
 
         If IsNothing(dg.CurrentRow) Then
             MessageBox.Show("No seleccionó el registro.", "ATENCION", MessageBoxButtons.OK, MessageBoxIcon.Error)
