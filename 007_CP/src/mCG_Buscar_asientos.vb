@@ -44,7 +44,7 @@ Module mCG_Buscar_asientos
                 End If
             End With
         Loop Until BBBB
-        frmLI_Buscar_persona1.Dispose()
+        frmCG_Buscar_asientos1.Dispose()
         Return PP
     End Function
 
