@@ -33,6 +33,6 @@ Module mLI_Buscar_compras_factura
             End If
             frm1 = Nothing
         Loop Until concluido
-        frmLI_Buscar_persona1.Dispose()
+        frmLI_Buscar_compras_factura1.Dispose()
     End Function
 End Module
