@@ -4,8 +4,8 @@ Imports System.Data.SqlClient
 Module mVERSION0015
 
     ''' <summary>
-    ''' Repairs sales documents whose header total is nonzero while an item has every amount at
-    ''' zero. The header total is copied into IMPORTE_GRAVADO and IMPORTE_TOTAL. Type 1 keeps the
+    ''' Repairs sales documents whose header total is nonzero while every item has every amount at
+    ''' zero; a document with an item that carries an amount is left as it is. The header total is copied into IMPORTE_GRAVADO and IMPORTE_TOTAL. Type 1 keeps the
     ''' sign; type 3 is written negated.
     ''' </summary>
     Public Sub VERSION0015(ByVal trs As SqlTransaction)
@@ -33,7 +33,8 @@ Module mVERSION0015
                                 "AND LI_VENTAS_FACTURAS_ITEMS.IMPORTE_EXENTO = 0 " &
                                 "AND LI_VENTAS_FACTURAS_ITEMS.IMPORTE_NO_GRAVADO = 0 " &
                                 "AND LI_VENTAS_FACTURAS_ITEMS.IMPORTE_TOTAL = 0 " &
-                                "AND LI_VENTAS_FACTURAS.IMPORTE_TOTAL <> 0"
+                                "AND LI_VENTAS_FACTURAS.IMPORTE_TOTAL <> 0 " &
+                                "AND NOT EXISTS (SELECT * FROM LI_VENTAS_FACTURAS_ITEMS AS OTROS WHERE OTROS.REGISTRO_CUIT = LI_VENTAS_FACTURAS_ITEMS.REGISTRO_CUIT AND OTROS.REGISTRO = LI_VENTAS_FACTURAS_ITEMS.REGISTRO AND (OTROS.IMPORTE_GRAVADO <> 0 OR OTROS.IMPORTE_EXENTO <> 0 OR OTROS.IMPORTE_NO_GRAVADO <> 0 OR OTROS.IMPORTE_TOTAL <> 0))"
         ' The select must carry trs, because a command on a connection with an open local
         ' transaction fails without it.
         Using da As New SqlClient.SqlDataAdapter(strSelect, trs.Connection)
@@ -49,7 +50,7 @@ Module mVERSION0015
             Dim strUpdate As String
             ' A header total of 1210.00 sets both item amounts to 1210.00. Afterwards the item is
             ' nonzero, so a second run does not select the document again.
-            strUpdate = "UPDATE LI_VENTAS_FACTURAS_ITEMS SET IMPORTE_GRAVADO = @IMPORTE, IMPORTE_TOTAL = @IMPORTE WHERE REGISTRO_CUIT = @REGISTRO_CUIT AND REGISTRO = @REGISTRO"
+            strUpdate = "UPDATE LI_VENTAS_FACTURAS_ITEMS SET IMPORTE_GRAVADO = @IMPORTE, IMPORTE_TOTAL = @IMPORTE WHERE REGISTRO_CUIT = @REGISTRO_CUIT AND REGISTRO = @REGISTRO AND IMPORTE_GRAVADO = 0 AND IMPORTE_EXENTO = 0 AND IMPORTE_NO_GRAVADO = 0 AND IMPORTE_TOTAL = 0"
             Using cmd As New SqlClient.SqlCommand(strUpdate, trs.Connection, trs)
                 ' The WHERE clause IMPORTE_TOTAL <> 0 excludes NULL, so CDec never receives DBNull
                 ' here.
@@ -86,7 +87,8 @@ Module mVERSION0015
                                 "AND LI_VENTAS_FACTURAS_ITEMS.IMPORTE_EXENTO = 0 " &
                                 "AND LI_VENTAS_FACTURAS_ITEMS.IMPORTE_NO_GRAVADO = 0 " &
                                 "AND LI_VENTAS_FACTURAS_ITEMS.IMPORTE_TOTAL = 0 " &
-                                "AND LI_VENTAS_FACTURAS.IMPORTE_TOTAL <> 0"
+                                "AND LI_VENTAS_FACTURAS.IMPORTE_TOTAL <> 0 " &
+                                "AND NOT EXISTS (SELECT * FROM LI_VENTAS_FACTURAS_ITEMS AS OTROS WHERE OTROS.REGISTRO_CUIT = LI_VENTAS_FACTURAS_ITEMS.REGISTRO_CUIT AND OTROS.REGISTRO = LI_VENTAS_FACTURAS_ITEMS.REGISTRO AND (OTROS.IMPORTE_GRAVADO <> 0 OR OTROS.IMPORTE_EXENTO <> 0 OR OTROS.IMPORTE_NO_GRAVADO <> 0 OR OTROS.IMPORTE_TOTAL <> 0))"
         ' This is the same query as the invoice pass, but with TIPO_COMPROBANTE = 3.
         Using da As New SqlClient.SqlDataAdapter(strSelect, trs.Connection)
             da.SelectCommand.Transaction = trs
@@ -99,7 +101,7 @@ Module mVERSION0015
             Dim strUpdate As String
             ' Credit notes are stored negative, so a header total of 500.00 writes -500.00 to the
             ' item.
-            strUpdate = "UPDATE LI_VENTAS_FACTURAS_ITEMS SET IMPORTE_GRAVADO = -1 * @IMPORTE, IMPORTE_TOTAL = -1 * @IMPORTE WHERE REGISTRO_CUIT = @REGISTRO_CUIT AND REGISTRO = @REGISTRO"
+            strUpdate = "UPDATE LI_VENTAS_FACTURAS_ITEMS SET IMPORTE_GRAVADO = -1 * @IMPORTE, IMPORTE_TOTAL = -1 * @IMPORTE WHERE REGISTRO_CUIT = @REGISTRO_CUIT AND REGISTRO = @REGISTRO AND IMPORTE_GRAVADO = 0 AND IMPORTE_EXENTO = 0 AND IMPORTE_NO_GRAVADO = 0 AND IMPORTE_TOTAL = 0"
             Using cmd As New SqlClient.SqlCommand(strUpdate, trs.Connection, trs)
                 cmd.Parameters.AddWithValue("@IMPORTE", CDec(dtFacturas.Rows(i)("IMPORTE_TOTAL_FACTURA")))
                 cmd.Parameters.AddWithValue("@REGISTRO_CUIT", dtFacturas.Rows(i)("REGISTRO_CUIT"))
