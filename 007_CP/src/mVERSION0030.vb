@@ -9,7 +9,7 @@ Module mVERSION0030
         Dim dFechaEmision As New Date(2019, 3, 25)
 
         ' PERMISOO ::::::::::::::::::::::::::::
-        GalteMex.oSEGURIDAD_PERMISOS.INSERT(trs, "LIQUIDACION IVA", "SUPERVISORES", "HERRAMIENTAS", "IMPORTAR VENTAS RG 3685", True, False, False, False, False)
+        GalteMex.oSEGURIDAD_PERMISOS.INSERT(trs, "SUPERVISORES", "LIQUIDACION IVA", "HERRAMIENTAS", "IMPORTAR VENTAS RG 3685", True, False, False, False, False)
 
         ' The version is recorded after the permission insert, so a failed insert leaves it
         ' unrecorded.
