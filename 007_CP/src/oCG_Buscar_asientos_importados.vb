@@ -45,7 +45,7 @@ Friend Class oCG_Buscar_asientos_importados
                 End If
             End With
         Loop Until SALIR
-        frmLI_Buscar_persona1.Dispose()
+        frmCG_Buscar_asientos_automaticos_li1.Dispose()
         Return CANCELADO
     End Function
 
