@@ -89,8 +89,9 @@ Public Class oCompiladorReportes
     End Function
 
     Public Shared Sub LimpiarColeccionConceptos()
-        For Each coleccion_concepto As Collection In mConceptos.ColeccionConceptosReportes
-            coleccion_concepto.Clear()
+        For Each elemento_concepto As Object In mConceptos.ColeccionConceptosReportes
+            Dim coleccion_concepto As Collection = TryCast(elemento_concepto, Collection)
+            If coleccion_concepto IsNot Nothing Then coleccion_concepto.Clear()
         Next
         mConceptos.ColeccionConceptosReportes.Clear()
     End Sub
