@@ -279,7 +279,7 @@ Public Class oDDJJIIBB
         Dim cant_filas As Integer = dtPercepciones_sufridas.Rows.Count
         Dim renglon As Integer = 0
         ' Overwrites any existing file. Encoding.ASCII turns accented letters and ñ into "?".
-        Dim sw As New System.IO.StreamWriter(NombreArchivo, False, System.Text.Encoding.ASCII)
+        Using sw As New System.IO.StreamWriter(NombreArchivo, False, System.Text.Encoding.ASCII)
 
         For Each row As DataRow In dtPercepciones_sufridas.Rows
             renglon = renglon + 1
@@ -299,6 +299,7 @@ Public Class oDDJJIIBB
             sw.WriteLine(FormatSeparadorDecimalPunto(row("importe_percepcion_iibb")))
         Next
         sw.Close()
+        End Using
     End Sub
 
     Public Shared Function TABLA_PERCEPCIONES_PRACTICADAS_MISIONES(ByVal Periodo As String) As DataSetListados_movimientos_agentes_ingresos_brutos
@@ -409,7 +410,7 @@ Public Class oDDJJIIBB
 
         Dim cant_registros As Integer = dt.Rows.Count
         Dim renglon As Integer = 0
-        Dim sw As New System.IO.StreamWriter(NombreArchivo, False, System.Text.Encoding.ASCII)
+        Using sw As New System.IO.StreamWriter(NombreArchivo, False, System.Text.Encoding.ASCII)
         For Each row As DataRow In dt.Rows
             renglon = renglon + 1
             row("renglon") = renglon
@@ -426,6 +427,7 @@ Public Class oDDJJIIBB
 
         Next
         sw.Close()
+        End Using
     End Sub
 
     Public Shared Function TABLA_RETENCIONES_PRACTICADAS_MISIONES(periodo As String) As DataTable
@@ -467,7 +469,7 @@ Public Class oDDJJIIBB
         Dim cant_error As Integer = 0
         Dim cant_filas As Integer = dtRetenciones_practicadas.Rows.Count
         Dim renglon As Integer = 0
-        Dim sw As New System.IO.StreamWriter(NombreArchivo, False, System.Text.Encoding.ASCII)
+        Using sw As New System.IO.StreamWriter(NombreArchivo, False, System.Text.Encoding.ASCII)
         For Each row As DataRow In dtRetenciones_practicadas.Rows
             renglon = renglon + 1
             row("RENGLON") = renglon
@@ -482,6 +484,7 @@ Public Class oDDJJIIBB
             sw.WriteLine(FormatSeparadorDecimalPunto(row("PORCENTAJE")))
         Next
         sw.Close()
+        End Using
     End Sub
 
     ''' <summary>
@@ -507,7 +510,7 @@ Public Class oDDJJIIBB
             Dim cant_error As Integer = 0
             Dim cant_filas As Integer = ds.PERCEPCIONES.Count
             Dim renglon As Integer = 0
-            Dim sw As New System.IO.StreamWriter(NombreArchivo, False, System.Text.Encoding.ASCII)
+            Using sw As New System.IO.StreamWriter(NombreArchivo, False, System.Text.Encoding.ASCII)
             For Each row As DataSetListados_movimientos_agentes_ingresos_brutos.PERCEPCIONESRow In ds.PERCEPCIONES
                 ' Rows flagged invalid in TABLA_PERCEPCIONES_PRACTICADAS_MISIONES are left out
                 ' of the file, and renglon counts only the lines actually written.
@@ -553,13 +556,14 @@ Public Class oDDJJIIBB
 
             Next
             sw.Close()
+            End Using
         Else
             ' The old layout writes every row, valid or not, with the base keeping its sign
             ' and only 7 fields per line.
             Dim cant_error As Integer = 0
             Dim cant_filas As Integer = ds.PERCEPCIONES.Count
             Dim renglon As Integer = 0
-            Dim sw As New System.IO.StreamWriter(NombreArchivo, False, System.Text.Encoding.ASCII)
+            Using sw As New System.IO.StreamWriter(NombreArchivo, False, System.Text.Encoding.ASCII)
             For Each row As DataSetListados_movimientos_agentes_ingresos_brutos.PERCEPCIONESRow In ds.PERCEPCIONES
                 renglon = renglon + 1
                 sw.Write(Format(row.FECHA, "dd-MM-yyyy") & ",")
@@ -571,6 +575,7 @@ Public Class oDDJJIIBB
                 sw.WriteLine(FormatSeparadorDecimalPunto(row.ALICUOTA))
             Next
             sw.Close()
+            End Using
         End If
     End Sub
 
@@ -579,7 +584,7 @@ Public Class oDDJJIIBB
         Dim cant_error As Integer = 0
         Dim cant_filas As Integer = dtFacturasCompra.Rows.Count
         Dim renglon As Integer = 0
-        Dim sw As New System.IO.StreamWriter(NombreArchivo, False, System.Text.Encoding.ASCII)
+        Using sw As New System.IO.StreamWriter(NombreArchivo, False, System.Text.Encoding.ASCII)
         For Each row As DataRow In dtFacturasCompra.Rows
             renglon = renglon + 1
             row("RENGLON") = renglon
@@ -594,6 +599,7 @@ Public Class oDDJJIIBB
             sw.WriteLine(FormatSeparadorDecimalPunto(row("IMPORTE_NETO")))
         Next
         sw.Close()
+        End Using
     End Sub
 
     ''' <summary>

@@ -67,7 +67,7 @@ Class oDDJJ_CM
 
         ' With ASCII encoding, characters outside ASCII, such as accented names, are written as
         ' "?".
-        Dim objWriter As New StreamWriter(NombreArchivo, False, Encoding.ASCII)
+        Using objWriter As New StreamWriter(NombreArchivo, False, Encoding.ASCII)
         Dim Nrorenglon As Integer = 0
         For Each drFila As DataRow In dtPercepciones_sufridas.Rows
             Nrorenglon += 1
@@ -92,6 +92,7 @@ Class oDDJJ_CM
         Next
         ' Close flushes the buffered text. Without it, the end of the file may be lost.
         objWriter.Close()
+        End Using
 
     End Sub
 
