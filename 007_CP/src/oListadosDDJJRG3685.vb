@@ -48,6 +48,7 @@ Public Class oListadosDDJJRG3685
       GenerarREGINFO_CV_VENTAS_ALICUOTAS(periodo)
     Catch ex As Exception
       Melrilia_Logger.Module1.MostrarExepcion("Error durante el proceso de comprobantes de ventas (REGINFO_CV_VENTAS_ALICUOTAS)", "Grabar archivo TXT de Regimen de información", ex, "")
+      Exit Sub
     End Try
     'dtREGINFO_CV_COMPRAS_CBTE
 
@@ -57,6 +58,7 @@ Public Class oListadosDDJJRG3685
       GenerarREGINFO_CV_COMPRAS_CBTE(periodo)
     Catch ex As Exception
       Melrilia_Logger.Module1.MostrarExepcion("Error durante el proceso de comprobantes de ventas (REGINFO_CV_COMPRAS_CBTE)", "Grabar archivo TXT de Regimen de información", ex, "")
+      Exit Sub
     End Try
 
     'dtREGINFO_CV_COMPRAS_ALICUOTAS
@@ -68,6 +70,7 @@ Public Class oListadosDDJJRG3685
       GenerarREGINFO_CV_COMPRS_ALICUOTAS(periodo)
     Catch ex As Exception
       Melrilia_Logger.Module1.MostrarExepcion("Error durante el proceso de comprobantes de ventas (REGINFO_CV_COMPRS_ALICUOTAS)", "Grabar archivo TXT de Regimen de información", ex, "")
+      Exit Sub
     End Try
 
     ' Writing has no Try here, so an I/O error reaches the caller.
@@ -302,7 +305,11 @@ Public Class oListadosDDJJRG3685
           row.PUNTO_VENTA = rRE_VEN_CBTE.PUNTO_VENTA 'DDJJ Reitero
           row.NUMERO = rRE_VEN_CBTE.NUMERO 'DDJJ Reitero
           row.IMPORTE_NETO_GRAVADO = CDec(tb.Rows(X).Item("SUMA_IMPORTE_GRAVADO")) * signo
-          row.CODIGO_ALICUOTA_IVA = tb.Rows(X).Item("CODIGO_ALICUOTA_IVA")
+          If Not tb.Rows(X).Item("CODIGO_ALICUOTA_IVA") Is DBNull.Value Then
+            row.CODIGO_ALICUOTA_IVA = tb.Rows(X).Item("CODIGO_ALICUOTA_IVA")
+          Else
+            row.CODIGO_ALICUOTA_IVA = 99
+          End If
           row.IMPUESTO_LIQUIDADO = CDec(tb.Rows(X).Item("SUMA_IMPORTE_IVA")) * signo
           row.RENGLON = rRE_VEN_CBTE.RENGLON
           dtREGINFO_CV_VENTAS_ALICUOTAS.Rows.Add(row)
@@ -588,6 +595,9 @@ Public Class oListadosDDJJRG3685
         End If
 
       Next
+      sw.Close()
+    Else
+      sw = New StreamWriter(CarpetaDestino & "\" & NOMBRE_ARCHIVO_REGINFO_CV_VENTAS_CBTE(), False, System.Text.Encoding.ASCII)
       sw.Close()
     End If
 
