@@ -26,17 +26,20 @@ Public Class oMovimientosF135DDJJ
         ' Encoding.ASCII writes any character above 127 as a question mark, so accented text in
         ' the data reaches the file as '?'.
         sw = New IO.StreamWriter(PARAMETRO_ARCHIVO, False, System.Text.Encoding.ASCII)
+        Try
 
-        GenerarCabecera01()
-        GenerarTrabajador02()
-        GenerarRemuneraciones03()
-        GenerarDeducciones04()
-        GenerarDeduccionesPersonales05()
-        GenerarImpuesto06()
+            GenerarCabecera01()
+            GenerarTrabajador02()
+            GenerarRemuneraciones03()
+            GenerarDeducciones04()
+            GenerarDeduccionesPersonales05()
+            GenerarImpuesto06()
 
-        ' Each record writes its line break before itself, so the file starts with the 01 header
-        ' and ends without a trailing newline.
-        sw.Close()
+            ' Each record writes its line break before itself, so the file starts with the 01 header
+            ' and ends without a trailing newline.
+        Finally
+            sw.Close()
+        End Try
 
     End Sub
 
