@@ -129,9 +129,12 @@ Class oSJ_Movimientos_recibos_imrimir
             .FormatOptions = PDFFormatOptions
         End With
 
-        cr.Export()
-        ' The report is closed once exported, so the caller cannot reuse it after this call.
-        cr.Close()
+        Try
+            cr.Export()
+        Finally
+            ' The report is closed once exported, so the caller cannot reuse it after this call.
+            cr.Close()
+        End Try
 
     End Sub
     ''' <summary>
