@@ -10,6 +10,7 @@ Public Class oVERSION1096
 #Region "Actualizar"
   Public Shared Sub Actualizar(ByVal trs As SqlClient.SqlTransaction)
     Call LI_VENTAS_FACTURAS(trs)
+    Call LI_COMPRAS_FACTURAS(trs)
     Call oVERSION.UPDATE_VERSION(trs, numero_version, fecha_version)
   End Sub
 
