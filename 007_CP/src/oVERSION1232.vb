@@ -30,9 +30,10 @@ Public Class oVERSION1232
           cmd.ExecuteNonQuery()
         End Using
       Catch ex As Exception
+        Throw
       End Try
-      ' The Catch is empty, so this line runs even when the ALTER or UPDATE threw. The table is
-      ' marked 1232 in either case.
+      ' The Catch rethrows, so this line runs only when the ALTER and UPDATE succeeded. The table is
+      ' marked 1232 only in that case.
       Call oCP_TABLAS.UPDATE(trs, "LI_TABLA_PUNTOS_VENTA", numero_version, fecha_version)
     End If
   End Sub
