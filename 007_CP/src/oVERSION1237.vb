@@ -26,7 +26,7 @@ Public Class oVERSION1237
     ''' The block is skipped entirely when LOGITIPO is absent.
     ''' </summary>
     Private Shared Sub LI_TABLA_CUITS(ByVal trs As SqlClient.SqlTransaction)
-        If GalteMex.oCP_TABLAS.SELECT_VERSION(trs, "LI_TABLA_CUITS") < numero_version Then
+        If GalteMex.oCP_TABLAS.SELECT_VERSION(trs, "TABLA_CUITS") < numero_version Then
             If GalteMex.oSQLServerManagement.COLUMNA_EXISTE(trs, "TABLA_CUITS", "LOGITIPO") Then
                 ' LOGOTIPO must be filled from LOGITIPO before DROP COLUMN runs; otherwise the
                 ' stored images are lost. All three commands share trs, so a failure leaves
