@@ -23,7 +23,7 @@ Class oVERSION57
                 cmd.ExecuteNonQuery()
             End Using
 
-            Using cmd As New SqlClient.SqlCommand("UPDATE SJ_TABLA_LEGAJOS SET FECHA_EGRESO = '19000101' WHERE FECHA_EGRESO IS NULL AND ACTIVO = 0", trs.Connection, trs)
+            Using cmd As New SqlClient.SqlCommand("UPDATE SJ_TABLA_LEGAJOS SET FECHA_EGRESO = '20001231' WHERE FECHA_EGRESO IS NULL AND ACTIVO = 0", trs.Connection, trs)
                 cmd.ExecuteNonQuery()
             End Using
 
