@@ -10,6 +10,7 @@ Class oVERSION63
 
     Public Shared Sub Actualizar(ByVal trs As SqlClient.SqlTransaction)
         Call SJ_TIPOS_CONCEPTO_GANANCIAS(trs)
+        Call SJ_TABLA_CONCEPTOS(trs)
         Call SJ_LIQUIDACIONES_RECIBOS_CONCEPTOS(trs)
         Call oVERSION.UPDATE_VERSION(trs, numero_version, fecha_version)
     End Sub
