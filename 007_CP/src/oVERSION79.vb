@@ -23,7 +23,7 @@ Public Class oVERSION79
       End If
    End Sub
    Private Shared Sub SJ_TABLA_TIPOS_LIQUIDACION(trs As SqlClient.SqlTransaction)
-      If GalteMex.oCP_TABLAS.SELECT_VERSION(trs, "TABLA_CUITS") < numero_version Then
+      If GalteMex.oCP_TABLAS.SELECT_VERSION(trs, "SJ_TABLA_TIPOS_LIQUIDACION") < numero_version Then
          ' The ALTER and the UPDATEs are separate commands, because the new column can't be
          ' referenced in the batch that adds it.
          Using cmd_alter_table As New SqlClient.SqlCommand("ALTER TABLE SJ_TABLA_TIPOS_LIQUIDACION ADD TIPO_PERIODO_LSD TINYINT", trs.Connection, trs)
@@ -44,7 +44,7 @@ Public Class oVERSION79
             cmd_update_table.ExecuteNonQuery()
          End Using
 
-         GalteMex.oCP_TABLAS.UPDATE(trs, "TABLA_CUITS", numero_version, fecha_version)
+         GalteMex.oCP_TABLAS.UPDATE(trs, "SJ_TABLA_TIPOS_LIQUIDACION", numero_version, fecha_version)
       End If
    End Sub
 
