@@ -52,8 +52,8 @@ Public Class oVERSION85
          End Using
 
          ' This sets the increment to the row's deduction minus the deduction on the latest
-         ' earlier row for the same LEGAJO. Rows are ordered by the text of ANIO * 12 + MES
-         ' followed by LIQUIDACION; for example, 2021/6 run 1 gives "24258" + "1" = "242581". If
+         ' earlier row for the same LEGAJO. Rows are ordered numerically by ANIO * 12 + MES
+         ' and then by LIQUIDACION; for example, 2021/6 run 2 comes before 2021/6 run 10. If
          ' there is no earlier row, the subquery yields NULL and the increment becomes NULL. Only
          ' rows with a nonzero deduction are touched.
          Using cmd_update_table444 As New SqlClient.SqlCommand("
@@ -66,8 +66,8 @@ Public Class oVERSION85
          FROM SJ_LIQUIDACIONES_RECIBOS_GANANCIAS 
          WHERE 
          LEGAJO = T1.LEGAJO AND
-         LTRIM(STR(ANIO * 12 + MES)) + LTRIM(STR(LIQUIDACION)) < LTRIM(STR(T1.ANIO * 12 + T1.MES)) + LTRIM(STR(T1.LIQUIDACION))
-         ORDER BY LTRIM(STR(ANIO * 12 + MES)) + LTRIM(STR(LIQUIDACION)) DESC
+         (ANIO * 12 + MES < T1.ANIO * 12 + T1.MES OR (ANIO * 12 + MES = T1.ANIO * 12 + T1.MES AND LIQUIDACION < T1.LIQUIDACION))
+         ORDER BY ANIO * 12 + MES DESC, LIQUIDACION DESC
          ) 
          FROM SJ_LIQUIDACIONES_RECIBOS_GANANCIAS AS T1
          WHERE 
