@@ -198,7 +198,8 @@ Public Class oWSFEV1
 
         '******************OBSERVACIONES******************
         'SI LA ESTRUCTURA OBSERVACIONES EXISTE
-        If IsNothing(FECAEResponse.FeDetResp) = False AndAlso _
+        If IsNothing(FECAEResponse) = False AndAlso _
+            IsNothing(FECAEResponse.FeDetResp) = False AndAlso _
             FECAEResponse.FeDetResp.Count > 0 AndAlso _
             IsNothing(FECAEResponse.FeDetResp(0).Observaciones) = False AndAlso _
             FECAEResponse.FeDetResp(0).Observaciones.Count > 0 Then
