@@ -46,11 +46,12 @@ Public Class frmSJ_Listados_archivos_grupos_liquidacion
             NOMBRE_ARCHIVO_INFORME = SaveDlg.FileName
 
             Dim EXCEL_APP As New Microsoft.Office.Interop.Excel.Application
-            Dim ARCHIVO_LIBROS As Microsoft.Office.Interop.Excel.Workbook = EXCEL_APP.Workbooks.Add
+            Dim ARCHIVO_LIBROS As Microsoft.Office.Interop.Excel.Workbook = Nothing
+            Dim HOJA_DE_EXCEL As Microsoft.Office.Interop.Excel.Worksheet = Nothing
+            Try
+            ARCHIVO_LIBROS = EXCEL_APP.Workbooks.Add
 
             Me.Cursor = Cursors.WaitCursor
-
-            Dim HOJA_DE_EXCEL As Microsoft.Office.Interop.Excel.Worksheet
 
             HOJA_DE_EXCEL = ARCHIVO_LIBROS.Worksheets(1)
 
@@ -117,10 +118,16 @@ Public Class frmSJ_Listados_archivos_grupos_liquidacion
                 MessageBox.Show(ex.Message, "ATENCION", MessageBoxButtons.OK, MessageBoxIcon.Error)
             End Try
 
+            Finally
+            Me.Cursor = Cursors.Default
             ' The workbook is closed and Excel quit whether or not the save succeeded.
-            ARCHIVO_LIBROS.Close()
+            If ARCHIVO_LIBROS IsNot Nothing Then ARCHIVO_LIBROS.Close(False)
             EXCEL_APP.Quit()
+            If HOJA_DE_EXCEL IsNot Nothing AndAlso System.Runtime.InteropServices.Marshal.IsComObject(HOJA_DE_EXCEL) Then System.Runtime.InteropServices.Marshal.ReleaseComObject(HOJA_DE_EXCEL)
+            If ARCHIVO_LIBROS IsNot Nothing AndAlso System.Runtime.InteropServices.Marshal.IsComObject(ARCHIVO_LIBROS) Then System.Runtime.InteropServices.Marshal.ReleaseComObject(ARCHIVO_LIBROS)
+            If System.Runtime.InteropServices.Marshal.IsComObject(EXCEL_APP) Then System.Runtime.InteropServices.Marshal.ReleaseComObject(EXCEL_APP)
             EXCEL_APP = Nothing
+            End Try
 
             MessageBox.Show("Proceso concluído.", "ATENCION", MessageBoxButtons.OK, MessageBoxIcon.Asterisk)
             If MANEJADOR_RESULTADO = True Then
