@@ -129,7 +129,7 @@ Public Class frmSJ_Listados_archivos_grupos_liquidacion
             EXCEL_APP = Nothing
             End Try
 
-            MessageBox.Show("Proceso concluído.", "ATENCION", MessageBoxButtons.OK, MessageBoxIcon.Asterisk)
+            If MANEJADOR_RESULTADO = True Then MessageBox.Show("Proceso concluído.", "ATENCION", MessageBoxButtons.OK, MessageBoxIcon.Asterisk)
             If MANEJADOR_RESULTADO = True Then
                 Process.Start(NOMBRE_ARCHIVO_INFORME)
             End If

@@ -46,6 +46,8 @@ Partial Public Class frmSJ_Listados_movimientos_liquidacion_totales_generales
             Dim oSheet As Excel.Worksheet
             oBook = oExcel.Workbooks.Add
 
+            Try
+
             Dim indice_fila_origen_en_excel As Integer
 
             For i_planilla = CInt(0) To CInt(lvPlanillas.CheckedItems.Count - 1)
@@ -76,14 +78,14 @@ Partial Public Class frmSJ_Listados_movimientos_liquidacion_totales_generales
                 oSheet.Cells(7, 1) = "PERIODO: " & txtPeriodo.Text & " - " & oSJ_LIQUIDACIONES.SELECT_DESCRIPCION(GetAnioPeriodo(txtPeriodo.Text), GetMesPeriodo(txtPeriodo.Text), GetLiquidacionPeriodo(txtPeriodo.Text)) & " - " & oSJ_LIQUIDACIONES.GRUPO_LEGAJOS(GetAnioPeriodo(txtPeriodo.Text), GetMesPeriodo(txtPeriodo.Text), GetLiquidacionPeriodo(txtPeriodo.Text))
                 oSheet.Range(oSheet.Cells(7, 1), oSheet.Cells(7, 1)).Font.Underline = Excel.XlUnderlineStyle.xlUnderlineStyleSingle
 
-                ' SubItems(1) is the area code and SubItems(3) is the partition shown as PLANILLA.
+                ' SubItems(1) is the area code and SubItems(3) is the planilla number.
                 ' The queries read the same positions, so the list's column order must stay as it
                 ' is.
                 oSheet.Cells(8, 1) = "AREA: " & oItme_planilla.SubItems(1).Text & " - " & oSJ_TABLA_AREAS.SELECT_DESCRIPCION(oItme_planilla.SubItems(1).Text)
                 oSheet.Range(oSheet.Cells(8, 1), oSheet.Cells(8, 1)).Font.Underline = Excel.XlUnderlineStyle.xlUnderlineStyleSingle
 
                 oSheet.Cells(10, 1) = "PLANILLA: " & oItme_planilla.SubItems(3).Text
-                oSheet.Range(oSheet.Cells(9, 1), oSheet.Cells(8, 1)).Font.Underline = Excel.XlUnderlineStyle.xlUnderlineStyleSingle
+                oSheet.Range(oSheet.Cells(10, 1), oSheet.Cells(10, 1)).Font.Underline = Excel.XlUnderlineStyle.xlUnderlineStyleSingle
 
                 dataset_datos.TOTALES_GENERALES.Rows.Clear()
 
@@ -181,6 +183,7 @@ Partial Public Class frmSJ_Listados_movimientos_liquidacion_totales_generales
                         "AND SJ_LIQUIDACIONES_RECIBOS_CONCEPTOS.MES = @mes " &
                         "AND SJ_LIQUIDACIONES_RECIBOS_CONCEPTOS.LIQUIDACION = @liquidacion " &
                         "AND SJ_LIQUIDACIONES_RECIBOS.CODIGO_AREA = @codigo_area " &
+                        "AND SJ_LIQUIDACIONES_RECIBOS.NUMERO_PLANILLA = @numero_planilla " &
                         "AND SJ_LIQUIDACIONES_RECIBOS_CONCEPTOS.TIPO <= 9 " &
                          "GROUP BY " &
                         "SJ_LIQUIDACIONES_RECIBOS_CONCEPTOS.CODIGO, " &
@@ -191,9 +194,9 @@ Partial Public Class frmSJ_Listados_movimientos_liquidacion_totales_generales
                         sql_SQLDataAdapter_LIQUIDACIONES_RECIBOS_CONCEPTOS.SelectCommand.Parameters.AddWithValue("@anio", CStr(GetAnioPeriodo(txtPeriodo.Text)))
                         sql_SQLDataAdapter_LIQUIDACIONES_RECIBOS_CONCEPTOS.SelectCommand.Parameters.AddWithValue("@mes", CStr(GetMesPeriodo(txtPeriodo.Text)))
                         sql_SQLDataAdapter_LIQUIDACIONES_RECIBOS_CONCEPTOS.SelectCommand.Parameters.AddWithValue("@liquidacion", CStr(GetLiquidacionPeriodo(txtPeriodo.Text)))
-                        ' This query filters on the area code only; the partition is matched only
-                        ' in the general total.
+                        ' This query filters on the area code and the planilla number of this row.
                         sql_SQLDataAdapter_LIQUIDACIONES_RECIBOS_CONCEPTOS.SelectCommand.Parameters.AddWithValue("@codigo_area", oItme_planilla.SubItems(1).Text)
+                        sql_SQLDataAdapter_LIQUIDACIONES_RECIBOS_CONCEPTOS.SelectCommand.Parameters.AddWithValue("@numero_planilla", CInt(oItme_planilla.SubItems(3).Text))
                         sql_SQLDataAdapter_LIQUIDACIONES_RECIBOS_CONCEPTOS.Fill(dt_Resultado)
                     End Using
 
@@ -492,11 +495,19 @@ Partial Public Class frmSJ_Listados_movimientos_liquidacion_totales_generales
                 exportacion_realizada_ok = False
             End Try
 
+            Catch ex_exportacion As Exception
+                Cursor = Cursors.Default
+                oBook.Close(False)
+                oExcel.Quit()
+                oExcel = Nothing
+                Throw
+            End Try
+
             oBook.Close()
             oExcel.Quit()
             oExcel = Nothing
 
-            MessageBox.Show("Exportación concluída.", "ATENCION", MessageBoxButtons.OK, MessageBoxIcon.Information)
+            If exportacion_realizada_ok Then MessageBox.Show("Exportación concluída.", "ATENCION", MessageBoxButtons.OK, MessageBoxIcon.Information)
 
             ' Process.Start opens the saved file with the program associated with .xlsx. It runs
             ' only when SaveAs succeeded.

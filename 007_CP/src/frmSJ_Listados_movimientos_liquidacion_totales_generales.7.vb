@@ -545,9 +545,8 @@ Partial Public Class frmSJ_Listados_movimientos_liquidacion_totales_generales
                 oExcel = Nothing
             End Try
 
-            ' This message appears whether or not the save succeeded. Only ok decides whether the
-            ' file is opened.
-            MessageBox.Show("Exportación concluída.", "ATENCION", MessageBoxButtons.OK, MessageBoxIcon.Information)
+            ' This message and the opening of the file follow only a successful save.
+            If ok Then MessageBox.Show("Exportación concluída.", "ATENCION", MessageBoxButtons.OK, MessageBoxIcon.Information)
             '//////////////////////////////////////
             'se abre el archivo
             '//////////////////////////////////////
