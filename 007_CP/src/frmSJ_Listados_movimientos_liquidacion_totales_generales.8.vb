@@ -52,6 +52,7 @@ Partial Public Class frmSJ_Listados_movimientos_liquidacion_totales_generales
             Dim libroActivo As Workbook
             Dim hojaActiva As Worksheet
 
+            Try
             '//------Creando Libro y Hoja------
             libroActivo = appExcel.Workbooks.Add
 
@@ -409,12 +410,14 @@ Partial Public Class frmSJ_Listados_movimientos_liquidacion_totales_generales
                 MessageBox.Show(ex.Message, "ATENCION", MessageBoxButtons.OK, MessageBoxIcon.Error)
                 booExportar_excel = False
             End Try
-            libroActivo.Close()
-            appExcel.Quit()
-            appExcel = Nothing
+            Finally
+                If libroActivo IsNot Nothing Then libroActivo.Close(False)
+                appExcel.Quit()
+                appExcel = Nothing
+            End Try
 
-            ' This message is shown whether or not the save succeeded.
-            MessageBox.Show("Exportación concluída.", "ATENCION", MessageBoxButtons.OK, MessageBoxIcon.Information)
+            ' This message is shown only when the save succeeded.
+            If booExportar_excel Then MessageBox.Show("Exportación concluída.", "ATENCION", MessageBoxButtons.OK, MessageBoxIcon.Information)
 
             If booExportar_excel Then
 
