@@ -56,6 +56,7 @@ Partial Public Class frmSJ_Listados_movimientos_liquidacion_totales_generales
             Dim LibroExcel As Excel.Workbook = ObjetoExcel.Workbooks.Add()
             Me.Cursor = Cursors.WaitCursor
             Dim HojaExcel As Excel.Worksheet
+            Try
 
             '-------------------------------------------------------------------------------
             'DESGLOSE POR LOS TOTALES Y SITUACIONES SELECCIONADAS---------------------------
@@ -399,6 +400,13 @@ Partial Public Class frmSJ_Listados_movimientos_liquidacion_totales_generales
             HojaExcel.Range(HojaExcel.Cells(fila, 1), HojaExcel.Cells(fila + Data.TOTALES_GENERALES.Rows.Count, HojaExcel.Columns.Count)).Columns.AutoFit()
             '-------------------------------------------------
 
+            Catch
+                Me.Cursor = Cursors.Default
+                LibroExcel.Close(False)
+                ObjetoExcel.Quit()
+                Throw
+            End Try
+
             Me.Cursor = Cursors.Default
 
             Try
@@ -414,7 +422,7 @@ Partial Public Class frmSJ_Listados_movimientos_liquidacion_totales_generales
             LibroExcel.Close()
             ObjetoExcel.Quit()
             ObjetoExcel = Nothing
-            MessageBox.Show("Exportación concluída.", "ATENCION", MessageBoxButtons.OK, MessageBoxIcon.Information)
+            If APROBACION_EXPORTACION = True Then MessageBox.Show("Exportación concluída.", "ATENCION", MessageBoxButtons.OK, MessageBoxIcon.Information)
             If APROBACION_EXPORTACION = True Then
                 ' Process.Start on the path opens the file with the program associated with .xlsx
                 ' files.
