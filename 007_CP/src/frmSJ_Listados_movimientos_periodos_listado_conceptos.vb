@@ -301,7 +301,9 @@ Public Class frmSJ_Listados_movimientos_periodos_listado_conceptos
         Dim mCodigo As Integer = mSJBuscar_archivos_concepto.SJ_Buscar_concepto()
 
         If mCodigo <> 0 Then
+            Me.txtCodigo.Text = mCodigo.ToString
             Me.txtDescripcion.Text = oSJ_TABLA_CONCEPTOS.SELECT_DESCRIPCION(mCodigo)
+            CargarLV()
         End If
 
     End Sub
@@ -530,6 +532,7 @@ Public Class frmSJ_Listados_movimientos_periodos_listado_conceptos
             ' areas are checked stay blank. With nothing checked the loop does not run, and the
             ' saved file holds only the blank sheets.
             mExcel_libro = mExcel_aplicacion.Workbooks.Add
+            Try
             For mIndice As Integer = 0 To Me.lvAreas.CheckedItems.Count - 1
                 Dim mItem As ListViewItem = Me.lvAreas.CheckedItems(mIndice)
 
@@ -652,6 +655,12 @@ Public Class frmSJ_Listados_movimientos_periodos_listado_conceptos
                 mHoja.Range(mHoja.Cells(mFila, 1), mHoja.Cells(mFila + mTabla.Rows.Count, mHoja.Columns.Count)).Columns.AutoFit()
 
             Next
+            Catch
+                Me.Cursor = Cursors.Default
+                mExcel_libro.Close(False)
+                mExcel_aplicacion.Quit()
+                Throw
+            End Try
 
             Me.Cursor = Cursors.Default
 
@@ -701,6 +710,7 @@ Public Class frmSJ_Listados_movimientos_periodos_listado_conceptos
             Dim mHoja As Microsoft.Office.Interop.Excel.Worksheet
 
             mExcel_libro = mExcel_aplicacion.Workbooks.Add
+            Try
             For mIndice As Integer = 0 To Me.lvCategorias.CheckedItems.Count - 1
                 Dim mItem As ListViewItem = Me.lvCategorias.CheckedItems(mIndice)
 
@@ -812,6 +822,12 @@ Public Class frmSJ_Listados_movimientos_periodos_listado_conceptos
                 mHoja.Range(mHoja.Cells(mFila, 1), mHoja.Cells(mFila + mTabla.Rows.Count, mHoja.Columns.Count)).Columns.AutoFit()
 
             Next
+            Catch
+                Me.Cursor = Cursors.Default
+                mExcel_libro.Close(False)
+                mExcel_aplicacion.Quit()
+                Throw
+            End Try
 
             Me.Cursor = Cursors.Default
 
@@ -860,6 +876,7 @@ Public Class frmSJ_Listados_movimientos_periodos_listado_conceptos
             Dim mHoja As Microsoft.Office.Interop.Excel.Worksheet
 
             mExcel_libro = mExcel_aplicacion.Workbooks.Add
+            Try
             For mIndice As Integer = 0 To Me.lvSituacion.CheckedItems.Count - 1
                 Dim mItem As ListViewItem = Me.lvSituacion.CheckedItems(mIndice)
 
@@ -969,6 +986,12 @@ Public Class frmSJ_Listados_movimientos_periodos_listado_conceptos
                 mHoja.Range(mHoja.Cells(mFila, 1), mHoja.Cells(mFila + mTabla.Rows.Count, mHoja.Columns.Count)).Columns.AutoFit()
 
             Next
+            Catch
+                Me.Cursor = Cursors.Default
+                mExcel_libro.Close(False)
+                mExcel_aplicacion.Quit()
+                Throw
+            End Try
 
             Me.Cursor = Cursors.Default
 
