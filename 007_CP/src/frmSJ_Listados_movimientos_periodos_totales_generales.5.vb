@@ -70,6 +70,7 @@ Partial Public Class frmSJ_Listados_movimientos_periodos_totales_generales
 
             ApExcel = New Microsoft.Office.Interop.Excel.Application
             libro = ApExcel.Workbooks.Add
+            Try
             Dim CurrentRow As Integer
 
             Cursor = Cursors.WaitCursor
@@ -444,6 +445,14 @@ Partial Public Class frmSJ_Listados_movimientos_periodos_totales_generales
             Hoja.Range(Hoja.Cells(CurrentRow, 1), _
                                                  Hoja.Cells(CurrentRow + Tabla_Exportar.Rows.Count, Hoja.Columns.Count)).Columns.AutoFit()
 
+
+            Catch
+                Cursor = Cursors.Default
+                libro.Close(False)
+                ApExcel.Quit()
+                ApExcel = Nothing
+                Throw
+            End Try
 
             ' The cursor is restored before saving so any error dialog appears with the normal
             ' cursor.
