@@ -52,6 +52,7 @@ Partial Public Class frmSJ_Listados_movimientos_periodos_totales_generales
             Dim hoja As Microsoft.Office.Interop.Excel.Worksheet
 
             appExcel = New Microsoft.Office.Interop.Excel.Application
+            Try
             libro = appExcel.Workbooks.Add()
             Me.Cursor = System.Windows.Forms.Cursors.WaitCursor
             Dim j As Integer
@@ -386,6 +387,13 @@ Partial Public Class frmSJ_Listados_movimientos_periodos_totales_generales
                 End With
             End With
             hoja.Range(hoja.Cells(Filas_vertical_excel, 1), hoja.Cells(Filas_vertical_excel + dtTotales.Rows.Count, hoja.Columns.Count)).Columns.AutoFit()
+            Catch
+                Me.Cursor = System.Windows.Forms.Cursors.Default
+                If libro IsNot Nothing Then libro.Close(False)
+                appExcel.Quit()
+                appExcel = Nothing
+                Throw
+            End Try
             Me.Cursor = System.Windows.Forms.Cursors.Default
             ' A failed save is reported, but the workbook is still closed and Excel quit, and the
             ' file is then not opened.
