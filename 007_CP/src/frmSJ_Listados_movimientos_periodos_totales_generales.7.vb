@@ -54,6 +54,7 @@ Partial Public Class frmSJ_Listados_movimientos_periodos_totales_generales
             Dim excel_app As New Microsoft.Office.Interop.Excel.Application
             Dim wb As Microsoft.Office.Interop.Excel.Workbook = excel_app.Workbooks.Add
             Dim excel_hoja As Microsoft.Office.Interop.Excel.Worksheet
+            Try
 
             Cursor = Cursors.WaitCursor
 
@@ -335,6 +336,12 @@ Partial Public Class frmSJ_Listados_movimientos_periodos_totales_generales
             End With
             excel_hoja.Range(excel_hoja.Cells(fila2, 1), excel_hoja.Cells(fila2 + tblConsulta.Rows.Count, excel_hoja.Columns.Count)).Columns.AutoFit()
 
+            Catch
+                Cursor = Cursors.Default
+                wb.Close(False)
+                excel_app.Quit()
+                Throw
+            End Try
             ' The cursor is restored before saving, so any error box appears with the normal
             ' cursor.
             Cursor = Cursors.Default
