@@ -89,8 +89,8 @@ Partial Public Class frmSJ_Movimientos_liquidacion_legajos_conceptos
                     ' Runs after the delete so the import replaces the type's entries rather than
                     ' duplicating them; a type with no matching payslip lines is left empty for
                     ' the period.
-                    sql = "INSERT INTO SJ_LIQUIDACIONES_LEGAJOS_CONCEPTOS_ACTIVO (ANIO, MES, LIQUIDACION, LEGAJO, CODIGO, DESCRIPCION, COMENTARIOS, F_ALTA, USUARIO) " &
-                                   "SELECT ANIO, MES, LIQUIDACION, LEGAJO, CODIGO, DESCRIPCION, 'Importado desde recibo', @F_ALTA, @USUARIO FROM SJ_LIQUIDACIONES_RECIBOS_CONCEPTOS " &
+                    sql = "INSERT INTO SJ_LIQUIDACIONES_LEGAJOS_CONCEPTOS_ACTIVO (REGISTRO_CUIT, ANIO, MES, LIQUIDACION, LEGAJO, CODIGO, DESCRIPCION, COMENTARIOS, F_ALTA, USUARIO) " &
+                                   "SELECT REGISTRO_CUIT, ANIO, MES, LIQUIDACION, LEGAJO, CODIGO, DESCRIPCION, 'Importado desde recibo', @F_ALTA, @USUARIO FROM SJ_LIQUIDACIONES_RECIBOS_CONCEPTOS " &
                                    "WHERE REGISTRO_CUIT = @REGISTRO_CUIT AND ANIO = @ANIO AND MES = @MES " &
                                    "AND LIQUIDACION = @LIQUIDACION AND TIPO = @TIPO"
 
@@ -139,9 +139,10 @@ Partial Public Class frmSJ_Movimientos_liquidacion_legajos_conceptos
             Cursor = Cursors.WaitCursor
 
             Dim xlApp As New Microsoft.Office.Interop.Excel.Application
-            Dim xlWorkBook As Microsoft.Office.Interop.Excel.Workbook
-            Dim xlWorkSheet1 As Microsoft.Office.Interop.Excel.Worksheet
+            Dim xlWorkBook As Microsoft.Office.Interop.Excel.Workbook = Nothing
+            Dim xlWorkSheet1 As Microsoft.Office.Interop.Excel.Worksheet = Nothing
 
+            Try
             xlWorkBook = xlApp.Workbooks.Add
 
             xlWorkSheet1 = xlWorkBook.Worksheets(1)
@@ -226,7 +227,20 @@ Partial Public Class frmSJ_Movimientos_liquidacion_legajos_conceptos
             ' The workbook is closed and Excel quit whether or not the save worked.
             xlWorkBook.Close()
             xlApp.Quit()
+            If System.Runtime.InteropServices.Marshal.IsComObject(xlApp) Then System.Runtime.InteropServices.Marshal.ReleaseComObject(xlApp)
             xlApp = Nothing
+            Finally
+                Cursor = Cursors.Default
+                If xlApp IsNot Nothing Then
+                    If xlWorkBook IsNot Nothing Then xlWorkBook.Close(False)
+                    xlApp.Quit()
+                End If
+                If xlWorkSheet1 IsNot Nothing AndAlso System.Runtime.InteropServices.Marshal.IsComObject(xlWorkSheet1) Then System.Runtime.InteropServices.Marshal.ReleaseComObject(xlWorkSheet1)
+                If xlWorkBook IsNot Nothing AndAlso System.Runtime.InteropServices.Marshal.IsComObject(xlWorkBook) Then System.Runtime.InteropServices.Marshal.ReleaseComObject(xlWorkBook)
+                If xlApp IsNot Nothing AndAlso System.Runtime.InteropServices.Marshal.IsComObject(xlApp) Then System.Runtime.InteropServices.Marshal.ReleaseComObject(xlApp)
+                GC.Collect()
+                GC.WaitForPendingFinalizers()
+            End Try
 
             MessageBox.Show("Exportación concluída.", "ATENCION", MessageBoxButtons.OK, MessageBoxIcon.Information)
 
@@ -332,7 +346,7 @@ Partial Public Class frmSJ_Movimientos_liquidacion_legajos_conceptos
 
             ' This import also requires an existing numeric item code before the period check and
             ' the type dialog.
-            If IsNumeric(txtCodigo.Text) = False Then
+            If Integer.TryParse(txtCodigo.Text, Nothing) = False Then
                 MessageBox.Show("Código incorrecto.", "ATENCION", MessageBoxButtons.OK, MessageBoxIcon.Error)
                 txtCodigo.Focus()
                 Exit Sub
@@ -401,8 +415,8 @@ Partial Public Class frmSJ_Movimientos_liquidacion_legajos_conceptos
 
                     ' Same replacement as the plain import, but CANTIDAD is also copied from the
                     ' payslip line.
-                    sql = "INSERT INTO SJ_LIQUIDACIONES_LEGAJOS_CONCEPTOS_CANTIDAD (ANIO, MES, LIQUIDACION, LEGAJO, CODIGO, DESCRIPCION, CANTIDAD, COMENTARIOS, F_ALTA, USUARIO) " &
-                                   "SELECT ANIO, MES, LIQUIDACION, LEGAJO, CODIGO, DESCRIPCION, CANTIDAD, 'Importado desde recibo', @F_ALTA, @USUARIO FROM SJ_LIQUIDACIONES_RECIBOS_CONCEPTOS " &
+                    sql = "INSERT INTO SJ_LIQUIDACIONES_LEGAJOS_CONCEPTOS_CANTIDAD (REGISTRO_CUIT, ANIO, MES, LIQUIDACION, LEGAJO, CODIGO, DESCRIPCION, CANTIDAD, COMENTARIOS, F_ALTA, USUARIO) " &
+                                   "SELECT REGISTRO_CUIT, ANIO, MES, LIQUIDACION, LEGAJO, CODIGO, DESCRIPCION, CANTIDAD, 'Importado desde recibo', @F_ALTA, @USUARIO FROM SJ_LIQUIDACIONES_RECIBOS_CONCEPTOS " &
                                    "WHERE REGISTRO_CUIT = @REGISTRO_CUIT AND ANIO = @ANIO AND MES = @MES " &
                                    "AND LIQUIDACION = @LIQUIDACION AND TIPO = @TIPO"
 
