@@ -33,6 +33,14 @@ Partial Public Class SueldosTests
         Assert.Equal(2, sicoss.Length)
         Assert.StartsWith("20201234566PEREZ JUAN", sicoss(0))
         Assert.StartsWith("27276543216GOMEZ ANA", sicoss(1))
+        ' Legajo 2 hired after the period, with its egreso later still: no line for it.
+        Try
+            Ejecutar("UPDATE SJ_TABLA_LEGAJOS SET FECHA_INGRESO = @P0, FECHA_EGRESO = @P1 WHERE REGISTRO_CUIT = @C AND LEGAJO = 2", #12/1/2026#, #12/31/2026#)
+            EnMenu("ListadosF931Docenesv42ToolStripMenuItem2", Sub(f931) Elegir(f931, "GenerarToolStripButton1"), AddressOf Aceptar)
+            Assert.StartsWith("20201234566PEREZ JUAN", Texto("SICOSS_2026_11").Single)
+        Finally
+            Ejecutar("UPDATE SJ_TABLA_LEGAJOS SET FECHA_INGRESO = @P0, FECHA_EGRESO = NULL WHERE REGISTRO_CUIT = @C AND LEGAJO = 2", #3/1/2020#)
+        End Try
     End Sub
 
     ''' <summary>
