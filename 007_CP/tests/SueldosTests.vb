@@ -553,12 +553,15 @@ Public Class SueldosTests
         Assert.Contains("    45000,00", sicoss(1))
     End Sub
 
-    ''' <summary>Listados > Régimen de Libro de Sueldos Digital v.41: a record 02 and 04 per employee, a record 03 per receipt concept.</summary>
+    ''' <summary>Listados > Régimen de Libro de Sueldos Digital v.41: a record 02 and 04 per employee, a record 03 per receipt concept; a negative amount keeps its sign in the fixed width.</summary>
     <Fact>
     Public Sub LibroSueldosDigitalDelPeriodo()
         BorrarArchivos()
+        Dim importes() As String = Nothing
         Liquidado("ListadosRegimenLibroSueldosDigitalV41ToolStripMenuItem2",
             Sub(libro)
+                Dim formatear = Function(importe As Decimal) CStr(libro.GetType.GetMethod("FormateaNumerico", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(libro, {importe, 15}))
+                importes = {formatear(1234.5D), formatear(-1234.5D)}
                 Elegir(libro, "GenerarToolStripButton1")
                 Elegir(libro, "GrabarToolStripButton1")
                 Siguiente(libro, Nothing)
@@ -577,6 +580,7 @@ Public Class SueldosTests
         Assert.Equal(2, lsd.Count(Function(l) l.StartsWith("04")))
         Assert.Equal({"03202012345661         00000D000000081200000C", "03202012345662         00000D000000002000000C", "03272765432161         00000D000000081200000C", "03272765432162         00000D000000004500000C"},
                      lsd.Where(Function(l) l.StartsWith("03")).Select(Function(l) l.TrimEnd()))
+        Assert.Equal({"000000000123450", "-00000000123450"}, importes)
     End Sub
 
     Friend Shared Sub Liquidar(d As Form)
