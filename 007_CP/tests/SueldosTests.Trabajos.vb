@@ -331,19 +331,23 @@ Partial Public Class SueldosTests
         Next
         Assert.Equal(4, marcas.Count)
         Assert.All(marcas, Sub(m) Assert.Matches("^0/([1-9][0-9]*)/\1$", m))
-        ' GOMEZ ANA's receipt on a planilla of its own in the same area: the .xlsx's first sheet, PEREZ JUAN's planilla,
-        ' holds his figures only.
+        ' GOMEZ ANA's receipt on planilla 2 of the same area and partition: PEREZ JUAN's planilla holds his figures only,
+        ' in the totals' .xlsx and in Liquidación de haberes, on screen and in its .xlsx.
+        haberes.Clear()
         Try
-            Ejecutar("UPDATE SJ_LIQUIDACIONES_RECIBOS SET NUMERO_PLANILLA = NUMERO_PLANILLA + 1 WHERE REGISTRO_CUIT = @C AND ANIO = 2026 AND MES = 11 AND LIQUIDACION = 1 AND LEGAJO = 2")
+            Ejecutar("UPDATE SJ_LIQUIDACIONES_RECIBOS SET NUMERO_PLANILLA = 2 WHERE REGISTRO_CUIT = @C AND ANIO = 2026 AND MES = 11 AND LIQUIDACION = 1 AND LEGAJO = 2")
             EnMenu("ListadosTotalesGeneralesToolStripMenuItem6",
                    Sub(f)
                        Buscar(Of TabControl)(f, "tc").SelectedIndex = 0
                        Exportar(f, "ExcelToolStripButton")
                    End Sub, AddressOf Guardar)
             Assert.Equal({"10000001|1|SUELDO BASICO|0|812000|0|0|0|0|0|0", "10000002|2|ADICIONAL FIJO|0|20000|0|0|0|0|0|0"}, Libro("TOTALES GENERALES AGRUPADO POR PLANILLA 2026-11-1").Skip(8))
+            EnMenu("LisadosLiquidacionPlanillaLiquidacionHaberesToolStripMenuItem6", AddressOf Listar, Leer(haberes), AddressOf Guardar)
         Finally
-            Ejecutar("UPDATE SJ_LIQUIDACIONES_RECIBOS SET NUMERO_PLANILLA = NUMERO_PLANILLA - 1 WHERE REGISTRO_CUIT = @C AND ANIO = 2026 AND MES = 11 AND LIQUIDACION = 1 AND LEGAJO = 2")
+            SinRecibos()
         End Try
+        Assert.Equal({"1|PEREZ JUAN|20201234566|832.000,00|0,00|0,00|0,00|0,00|832.000,00"}, haberes)
+        Assert.Equal({"1|PEREZ JUAN|812000|832000"}, Libro("PERIODO - PADRON DE LIQUIDACION PERIODO 2026-11-01").Skip(6).Select(Function(r) Campos(r, 4, 5, 31, 32)))
     End Sub
 
     ''' <summary>Listados > Listados por mes: by concept (concept 1; the planilla tab's Seleccionar todo / Deseleccionar todo), salary book and general totals of the active month, on screen and in their .xlsx.</summary>
