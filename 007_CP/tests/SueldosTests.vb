@@ -533,6 +533,43 @@ Public Class SueldosTests
         End Try
     End Sub
 
+    ''' <summary>
+    ''' Movimientos > Conceptos variables > Importar desde un recibo (amounts, every type): the period's receipt lines
+    ''' become amount items of the company, one a legajo and concept.
+    ''' </summary>
+    <Fact>
+    Public Sub ConceptosVariablesImportadosDesdeRecibos()
+        SinRecibos()
+        Try
+            Liquidado("ConceptosVariablesdeLiquidacionToolStripMenuItem",
+                Sub(variables)
+                    Escribir(variables, "txtCodigo", "2")
+                    Invocar(variables, "txtCodigo_LostFocus")
+                    Buscar(Of TabControl)(variables, "tc").SelectedIndex = 1
+                    Try
+                        Elegir(variables, "DesdeUnReciboToolStripMenuItem")
+                    Finally
+                        Siguiente(variables, Nothing)
+                    End Try
+                End Sub,
+                Sub(tipos)
+                    For Each i As ListViewItem In Buscar(Of ListView)(tipos, "ListView1").Items
+                        i.Checked = True
+                    Next
+                    Pulsar(tipos, "cmdAceptar")
+                End Sub)
+            Assert.Equal({"1 1", "1 2", "2 1", "2 2"}, Consultar("SELECT LEGAJO, CODIGO FROM SJ_LIQUIDACIONES_LEGAJOS_CONCEPTOS_IMPORTE WHERE REGISTRO_CUIT = @C AND ANIO = 2026 AND MES = 11 AND LIQUIDACION = 1 ORDER BY LEGAJO, CODIGO").Select(Function(r) r(0) & " " & r(1)).ToArray)
+        Finally
+            Using cn As New SqlConnection(CADENA_CONEXION_SQLSERVER)
+                cn.Open()
+                Using cm As New SqlCommand("DELETE FROM SJ_LIQUIDACIONES_LEGAJOS_CONCEPTOS_IMPORTE WHERE ANIO = 2026 AND MES = 11 AND LIQUIDACION = 1", cn)
+                    cm.ExecuteNonQuery()
+                End Using
+            End Using
+            SinRecibos()
+        End Try
+    End Sub
+
     ''' <summary>Listados > DDJJ - F931 v.42: one line per employee (CUIL, name), with the receipt's sueldo and adicionales.</summary>
     <Fact>
     Public Sub SicossF931DelPeriodo()
