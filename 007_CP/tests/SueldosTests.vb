@@ -487,13 +487,47 @@ Public Class SueldosTests
         End Using
     End Sub
 
-    ''' <summary>Básico of the category, and each legajo's fixed item.</summary>
+    ''' <summary>
+    ''' Básico of the category, and each legajo's fixed item. Then legajo 2's receipt made again by hand (Liquidación >
+    ''' Nuevo) with concept 2 as a family allowance: Modificar importe in the add dialog before any code does nothing,
+    ''' and the receipt takes legajo 2's family member (PEREZ MARIA), not the one of another company's legajo 2.
+    ''' Receipts, type and member go afterwards.
+    ''' </summary>
     <Fact>
     Public Sub LiquidacionGlobalDelPeriodoActivo()
         SinRecibos()
         Liquidado(Nothing)
         Assert.Equal({812000D, 20000D}, Montos(1))
         Assert.Equal({812000D, 45000D}, Montos(2))
+        Dim tipo As Object = Consultar("SELECT TIPO FROM SJ_TABLA_CONCEPTOS WHERE CODIGO = 2").Single()(0)
+        Try
+            Ejecutar("UPDATE SJ_TABLA_CONCEPTOS SET TIPO = @P0 WHERE CODIGO = 2", CByte(mSJ_TIPOS.SJ_TiposConceptoENUM.AsignacionFamiliar))
+            REGISTRO_CUIT = Datos.Cuit + 1
+            oSJ_TABLA_LEGAJOS_FAMILIARES.INSERT(2, "HIJO DE OTRA EMPRESA", "", mSJ_TIPOS.SJ_TiposDocumentoENUN.DNI, "50333444", #1/1/2015#, mSJ_TIPOS.SJ_TiposSexoENUN.Masculino, "ARGENTINA", mSJ_TIPOS.TiposSJParentescoENUM.Hijo, mSJ_TIPOS.TiposSJNivelEscolarENUM.Primaria, 2026, mSJ_TIPOS.SJ_TiposConstanciaEscolar.Inscripcion, mSJ_TIPOS.SJ_TiposSaludENUM.Normal, False, False, 0, True)
+            REGISTRO_CUIT = Datos.Cuit
+            ContabilidadTests.Transaccion(Sub(tr) oSJ_LIQUIDACIONES_RECIBOS.DELETE(tr, 2026, 11, 1, 2))
+            EnMenu("MovimientosLiquidacionToolStripMenuItem", Sub(recibos) Elegir(recibos, "NuevoToolStripButton"),
+                   Sub(nuevo)
+                       Escribir(nuevo, "txtLegajo", "2")
+                       Invocar(nuevo, "txtLegajo_LostFocus")
+                       ' Focus leaves the box (its TAB), so that it does not clear the calculation later.
+                       Buscar(Of Control)(nuevo, "cmdBuscarLegajo").Focus()
+                       Elegir(nuevo, "LiquidarToolStripButton1")
+                       Elegir(nuevo, "NuevoToolStripButton")
+                       Elegir(nuevo, "GrabarToolStripButton2")
+                   End Sub,
+                   Sub(agregar)
+                       Pulsar(agregar, "cmdModificarImporte")
+                       Pulsar(agregar, "cmdCancelar")
+                   End Sub)
+            Assert.Equal({812000D, 45000D}, Montos(2))
+            Assert.Equal({"PEREZ MARIA"}, Consultar("SELECT NOMBRE FROM SJ_LIQUIDACIONES_RECIBOS_FAMILIARES WHERE REGISTRO_CUIT = @C AND LEGAJO = 2").Select(Function(r) CStr(r(0))))
+        Finally
+            REGISTRO_CUIT = Datos.Cuit
+            Ejecutar("UPDATE SJ_TABLA_CONCEPTOS SET TIPO = @P0 WHERE CODIGO = 2", tipo)
+            Ejecutar("DELETE FROM SJ_TABLA_LEGAJOS_FAMILIARES WHERE REGISTRO_CUIT = @P0", Datos.Cuit + 1)
+            SinRecibos()
+        End Try
     End Sub
 
     ''' <summary>
