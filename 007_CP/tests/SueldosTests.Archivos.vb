@@ -101,6 +101,17 @@ Partial Public Class SueldosTests
                        Next
                    End Sub,
                    Sub(d)
+                       ' A branch code above a Short and a category code above an Integer, each box left: they stay as typed.
+                       Dim sucursal As String = Buscar(Of TextBox)(d, "txtCr_sucursal").Text
+                       Escribir(d, "txtCr_sucursal", "40000")
+                       Invocar(d, "txtCr_sucursal_LostFocus")
+                       Assert.Equal("40000", Buscar(Of TextBox)(d, "txtCr_sucursal").Text)
+                       Escribir(d, "txtCr_sucursal", sucursal)
+                       Escribir(d, "txtCodigo_categoria", "9999999999")
+                       Invocar(d, "txtCategoria1_LostFocus")
+                       Assert.Equal("", Buscar(Of Control)(d, "txtDescripcion_categoria").Text)
+                       Escribir(d, "txtCodigo_categoria", "1")
+                       Invocar(d, "txtCategoria1_LostFocus")
                        Buscar(Of MaskedTextBox)(d, "txtEgreso").Text = "31/10/2026"
                        Grabar(d)
                    End Sub,
