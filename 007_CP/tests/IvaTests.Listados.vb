@@ -38,6 +38,14 @@ Partial Public Class IvaTests
         Assert.Contains("GOMEZ, JUAN CARLOS            000000000121000", compras(0))
         Assert.Equal({"001000010000000000000000010180000000000201234567860000000001000000005000000000021000",
                       "001000010000000000000000010280000000000201234567860000000000500000005000000000010500"}, leer("REGINFO_CV_COMPRAS_ALICUOTAS.TXT"))
+        ' A period without sales, into the same folder: its sales file is written empty, not left from the run before.
+        EnMenuLI("ListadosDDJJCITIToolStripMenuItem",
+                 Sub(f)
+                     Poner(f, "txtPeriodo", "12/2026")
+                     Poner(f, "txtCarpeta", carpeta)
+                     Pulsar(f, "cmdGenerar")
+                 End Sub)
+        Assert.Empty(leer("REGINFO_CV_VENTAS_CBT.TXT"))
     End Sub
 
     <Fact>
