@@ -55,6 +55,30 @@ Public Class ProgramaTests
                               End Sub,
                               Sub(f) LlenarCuit(f, "ESTUDIO NORTE", "20123456786", "01/03/2020"))
         Assert.Equal({"20123456786"}, empresas)
+
+        ' Version 15 of the update gives an invoice whose only item is all zero the header total,
+        ' and leaves alone an invoice whose other item already carries the amount (rolled back).
+        Using cn As New SqlClient.SqlConnection(CADENA_CONEXION_SQLSERVER)
+            cn.Open()
+            Dim trs As SqlClient.SqlTransaction = cn.BeginTransaction()
+            For Each sql As String In {"INSERT INTO LI_VENTAS_FACTURAS (REGISTRO_CUIT, REGISTRO, ANIO, MES, TIPO_COMPROBANTE, IMPORTE_GRAVADO, IMPORTE_TOTAL) VALUES (1, 1, 2018, 11, 1, 0, 1210)",
+                                       "INSERT INTO LI_VENTAS_FACTURAS (REGISTRO_CUIT, REGISTRO, ANIO, MES, TIPO_COMPROBANTE, IMPORTE_GRAVADO, IMPORTE_TOTAL) VALUES (1, 2, 2018, 11, 1, 1000, 1210)",
+                                       "INSERT INTO LI_VENTAS_FACTURAS_ITEMS (REGISTRO_CUIT, REGISTRO, RENGLON, IMPORTE_GRAVADO, IMPORTE_EXENTO, IMPORTE_NO_GRAVADO, IMPORTE_TOTAL) VALUES (1, 1, 1, 0, 0, 0, 0)",
+                                       "INSERT INTO LI_VENTAS_FACTURAS_ITEMS (REGISTRO_CUIT, REGISTRO, RENGLON, IMPORTE_GRAVADO, IMPORTE_EXENTO, IMPORTE_NO_GRAVADO, IMPORTE_TOTAL) VALUES (1, 2, 1, 1000, 0, 0, 1210)",
+                                       "INSERT INTO LI_VENTAS_FACTURAS_ITEMS (REGISTRO_CUIT, REGISTRO, RENGLON, IMPORTE_GRAVADO, IMPORTE_EXENTO, IMPORTE_NO_GRAVADO, IMPORTE_TOTAL) VALUES (1, 2, 2, 0, 0, 0, 0)"}
+                Using cmd As New SqlClient.SqlCommand(sql, cn, trs)
+                    cmd.ExecuteNonQuery()
+                End Using
+            Next
+            GetType(frmIniciar).Assembly.GetType("CP.mVERSION0015").GetMethod("VERSION0015").Invoke(Nothing, {trs})
+            Dim items As New DataTable
+            Using da As New SqlClient.SqlDataAdapter("SELECT IMPORTE_GRAVADO, IMPORTE_TOTAL FROM LI_VENTAS_FACTURAS_ITEMS ORDER BY REGISTRO, RENGLON", cn)
+                da.SelectCommand.Transaction = trs
+                da.Fill(items)
+            End Using
+            trs.Rollback()
+            Assert.Equal({"1210:1210", "1000:1210", "0:0"}, items.Rows.Cast(Of DataRow).Select(Function(r) CDec(r(0)).ToString("0") & ":" & CDec(r(1)).ToString("0")))
+        End Using
     End Sub
 
     <Fact>
