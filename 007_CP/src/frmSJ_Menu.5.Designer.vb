@@ -1,4 +1,0 @@
-Partial Class frmSJ_Menu
-    Inherits System.Windows.Forms.Form
-
-End Class
