@@ -1219,10 +1219,10 @@ Public Class ClassConceptoLiquidacion
     ''' <returns>Retorna el valor de importe</returns>
     ''' <remarks></remarks>
     Public Function IMP(pCodigo As Integer) As Decimal
-        ' The collection is keyed by the code as text, e.g. 120 becomes "120". The result
-        ' comes from the Valor function, so a failed calculation and Incluir 0 apply as usual.
+        ' The collection is keyed by the code. The result comes from the Valor function, so a
+        ' failed calculation and Incluir 0 apply as usual.
         If ColeccionConceptosLiquidacion.ContainsKey(pCodigo) Then
-            Return CType(ColeccionConceptosLiquidacion.Item(pCodigo.ToString), ClassConceptoLiquidacion).ValorImporte
+            Return ColeccionConceptosLiquidacion.Item(pCodigo).ValorImporte
         Else
             ' Err.Raise throws, so the Return below is never reached when the concept is
             ' missing.
@@ -1240,7 +1240,7 @@ Public Class ClassConceptoLiquidacion
     Public Function POR(pCodigo As Integer) As Decimal
         ' Same lookup and error as IMP, returning ValorPorcentaje.
         If ColeccionConceptosLiquidacion.ContainsKey(pCodigo) Then
-            Return CType(ColeccionConceptosLiquidacion.Item(pCodigo.ToString), ClassConceptoLiquidacion).ValorPorcentaje
+            Return ColeccionConceptosLiquidacion.Item(pCodigo).ValorPorcentaje
         Else
             Err.Raise(vbObjectError + 513, "Librería de Código estático", "El concepto al que se hace referencia no existe.")
             Return Nothing
@@ -1256,7 +1256,7 @@ Public Class ClassConceptoLiquidacion
     Public Function PRE(pCodigo As Integer) As Decimal
         ' Same lookup and error as IMP, returning ValorPrecio.
         If ColeccionConceptosLiquidacion.ContainsKey(pCodigo) Then
-            Return CType(ColeccionConceptosLiquidacion.Item(pCodigo.ToString), ClassConceptoLiquidacion).ValorPrecio
+            Return ColeccionConceptosLiquidacion.Item(pCodigo).ValorPrecio
         Else
             Err.Raise(vbObjectError + 513, "Librería de Código estático", "El concepto al que se hace referencia no existe.")
             Return Nothing
@@ -1272,7 +1272,7 @@ Public Class ClassConceptoLiquidacion
     Public Function CAN(pCodigo As Integer) As Decimal
         ' Same lookup and error as IMP, returning ValorCantidad.
         If ColeccionConceptosLiquidacion.ContainsKey(pCodigo) Then
-            Return CType(ColeccionConceptosLiquidacion.Item(pCodigo.ToString), ClassConceptoLiquidacion).ValorCantidad
+            Return ColeccionConceptosLiquidacion.Item(pCodigo).ValorCantidad
         Else
             Err.Raise(vbObjectError + 513, "Librería de Código estático", "El concepto al que se hace referencia no existe.")
             Return Nothing

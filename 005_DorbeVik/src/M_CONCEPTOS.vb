@@ -22,7 +22,7 @@ Public Module M_CONCEPTOS
     Function CON(Codigo As Integer) As Decimal
 
         If ColeccionConceptosLiquidacion.ContainsKey(Codigo) Then
-            CON = CType(ColeccionConceptosLiquidacion(Codigo.ToString), ClassConceptoLiquidacion).ValorMonto()
+            CON = ColeccionConceptosLiquidacion(Codigo).ValorMonto()
         Else
             ' Err.Raise throws, so the assignment below runs only when the caller resumes after
             ' the error.
