@@ -1280,9 +1280,7 @@ Public Class ClassConceptoLiquidacion
     End Function
 
     Public Function codigo_cuenta() As String
-        Dim s As String = ""
-
-        Return s
+        Return ""
 
     End Function
 

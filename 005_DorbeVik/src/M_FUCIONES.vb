@@ -11,12 +11,10 @@ Public Module M_FUCIONES
     '_______________________________________________________________________________
     '
     Public Function DiasDelMes(mes As String) As Int16
-        Dim dias As Int16
         ' Year from the first four characters, month from the last two. Day 0 of the next month is
         ' this month's last day, so "2024/02" gives 29 - 1 + 1 = 29.
-        dias = DateSerial(Left(mes, 4), CInt(Right(mes, 2)) + 1, 0).Day -
+        Return DateSerial(Left(mes, 4), CInt(Right(mes, 2)) + 1, 0).Day -
                 DateSerial(Left(mes, 4), CInt(Right(mes, 2)), 1).Day + 1
-        Return dias
     End Function
     '_______________________________________________________________________________
     '
