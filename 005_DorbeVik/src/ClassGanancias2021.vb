@@ -959,7 +959,7 @@ Public Class ClassGanancias2021
 
             ' Reads rows of the following year, anio + 1, with TIPO_GANANCIAS 91, over the whole
             ' of that year.
-            Dim consulta_lee_conceptos_next_ejercicio As String = "SELECT ISNULL(SUM(MONTO), 0) AS SUMA_MONTO FROM SJ_LIQUIDACIONES_RECIBOS_CONCEPTOS INNER JOIN SJ_TABLA_CONCEPTOS ON SJ_TABLA_CONCEPTOS.CODIGO = SJ_LIQUIDACIONES_RECIBOS_CONCEPTOS.CODIGO WHERE LEGAJO = @LEGAJO AND SJ_TABLA_CONCEPTOS.TIPO_GANANCIAS = " & 91 & " AND ANIO = @ANIO"
+            Dim consulta_lee_conceptos_next_ejercicio As String = "SELECT ISNULL(SUM(MONTO), 0) AS SUMA_MONTO FROM SJ_LIQUIDACIONES_RECIBOS_CONCEPTOS INNER JOIN SJ_TABLA_CONCEPTOS ON SJ_TABLA_CONCEPTOS.CODIGO = SJ_LIQUIDACIONES_RECIBOS_CONCEPTOS.CODIGO WHERE LEGAJO = @LEGAJO AND SJ_TABLA_CONCEPTOS.TIPO_GANANCIAS = " & mSJ_TIPOS.SJ_TiposConceptoGananciaENUM.RetencionGananciasEjercicioAnterior & " AND ANIO = @ANIO"
             Using _Sql_Command_Conceptos As New SqlClient.SqlCommand(consulta_lee_conceptos_next_ejercicio, _Sql_Connection_Liquidaciones)
                 _Sql_Command_Conceptos.Parameters.AddWithValue("@LEGAJO", legajo)
                 _Sql_Command_Conceptos.Parameters.AddWithValue("@ANIO", anio + 1)

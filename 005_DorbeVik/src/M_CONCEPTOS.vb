@@ -817,12 +817,12 @@ Public Module M_CONCEPTOS
 
         ' Recorre todos los conceptos
         For Each clc As ClassConceptoLiquidacion In ColeccionConceptosLiquidacion.Values
-            If clc.tipo_sicoss = 10 Or
-                clc.tipo_sicoss = 12 Or
-                clc.tipo_sicoss = 13 Or
-                clc.tipo_sicoss = 17 Or
-                clc.tipo_sicoss = 18 Or
-                clc.tipo_sicoss = 3 Then
+            If clc.tipo_sicoss = SJ_TiposConceptoSicossENUM.Sueldos Or
+                clc.tipo_sicoss = SJ_TiposConceptoSicossENUM.HorasExtras Or
+                clc.tipo_sicoss = SJ_TiposConceptoSicossENUM.ZonaDesfavorable Or
+                clc.tipo_sicoss = SJ_TiposConceptoSicossENUM.Adicionales Or
+                clc.tipo_sicoss = SJ_TiposConceptoSicossENUM.Premios Or
+                clc.tipo_sicoss = SJ_TiposConceptoSicossENUM.Noremunerativo Then
                 If clc.sicoss_ri(i) Then
                     If clc.tipo <> SJ_TiposConceptoENUM.Descuento Then
                         Ri_Maxima_Sin_Topes_Sin_Redondeo += clc.ValorMonto()
@@ -849,7 +849,7 @@ Public Module M_CONCEPTOS
 
         ' Recorre todos los conceptos
         For Each clc As ClassConceptoLiquidacion In ColeccionConceptosLiquidacion.Values
-            If clc.tipo_sicoss = 11 Then
+            If clc.tipo_sicoss = SJ_TiposConceptoSicossENUM.SAC Then
                 If clc.sicoss_ri(i) Then
                     If clc.tipo <> SJ_TiposConceptoENUM.Descuento Then
                         Ri_Maxima_Sin_Topes_Sin_Redondeo += clc.ValorMonto()
@@ -874,7 +874,7 @@ Public Module M_CONCEPTOS
 
         ' Recorre todos los conceptos
         For Each clc As ClassConceptoLiquidacion In ColeccionConceptosLiquidacion.Values
-            If clc.tipo_sicoss = 14 Then
+            If clc.tipo_sicoss = SJ_TiposConceptoSicossENUM.Vacaciones Then
                 If clc.sicoss_ri(i) Then
                     If clc.tipo <> SJ_TiposConceptoENUM.Descuento Then
                         Ri_Maxima_Sin_Topes_Sin_Redondeo += clc.ValorMonto()
@@ -899,7 +899,7 @@ Public Module M_CONCEPTOS
 
         ' Recorre todos los conceptos
         For Each clc As ClassConceptoLiquidacion In ColeccionConceptosLiquidacion.Values
-            If clc.tipo_sicoss = 32 Then
+            If clc.tipo_sicoss = SJ_TiposConceptoSicossENUM.BaseAdicionalAportesyContribucionesOS Then
                 If clc.sicoss_ri(i) Then
                     If clc.tipo <> SJ_TiposConceptoENUM.Descuento Then
                         Ri_Maxima_Sin_Topes_Sin_Redondeo += clc.ValorMonto()
@@ -924,7 +924,7 @@ Public Module M_CONCEPTOS
 
         ' Recorre todos los conceptos
         For Each clc As ClassConceptoLiquidacion In ColeccionConceptosLiquidacion.Values
-            If clc.tipo_sicoss = 0 Then
+            If clc.tipo_sicoss = SJ_TiposConceptoSicossENUM.Otros Then
                 If clc.sicoss_ri(i) Then
                     If clc.tipo <> SJ_TiposConceptoENUM.Descuento Then
                         Ri_Maxima_Sin_Topes_Sin_Redondeo += clc.ValorMonto()
@@ -1117,12 +1117,12 @@ Public Module M_CONCEPTOS
                     ' "sicoss_tiporem" & i must name one of the selected flag columns, so i runs
                     ' from 1 to 9. The reader's lookup by name falls back to ignoring case.
                     If CType(Lector("sicoss_tiporem" & i), Boolean) And (
-                            CType(Lector("tipo_sicoss"), Byte) = 3 Or
-                            CType(Lector("tipo_sicoss"), Byte) = 10 Or
-                            CType(Lector("tipo_sicoss"), Byte) = 12 Or
-                            CType(Lector("tipo_sicoss"), Byte) = 13 Or
-                            CType(Lector("tipo_sicoss"), Byte) = 17 Or
-                            CType(Lector("tipo_sicoss"), Byte) = 18) Then
+                            CType(Lector("tipo_sicoss"), Byte) = SJ_TiposConceptoSicossENUM.Noremunerativo Or
+                            CType(Lector("tipo_sicoss"), Byte) = SJ_TiposConceptoSicossENUM.Sueldos Or
+                            CType(Lector("tipo_sicoss"), Byte) = SJ_TiposConceptoSicossENUM.HorasExtras Or
+                            CType(Lector("tipo_sicoss"), Byte) = SJ_TiposConceptoSicossENUM.ZonaDesfavorable Or
+                            CType(Lector("tipo_sicoss"), Byte) = SJ_TiposConceptoSicossENUM.Adicionales Or
+                            CType(Lector("tipo_sicoss"), Byte) = SJ_TiposConceptoSicossENUM.Premios) Then
                         If CType(Lector("tipo"), Byte) <> SJ_TiposConceptoENUM.Descuento Then
                             momentrem = Lector("monto")
                         Else
@@ -1159,7 +1159,7 @@ Public Module M_CONCEPTOS
                 Dim momentrem As Decimal
                 Do While Lector.Read
                     If CType(Lector("sicoss_tiporem" & i), Boolean) And (
-                            CType(Lector("tipo_sicoss"), Byte) = 11) Then
+                            CType(Lector("tipo_sicoss"), Byte) = SJ_TiposConceptoSicossENUM.SAC) Then
                         If CType(Lector("tipo"), Byte) <> SJ_TiposConceptoENUM.Descuento Then
                             momentrem = Lector("monto")
                         Else
@@ -1196,7 +1196,7 @@ Public Module M_CONCEPTOS
                 Dim momentrem As Decimal
                 Do While Lector.Read
                     If CType(Lector("sicoss_tiporem" & i), Boolean) And (
-                            CType(Lector("tipo_sicoss"), Byte) = 14) Then
+                            CType(Lector("tipo_sicoss"), Byte) = SJ_TiposConceptoSicossENUM.Vacaciones) Then
                         If CType(Lector("tipo"), Byte) <> SJ_TiposConceptoENUM.Descuento Then
                             momentrem = Lector("monto")
                         Else
@@ -1233,7 +1233,7 @@ Public Module M_CONCEPTOS
                 Dim momentrem As Decimal
                 Do While Lector.Read
                     If CType(Lector("sicoss_tiporem" & i), Boolean) And (
-                            CType(Lector("tipo_sicoss"), Byte) = 0) Then
+                            CType(Lector("tipo_sicoss"), Byte) = SJ_TiposConceptoSicossENUM.Otros) Then
                         If CType(Lector("tipo"), Byte) <> SJ_TiposConceptoENUM.Descuento Then
                             momentrem = Lector("monto")
                         Else

@@ -115,8 +115,8 @@ Public Module M_GANANCIAS
       LEGAJO = @LEGAJO AND 
       ANIO = @ANIO AND 
       (
-         TIPO_GANANCIAS = " & 10 & " OR 
-         TIPO_GANANCIAS = " & 11 & ")"
+         TIPO_GANANCIAS = " & SJ_TiposConceptoGananciaENUM.RemuneracionBruta & " OR 
+         TIPO_GANANCIAS = " & SJ_TiposConceptoGananciaENUM.RemuneracionBrutaNoHabitual & ")"
         Using con As New SqlConnection(Module1.CADENA_CONEXION_SQLSERVER)
             con.Open()
             Using cmd As New SqlCommand(consulta, con)

@@ -1,4 +1,5 @@
 Imports GalteMex.mSJ_FUNCIONES_LEGAJOS
+Imports GalteMex.mSJ_TIPOS
 Imports GalteMex.oSJ_TABLA_LEGAJOS
 Imports GalteMex.oSJ_TABLA_LEGAJOS_TIPO_TABLA_DEDUCCION_GANANCIAS
 Imports GalteMex.Module1
@@ -487,17 +488,17 @@ Public Module M_LEGAJOS
                     If ledad <= ledad_hijo_se Then
                         lhijosN = lhijosN + 1
                     Else
-                        If ledad <= ledad_hijo_ce AndAlso sRd("estudio").ToString <> "" And CByte(sRd("tipo_constancia_escolar")) <> 0 Then
+                        If ledad <= ledad_hijo_ce AndAlso sRd("estudio").ToString <> "" And CByte(sRd("tipo_constancia_escolar")) <> SJ_TiposConstanciaEscolar.Falta Then
                             If CShort(sRd("anio_lectivo")) > SJ_ANIO_LECTIVO(REGISTRO_CUIT) Then
                                 lhijosN = lhijosN + 1
                             Else
                                 ' In the configured school year, type 1 counts only while the
                                 ' finalization flag is off, and type 2 counts regardless of the
                                 ' flag.
-                                If CShort(sRd("anio_lectivo")) = SJ_ANIO_LECTIVO(REGISTRO_CUIT) AndAlso CByte(sRd("tipo_constancia_escolar")) = 1 And lconstancia_finalizacion = False Then
+                                If CShort(sRd("anio_lectivo")) = SJ_ANIO_LECTIVO(REGISTRO_CUIT) AndAlso CByte(sRd("tipo_constancia_escolar")) = SJ_TiposConstanciaEscolar.Inscripcion And lconstancia_finalizacion = False Then
                                     lhijosN = lhijosN + 1
                                 Else
-                                    If CShort(sRd("anio_lectivo")) = SJ_ANIO_LECTIVO(REGISTRO_CUIT) AndAlso CByte(sRd("tipo_constancia_escolar")) = 2 Then
+                                    If CShort(sRd("anio_lectivo")) = SJ_ANIO_LECTIVO(REGISTRO_CUIT) AndAlso CByte(sRd("tipo_constancia_escolar")) = SJ_TiposConstanciaEscolar.Finalizacion Then
                                         lhijosN = lhijosN + 1
                                     End If
                                 End If
@@ -569,14 +570,14 @@ Public Module M_LEGAJOS
                     ' A certificate is valid when the school year is after the configured one. In
                     ' the same year, it is valid as type 1 only while the finalization flag is
                     ' off, and always valid as type 2.
-                    If ledad <= ledad_hijo_ce AndAlso CByte(sRd("tipo_constancia_escolar")) <> 0 Then 'hay constancia IES
+                    If ledad <= ledad_hijo_ce AndAlso CByte(sRd("tipo_constancia_escolar")) <> SJ_TiposConstanciaEscolar.Falta Then 'hay constancia IES
                         If CShort(sRd("anio_lectivo")) > SJ_ANIO_LECTIVO(REGISTRO_CUIT) Then
                             constancia_escolar_con_certificado = True
                         Else
-                            If CShort(sRd("anio_lectivo")) = SJ_ANIO_LECTIVO(REGISTRO_CUIT) AndAlso CByte(sRd("tipo_constancia_escolar")) = 1 And SJ_CONSTANCIA_FINALIZACION(REGISTRO_CUIT) = False Then
+                            If CShort(sRd("anio_lectivo")) = SJ_ANIO_LECTIVO(REGISTRO_CUIT) AndAlso CByte(sRd("tipo_constancia_escolar")) = SJ_TiposConstanciaEscolar.Inscripcion And SJ_CONSTANCIA_FINALIZACION(REGISTRO_CUIT) = False Then
                                 constancia_escolar_con_certificado = True
                             Else
-                                If CShort(sRd("anio_lectivo")) = SJ_ANIO_LECTIVO(REGISTRO_CUIT) AndAlso CByte(sRd("tipo_constancia_escolar")) = 2 Then
+                                If CShort(sRd("anio_lectivo")) = SJ_ANIO_LECTIVO(REGISTRO_CUIT) AndAlso CByte(sRd("tipo_constancia_escolar")) = SJ_TiposConstanciaEscolar.Finalizacion Then
                                     constancia_escolar_con_certificado = True
                                 End If
                             End If
@@ -647,7 +648,7 @@ Public Module M_LEGAJOS
                             If CShort(sRd("anio_lectivo")) = SJ_ANIO_LECTIVO(REGISTRO_CUIT) AndAlso SJ_CONSTANCIA_FINALIZACION(REGISTRO_CUIT) = False Then
                                 lhijosN = lhijosN + 1
                             Else
-                                If CShort(sRd("anio_lectivo")) = SJ_ANIO_LECTIVO(REGISTRO_CUIT) AndAlso CByte(sRd("tipo_constancia_escolar")) = 2 Then
+                                If CShort(sRd("anio_lectivo")) = SJ_ANIO_LECTIVO(REGISTRO_CUIT) AndAlso CByte(sRd("tipo_constancia_escolar")) = SJ_TiposConstanciaEscolar.Finalizacion Then
                                     lhijosN = lhijosN + 1
                                 End If
                             End If
@@ -678,7 +679,7 @@ Public Module M_LEGAJOS
                         If CShort(sRd("anio_lectivo")) = SJ_ANIO_LECTIVO(REGISTRO_CUIT) AndAlso SJ_CONSTANCIA_FINALIZACION(REGISTRO_CUIT) = False Then
                             lhijosIN = lhijosIN + 1
                         Else
-                            If CShort(sRd("anio_lectivo")) = SJ_ANIO_LECTIVO(REGISTRO_CUIT) AndAlso CByte(sRd("tipo_constancia_escolar")) = 2 Then
+                            If CShort(sRd("anio_lectivo")) = SJ_ANIO_LECTIVO(REGISTRO_CUIT) AndAlso CByte(sRd("tipo_constancia_escolar")) = SJ_TiposConstanciaEscolar.Finalizacion Then
                                 lhijosIN = lhijosIN + 1
                             End If
                         End If
@@ -712,7 +713,7 @@ Public Module M_LEGAJOS
                             If CShort(sRd("anio_lectivo")) = SJ_ANIO_LECTIVO(REGISTRO_CUIT) AndAlso SJ_CONSTANCIA_FINALIZACION(REGISTRO_CUIT) = False Then
                                 lhijosN = lhijosN + 1
                             Else
-                                If CShort(sRd("anio_lectivo")) = SJ_ANIO_LECTIVO(REGISTRO_CUIT) AndAlso CByte(sRd("tipo_constancia_escolar")) = 2 Then
+                                If CShort(sRd("anio_lectivo")) = SJ_ANIO_LECTIVO(REGISTRO_CUIT) AndAlso CByte(sRd("tipo_constancia_escolar")) = SJ_TiposConstanciaEscolar.Finalizacion Then
                                     lhijosN = lhijosN + 1
                                 End If
                             End If
@@ -742,7 +743,7 @@ Public Module M_LEGAJOS
                         If CShort(sRd("anio_lectivo")) = SJ_ANIO_LECTIVO(REGISTRO_CUIT) AndAlso SJ_CONSTANCIA_FINALIZACION(REGISTRO_CUIT) = False Then
                             lhijosIN = lhijosIN + 1
                         Else
-                            If CShort(sRd("anio_lectivo")) = SJ_ANIO_LECTIVO(REGISTRO_CUIT) AndAlso CByte(sRd("tipo_constancia_escolar")) = 2 Then
+                            If CShort(sRd("anio_lectivo")) = SJ_ANIO_LECTIVO(REGISTRO_CUIT) AndAlso CByte(sRd("tipo_constancia_escolar")) = SJ_TiposConstanciaEscolar.Finalizacion Then
                                 lhijosIN = lhijosIN + 1
                             End If
                         End If
@@ -774,7 +775,7 @@ Public Module M_LEGAJOS
                             If CShort(sRd("anio_lectivo")) = SJ_ANIO_LECTIVO(REGISTRO_CUIT) AndAlso SJ_CONSTANCIA_FINALIZACION(REGISTRO_CUIT) = False Then
                                 lhijosN = lhijosN + 1
                             Else
-                                If CShort(sRd("anio_lectivo")) = SJ_ANIO_LECTIVO(REGISTRO_CUIT) AndAlso CByte(sRd("tipo_constancia_escolar")) = 2 Then
+                                If CShort(sRd("anio_lectivo")) = SJ_ANIO_LECTIVO(REGISTRO_CUIT) AndAlso CByte(sRd("tipo_constancia_escolar")) = SJ_TiposConstanciaEscolar.Finalizacion Then
                                     lhijosN = lhijosN + 1
                                 End If
                             End If
@@ -804,7 +805,7 @@ Public Module M_LEGAJOS
                         If CShort(sRd("anio_lectivo")) = SJ_ANIO_LECTIVO(REGISTRO_CUIT) AndAlso SJ_CONSTANCIA_FINALIZACION(REGISTRO_CUIT) = False Then
                             lhijosIN = lhijosIN + 1
                         Else
-                            If CShort(sRd("anio_lectivo")) = SJ_ANIO_LECTIVO(REGISTRO_CUIT) AndAlso CByte(sRd("tipo_constancia_escolar")) = 2 Then
+                            If CShort(sRd("anio_lectivo")) = SJ_ANIO_LECTIVO(REGISTRO_CUIT) AndAlso CByte(sRd("tipo_constancia_escolar")) = SJ_TiposConstanciaEscolar.Finalizacion Then
                                 lhijosIN = lhijosIN + 1
                             End If
                         End If
@@ -842,7 +843,7 @@ Public Module M_LEGAJOS
                             If CShort(sRd("anio_lectivo")) = SJ_ANIO_LECTIVO(REGISTRO_CUIT) AndAlso SJ_CONSTANCIA_FINALIZACION(REGISTRO_CUIT) = False Then
                                 lhijosN = lhijosN + 1
                             Else
-                                If CShort(sRd("anio_lectivo")) = SJ_ANIO_LECTIVO(REGISTRO_CUIT) AndAlso CByte(sRd("tipo_constancia_escolar")) = 2 Then
+                                If CShort(sRd("anio_lectivo")) = SJ_ANIO_LECTIVO(REGISTRO_CUIT) AndAlso CByte(sRd("tipo_constancia_escolar")) = SJ_TiposConstanciaEscolar.Finalizacion Then
                                     lhijosN = lhijosN + 1
                                 End If
                             End If
@@ -872,7 +873,7 @@ Public Module M_LEGAJOS
                         If CShort(sRd("anio_lectivo")) = SJ_ANIO_LECTIVO(REGISTRO_CUIT) AndAlso SJ_CONSTANCIA_FINALIZACION(REGISTRO_CUIT) = False Then
                             lhijosIN = lhijosIN + 1
                         Else
-                            If CShort(sRd("anio_lectivo")) = SJ_ANIO_LECTIVO(REGISTRO_CUIT) AndAlso CByte(sRd("tipo_constancia_escolar")) = 2 Then
+                            If CShort(sRd("anio_lectivo")) = SJ_ANIO_LECTIVO(REGISTRO_CUIT) AndAlso CByte(sRd("tipo_constancia_escolar")) = SJ_TiposConstanciaEscolar.Finalizacion Then
                                 lhijosIN = lhijosIN + 1
                             End If
                         End If
@@ -904,7 +905,7 @@ Public Module M_LEGAJOS
                             If CShort(sRd("anio_lectivo")) = SJ_ANIO_LECTIVO(REGISTRO_CUIT) AndAlso SJ_CONSTANCIA_FINALIZACION(REGISTRO_CUIT) = False Then
                                 lhijosN = lhijosN + 1
                             Else
-                                If CShort(sRd("anio_lectivo")) = SJ_ANIO_LECTIVO(REGISTRO_CUIT) AndAlso CByte(sRd("tipo_constancia_escolar")) = 2 Then
+                                If CShort(sRd("anio_lectivo")) = SJ_ANIO_LECTIVO(REGISTRO_CUIT) AndAlso CByte(sRd("tipo_constancia_escolar")) = SJ_TiposConstanciaEscolar.Finalizacion Then
                                     lhijosN = lhijosN + 1
                                 End If
                             End If
@@ -934,7 +935,7 @@ Public Module M_LEGAJOS
                         If CShort(sRd("anio_lectivo")) = SJ_ANIO_LECTIVO(REGISTRO_CUIT) AndAlso SJ_CONSTANCIA_FINALIZACION(REGISTRO_CUIT) = False Then
                             lhijosIN = lhijosIN + 1
                         Else
-                            If CShort(sRd("anio_lectivo")) = SJ_ANIO_LECTIVO(REGISTRO_CUIT) AndAlso CByte(sRd("tipo_constancia_escolar")) = 2 Then
+                            If CShort(sRd("anio_lectivo")) = SJ_ANIO_LECTIVO(REGISTRO_CUIT) AndAlso CByte(sRd("tipo_constancia_escolar")) = SJ_TiposConstanciaEscolar.Finalizacion Then
                                 lhijosIN = lhijosIN + 1
                             End If
                         End If
@@ -1053,7 +1054,7 @@ Public Module M_LEGAJOS
                 While sRdConceptos.Read
                     ' Type 2 rows subtract and every other type adds. In the full query that
                     ' includes type 4, while the remunerative-only query returns only type 1.
-                    If CByte(sRdConceptos("tipo")) <> 2 Then
+                    If CByte(sRdConceptos("tipo")) <> SJ_TiposConceptoENUM.Descuento Then
                         lmonto += CDbl(CDec(sRdConceptos("monto")))
                     Else
                         lmonto -= CDbl(CDec(sRdConceptos("monto")))
@@ -1064,7 +1065,7 @@ Public Module M_LEGAJOS
                 If pAnio = M_PERIODO.ANIO And M_PERIODO.MES = lmes Then
                     For Each oConcepto In M_CONCEPTOS.ColeccionConceptosLiquidacion.Values
                         If oConcepto.computa_SAC Then
-                            If oConcepto.tipo <> 2 Then
+                            If oConcepto.tipo <> SJ_TiposConceptoENUM.Descuento Then
                                 lmonto += CDbl(oConcepto.ValorMonto())
                             Else
                                 lmonto -= CDbl(oConcepto.ValorMonto())
@@ -1127,26 +1128,26 @@ Public Module M_LEGAJOS
                 lmonto_total = 0
                 lmonto_rem = 0
                 While sRdConceptos.Read
-                    If CByte(sRdConceptos("tipo")) = 1 Then
+                    If CByte(sRdConceptos("tipo")) = SJ_TiposConceptoENUM.Remunerativo Then
                         lmonto_total += CDec(sRdConceptos("monto"))
                         lmonto_rem += CDec(sRdConceptos("monto"))
-                    ElseIf CByte(sRdConceptos("tipo")) = 2 Then
+                    ElseIf CByte(sRdConceptos("tipo")) = SJ_TiposConceptoENUM.Descuento Then
                         lmonto_total -= CDec(sRdConceptos("monto"))
                         lmonto_rem -= CDec(sRdConceptos("monto"))
-                    ElseIf CByte(sRdConceptos("tipo")) = 4 Then
+                    ElseIf CByte(sRdConceptos("tipo")) = SJ_TiposConceptoENUM.NoRemunerativo Then
                         lmonto_total += CDec(sRdConceptos("monto"))
                     End If
                 End While
                 If pAnio = M_PERIODO.ANIO And M_PERIODO.MES = lmes Then
                     For Each oConcepto In M_CONCEPTOS.ColeccionConceptosLiquidacion.Values
                         If oConcepto.computa_SAC Then
-                            If oConcepto.tipo = 1 Then
+                            If oConcepto.tipo = SJ_TiposConceptoENUM.Remunerativo Then
                                 lmonto_total += oConcepto.ValorMonto()
                                 lmonto_rem += oConcepto.ValorMonto()
-                            ElseIf oConcepto.tipo = 2 Then
+                            ElseIf oConcepto.tipo = SJ_TiposConceptoENUM.Descuento Then
                                 lmonto_total -= oConcepto.ValorMonto()
                                 lmonto_rem -= oConcepto.ValorMonto()
-                            ElseIf oConcepto.tipo = 4 Then
+                            ElseIf oConcepto.tipo = SJ_TiposConceptoENUM.NoRemunerativo Then
                                 lmonto_total += oConcepto.ValorMonto()
                             End If
                         End If
@@ -1210,11 +1211,11 @@ Public Module M_LEGAJOS
                 lmonto_total = 0
                 lmonto_nr = 0
                 While sRdConceptos.Read
-                    If CByte(sRdConceptos("tipo")) = 1 Then
+                    If CByte(sRdConceptos("tipo")) = SJ_TiposConceptoENUM.Remunerativo Then
                         lmonto_total += CDec(sRdConceptos("monto"))
-                    ElseIf CByte(sRdConceptos("tipo")) = 2 Then
+                    ElseIf CByte(sRdConceptos("tipo")) = SJ_TiposConceptoENUM.Descuento Then
                         lmonto_total -= CDec(sRdConceptos("monto"))
-                    ElseIf CByte(sRdConceptos("tipo")) = 4 Then
+                    ElseIf CByte(sRdConceptos("tipo")) = SJ_TiposConceptoENUM.NoRemunerativo Then
                         lmonto_total += CDec(sRdConceptos("monto"))
                         lmonto_nr += CDec(sRdConceptos("monto"))
                     End If
@@ -1222,11 +1223,11 @@ Public Module M_LEGAJOS
                 If pAnio = M_PERIODO.ANIO And M_PERIODO.MES = lmes Then
                     For Each oConcepto In M_CONCEPTOS.ColeccionConceptosLiquidacion.Values
                         If oConcepto.computa_SAC Then
-                            If oConcepto.tipo = 1 Then
+                            If oConcepto.tipo = SJ_TiposConceptoENUM.Remunerativo Then
                                 lmonto_total += oConcepto.ValorMonto()
-                            ElseIf oConcepto.tipo = 2 Then
+                            ElseIf oConcepto.tipo = SJ_TiposConceptoENUM.Descuento Then
                                 lmonto_total -= oConcepto.ValorMonto()
-                            ElseIf oConcepto.tipo = 4 Then
+                            ElseIf oConcepto.tipo = SJ_TiposConceptoENUM.NoRemunerativo Then
                                 lmonto_total += oConcepto.ValorMonto()
                                 lmonto_nr += oConcepto.ValorMonto()
                             End If
@@ -1287,26 +1288,26 @@ Public Module M_LEGAJOS
                 lmonto_total = 0
                 lmonto_rem = 0
                 While sRdConceptos.Read
-                    If CByte(sRdConceptos("tipo")) = 1 Then
+                    If CByte(sRdConceptos("tipo")) = SJ_TiposConceptoENUM.Remunerativo Then
                         lmonto_total += CDec(sRdConceptos("monto"))
                         lmonto_rem += CDec(sRdConceptos("monto"))
-                    ElseIf CByte(sRdConceptos("tipo")) = 2 Then
+                    ElseIf CByte(sRdConceptos("tipo")) = SJ_TiposConceptoENUM.Descuento Then
                         lmonto_total -= CDec(sRdConceptos("monto"))
                         lmonto_rem -= CDec(sRdConceptos("monto"))
-                    ElseIf CByte(sRdConceptos("tipo")) = 4 Then
+                    ElseIf CByte(sRdConceptos("tipo")) = SJ_TiposConceptoENUM.NoRemunerativo Then
                         lmonto_total += CDec(sRdConceptos("monto"))
                     End If
                 End While
                 If pAnio = M_PERIODO.ANIO And M_PERIODO.MES = lmes Then
                     For Each oConcepto In M_CONCEPTOS.ColeccionConceptosLiquidacion.Values
                         If oConcepto.computa_SAC Then
-                            If oConcepto.tipo = 1 Then
+                            If oConcepto.tipo = SJ_TiposConceptoENUM.Remunerativo Then
                                 lmonto_total += oConcepto.ValorMonto()
                                 lmonto_rem += oConcepto.ValorMonto()
-                            ElseIf oConcepto.tipo = 2 Then
+                            ElseIf oConcepto.tipo = SJ_TiposConceptoENUM.Descuento Then
                                 lmonto_total -= oConcepto.ValorMonto()
                                 lmonto_rem -= oConcepto.ValorMonto()
-                            ElseIf oConcepto.tipo = 4 Then
+                            ElseIf oConcepto.tipo = SJ_TiposConceptoENUM.NoRemunerativo Then
                                 lmonto_total += oConcepto.ValorMonto()
                             End If
                         End If
@@ -1361,11 +1362,11 @@ Public Module M_LEGAJOS
                 lmonto_total = 0
                 lmonto_nr = 0
                 While sRdConceptos.Read
-                    If CByte(sRdConceptos("tipo")) = 1 Then
+                    If CByte(sRdConceptos("tipo")) = SJ_TiposConceptoENUM.Remunerativo Then
                         lmonto_total += CDec(sRdConceptos("monto"))
-                    ElseIf CByte(sRdConceptos("tipo")) = 2 Then
+                    ElseIf CByte(sRdConceptos("tipo")) = SJ_TiposConceptoENUM.Descuento Then
                         lmonto_total -= CDec(sRdConceptos("monto"))
-                    ElseIf CByte(sRdConceptos("tipo")) = 4 Then
+                    ElseIf CByte(sRdConceptos("tipo")) = SJ_TiposConceptoENUM.NoRemunerativo Then
                         lmonto_total += CDec(sRdConceptos("monto"))
                         lmonto_nr += CDec(sRdConceptos("monto"))
                     End If
@@ -1373,11 +1374,11 @@ Public Module M_LEGAJOS
                 If pAnio = M_PERIODO.ANIO And M_PERIODO.MES = lmes Then
                     For Each oConcepto In M_CONCEPTOS.ColeccionConceptosLiquidacion.Values
                         If oConcepto.computa_SAC Then
-                            If oConcepto.tipo = 1 Then
+                            If oConcepto.tipo = SJ_TiposConceptoENUM.Remunerativo Then
                                 lmonto_total += oConcepto.ValorMonto()
-                            ElseIf oConcepto.tipo = 2 Then
+                            ElseIf oConcepto.tipo = SJ_TiposConceptoENUM.Descuento Then
                                 lmonto_total -= oConcepto.ValorMonto()
-                            ElseIf oConcepto.tipo = 4 Then
+                            ElseIf oConcepto.tipo = SJ_TiposConceptoENUM.NoRemunerativo Then
                                 lmonto_total += oConcepto.ValorMonto()
                                 lmonto_nr += oConcepto.ValorMonto()
                             End If

@@ -28,7 +28,7 @@ Public Module M_SICOSS
                         TIPO_EMPLEADOR = RE("SJ_SICOSS_TIPO_EMPLEADOR")
                     Else
                         ' Short.MinValue keeps a null apart from the default 0.
-                        TIPO_EMPLEADOR = -32768
+                        TIPO_EMPLEADOR = Short.MinValue
                     End If
                 End If
                 RE.Close()
