@@ -64,7 +64,7 @@ Public Module M_LEGAJOS
                             ' Same year as configured, and the company does not demand a
                             ' finalization certificate.
                             HIJOSPREN += 1
-                        ElseIf CShort(REGISTROS_EXISTENTES.Item("anio_lectivo")) = oTABLA_CUIT.SJ_ANIO_LECTIVO(REGISTRO_CUIT) And CType(REGISTROS_EXISTENTES.Item("tipo_constancia_escolar"), Byte) = 2 Then '2= completo
+                        ElseIf CShort(REGISTROS_EXISTENTES.Item("anio_lectivo")) = oTABLA_CUIT.SJ_ANIO_LECTIVO(REGISTRO_CUIT) And CType(REGISTROS_EXISTENTES.Item("tipo_constancia_escolar"), Byte) = mSJ_TIPOS.SJ_TiposConstanciaEscolar.Finalizacion Then '2= completo
                             HIJOSPREN += 1
                         End If
                     End If
@@ -103,7 +103,7 @@ Public Module M_LEGAJOS
                         HIJOSPREIN += 1
                     ElseIf CShort(REGISTROS_EXISTENTES.Item("anio_lectivo")) = oTABLA_CUIT.SJ_ANIO_LECTIVO(REGISTRO_CUIT) And Not oTABLA_CUIT.SJ_CONSTANCIA_FINALIZACION(REGISTRO_CUIT) Then
                         HIJOSPREIN += 1
-                    ElseIf CShort(REGISTROS_EXISTENTES.Item("anio_lectivo")) = oTABLA_CUIT.SJ_ANIO_LECTIVO(REGISTRO_CUIT) And CType(REGISTROS_EXISTENTES.Item("tipo_constancia_escolar"), Byte) = 2 Then '2= completol
+                    ElseIf CShort(REGISTROS_EXISTENTES.Item("anio_lectivo")) = oTABLA_CUIT.SJ_ANIO_LECTIVO(REGISTRO_CUIT) And CType(REGISTROS_EXISTENTES.Item("tipo_constancia_escolar"), Byte) = mSJ_TIPOS.SJ_TiposConstanciaEscolar.Finalizacion Then '2= completol
                         HIJOSPREIN += 1
                     End If
                 End While
@@ -153,7 +153,7 @@ Public Module M_LEGAJOS
                             HIJOSPRIN += 1
                         ElseIf CShort(REGISTROS_EXISTENTES.Item("anio_lectivo")) = oTABLA_CUIT.SJ_ANIO_LECTIVO(REGISTRO_CUIT) And Not oTABLA_CUIT.SJ_CONSTANCIA_FINALIZACION(REGISTRO_CUIT) Then
                             HIJOSPRIN += 1
-                        ElseIf CShort(REGISTROS_EXISTENTES.Item("anio_lectivo")) = oTABLA_CUIT.SJ_ANIO_LECTIVO(REGISTRO_CUIT) And CType(REGISTROS_EXISTENTES.Item("tipo_constancia_escolar"), Byte) = 2 Then '2= completo
+                        ElseIf CShort(REGISTROS_EXISTENTES.Item("anio_lectivo")) = oTABLA_CUIT.SJ_ANIO_LECTIVO(REGISTRO_CUIT) And CType(REGISTROS_EXISTENTES.Item("tipo_constancia_escolar"), Byte) = mSJ_TIPOS.SJ_TiposConstanciaEscolar.Finalizacion Then '2= completo
                             HIJOSPRIN += 1
                         End If
                     End If
@@ -189,7 +189,7 @@ Public Module M_LEGAJOS
                         HIJOSPRIIN += 1
                     ElseIf CShort(REGISTROS_EXISTENTES.Item("anio_lectivo")) = oTABLA_CUIT.SJ_ANIO_LECTIVO(REGISTRO_CUIT) And Not oTABLA_CUIT.SJ_CONSTANCIA_FINALIZACION(REGISTRO_CUIT) Then
                         HIJOSPRIIN += 1
-                    ElseIf CShort(REGISTROS_EXISTENTES.Item("anio_lectivo")) = oTABLA_CUIT.SJ_ANIO_LECTIVO(REGISTRO_CUIT) And CType(REGISTROS_EXISTENTES.Item("tipo_constancia_escolar"), Byte) = 2 Then '2= completol
+                    ElseIf CShort(REGISTROS_EXISTENTES.Item("anio_lectivo")) = oTABLA_CUIT.SJ_ANIO_LECTIVO(REGISTRO_CUIT) And CType(REGISTROS_EXISTENTES.Item("tipo_constancia_escolar"), Byte) = mSJ_TIPOS.SJ_TiposConstanciaEscolar.Finalizacion Then '2= completol
                         HIJOSPRIIN += 1
                     End If
                 End While
@@ -238,7 +238,7 @@ Public Module M_LEGAJOS
                             HIJOSSECN += 1
                         ElseIf CShort(REGISTROS_EXISTENTES.Item("anio_lectivo")) = oTABLA_CUIT.SJ_ANIO_LECTIVO(REGISTRO_CUIT) And Not oTABLA_CUIT.SJ_CONSTANCIA_FINALIZACION(REGISTRO_CUIT) Then
                             HIJOSSECN += 1
-                        ElseIf CShort(REGISTROS_EXISTENTES.Item("anio_lectivo")) = oTABLA_CUIT.SJ_ANIO_LECTIVO(REGISTRO_CUIT) And CType(REGISTROS_EXISTENTES.Item("tipo_constancia_escolar"), Byte) = 2 Then '2= completo
+                        ElseIf CShort(REGISTROS_EXISTENTES.Item("anio_lectivo")) = oTABLA_CUIT.SJ_ANIO_LECTIVO(REGISTRO_CUIT) And CType(REGISTROS_EXISTENTES.Item("tipo_constancia_escolar"), Byte) = mSJ_TIPOS.SJ_TiposConstanciaEscolar.Finalizacion Then '2= completo
                             HIJOSSECN += 1
                         End If
                     End If
@@ -274,7 +274,7 @@ Public Module M_LEGAJOS
                         HIJOSSECIN += 1
                     ElseIf CShort(REGISTROS_EXISTENTES.Item("anio_lectivo")) = oTABLA_CUIT.SJ_ANIO_LECTIVO(REGISTRO_CUIT) And Not oTABLA_CUIT.SJ_CONSTANCIA_FINALIZACION(REGISTRO_CUIT) Then
                         HIJOSSECIN += 1
-                    ElseIf CShort(REGISTROS_EXISTENTES.Item("anio_lectivo")) = oTABLA_CUIT.SJ_ANIO_LECTIVO(REGISTRO_CUIT) And CType(REGISTROS_EXISTENTES.Item("tipo_constancia_escolar"), Byte) = 2 Then '2= completo
+                    ElseIf CShort(REGISTROS_EXISTENTES.Item("anio_lectivo")) = oTABLA_CUIT.SJ_ANIO_LECTIVO(REGISTRO_CUIT) And CType(REGISTROS_EXISTENTES.Item("tipo_constancia_escolar"), Byte) = mSJ_TIPOS.SJ_TiposConstanciaEscolar.Finalizacion Then '2= completo
                         HIJOSSECIN += 1
                     End If
                 End While
@@ -323,7 +323,7 @@ Public Module M_LEGAJOS
                             HIJOSTERN += 1
                         ElseIf CShort(REGISTROS_EXISTENTES.Item("anio_lectivo")) = oTABLA_CUIT.SJ_ANIO_LECTIVO(REGISTRO_CUIT) And Not oTABLA_CUIT.SJ_CONSTANCIA_FINALIZACION(REGISTRO_CUIT) Then
                             HIJOSTERN += 1
-                        ElseIf CShort(REGISTROS_EXISTENTES.Item("anio_lectivo")) = oTABLA_CUIT.SJ_ANIO_LECTIVO(REGISTRO_CUIT) And CType(REGISTROS_EXISTENTES.Item("tipo_constancia_escolar"), Byte) = 2 Then '2= completo
+                        ElseIf CShort(REGISTROS_EXISTENTES.Item("anio_lectivo")) = oTABLA_CUIT.SJ_ANIO_LECTIVO(REGISTRO_CUIT) And CType(REGISTROS_EXISTENTES.Item("tipo_constancia_escolar"), Byte) = mSJ_TIPOS.SJ_TiposConstanciaEscolar.Finalizacion Then '2= completo
                             HIJOSTERN += 1
                         End If
                     End If
@@ -359,7 +359,7 @@ Public Module M_LEGAJOS
                         HIJOSTERIN += 1
                     ElseIf CShort(REGISTROS_EXISTENTES.Item("anio_lectivo")) = oTABLA_CUIT.SJ_ANIO_LECTIVO(REGISTRO_CUIT) And Not oTABLA_CUIT.SJ_CONSTANCIA_FINALIZACION(REGISTRO_CUIT) Then
                         HIJOSTERIN += 1
-                    ElseIf CShort(REGISTROS_EXISTENTES.Item("anio_lectivo")) = oTABLA_CUIT.SJ_ANIO_LECTIVO(REGISTRO_CUIT) And CType(REGISTROS_EXISTENTES.Item("tipo_constancia_escolar"), Byte) = 2 Then '2= completol
+                    ElseIf CShort(REGISTROS_EXISTENTES.Item("anio_lectivo")) = oTABLA_CUIT.SJ_ANIO_LECTIVO(REGISTRO_CUIT) And CType(REGISTROS_EXISTENTES.Item("tipo_constancia_escolar"), Byte) = mSJ_TIPOS.SJ_TiposConstanciaEscolar.Finalizacion Then '2= completol
                         HIJOSTERIN += 1
                     End If
                 End While
@@ -409,7 +409,7 @@ Public Module M_LEGAJOS
                             HIJOSUNIN += 1
                         ElseIf CShort(REGISTROS_EXISTENTES.Item("anio_lectivo")) = oTABLA_CUIT.SJ_ANIO_LECTIVO(REGISTRO_CUIT) And Not oTABLA_CUIT.SJ_CONSTANCIA_FINALIZACION(REGISTRO_CUIT) Then
                             HIJOSUNIN += 1
-                        ElseIf CShort(REGISTROS_EXISTENTES.Item("anio_lectivo")) = oTABLA_CUIT.SJ_ANIO_LECTIVO(REGISTRO_CUIT) And CType(REGISTROS_EXISTENTES.Item("tipo_constancia_escolar"), Byte) = 2 Then '2= completo
+                        ElseIf CShort(REGISTROS_EXISTENTES.Item("anio_lectivo")) = oTABLA_CUIT.SJ_ANIO_LECTIVO(REGISTRO_CUIT) And CType(REGISTROS_EXISTENTES.Item("tipo_constancia_escolar"), Byte) = mSJ_TIPOS.SJ_TiposConstanciaEscolar.Finalizacion Then '2= completo
                             HIJOSUNIN += 1
                         End If
                     End If
@@ -445,7 +445,7 @@ Public Module M_LEGAJOS
                         HIJOSUNIIN += 1
                     ElseIf CShort(REGISTROS_EXISTENTES.Item("anio_lectivo")) = oTABLA_CUIT.SJ_ANIO_LECTIVO(REGISTRO_CUIT) And Not oTABLA_CUIT.SJ_CONSTANCIA_FINALIZACION(REGISTRO_CUIT) Then
                         HIJOSUNIIN += 1
-                    ElseIf CShort(REGISTROS_EXISTENTES.Item("anio_lectivo")) = oTABLA_CUIT.SJ_ANIO_LECTIVO(REGISTRO_CUIT) And CType(REGISTROS_EXISTENTES.Item("tipo_constancia_escolar"), Byte) = 2 Then '2= completol
+                    ElseIf CShort(REGISTROS_EXISTENTES.Item("anio_lectivo")) = oTABLA_CUIT.SJ_ANIO_LECTIVO(REGISTRO_CUIT) And CType(REGISTROS_EXISTENTES.Item("tipo_constancia_escolar"), Byte) = mSJ_TIPOS.SJ_TiposConstanciaEscolar.Finalizacion Then '2= completol
                         HIJOSUNIIN += 1
                     End If
                 End While

@@ -299,7 +299,7 @@ Public Module mConceptos
         TCTA = 0
         For Each concepto As ClassConceptoReporte In ColeccionConceptosReportes
             If Not IsDBNull(concepto.codigo_cuenta) AndAlso CInt(concepto.codigo_cuenta) = codigo_cuenta Then
-                If concepto.Tipo <> 2 Then
+                If concepto.Tipo <> mSJ_TIPOS.SJ_TiposConceptoENUM.Descuento Then
                     TCTA += concepto.Monto
                 Else
                     TCTA -= concepto.Monto
