@@ -16,29 +16,29 @@ Public Module M_PERIODO
     ''' the reads below need it.
     ''' </summary>
     Sub LoadPeriodo(ByVal pAnio As Short, ByVal pMes As Short, ByVal pLiquidacion As Short)
-        Using C As New SqlConnection(CADENA_CONEXION_SQLSERVER)
-            C.Open()
+        Using Conexion As New SqlConnection(CADENA_CONEXION_SQLSERVER)
+            Conexion.Open()
 
-            Using O2 As New SqlCommand("SELECT * FROM SJ_LIQUIDACIONES WHERE REGISTRO_CUIT = @REGISTRO_CUIT" &
-                " AND ANIO = @ANIO AND MES = @MES AND LIQUIDACION = @LIQUIDACION", C)
-                O2.Parameters.AddWithValue("@REGISTRO_CUIT", REGISTRO_CUIT)
-                O2.Parameters.AddWithValue("@ANIO", CInt(pAnio))
-                O2.Parameters.AddWithValue("@MES", CInt(pMes))
-                O2.Parameters.AddWithValue("@LIQUIDACION", CInt(pLiquidacion))
-                Dim O3 As SqlDataReader = O2.ExecuteReader
-                O3.Read()
-                ANIO = O3("anio")
-                MES = O3("mes")
+            Using Comando As New SqlCommand("SELECT * FROM SJ_LIQUIDACIONES WHERE REGISTRO_CUIT = @REGISTRO_CUIT" &
+                " AND ANIO = @ANIO AND MES = @MES AND LIQUIDACION = @LIQUIDACION", Conexion)
+                Comando.Parameters.AddWithValue("@REGISTRO_CUIT", REGISTRO_CUIT)
+                Comando.Parameters.AddWithValue("@ANIO", CInt(pAnio))
+                Comando.Parameters.AddWithValue("@MES", CInt(pMes))
+                Comando.Parameters.AddWithValue("@LIQUIDACION", CInt(pLiquidacion))
+                Dim Lector As SqlDataReader = Comando.ExecuteReader
+                Lector.Read()
+                ANIO = Lector("anio")
+                MES = Lector("mes")
                 ' Parsing the text accepts any numeric column type, but a null or a value outside
                 ' the Short range throws.
-                LIQ = Short.Parse(O3("liquidacion").ToString)
-                TILI = O3("TIPO_LIQUIDACION").ToString
-                GRLE = O3("GRUPO_LEGAJOS").ToString
-                LIQD = O3("FECHA_DESDE")
-                LIQH = O3("FECHA_HASTA")
+                LIQ = Short.Parse(Lector("liquidacion").ToString)
+                TILI = Lector("TIPO_LIQUIDACION").ToString
+                GRLE = Lector("GRUPO_LEGAJOS").ToString
+                LIQD = Lector("FECHA_DESDE")
+                LIQH = Lector("FECHA_HASTA")
                 ' Zero-padded year/month, e.g. year 987 and month 4 give "0987/04".
                 PERI = Format(ANIO, "0000") & "/" & Format(MES, "00")
-                O3.Close()
+                Lector.Close()
             End Using
         End Using
     End Sub

@@ -10,28 +10,28 @@ Public Module M_SICOSS
     Public VALORMOPRE As Decimal = 0.00
 
     Sub LoadSICOSS()
-        Using S As New SqlConnection(CADENA_CONEXION_SQLSERVER)
-            S.Open()
-            Using S2 As New SqlCommand("SELECT * FROM TABLA_CUITS WHERE REGISTRO = @REGISTRO", S)
-                S2.Parameters.AddWithValue("@REGISTRO", REGISTRO_CUIT)
-                Dim RE As SqlDataReader = S2.ExecuteReader
+        Using Conexion As New SqlConnection(CADENA_CONEXION_SQLSERVER)
+            Conexion.Open()
+            Using Comando As New SqlCommand("SELECT * FROM TABLA_CUITS WHERE REGISTRO = @REGISTRO", Conexion)
+                Comando.Parameters.AddWithValue("@REGISTRO", REGISTRO_CUIT)
+                Dim Lector As SqlDataReader = Comando.ExecuteReader
                 ' With no matching row every field keeps its previous value, which is the zero
                 ' default on the first load.
-                If RE.Read Then
+                If Lector.Read Then
                     ' Only the employer type is null-checked; a null here fails the Decimal
                     ' conversion.
-                    ARTFFE = RE("SJ_ART_FFE")
-                    ARTFIJO = RE("SJ_ART_FIJO")
-                    ARTPORC = RE("SJ_ART_PORCENTAJE")
-                    SCVO = RE("SJ_IMPORTE_SCVO")
-                    If Not RE("SJ_SICOSS_TIPO_EMPLEADOR") Is DBNull.Value Then
-                        TIPO_EMPLEADOR = RE("SJ_SICOSS_TIPO_EMPLEADOR")
+                    ARTFFE = Lector("SJ_ART_FFE")
+                    ARTFIJO = Lector("SJ_ART_FIJO")
+                    ARTPORC = Lector("SJ_ART_PORCENTAJE")
+                    SCVO = Lector("SJ_IMPORTE_SCVO")
+                    If Not Lector("SJ_SICOSS_TIPO_EMPLEADOR") Is DBNull.Value Then
+                        TIPO_EMPLEADOR = Lector("SJ_SICOSS_TIPO_EMPLEADOR")
                     Else
                         ' Short.MinValue keeps a null apart from the default 0.
                         TIPO_EMPLEADOR = Short.MinValue
                     End If
                 End If
-                RE.Close()
+                Lector.Close()
             End Using
         End Using
     End Sub
