@@ -461,7 +461,7 @@ Public Class oLI_TIPOS_CONDICION_IVA
                 ' Unlike the other lookup classes, a missing row gives "" instead of throwing.
                 If dr.Read Then
 
-                    DESCRIPCION = CType(dr("descripcion").ToString, String)
+                    DESCRIPCION = dr("descripcion").ToString
 
                 Else
 

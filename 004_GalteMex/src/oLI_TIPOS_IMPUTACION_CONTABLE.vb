@@ -63,7 +63,7 @@ Public Class oLI_TIPOS_IMPUTACION_CONTABLE
                 sdr.Read()
 
                 ' A NULL DESCRIPCION comes back as an empty string, not Nothing.
-                SELECT_DESCRIPCION = CStr(sdr("DESCRIPCION").ToString())
+                SELECT_DESCRIPCION = sdr("DESCRIPCION").ToString()
 
                 sdr.Close()
 

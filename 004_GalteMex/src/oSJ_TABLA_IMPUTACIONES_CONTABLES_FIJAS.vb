@@ -86,7 +86,7 @@ Public Class oSJ_TABLA_IMPUTACIONES_CONTABLES_FIJAS
 
                 If sdr.Read Then
 
-                    SELECT_CODIGO = CStr(sdr("CODIGO").ToString())
+                    SELECT_CODIGO = sdr("CODIGO").ToString()
 
                 Else
 
