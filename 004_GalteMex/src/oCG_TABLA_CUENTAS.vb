@@ -100,7 +100,7 @@ Public Class oCG_TABLA_CUENTAS
 
          cmd.Parameters.AddWithValue("@IMPUTABLE", imputable)
          ' A value type of 0 is stored as NULL.
-         If tipo_valor <> 0 Then
+         If tipo_valor <> mCG_TIPOS.CG_TiposValorCuentaENUM.Nulo Then
             cmd.Parameters.AddWithValue("@TIPO_VALOR", tipo_valor)
          Else
             cmd.Parameters.AddWithValue("@TIPO_VALOR", DBNull.Value)
@@ -139,7 +139,7 @@ Public Class oCG_TABLA_CUENTAS
          End If
 
          cmd.Parameters.AddWithValue("@IMPUTABLE", imputable)
-         If tipo_valor <> 0 Then
+         If tipo_valor <> mCG_TIPOS.CG_TiposValorCuentaENUM.Nulo Then
             cmd.Parameters.AddWithValue("@TIPO_VALOR", tipo_valor)
          Else
             cmd.Parameters.AddWithValue("@TIPO_VALOR", DBNull.Value)

@@ -136,13 +136,13 @@ Public Class oLI_TABLA_CONCEPTOS
 
             ' A type of 0 means "none" and is stored as NULL rather than 0. The credit type below
             ' follows the same rule.
-            If tipo_debito_fiscal_iva <> 0 Then
+            If tipo_debito_fiscal_iva <> LI_TiposDebitoFiscalIVAENUM.Nulo Then
                 cmd.Parameters.AddWithValue("@TIPO_DEBITO_FISCAL_IVA", tipo_debito_fiscal_iva)
             Else
                 cmd.Parameters.AddWithValue("@TIPO_DEBITO_FISCAL_IVA", DBNull.Value)
             End If
 
-            If tipo_credito_fiscal_iva <> 0 Then
+            If tipo_credito_fiscal_iva <> LI_TiposCreditoFiscalIVAENUM.Nulo Then
                 cmd.Parameters.AddWithValue("@TIPO_CREDITO_FISCAL_IVA", tipo_credito_fiscal_iva)
             Else
                 cmd.Parameters.AddWithValue("@TIPO_CREDITO_FISCAL_IVA", DBNull.Value)
@@ -178,13 +178,13 @@ Public Class oLI_TABLA_CONCEPTOS
                 cmd.Parameters.AddWithValue("@REGISTRO_ACTIVIDAD", DBNull.Value)
             End If
 
-            If tipo_debito_fiscal_iva <> 0 Then
+            If tipo_debito_fiscal_iva <> LI_TiposDebitoFiscalIVAENUM.Nulo Then
                 cmd.Parameters.AddWithValue("@TIPO_DEBITO_FISCAL_IVA", tipo_debito_fiscal_iva)
             Else
                 cmd.Parameters.AddWithValue("@TIPO_DEBITO_FISCAL_IVA", DBNull.Value)
             End If
 
-            If tipo_credito_fiscal_iva <> 0 Then
+            If tipo_credito_fiscal_iva <> LI_TiposCreditoFiscalIVAENUM.Nulo Then
                 cmd.Parameters.AddWithValue("@TIPO_CREDITO_FISCAL_IVA", tipo_credito_fiscal_iva)
             Else
                 cmd.Parameters.AddWithValue("@TIPO_CREDITO_FISCAL_IVA", DBNull.Value)

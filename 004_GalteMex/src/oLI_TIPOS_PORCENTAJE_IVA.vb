@@ -54,7 +54,7 @@ Public Class oLI_TIPOS_PORCENTAJE_IVA
 
   Public Shared Function SELECT_PORCENTAJE(ByVal tipo As LI_TiposPorcentajeIVAENUM) As Decimal
     ' TIPO 0 returns 0 without opening a connection. The seeded row 0 (S/IVA) also holds 0.
-    If tipo <> 0 Then
+    If tipo <> LI_TiposPorcentajeIVAENUM.SIN_IVA Then
       Using cn As New SqlClient.SqlConnection(CADENA_CONEXION_SQLSERVER)
         cn.Open()
         Using cmd As New SqlClient.SqlCommand("SELECT PORCENTAJE FROM LI_TIPOS_PORCENTAJE_IVA WHERE TIPO = @TIPO", cn)

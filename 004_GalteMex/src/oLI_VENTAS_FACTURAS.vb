@@ -178,7 +178,7 @@ Public Class oLI_VENTAS_FACTURAS
          ' A tipo_documento of 99 always stores an empty NUMERO_DOCUMENTO, whatever number was
          ' passed. SELECT_NOMBRE by document matches these rows when called with an empty or
          ' Nothing number.
-         If tipo_documento <> 99 Then
+         If tipo_documento <> LI_TiposDocumentoENUM.SIN_IDENTIFICAR Then
             SqlComm.Parameters.AddWithValue("@NUMERO_DOCUMENTO", numero_documento)
          Else
             SqlComm.Parameters.AddWithValue("@NUMERO_DOCUMENTO", "")
@@ -310,7 +310,7 @@ Public Class oLI_VENTAS_FACTURAS
          SqlComm.Parameters.AddWithValue("@TIPO_CONDICION_IVA", tipo_condicion_iva)
          SqlComm.Parameters.AddWithValue("@TIPO_CONDICION_IIBB", tipo_condicion_iibb)
          SqlComm.Parameters.AddWithValue("@TIPO_DOCUMENTO", tipo_documento)
-         If tipo_documento <> 99 Then
+         If tipo_documento <> LI_TiposDocumentoENUM.SIN_IDENTIFICAR Then
             SqlComm.Parameters.AddWithValue("@NUMERO_DOCUMENTO", numero_documento)
          Else
             SqlComm.Parameters.AddWithValue("@NUMERO_DOCUMENTO", "")
@@ -322,9 +322,8 @@ Public Class oLI_VENTAS_FACTURAS
             SqlComm.Parameters.AddWithValue("@CODIGO_PROVINCIA", DBNull.Value)
          End If
          SqlComm.Parameters.AddWithValue("@CONDICION_VENTA", tipo_condicion_venta)
-         ' A tipo_concepto_fe of 99 is stored as NULL here, whereas INSERT tests
-         ' LI_TiposConceptoFEENUM.Nulo instead.
-         If tipo_concepto_fe <> 99 Then
+         ' As in INSERT, a tipo_concepto_fe of LI_TiposConceptoFEENUM.Nulo (99) is stored as NULL.
+         If tipo_concepto_fe <> LI_TiposConceptoFEENUM.Nulo Then
             SqlComm.Parameters.AddWithValue("@TIPO_CONCEPTO_FE", tipo_concepto_fe)
          Else
             SqlComm.Parameters.AddWithValue("@TIPO_CONCEPTO_FE", DBNull.Value)

@@ -221,7 +221,7 @@ Public Class oSJ_LIQUIDACIONES_RECIBOS
         If Not dr("SICOSS_FORMA_PAGO") Is DBNull.Value Then
             forma_pago = dr("SICOSS_FORMA_PAGO")
         Else
-            forma_pago = 0
+            forma_pago = SJ_TiposSicossFormaPagoENUM.Nulo
         End If
 
         Dim SQL As String = "INSERT INTO
@@ -318,7 +318,7 @@ Public Class oSJ_LIQUIDACIONES_RECIBOS
             End If
 
             ' A payment method of 0 is never stored; NULL is stored instead.
-            If forma_pago <> 0 Then
+            If forma_pago <> SJ_TiposSicossFormaPagoENUM.Nulo Then
                 cmd4.Parameters.AddWithValue("@SICOSS_FORMA_PAGO", forma_pago)
             Else
                 cmd4.Parameters.AddWithValue("@SICOSS_FORMA_PAGO", DBNull.Value)
@@ -492,7 +492,7 @@ Public Class oSJ_LIQUIDACIONES_RECIBOS
                 cmd.Parameters.AddWithValue("@FECHA_PAGO", DBNull.Value)
             End If
 
-            If forma_pago <> 0 Then
+            If forma_pago <> SJ_TiposSicossFormaPagoENUM.Nulo Then
                 cmd.Parameters.AddWithValue("@SICOSS_FORMA_PAGO", forma_pago)
             Else
                 cmd.Parameters.AddWithValue("@SICOSS_FORMA_PAGO", DBNull.Value)

@@ -261,7 +261,7 @@ Public Class oSJ_TABLA_LEGAJOS
             cmd.Parameters.AddWithValue("@SICOSS_CODIGO_ZONA", DBNull.Value)
          End If
          ' As with DEJOS_TIPO_PORCENTAJE, a forma de pago of 0 is stored as NULL.
-         If sicoss_forma_pago <> 0 Then
+         If sicoss_forma_pago <> SJ_TiposSicossFormaPagoENUM.Nulo Then
             cmd.Parameters.AddWithValue("@SICOSS_FORMA_PAGO", sicoss_forma_pago)
          Else
             cmd.Parameters.AddWithValue("@SICOSS_FORMA_PAGO", DBNull.Value)
@@ -579,7 +579,7 @@ Public Class oSJ_TABLA_LEGAJOS
          Else
             cmd.Parameters.AddWithValue("@SICOSS_CODIGO_ZONA", DBNull.Value)
          End If
-         If sicoss_forma_pago <> 0 Then
+         If sicoss_forma_pago <> SJ_TiposSicossFormaPagoENUM.Nulo Then
             cmd.Parameters.AddWithValue("@SICOSS_FORMA_PAGO", sicoss_forma_pago)
          Else
             cmd.Parameters.AddWithValue("@SICOSS_FORMA_PAGO", DBNull.Value)
@@ -798,7 +798,7 @@ Public Class oSJ_TABLA_LEGAJOS
          Else
             cmd.Parameters.AddWithValue("@SICOSS_CODIGO_ZONA", DBNull.Value)
          End If
-         If sicoss_forma_pago <> 0 Then
+         If sicoss_forma_pago <> SJ_TiposSicossFormaPagoENUM.Nulo Then
             cmd.Parameters.AddWithValue("@SICOSS_FORMA_PAGO", sicoss_forma_pago)
          Else
             cmd.Parameters.AddWithValue("@SICOSS_FORMA_PAGO", DBNull.Value)

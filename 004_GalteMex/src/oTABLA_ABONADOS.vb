@@ -105,7 +105,7 @@ Public Class oTABLA_ABONADOS
          End If
          ' A zero tipo_persona is stored as NULL. SELECT_TIPO_PERSONA cannot convert NULL, so
          ' reading such a row there throws until an UPDATE writes a value.
-         If tipo_persona <> 0 Then
+         If tipo_persona <> LI_TiposPersonaEnum.Nulo Then
             cmd.Parameters.AddWithValue("@TIPO_PERSONA", tipo_persona)
          Else
             cmd.Parameters.AddWithValue("@TIPO_PERSONA", DBNull.Value)
