@@ -299,8 +299,7 @@ Public Class oConfiguracionLocalCUIT
   End Property
   Public Shared Property PATH_CUIT As String
     Get
-      Dim dato = XmlConfiguracion.SelectSingleNode("//PATH_CUIT").InnerText
-      Return dato
+      Return XmlConfiguracion.SelectSingleNode("//PATH_CUIT").InnerText
     End Get
     Set(value As String)
       XmlConfiguracion.SelectSingleNode("//PATH_CUIT").InnerText = value

@@ -203,8 +203,7 @@ Public Class oCG_TABLA_CUENTAS
                cmd.Parameters.AddWithValue("@CODIGO", codigo)
                Dim dr As SqlClient.SqlDataReader = cmd.ExecuteReader
                If dr.Read Then
-                  Dim registro_encontrado As Integer = dr(0)
-                  Return registro_encontrado
+                  Return dr(0)
                Else
                   Return Int32.MinValue
                End If
@@ -221,8 +220,7 @@ Public Class oCG_TABLA_CUENTAS
             cmd.Parameters.AddWithValue("@EJERCICIO", CG_Module1.CG_EJERCICIO)
             cmd.Parameters.AddWithValue("@REGISTRO", registro)
             ' ExecuteScalar gives Nothing when no account has this number.
-            Dim codigo As String = cmd.ExecuteScalar()
-            Return codigo
+            Return cmd.ExecuteScalar()
          End Using
       End Using
    End Function
@@ -281,8 +279,7 @@ Public Class oCG_TABLA_CUENTAS
             cmd.Parameters.AddWithValue("@REGISTRO_CUIT", REGISTRO_CUIT)
             cmd.Parameters.AddWithValue("@EJERCICIO", CG_Module1.CG_EJERCICIO)
             cmd.Parameters.AddWithValue("@REGISTRO", registro)
-            Dim descripcion As String = cmd.ExecuteScalar()
-            Return descripcion
+            Return cmd.ExecuteScalar()
          End Using
       End Using
    End Function
@@ -295,8 +292,7 @@ Public Class oCG_TABLA_CUENTAS
             cmd.Parameters.AddWithValue("@EJERCICIO", CG_Module1.CG_EJERCICIO)
             cmd.Parameters.AddWithValue("@REGISTRO", registro)
             ' A missing account gives Nothing, which converts to False.
-            Dim imputable As Boolean = cmd.ExecuteScalar()
-            Return imputable
+            Return cmd.ExecuteScalar()
          End Using
       End Using
    End Function
@@ -309,8 +305,7 @@ Public Class oCG_TABLA_CUENTAS
             cmd.Parameters.AddWithValue("@EJERCICIO", CG_Module1.CG_EJERCICIO)
             cmd.Parameters.AddWithValue("@REGISTRO", registro)
             ' A missing account gives Nothing, which converts to the enum value 0.
-            Dim tipo As mCG_TIPOS.CG_TiposCuentaENUM = cmd.ExecuteScalar()
-            Return tipo
+            Return cmd.ExecuteScalar()
          End Using
       End Using
    End Function
@@ -325,8 +320,7 @@ Public Class oCG_TABLA_CUENTAS
          Using cmd As New SqlClient.SqlCommand("SELECT COUNT(*) FROM CG_TABLA_CUENTAS WHERE REGISTRO_CUIT = @REGISTRO_CUIT AND EJERCICIO = @EJERCICIO", cn)
             cmd.Parameters.AddWithValue("@REGISTRO_CUIT", REGISTRO_CUIT)
             cmd.Parameters.AddWithValue("@EJERCICIO", ejercicio)
-            Dim cantidad As Integer = cmd.ExecuteScalar()
-            Return cantidad
+            Return cmd.ExecuteScalar()
          End Using
       End Using
    End Function
@@ -339,8 +333,7 @@ Public Class oCG_TABLA_CUENTAS
             cmd.Parameters.AddWithValue("@EJERCICIO", CG_Module1.CG_EJERCICIO)
             cmd.Parameters.AddWithValue("@REGISTRO", registro)
             ' A missing account gives Nothing, which converts to False.
-            Dim ajuste_automatico As Boolean = cmd.ExecuteScalar()
-            Return ajuste_automatico
+            Return cmd.ExecuteScalar()
          End Using
       End Using
    End Function

@@ -450,10 +450,7 @@ Public Class oPARAMETROS
             Using cmd As New SqlCommand("SELECT SMTP_ENABLE_SSL FROM PARAMETROS", cnn)
 
 
-                Dim enable_ssl = CBool(cmd.ExecuteScalar)
-
-
-                Return enable_ssl
+                Return CBool(cmd.ExecuteScalar)
 
             End Using
 
@@ -495,9 +492,7 @@ Public Class oPARAMETROS
 
             Using cmd As New SqlCommand("SELECT LI_CALCULO_IVA_VENTAS_AUTOMATICO FROM PARAMETROS", cnn)
 
-                Dim calculo_iva_ventas_automatico = CBool(cmd.ExecuteScalar())
-
-                Return calculo_iva_ventas_automatico
+                Return CBool(cmd.ExecuteScalar())
 
             End Using
 
@@ -516,9 +511,7 @@ Public Class oPARAMETROS
 
             Using cmd As New SqlCommand("SELECT LI_CALCULO_IVA_COMPRAS_AUTOMATICO FROM PARAMETROS", cnn)
 
-                Dim calculo_iva_compras_automatico = CBool(cmd.ExecuteScalar())
-
-                Return calculo_iva_compras_automatico
+                Return CBool(cmd.ExecuteScalar())
 
             End Using
 
@@ -1048,9 +1041,7 @@ Public Class oPARAMETROS
 
             Using cmd As New SqlCommand("SELECT PATH_BACKUP FROM PARAMETROS", cnn)
 
-                Dim path = cmd.ExecuteScalar.ToString()
-
-                Return path
+                Return cmd.ExecuteScalar.ToString()
 
             End Using
 

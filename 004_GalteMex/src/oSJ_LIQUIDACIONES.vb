@@ -435,11 +435,7 @@ Public Class oSJ_LIQUIDACIONES
     ''' </summary>
     Public Shared ReadOnly Property PERIODO_LIQUIDACION(ByVal anio As Int16, ByVal mes As Int16, ByVal liquidacion As Int16) As String
         Get
-            Dim periodo As String
-
-            periodo = Format(mes, "00") & "/" & Format(anio, "0000") & "-" & Format(liquidacion, "00")
-
-            Return periodo
+            Return Format(mes, "00") & "/" & Format(anio, "0000") & "-" & Format(liquidacion, "00")
 
         End Get
     End Property

@@ -75,8 +75,7 @@ Public Class oSJ_TABLA_LEGAJOS_CONCEPTOS_FIJOS_MONTO
             cmd.Parameters.AddWithValue("@LEGAJO", legajo)
             cmd.Parameters.AddWithValue("@CODIGO", codigo)
             ' The key keeps COUNT(*) at 0 or 1, and 0 converts to False while 1 converts to True.
-            Dim result As Boolean = cmd.ExecuteScalar
-            Return result
+            Return cmd.ExecuteScalar
         End Using
     End Function
 
@@ -89,8 +88,7 @@ Public Class oSJ_TABLA_LEGAJOS_CONCEPTOS_FIJOS_MONTO
             Using cmd As New SqlClient.SqlCommand("SELECT COUNT(*) FROM SJ_TABLA_LEGAJOS_CONCEPTOS_FIJOS_MONTO WHERE REGISTRO_CUIT = @REGISTRO_CUIT AND CODIGO = @CODIGO", cnn)
                 cmd.Parameters.AddWithValue("@REGISTRO_CUIT", REGISTRO_CUIT)
                 cmd.Parameters.AddWithValue("@CODIGO", codigo)
-                Dim result As Integer = cmd.ExecuteScalar
-                Return result
+                Return cmd.ExecuteScalar
             End Using
         End Using
     End Function

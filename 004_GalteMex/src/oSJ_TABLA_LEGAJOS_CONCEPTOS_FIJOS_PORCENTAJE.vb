@@ -75,8 +75,7 @@ Public Class oSJ_TABLA_LEGAJOS_CONCEPTOS_FIJOS_PORCENTAJE
             cmd.Parameters.AddWithValue("@CODIGO", codigo)
             ' At most one row can match the key, so the count converts to True for 1 and False for
             ' 0.
-            Dim result As Boolean = cmd.ExecuteScalar
-            Return result
+            Return cmd.ExecuteScalar
         End Using
     End Function
 
@@ -90,8 +89,7 @@ Public Class oSJ_TABLA_LEGAJOS_CONCEPTOS_FIJOS_PORCENTAJE
             Using cmd As New SqlClient.SqlCommand("SELECT COUNT(*) FROM SJ_TABLA_LEGAJOS_CONCEPTOS_FIJOS_PORCENTAJE WHERE REGISTRO_CUIT = @REGISTRO_CUIT AND CODIGO = @CODIGO", cnn)
                 cmd.Parameters.AddWithValue("@REGISTRO_CUIT", REGISTRO_CUIT)
                 cmd.Parameters.AddWithValue("@CODIGO", codigo)
-                Dim result As Integer = cmd.ExecuteScalar
-                Return result
+                Return cmd.ExecuteScalar
             End Using
         End Using
     End Function

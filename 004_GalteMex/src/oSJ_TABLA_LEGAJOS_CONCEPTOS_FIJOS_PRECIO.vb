@@ -78,8 +78,7 @@ Public Class oSJ_TABLA_LEGAJOS_CONCEPTOS_FIJOS_PRECIO
             cmd.Parameters.AddWithValue("@CODIGO", codigo)
             ' With the key allowing one match, COUNT(*) is 0 or 1, which converts to False or
             ' True.
-            Dim result As Boolean = cmd.ExecuteScalar
-            Return result
+            Return cmd.ExecuteScalar
         End Using
     End Function
 
@@ -93,8 +92,7 @@ Public Class oSJ_TABLA_LEGAJOS_CONCEPTOS_FIJOS_PRECIO
             Using cmd As New SqlClient.SqlCommand("SELECT COUNT(*) FROM SJ_TABLA_LEGAJOS_CONCEPTOS_FIJOS_PRECIO WHERE REGISTRO_CUIT = @REGISTRO_CUIT AND CODIGO = @CODIGO", cnn)
                 cmd.Parameters.AddWithValue("@REGISTRO_CUIT", REGISTRO_CUIT)
                 cmd.Parameters.AddWithValue("@CODIGO", codigo)
-                Dim result As Integer = cmd.ExecuteScalar
-                Return result
+                Return cmd.ExecuteScalar
             End Using
 
         End Using

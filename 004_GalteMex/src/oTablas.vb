@@ -173,12 +173,10 @@ Public Class oSJ_TABLA_LISTAS_ACREDITACION
     ''' empty string.
     ''' </summary>
     Public Shared Function SELECT_DESCRIPCION(codigo As Short) As String
-        Dim descripcion As String
         Using cnn As New SqlConnection(CADENA_CONEXION_SQLSERVER)
             cnn.Open()
             Using cmm As New SqlCommand("SELECT DESCRIPCION FROM SJ_TABLA_LISTAS_ACREDITACION WHERE REGISTRO_CUIT = " & REGISTRO_CUIT & " AND CODIGO = " & CStr(codigo), cnn)
-                descripcion = CStr(cmm.ExecuteScalar)
-                Return descripcion
+                Return CStr(cmm.ExecuteScalar)
             End Using
         End Using
     End Function
