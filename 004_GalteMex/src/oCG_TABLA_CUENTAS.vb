@@ -235,16 +235,16 @@ Public Class oCG_TABLA_CUENTAS
             Dim dr As SqlClient.SqlDataReader = cmd.ExecuteReader
             ' The account must exist. With no row, reading dr(0) throws InvalidOperationException.
             dr.Read()
-            Dim codigo As Integer
+            Dim registro_cuenta_superior As Integer
             If Not dr(0) Is DBNull.Value Then
-               codigo = dr(0)
+               registro_cuenta_superior = dr(0)
             Else
                ' NULL becomes Int32.MinValue, the same sentinel that INSERT and UPDATE accept for
                ' "no parent".
-               codigo = Int32.MinValue
+               registro_cuenta_superior = Int32.MinValue
             End If
             dr.Close()
-            Return codigo
+            Return registro_cuenta_superior
          End Using
       End Using
    End Function
