@@ -13,7 +13,7 @@ for i in $(seq 1 30); do pg_isready -q -h 127.0.0.1 && break; sleep 1; done
 su postgres -c "psql -tAc \"SELECT 1 FROM pg_roles WHERE rolname='cp'\"" | grep -q 1 || \
   su postgres -c "psql -qc \"CREATE ROLE cp LOGIN SUPERUSER PASSWORD 'cp'\""
 
-# --- stubs/Services (helper afip): AFIP WSAA/WSFEv1/Padrón A5/sr-padron v2, wsLLAVES, wsVERSION on HTTP 8480,
+# --- stubs/Services: AFIP WSAA/WSFEv1/Padrón A5/sr-padron v2, wsLLAVES, wsVERSION on HTTP 8480,
 # SMTP sink 2525, FTP 2121 (stubs/Services/Services.xml).
 if ! (exec 3<>/dev/tcp/127.0.0.1/8480) 2>/dev/null; then
   [ -f "$ROOT/stubs/Services/bin/Debug/Services.dll" ] || dotnet build "$ROOT/stubs/Services/Services.vbproj" -nologo -v q
