@@ -160,7 +160,7 @@ Namespace Microsoft.Office.Interop.Excel
         Public WriteOnly Property VerticalAlignment As Object
             Set(ByVal value As Object)
                 Select Case CInt(value)
-                    Case -4160
+                    Case XlVAlign.xlVAlignTop
                         Rango().Style.Alignment.Vertical = XLAlignmentVerticalValues.Top
                     Case -4108
                         Rango().Style.Alignment.Vertical = XLAlignmentVerticalValues.Center
