@@ -75,13 +75,13 @@ Public Class frmLI_Movimientos_retenciones_practicadas_iva_grabar
                 Me.txtFecha_emison_comprobante.Text = Format(READER("FECHA_EMISION_COMPROBANTE"), "dd/MM/yyyy")
                 Me.txtCodigo_comprobante.Text = READER("CODIGO_COMPROBANTE").ToString
                 Me.txtNumero_comprobante.Text = READER("NUMERO_COMPROBANTE").ToString
-                Me.txtImporte_comprobante.Text = Format(READER("IMPORTE_COMPROBANTE"), "###,###,##0.00").ToString
+                Me.txtImporte_comprobante.Text = Format(READER("IMPORTE_COMPROBANTE"), "###,###,##0.00")
                 Me.txtCodigo_regimen.Text = READER("CODIGO_REGIMEN").ToString
-                Me.txtBase_calculo.Text = Format(READER("BASE_CALCULO"), "###,###,##0.00").ToString
+                Me.txtBase_calculo.Text = Format(READER("BASE_CALCULO"), "###,###,##0.00")
                 Me.txtFecha_emision_retencion.Text = Format(READER("FECHA_EMISION_RETENCION"), "dd/MM/yyyy")
                 Me.txtCodigo_condicion.Text = READER("CODIGO_CONDICION").ToString
-                Me.txtImporte_retencion.Text = Format(READER("IMPORTE_RETENCION"), "###,###,##0.00").ToString
-                Me.txtPorcentaje_exclusion.Text = Format(READER("PORCENTAJE_EXCLUSION"), "###,###,##0.00").ToString
+                Me.txtImporte_retencion.Text = Format(READER("IMPORTE_RETENCION"), "###,###,##0.00")
+                Me.txtPorcentaje_exclusion.Text = Format(READER("PORCENTAJE_EXCLUSION"), "###,###,##0.00")
                 Me.txtFecha_boletin.Text = Format(READER("FECHA_BOLETIN"), "dd/MM/yyyy")
                 ' This works because the constructor has already bound the list with ValueMember
                 ' TIPO.

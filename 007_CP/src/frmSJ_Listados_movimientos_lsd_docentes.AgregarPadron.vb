@@ -518,7 +518,7 @@ Partial Public Class frmSJ_Listados_movimientos_lsd_docentes
                     ' pushes the newer one to slot 2, so slot 1 holds the earliest status and the
                     ' highest filled slot holds the latest.
                     Do While PADRON_DIA_SITUACION_REVISTA(1) > "01" AndAlso READER_14.Read
-                        If CStr(Format(READER_14("CODIGO"), "00")) = PADRON_CODIGO_SITUACION_REVISTA(1) Then
+                        If Format(READER_14("CODIGO"), "00") = PADRON_CODIGO_SITUACION_REVISTA(1) Then
                             'CONTINUAR
                         Else
                             Dim CODIGO_SITUACION_REVISTA_ANTERIOR As String = PADRON_CODIGO_SITUACION_REVISTA(1)
@@ -543,7 +543,7 @@ Partial Public Class frmSJ_Listados_movimientos_lsd_docentes
                                 ' loop, so a further different code only replaces slot 1. At most
                                 ' three statuses are reported.
                                 Do While PADRON_DIA_SITUACION_REVISTA(1) > "01" AndAlso READER_14.Read
-                                    If CStr(Format(READER_14("CODIGO"), "00")) = PADRON_CODIGO_SITUACION_REVISTA(1) Then
+                                    If Format(READER_14("CODIGO"), "00") = PADRON_CODIGO_SITUACION_REVISTA(1) Then
                                         'CONTINUAR
                                     Else
                                         PADRON_CODIGO_SITUACION_REVISTA(2) = CODIGO_SITUACION_REVISTA_ANTERIOR_1
