@@ -44,8 +44,7 @@ Partial Public Class frmLI_Herramientas_compras_importar_libre_iva_afip
                 Dim result As Object = cd.ExecuteScalar
 
                 If result IsNot Nothing Then
-                    Dim codigo As Short = result
-                    Return codigo
+                    Return result
                 Else
 
                     Return 0
