@@ -429,7 +429,7 @@ Public Class frmCG_Movimientos_registros_plantillas
                                 Dim DSI As DataSetCG_ASIENTOS.CG_ASIENTOS_IMPUTACIONESRow
                                 DSI = DS.CG_ASIENTOS_IMPUTACIONES.NewCG_ASIENTOS_IMPUTACIONESRow
                                 DSI.RENGLON = vINDICE + 1
-                                FilaASIENTO.TIPO_AUTOMATICO = 2
+                                FilaASIENTO.TIPO_AUTOMATICO = mCG_TIPOS.CG_TiposAsientoAutomaticoENUM.Plantilla
                                 DSI.REGISTRO_CUENTA = FilaIMPUTACIONES.REGISTRO_CUENTA
                                 DSI.IMPORTE_DEBE = FilaIMPUTACIONES.IMPORTE_DEBE
                                 DSI.IMPORTE_HABER = FilaIMPUTACIONES.IMPORTE_HABER

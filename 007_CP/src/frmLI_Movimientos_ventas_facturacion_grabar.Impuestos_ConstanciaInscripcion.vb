@@ -96,20 +96,20 @@ Partial Public Class frmLI_Movimientos_ventas_facturacion_grabar
                     txtNumero_documento.Text = .datosGenerales.idPersona.ToString.Trim
                     ' 99 marks "not determined"; while it stays 99 the VAT status combo is left as
                     ' the user had it.
-                    Dim TipoCondicionIVA As mLI_TIPOS.LI_TiposCondicionIVAENUM = 99
+                    Dim TipoCondicionIVA As mLI_TIPOS.LI_TiposCondicionIVAENUM = mLI_TIPOS.LI_TiposCondicionIVAENUM.Nulo
                     ' Monotributo data is checked first and wins; the general regime is only
                     ' consulted when it gave no match.
                     If Not .datosMonotributo Is Nothing Then
                         For Each impuesto In .datosMonotributo.impuesto
 
                             If impuesto.idImpuesto = 20 Then
-                                TipoCondicionIVA = 2 'monotributo, servicios a RI.
+                                TipoCondicionIVA = mLI_TIPOS.LI_TiposCondicionIVAENUM.Monotributo 'monotributo, servicios a RI.
                                 Exit For
                             End If
                         Next
                     End If
 
-                    If TipoCondicionIVA = 99 AndAlso .datosRegimenGeneral IsNot Nothing Then
+                    If TipoCondicionIVA = mLI_TIPOS.LI_TiposCondicionIVAENUM.Nulo AndAlso .datosRegimenGeneral IsNot Nothing Then
                         ' The first tax id matching 30, 32 or 33 decides the status; other ids are
                         ' ignored.
                         For Each impuesto As WSPadronA5.impuesto In .datosRegimenGeneral.impuesto
@@ -128,7 +128,7 @@ Partial Public Class frmLI_Movimientos_ventas_facturacion_grabar
                         Next
                     End If
 
-                    If Not TipoCondicionIVA = 99 Then
+                    If Not TipoCondicionIVA = mLI_TIPOS.LI_TiposCondicionIVAENUM.Nulo Then
                         txtTipo_condicion_iva.SelectedValue = TipoCondicionIVA
                     End If
 

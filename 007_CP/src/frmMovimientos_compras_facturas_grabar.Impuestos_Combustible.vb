@@ -86,14 +86,14 @@ Partial Public Class frmMovimientos_compras_facturas_grabar
 
                     ' 99 means no condition was found. If it survives both loops, the combo keeps
                     ' its previous selection.
-                    Dim TiposCondicionIVA As mLI_TIPOS.LI_TiposCondicionIVAENUM = 99
+                    Dim TiposCondicionIVA As mLI_TIPOS.LI_TiposCondicionIVAENUM = mLI_TIPOS.LI_TiposCondicionIVAENUM.Nulo
 
                     ' Monotributo data is checked first and wins. Only tax id 20 maps to condition
                     ' 2.
                     If Not .datosMonotributo Is Nothing Then
                         For Each impuesto As FE.WSPadronA5.impuesto In .datosMonotributo.impuesto
                             If impuesto.idImpuesto = 20 Then
-                                TiposCondicionIVA = 2
+                                TiposCondicionIVA = mLI_TIPOS.LI_TiposCondicionIVAENUM.Monotributo
                                 Exit For
                             End If
                         Next
@@ -101,23 +101,23 @@ Partial Public Class frmMovimientos_compras_facturas_grabar
 
                     ' General regime data is consulted only if monotributo gave no result. The
                     ' first of 30, 32 or 33 in list order decides.
-                    If TiposCondicionIVA = 99 AndAlso Not .datosRegimenGeneral Is Nothing Then
+                    If TiposCondicionIVA = mLI_TIPOS.LI_TiposCondicionIVAENUM.Nulo AndAlso Not .datosRegimenGeneral Is Nothing Then
                         For Each impuesto As FE.WSPadronA5.impuesto In .datosRegimenGeneral.impuesto
                             Select Case impuesto.idImpuesto
                                 Case 30
-                                    TiposCondicionIVA = 1
+                                    TiposCondicionIVA = mLI_TIPOS.LI_TiposCondicionIVAENUM.ResponsableInscripto
                                     Exit For
                                 Case 32
-                                    TiposCondicionIVA = 3
+                                    TiposCondicionIVA = mLI_TIPOS.LI_TiposCondicionIVAENUM.Exento
                                     Exit For
                                 Case 33
-                                    TiposCondicionIVA = 13
+                                    TiposCondicionIVA = mLI_TIPOS.LI_TiposCondicionIVAENUM.ResponsableNoInscripto
                                     Exit For
                             End Select
                         Next
                     End If
 
-                    If TiposCondicionIVA <> 99 Then
+                    If TiposCondicionIVA <> mLI_TIPOS.LI_TiposCondicionIVAENUM.Nulo Then
                         txtTipo_condicion_iva.SelectedValue = CByte(TiposCondicionIVA)
                     End If
 
@@ -175,7 +175,7 @@ Partial Public Class frmMovimientos_compras_facturas_grabar
             renITEMS.TIPO_PORCENTAJE_IVA = mLI_TIPOS.LI_TiposPorcentajeIVAENUM.P2100
             renITEMS.DESCRIPCION_TIPO_PORCENTAJE_IVA = oLI_TIPOS_PORCENTAJE_IVA.SELECT_DESCRIPCION(mLI_TIPOS.LI_TiposPorcentajeIVAENUM.P2100)
             renITEMS.PORCENTAJE_IVA = oLI_TIPOS_PORCENTAJE_IVA.SELECT_PORCENTAJE(mLI_TIPOS.LI_TiposPorcentajeIVAENUM.P2100)
-            renITEMS.TIPO_CREDITO_FISCAL_IVA = 1
+            renITEMS.TIPO_CREDITO_FISCAL_IVA = mLI_TIPOS.LI_TiposCreditoFiscalIVAENUM.CompraBienesExeptoBienesUso
             ' Only the stored taxable amount is rounded (702.48). The VAT below uses the unrounded
             ' base.
             renITEMS.IMPORTE_GRAVADO = Redondeo(TOTAL_GRAVADO, 2)

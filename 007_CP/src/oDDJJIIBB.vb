@@ -496,7 +496,7 @@ Public Class oDDJJIIBB
     Public Shared Sub EXPORTAR_ARCHIVO_PERCEPCIONES_PRACTICADAS_MISIONES_TXT(ds As DataSetListados_movimientos_agentes_ingresos_brutos, NombreArchivo As String, periodo As String)
         ERRORR = ""
         For Each row As DataSetListados_movimientos_agentes_ingresos_brutos.PERCEPCIONESRow In ds.PERCEPCIONES
-            If row.TIPO_DOCUMENTO <> 1 Then
+            If row.TIPO_DOCUMENTO <> mLI_TIPOS.LI_TiposDocumentoENUM.CUIT Then
                 ERRORR = "Se encontró un error en la línea " & row("renglon").ToString() & ", el tipo de documento distinto a CUIT no es válido."
                 Exit Sub
             End If
