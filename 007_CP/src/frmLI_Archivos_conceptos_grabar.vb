@@ -119,14 +119,14 @@ Public Class frmLI_Archivos_conceptos_grabar
 
         If PARAMETRO_CODIGO <> "" Then
 
-            Using Tra_lec_cri_PB_grabardb2 As New SqlConnection(CADENA_CONEXION_SQLSERVER)
-                Tra_lec_cri_PB_grabardb2.Open()
+            Using cn As New SqlConnection(CADENA_CONEXION_SQLSERVER)
+                cn.Open()
 
-                Using Tra_lec_cri_PB_grabarcomando = New SqlCommand("SELECT * FROM LI_TABLA_CONCEPTOS " & "WHERE REGISTRO_CUIT = @REGISTRO_CUIT AND CODIGO = @CODIGO", Tra_lec_cri_PB_grabardb2)
-                    Tra_lec_cri_PB_grabarcomando.Parameters.AddWithValue("@REGISTRO_CUIT", REGISTRO_CUIT)
-                    Tra_lec_cri_PB_grabarcomando.Parameters.AddWithValue("@CODIGO", PARAMETRO_CODIGO)
-                    Using Tra_lec_cri_PB_grabarreader = Tra_lec_cri_PB_grabarcomando.ExecuteReader
-                        If Not Tra_lec_cri_PB_grabarreader.Read() Then
+                Using cmd = New SqlCommand("SELECT * FROM LI_TABLA_CONCEPTOS " & "WHERE REGISTRO_CUIT = @REGISTRO_CUIT AND CODIGO = @CODIGO", cn)
+                    cmd.Parameters.AddWithValue("@REGISTRO_CUIT", REGISTRO_CUIT)
+                    cmd.Parameters.AddWithValue("@CODIGO", PARAMETRO_CODIGO)
+                    Using dr = cmd.ExecuteReader
+                        If Not dr.Read() Then
                             MessageBox.Show("Registro inexistente.", "ATENCION", MessageBoxButtons.OK, MessageBoxIcon.Error)
                             Me.Close()
                             Exit Sub
@@ -136,28 +136,28 @@ Public Class frmLI_Archivos_conceptos_grabar
                             ' locked while editing.
                             Me.txtCodigo.Enabled = False
 
-                            Me.txtCodigo.Text = Tra_lec_cri_PB_grabarreader.Item("codigo").ToString
-                            Me.txtDescripcion.Text = Tra_lec_cri_PB_grabarreader.Item("descripcion").ToString
+                            Me.txtCodigo.Text = dr.Item("codigo").ToString
+                            Me.txtDescripcion.Text = dr.Item("descripcion").ToString
                             ' These values only select an item if the same key is present in the
                             ' bound list.
-                            Me.txtTipo_porcentaje_iva.SelectedValue = (Tra_lec_cri_PB_grabarreader.Item("tipo_porcentaje_iva"))
-                            Me.txtTipo_debito_fiscal_iva.SelectedValue = (Tra_lec_cri_PB_grabarreader.Item("TIPO_DEBITO_FISCAL_IVA"))
-                            Me.txtTipo_credito_fiscal_iva.SelectedValue = (Tra_lec_cri_PB_grabarreader.Item("TIPO_CREDITO_FISCAL_IVA"))
-                            Me.txtRegistro_actividad.SelectedValue = (Tra_lec_cri_PB_grabarreader.Item("REGISTRO_ACTIVIDAD"))
+                            Me.txtTipo_porcentaje_iva.SelectedValue = (dr.Item("tipo_porcentaje_iva"))
+                            Me.txtTipo_debito_fiscal_iva.SelectedValue = (dr.Item("TIPO_DEBITO_FISCAL_IVA"))
+                            Me.txtTipo_credito_fiscal_iva.SelectedValue = (dr.Item("TIPO_CREDITO_FISCAL_IVA"))
+                            Me.txtRegistro_actividad.SelectedValue = (dr.Item("REGISTRO_ACTIVIDAD"))
 
-                            Me.txtCodigo_cuenta_compras.Text = Tra_lec_cri_PB_grabarreader.Item("CUENTA_COMPRAS").ToString
+                            Me.txtCodigo_cuenta_compras.Text = dr.Item("CUENTA_COMPRAS").ToString
                             ' The description is filled only for accounts found in the chart.
                             ' Otherwise the label stays empty.
-                            If oCG_TABLA_CUENTAS.EXISTE(Tra_lec_cri_PB_grabarreader.Item("CUENTA_COMPRAS").ToString) Then
-                                txtDescripcion_cuenta_compras.Text = oCG_TABLA_CUENTAS.SELECT_DESCRIPCION(oCG_TABLA_CUENTAS.REGISTRO(Tra_lec_cri_PB_grabarreader.Item("CUENTA_COMPRAS").ToString))
+                            If oCG_TABLA_CUENTAS.EXISTE(dr.Item("CUENTA_COMPRAS").ToString) Then
+                                txtDescripcion_cuenta_compras.Text = oCG_TABLA_CUENTAS.SELECT_DESCRIPCION(oCG_TABLA_CUENTAS.REGISTRO(dr.Item("CUENTA_COMPRAS").ToString))
                             End If
 
-                        Me.txtCodigo_cuenta_ventas.Text = Tra_lec_cri_PB_grabarreader.Item("CUENTA_VENTAS").ToString
-                        If oCG_TABLA_CUENTAS.EXISTE(Tra_lec_cri_PB_grabarreader.Item("CUENTA_VENTAS").ToString) Then
-                            Me.txtDescripcion_cuenta_ventas.Text = oCG_TABLA_CUENTAS.SELECT_DESCRIPCION(oCG_TABLA_CUENTAS.REGISTRO(Tra_lec_cri_PB_grabarreader.Item("CUENTA_VENTAS").ToString))
+                        Me.txtCodigo_cuenta_ventas.Text = dr.Item("CUENTA_VENTAS").ToString
+                        If oCG_TABLA_CUENTAS.EXISTE(dr.Item("CUENTA_VENTAS").ToString) Then
+                            Me.txtDescripcion_cuenta_ventas.Text = oCG_TABLA_CUENTAS.SELECT_DESCRIPCION(oCG_TABLA_CUENTAS.REGISTRO(dr.Item("CUENTA_VENTAS").ToString))
                         End If
 
-                        Tra_lec_cri_PB_grabarreader.Close()
+                        dr.Close()
 
                         Me.txtCodigo.Enabled = False
 
