@@ -49,7 +49,7 @@ Public Class frmListados_contabilidad_imputaciones
                 End If
 
                 ' Fills the ERRORES table; saving is enabled only when this leaves it empty.
-                oCG_Movimientos_importacion_asientos_xml.ÇontrolErrores()
+                oCG_Movimientos_importacion_asientos_xml.ControlErrores()
                 If oCG_Movimientos_importacion_asientos_xml.dsASIENTOS.ERRORES.Count > 0 Then
                     txtLog.Text = ""
                     For i = 0 To oCG_Movimientos_importacion_asientos_xml.dsASIENTOS.ERRORES.Count - 1

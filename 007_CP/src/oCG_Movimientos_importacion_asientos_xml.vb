@@ -3,7 +3,7 @@ Imports GalteMex
 ''' <summary>
 ''' Imports journal entries from an XML file (frmListados_contabilidad_imputaciones): deserialize reads the file into
 ''' dsASIENTOS (ASIENTOS elements with NUMERO, FECHA, DESCRIPCION; IMPUTACIONES elements with NUMERO, RENGLON,
-''' CODIGO_CUENTA, IMPORTE_DEBE, IMPORTE_HABER, DESCRIPCION), ÇontrolErrores fills ERRORES, and GRABAR_ASIENTOS saves
+''' CODIGO_CUENTA, IMPORTE_DEBE, IMPORTE_HABER, DESCRIPCION), ControlErrores fills ERRORES, and GRABAR_ASIENTOS saves
 ''' every entry with the next ledger number of the open fiscal year.
 ''' </summary>
 Public Class oCG_Movimientos_importacion_asientos_xml
@@ -18,7 +18,7 @@ Public Class oCG_Movimientos_importacion_asientos_xml
     ''' One ERRORES row per fault: an entry without lines or outside the fiscal year, an unknown or non-imputable
     ''' account, an entry that does not balance.
     ''' </summary>
-    Public Shared Sub ÇontrolErrores()
+    Public Shared Sub ControlErrores()
         dsASIENTOS.ERRORES.Clear()
         Dim fecha_desde As Date = oCG_EJERCICIOS.SELECT_FECHA_DESDE
         Dim fecha_hasta As Date = oCG_EJERCICIOS.SELECT_FECHA_HASTA
