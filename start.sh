@@ -1,13 +1,13 @@
 #!/bin/bash
 # Starts the program: PostgreSQL and the stand-ins (.ci/services.sh) when not running, then
-# 007_CP/src/bin/Debug/CP.exe under Mono (MONO_IOMAP=all, stubs/vbnc and stubs/cmd on PATH, Xvfb when
+# CP/src/bin/Debug/CP.exe under Mono (MONO_IOMAP=all, stubs/vbnc and stubs/cmd on PATH, Xvfb when
 # there is no display). Installs nothing. The first time it writes the two settings files the program reads
 # at start, pointing it at this machine: PATH_CONFIGURACION.XML beside CP.exe (one data folder,
 # .run/datos) and that folder's CONFIGURACION.XML (SQL Server stand-in, licence and version
 # services on 127.0.0.1). No licence is configured: the program stops at its licence check.
 set -euo pipefail
 ROOT="$(cd "$(dirname "$0")" && pwd)"; cd "$ROOT"
-BIN="$ROOT/007_CP/src/bin/Debug"
+BIN="$ROOT/CP/src/bin/Debug"
 
 [ -f "$BIN/CP.exe" ] || dotnet build CP.sln -c Debug -nologo -v q
 bash .ci/services.sh
