@@ -65,12 +65,12 @@ Public Class oSEGURIDAD_USUARIOS
    End Sub
 
    Public Shared Sub DELETE(ByVal trs As SqlTransaction, ByVal usuario As String)
-      Using command As New SqlCommand("DELETE FROM SEGURIDAD_USUARIOS WHERE USUARIO = @USUARIO", trs.Connection, trs)
+      Using command As New SqlCommand("DELETE FROM SEGURIDAD_USUARIOS_GRUPOS WHERE USUARIO = @USUARIO", trs.Connection, trs)
          command.Parameters.AddWithValue("@USUARIO", usuario)
          command.ExecuteNonQuery()
       End Using
 
-      Using command As New SqlCommand("DELETE FROM SEGURIDAD_USUARIOS_GRUPOS WHERE USUARIO = @USUARIO", trs.Connection, trs)
+      Using command As New SqlCommand("DELETE FROM SEGURIDAD_USUARIOS WHERE USUARIO = @USUARIO", trs.Connection, trs)
          command.Parameters.AddWithValue("@USUARIO", usuario)
          command.ExecuteNonQuery()
       End Using

@@ -82,6 +82,16 @@ Public Class SeguridadTests
         Assert.False(ingreso)
         Assert.Equal({"No tiene permisos para realizar esta operación."}, Mensajes)
         Assert.True(oSEGURIDAD_PERMISOS.SELECT_INGRESO("SUPERVISORES", "SUELDOS Y JORNALES", "ARCHIVOS", "AREAS"))
+
+        ' A user still in a group is deleted together with its memberships.
+        Responder(Sub() oSeguridad.AbmUsuarios("SUELDOS Y JORNALES"),
+                  Sub(f)
+                      Escribir(f, "txtUsuario", "ANA")
+                      Pulsar(f, "cmdBorrarUsuario")
+                      Pulsar(f, "cmdSalir")
+                  End Sub)
+        Assert.False(oSEGURIDAD_USUARIOS.EXISTE("ANA"))
+        Assert.False(oSEGURIDAD_USUARIOS_GRUPOS.EXISTE("ANA", "OPERADORES"))
     End Sub
 
 End Class
