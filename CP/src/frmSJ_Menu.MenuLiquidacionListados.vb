@@ -333,10 +333,14 @@ Partial Public Class frmSJ_Menu
 
     End Sub
     Private Sub HerramientasMigrarFómulasDeFSToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles HerramientasMigrarFómulasDeFSToolStripMenuItem.Click
-        ' ShowDialog does not dispose the form when it closes, so the explicit Dispose is needed.
-        ' After it, the default instance is rebuilt on next use and starts from a fresh state.
-        Call frmHerramientas_migrar_formulas_fs.ShowDialog()
-        frmHerramientas_migrar_formulas_fs.Dispose()
+        ' The migration replaces text in every formula, so it takes the right of the formulas'
+        ' search and replace tool.
+        If (oSeguridad.INGRESO(USUARIO, "SUELDOS Y JORNALES", "HERRAMIENTAS", "BUSCAR Y REEMPLAZAR FORMULAS") = True) Then
+            ' ShowDialog does not dispose the form when it closes, so the explicit Dispose is needed.
+            ' After it, the default instance is rebuilt on next use and starts from a fresh state.
+            Call frmHerramientas_migrar_formulas_fs.ShowDialog()
+            frmHerramientas_migrar_formulas_fs.Dispose()
+        End If
     End Sub
 
 #End Region

@@ -58,8 +58,9 @@ Partial Public Class SueldosTests
     End Sub
 
     ''' <summary>
-    ''' Herramientas > Conceptos: a text replaced in every formula (and put back), formulas of the FS syntax migrated, and
-    ''' concept 2 recoded as 20 across masters and receipts (and back). The formulas are put back as they were.
+    ''' Herramientas > Conceptos: a text replaced in every formula (and put back), formulas of the FS syntax migrated (refused to a user
+    ''' without the formula tools' right), and concept 2 recoded as 20 across masters and receipts (and back). The formulas are put
+    ''' back as they were.
     ''' </summary>
     <Fact>
     Public Sub HerramientasDeConceptos()
@@ -88,6 +89,18 @@ Partial Public Class SueldosTests
             EnMenu("HerramientasConceptosBuscarReemplazarFórmulasToolStripMenuItem", reemplazar("( )", "()"))
             Assert.Equal("BASICO() Importe()", formulas("FORMULA_MONTO"))
             Ejecutar("UPDATE SJ_TABLA_CONCEPTOS SET FORMULA_IMPORTE = @P0 WHERE CODIGO = @P1", "campos(""importe"") * 2", 2)
+            ' A user in no group is refused the migration, as the search and replace of formulas.
+            GalteMex.USUARIO = "OPERADOR"
+            Try
+                AbrirSueldos(Sub(menu)
+                                 Elegir(menu, "HerramientasMigrarFómulasDeFSToolStripMenuItem")
+                                 menu.DialogResult = DialogResult.Cancel
+                             End Sub)
+            Finally
+                GalteMex.USUARIO = Datos.Ingreso
+            End Try
+            Assert.Equal({"No tiene permisos para realizar esta operación."}, Mensajes)
+            Assert.Equal("0 campos(""importe"") * 2", formulas("FORMULA_IMPORTE"))
             EnMenu("HerramientasMigrarFómulasDeFSToolStripMenuItem", Sub(f) Pulsar(f, "cmdIniciar"))
             Assert.Equal("0 IMPORTE * 2", formulas("FORMULA_IMPORTE"))
             Assert.Equal("BASICO() IMPORTE()", formulas("FORMULA_MONTO"))
