@@ -385,7 +385,8 @@ Public Class oSQLServerManagement
   Public Shared Sub CAMBIAR_PASSWORD_LOGIN(nombre_servidor As String, nombre_instancia As String, login_name As String, password As String)
 
     Dim cadena_conexion As String
-    cadena_conexion = "Server=" & nombre_servidor & "\" & nombre_instancia & ";Initial Catalog = master; User ID =" & login_name & "; Password =" & password
+    ' Connects with the program's own login, since login_name does not have the new password yet.
+    cadena_conexion = "Server=" & nombre_servidor & "\" & nombre_instancia & ";Initial Catalog = master; User ID =" & LOGIN_NAME_SQLSERVER & "; Password =" & PASSWORD_SQLSERVER
 
     Dim sql As String
     ' The login name is escaped for brackets and the password for a quoted N'' literal.
