@@ -56,14 +56,15 @@ Public Class oTIPOS_PROVINCIAS
     End Property
 
     ''' <summary>
-    ''' A missing row gives 0, because Convert.ToInt16 turns Nothing into 0.
+    ''' The AFIP code is kept in LI_TIPOS_PROVINCIA, under the same CODIGO. A missing row gives 0,
+    ''' because Convert.ToInt16 turns Nothing into 0.
     ''' </summary>
     Public Shared Function SELECT_CODIGO_AFIP(ByVal codigo As Integer) As Int16
 
         Using cn As New SqlConnection(CADENA_CONEXION_SQLSERVER)
             cn.Open()
 
-            Using cmd As New SqlCommand("SELECT CODIGO_AFIP FROM TIPOS_PROVINCIA WHERE CODIGO = @CODIGO", cn)
+            Using cmd As New SqlCommand("SELECT CODIGO_AFIP FROM LI_TIPOS_PROVINCIA WHERE CODIGO = @CODIGO", cn)
                 cmd.Parameters.AddWithValue("@CODIGO", codigo)
                 Return Convert.ToInt16(cmd.ExecuteScalar)
             End Using
@@ -81,7 +82,7 @@ Public Class oTIPOS_PROVINCIAS
         Using cn As New SqlConnection(CADENA_CONEXION_SQLSERVER)
             cn.Open()
 
-            Using cmd As New SqlCommand("SELECT CODIGO FROM TIPOS_PROVINCIA WHERE CODIGO_AFIP = @CODIGO_AFIP", cn)
+            Using cmd As New SqlCommand("SELECT CODIGO FROM LI_TIPOS_PROVINCIA WHERE CODIGO_AFIP = @CODIGO_AFIP", cn)
                 cmd.Parameters.AddWithValue("@CODIGO_AFIP", codigo_afip)
                 Return Convert.ToInt16(cmd.ExecuteScalar)
             End Using
