@@ -382,7 +382,7 @@ Public Class oSJ_GANANCIAS_ESCALA90
         As Boolean
         Using cn As New SqlClient.SqlConnection(CADENA_CONEXION_SQLSERVER)
             cn.Open()
-            Using cmd As New SqlClient.SqlCommand("SELECT COUNT(*) FROM GANANCIAS_ESCALA90 " & _
+            Using cmd As New SqlClient.SqlCommand("SELECT COUNT(*) FROM SJ_GANANCIAS_ESCALA90 " & _
                 "WHERE PERIODO = @PERIODO AND RENGLON = " & renglon, cn)
                 cmd.Parameters.AddWithValue("@PERIODO", If(periodo, ""))
                 If CInt(cmd.ExecuteScalar()) > 0 Then
