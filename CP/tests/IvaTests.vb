@@ -281,9 +281,13 @@ Public Class IvaTests
         NuevoPeriodo("11/2026")
         Compra(101, 1000D)
         Compra(102, 500D)
-        Dim filas As DataTable = Nothing
+        ' An annulled purchase from a monotributista: none of its amounts goes to the screen's monotributo total.
+        SueldosTests.Ejecutar("UPDATE LI_COMPRAS_FACTURAS SET ANULADO = 1, TIPO_CONDICION_IVA = 2 WHERE REGISTRO_CUIT = @C AND REGISTRO = @P0", Compra(103, 300D))
+        Dim filas As DataTable = Nothing, monotributo As String = Nothing
         EnMenuLI("ListadosLibroIVAComprasToolStripMenuItem",
                  Sub(f)
+                     PulsarMenu(f, "PantallaToolStripButton")
+                     monotributo = Buscar(Of Control)(f, "txtMonto_monotributo").Text
                      PulsarMenu(f, "ImpresoraToolStripButton")
                      Dim visor As Form = Application.OpenForms.OfType(Of frmReportesViewerConResumen).Single
                      Dim crv As Control = CType(visor.GetType.GetProperty("crv1", BindingFlags.Instance Or BindingFlags.Public Or BindingFlags.NonPublic).GetValue(visor), Control)
@@ -291,9 +295,10 @@ Public Class IvaTests
                      visor.Close()
                  End Sub,
                  Sub(d) d.Close())
-        Assert.Equal(2, filas.Rows.Count)
+        Assert.Equal(3, filas.Rows.Count)
         Assert.Equal(1815D, filas.AsEnumerable.Sum(Function(r) CDec(r("MONTO_TOTAL"))))
         Assert.Equal(315D, filas.AsEnumerable.Sum(Function(r) CDec(r("MONTO_IVA_COMPUTABLE"))))
+        Assert.Equal("0,00", monotributo)
     End Sub
 
     Public Shared Iterator Function Todos(c As Control) As IEnumerable(Of Control)
