@@ -380,9 +380,9 @@ Partial Public Class frmLI_Listados_movimientos_ventas_facturas
                 Dim oDT As New DataTable
 
                 Using cn_sqlserver As New SqlConnection(GalteMex.Module1.CADENA_CONEXION_SQLSERVER)
-                    Using da As New SqlClient.SqlDataAdapter(GalteMex.oLI_VENTAS_FACTURAS.SQL + " WHERE LI_VENTAS_FACTURAS.REGISTRO_CUIT = @REGISTRO_CUIT AND LI_VENTAS_FACTURAS.TIPO_CONDICION_IVA = @TIPO_CONDICION_IVA AND LI_VENTAS_FACTURAS.FECHA >= @FECHA_DESDE AND LI_VENTAS_FACTURAS.FECHA <= @FECHA_HASTA ORDER BY LI_VENTAS_FACTURAS.FECHA, LI_VENTAS_FACTURAS.REGISTRO", cn_sqlserver)
+                    Using da As New SqlClient.SqlDataAdapter(GalteMex.oLI_VENTAS_FACTURAS.SQL + " WHERE LI_VENTAS_FACTURAS.REGISTRO_CUIT = @REGISTRO_CUIT AND LI_VENTAS_FACTURAS.CONDICION_VENTA = @CONDICION_VENTA AND LI_VENTAS_FACTURAS.FECHA >= @FECHA_DESDE AND LI_VENTAS_FACTURAS.FECHA <= @FECHA_HASTA ORDER BY LI_VENTAS_FACTURAS.FECHA, LI_VENTAS_FACTURAS.REGISTRO", cn_sqlserver)
                         da.SelectCommand.Parameters.AddWithValue("@REGISTRO_CUIT", GalteMex.Module1.REGISTRO_CUIT)
-                        da.SelectCommand.Parameters.AddWithValue("@TIPO_CONDICION_IVA", oitem.SubItems(1).Text)
+                        da.SelectCommand.Parameters.AddWithValue("@CONDICION_VENTA", oitem.SubItems(1).Text)
                         da.SelectCommand.Parameters.AddWithValue("@FECHA_DESDE", Format(Date.Parse(txtFecha_desde.Text), "yyyyMMdd"))
                         da.SelectCommand.Parameters.AddWithValue("@FECHA_HASTA", Format(Date.Parse(txtFecha_hasta.Text), "yyyyMMdd"))
                         da.Fill(oDT)

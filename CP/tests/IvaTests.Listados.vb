@@ -124,13 +124,23 @@ Partial Public Class IvaTests
         AltaCuit()
         NuevoPeriodo("11/2026")
         Venta(1, 2000D)
-        Venta(2, 300D)
+        Dim venta2 As Integer = Venta(2, 300D)
         Dim visto = EnPantalla("ListadosFacturasVentaToolStripMenuItem", "LI_VENTAS_FACTURAS")
         Assert.Equal({"False|20/11/2026|FA A|A|00001|00000001", "False|20/11/2026|FA A|A|00001|00000002"}, visto.Item1)
         Assert.Equal("2.783,00", visto.Item2)
         ' The printed listing holds the same invoices, with their amounts.
         Assert.Equal({"20/11/2026|FA A|1|GOMEZ, JUAN CARLOS|2000,0000|420,0000|2420,0000", "20/11/2026|FA A|2|GOMEZ, JUAN CARLOS|300,0000|63,0000|363,0000"},
                      Impresas(visto.Item3, "FECHA", "DESCRIPCION_CORTA_TIPO_COMPROBANTE", "NUMERO2", "NOMBRE", "MONTO_GRAVADO", "MONTO_IVA", "MONTO_TOTAL"))
+        ' Sale 2 on account: the Excel by sale condition gives its first sheet (cash) sale 1 alone.
+        SueldosTests.Ejecutar("UPDATE LI_VENTAS_FACTURAS SET CONDICION_VENTA = 2 WHERE REGISTRO_CUIT = @C AND REGISTRO = @P0", venta2)
+        EnMenuLI("ListadosFacturasVentaToolStripMenuItem",
+                 Sub(f)
+                     Buscar(Of TabControl)(f, "tc").SelectedIndex = 4
+                     SueldosTests.Exportar(f, "ExcelToolStripButton")
+                 End Sub,
+                 AddressOf SueldosTests.Guardar)
+        Dim hoja() As String = SueldosTests.Libro("FACTURACION POR CONDICION DE VENTA")
+        Assert.Equal({"CONTADO", "2000|0|0|420|0|0|0|0|0|0|0|2420"}, {hoja(4), hoja.Last})
     End Sub
 
     <Fact>
