@@ -233,8 +233,9 @@ Public Class frmListados_archivos_categorias
             End If
 
             ' Excel rejects a sheet name over 31 characters, containing : \ / ? * [ ], or
-            ' repeating another sheet's name, so the agreement description must meet those rules.
-            xlWorkSheet.Name = oItem.SubItems(2).Text
+            ' repeating another sheet's name, so the sheet takes the agreement's code; row 7 shows
+            ' its description.
+            xlWorkSheet.Name = oItem.SubItems(1).Text
 
             xlWorkSheet.Cells(1, 1) = SELECT_NOMBRE(REGISTRO_CUIT)
             xlWorkSheet.Cells(2, 1) = SELECT_DIRECCION(REGISTRO_CUIT)

@@ -78,17 +78,23 @@ Partial Public Class SueldosTests
     ''' </summary>
     <Fact>
     Public Sub CategoriasAMicrosoftExcel()
-        For Each pestania In {0, 1}
-            EnMenu("CategoríasToolStripMenuItem1",
-                   Sub(categorias)
-                       Buscar(Of TabControl)(categorias, "tc").SelectedIndex = pestania
-                       Exportar(categorias, "ExportarExcelToolStripButton")
-                   End Sub,
-                   AddressOf Guardar)
-        Next
+        ' The agreement's description is longer than a sheet name may be.
+        Ejecutar("UPDATE SJ_TABLA_CONVENIOS SET DESCRIPCION = 'EMPLEADOS DE COMERCIO Y ACTIVIDADES AFINES' WHERE CODIGO = 130")
+        Try
+            For Each pestania In {0, 1}
+                EnMenu("CategoríasToolStripMenuItem1",
+                       Sub(categorias)
+                           Buscar(Of TabControl)(categorias, "tc").SelectedIndex = pestania
+                           Exportar(categorias, "ExportarExcelToolStripButton")
+                       End Sub,
+                       AddressOf Guardar)
+            Next
+        Finally
+            Ejecutar("UPDATE SJ_TABLA_CONVENIOS SET DESCRIPCION = 'EMPLEADOS DE COMERCIO' WHERE CODIGO = 130")
+        End Try
         Assert.Contains(Libro("CATEGORIAS."), Function(fila) fila.Contains("ADMINISTRATIVO A") AndAlso fila.Contains("EMPLEADOS DE COMERCIO"))
         Dim agrupado() As String = Libro("CATEGORIAS AGRUPADO POR CONVENIO")
-        Assert.Contains("CONVENIO: 130 - EMPLEADOS DE COMERCIO", agrupado)
+        Assert.Contains("CONVENIO: 130 - EMPLEADOS DE COMERCIO Y ACTIVIDADES AFINES", agrupado)
         Assert.Contains(agrupado, Function(fila) fila.Contains("ADMINISTRATIVO A"))
     End Sub
 
