@@ -435,6 +435,23 @@ Partial Public Class SueldosTests
         Assert.Equal({"2|GOMEZ ANA|27276543216|0|0|812000", "1|PEREZ JUAN|20201234566|0|0|812000"}, Libro("LISTADO POR CONCEPTO ALFABETICO PERIODO DESDE 2026-11 - HASTA 2026-11").Skip(6))
         ' The .xlsx of the totals by area (its tab's caption and its name's period were mended).
         Assert.Equal({"10000001|1|SUELDO BASICO|0|1624000|0|0|0|0|0|0", "10000002|2|ADICIONAL FIJO|0|65000|0|0|0|0|0|0"}, Libro("TOTALES GENERALES AGRUPADO POR AREA DESDE 2026-11 - HASTA 2026-11").Skip(7))
+        ' By category on screen, with another company's receipts of the same period, legajos and category: the
+        ' category picked (its grid first) sums this company's figures only.
+        Dim categoria As New List(Of String)
+        Try
+            Ejecutar("INSERT INTO SJ_LIQUIDACIONES_RECIBOS (REGISTRO_CUIT, ANIO, MES, LIQUIDACION, LEGAJO, CODIGO_CATEGORIA) SELECT @P0, ANIO, MES, LIQUIDACION, LEGAJO, CODIGO_CATEGORIA FROM SJ_LIQUIDACIONES_RECIBOS WHERE REGISTRO_CUIT = @C", Datos.Cuit + 1)
+            Ejecutar("INSERT INTO SJ_LIQUIDACIONES_RECIBOS_CONCEPTOS (REGISTRO_CUIT, ANIO, MES, LIQUIDACION, LEGAJO, CODIGO, DESCRIPCION, TIPO, CANTIDAD, MONTO) SELECT @P0, ANIO, MES, LIQUIDACION, LEGAJO, CODIGO, DESCRIPCION, TIPO, CANTIDAD, MONTO FROM SJ_LIQUIDACIONES_RECIBOS_CONCEPTOS WHERE REGISTRO_CUIT = @C", Datos.Cuit + 1)
+            EnMenu("MensualesTotalesGeneralesToolStripMenuItem",
+                   Sub(f)
+                       Buscar(Of TabControl)(f, "tc").SelectedIndex = 1
+                       Elegir(f, "SeleccionarTodoToolStripButton")
+                       Elegir(f, "PantallaToolStripButton")
+                   End Sub, Leer(categoria))
+        Finally
+            Ejecutar("DELETE FROM SJ_LIQUIDACIONES_RECIBOS_CONCEPTOS WHERE REGISTRO_CUIT = @P0", Datos.Cuit + 1)
+            Ejecutar("DELETE FROM SJ_LIQUIDACIONES_RECIBOS WHERE REGISTRO_CUIT = @P0", Datos.Cuit + 1)
+        End Try
+        Assert.Equal({"1|SUELDO BASICO| |1.624.000,00|||||", "2|ADICIONAL FIJO| |65.000,00|||||"}, categoria.Take(2))
     End Sub
 
     ''' <summary>Listados > Listados por legajo (legajo 1, 11/2026 to 11/2026): liquidations, concept 2 and the accumulated liquidation.</summary>
