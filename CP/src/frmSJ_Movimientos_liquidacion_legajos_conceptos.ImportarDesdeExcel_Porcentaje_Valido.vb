@@ -304,9 +304,10 @@ Partial Public Class frmSJ_Movimientos_liquidacion_legajos_conceptos
                             If Not .cancelado Then
                                 Cursor = Cursors.WaitCursor
                                 ' Rows are committed one at a time. The first failure stops the
-                                ' loop and keeps what was already saved.
+                                ' loop and keeps what was already saved. The table holds no flag: a
+                                ' row makes the concept valid, so rows marked not valid are not saved.
                                 For Each FILA As DataRow In dtRendidos.Rows
-                                    If FILA("ok") = True Then
+                                    If FILA("ok") = True AndAlso FILA("valido") = True Then
                                         Try
                                             Using cn As New SqlConnection(CADENA_CONEXION_SQLSERVER)
                                                 cn.Open()

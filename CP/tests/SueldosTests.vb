@@ -569,7 +569,7 @@ Public Class SueldosTests
 
     ''' <summary>
     ''' Movimientos > Conceptos variables > Importar desde un recibo (amounts, every type): the period's receipt lines
-    ''' become amount items of the company, one a legajo and concept.
+    ''' become amount items of the company, one a legajo and concept. Then Desde planilla Excel of validity items.
     ''' </summary>
     <Fact>
     Public Sub ConceptosVariablesImportadosDesdeRecibos()
@@ -593,7 +593,28 @@ Public Class SueldosTests
                     Pulsar(tipos, "cmdAceptar")
                 End Sub)
             Assert.Equal({"1 1", "1 2", "2 1", "2 2"}, Consultar("SELECT LEGAJO, CODIGO FROM SJ_LIQUIDACIONES_LEGAJOS_CONCEPTOS_IMPORTE WHERE REGISTRO_CUIT = @C AND ANIO = 2026 AND MES = 11 AND LIQUIDACION = 1 ORDER BY LEGAJO, CODIGO").Select(Function(r) r(0) & " " & r(1)).ToArray)
+            ' Desde planilla Excel on the validity tab, legajo 1 marked valid and legajo 2 not: only legajo 1 is saved.
+            Dim libro As String = IO.Path.Combine(Datos.Carpeta, "VALIDOS.xlsx")
+            Using xl As New ClosedXML.Excel.XLWorkbook
+                Dim hoja = xl.AddWorksheet("HOJA1")
+                hoja.Cell(1, 1).Value = "LEGAJO"
+                hoja.Cell(1, 2).Value = "VALIDO"
+                hoja.Cell(2, 1).Value = 1
+                hoja.Cell(2, 2).Value = True
+                hoja.Cell(3, 1).Value = 2
+                hoja.Cell(3, 2).Value = False
+                xl.SaveAs(libro)
+            End Using
+            EnMenu("ConceptosVariablesdeLiquidacionToolStripMenuItem",
+                   Sub(variables)
+                       Escribir(variables, "txtCodigo", "2")
+                       Invocar(variables, "txtCodigo_LostFocus")
+                       Buscar(Of TabControl)(variables, "tc").SelectedIndex = 7
+                       Elegir(variables, "DesdePlanillaExcelToolStripMenuItem")
+                   End Sub, Abrir(libro), Sub(vista) Grabar(vista))
+            Assert.Equal({"1"}, Consultar("SELECT LEGAJO FROM SJ_LIQUIDACIONES_LEGAJOS_CONCEPTOS_VALIDO WHERE REGISTRO_CUIT = @C AND ANIO = 2026 AND MES = 11 AND LIQUIDACION = 1 AND CODIGO = 2 ORDER BY LEGAJO").Select(Function(r) CStr(r(0))))
         Finally
+            Ejecutar("DELETE FROM SJ_LIQUIDACIONES_LEGAJOS_CONCEPTOS_VALIDO WHERE REGISTRO_CUIT = @C AND ANIO = 2026 AND MES = 11 AND LIQUIDACION = 1")
             Using cn As New SqlConnection(CADENA_CONEXION_SQLSERVER)
                 cn.Open()
                 Using cm As New SqlCommand("DELETE FROM SJ_LIQUIDACIONES_LEGAJOS_CONCEPTOS_IMPORTE WHERE ANIO = 2026 AND MES = 11 AND LIQUIDACION = 1", cn)
