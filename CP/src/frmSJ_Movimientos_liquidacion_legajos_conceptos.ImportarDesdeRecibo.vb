@@ -242,8 +242,8 @@ Partial Public Class frmSJ_Movimientos_liquidacion_legajos_conceptos
     End Sub
 
     ''' <summary>
-    ''' Imports validity flags, marking every copied pay slip concept of the chosen types with
-    ''' VALIDO = 1.
+    ''' Imports validity flags: every copied pay slip concept of the chosen types gets a row,
+    ''' which makes it valid.
     ''' </summary>
     Private Sub ImportarDesdeReciboValido()
         If oSeguridad.AGREGAR(USUARIO, "SUELDOS Y JORNALES", "MOVIMIENTOS", "CONCEPTOS VARIABLES POR LEGAJO") = False Then Exit Sub
@@ -302,8 +302,8 @@ Partial Public Class frmSJ_Movimientos_liquidacion_legajos_conceptos
                 End Using
 
                 '--- inserta registros
-                Dim Sql As String = "INSERT INTO SJ_LIQUIDACIONES_LEGAJOS_CONCEPTOS_VALIDO (REGISTRO_CUIT, ANIO, MES, LIQUIDACION, LEGAJO, CODIGO, DESCRIPCION, VALIDO, COMENTARIOS, F_ALTA, USUARIO) " & _
-                            "SELECT REGISTRO_CUIT, ANIO, MES, LIQUIDACION, LEGAJO, CODIGO, DESCRIPCION, 1, 'Importado desde recibo', '" & Format(Date.Today, "yyyyMMdd") & "', @USUARIO " & _
+                Dim Sql As String = "INSERT INTO SJ_LIQUIDACIONES_LEGAJOS_CONCEPTOS_VALIDO (REGISTRO_CUIT, ANIO, MES, LIQUIDACION, LEGAJO, CODIGO, DESCRIPCION, COMENTARIOS, F_ALTA, USUARIO) " & _
+                            "SELECT REGISTRO_CUIT, ANIO, MES, LIQUIDACION, LEGAJO, CODIGO, DESCRIPCION, 'Importado desde recibo', '" & Format(Date.Today, "yyyyMMdd") & "', @USUARIO " & _
                             "FROM SJ_LIQUIDACIONES_RECIBOS_CONCEPTOS " & _
                             "WHERE REGISTRO_CUIT = " & REGISTRO_CUIT & " AND ANIO = " & GetAnioPeriodo(txtPeriodo.Text) & " AND MES = " & GetMesPeriodo(txtPeriodo.Text) & " AND LIQUIDACION = " & GetLiquidacionPeriodo(txtPeriodo.Text) & " AND TIPO = " & tipo
                 Using oCmdInsertSelect As New SqlCommand(Sql, T.Connection, T)

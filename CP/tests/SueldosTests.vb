@@ -569,11 +569,19 @@ Public Class SueldosTests
 
     ''' <summary>
     ''' Movimientos > Conceptos variables > Importar desde un recibo (amounts, every type): the period's receipt lines
-    ''' become amount items of the company, one a legajo and concept. Then Desde planilla Excel of validity items.
+    ''' become amount items of the company, one a legajo and concept. Then Desde planilla Excel and Importar desde un recibo
+    ''' of validity items.
     ''' </summary>
     <Fact>
     Public Sub ConceptosVariablesImportadosDesdeRecibos()
         SinRecibos()
+        Dim todosLosTipos As Action(Of Form) =
+            Sub(tipos)
+                For Each i As ListViewItem In Buscar(Of ListView)(tipos, "ListView1").Items
+                    i.Checked = True
+                Next
+                Pulsar(tipos, "cmdAceptar")
+            End Sub
         Try
             Liquidado("ConceptosVariablesdeLiquidacionToolStripMenuItem",
                 Sub(variables)
@@ -585,13 +593,7 @@ Public Class SueldosTests
                     Finally
                         Siguiente(variables, Nothing)
                     End Try
-                End Sub,
-                Sub(tipos)
-                    For Each i As ListViewItem In Buscar(Of ListView)(tipos, "ListView1").Items
-                        i.Checked = True
-                    Next
-                    Pulsar(tipos, "cmdAceptar")
-                End Sub)
+                End Sub, todosLosTipos)
             Assert.Equal({"1 1", "1 2", "2 1", "2 2"}, Consultar("SELECT LEGAJO, CODIGO FROM SJ_LIQUIDACIONES_LEGAJOS_CONCEPTOS_IMPORTE WHERE REGISTRO_CUIT = @C AND ANIO = 2026 AND MES = 11 AND LIQUIDACION = 1 ORDER BY LEGAJO, CODIGO").Select(Function(r) r(0) & " " & r(1)).ToArray)
             ' Desde planilla Excel on the validity tab, legajo 1 marked valid and legajo 2 not: only legajo 1 is saved.
             Dim libro As String = IO.Path.Combine(Datos.Carpeta, "VALIDOS.xlsx")
@@ -613,6 +615,15 @@ Public Class SueldosTests
                        Elegir(variables, "DesdePlanillaExcelToolStripMenuItem")
                    End Sub, Abrir(libro), Sub(vista) Grabar(vista))
             Assert.Equal({"1"}, Consultar("SELECT LEGAJO FROM SJ_LIQUIDACIONES_LEGAJOS_CONCEPTOS_VALIDO WHERE REGISTRO_CUIT = @C AND ANIO = 2026 AND MES = 11 AND LIQUIDACION = 1 AND CODIGO = 2 ORDER BY LEGAJO").Select(Function(r) CStr(r(0))))
+            ' Importar desde un recibo on the validity tab: each receipt line of the period is saved as a valid item.
+            EnMenu("ConceptosVariablesdeLiquidacionToolStripMenuItem",
+                   Sub(variables)
+                       Escribir(variables, "txtCodigo", "2")
+                       Invocar(variables, "txtCodigo_LostFocus")
+                       Buscar(Of TabControl)(variables, "tc").SelectedIndex = 7
+                       Elegir(variables, "DesdeUnReciboToolStripMenuItem")
+                   End Sub, todosLosTipos)
+            Assert.Equal({"1 1", "1 2", "2 1", "2 2"}, Consultar("SELECT LEGAJO, CODIGO FROM SJ_LIQUIDACIONES_LEGAJOS_CONCEPTOS_VALIDO WHERE REGISTRO_CUIT = @C AND ANIO = 2026 AND MES = 11 AND LIQUIDACION = 1 ORDER BY LEGAJO, CODIGO").Select(Function(r) r(0) & " " & r(1)).ToArray)
         Finally
             Ejecutar("DELETE FROM SJ_LIQUIDACIONES_LEGAJOS_CONCEPTOS_VALIDO WHERE REGISTRO_CUIT = @C AND ANIO = 2026 AND MES = 11 AND LIQUIDACION = 1")
             Using cn As New SqlConnection(CADENA_CONEXION_SQLSERVER)
