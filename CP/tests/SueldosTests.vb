@@ -431,6 +431,45 @@ Public Class SueldosTests
         End Try
     End Sub
 
+    ''' <summary>
+    ''' Personal > Legajos > Actualizar > Conceptos mensuales of legajo 1, concept 2: an importe, a precio and a monto of
+    ''' 01/2027 with cents and nine whole digits are stored as typed. They go afterwards.
+    ''' </summary>
+    <Fact>
+    Public Sub ConceptosMensualesConCentavos()
+        Dim mensual As Func(Of String, Action(Of Form)) =
+            Function(caja) Sub(d)
+                               Escribir(d, "txtDesde", "01/2027")
+                               Escribir(d, "txtHasta", "01/2027")
+                               Escribir(d, caja, "123456789,12")
+                               Pulsar(d, "cmdGrabar")
+                           End Sub
+        Try
+            EnMenu("PersonalLegajosToolStripMenuItem",
+                   Sub(legajos)
+                       Fila(legajos, "dgcLegajo", 1)
+                       Elegir(legajos, "ActualizacionesConceptosMensualesToolStripMenuItem")
+                   End Sub,
+                   Sub(mensuales)
+                       Escribir(mensuales, "txtCodigo", "2")
+                       Invocar(mensuales, "txtCodigo_LostFocus")
+                       For Each solapa In {1, 3, 5}
+                           Buscar(Of TabControl)(mensuales, "tc").SelectedIndex = solapa
+                           Elegir(mensuales, "NuevoToolStripButton")
+                       Next
+                       mensuales.Enabled = True
+                       mensuales.Close()
+                   End Sub,
+                   mensual("txtImporte"), mensual("txtPrecio"), mensual("txtMonto"))
+            Assert.Equal({123456789.12D, 123456789.12D, 123456789.12D},
+                         {"IMPORTE", "PRECIO", "MONTO"}.Select(Function(c) CDec(Consultar("SELECT " & c & " FROM SJ_TABLA_LEGAJOS_CONCEPTOS_MENSUALES_" & c & " WHERE REGISTRO_CUIT = @C AND LEGAJO = 1").Single()(0))))
+        Finally
+            For Each c In {"IMPORTE", "PRECIO", "MONTO"}
+                Ejecutar("DELETE FROM SJ_TABLA_LEGAJOS_CONCEPTOS_MENSUALES_" & c & " WHERE REGISTRO_CUIT = @C")
+            Next
+        End Try
+    End Sub
+
     ''' <summary>Movimientos > Periodos > Nuevo: the saved period stops at the licence check.</summary>
     <Fact>
     Public Sub PeriodoNuevoSeDetieneEnLaLlave()

@@ -21,8 +21,7 @@ Public Class oSJ_TABLA_LEGAJOS_CONCEPTOS_MENSUALES_IMPORTE
 
         Dim cSQL As String
         ' One row per registration, employee, year, month and code, and a duplicate INSERT raises
-        ' a SqlException. IMPORTE is REAL and keeps about seven significant digits of the Decimal
-        ' passed in.
+        ' a SqlException. IMPORTE is MONEY and keeps four decimal places of the Decimal passed in.
         cSQL = "CREATE TABLE SJ_TABLA_LEGAJOS_CONCEPTOS_MENSUALES_IMPORTE ( " &
             "REGISTRO_CUIT INT NOT NULL, " &
             "LEGAJO BIGINT NOT NULL, " &
@@ -30,7 +29,7 @@ Public Class oSJ_TABLA_LEGAJOS_CONCEPTOS_MENSUALES_IMPORTE
             "MES SMALLINT NOT NULL, " &
             "CODIGO INT NOT NULL, " &
             "DESCRIPCION NVARCHAR(40), " &
-            "IMPORTE REAL NOT NULL, " &
+            "IMPORTE MONEY NOT NULL, " &
             "COMENTARIOS NVARCHAR(255) NULL, " &
             "F_ALTA DATETIME NOT NULL, " &
             "F_MODI DATETIME NULL, " &

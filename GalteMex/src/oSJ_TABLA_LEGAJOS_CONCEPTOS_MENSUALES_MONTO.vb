@@ -20,8 +20,8 @@ Public Class oSJ_TABLA_LEGAJOS_CONCEPTOS_MENSUALES_MONTO
 
         Dim cSQL As String
         ' One row per registration, employee, year, month and code, and a duplicate INSERT raises
-        ' a SqlException. MONTO is REAL, so an amount keeps about seven significant digits:
-        ' 123456789.12 is stored as 123456792.
+        ' a SqlException. MONTO is MONEY, so an amount keeps four decimal places: 123456789.12 is
+        ' stored as it is.
         cSQL = "CREATE TABLE SJ_TABLA_LEGAJOS_CONCEPTOS_MENSUALES_MONTO ( " &
             "REGISTRO_CUIT INT NOT NULL, " &
             "LEGAJO BIGINT NOT NULL, " &
@@ -29,7 +29,7 @@ Public Class oSJ_TABLA_LEGAJOS_CONCEPTOS_MENSUALES_MONTO
             "MES SMALLINT NOT NULL, " &
             "CODIGO INT NOT NULL, " &
             "DESCRIPCION NVARCHAR(40), " &
-            "MONTO REAL NOT NULL, " &
+            "MONTO MONEY NOT NULL, " &
             "COMENTARIOS NVARCHAR(255) NULL, " &
             "F_ALTA DATETIME NOT NULL, " &
             "F_MODI DATETIME NULL, " &
