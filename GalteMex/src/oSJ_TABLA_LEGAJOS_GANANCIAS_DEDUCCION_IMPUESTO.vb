@@ -7,15 +7,15 @@ Public Class oSJ_TABLA_LEGAJOS_GANANCIAS_DEDUCCION_IMPUESTO
 #Region "Rutinas"
     Public Shared Sub CREATE(trs As System.Data.SqlClient.SqlTransaction)
         Dim SQL As String
-        ' The primary key is LEGAJO and ANIO only, so a second row for the same legajo and year
-        ' fails even under a different REGISTRO_CUIT.
+        ' The primary key is REGISTRO_CUIT, LEGAJO and ANIO, so a second row for the same legajo and
+        ' year fails under the same REGISTRO_CUIT only.
         SQL = "CREATE TABLE SJ_TABLA_LEGAJOS_GANANCIAS_DEDUCCION_IMPUESTO " & _
               "(REGISTRO_CUIT INT NOT NULL, " & _
               "LEGAJO BIGINT NOT NULL, " & _
               "ANIO SMALLINT NOT NULL, " & _
               "IMPORTE MONEY NOT NULL, " & _
               "COMENTARIOS NVARCHAR(80) NOT NULL, " & _
-              "CONSTRAINT PK_LEGAJOS_GANANCIAS_DEDUCCION_IMPUESTO PRIMARY KEY CLUSTERED (LEGAJO ASC, ANIO ASC))"
+              "CONSTRAINT PK_LEGAJOS_GANANCIAS_DEDUCCION_IMPUESTO PRIMARY KEY CLUSTERED (REGISTRO_CUIT ASC, LEGAJO ASC, ANIO ASC))"
         Using CMD As New SqlClient.SqlCommand(SQL, trs.Connection, trs)
             CMD.ExecuteNonQuery()
         End Using
