@@ -108,7 +108,7 @@ Public Module M_GANANCIAS
         consulta =
          "
       SELECT 
-      SUM(CASE WHEN TIPO <> " & mSJ_TIPOS.SJ_TiposConceptoENUM.Descuento & " THEN MONTO ELSE -MONTO END) 
+      ISNULL(SUM(CASE WHEN TIPO <> " & mSJ_TIPOS.SJ_TiposConceptoENUM.Descuento & " THEN MONTO ELSE -MONTO END), 0) 
       FROM SJ_LIQUIDACIONES_RECIBOS_CONCEPTOS 
       WHERE 
       REGISTRO_CUIT = @REGISTRO_CUIT AND 
