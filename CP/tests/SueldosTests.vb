@@ -621,6 +621,14 @@ Public Class SueldosTests
                 Next
                 Pulsar(tipos, "cmdAceptar")
             End Sub
+        ' Concept 2 on the validity tab, then the given import.
+        Dim validos As Func(Of String, Action(Of Form)) =
+            Function(opcion) Sub(variables)
+                                 Escribir(variables, "txtCodigo", "2")
+                                 Invocar(variables, "txtCodigo_LostFocus")
+                                 Buscar(Of TabControl)(variables, "tc").SelectedIndex = 7
+                                 Elegir(variables, opcion)
+                             End Sub
         Try
             Liquidado("ConceptosVariablesdeLiquidacionToolStripMenuItem",
                 Sub(variables)
@@ -646,22 +654,10 @@ Public Class SueldosTests
                 hoja.Cell(3, 2).Value = False
                 xl.SaveAs(libro)
             End Using
-            EnMenu("ConceptosVariablesdeLiquidacionToolStripMenuItem",
-                   Sub(variables)
-                       Escribir(variables, "txtCodigo", "2")
-                       Invocar(variables, "txtCodigo_LostFocus")
-                       Buscar(Of TabControl)(variables, "tc").SelectedIndex = 7
-                       Elegir(variables, "DesdePlanillaExcelToolStripMenuItem")
-                   End Sub, Abrir(libro), Sub(vista) Grabar(vista))
+            EnMenu("ConceptosVariablesdeLiquidacionToolStripMenuItem", validos("DesdePlanillaExcelToolStripMenuItem"), Abrir(libro), Sub(vista) Grabar(vista))
             Assert.Equal({"1"}, Consultar("SELECT LEGAJO FROM SJ_LIQUIDACIONES_LEGAJOS_CONCEPTOS_VALIDO WHERE REGISTRO_CUIT = @C AND ANIO = 2026 AND MES = 11 AND LIQUIDACION = 1 AND CODIGO = 2 ORDER BY LEGAJO").Select(Function(r) CStr(r(0))))
             ' Importar desde un recibo on the validity tab: each receipt line of the period is saved as a valid item.
-            EnMenu("ConceptosVariablesdeLiquidacionToolStripMenuItem",
-                   Sub(variables)
-                       Escribir(variables, "txtCodigo", "2")
-                       Invocar(variables, "txtCodigo_LostFocus")
-                       Buscar(Of TabControl)(variables, "tc").SelectedIndex = 7
-                       Elegir(variables, "DesdeUnReciboToolStripMenuItem")
-                   End Sub, todosLosTipos)
+            EnMenu("ConceptosVariablesdeLiquidacionToolStripMenuItem", validos("DesdeUnReciboToolStripMenuItem"), todosLosTipos)
             Assert.Equal({"1 1", "1 2", "2 1", "2 2"}, Consultar("SELECT LEGAJO, CODIGO FROM SJ_LIQUIDACIONES_LEGAJOS_CONCEPTOS_VALIDO WHERE REGISTRO_CUIT = @C AND ANIO = 2026 AND MES = 11 AND LIQUIDACION = 1 ORDER BY LEGAJO, CODIGO").Select(Function(r) r(0) & " " & r(1)).ToArray)
         Finally
             Ejecutar("DELETE FROM SJ_LIQUIDACIONES_LEGAJOS_CONCEPTOS_VALIDO WHERE REGISTRO_CUIT = @C AND ANIO = 2026 AND MES = 11 AND LIQUIDACION = 1")
