@@ -269,6 +269,12 @@ Public Class frmLI_ListadosMovimientosComprasLibroIVA
         Dim Continuar As Boolean = True
         Dim Archivo As String = ""
 
+        If (PeriodoOk(Me.txtPeriodo.Text) = False) Then
+            MessageBox.Show("Período incorrecto.", "ATENCION", MessageBoxButtons.OK, MessageBoxIcon.Error)
+            Me.txtPeriodo.Focus()
+            Exit Sub
+        End If
+
         ' The name puts the year before the month, so files from different periods sort in order.
         Archivo = "LIBRO IVA COMPRAS PERIODO " & Me.txtPeriodo.Text.Substring(3, 4) & "-" & Me.txtPeriodo.Text.Substring(0, 2)
 

@@ -293,12 +293,16 @@ Public Class IvaTests
                      Dim crv As Control = CType(visor.GetType.GetProperty("crv1", BindingFlags.Instance Or BindingFlags.Public Or BindingFlags.NonPublic).GetValue(visor), Control)
                      filas = CType(Todos(crv).OfType(Of DataGridView).First.DataSource, DataTable)
                      visor.Close()
+                     ' Excel with an incomplete period is refused as Pantalla refuses it.
+                     Poner(f, "txtPeriodo", "11/20")
+                     PulsarMenu(f, "ExcelToolStripButton")
                  End Sub,
                  Sub(d) d.Close())
         Assert.Equal(3, filas.Rows.Count)
         Assert.Equal(1815D, filas.AsEnumerable.Sum(Function(r) CDec(r("MONTO_TOTAL"))))
         Assert.Equal(315D, filas.AsEnumerable.Sum(Function(r) CDec(r("MONTO_IVA_COMPUTABLE"))))
         Assert.Equal("0,00", monotributo)
+        Assert.Contains("Período incorrecto.", Mensajes)
     End Sub
 
     Public Shared Iterator Function Todos(c As Control) As IEnumerable(Of Control)
