@@ -769,7 +769,7 @@ Public Class oLI_COMPRAS_FACTURAS
     Dim resultado As String
     Using cn As New SqlConnection(CADENA_CONEXION_SQLSERVER)
       cn.Open()
-      Using cmd As New SqlClient.SqlCommand("SELECT CUIT FROM LI_COMPRAS_FACTURAS WHERE REGISTRO_CUIT = @REGISTRO_CUIT AND REGISTRO = @REGISTRO", cn)
+      Using cmd As New SqlClient.SqlCommand("SELECT NUMERO_DOCUMENTO FROM LI_COMPRAS_FACTURAS WHERE REGISTRO_CUIT = @REGISTRO_CUIT AND REGISTRO = @REGISTRO", cn)
         cmd.Parameters.AddWithValue("@REGISTRO_CUIT", REGISTRO_CUIT)
         cmd.Parameters.AddWithValue("@REGISTRO", registro)
 

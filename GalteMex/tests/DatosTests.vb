@@ -138,6 +138,7 @@ Public Class DatosTests
         Assert.Equal(1, registro)
         Assert.Equal(-372D, oLI_COMPRAS_FACTURAS.IMPORTE_TOTAL(registro))
         Assert.Equal("PROVEEDOR SA", oLI_COMPRAS_FACTURAS.SELECT_COMPRAS_FACTURAS_NOMBRE(registro))
+        Assert.Equal("30700000009", oLI_COMPRAS_FACTURAS.CUIT(registro))
         Dim items As DataTable = Leer("SELECT * FROM LI_COMPRAS_FACTURAS_ITEMS WHERE REGISTRO_CUIT = @REGISTRO_CUIT AND REGISTRO = @REGISTRO ORDER BY RENGLON", registro)
         Assert.Equal(2, items.Rows.Count)
         Assert.Equal("MERCADERIA 2", items.Rows(1)("DESCRIPCION").ToString)
