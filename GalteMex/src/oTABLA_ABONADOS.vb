@@ -609,7 +609,7 @@ Public Class oTABLA_ABONADOS
 
 
       'Tabla abonados
-      sSQL = "DELETE FROM TABLA_CUITS WHERE REGISTRO = @REGISTRO" 'Tabla abonados
+      sSQL = "DELETE FROM TABLA_ABONADOS WHERE REGISTRO = @REGISTRO" 'Tabla abonados
       Using cmd As New SqlCommand(sSQL, trs.Connection, trs)
          cmd.Parameters.AddWithValue("@REGISTRO", registro)
          cmd.ExecuteNonQuery()
@@ -658,7 +658,7 @@ Public Class oTABLA_ABONADOS
 
          Using cn As New SqlConnection(CADENA_CONEXION_SQLSERVER)
             cn.Open()
-            sSQL = "SELECT CUIT FROM TABLA_CUITS WHERE REGISTRO = @REGISTRO"
+            sSQL = "SELECT CUIT FROM TABLA_ABONADOS WHERE REGISTRO = @REGISTRO"
             Using cmd As New SqlCommand(sSQL, cn)
                cmd.Parameters.AddWithValue("@REGISTRO", registro)
                dr = cmd.ExecuteReader
@@ -682,7 +682,7 @@ Public Class oTABLA_ABONADOS
 
          Using cn As New SqlConnection(CADENA_CONEXION_SQLSERVER)
             cn.Open()
-            sSQL = "SELECT NOMBRE FROM TABLA_CUITS WHERE REGISTRO = @REGISTRO"
+            sSQL = "SELECT NOMBRE FROM TABLA_ABONADOS WHERE REGISTRO = @REGISTRO"
             Using cmd As New SqlCommand(sSQL, cn)
                cmd.Parameters.AddWithValue("@REGISTRO", registro)
                dr = cmd.ExecuteReader
@@ -710,7 +710,7 @@ Public Class oTABLA_ABONADOS
 
       Using cn As New SqlConnection(CADENA_CONEXION_SQLSERVER)
          cn.Open()
-         sSQL = "SELECT NUMERO_INGRESOS_BRUTOS FROM TABLA_CUITS WHERE REGISTRO = @REGISTRO"
+         sSQL = "SELECT NUMERO_INGRESOS_BRUTOS FROM TABLA_ABONADOS WHERE REGISTRO = @REGISTRO"
          Using cmd As New SqlCommand(sSQL, cn)
             cmd.Parameters.AddWithValue("@REGISTRO", registro)
             dr = cmd.ExecuteReader
@@ -733,7 +733,7 @@ Public Class oTABLA_ABONADOS
 
       Using cn As New SqlConnection(CADENA_CONEXION_SQLSERVER)
          cn.Open()
-         sSQL = "SELECT LOCALIDAD FROM TABLA_CUITS WHERE REGISTRO = @REGISTRO"
+         sSQL = "SELECT LOCALIDAD FROM TABLA_ABONADOS WHERE REGISTRO = @REGISTRO"
          Using cmd As New SqlCommand(sSQL, cn)
             cmd.Parameters.AddWithValue("@REGISTRO", registro)
             dr = cmd.ExecuteReader
@@ -758,7 +758,7 @@ Public Class oTABLA_ABONADOS
 
       Using cn As New SqlConnection(CADENA_CONEXION_SQLSERVER)
          cn.Open()
-         sSQL = "SELECT CP FROM TABLA_CUITS WHERE REGISTRO = @REGISTRO"
+         sSQL = "SELECT CP FROM TABLA_ABONADOS WHERE REGISTRO = @REGISTRO"
          Using cmd As New SqlCommand(sSQL, cn)
             cmd.Parameters.AddWithValue("@REGISTRO", registro)
             dr = cmd.ExecuteReader
@@ -786,7 +786,7 @@ Public Class oTABLA_ABONADOS
 
       Using cn As New SqlConnection(CADENA_CONEXION_SQLSERVER)
          cn.Open()
-         sSQL = "SELECT CODIGO_PROVINCIA FROM TABLA_CUITS WHERE REGISTRO = @REGISTRO"
+         sSQL = "SELECT CODIGO_PROVINCIA FROM TABLA_ABONADOS WHERE REGISTRO = @REGISTRO"
          Using cmd As New SqlCommand(sSQL, cn)
             cmd.Parameters.AddWithValue("@REGISTRO", registro)
             resultado = cmd.ExecuteScalar
@@ -808,7 +808,7 @@ Public Class oTABLA_ABONADOS
       Dim resultado As New Object
       Using cn As New SqlConnection(CADENA_CONEXION_SQLSERVER)
          cn.Open()
-         sSQL = "SELECT DIRECCION FROM TABLA_CUITS WHERE REGISTRO = @REGISTRO"
+         sSQL = "SELECT DIRECCION FROM TABLA_ABONADOS WHERE REGISTRO = @REGISTRO"
          Using cmd As New SqlCommand(sSQL, cn)
             cmd.Parameters.AddWithValue("@REGISTRO", registro)
             resultado = cmd.ExecuteScalar
@@ -826,7 +826,7 @@ Public Class oTABLA_ABONADOS
 
       Using cn As New SqlConnection(CADENA_CONEXION_SQLSERVER)
          cn.Open()
-         sSQL = "SELECT TIPO_CONDICION_IVA FROM TABLA_CUITS WHERE REGISTRO = @REGISTRO"
+         sSQL = "SELECT TIPO_CONDICION_IVA FROM TABLA_ABONADOS WHERE REGISTRO = @REGISTRO"
          Using cmd As New SqlCommand(sSQL, cn)
             cmd.Parameters.AddWithValue("@REGISTRO", registro)
             resultado = cmd.ExecuteScalar
@@ -845,7 +845,7 @@ Public Class oTABLA_ABONADOS
 
       Using cn As New SqlConnection(CADENA_CONEXION_SQLSERVER)
          cn.Open()
-         sSQL = "SELECT TIPO_PERSONA FROM TABLA_CUITS WHERE REGISTRO = @REGISTRO"
+         sSQL = "SELECT TIPO_PERSONA FROM TABLA_ABONADOS WHERE REGISTRO = @REGISTRO"
          Using cmd As New SqlCommand(sSQL, cn)
             cmd.Parameters.AddWithValue("@REGISTRO", registro)
             resultado = cmd.ExecuteScalar

@@ -152,6 +152,27 @@ Public Class DatosTests
     End Sub
 
     ''' <summary>
+    ''' The subscriber the new database is seeded with is read from TABLA_ABONADOS, and a subscriber
+    ''' with no users is deleted from it (rolled back).
+    ''' </summary>
+    <Fact>
+    Public Sub AbonadoSeLeeYSeBorra()
+        Assert.Equal("ABONADO", oTABLA_ABONADOS.SELECT_NOMBRE(0))
+        Using cn As New SqlConnection(CADENA_CONEXION_SQLSERVER)
+            cn.Open()
+            Dim tr As SqlTransaction = cn.BeginTransaction
+            Using cmd As New SqlCommand("INSERT INTO TABLA_ABONADOS (REGISTRO, NOMBRE, ACTIVO) VALUES (9, 'ESTUDIO SUR', 1)", cn, tr)
+                cmd.ExecuteNonQuery()
+            End Using
+            oTABLA_ABONADOS.DELETE(tr, 9)
+            Using cmd As New SqlCommand("SELECT COUNT(*) FROM TABLA_ABONADOS WHERE REGISTRO = 9", cn, tr)
+                Assert.Equal(0, CInt(cmd.ExecuteScalar))
+            End Using
+            tr.Rollback()
+        End Using
+    End Sub
+
+    ''' <summary>
     ''' A journal entry on a sub-account: the account and the group above it count as imputed
     ''' until the entry is deleted; an update replaces the lines.
     ''' </summary>
