@@ -82,8 +82,17 @@ Class oVERSION64
                New SqlCommand("DELETE FROM SJ_GANANCIAS_DEDUCCIONES WHERE LEFT(PERIODO, 4) = '2020'", trs.Connection, trs)
                 cmd.ExecuteNonQuery()
             End Using
+            ' HIJO_INCAPACITADO comes with version 1001, so the table of this step has no such column.
             For i As Integer = 1 To 12
-                Call oSJ_GANANCIAS_TOPES_DEDUCCIONES.INSERT(trs, "2020" & "/" & Format(i, "00"), 5, 5, (18000D / 12D) * i, (996.12D / 12D) * i, 20000, (85848.99D / 12D) * i)
+                Using cmd As SqlCommand = _
+                   New SqlCommand("INSERT INTO SJ_GANANCIAS_DEDUCCIONES (PERIODO, MINIMO, CONYUGE, HIJO, FAMILIAR, ESPECIAL) VALUES (@PERIODO, @MINIMO, @CONYUGE, @HIJO, 0, @ESPECIAL)", trs.Connection, trs)
+                    cmd.Parameters.AddWithValue("@PERIODO", "2020" & "/" & Format(i, "00"))
+                    cmd.Parameters.AddWithValue("@MINIMO", (123861.17D / 12D) * i)
+                    cmd.Parameters.AddWithValue("@CONYUGE", (115471.38D / 12D) * i)
+                    cmd.Parameters.AddWithValue("@HIJO", (58232.65D / 12D) * i)
+                    cmd.Parameters.AddWithValue("@ESPECIAL", (594533.62D / 12D) * i)
+                    cmd.ExecuteNonQuery()
+                End Using
             Next
             Call oCP_TABLAS.UPDATE(trs, "SJ_GANANCIAS_DEDUCCIONES", numero_version, fecha_version)
         End If

@@ -79,6 +79,28 @@ Public Class ProgramaTests
             trs.Rollback()
             Assert.Equal({"1210:1210", "1000:1210", "0:0"}, items.Rows.Cast(Of DataRow).Select(Function(r) CDec(r(0)).ToString("0") & ":" & CDec(r(1)).ToString("0")))
         End Using
+
+        ' Version 64, on deduction tables as they stood before it (no HIJO_INCAPACITADO, a 2020 cap already typed),
+        ' writes the 2020 personal deductions, month by month accumulated (rolled back).
+        Using cn As New SqlClient.SqlConnection(CADENA_CONEXION_SQLSERVER)
+            cn.Open()
+            Dim trs As SqlClient.SqlTransaction = cn.BeginTransaction()
+            For Each sql As String In {"UPDATE CP_TABLAS SET VERSION = 63 WHERE TABLA IN ('SJ_GANANCIAS_DEDUCCIONES', 'SJ_GANANCIAS_TOPES_DEDUCCIONES')",
+                                       "ALTER TABLE SJ_GANANCIAS_DEDUCCIONES DROP COLUMN HIJO_INCAPACITADO",
+                                       "INSERT INTO SJ_GANANCIAS_TOPES_DEDUCCIONES (PERIODO, CUOTAS_MEDICAS, DONACIONES) VALUES ('2020/01', 5, 5)"}
+                Using cmd As New SqlClient.SqlCommand(sql, cn, trs)
+                    cmd.ExecuteNonQuery()
+                End Using
+            Next
+            GetType(frmIniciar).Assembly.GetType("CP.oVERSION64").GetMethod("Actualizar").Invoke(Nothing, {trs})
+            Dim deducciones As New DataTable
+            Using da As New SqlClient.SqlDataAdapter("SELECT MINIMO, ESPECIAL FROM SJ_GANANCIAS_DEDUCCIONES WHERE PERIODO IN ('2020/01', '2020/12') ORDER BY PERIODO", cn)
+                da.SelectCommand.Transaction = trs
+                da.Fill(deducciones)
+            End Using
+            trs.Rollback()
+            Assert.Equal({10321.76D, 49544.47D, 123861.17D, 594533.62D}, deducciones.Rows.Cast(Of DataRow).SelectMany(Function(r) {Math.Round(CDec(r(0)), 2), Math.Round(CDec(r(1)), 2)}))
+        End Using
     End Sub
 
     <Fact>
