@@ -328,6 +328,7 @@ Partial Public Class frmLI_Movimientos_ventas_facturacion_grabar
 
                 With dsLI_Movimientos_ventas_facturas
                     'PASAR LOS ITEMS
+                    dsVENTAS_FACTURAS.VENTAS_FACTURAS_ITEMS.Clear()
                     For Each FILA In .ITEMS
                         Dim myRow As DataSetLI_VENTAS_FACTURAS.VENTAS_FACTURAS_ITEMSRow = dsVENTAS_FACTURAS.VENTAS_FACTURAS_ITEMS.NewVENTAS_FACTURAS_ITEMSRow
                         myRow.RENGLON = FILA.RENGLON
@@ -346,6 +347,7 @@ Partial Public Class frmLI_Movimientos_ventas_facturacion_grabar
                         dsVENTAS_FACTURAS.VENTAS_FACTURAS_ITEMS.AddVENTAS_FACTURAS_ITEMSRow(myRow)
                     Next
                     'PASAR LAS RETENCIONES
+                    dsVENTAS_FACTURAS.VENTAS_FACTURAS_IMPUESTOS.Clear()
                     For Each FILA In .VENTAS_FACTURAS_IMPUESTOS
                         ' ImportRow copies each tax row with its values and row state into the
                         ' target table. Columns are matched by name.
@@ -370,11 +372,13 @@ Partial Public Class frmLI_Movimientos_ventas_facturacion_grabar
                         ' none of it is committed.
                         Dim oTRANSACTION As SqlTransaction = CONEXION_SQLSERVER.BeginTransaction
                         Dim MICUIT_REGISTRO As Integer
-                        ' INSERT returns the new record id into PARAMETRO_REGISTRO. From then on
-                        ' the form treats this invoice as an existing record.
+                        ' INSERT returns the new record id, which goes into PARAMETRO_REGISTRO only
+                        ' once committed. From then on the form treats this invoice as an existing
+                        ' record; after a rollback the next save inserts it again.
+                        Dim runREGISTRO_GRABADO As Integer = PARAMETRO_REGISTRO
                         If PARAMETRO_REGISTRO = 0 Then
                             'INSERTAR
-                            PARAMETRO_REGISTRO = oLI_VENTAS_FACTURAS.INSERT(oTRANSACTION, UNA_FECHA_COMPROBANTE.Year, UNA_FECHA_COMPROBANTE.Month, UNA_FECHA_COMPROBANTE, CType(drowTABLA_CUITS("TIPO_CONDICION_IVA"), Byte), CType(txtDescripcion_tipo_comprobante.SelectedValue, Short), oLI_TIPOS_COMPROBANTE.SELECT_LETRA(CType(txtDescripcion_tipo_comprobante.SelectedValue, Short)), oLI_TIPOS_COMPROBANTE.SELECT_SIGNO(CType(txtDescripcion_tipo_comprobante.SelectedValue, Short)), NUMERO1, NUMERO2_DESDE, NUMERO2_HASTA, DirectCast(txtTipo_condicion_iva.SelectedValue, mLI_TIPOS.LI_TiposCondicionIVAENUM), runTIPO_CONDICION_IIBB, CType(txtTipo_documento.SelectedValue, Short), txtNumero_documento.Text, txtNombre.Text, runJURISDICCION, DirectCast(txtCondicion_venta.SelectedValue, mLI_TIPOS.LI_TiposCondicionVentaENUM), runCONCEPTO, runFECHA_DESDE, runFECHA_HASTA, runFECHA_VENCIMIENTO_PAGO, DESCUENTO, SUMA_IMPORTE_DESCUENTO, Decimal.Parse(txtImporte_gravado.Text), Decimal.Parse(txtImporte_exento.Text), Decimal.Parse(txtImporte_no_gravado.Text), Decimal.Parse(txtImporte_iva.Text), Decimal.Parse(txtImporte_impuestos_internos.Text), 0, Decimal.Parse(txtImporte_percepcion_iva.Text), Decimal.Parse(txtImporte_percepcion_iibb.Text), Decimal.Parse(txtImporte_percepcion_municipal.Text), Decimal.Parse(txtImporte_percepcion_nacional.Text), Decimal.Parse(txtImporte_otros_tributos.Text), Decimal.Parse(txtImporte_total.Text), txtDescripcion.Text, mLI_TIPOS.LI_TiposCargaENUM.ManualUsuario, chkAnulado.Checked, dsVENTAS_FACTURAS, 0)
+                            runREGISTRO_GRABADO = oLI_VENTAS_FACTURAS.INSERT(oTRANSACTION, UNA_FECHA_COMPROBANTE.Year, UNA_FECHA_COMPROBANTE.Month, UNA_FECHA_COMPROBANTE, CType(drowTABLA_CUITS("TIPO_CONDICION_IVA"), Byte), CType(txtDescripcion_tipo_comprobante.SelectedValue, Short), oLI_TIPOS_COMPROBANTE.SELECT_LETRA(CType(txtDescripcion_tipo_comprobante.SelectedValue, Short)), oLI_TIPOS_COMPROBANTE.SELECT_SIGNO(CType(txtDescripcion_tipo_comprobante.SelectedValue, Short)), NUMERO1, NUMERO2_DESDE, NUMERO2_HASTA, DirectCast(txtTipo_condicion_iva.SelectedValue, mLI_TIPOS.LI_TiposCondicionIVAENUM), runTIPO_CONDICION_IIBB, CType(txtTipo_documento.SelectedValue, Short), txtNumero_documento.Text, txtNombre.Text, runJURISDICCION, DirectCast(txtCondicion_venta.SelectedValue, mLI_TIPOS.LI_TiposCondicionVentaENUM), runCONCEPTO, runFECHA_DESDE, runFECHA_HASTA, runFECHA_VENCIMIENTO_PAGO, DESCUENTO, SUMA_IMPORTE_DESCUENTO, Decimal.Parse(txtImporte_gravado.Text), Decimal.Parse(txtImporte_exento.Text), Decimal.Parse(txtImporte_no_gravado.Text), Decimal.Parse(txtImporte_iva.Text), Decimal.Parse(txtImporte_impuestos_internos.Text), 0, Decimal.Parse(txtImporte_percepcion_iva.Text), Decimal.Parse(txtImporte_percepcion_iibb.Text), Decimal.Parse(txtImporte_percepcion_municipal.Text), Decimal.Parse(txtImporte_percepcion_nacional.Text), Decimal.Parse(txtImporte_otros_tributos.Text), Decimal.Parse(txtImporte_total.Text), txtDescripcion.Text, mLI_TIPOS.LI_TiposCargaENUM.ManualUsuario, chkAnulado.Checked, dsVENTAS_FACTURAS, 0)
                         Else
                             'MODIFICACION
                             oLI_VENTAS_FACTURAS.UPDATE(oTRANSACTION, PARAMETRO_REGISTRO, UNA_FECHA_COMPROBANTE.Year, UNA_FECHA_COMPROBANTE.Month, UNA_FECHA_COMPROBANTE, CType(txtDescripcion_tipo_comprobante.SelectedValue, Short), NUMERO1, NUMERO2_DESDE, NUMERO2_HASTA, DirectCast(txtTipo_condicion_iva.SelectedValue, mLI_TIPOS.LI_TiposCondicionIVAENUM), runTIPO_CONDICION_IIBB, CType(txtTipo_documento.SelectedValue, Short), txtNumero_documento.Text, txtNombre.Text, runJURISDICCION, DirectCast(txtCondicion_venta.SelectedValue, mLI_TIPOS.LI_TiposCondicionVentaENUM), runCONCEPTO, runFECHA_DESDE, runFECHA_HASTA, runFECHA_VENCIMIENTO_PAGO, DESCUENTO, SUMA_IMPORTE_DESCUENTO, Decimal.Parse(txtImporte_gravado.Text), Decimal.Parse(txtImporte_exento.Text), Decimal.Parse(txtImporte_no_gravado.Text), Decimal.Parse(txtImporte_iva.Text), Decimal.Parse(txtImporte_impuestos_internos.Text), 0, Decimal.Parse(txtImporte_percepcion_iva.Text), Decimal.Parse(txtImporte_percepcion_iibb.Text), Decimal.Parse(txtImporte_percepcion_municipal.Text), Decimal.Parse(txtImporte_percepcion_nacional.Text), Decimal.Parse(txtImporte_otros_tributos.Text), Decimal.Parse(txtImporte_total.Text), txtDescripcion.Text, chkAnulado.Checked, dsVENTAS_FACTURAS)
@@ -391,6 +395,7 @@ Partial Public Class frmLI_Movimientos_ventas_facturacion_grabar
                             MICUIT_REGISTRO = 0
                         End If
                         oTRANSACTION.Commit()
+                        PARAMETRO_REGISTRO = runREGISTRO_GRABADO
                     End Using
                     MessageBox.Show("El registro ha sido grabado.", "ATENCION", MessageBoxButtons.OK, MessageBoxIcon.Information)
                     ' cancelado set to False tells the caller the record was saved. Hide keeps the
