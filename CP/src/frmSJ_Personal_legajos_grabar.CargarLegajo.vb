@@ -31,8 +31,8 @@ Partial Public Class frmSJ_Personal_legajos_grabar
                 txtSICOSS_Codigo_actividad.Text = oTABLA_CUIT.SELECT_SICOSS_DEFAULT_CODIGO_ACTIVIDAD(REGISTRO_CUIT).ToString
             End If
 
-            If oTABLA_CUIT.SELECT_SICOSS_DEFAULT_CODIGO_CONDICION(REGISTRO_CUIT) <> Short.MinValue Then
-                txtSICOSS_codigo_contratacion.Text = oTABLA_CUIT.SELECT_SICOSS_DEFAULT_CODIGO_CONDICION(REGISTRO_CUIT).ToString
+            If oTABLA_CUIT.SELECT_SICOSS_DEFAULT_CODIGO_CONTRATACION(REGISTRO_CUIT) <> Short.MinValue Then
+                txtSICOSS_codigo_contratacion.Text = oTABLA_CUIT.SELECT_SICOSS_DEFAULT_CODIGO_CONTRATACION(REGISTRO_CUIT).ToString
             End If
 
             txtSICOSS_Localidad.Text = oTABLA_CUIT.SELECT_SICOSS_DEFAULT_LOCALIDAD(REGISTRO_CUIT)

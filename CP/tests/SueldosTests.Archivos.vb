@@ -134,4 +134,30 @@ Partial Public Class SueldosTests
         End Try
     End Sub
 
+    ''' <summary>
+    ''' Archivos > Parámetros > F931 - Valores predeterminados, then Personal > Legajos > Nuevo: the new employee's
+    ''' condition and contracting codes start as the company's defaults (taken away afterwards).
+    ''' </summary>
+    <Fact>
+    Public Sub LegajoNuevoConLosValoresPredeterminadosF931()
+        Dim codigos() As String = Nothing
+        Try
+            EnMenu("ArchivosParametrosToolStripMenuItem", Sub(f) Nodo(f, "NodoValoresPredeterminados931"),
+                   Sub(d)
+                       For Each codigo In {"condicion|1", "siniestrado|0", "actvidad|49", "modalidad_contrtacion|8"}
+                           Escribir(d, "txtCodigo_" & codigo.Split("|"c)(0), codigo.Split("|"c)(1))
+                       Next
+                       Pulsar(d, "cmdGrabar")
+                   End Sub)
+            EnMenu("PersonalLegajosToolStripMenuItem", Sub(legajos) Elegir(legajos, "NuevoToolStripButton"),
+                   Sub(d)
+                       codigos = {"Codigo_condicion", "codigo_contratacion"}.Select(Function(c) Buscar(Of TextBox)(d, "txtSICOSS_" & c).Text).ToArray
+                       Pulsar(d, "cmdCancelar")
+                   End Sub)
+            Assert.Equal({"1", "8"}, codigos)
+        Finally
+            Ejecutar("UPDATE TABLA_CUITS SET SJ_SICOSS_DEFAULT_CODIGO_CONDICION = NULL, SJ_SICOSS_DEFAULT_CODIGO_SINIESTRADO = NULL, SJ_SICOSS_DEFAULT_CODIGO_ACTIVIDAD = NULL, SJ_SICOSS_DEFAULT_CODIGO_CONTRATACION = NULL WHERE REGISTRO = @C")
+        End Try
+    End Sub
+
 End Class
