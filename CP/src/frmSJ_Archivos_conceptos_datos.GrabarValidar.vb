@@ -15,7 +15,7 @@ Partial Public Class frmSJ_Archivos_conceptos_datos
     Private Sub cmdGrabar_Click(sender As System.Object, e As System.EventArgs) Handles cmdGrabar.Click
         Dim i As Integer
 
-        If IsNumeric(txtCodigo.Text) = False Then
+        If Integer.TryParse(txtCodigo.Text, i) = False Then
             TabControl1.SelectedIndex = 0
             MessageBox.Show("Código incorrecto.", "ATENCION", MessageBoxButtons.OK, MessageBoxIcon.Error)
             txtCodigo.Focus()

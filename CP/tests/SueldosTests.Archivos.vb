@@ -66,7 +66,10 @@ Partial Public Class SueldosTests
         End Try
     End Sub
 
-    ''' <summary>Archivos > Conceptos > Copiar: concept 1 saved again as concept 3 keeps its type, formula and agreement.</summary>
+    ''' <summary>
+    ''' Archivos > Conceptos > Copiar: concept 1 saved again as concept 3 keeps its type, formula and agreement. A code
+    ''' of 3,5 is first refused with the form's message.
+    ''' </summary>
     <Fact>
     Public Sub ConceptoCopiado()
         Try
@@ -76,6 +79,9 @@ Partial Public Class SueldosTests
                        Elegir(conceptos, "CopiarToolStripButton1")
                    End Sub,
                    Sub(d)
+                       Escribir(d, "txtCodigo", "3,5")
+                       Pulsar(d, "cmdGrabar")
+                       Assert.Contains("Código incorrecto.", Mensajes)
                        Escribir(d, "txtCodigo", "3")
                        Escribir(d, "txtDescripcion", "SUELDO BASICO COPIA")
                        Grabar(d)
