@@ -153,6 +153,11 @@ Public Class frmSJ_Movimientos_recibos_liquidacion_global
             MessageBox.Show("El período está cerrado.", "ATENCION", MessageBoxButtons.OK, MessageBoxIcon.Warning)
             Exit Sub
         End If
+        ' Each receipt is saved with the liquidation date, so a period without one stops here.
+        If Not IsDate(txtFecha_liquidacion.Text) Then
+            MessageBox.Show("Falta la fecha de liquidación.", "ATENCION", MessageBoxButtons.OK, MessageBoxIcon.Warning)
+            Exit Sub
+        End If
 
         ' The generated code must compile before any employee is processed. If it fails, the
         ' compiler is shut down and nothing is written.

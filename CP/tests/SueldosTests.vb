@@ -527,7 +527,8 @@ Public Class SueldosTests
     End Sub
 
     ''' <summary>
-    ''' Básico of the category, and each legajo's fixed item. Then legajo 2's receipt made again by hand (Liquidación >
+    ''' Without a liquidation date (data layer) the run stops before any receipt, saying so. With it, básico of the
+    ''' category, and each legajo's fixed item. Then legajo 2's receipt made again by hand (Liquidación >
     ''' Nuevo) with concept 2 as a family allowance: Modificar importe in the add dialog before any code does nothing,
     ''' and the receipt takes legajo 2's family member (PEREZ MARIA), not the one of another company's legajo 2.
     ''' Receipts, type and member go afterwards.
@@ -535,6 +536,14 @@ Public Class SueldosTests
     <Fact>
     Public Sub LiquidacionGlobalDelPeriodoActivo()
         SinRecibos()
+        Ejecutar("UPDATE SJ_LIQUIDACIONES SET FECHA_LIQUIDACION = NULL WHERE REGISTRO_CUIT = @C AND ANIO = 2026 AND MES = 11")
+        Try
+            Liquidado(Nothing)
+        Finally
+            Ejecutar("UPDATE SJ_LIQUIDACIONES SET FECHA_LIQUIDACION = @P0 WHERE REGISTRO_CUIT = @C AND ANIO = 2026 AND MES = 11", #11/30/2026#)
+        End Try
+        Assert.Equal({"Falta la fecha de liquidación."}, Mensajes)
+        Assert.Empty(Montos(1))
         Liquidado(Nothing)
         Assert.Equal({812000D, 20000D}, Montos(1))
         Assert.Equal({812000D, 45000D}, Montos(2))
