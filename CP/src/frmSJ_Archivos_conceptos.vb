@@ -7,6 +7,9 @@ Public Class frmSJ_Archivos_conceptos
     Dim dtREGISTROS As New DataTable
     Dim bsREGISTROS As New BindingSource
     Dim SQL_WHERE As String = GalteMex.mLI_CONS.CONST_WHERE_NULO
+    ' One BIT column per agreement, named as its check box column's DataPropertyName; built in Load.
+    Dim SQL_CONVENIOS As String = ""
+    Dim CODIGOS_CONVENIOS As New List(Of Integer)
 
     Public Sub New()
 
@@ -45,7 +48,9 @@ Public Class frmSJ_Archivos_conceptos
 
                 Dim dgChk As New DataGridViewCheckBoxColumn ' Create the column
                 dgChk.HeaderText = dtCONVENIOS(II)("CODIGO").ToString.Trim & "_" & dtCONVENIOS(II)("DESCRIPCION").ToString
-                dgChk.DataPropertyName = dtCONVENIOS(II)("CODIGO").ToString.Trim & " " & dtCONVENIOS(II)("DESCRIPCION").ToString
+                dgChk.DataPropertyName = "CONVENIO_" & CInt(dtCONVENIOS(II)("CODIGO")).ToString
+                SQL_CONVENIOS &= ", CAST(CASE WHEN EXISTS (SELECT * FROM SJ_TABLA_CONCEPTOS_CONVENIOS WHERE SJ_TABLA_CONCEPTOS_CONVENIOS.CODIGO = SJ_TABLA_CONCEPTOS.CODIGO AND SJ_TABLA_CONCEPTOS_CONVENIOS.CODIGO_CONVENIO = @" & dgChk.DataPropertyName & ") THEN 1 ELSE 0 END AS BIT) AS " & dgChk.DataPropertyName
+                CODIGOS_CONVENIOS.Add(CInt(dtCONVENIOS(II)("CODIGO")))
                 dgChk.SortMode = DataGridViewColumnSortMode.Automatic
                 dgChk.Width = 200
 
@@ -66,6 +71,7 @@ Public Class frmSJ_Archivos_conceptos
             cnt.Open()
 
             Using oda As New SqlClient.SqlDataAdapter(SQL & " WHERE " & SQL_WHERE, cnt)
+                PARAMETROS_CONVENIOS(oda)
 
                 oda.Fill(dtREGISTROS)
 
@@ -131,10 +137,11 @@ Public Class frmSJ_Archivos_conceptos
 
                         trn.Commit()
 
-                        Dim SQL As String = oSJ_TABLA_CONCEPTOS.SQL & _
+                        Dim SQL As String = Me.SQL & _
                                             " WHERE " & SQL_WHERE & " AND SJ_TABLA_CONCEPTOS.CODIGO = @CODIGO"
 
                         Using oda As New SqlClient.SqlDataAdapter(SQL, cnt)
+                            PARAMETROS_CONVENIOS(oda)
 
                             oda.SelectCommand.Parameters.AddWithValue("@CODIGO", .txtCodigo.Text)
 
@@ -203,6 +210,7 @@ Public Class frmSJ_Archivos_conceptos
                     dg.Rows.Remove(dg.CurrentRow)
 
                     Using oda As New SqlClient.SqlDataAdapter(SQL & " WHERE SJ_TABLA_CONCEPTOS.CODIGO = @CODIGO", cnt)
+                        PARAMETROS_CONVENIOS(oda)
 
                         oda.SelectCommand.Parameters.AddWithValue("@CODIGO", .txtCodigo.Text)
 
@@ -388,10 +396,11 @@ Public Class frmSJ_Archivos_conceptos
 
                     trn.Commit()
 
-                    Dim SQL As String = oSJ_TABLA_CONCEPTOS.SQL & _
+                    Dim SQL As String = Me.SQL & _
                                         " WHERE " & SQL_WHERE & " AND SJ_TABLA_CONCEPTOS.CODIGO = @CODIGO"
 
                     Using oda As New SqlClient.SqlDataAdapter(SQL, cnt)
+                        PARAMETROS_CONVENIOS(oda)
 
                         oda.SelectCommand.Parameters.AddWithValue("@CODIGO", .txtCodigo.Text)
 
@@ -453,6 +462,7 @@ Public Class frmSJ_Archivos_conceptos
                 txtBuscar.Text = ""
 
                 Using oda As New SqlClient.SqlDataAdapter(SQL & " WHERE " & .SQL_WHERE, CADENA_CONEXION_SQLSERVER)
+                    PARAMETROS_CONVENIOS(oda)
                     dtREGISTROS.Clear()
                     oda.Fill(dtREGISTROS)
                 End Using
@@ -467,6 +477,7 @@ Public Class frmSJ_Archivos_conceptos
 
         dtREGISTROS.Clear()
         Using oda As New SqlClient.SqlDataAdapter(SQL & " WHERE NOT ULTIMO_MES_LIQUIDADO_EMPLEADOR IS NULL", CADENA_CONEXION_SQLSERVER)
+            PARAMETROS_CONVENIOS(oda)
             dtREGISTROS.Clear()
             oda.Fill(dtREGISTROS)
         End Using
@@ -476,10 +487,17 @@ Public Class frmSJ_Archivos_conceptos
 
         dtREGISTROS.Clear()
         Using oda As New SqlClient.SqlDataAdapter(SQL & " WHERE NOT ULTIMO_MES_LIQUIDADO IS NULL", CADENA_CONEXION_SQLSERVER)
+            PARAMETROS_CONVENIOS(oda)
             dtREGISTROS.Clear()
             oda.Fill(dtREGISTROS)
         End Using
 
+    End Sub
+    ' The agreement codes of the BIT columns that SQL_CONVENIOS adds to the query.
+    Private Sub PARAMETROS_CONVENIOS(ByVal oda As SqlClient.SqlDataAdapter)
+        For Each codigo As Integer In CODIGOS_CONVENIOS
+            oda.SelectCommand.Parameters.AddWithValue("@CONVENIO_" & codigo.ToString, codigo)
+        Next
     End Sub
     Public ReadOnly Property SQL As String
         Get
@@ -541,7 +559,7 @@ Public Class frmSJ_Archivos_conceptos
           CONVENIOS_CONCATENADOS.DESCRIPCION_CONVENIOS,
           SJ_TABLA_CONCEPTOS.F_ALTA,
           SJ_TABLA_CONCEPTOS.F_MODI,
-          SJ_TABLA_CONCEPTOS.USUARIO
+          SJ_TABLA_CONCEPTOS.USUARIO{1}
       FROM SJ_TABLA_CONCEPTOS
       LEFT JOIN SJ_TIPOS_CONCEPTO 
           ON SJ_TIPOS_CONCEPTO.TIPO = SJ_TABLA_CONCEPTOS.TIPO
@@ -554,7 +572,7 @@ Public Class frmSJ_Archivos_conceptos
       LEFT JOIN CONVENIOS_CONCATENADOS 
           ON CONVENIOS_CONCATENADOS.CODIGO = SJ_TABLA_CONCEPTOS.CODIGO
 
-        ", REGISTRO_CUIT)
+        ", REGISTRO_CUIT, SQL_CONVENIOS)
         End Get
     End Property
 End Class

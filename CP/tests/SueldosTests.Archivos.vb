@@ -67,16 +67,20 @@ Partial Public Class SueldosTests
     End Sub
 
     ''' <summary>
-    ''' Archivos > Conceptos > Copiar: concept 1 saved again as concept 3 keeps its type, formula and agreement. A code
-    ''' of 3,5 is first refused with the form's message.
+    ''' Archivos > Conceptos > Copiar: concept 1 saved again as concept 3 keeps its type, formula and agreement, ticked
+    ''' in the grid's column of agreement 130 as concept 1 is. A code of 3,5 is first refused with the form's message.
     ''' </summary>
     <Fact>
     Public Sub ConceptoCopiado()
+        Dim convenio As New List(Of Object)
         Try
             EnMenu("ConceptosToolStripMenuItem",
                    Sub(conceptos)
                        Fila(conceptos, "dgcCodigo", 1)
                        Elegir(conceptos, "CopiarToolStripButton1")
+                       Dim dg As DataGridView = Buscar(Of DataGridView)(conceptos, "dg")
+                       Dim columna As DataGridViewColumn = dg.Columns.Cast(Of DataGridViewColumn).Single(Function(c) c.HeaderText = "130_EMPLEADOS DE COMERCIO")
+                       convenio.AddRange(dg.Rows.Cast(Of DataGridViewRow).OrderBy(Function(r) CLng(r.Cells("dgcCodigo").Value)).Select(Function(r) r.Cells(columna.Index).FormattedValue))
                    End Sub,
                    Sub(d)
                        Escribir(d, "txtCodigo", "3,5")
@@ -87,6 +91,7 @@ Partial Public Class SueldosTests
                        Grabar(d)
                    End Sub)
             Assert.Equal({"1 1 BASICO() 130", "3 1 BASICO() 130"}, Consultar("SELECT C.CODIGO, C.TIPO, C.FORMULA_MONTO, V.CODIGO_CONVENIO FROM SJ_TABLA_CONCEPTOS C INNER JOIN SJ_TABLA_CONCEPTOS_CONVENIOS V ON V.CODIGO = C.CODIGO WHERE C.CODIGO <> 2 ORDER BY C.CODIGO").Select(Function(r) String.Join(" ", r.ItemArray)))
+            Assert.Equal(New Object() {True, True, True}, convenio)
         Finally
             ContabilidadTests.Transaccion(Sub(tr) oSJ_TABLA_CONCEPTOS.DELETE(tr, 3))
         End Try
