@@ -937,7 +937,7 @@ Public Class oMovimientosF1357Imprimir
             DR.GRUPO = "DETERMINACION DEL IMPUESTO"
             DR.NUMERO_SUBGRUPO = "1"
             DR.SUBGRUPO = "DETERMINACION DEL IMPUESTO"
-            DR.CONCEPTO = "Impuesto retenido"
+            DR.CONCEPTO = "Pagos a cuenta"
             DR.SIMBOLO = "$"
             DR.VALOR = dt(l).Item("IMPUESTO_PAGOS_CUENTA")
             D.F1357_LIQUIDACION.AddF1357_LIQUIDACIONRow(DR)
