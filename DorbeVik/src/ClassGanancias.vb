@@ -445,17 +445,17 @@ Public Class ClassGanancias
                             Case SJ_TiposConceptoGananciaENUM.MaterialDidacticoGravado
                                 Select Case CType(dt.Item("TIPO"), SJ_TiposConceptoENUM)
                                     Case SJ_TiposConceptoENUM.Remunerativo
-                                        remuneracion_material_didactico_empleadores(mes_ciclo) += CDec(dt.Item("MONTO"))
+                                        remuneracion_material_didactico(mes_ciclo) += CDec(dt.Item("MONTO"))
                                     Case SJ_TiposConceptoENUM.Descuento
-                                        remuneracion_material_didactico_empleadores(mes_ciclo) -= CDec(dt.Item("MONTO"))
+                                        remuneracion_material_didactico(mes_ciclo) -= CDec(dt.Item("MONTO"))
                                 End Select
 
                             Case SJ_TiposConceptoGananciaENUM.MaterialDidacticoExento
                                 Select Case CType(dt.Item("TIPO"), SJ_TiposConceptoENUM)
                                     Case SJ_TiposConceptoENUM.Remunerativo
-                                        remuneracion_material_didactico_exento_empleadores(mes_ciclo) += CDec(dt.Item("MONTO"))
+                                        remuneracion_material_didactico_exento(mes_ciclo) += CDec(dt.Item("MONTO"))
                                     Case SJ_TiposConceptoENUM.Descuento
-                                        remuneracion_material_didactico_exento_empleadores(mes_ciclo) -= CDec(dt.Item("MONTO"))
+                                        remuneracion_material_didactico_exento(mes_ciclo) -= CDec(dt.Item("MONTO"))
                                 End Select
 
                             Case SJ_TiposConceptoGananciaENUM.HorasExtrasGravadas

@@ -378,16 +378,16 @@ Public Class ClassGanancias2021
                             Case mSJ_TIPOS.SJ_TiposConceptoGananciaENUM.MaterialDidacticoGravado
                                 Select Case CType(_Sql_Reader("TIPO"), mSJ_TIPOS.SJ_TiposConceptoENUM)
                                     Case mSJ_TIPOS.SJ_TiposConceptoENUM.Remunerativo
-                                        remuneracion_material_didactico_empleadores(x_mes) += CDec(_Sql_Reader("MONTO"))
+                                        remuneracion_material_didactico(x_mes) += CDec(_Sql_Reader("MONTO"))
                                     Case mSJ_TIPOS.SJ_TiposConceptoENUM.Descuento
-                                        remuneracion_material_didactico_empleadores(x_mes) -= CDec(_Sql_Reader("MONTO"))
+                                        remuneracion_material_didactico(x_mes) -= CDec(_Sql_Reader("MONTO"))
                                 End Select
                             Case mSJ_TIPOS.SJ_TiposConceptoGananciaENUM.MaterialDidacticoExento
                                 Select Case CType(_Sql_Reader("TIPO"), mSJ_TIPOS.SJ_TiposConceptoENUM)
                                     Case mSJ_TIPOS.SJ_TiposConceptoENUM.Remunerativo
-                                        remuneracion_material_didactico_exento_empleadores(x_mes) += CDec(_Sql_Reader("MONTO"))
+                                        remuneracion_material_didactico_exento(x_mes) += CDec(_Sql_Reader("MONTO"))
                                     Case mSJ_TIPOS.SJ_TiposConceptoENUM.Descuento
-                                        remuneracion_material_didactico_exento_empleadores(x_mes) -= CDec(_Sql_Reader("MONTO"))
+                                        remuneracion_material_didactico_exento(x_mes) -= CDec(_Sql_Reader("MONTO"))
                                 End Select
                             Case mSJ_TIPOS.SJ_TiposConceptoGananciaENUM.HorasExtrasGravadas
                                 If CType(_Sql_Reader("TIPO"), mSJ_TIPOS.SJ_TiposConceptoENUM) <> mSJ_TIPOS.SJ_TiposConceptoENUM.Descuento Then
