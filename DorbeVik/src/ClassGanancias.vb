@@ -1134,11 +1134,12 @@ Public Class ClassGanancias
                 cn.Open()
                 ' Same bracket lookup, but on the net less horas_extras_dias_habiles_acumuladas.
                 ' This row supplies the fixed amount, the percentage and the excess used to
-                ' compute the tax. When that field is 0, both lookups hit the same row.
+                ' compute the tax. When that field is 0, both lookups hit the same row; when it
+                ' takes the net to 0 or below, the lookup is on a cent, the lowest bracket.
                 Dim sql As String = "SELECT MONTO, PORCENTAJE, EXCEDENTE FROM SJ_GANANCIAS_ESCALA90 WHERE PERIODO = @PERIODO AND HASTA >= @REMUNERACION AND EXCEDENTE < @REMUNERACION"
                 Using cm As New SqlClient.SqlCommand(sql, cn)
                     cm.Parameters.AddWithValue("@PERIODO", Format(anio, "0000") & "/" & Format(mes, "00"))
-                    cm.Parameters.AddWithValue("@REMUNERACION", remuneracion_neta_sujeta_impuesto_despues_deduccion_especial_incrementada_L20628 - horas_extras_dias_habiles_acumuladas)
+                    cm.Parameters.AddWithValue("@REMUNERACION", Math.Max(remuneracion_neta_sujeta_impuesto_despues_deduccion_especial_incrementada_L20628 - horas_extras_dias_habiles_acumuladas, 0.01D))
                     Dim dr As SqlClient.SqlDataReader = cm.ExecuteReader
                     dr.Read()
                     monto_escala90 = dr.Item("MONTO")
@@ -1470,6 +1471,7 @@ Public Class ClassGanancias
         For i_mes = 1 To mes
             horas_extras_habiles_acumuladas = horas_extras_habiles_acumuladas + horas_extras_dias_habiles(i_mes) + horas_extras_dias_habiles_empleadores(i_mes)
         Next
+        horas_extras_dias_habiles_acumuladas = horas_extras_habiles_acumuladas
 
         ' DEDUCCIONES GENERALES
         Dim total_cuotas_medico_asistenciales As Decimal = 0

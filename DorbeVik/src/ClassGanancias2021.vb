@@ -1064,8 +1064,9 @@ Public Class ClassGanancias2021
                 Using _cmd As New SqlClient.SqlCommand(_select, _cnn)
                     _cmd.Parameters.AddWithValue("@PERIODO", Format(anio, "0000") & "/" & Format(mes, "00"))
                     ' This lookup uses the amount less horas_extras_dias_habiles_acumuladas, so
-                    ' the bracket is chosen without those overtime hours.
-                    _cmd.Parameters.AddWithValue("@IMPORTE", remuneracion_neta_sujeta_impuesto_despues_deduccion_especial_incrementada_L20628 - horas_extras_dias_habiles_acumuladas)
+                    ' the bracket is chosen without those overtime hours (a cent, the lowest
+                    ' bracket, when they take the amount to 0 or below).
+                    _cmd.Parameters.AddWithValue("@IMPORTE", Math.Max(remuneracion_neta_sujeta_impuesto_despues_deduccion_especial_incrementada_L20628 - horas_extras_dias_habiles_acumuladas, 0.01D))
                     Dim _reader As SqlClient.SqlDataReader = _cmd.ExecuteReader
                     _reader.Read()
                     monto_escala90 = _reader("MONTO")
@@ -1377,6 +1378,7 @@ Public Class ClassGanancias2021
         For x_mes = 1 To mes
             horas_extras_habiles_anual = horas_extras_habiles_anual + horas_extras_dias_habiles(x_mes) + horas_extras_dias_habiles_empleadores(x_mes)
         Next
+        horas_extras_dias_habiles_acumuladas = horas_extras_habiles_anual
 
         ' ACUMULAMOS DEDUCCIONES EXPOSITIVAS DEL EJERCICIO PARA RESTARLAS A LA BASE ⬇
         Dim sum_cuotasmedicoasistenciales As Decimal = 0
