@@ -1415,11 +1415,11 @@ Public Class ClassGanancias
                 ' items, and no SAC or other-employer pay. Then porcentaje_descuentos is 17 and
                 ' the provision is 10000 × 0.83 = 8300. Only this employer's ju, os and gr enter
                 ' the percentage.
-                remuneracion_provision_sac_con_descuento(i_mes) = (remuneracion_con_descuento_mes + remuneracion_con_descuento_empleadores(i_mes)) / 12 * (1 - porcentaje_descuentos / 100)
+                remuneracion_provision_sac_con_descuento(i_mes) = remuneracion_con_descuento_mes / 12 * (1 - porcentaje_descuentos / 100)
 
                 ' Pay without contributions gets one twelfth with no reduction, so 24000 gives a
                 ' provision of 2000.
-                remuneracion_provision_sac_sin_descuento(i_mes) = (remuneracion_sin_descuento_mes + remuneracion_sin_descuento_empleadores(i_mes)) / 12
+                remuneracion_provision_sac_sin_descuento(i_mes) = remuneracion_sin_descuento_mes / 12
             End If
 
 

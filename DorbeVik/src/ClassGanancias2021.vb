@@ -1321,7 +1321,7 @@ Public Class ClassGanancias2021
                     ' The provision is one twelfth of the month's con-descuento amount: 120000
                     ' gives 10000.
                     remuneracion_provision_sac_con_descuento(deducc_ganan_mes_sac_jubilacion) = remuneracion_con_descuento_anual / 12
-                    remuneracion_provision_sac_sin_descuento(deducc_ganan_mes_sac_jubilacion) = (remuneracion_sin_descuento_computable_sac(deducc_ganan_mes_sac_jubilacion) + remuneracion_con_descuento_empleadores(deducc_ganan_mes_sac_jubilacion) + remuneracion_sin_descuento_empleadores(deducc_ganan_mes_sac_jubilacion)) / 12
+                    remuneracion_provision_sac_sin_descuento(deducc_ganan_mes_sac_jubilacion) = (remuneracion_sin_descuento_computable_sac(deducc_ganan_mes_sac_jubilacion) + remuneracion_sin_descuento_empleadores(deducc_ganan_mes_sac_jubilacion)) / 12
                     If remuneracion_sac_anual > 175000 Then
                         remuneracion_con_descuento_anual += remuneracion_provision_sac_con_descuento(deducc_ganan_mes_sac_jubilacion)
                         remuneracion_sin_descuento_anual += remuneracion_provision_sac_sin_descuento(deducc_ganan_mes_sac_jubilacion)
@@ -1344,7 +1344,7 @@ Public Class ClassGanancias2021
                 remuneracion_sin_descuento_anual = remuneracion_sin_descuento_computable_sac(deducc_ganan_mes_sac_jubilacion) + remuneracion_sin_descuento_no_computable_sac(deducc_ganan_mes_sac_jubilacion) + remuneracion_sin_descuento_no_habitual(deducc_ganan_mes_sac_jubilacion) + remuneracion_sin_descuento_empleadores(deducc_ganan_mes_sac_jubilacion) + remuneracion_sin_descuento_no_habitual_empleadores(deducc_ganan_mes_sac_jubilacion)
                 deduccion_sac_anual = ju(deducc_ganan_mes_sac_jubilacion) + os(deducc_ganan_mes_sac_jubilacion) + gr(deducc_ganan_mes_sac_jubilacion) + otros_descuentos(deducc_ganan_mes_sac_jubilacion) + ju_prorrateo_no_habitual(deducc_ganan_mes_sac_jubilacion) + os_prorrateo_no_habitual(deducc_ganan_mes_sac_jubilacion) + gr_prorrateo_no_habitual(deducc_ganan_mes_sac_jubilacion) + ju_empleadores(deducc_ganan_mes_sac_jubilacion) + os_empleadores(deducc_ganan_mes_sac_jubilacion) + gr_empleadores(deducc_ganan_mes_sac_jubilacion) + otros_descuentos_empleadores(deducc_ganan_mes_sac_jubilacion) + ju_prorrateo_no_habitual_empleadores(deducc_ganan_mes_sac_jubilacion) + os_prorrateo_no_habitual_empleadores(deducc_ganan_mes_sac_jubilacion) + gr_prorrateo_no_habitual_empleadores(deducc_ganan_mes_sac_jubilacion)
                 remuneracion_provision_sac_con_descuento(deducc_ganan_mes_sac_jubilacion) = remuneracion_con_descuento_anual / 12
-                remuneracion_provision_sac_sin_descuento(deducc_ganan_mes_sac_jubilacion) = (remuneracion_sin_descuento_computable_sac(deducc_ganan_mes_sac_jubilacion) + remuneracion_con_descuento_empleadores(deducc_ganan_mes_sac_jubilacion) + remuneracion_sin_descuento_empleadores(deducc_ganan_mes_sac_jubilacion)) / 12
+                remuneracion_provision_sac_sin_descuento(deducc_ganan_mes_sac_jubilacion) = (remuneracion_sin_descuento_computable_sac(deducc_ganan_mes_sac_jubilacion) + remuneracion_sin_descuento_empleadores(deducc_ganan_mes_sac_jubilacion)) / 12
                 If deducc_ganan_mes_sac_jubilacion <= 6 Then
                     If remuneracion_sujeta_anual > 150000 Then
                         remuneracion_con_descuento_anual += remuneracion_provision_sac_con_descuento(deducc_ganan_mes_sac_jubilacion)
