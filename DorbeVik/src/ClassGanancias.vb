@@ -1496,6 +1496,7 @@ Public Class ClassGanancias
             total_aportes_caja_prevision += aportescajaprevision(i_mes)
             ' Only 40 percent of the declared rent counts, so 50000 declared adds 20000.
             total_alquiler_vivienda += gastosalquilervivienda(i_mes) * 0.4D
+            total_gastos_viaticos += gastosviaticos(i_mes)
             total_indumentaria_trabajo += gastosindumentariatrabajo(i_mes)
             total_cuotas_medico_asistenciales += cuotasmedicoasistenciales(i_mes)
         Next

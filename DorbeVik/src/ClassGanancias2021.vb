@@ -1402,6 +1402,7 @@ Public Class ClassGanancias2021
             sum_aportescajaprevision += aportescajaprevision(x_mes)
             ' Only 40% of the declared rent is deducted, so 50000 declared gives 20000.
             sum_gastosalquilervivienda += gastosalquilervivienda(x_mes) * 0.4D
+            sum_gastosviaticos += gastosviaticos(x_mes)
             sum_gastosindumentariatrabajo += gastosindumentariatrabajo(x_mes)
             sum_cuotasmedicoasistenciales += cuotasmedicoasistenciales(x_mes)
         Next
