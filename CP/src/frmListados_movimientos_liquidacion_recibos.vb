@@ -75,7 +75,7 @@ Public Class frmListados_movimientos_liquidacion_recibos
     End Sub
 
     Private Sub ImprimirTodoToolStripButton_Click(sender As Object, e As EventArgs) Handles ImprimirTodoToolStripButton.Click
-        If oTABLA_CUIT.SJ_TIPO_FORMATO_RECIBO(REGISTRO_CUIT) = 0 Then
+        If oTABLA_CUIT.TIPO_FORMATO_RECIBO(REGISTRO_CUIT) = mSJ_TIPOS.SJ_TiposformatoReciboENUM.Indefinido Then
             MessageBox.Show("Configure el formato que se debe utilizar por Archivos->Parámetros.", "ATENCION", MessageBoxButtons.OK, MessageBoxIcon.Error)
             Exit Sub
         End If
@@ -109,7 +109,7 @@ Public Class frmListados_movimientos_liquidacion_recibos
     End Sub
 
     Private Sub ImprimirSeleccionToolStripButton_Click(sender As Object, e As EventArgs) Handles ImprimirSeleccionToolStripButton.Click
-        If oTABLA_CUIT.SJ_TIPO_FORMATO_RECIBO(REGISTRO_CUIT) = Short.MinValue Then
+        If oTABLA_CUIT.TIPO_FORMATO_RECIBO(REGISTRO_CUIT) = mSJ_TIPOS.SJ_TiposformatoReciboENUM.Indefinido Then
             MessageBox.Show("Configure el formato que se debe utilizar por Archivos->Parámetros.", "ATENCION", MessageBoxButtons.OK, MessageBoxIcon.Error)
             Exit Sub
         End If

@@ -120,6 +120,47 @@ Public Class ReportesTests
     End Sub
 
     ''' <summary>
+    ''' With the receipt format set back to Indefinido (Archivos > Parámetros > Recibos), Listados > Recibos asks
+    ''' for a format on both print buttons.
+    ''' </summary>
+    <Fact>
+    Public Sub ImprimirRecibosSinFormatoPideConfigurarlo()
+        IniciarPrograma()
+        NuevaEmpresa()
+        NuevaLiquidacion()
+        DesdeInicio("IniciarSueldosToolStripButton1",
+                    Sub(menu)
+                        PulsarMenu(menu, "ArchivosParametrosToolStripMenuItem")
+                        menu.Enabled = True
+                        PulsarMenu(menu, "ListadosMovimientosRecibosToolStripMenuItem6")
+                    End Sub,
+                    Sub(parametros)
+                        Dim tv As TreeView = Buscar(Of TreeView)(parametros, "tv")
+                        Dim args As New TreeNodeMouseClickEventArgs(tv.Nodes.Find("NodoRecibos", True)(0), MouseButtons.Left, 2, 0, 0)
+                        GetType(TreeView).GetMethod("OnNodeMouseDoubleClick", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(tv, {args})
+                        ' Mono leaves the owner of a dialog closed with Hide disabled.
+                        parametros.Enabled = True
+                        parametros.Close()
+                    End Sub,
+                    Sub(formato)
+                        Buscar(Of ComboBox)(formato, "cboFormato").SelectedItem = mSJ_TIPOS.SJ_TiposformatoReciboENUM.Indefinido
+                        Pulsar(formato, "cmdGrabar")
+                    End Sub,
+                    Sub(recibos)
+                        Try
+                            Buscar(Of DataGridView)(recibos, "dg").Rows(0).Selected = True
+                            PulsarMenu(recibos, "ImprimirSeleccionToolStripButton")
+                            PulsarMenu(recibos, "ImprimirTodoToolStripButton")
+                        Finally
+                            recibos.MdiParent.Close()
+                        End Try
+                    End Sub)
+        Assert.Equal(mSJ_TIPOS.SJ_TiposformatoReciboENUM.Indefinido, oTABLA_CUIT.TIPO_FORMATO_RECIBO(REGISTRO_CUIT))
+        Assert.Equal({"Los parámetros han sido grabados.", "Configure el formato que se debe utilizar por Archivos->Parámetros.",
+                      "Configure el formato que se debe utilizar por Archivos->Parámetros."}, Mensajes)
+    End Sub
+
+    ''' <summary>
     ''' The SMTP sink writes each mail to .run/correo under the repository root its Services.xml
     ''' is read from (.ci/services.sh starts it from this checkout).
     ''' </summary>
