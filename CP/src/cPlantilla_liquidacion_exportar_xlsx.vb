@@ -1005,7 +1005,7 @@ Public Class cPlantilla_liquidacion_exportar_xlsx
             Case "TIPO_OTRO"
                 Using cn As New SqlClient.SqlConnection(CADENA_CONEXION_SQLSERVER)
                     cn.Open()
-                    Using da As New SqlClient.SqlDataAdapter("SELECT CODIGO FROM SJ_LIQUIDACIONES_RECIBOS_CONCEPTOS WHERE REGISTRO_CUIT = " & REGISTRO_CUIT & " AND ANIO = " & anio & " AND MES = " & mes & " AND LIQUIDACION = " & liquidacion & " AND TIPO = 8 GROUP BY CODIGO ORDER BY CODIGO", cn)
+                    Using da As New SqlClient.SqlDataAdapter("SELECT CODIGO FROM SJ_LIQUIDACIONES_RECIBOS_CONCEPTOS WHERE REGISTRO_CUIT = " & REGISTRO_CUIT & " AND ANIO = " & anio & " AND MES = " & mes & " AND LIQUIDACION = " & liquidacion & " AND TIPO = 11 GROUP BY CODIGO ORDER BY CODIGO", cn)
                         da.Fill(dtTodosCodigos)
                     End Using
                 End Using

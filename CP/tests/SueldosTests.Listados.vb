@@ -141,16 +141,18 @@ Partial Public Class SueldosTests
     End Sub
 
     ''' <summary>
-    ''' Listados > Exportar a Microsoft Excel: a template with the fields LEGAJO and NOMBRE is saved, and exported
-    ''' for the active liquidation, one row per employee. Mono leaves the MDI parent disabled after each dialog
+    ''' Listados > Exportar a Microsoft Excel: a template with the fields LEGAJO and NOMBRE and the amounts of the concept
+    ''' type OTRO (concept 2 made of that type meanwhile) is saved, and exported for the active liquidation, one row per employee. Mono leaves the MDI parent disabled after each dialog
     ''' (Me.Hide): it is enabled again before the next click.
     ''' </summary>
     <Fact>
     Public Sub PlantillaExportadaAMicrosoftExcel()
+        Dim tipo As Object = Consultar("SELECT TIPO FROM SJ_TABLA_CONCEPTOS WHERE CODIGO = 2").Single()(0)
         Try
+            Ejecutar("UPDATE SJ_TABLA_CONCEPTOS SET TIPO = @P0 WHERE CODIGO = 2", CByte(mSJ_TIPOS.SJ_TiposConceptoENUM.Otro))
             Liquidado("ListadosMovimientosExportarExcelToolStripMenuItem6",
                 Sub(plantilla)
-                    For Each item In {"AgregarCamposToolStripMenuItem", "GrabarToolStripMenuItem", "ExportarToolStripMenuItem"}
+                    For Each item In {"AgregarCamposToolStripMenuItem", "AgregarTipoConceptoToolStripMenuItem", "GrabarToolStripMenuItem", "ExportarToolStripMenuItem"}
                         plantilla.MdiParent.Enabled = True
                         Exportar(plantilla, item)
                     Next
@@ -163,6 +165,11 @@ Partial Public Class SueldosTests
                     lv.Items("NOMBRE").Checked = True
                     Pulsar(campos, "cmdAceptar")
                 End Sub,
+                Sub(agregar)
+                    Elegir(agregar, "txtTipo", CShort(mSJ_TIPOS.SJ_TiposConceptoENUM.Otro))
+                    Buscar(Of CheckBox)(agregar, "chkMonto").Checked = True
+                    Pulsar(agregar, "cmdAceptar")
+                End Sub,
                 Sub(nombre)
                     Escribir(nombre, "txtNombre", "LEGAJOS")
                     Pulsar(nombre, "cmdAceptar")
@@ -170,9 +177,11 @@ Partial Public Class SueldosTests
                 Sub(periodo) Pulsar(periodo, "cmdAceptar"),
                 Sub(guardar) Aceptar(guardar))
             Assert.True(oSJ_TABLA_GLOBAL_PLANTILLAS_XLSX.EXISTE("LEGAJOS"))
-            Assert.Equal({"LEGAJO|NOMBRE", "1|PEREZ JUAN", "2|GOMEZ ANA"}, Libro("LEGAJOS-202611-01").SkipWhile(Function(f) f <> "LEGAJO|NOMBRE"))
+            Assert.Equal({"LEGAJO|NOMBRE|2 - ADICIONAL FIJO - [MONTO]", "1|PEREZ JUAN|20000", "2|GOMEZ ANA|45000"}, Libro("LEGAJOS-202611-01").SkipWhile(Function(f) Not f.StartsWith("LEGAJO|")))
         Finally
+            Ejecutar("UPDATE SJ_TABLA_CONCEPTOS SET TIPO = @P0 WHERE CODIGO = 2", tipo)
             oSJ_TABLA_GLOBAL_PLANTILLAS_XLSX.DELETE("LEGAJOS")
+            SinRecibos()
         End Try
     End Sub
 
