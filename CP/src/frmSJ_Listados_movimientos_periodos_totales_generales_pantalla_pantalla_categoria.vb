@@ -52,8 +52,9 @@ Public Class frmSJ_Listados_movimientos_periodos_totales_generales_pantalla_pant
         Next
 
         ' Drops the trailing " OR " (4 characters) and closes the parenthesis. For example, "(A OR
-        ' B OR " becomes "(A OR B)".
-        where = Strings.Left(where, where.Length - 4) & ")"
+        ' B OR " becomes "(A OR B)". With no categories in lv, where is left empty and the query
+        ' below runs without a category filter.
+        where = If(nCategoria = 0, "", Strings.Left(where, where.Length - 4) & ")")
 
         Dim SQL As String = ""
 

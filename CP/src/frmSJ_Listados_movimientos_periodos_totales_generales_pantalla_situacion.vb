@@ -51,9 +51,8 @@ Public Class frmSJ_Listados_movimientos_periodos_totales_generales_pantalla_situ
         Next
 
         ' Drops the trailing " OR " (4 characters) and closes the group. With no items in lv the
-        ' string is just "(" and the length passed is -3, which Strings.Left rejects with an
-        ' ArgumentException. So lv must be filled before Load runs.
-        filtro_situacion = Strings.Left(filtro_situacion, filtro_situacion.Length - 4) & ")"
+        ' filter is left empty and the query below runs without a situation filter.
+        filtro_situacion = If(valores_situacion.Count = 0, "", Strings.Left(filtro_situacion, filtro_situacion.Length - 4) & ")")
 
         '*******
         cadena = ""
