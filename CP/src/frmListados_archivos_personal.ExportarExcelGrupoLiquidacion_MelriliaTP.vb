@@ -256,8 +256,8 @@ Partial Public Class frmListados_archivos_personal
         If obj.FileName = "" Then Exit Sub
         Using cn As New SqlClient.SqlConnection(CADENA_CONEXION_SQLSERVER)
             cn.Open()
-            ' This query has no group or @REGISTRO_CUIT condition, unlike the Excel export. Only
-            ' ACTIVO = 1 limits the rows.
+            ' This query has no group condition, unlike the Excel export. The active employees
+            ' (ACTIVO = 1) of the current REGISTRO_CUIT are written.
             Dim cm As String = "
       SELECT SJ_TABLA_LEGAJOS.*, 
       LTRIM(STR(SJ_TABLA_LEGAJOS.LEGAJO)) + ' ' + SJ_TABLA_LEGAJOS.CUIL + ' ' + SJ_TABLA_LEGAJOS.NOMBRE AS TEXTO_BUSCAR, 
@@ -283,9 +283,10 @@ Partial Public Class frmListados_archivos_personal
       LEFT JOIN SJ_TABLA_LISTAS_ACREDITACION ON SJ_TABLA_LISTAS_ACREDITACION.REGISTRO_CUIT = SJ_TABLA_LEGAJOS.REGISTRO_CUIT AND SJ_TABLA_LISTAS_ACREDITACION.CODIGO = SJ_TABLA_LEGAJOS.CODIGO_LISTA_ACREDITACION 
       LEFT JOIN SJ_TABLA_SITUACIONES_REVISTA ON SJ_TABLA_SITUACIONES_REVISTA.CODIGO = SJ_TABLA_LEGAJOS.CODIGO_SITUACION 
       LEFT JOIN SJ_TABLA_CATEGORIAS ON SJ_TABLA_CATEGORIAS.CODIGO = SJ_TABLA_LEGAJOS.CODIGO_CATEGORIA 
-      LEFT JOIN SJ_TABLA_CONVENIOS ON SJ_TABLA_CONVENIOS.CODIGO = SJ_TABLA_CATEGORIAS.CODIGO_CONVENIO WHERE SJ_TABLA_LEGAJOS.ACTIVO = 1 ORDER BY SJ_TABLA_LEGAJOS.NOMBRE"
+      LEFT JOIN SJ_TABLA_CONVENIOS ON SJ_TABLA_CONVENIOS.CODIGO = SJ_TABLA_CATEGORIAS.CODIGO_CONVENIO WHERE SJ_TABLA_LEGAJOS.REGISTRO_CUIT = @REGISTRO_CUIT AND SJ_TABLA_LEGAJOS.ACTIVO = 1 ORDER BY SJ_TABLA_LEGAJOS.NOMBRE"
 
             Using Da As New SqlClient.SqlDataAdapter(cm, cn)
+                Da.SelectCommand.Parameters.AddWithValue("@REGISTRO_CUIT", REGISTRO_CUIT)
                 Dim dt As New DataTable
                 Da.Fill(dt)
                 ' With no rows, no file is created and the chosen path is left untouched.
