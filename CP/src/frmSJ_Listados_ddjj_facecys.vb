@@ -261,15 +261,15 @@ Public Class frmSJ_Listados_ddjj_facecys
             Dim POSICION As Integer
 
             ' InStr is 1-based, so POSICION is the index just past the separator. A comma is tried
-            ' first, then a space. For "AB, CD", POSICION = 3, APELLIDO = "AB," and NOMBRE = "
-            ' CD", so the separator and the leading space are kept.
+            ' first, then a space. For "AB, CD", POSICION = 3, APELLIDO = "AB" and NOMBRE = "CD":
+            ' the separator and the spaces around the first name are dropped.
             POSICION = InStr(dr("NOMBRE").ToString, ",")
             If POSICION = 0 Then
                 POSICION = InStr(dr("NOMBRE").ToString, " ")
             End If
             If Not POSICION = 0 Then
-                APELLIDO = dr("NOMBRE").ToString.Substring(0, POSICION)
-                NOMBRE = dr("NOMBRE").ToString.Substring(POSICION)
+                APELLIDO = dr("NOMBRE").ToString.Substring(0, POSICION - 1)
+                NOMBRE = dr("NOMBRE").ToString.Substring(POSICION).Trim
             Else
                 APELLIDO = dr("NOMBRE").ToString
                 NOMBRE = ""
