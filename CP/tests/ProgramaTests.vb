@@ -58,49 +58,21 @@ Public Class ProgramaTests
 
         ' Version 15 of the update gives an invoice whose only item is all zero the header total,
         ' and leaves alone an invoice whose other item already carries the amount (rolled back).
-        Using cn As New SqlClient.SqlConnection(CADENA_CONEXION_SQLSERVER)
-            cn.Open()
-            Dim trs As SqlClient.SqlTransaction = cn.BeginTransaction()
-            For Each sql As String In {"INSERT INTO LI_VENTAS_FACTURAS (REGISTRO_CUIT, REGISTRO, ANIO, MES, TIPO_COMPROBANTE, IMPORTE_GRAVADO, IMPORTE_TOTAL) VALUES (1, 1, 2018, 11, 1, 0, 1210)",
-                                       "INSERT INTO LI_VENTAS_FACTURAS (REGISTRO_CUIT, REGISTRO, ANIO, MES, TIPO_COMPROBANTE, IMPORTE_GRAVADO, IMPORTE_TOTAL) VALUES (1, 2, 2018, 11, 1, 1000, 1210)",
-                                       "INSERT INTO LI_VENTAS_FACTURAS_ITEMS (REGISTRO_CUIT, REGISTRO, RENGLON, IMPORTE_GRAVADO, IMPORTE_EXENTO, IMPORTE_NO_GRAVADO, IMPORTE_TOTAL) VALUES (1, 1, 1, 0, 0, 0, 0)",
-                                       "INSERT INTO LI_VENTAS_FACTURAS_ITEMS (REGISTRO_CUIT, REGISTRO, RENGLON, IMPORTE_GRAVADO, IMPORTE_EXENTO, IMPORTE_NO_GRAVADO, IMPORTE_TOTAL) VALUES (1, 2, 1, 1000, 0, 0, 1210)",
-                                       "INSERT INTO LI_VENTAS_FACTURAS_ITEMS (REGISTRO_CUIT, REGISTRO, RENGLON, IMPORTE_GRAVADO, IMPORTE_EXENTO, IMPORTE_NO_GRAVADO, IMPORTE_TOTAL) VALUES (1, 2, 2, 0, 0, 0, 0)"}
-                Using cmd As New SqlClient.SqlCommand(sql, cn, trs)
-                    cmd.ExecuteNonQuery()
-                End Using
-            Next
-            GetType(frmIniciar).Assembly.GetType("CP.mVERSION0015").GetMethod("VERSION0015").Invoke(Nothing, {trs})
-            Dim items As New DataTable
-            Using da As New SqlClient.SqlDataAdapter("SELECT IMPORTE_GRAVADO, IMPORTE_TOTAL FROM LI_VENTAS_FACTURAS_ITEMS ORDER BY REGISTRO, RENGLON", cn)
-                da.SelectCommand.Transaction = trs
-                da.Fill(items)
-            End Using
-            trs.Rollback()
-            Assert.Equal({"1210:1210", "1000:1210", "0:0"}, items.Rows.Cast(Of DataRow).Select(Function(r) CDec(r(0)).ToString("0") & ":" & CDec(r(1)).ToString("0")))
-        End Using
+        Dim items As DataTable = PasoDeVersion({"INSERT INTO LI_VENTAS_FACTURAS (REGISTRO_CUIT, REGISTRO, ANIO, MES, TIPO_COMPROBANTE, IMPORTE_GRAVADO, IMPORTE_TOTAL) VALUES (1, 1, 2018, 11, 1, 0, 1210)",
+                                                 "INSERT INTO LI_VENTAS_FACTURAS (REGISTRO_CUIT, REGISTRO, ANIO, MES, TIPO_COMPROBANTE, IMPORTE_GRAVADO, IMPORTE_TOTAL) VALUES (1, 2, 2018, 11, 1, 1000, 1210)",
+                                                 "INSERT INTO LI_VENTAS_FACTURAS_ITEMS (REGISTRO_CUIT, REGISTRO, RENGLON, IMPORTE_GRAVADO, IMPORTE_EXENTO, IMPORTE_NO_GRAVADO, IMPORTE_TOTAL) VALUES (1, 1, 1, 0, 0, 0, 0)",
+                                                 "INSERT INTO LI_VENTAS_FACTURAS_ITEMS (REGISTRO_CUIT, REGISTRO, RENGLON, IMPORTE_GRAVADO, IMPORTE_EXENTO, IMPORTE_NO_GRAVADO, IMPORTE_TOTAL) VALUES (1, 2, 1, 1000, 0, 0, 1210)",
+                                                 "INSERT INTO LI_VENTAS_FACTURAS_ITEMS (REGISTRO_CUIT, REGISTRO, RENGLON, IMPORTE_GRAVADO, IMPORTE_EXENTO, IMPORTE_NO_GRAVADO, IMPORTE_TOTAL) VALUES (1, 2, 2, 0, 0, 0, 0)"},
+                                                 "CP.mVERSION0015", "VERSION0015", "SELECT IMPORTE_GRAVADO, IMPORTE_TOTAL FROM LI_VENTAS_FACTURAS_ITEMS ORDER BY REGISTRO, RENGLON")
+        Assert.Equal({"1210:1210", "1000:1210", "0:0"}, items.Rows.Cast(Of DataRow).Select(Function(r) CDec(r(0)).ToString("0") & ":" & CDec(r(1)).ToString("0")))
 
         ' Version 64, on deduction tables as they stood before it (no HIJO_INCAPACITADO, a 2020 cap already typed),
         ' writes the 2020 personal deductions, month by month accumulated (rolled back).
-        Using cn As New SqlClient.SqlConnection(CADENA_CONEXION_SQLSERVER)
-            cn.Open()
-            Dim trs As SqlClient.SqlTransaction = cn.BeginTransaction()
-            For Each sql As String In {"UPDATE CP_TABLAS SET VERSION = 63 WHERE TABLA IN ('SJ_GANANCIAS_DEDUCCIONES', 'SJ_GANANCIAS_TOPES_DEDUCCIONES')",
-                                       "ALTER TABLE SJ_GANANCIAS_DEDUCCIONES DROP COLUMN HIJO_INCAPACITADO",
-                                       "INSERT INTO SJ_GANANCIAS_TOPES_DEDUCCIONES (PERIODO, CUOTAS_MEDICAS, DONACIONES) VALUES ('2020/01', 5, 5)"}
-                Using cmd As New SqlClient.SqlCommand(sql, cn, trs)
-                    cmd.ExecuteNonQuery()
-                End Using
-            Next
-            GetType(frmIniciar).Assembly.GetType("CP.oVERSION64").GetMethod("Actualizar").Invoke(Nothing, {trs})
-            Dim deducciones As New DataTable
-            Using da As New SqlClient.SqlDataAdapter("SELECT MINIMO, ESPECIAL FROM SJ_GANANCIAS_DEDUCCIONES WHERE PERIODO IN ('2020/01', '2020/12') ORDER BY PERIODO", cn)
-                da.SelectCommand.Transaction = trs
-                da.Fill(deducciones)
-            End Using
-            trs.Rollback()
-            Assert.Equal({10321.76D, 49544.47D, 123861.17D, 594533.62D}, deducciones.Rows.Cast(Of DataRow).SelectMany(Function(r) {Math.Round(CDec(r(0)), 2), Math.Round(CDec(r(1)), 2)}))
-        End Using
+        Dim deducciones As DataTable = PasoDeVersion({"UPDATE CP_TABLAS SET VERSION = 63 WHERE TABLA IN ('SJ_GANANCIAS_DEDUCCIONES', 'SJ_GANANCIAS_TOPES_DEDUCCIONES')",
+                                                       "ALTER TABLE SJ_GANANCIAS_DEDUCCIONES DROP COLUMN HIJO_INCAPACITADO",
+                                                       "INSERT INTO SJ_GANANCIAS_TOPES_DEDUCCIONES (PERIODO, CUOTAS_MEDICAS, DONACIONES) VALUES ('2020/01', 5, 5)"},
+                                                       "CP.oVERSION64", "Actualizar", "SELECT MINIMO, ESPECIAL FROM SJ_GANANCIAS_DEDUCCIONES WHERE PERIODO IN ('2020/01', '2020/12') ORDER BY PERIODO")
+        Assert.Equal({10321.76D, 49544.47D, 123861.17D, 594533.62D}, deducciones.Rows.Cast(Of DataRow).SelectMany(Function(r) {Math.Round(CDec(r(0)), 2), Math.Round(CDec(r(1)), 2)}))
     End Sub
 
     <Fact>
@@ -168,6 +140,27 @@ Public Class ProgramaTests
         Assert.Equal("20123456786", Filas("SELECT * FROM TABLA_CUITS").Rows.Cast(Of DataRow).Single()("CUIT"))
         Assert.Equal(1, Filas("SELECT * FROM SJ_TABLA_AREAS").Rows.Count)
     End Sub
+
+    ' Runs an update step in a transaction after the given statements, reads the query and rolls back.
+    Private Function PasoDeVersion(sentencias As String(), tipo As String, metodo As String, consulta As String) As DataTable
+        Using cn As New SqlClient.SqlConnection(CADENA_CONEXION_SQLSERVER)
+            cn.Open()
+            Dim trs As SqlClient.SqlTransaction = cn.BeginTransaction()
+            For Each sql As String In sentencias
+                Using cmd As New SqlClient.SqlCommand(sql, cn, trs)
+                    cmd.ExecuteNonQuery()
+                End Using
+            Next
+            GetType(frmIniciar).Assembly.GetType(tipo).GetMethod(metodo).Invoke(Nothing, {trs})
+            Dim resultado As New DataTable
+            Using da As New SqlClient.SqlDataAdapter(consulta, cn)
+                da.SelectCommand.Transaction = trs
+                da.Fill(resultado)
+            End Using
+            trs.Rollback()
+            Return resultado
+        End Using
+    End Function
 
     Private Function Filas(sql As String) As DataTable
         Filas = New DataTable
