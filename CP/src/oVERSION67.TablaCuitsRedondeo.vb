@@ -1,9 +1,9 @@
 ''' <summary>
-''' Step 67 exposes only the TABLA_CUITS change and does not record a database version itself.
+''' This part of step 67 adds the rounding code to TABLA_CUITS; Actualizar does not call it and it records no database version itself.
 ''' </summary>
-Public Class oVERSION67
+Partial Public Class oVERSION67
 
-   Public Shared Sub TABLA_CUITS(trs As SqlClient.SqlTransaction)
+   Public Shared Sub TABLA_CUITS_REDONDEO(trs As SqlClient.SqlTransaction)
       Dim numero_version As Integer = 67
       Dim fecha_version As New DateTime(2021, 7, 21)
 

@@ -138,6 +138,9 @@ Public Class oCP_TABLAS
   End Sub
 
 End Class
+Public Class oCP_TABLAS_INFO
+  Public Const NOMBRE_TABLA_CUITS As String = "TABLA_CUITS"
+End Class
 Public Class oConfiguracionLocalCUIT
 
   ' configuration xml
