@@ -1909,7 +1909,7 @@ Public Class ClassGanancias
             RESULTADO_DEDUCCION_GASTOS_VIATICOS_PAGADO_POR_EMPLEADOR += gastosviaticos(mes_acumuladorCUADRO3)
             RESULTADO_DEDUCCION_GASTOS_INDUMENTARIA_TRABAJO += gastosindumentariatrabajo(mes_acumuladorCUADRO3)
 
-            RESULTADO_DEDUCCION_CUOTAS_MEDICO_ASISTENCIALES = cuotasmedicoasistenciales(mes_acumuladorCUADRO3)
+            RESULTADO_DEDUCCION_CUOTAS_MEDICO_ASISTENCIALES += cuotasmedicoasistenciales(mes_acumuladorCUADRO3)
 
         Next
         ' Yearly declared amounts, shown in full even where the tax used a capped value.
