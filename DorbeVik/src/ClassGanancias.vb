@@ -1313,8 +1313,8 @@ Public Class ClassGanancias
 
         ' Promedio de la remuneracion bruta del segundo semestre
         For i_mes = 7 To mes
-            ' Only runs for mes 7 or later. Each month from July to mes is divided by mes - 6 + 1
-            ' before it is added.
+            ' Only runs for mes 7 or later. Each month from July to mes is divided by mes - 6, the
+            ' number of months taken, before it is added.
             remuneracion_bruta_promedio_segundo_semestre += (remuneracion_con_descuento(i_mes) +
                                                              remuneracion_sin_descuento_computable_sac(i_mes) +
                                                              remuneracion_sin_descuento_no_computable_sac(i_mes) +
@@ -1323,7 +1323,7 @@ Public Class ClassGanancias
                                                              remuneracion_con_descuento_empleadores(i_mes) +
                                                              remuneracion_sin_descuento_empleadores(i_mes) +
                                                              horas_extras_dias_habiles_empleadores(i_mes) +
-                                                             horas_extras_dias_no_habiles_empleadores(i_mes) / 2) / (mes - 6 + 1)
+                                                             horas_extras_dias_no_habiles_empleadores(i_mes) / 2) / (mes - 6)
         Next
 
         ' Promedio de la remuneracion bruta del periodo de la tabla vigente
