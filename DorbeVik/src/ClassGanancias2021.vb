@@ -1364,7 +1364,7 @@ Public Class ClassGanancias2021
                         deduccion_sac_anual += ju_provision_sac(deducc_ganan_mes_sac_jubilacion)
                     End If
                 Else
-                    If remuneracion_sujeta_anual > 170000 Then
+                    If remuneracion_sac_anual > 175000 Then
                         ju_provision_sac(deducc_ganan_mes_sac_jubilacion) = ju(deducc_ganan_mes_sac_jubilacion) / 12
                         deduccion_sac_anual += ju_provision_sac(deducc_ganan_mes_sac_jubilacion)
                     End If
