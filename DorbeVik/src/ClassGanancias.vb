@@ -822,12 +822,14 @@ Public Class ClassGanancias
             deduccion_especial_prorrateo_mensual = deduccion_especial / mes
 
             ' Every family record of the legajo is read, with no year filter; fecha_alta and
-            ' fecha_baja decide which months count.
+            ' fecha_baja decide which months count. A record registered after month mes, or
+            ' ended before the year, has no month to count and is skipped.
             Using cm As New SqlClient.SqlCommand("SELECT * FROM SJ_TABLA_LEGAJOS_F572_DEDUCCIONES_FAMILIA WHERE REGISTRO_CUIT = @REGISTRO_CUIT AND LEGAJO = @LEGAJO", cn)
                 cm.Parameters.AddWithValue("@REGISTRO_CUIT", REGISTRO_CUIT)
                 cm.Parameters.AddWithValue("@LEGAJO", legajo)
                 Dim dr As SqlClient.SqlDataReader = cm.ExecuteReader()
                 Do While dr.Read = True
+                    If CDate(dr.Item("fecha_alta")) > DateSerial(anio, mes + 1, 0) Or CDate(dr.Item("fecha_baja")) < DateSerial(anio, 1, 1) Then Continue Do
                     Select Case dr.Item("PARENTESCO").ToString
                         Case "HIJO"
                             ' The reference date passed to Anios is DateSerial with day 0, which
@@ -838,9 +840,10 @@ Public Class ClassGanancias
                                 Dim hijo_mes_anterior As Decimal
 
                                 hijo_mes_anterior = 0
-                                ' Only the month of fecha_alta is used. For any later month, the
-                                ' TABLA = 1 row of the previous month gives the amount to remove.
-                                Dim periodo_mes_anterior_integer As Integer = Month(dr.Item("fecha_alta"))
+                                ' A fecha_alta of an earlier year counts from January. For any
+                                ' later month, the TABLA = 1 row of the previous month gives the
+                                ' amount to remove.
+                                Dim periodo_mes_anterior_integer As Integer = If(Year(dr.Item("fecha_alta")) < anio, 1, Month(dr.Item("fecha_alta")))
                                 If periodo_mes_anterior_integer > 1 Then
                                     Using cm1 As New SqlClient.SqlCommand("SELECT * FROM SJ_GANANCIAS_DEDUCCIONES WHERE PERIODO = @PERIODO AND TABLA = 1", cn)
                                         cm1.Parameters.AddWithValue("@PERIODO", anio.ToString & "/" & Format(periodo_mes_anterior_integer - 1, "00"))
@@ -856,8 +859,9 @@ Public Class ClassGanancias
                                 End If
 
                                 Dim hijo_mes_baja As Decimal = 0
-                                Dim periodo_mes_baja_integer As Integer = Month(dr.Item("fecha_baja"))
-                                ' The last counted month is the baja month, clamped to mes.
+                                Dim periodo_mes_baja_integer As Integer = If(Year(dr.Item("fecha_baja")) > anio, 12, Month(dr.Item("fecha_baja")))
+                                ' The last counted month is the baja month (December for a later
+                                ' year), clamped to mes.
                                 If periodo_mes_baja_integer > mes Then periodo_mes_baja_integer = mes
                                 Using cm1 As New SqlClient.SqlCommand("SELECT * FROM SJ_GANANCIAS_DEDUCCIONES WHERE PERIODO = @PERIODO AND TABLA = 1", cn)
                                     cm1.Parameters.AddWithValue("@PERIODO", anio.ToString & "/" & Format(periodo_mes_baja_integer, "00"))
@@ -867,6 +871,7 @@ Public Class ClassGanancias
                                     dr1.Close()
                                 End Using
 
+                                Dim deduccion_hijos_anteriores As Decimal = deduccion_hijos
                                 ' The TABLA = 1 amounts are taken as a difference, not summed
                                 ' month by month. The value at the last counted month minus the
                                 ' value at the month before alta gives the months between only
@@ -888,16 +893,16 @@ Public Class ClassGanancias
                                     End If
                                     drincremento.Close()
                                 End Using
-                                ' Monthly share over the months counted, from the alta month to
-                                ' the baja month clamped to mes. Alta in March with baja clamped
-                                ' to June divides by 4.
-                                deduccion_hijos_prorrateo_mensual = deduccion_hijos / ((periodo_mes_baja_integer - periodo_mes_anterior_integer) + 1)
+                                ' Adds this child's monthly share: what it added above over its
+                                ' months counted, from the alta month to the baja month clamped to
+                                ' mes. Alta in March with baja clamped to June divides by 4.
+                                deduccion_hijos_prorrateo_mensual += (deduccion_hijos - deduccion_hijos_anteriores) / ((periodo_mes_baja_integer - periodo_mes_anterior_integer) + 1)
                             End If
                         ' Same steps as for a child, using the conyuge column, but with no age or
                         ' incapacity test.
                         Case "CONYUGE"
                             Dim conyuge_mes_anterior As Decimal = 0
-                            Dim periodo_mes_anterior_integer As Integer = Month(dr.Item("fecha_alta"))
+                            Dim periodo_mes_anterior_integer As Integer = If(Year(dr.Item("fecha_alta")) < anio, 1, Month(dr.Item("fecha_alta")))
 
                             If periodo_mes_anterior_integer > 1 Then
                                 Using cm1 As New SqlClient.SqlCommand("SELECT * FROM SJ_GANANCIAS_DEDUCCIONES WHERE PERIODO = @PERIODO AND TABLA = 1", cn)
@@ -913,7 +918,7 @@ Public Class ClassGanancias
 
 
                             Dim conyuge_mes_baja As Decimal = 0
-                            Dim periodo_mes_baja_integer As Integer = Month(dr.Item("fecha_baja"))
+                            Dim periodo_mes_baja_integer As Integer = If(Year(dr.Item("fecha_baja")) > anio, 12, Month(dr.Item("fecha_baja")))
                             If periodo_mes_baja_integer > mes Then periodo_mes_baja_integer = mes
                             Using cm1 As New SqlClient.SqlCommand("SELECT * FROM SJ_GANANCIAS_DEDUCCIONES WHERE PERIODO = @PERIODO AND TABLA = 1", cn)
                                 cm1.Parameters.AddWithValue("@PERIODO", anio.ToString & "/" & Format(periodo_mes_baja_integer, "00"))
@@ -923,6 +928,7 @@ Public Class ClassGanancias
                                 dr1.Close()
                             End Using
 
+                            Dim deduccion_conyuge_anteriores As Decimal = deduccion_conyuge
                             deduccion_conyuge += conyuge_mes_baja - conyuge_mes_anterior
 
                             Using cm1 As New SqlClient.SqlCommand("SELECT SUM(CONYUGE) AS SUMA_CONYUGE FROM SJ_TABLA_LEGAJOS_GANANCIAS_INCREMENTO_DEDUCCIONES WHERE REGISTRO_CUIT = @REGISTRO_CUIT AND LEGAJO = @LEGAJO AND PERIODO >= @PERIODO_DESDE AND PERIODO <= @PERIODO_HASTA", cn)
@@ -938,7 +944,7 @@ Public Class ClassGanancias
                                 drincremento.Close()
                             End Using
 
-                            deduccion_conyuge_prorrateo_mensual = deduccion_conyuge / ((periodo_mes_baja_integer - periodo_mes_anterior_integer) + 1)
+                            deduccion_conyuge_prorrateo_mensual += (deduccion_conyuge - deduccion_conyuge_anteriores) / ((periodo_mes_baja_integer - periodo_mes_anterior_integer) + 1)
                         Case Else
                             ' VB evaluates And before Or. The test therefore reads: a relative in
                             ' the first list aged 18 or less, or anyone incapacitado, or a
@@ -947,7 +953,7 @@ Public Class ClassGanancias
                             ' matches.
                             If InStr("NIETO BISNIETO HERMANO YERNO NUERA", dr.Item("PARENTESCO").ToString) <> 0 And Anios(dr.Item("nacimiento"), DateSerial(anio, mes + 1, 0)) <= 18 Or CBool(dr.Item("incapacitado")) Or InStr("PADRE MADRE PADRASTRO MADRASTRA ABUELO BISABUELO SUEGRO", dr.Item("PARENTESCO").ToString) <> 0 Then
                                 Dim familiar_mes_anterior As Decimal = 0
-                                Dim periodo_mes_anterior_integer As Integer = Month(dr.Item("fecha_alta"))
+                                Dim periodo_mes_anterior_integer As Integer = If(Year(dr.Item("fecha_alta")) < anio, 1, Month(dr.Item("fecha_alta")))
 
                                 If periodo_mes_anterior_integer > 1 Then
                                     Using cm1 As New SqlClient.SqlCommand("SELECT * FROM SJ_GANANCIAS_DEDUCCIONES WHERE PERIODO = @PERIODO AND TABLA = 1", cn)
@@ -962,7 +968,7 @@ Public Class ClassGanancias
                                 End If
 
                                 Dim familiar_mes_baja As Decimal = 0
-                                Dim periodo_mes_baja_integer As Integer = Month(dr.Item("fecha_baja"))
+                                Dim periodo_mes_baja_integer As Integer = If(Year(dr.Item("fecha_baja")) > anio, 12, Month(dr.Item("fecha_baja")))
                                 If periodo_mes_baja_integer > mes Then periodo_mes_baja_integer = mes
                                 Using cm1 As New SqlClient.SqlCommand("SELECT * FROM SJ_GANANCIAS_DEDUCCIONES WHERE PERIODO = @PERIODO AND TABLA = 1", cn)
                                     cm1.Parameters.AddWithValue("@PERIODO", anio.ToString & "/" & Format(periodo_mes_baja_integer, "00"))
@@ -972,6 +978,7 @@ Public Class ClassGanancias
                                     dr1.Close()
                                 End Using
 
+                                Dim deduccion_familiar_anteriores As Decimal = deduccion_familiar
                                 deduccion_familiar += familiar_mes_baja - familiar_mes_anterior
 
                                 Using cm1 As New SqlClient.SqlCommand("SELECT SUM(FAMILIAR) AS SUMA_FAMILIAR FROM SJ_TABLA_LEGAJOS_GANANCIAS_INCREMENTO_DEDUCCIONES WHERE REGISTRO_CUIT = @REGISTRO_CUIT AND LEGAJO = @LEGAJO AND PERIODO >= @PERIODO_DESDE AND PERIODO <= @PERIODO_HASTA", cn)
@@ -987,7 +994,7 @@ Public Class ClassGanancias
                                     drincremento.Close()
                                 End Using
 
-                                deduccion_familiar_prorrateo_mensuala = deduccion_familiar / ((periodo_mes_baja_integer - periodo_mes_anterior_integer) + 1)
+                                deduccion_familiar_prorrateo_mensuala += (deduccion_familiar - deduccion_familiar_anteriores) / ((periodo_mes_baja_integer - periodo_mes_anterior_integer) + 1)
                             End If
                     End Select
 
