@@ -1041,8 +1041,9 @@ Public Class ClassGanancias
             End Using
             ' Sums concepts with TIPO_GANANCIAS 91 from receipts of anio + 1, all months. The
             ' result is subtracted from the tax the same way a withholding is.
-            Dim sql As String = "SELECT ISNULL(SUM(MONTO), 0) AS SUMA_MONTO FROM SJ_LIQUIDACIONES_RECIBOS_CONCEPTOS INNER JOIN SJ_TABLA_CONCEPTOS ON SJ_TABLA_CONCEPTOS.CODIGO = SJ_LIQUIDACIONES_RECIBOS_CONCEPTOS.CODIGO WHERE LEGAJO = @LEGAJO AND SJ_TABLA_CONCEPTOS.TIPO_GANANCIAS = 91 AND ANIO = @ANIO"
+            Dim sql As String = "SELECT ISNULL(SUM(MONTO), 0) AS SUMA_MONTO FROM SJ_LIQUIDACIONES_RECIBOS_CONCEPTOS INNER JOIN SJ_TABLA_CONCEPTOS ON SJ_TABLA_CONCEPTOS.CODIGO = SJ_LIQUIDACIONES_RECIBOS_CONCEPTOS.CODIGO WHERE REGISTRO_CUIT = @REGISTRO_CUIT AND LEGAJO = @LEGAJO AND SJ_TABLA_CONCEPTOS.TIPO_GANANCIAS = 91 AND ANIO = @ANIO"
             Using cm As New SqlClient.SqlCommand(sql, cn)
+                cm.Parameters.AddWithValue("@REGISTRO_CUIT", REGISTRO_CUIT)
                 cm.Parameters.AddWithValue("@LEGAJO", legajo)
                 cm.Parameters.AddWithValue("@ANIO", anio + 1)
                 ajuste_ganancias_siguiente_ejercicio = cm.ExecuteScalar
@@ -1062,7 +1063,7 @@ Public Class ClassGanancias
          ANIO = @ANIO AND 
          ANIO * 12 + MES < @ANIO * 12 + @MES AND 
          LEGAJO = @LEGAJO AND
-         ORDEN = (SELECT MAX(ORDEN) FROM SJ_LIQUIDACIONES_RECIBOS_GANANCIAS AS T2 WHERE T2.ANIO = T1.ANIO AND T2.MES = T1.MES AND T2.LEGAJO = T1.LEGAJO)"
+         ORDEN = (SELECT MAX(ORDEN) FROM SJ_LIQUIDACIONES_RECIBOS_GANANCIAS AS T2 WHERE T2.REGISTRO_CUIT = T1.REGISTRO_CUIT AND T2.ANIO = T1.ANIO AND T2.MES = T1.MES AND T2.LEGAJO = T1.LEGAJO)"
             Using cm As New SqlClient.SqlCommand(sql, cn)
                 cm.Parameters.AddWithValue("@REGISTRO_CUIT", REGISTRO_CUIT)
                 cm.Parameters.AddWithValue("@ANIO", anio)
@@ -1082,11 +1083,13 @@ Public Class ClassGanancias
          ISNULL(SUM(ISNULL(INCREMENTO_DEDUCCION_ESPECIAL_DOS_LEY20628,0)), 0) 
          FROM SJ_LIQUIDACIONES_RECIBOS_GANANCIAS AS T1
          WHERE 
+         REGISTRO_CUIT = @REGISTRO_CUIT AND
          ANIO = @ANIO AND 
          ANIO * 12 + MES < @ANIO * 12 + @MES AND 
          LEGAJO = @LEGAJO AND
-         ORDEN = (SELECT MAX(ORDEN) FROM SJ_LIQUIDACIONES_RECIBOS_GANANCIAS AS T2 WHERE T2.ANIO = T1.ANIO AND T2.MES = T1.MES AND T2.LEGAJO = T1.LEGAJO)"
+         ORDEN = (SELECT MAX(ORDEN) FROM SJ_LIQUIDACIONES_RECIBOS_GANANCIAS AS T2 WHERE T2.REGISTRO_CUIT = T1.REGISTRO_CUIT AND T2.ANIO = T1.ANIO AND T2.MES = T1.MES AND T2.LEGAJO = T1.LEGAJO)"
             Using cm As New SqlClient.SqlCommand(sql, cn)
+                cm.Parameters.AddWithValue("@REGISTRO_CUIT", REGISTRO_CUIT)
                 cm.Parameters.AddWithValue("@ANIO", anio)
                 cm.Parameters.AddWithValue("@MES", mes)
                 cm.Parameters.AddWithValue("@LEGAJO", legajo)
