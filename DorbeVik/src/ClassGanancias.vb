@@ -1588,8 +1588,8 @@ Public Class ClassGanancias
         Dim incremento_deduccion_especial_dos As Decimal = 0
 
         ' Branches by the month being calculated. Mes 1 to 5 use the PRIMER limits and
-        ' TABLA_RG_5076_2022_01. Mes 7 to 10 use the SEGUNDO limits and TABLA_RG_5076_2022_06.
-        ' Every other month (6, 11 and 12) uses the TERCER limits and TABLA_RG_5076_2022_11. At or
+        ' TABLA_RG_5076_2022_01. Mes 6 to 10 use the SEGUNDO limits and TABLA_RG_5076_2022_06.
+        ' Every other month (11 and 12) uses the TERCER limits and TABLA_RG_5076_2022_11. At or
         ' under the first limit, incremento uno takes the month's net when positive. Between the
         ' first and second limit, incremento dos takes the value the table function returns for
         ' the computable gross. Above the second limit both stay 0. The two increments are never
@@ -1606,7 +1606,7 @@ Public Class ClassGanancias
             Else
                 incremento_deduccion_especial_dos = 0
             End If
-        ElseIf mes > 6 And mes < 11 Then
+        ElseIf mes > 5 And mes < 11 Then
             If remuneracion_bruta_computable <= SEGUNDO_LIMITE_SUELDO_NETO1 Then
                 If remuneracion_neta_mes > 0 Then
                     incremento_deduccion_especial_uno = remuneracion_neta_mes
@@ -2067,7 +2067,7 @@ Public Class ClassGanancias
     ''' <summary>
     ''' These limits are compared with the semester averages and with remuneracion_bruta_computable.
     ''' The NETO1 values bound incremento uno and the NETO2 values bound incremento dos. PRIMER
-    ''' covers mes 1 to 5 and the first-semester SAC test. SEGUNDO covers mes 7 to 10. TERCER covers
+    ''' covers mes 1 to 5 and the first-semester SAC test. SEGUNDO covers mes 6 to 10. TERCER covers
     ''' the remaining months and the second-semester SAC test.
     ''' </summary>
     Const PRIMER_LIMITE_SUELDO_NETO1 As Decimal = 225937
