@@ -286,9 +286,10 @@ Public Module mSJ_FUNCIONES_GANANICAS
                             Dim Monto_maximo_hijo_mes_anterior As Decimal = 0
 
                             ' fecha_alta and fecha_baja must not be NULL, because Month on
-                            ' DBNull throws. Only their month is used; the year always comes
-                            ' from anio_fiscal.
-                            Dim mes_fecha_alta As Integer = Month(READER("fecha_alta"))
+                            ' DBNull throws. An alta of an earlier year counts from January and
+                            ' a baja of a later year to December; the year of the table always
+                            ' comes from anio_fiscal.
+                            Dim mes_fecha_alta As Integer = If(Year(READER("fecha_alta")) < anio_fiscal, 1, Month(READER("fecha_alta")))
 
                             If mes_fecha_alta > 1 Then
 
@@ -319,7 +320,7 @@ Public Module mSJ_FUNCIONES_GANANICAS
 
                             Dim Monto_maximo_hijo As Decimal = 0
 
-                            Dim mes_fecha_baja As Integer = Month(READER("fecha_baja"))
+                            Dim mes_fecha_baja As Integer = If(Year(READER("fecha_baja")) > anio_fiscal, 12, Month(READER("fecha_baja")))
 
                             ' A dependant whose end month lies after the month being computed
                             ' counts only up to mes_fiscal.
@@ -350,7 +351,7 @@ Public Module mSJ_FUNCIONES_GANANICAS
                             ' Noviembre 2017: Ahora calculamos anual
                             Dim Monto_maximo_conyuge_mes_anterior As Decimal = 0
 
-                            Dim mes_fecha_alta As Integer = Month(READER("fecha_alta"))
+                            Dim mes_fecha_alta As Integer = If(Year(READER("fecha_alta")) < anio_fiscal, 1, Month(READER("fecha_alta")))
 
                             If mes_fecha_alta > 1 Then
 
@@ -376,7 +377,7 @@ Public Module mSJ_FUNCIONES_GANANICAS
 
                             Dim Monto_maximo_conyuge As Decimal = 0
 
-                            Dim mes_fecha_baja As Integer = Month(READER("fecha_baja"))
+                            Dim mes_fecha_baja As Integer = If(Year(READER("fecha_baja")) > anio_fiscal, 12, Month(READER("fecha_baja")))
 
                             If mes_fecha_baja > mes_fiscal Then
 
@@ -404,7 +405,7 @@ Public Module mSJ_FUNCIONES_GANANICAS
 
                             Dim Monto_maximo_familia_mes_anterior As Decimal = 0
 
-                            Dim mes_fecha_alta As Integer = Month(READER("fecha_alta"))
+                            Dim mes_fecha_alta As Integer = If(Year(READER("fecha_alta")) < anio_fiscal, 1, Month(READER("fecha_alta")))
 
                             If mes_fecha_alta > 1 Then
 
@@ -430,7 +431,7 @@ Public Module mSJ_FUNCIONES_GANANICAS
 
                             Dim Monto_maximo_familia As Decimal = 0
 
-                            Dim mes_fecha_baja As Integer = Month(READER("fecha_baja"))
+                            Dim mes_fecha_baja As Integer = If(Year(READER("fecha_baja")) > anio_fiscal, 12, Month(READER("fecha_baja")))
 
                             If mes_fecha_baja > mes_fiscal Then
 
