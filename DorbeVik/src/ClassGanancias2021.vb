@@ -742,6 +742,9 @@ Public Class ClassGanancias2021
                 Dim x_mes_alta As Integer
                 Dim x_mes_baja As Integer
                 While _Sql_Reader.Read
+                    ' A member registered after month mes, or whose baja falls before anio, has no
+                    ' month of anio to count.
+                    If _Sql_Reader("fecha_alta") > DateSerial(anio, mes + 1, 0) Or _Sql_Reader("fecha_baja") < DateSerial(anio, 1, 1) Then Continue While
                     Select Case _Sql_Reader("PARENTESCO").ToString
                         Case "HIJO"
                             ' Age is taken at the last day of month mes, because day 0 of month
@@ -750,7 +753,7 @@ Public Class ClassGanancias2021
                             ' any age when incapacitado is true.
                             If mSJ_FUNCIONES_LEGAJOS.Anios(_Sql_Reader("nacimiento"), DateSerial(anio, mes + 1, 0)) <= 18 Or CBool(_Sql_Reader("incapacitado")) Then
                                 Dim hijos_x_mes_ant As Decimal = 0
-                                x_mes_alta = Month(_Sql_Reader("fecha_alta"))
+                                x_mes_alta = If(Year(_Sql_Reader("fecha_alta")) < anio, 1, Month(_Sql_Reader("fecha_alta")))
                                 If x_mes_alta > 1 Then
                                     Using _mySQL_Command_Gan_Deducc_Ant As New SqlClient.SqlCommand("SELECT * FROM SJ_GANANCIAS_DEDUCCIONES WHERE PERIODO = @PERIODO AND TABLA = 1", _Sql_Connection_Gan_Deducc)
                                         _mySQL_Command_Gan_Deducc_Ant.Parameters.AddWithValue("@PERIODO", anio.ToString & "/" & Format(x_mes_alta - 1, "00"))
@@ -766,7 +769,7 @@ Public Class ClassGanancias2021
                                     hijos_x_mes_ant = 0
                                 End If
                                 Dim hijos_x_mes_ult As Decimal = 0
-                                x_mes_baja = Month(_Sql_Reader("fecha_baja"))
+                                x_mes_baja = If(Year(_Sql_Reader("fecha_baja")) > anio, 12, Month(_Sql_Reader("fecha_baja")))
                                 ' A baja month after mes is cut back to mes, so the deduction
                                 ' never runs past the month being computed.
                                 If x_mes_baja > mes Then
@@ -784,6 +787,7 @@ Public Class ClassGanancias2021
                                 ' month less the value at the month before alta. Alta in April
                                 ' with baja cut to 9 gives value(2021/09) - value(2021/03); alta
                                 ' in January subtracts nothing.
+                                Dim deduccion_hijos_anterior As Decimal = deduccion_hijos
                                 deduccion_hijos = deduccion_hijos + (hijos_x_mes_ult - hijos_x_mes_ant)
                                 ' *****************************************************************************************************************************
                                 ' AJUSTE SOLO PARA ESTE EJERCICIO
@@ -808,13 +812,15 @@ Public Class ClassGanancias2021
                                 ' *****************************************************************************************************************************
                                 ' *****************************************************************************************************************************
                                 ' *****************************************************************************************************************************
-                                deduccion_hijos_prorrateo_mensual = deduccion_hijos / (x_mes_baja - x_mes_alta + 1)
+                                ' Each member adds its own amount over its own months: children of 12 and of 6
+                                ' months add a / 12 + b / 6.
+                                deduccion_hijos_prorrateo_mensual += (deduccion_hijos - deduccion_hijos_anterior) / (x_mes_baja - x_mes_alta + 1)
                             End If
                         ' Same scheme as HIJO but with the conyuge column, and with no age or
                         ' incapacity test.
                         Case "CONYUGE"
                             Dim conyuge_x_mes_ant As Decimal = 0
-                            x_mes_alta = Month(_Sql_Reader("fecha_alta"))
+                            x_mes_alta = If(Year(_Sql_Reader("fecha_alta")) < anio, 1, Month(_Sql_Reader("fecha_alta")))
                             If x_mes_alta > 1 Then
                                 Using _mySQL_Command_Gan_Deducc_Ant As New SqlClient.SqlCommand("SELECT * FROM SJ_GANANCIAS_DEDUCCIONES WHERE PERIODO = @PERIODO AND TABLA = 1", _Sql_Connection_Gan_Deducc)
                                     _mySQL_Command_Gan_Deducc_Ant.Parameters.AddWithValue("@PERIODO", anio.ToString & "/" & Format(x_mes_alta - 1, "00"))
@@ -827,7 +833,7 @@ Public Class ClassGanancias2021
                                 conyuge_x_mes_ant = 0
                             End If
                             Dim conyuge_x_mes_ult_aumentado As Decimal = 0
-                            x_mes_baja = Month(_Sql_Reader("fecha_baja"))
+                            x_mes_baja = If(Year(_Sql_Reader("fecha_baja")) > anio, 12, Month(_Sql_Reader("fecha_baja")))
                             If x_mes_baja > mes Then
                                 x_mes_baja = mes
                             End If
@@ -838,6 +844,7 @@ Public Class ClassGanancias2021
                                 conyuge_x_mes_ult_aumentado = _Sql_Reader_Gan_Deducc("conyuge")
                                 _Sql_Reader_Gan_Deducc.Close()
                             End Using
+                            Dim deduccion_conyuge_anterior As Decimal = deduccion_conyuge
                             deduccion_conyuge = deduccion_conyuge + (conyuge_x_mes_ult_aumentado - conyuge_x_mes_ant)
                             ' *****************************************************************************************************************************
                             ' AJUSTE SOLO PARA ESTE EJERCICIO
@@ -857,7 +864,7 @@ Public Class ClassGanancias2021
                             ' *****************************************************************************************************************************
                             ' *****************************************************************************************************************************
                             ' *****************************************************************************************************************************
-                            deduccion_conyuge_prorrateo_mensual = deduccion_conyuge / (x_mes_baja - x_mes_alta + 1)
+                            deduccion_conyuge_prorrateo_mensual += (deduccion_conyuge - deduccion_conyuge_anterior) / (x_mes_baja - x_mes_alta + 1)
                         Case Else
                             ' And binds tighter than Or, so this reads as three alternatives. The
                             ' first is a relative from the first list aged 18 or under, the second
@@ -866,7 +873,7 @@ Public Class ClassGanancias2021
                             ' list, so a value that is part of a listed word also matches.
                             If InStr("NIETO BISNIETO HERMANO YERNO NUERA", _Sql_Reader("PARENTESCO").ToString) <> 0 And mSJ_FUNCIONES_LEGAJOS.Anios(_Sql_Reader("nacimiento"), DateSerial(anio, mes + 1, 0)) <= 18 Or CBool(_Sql_Reader("incapacitado")) Or InStr("PADRE MADRE PADRASTRO MADRASTRA ABUELO BISABUELO SUEGRO", _Sql_Reader("PARENTESCO").ToString) <> 0 Then
                                 Dim familiar_x_mes_ant As Decimal = 0
-                                x_mes_alta = Month(_Sql_Reader("fecha_alta"))
+                                x_mes_alta = If(Year(_Sql_Reader("fecha_alta")) < anio, 1, Month(_Sql_Reader("fecha_alta")))
                                 If x_mes_alta > 1 Then
                                     Using _mySQL_Command_Gan_Deducc_Ant As New SqlClient.SqlCommand("SELECT * FROM SJ_GANANCIAS_DEDUCCIONES WHERE PERIODO = @PERIODO AND TABLA = 1", _Sql_Connection_Gan_Deducc)
                                         _mySQL_Command_Gan_Deducc_Ant.Parameters.AddWithValue("@PERIODO", anio.ToString & "/" & Format(x_mes_alta - 1, "00"))
@@ -879,7 +886,7 @@ Public Class ClassGanancias2021
                                     familiar_x_mes_ant = 0
                                 End If
                                 Dim familiar_x_mes_ult_aumentado As Decimal = 0
-                                x_mes_baja = Month(_Sql_Reader("fecha_baja"))
+                                x_mes_baja = If(Year(_Sql_Reader("fecha_baja")) > anio, 12, Month(_Sql_Reader("fecha_baja")))
                                 If x_mes_baja > mes Then
                                     x_mes_baja = mes
                                 End If
@@ -890,6 +897,7 @@ Public Class ClassGanancias2021
                                     familiar_x_mes_ult_aumentado = _Sql_Reader_Gan_Deducc("familiar")
                                     _Sql_Reader_Gan_Deducc.Close()
                                 End Using
+                                Dim deduccion_familiar_anterior As Decimal = deduccion_familiar
                                 deduccion_familiar = deduccion_familiar + (familiar_x_mes_ult_aumentado - familiar_x_mes_ant)
                                 ' *****************************************************************************************************************************
                                 ' AJUSTE SOLO PARA ESTE EJERCICIO
@@ -909,7 +917,7 @@ Public Class ClassGanancias2021
                                 ' *****************************************************************************************************************************
                                 ' *****************************************************************************************************************************
                                 ' *****************************************************************************************************************************
-                                deduccion_familiar_prorrateo_mensuala = deduccion_familiar / (x_mes_baja - x_mes_alta + 1)
+                                deduccion_familiar_prorrateo_mensuala += (deduccion_familiar - deduccion_familiar_anterior) / (x_mes_baja - x_mes_alta + 1)
                             End If
                     End Select
                 End While
@@ -1099,9 +1107,9 @@ Public Class ClassGanancias2021
         ' INICIALIZAMOS A CERO TODAS LAS VARIABLES DEL MES ANTES DE COMENZAR EL LECTURA
         For x_mes = 1 To 12
             ' Every month array read below is filled with +=, so all of them must start at zero;
-            ' index 0 is never used. deduccion_hijos, deduccion_conyuge and deduccion_familiar are
-            ' not reset here and are added to in LeerDeduccionesPersonales. A second Calcular on
-            ' the same instance therefore starts from the previous totals. Impuesto and
+            ' index 0 is never used. deduccion_hijos, deduccion_conyuge and deduccion_familiar, and
+            ' their monthly shares, are not reset here and are added to in LeerDeduccionesPersonales.
+            ' A second Calcular on the same instance therefore starts from the previous totals. Impuesto and
             ' IncrementoDeduccionEspecialUnoMensualLey20628_2021 each use a new instance.
             remuneracion_con_descuento(x_mes) = 0
             remuneracion_sin_descuento_computable_sac(x_mes) = 0
