@@ -967,8 +967,9 @@ Public Class ClassGanancias2021
 
             ' Reads rows of the following year, anio + 1, with TIPO_GANANCIAS 91, over the whole
             ' of that year.
-            Dim consulta_lee_conceptos_next_ejercicio As String = "SELECT ISNULL(SUM(MONTO), 0) AS SUMA_MONTO FROM SJ_LIQUIDACIONES_RECIBOS_CONCEPTOS INNER JOIN SJ_TABLA_CONCEPTOS ON SJ_TABLA_CONCEPTOS.CODIGO = SJ_LIQUIDACIONES_RECIBOS_CONCEPTOS.CODIGO WHERE LEGAJO = @LEGAJO AND SJ_TABLA_CONCEPTOS.TIPO_GANANCIAS = " & mSJ_TIPOS.SJ_TiposConceptoGananciaENUM.RetencionGananciasEjercicioAnterior & " AND ANIO = @ANIO"
+            Dim consulta_lee_conceptos_next_ejercicio As String = "SELECT ISNULL(SUM(MONTO), 0) AS SUMA_MONTO FROM SJ_LIQUIDACIONES_RECIBOS_CONCEPTOS INNER JOIN SJ_TABLA_CONCEPTOS ON SJ_TABLA_CONCEPTOS.CODIGO = SJ_LIQUIDACIONES_RECIBOS_CONCEPTOS.CODIGO WHERE REGISTRO_CUIT = @REGISTRO_CUIT AND LEGAJO = @LEGAJO AND SJ_TABLA_CONCEPTOS.TIPO_GANANCIAS = " & mSJ_TIPOS.SJ_TiposConceptoGananciaENUM.RetencionGananciasEjercicioAnterior & " AND ANIO = @ANIO"
             Using _Sql_Command_Conceptos As New SqlClient.SqlCommand(consulta_lee_conceptos_next_ejercicio, _Sql_Connection_Liquidaciones)
+                _Sql_Command_Conceptos.Parameters.AddWithValue("@REGISTRO_CUIT", REGISTRO_CUIT)
                 _Sql_Command_Conceptos.Parameters.AddWithValue("@LEGAJO", legajo)
                 _Sql_Command_Conceptos.Parameters.AddWithValue("@ANIO", anio + 1)
                 ajuste_ganancias_siguiente_ejercicio = _Sql_Command_Conceptos.ExecuteScalar
@@ -986,8 +987,9 @@ Public Class ClassGanancias2021
             _Sql_Connection_Liquidaciones.Open()
             ' Adds the increments already recorded for months 1 to mes - 1 of anio. ANIO = @ANIO
             ' together with the ANIO * 12 + MES test keeps only earlier months of the same year.
-            ' When a month has several rows, only the one with the highest ORDEN for that ANIO,
-            ' MES and LEGAJO counts. If March has ORDEN 1 and 2, only ORDEN 2 is summed.
+            ' When a month has several rows, only the one with the highest ORDEN for that
+            ' REGISTRO_CUIT, ANIO, MES and LEGAJO counts. If March has ORDEN 1 and 2, only ORDEN 2
+            ' is summed.
             Using _Sql_Command_Conceptos As New SqlClient.SqlCommand("
          SELECT 
          ISNULL(SUM(ISNULL(INCREMENTO_DEDUCCION_ESPECIAL_UNO_LEY20628, 0)), 0)
@@ -997,7 +999,7 @@ Public Class ClassGanancias2021
          ANIO = @ANIO AND 
          ANIO * 12 + MES < @ANIO * 12 + @MES AND 
          LEGAJO = @LEGAJO AND
-         ORDEN = (SELECT MAX(ORDEN) FROM SJ_LIQUIDACIONES_RECIBOS_GANANCIAS AS T2 WHERE T2.ANIO = T1.ANIO AND T2.MES = T1.MES AND T2.LEGAJO = T1.LEGAJO)", _Sql_Connection_Liquidaciones)
+         ORDEN = (SELECT MAX(ORDEN) FROM SJ_LIQUIDACIONES_RECIBOS_GANANCIAS AS T2 WHERE T2.REGISTRO_CUIT = T1.REGISTRO_CUIT AND T2.ANIO = T1.ANIO AND T2.MES = T1.MES AND T2.LEGAJO = T1.LEGAJO)", _Sql_Connection_Liquidaciones)
                 _Sql_Command_Conceptos.Parameters.AddWithValue("@REGISTRO_CUIT", REGISTRO_CUIT)
                 _Sql_Command_Conceptos.Parameters.AddWithValue("@ANIO", anio)
                 _Sql_Command_Conceptos.Parameters.AddWithValue("@MES", mes)
@@ -1013,10 +1015,12 @@ Public Class ClassGanancias2021
          ISNULL(SUM(ISNULL(INCREMENTO_DEDUCCION_ESPECIAL_DOS_LEY20628,0)), 0) 
          FROM SJ_LIQUIDACIONES_RECIBOS_GANANCIAS AS T1
          WHERE 
+         REGISTRO_CUIT = @REGISTRO_CUIT AND
          ANIO = @ANIO AND 
          ANIO * 12 + MES < @ANIO * 12 + @MES AND 
          LEGAJO = @LEGAJO AND
-         ORDEN = (SELECT MAX(ORDEN) FROM SJ_LIQUIDACIONES_RECIBOS_GANANCIAS AS T2 WHERE T2.ANIO = T1.ANIO AND T2.MES = T1.MES AND T2.LEGAJO = T1.LEGAJO)", _Sql_Connection_Liquidaciones)
+         ORDEN = (SELECT MAX(ORDEN) FROM SJ_LIQUIDACIONES_RECIBOS_GANANCIAS AS T2 WHERE T2.REGISTRO_CUIT = T1.REGISTRO_CUIT AND T2.ANIO = T1.ANIO AND T2.MES = T1.MES AND T2.LEGAJO = T1.LEGAJO)", _Sql_Connection_Liquidaciones)
+                _Sql_Command_Conceptos.Parameters.AddWithValue("@REGISTRO_CUIT", REGISTRO_CUIT)
                 _Sql_Command_Conceptos.Parameters.AddWithValue("@ANIO", anio)
                 _Sql_Command_Conceptos.Parameters.AddWithValue("@MES", mes)
                 _Sql_Command_Conceptos.Parameters.AddWithValue("@LEGAJO", legajo)
